@@ -1,0 +1,4 @@
+Namespace Dratefen.Driver
+Partial Class LingueDS
+End Class
+End Namespace

@@ -1,0 +1,189 @@
+Namespace Moduli.Controlli
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ctlT201DCHxxxM_Test
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Richiesto da Progettazione Windows Form
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: la procedura che segue è richiesta da Progettazione Windows Form
+    'Può essere modificata in Progettazione Windows Form.  
+    'Non modificarla nell'editor del codice.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ctlT201DCHxxxM_Test))
+        Me.chkAggiorna = New System.Windows.Forms.CheckBox
+        Me.ps = New Landador.Controlli.ProgressSpinning
+        Me.gbIngressi = New System.Windows.Forms.GroupBox
+        Me.lblCurrentMaxUdm = New System.Windows.Forms.Label
+        Me.lblOutputVoltageUdm = New System.Windows.Forms.Label
+        Me.lblOutputVoltageLbl = New System.Windows.Forms.Label
+        Me.lblOutputVoltage = New System.Windows.Forms.Label
+        Me.lblCurrentMinUdm = New System.Windows.Forms.Label
+        Me.lblCurrentMinLbl = New System.Windows.Forms.Label
+        Me.lblCurrentMin = New System.Windows.Forms.Label
+        Me.btnCurrentMin = New System.Windows.Forms.Button
+        Me.btnCurrentMax = New System.Windows.Forms.Button
+        Me.lblCurrentMaxLbl = New System.Windows.Forms.Label
+        Me.lblCurrentMax = New System.Windows.Forms.Label
+        Me.lblCurrentFloatUdm = New System.Windows.Forms.Label
+        Me.lblCurrentFloatLbl = New System.Windows.Forms.Label
+        Me.lblCurrentFloat = New System.Windows.Forms.Label
+        Me.gbIngressi.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'chkAggiorna
+        '
+        resources.ApplyResources(Me.chkAggiorna, "chkAggiorna")
+        Me.chkAggiorna.Name = "chkAggiorna"
+        Me.chkAggiorna.UseVisualStyleBackColor = True
+        '
+        'ps
+        '
+        Me.ps.AutoIncrement = False
+        Me.ps.BehindTransistionSegmentIsActive = False
+        resources.ApplyResources(Me.ps, "ps")
+        Me.ps.Name = "ps"
+        Me.ps.TransistionSegment = 5
+        '
+        'gbIngressi
+        '
+        Me.gbIngressi.Controls.Add(Me.lblCurrentMaxUdm)
+        Me.gbIngressi.Controls.Add(Me.lblOutputVoltageUdm)
+        Me.gbIngressi.Controls.Add(Me.lblOutputVoltageLbl)
+        Me.gbIngressi.Controls.Add(Me.lblOutputVoltage)
+        Me.gbIngressi.Controls.Add(Me.lblCurrentMinUdm)
+        Me.gbIngressi.Controls.Add(Me.lblCurrentMinLbl)
+        Me.gbIngressi.Controls.Add(Me.lblCurrentMin)
+        Me.gbIngressi.Controls.Add(Me.btnCurrentMin)
+        Me.gbIngressi.Controls.Add(Me.btnCurrentMax)
+        Me.gbIngressi.Controls.Add(Me.lblCurrentMaxLbl)
+        Me.gbIngressi.Controls.Add(Me.lblCurrentMax)
+        Me.gbIngressi.Controls.Add(Me.lblCurrentFloatUdm)
+        Me.gbIngressi.Controls.Add(Me.lblCurrentFloatLbl)
+        Me.gbIngressi.Controls.Add(Me.lblCurrentFloat)
+        resources.ApplyResources(Me.gbIngressi, "gbIngressi")
+        Me.gbIngressi.Name = "gbIngressi"
+        Me.gbIngressi.TabStop = False
+        '
+        'lblCurrentMaxUdm
+        '
+        resources.ApplyResources(Me.lblCurrentMaxUdm, "lblCurrentMaxUdm")
+        Me.lblCurrentMaxUdm.Name = "lblCurrentMaxUdm"
+        '
+        'lblOutputVoltageUdm
+        '
+        resources.ApplyResources(Me.lblOutputVoltageUdm, "lblOutputVoltageUdm")
+        Me.lblOutputVoltageUdm.Name = "lblOutputVoltageUdm"
+        '
+        'lblOutputVoltageLbl
+        '
+        resources.ApplyResources(Me.lblOutputVoltageLbl, "lblOutputVoltageLbl")
+        Me.lblOutputVoltageLbl.Name = "lblOutputVoltageLbl"
+        '
+        'lblOutputVoltage
+        '
+        Me.lblOutputVoltage.BackColor = System.Drawing.SystemColors.Window
+        Me.lblOutputVoltage.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        resources.ApplyResources(Me.lblOutputVoltage, "lblOutputVoltage")
+        Me.lblOutputVoltage.Name = "lblOutputVoltage"
+        '
+        'lblCurrentMinUdm
+        '
+        resources.ApplyResources(Me.lblCurrentMinUdm, "lblCurrentMinUdm")
+        Me.lblCurrentMinUdm.Name = "lblCurrentMinUdm"
+        '
+        'lblCurrentMinLbl
+        '
+        resources.ApplyResources(Me.lblCurrentMinLbl, "lblCurrentMinLbl")
+        Me.lblCurrentMinLbl.Name = "lblCurrentMinLbl"
+        '
+        'lblCurrentMin
+        '
+        Me.lblCurrentMin.BackColor = System.Drawing.SystemColors.Window
+        Me.lblCurrentMin.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        resources.ApplyResources(Me.lblCurrentMin, "lblCurrentMin")
+        Me.lblCurrentMin.Name = "lblCurrentMin"
+        '
+        'btnCurrentMin
+        '
+        resources.ApplyResources(Me.btnCurrentMin, "btnCurrentMin")
+        Me.btnCurrentMin.Name = "btnCurrentMin"
+        Me.btnCurrentMin.UseVisualStyleBackColor = True
+        '
+        'btnCurrentMax
+        '
+        resources.ApplyResources(Me.btnCurrentMax, "btnCurrentMax")
+        Me.btnCurrentMax.Name = "btnCurrentMax"
+        Me.btnCurrentMax.UseVisualStyleBackColor = True
+        '
+        'lblCurrentMaxLbl
+        '
+        resources.ApplyResources(Me.lblCurrentMaxLbl, "lblCurrentMaxLbl")
+        Me.lblCurrentMaxLbl.Name = "lblCurrentMaxLbl"
+        '
+        'lblCurrentMax
+        '
+        Me.lblCurrentMax.BackColor = System.Drawing.SystemColors.Window
+        Me.lblCurrentMax.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        resources.ApplyResources(Me.lblCurrentMax, "lblCurrentMax")
+        Me.lblCurrentMax.Name = "lblCurrentMax"
+        '
+        'lblCurrentFloatUdm
+        '
+        resources.ApplyResources(Me.lblCurrentFloatUdm, "lblCurrentFloatUdm")
+        Me.lblCurrentFloatUdm.Name = "lblCurrentFloatUdm"
+        '
+        'lblCurrentFloatLbl
+        '
+        resources.ApplyResources(Me.lblCurrentFloatLbl, "lblCurrentFloatLbl")
+        Me.lblCurrentFloatLbl.Name = "lblCurrentFloatLbl"
+        '
+        'lblCurrentFloat
+        '
+        Me.lblCurrentFloat.BackColor = System.Drawing.SystemColors.Window
+        Me.lblCurrentFloat.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        resources.ApplyResources(Me.lblCurrentFloat, "lblCurrentFloat")
+        Me.lblCurrentFloat.Name = "lblCurrentFloat"
+        '
+        'ctlT201DCHxxxM_Test
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.gbIngressi)
+        Me.Controls.Add(Me.ps)
+        Me.Controls.Add(Me.chkAggiorna)
+        Me.Name = "ctlT201DCHxxxM_Test"
+        Me.gbIngressi.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents chkAggiorna As System.Windows.Forms.CheckBox
+    Friend WithEvents ps As Landador.Controlli.ProgressSpinning
+    Friend WithEvents gbIngressi As System.Windows.Forms.GroupBox
+    Friend WithEvents lblCurrentFloatLbl As System.Windows.Forms.Label
+    Friend WithEvents lblCurrentFloat As System.Windows.Forms.Label
+    Friend WithEvents lblCurrentFloatUdm As System.Windows.Forms.Label
+    Friend WithEvents lblCurrentMaxLbl As System.Windows.Forms.Label
+    Friend WithEvents lblCurrentMax As System.Windows.Forms.Label
+    Friend WithEvents btnCurrentMax As System.Windows.Forms.Button
+    Friend WithEvents btnCurrentMin As System.Windows.Forms.Button
+    Friend WithEvents lblOutputVoltageUdm As System.Windows.Forms.Label
+    Friend WithEvents lblOutputVoltageLbl As System.Windows.Forms.Label
+    Friend WithEvents lblOutputVoltage As System.Windows.Forms.Label
+    Friend WithEvents lblCurrentMinUdm As System.Windows.Forms.Label
+    Friend WithEvents lblCurrentMinLbl As System.Windows.Forms.Label
+    Friend WithEvents lblCurrentMin As System.Windows.Forms.Label
+    Friend WithEvents lblCurrentMaxUdm As System.Windows.Forms.Label
+
+End Class
+End Namespace

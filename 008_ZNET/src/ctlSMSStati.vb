@@ -1,0 +1,114 @@
+Imports Landador.Controlli
+
+Public Class ctlSMSStati
+
+    Private mTWS As TWS
+    Private mCmdSMS As TWS.CmdSMS
+
+    Private initOK As Boolean = False
+    Private EP As New ErrorProvider(Me)
+#Region " Public Interface "
+
+    ''' <summary>
+    ''' Checks stop at the first invalid part. In design mode this is always True.
+    ''' </summary>
+    Public ReadOnly Property IsOK() As Boolean
+        Get
+            If Me.DesignMode Then Return True
+            Dim ret As Boolean = True
+            If ret Then ret = CtlStatoSMS1.IsOK
+            If ret Then ret = CtlStatoSMS2.IsOK
+            If ret Then ret = CtlStatoSMS3.IsOK
+            If ret Then ret = Me.txtCentroServiziSMS.IsValid
+            If ret Then ret = Me.txtNomeImpianto.IsValid
+            Return ret
+        End Get
+    End Property
+
+    Public Sub TwsToCtl(ByVal t As TWS)
+        If Me.DesignMode Then Return
+        Me.init()
+        mTWS = t
+        mCmdSMS = mTWS.ComandiSMS
+        With mCmdSMS
+            Me.txtNomeImpianto.Text = .NomeImpianto
+            Me.txtCentroServiziSMS.Text = .CentroServiziSMS
+            Config.SetNumericUpDownValue(Me.txtTimeoutSMS, .TimeoutSMS)
+            Config.SetNumericUpDownValue(Me.txtTimeoutSMSMax, .TimeoutSMSMax)
+            Config.SetNumericUpDownValue(Me.txtRetrySMS, .RetrySMS)
+            ' TimeSeparazione is held in seconds but edited in minutes. Integer division drops the
+            ' remainder, so 150 s shows as 2 and is saved back as 120.
+            Config.SetNumericUpDownValue(Me.txtTimeSeparazione, .TimeSeparazione \ 60)
+            ' Stati SMS
+            Me.CtlStatoSMS1.TwsToCtl(mTWS, .StatiSMS(0))
+            Me.CtlStatoSMS2.TwsToCtl(mTWS, .StatiSMS(1))
+            Me.CtlStatoSMS3.TwsToCtl(mTWS, .StatiSMS(2))
+
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Needs a prior TwsToCtl call, which sets mCmdSMS. Values are written back into that same TWS
+    ''' object.
+    ''' </summary>
+    Public Sub CtlToTws()
+        If Me.DesignMode Then Return
+
+        With mCmdSMS
+            .NomeImpianto = Me.txtNomeImpianto.Text
+            .CentroServiziSMS = Me.txtCentroServiziSMS.Text
+            .TimeoutSMS = Convert.ToInt32(Me.txtTimeoutSMS.Value)
+            .TimeoutSMSMax = Convert.ToInt32(Me.txtTimeoutSMSMax.Value)
+            .RetrySMS = Convert.ToInt32(Me.txtRetrySMS.Value)
+            .TimeSeparazione = Convert.ToInt32(Me.txtTimeSeparazione.Value) * 60
+            Me.CtlStatoSMS1.CtlToTws()
+            Me.CtlStatoSMS2.CtlToTws()
+            Me.CtlStatoSMS3.CtlToTws()
+        End With
+    End Sub
+
+    Private Sub Modificato(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles _
+        txtCentroServiziSMS.TextChanged, _
+        txtNomeImpianto.TextChanged, _
+        txtTimeoutSMS.ValueChanged, _
+        txtTimeoutSMSMax.ValueChanged, _
+        txtTimeSeparazione.ValueChanged, _
+        txtRetrySMS.ValueChanged, _
+        CtlStatoSMS1.TextChanged, _
+        CtlStatoSMS2.TextChanged, _
+        CtlStatoSMS3.TextChanged
+
+
+        If Me.DesignMode Then Return
+        If TypeOf sender Is RegExTextBox2 Then
+            Dim txt As RegExTextBox2 = sender
+            If txt.IsValid Then
+                ' An empty message clears the error icon.
+                EP.SetError(txt, "")
+            Else
+                EP.SetError(txt, txt.GetErrorMessage)
+            End If
+        End If
+        ' Every edit, including the three sub-panels' TextChanged, is passed on as this control's
+        ' TextChanged so the host learns of changes.
+        Me.OnTextChanged(e)
+    End Sub
+#End Region
+
+    Private Sub init()
+        If Me.DesignMode Then Return
+        If initOK Then Return
+        initOK = True
+
+    End Sub
+
+    Private Sub Closing()
+        If Me.DesignMode Then Return
+    End Sub
+
+    Private Sub ctl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Me.init()
+    End Sub
+
+End Class

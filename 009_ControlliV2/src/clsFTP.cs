@@ -1,0 +1,7 @@
+using System.Net.Sockets;
+
+namespace ControlliV2 {
+	class clsFTP {
+		public clsFTP() {}
+	}
+}

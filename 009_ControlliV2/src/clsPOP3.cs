@@ -1,0 +1,5 @@
+namespace ControlliV2 {
+	class clsPOP3 {
+		public clsPOP3() {}
+	}
+}

@@ -1,0 +1,50 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pbIsaGraf As TD.SandBar.ButtonItem
+    Friend WithEvents pbMovicon As TD.SandBar.ButtonItem
+    Friend WithEvents pbDownload As TD.SandBar.ButtonItem
+    Friend WithEvents pbDownloadIsa As TD.SandBar.ButtonItem
+    Friend WithEvents pbEsci As TD.SandBar.ButtonItem
+    Friend WithEvents pbGuida As TD.SandBar.ButtonItem
+    Friend WithEvents sbiData As TD.SandBar.StatusBarItem
+    Friend WithEvents sbiOra As TD.SandBar.StatusBarItem
+    Friend WithEvents nb As TD.Eyefinder.NavigationBar
+    Friend WithEvents npHW As TD.Eyefinder.NavigationPane
+    Friend WithEvents tvHW As System.Windows.Forms.TreeView
+    Friend WithEvents tvDR As System.Windows.Forms.TreeView
+    Friend WithEvents tvFile As System.Windows.Forms.TreeView
+    Friend WithEvents tvFunzioni As System.Windows.Forms.TreeView
+    Friend WithEvents tvTelecontrollo As System.Windows.Forms.TreeView
+    Friend WithEvents tvVariabili As System.Windows.Forms.TreeView
+    Friend WithEvents IconeTV32 As System.Windows.Forms.ImageList
+    Friend WithEvents mnuProgettoWebEditor As TD.SandBar.MenuButtonItem
+    Friend WithEvents pbDataRecorder As TD.SandBar.ButtonItem
+    Friend WithEvents mnuAiutoLicenza As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnuOnlineOpenIsagraf As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnuOnlineDebugIsagraf As TD.SandBar.MenuButtonItem
+    Friend WithEvents pbApriProgettoIsagraf As TD.SandBar.ButtonItem
+    Friend WithEvents pbDebugProgettoIsagraf As TD.SandBar.ButtonItem
+    Friend WithEvents mnuStrumentiParModem As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnuAggiungiMaster As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnuEliminaMaster As TD.SandBar.MenuButtonItem
+    Friend WithEvents pbOPCServerIO As TD.SandBar.ButtonItem
+    Friend WithEvents mnuFileMovicon As TD.SandBar.MenuButtonItem
+    Friend WithEvents pbCreaMovicon As TD.SandBar.ButtonItem
+    Friend WithEvents mnuOnlineScaricaZIP As TD.SandBar.MenuButtonItem
+    Friend WithEvents MyImageList1 As ZNET.Controlli.MyImageList
+    Friend WithEvents mnuAggiungiModuloD As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnuAggiungiModuloA As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnuAggiungiModuloI As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnuAggiungiModuloOld As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnuAiutoUpdate As TD.SandBar.MenuButtonItem
+    Friend WithEvents fsw As System.IO.FileSystemWatcher
+    Friend WithEvents tbApplicationsToolbar As TD.SandBar.ToolBar
+    Friend WithEvents pbWebEditor As TD.SandBar.ButtonItem
+    Friend WithEvents pbTrendViewer As TD.SandBar.ButtonItem
+    Friend WithEvents pbCodesys As TD.SandBar.ButtonItem
+    Friend WithEvents pbFromCodesys As TD.SandBar.ButtonItem
+    Friend WithEvents pbToCodesys As TD.SandBar.ButtonItem
+    Friend WithEvents pbCodesysProject As TD.SandBar.ButtonItem
+    Friend WithEvents mnuFileCompilaIsagraf As TD.SandBar.MenuButtonItem
+End Class

@@ -1,0 +1,7 @@
+Namespace Codesys
+
+    Public Enum CHANNEL_MODE
+        Q
+        I
+    End Enum
+End Namespace

@@ -1,0 +1,833 @@
+Imports System.IO
+Imports Landador.Configurazione
+
+''' <summary>
+''' These tell XmlSerializer about the types reachable from the module lists. A type missing
+''' here fails at save or restore time.
+''' </summary>
+<System.Xml.Serialization.XmlInclude(GetType(ImpostazioniModulo)), _
+ System.Xml.Serialization.XmlInclude(GetType(ZNET.Variabili.Variables)), _
+ System.Xml.Serialization.XmlInclude(GetType(ZNET.Registro)), _
+ System.Xml.Serialization.XmlInclude(GetType(ZNET.Registri)), _
+ System.Xml.Serialization.XmlInclude(GetType(ZNET.Variabili.Variable)), _
+ System.Xml.Serialization.XmlInclude(GetType(ZNET.Variabili.VariableBit)), _
+ System.Xml.Serialization.XmlInclude(GetType(ZNET.Variabili.VariablesBit))> Public Class Impostazioni
+    Inherits UserSettingsBase
+
+    ''' <summary>
+    ''' XmlSerializer fills a read-only list property by adding to the instance already there.
+    ''' These initializers must stay, or restored settings would have nowhere to go.
+    ''' </summary>
+    Private mModuli As List(Of ImpostazioniModulo) = New List(Of ImpostazioniModulo)
+    Private mModuliRTU As List(Of ImpostazioniModulo) = New List(Of ImpostazioniModulo)
+    Private mModuliMaster As List(Of ImpostazioniModulo) = New List(Of ImpostazioniModulo)
+    Public ReadOnly Property Moduli() As List(Of ImpostazioniModulo)
+        Get
+            Return mModuli
+        End Get
+    End Property
+
+    Public ReadOnly Property ModuliRTU() As List(Of ImpostazioniModulo)
+        Get
+            Return mModuliRTU
+        End Get
+    End Property
+
+    Public ReadOnly Property ModuliMaster() As List(Of ImpostazioniModulo)
+        Get
+            Return mModuliMaster
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' XmlSerializer needs a public parameterless constructor to rebuild the object on restore.
+    ''' </summary>
+    Public Sub New()
+    End Sub
+
+    Public Sub New(ByVal file As String)
+        MyBase.New(file)
+
+    End Sub
+    ''' <summary>
+    ''' Shadows hides the base Restore so callers get an Impostazioni back without casting.
+    ''' </summary>
+    Public Shared Shadows Function Restore(ByVal file As String) As Impostazioni
+        Return UserSettingsBase.Restore(Of Impostazioni)(file)
+    End Function
+
+    Public Shared Shadows Function Restore(ByVal stream As Stream) As Impostazioni
+        Return UserSettingsBase.Restore(Of Impostazioni)(stream)
+    End Function
+
+    Public Shared Shadows Function Restore() As Impostazioni
+        Return UserSettingsBase.Restore(Of Impostazioni)()
+    End Function
+
+    ''' <summary>
+    ''' Returns the Versione of the first Moduli entry of this type whose
+    ''' VersioneMin..VersioneMax range holds versione. When ranges overlap, list order decides
+    ''' the result. ModuliRTU and ModuliMaster are not searched, and -1 means no match.
+    ''' </summary>
+    Public Function GetZNETVersion(ByVal tipo As Integer, ByVal versione As Integer) As Integer
+        For Each modulo As ImpostazioniModulo In Moduli
+            If modulo.Tipo = tipo AndAlso modulo.IsVersionOK(versione) Then
+                Return modulo.Versione
+            End If
+        Next
+        Return -1
+    End Function
+
+    ''' <summary>
+    ''' Moduli is searched before ModuliRTU, and the first name match wins. ModuliMaster is not
+    ''' searched, so use GetImpostazioniModuloMaster for masters.
+    ''' </summary>
+    Public Function GetImpostazioniModulo(ByVal nome As String) As ImpostazioniModulo
+        For Each mod1 As ImpostazioniModulo In Moduli
+            If mod1.NomeTipo = nome Then Return mod1
+        Next
+        For Each mod1 As ImpostazioniModulo In ModuliRTU
+            If mod1.NomeTipo = nome Then Return mod1
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' In Moduli both type and version must match exactly. In ModuliRTU only the type is
+    ''' compared, so the first RTU entry of that type wins whatever version is asked for.
+    ''' </summary>
+    Public Function GetImpostazioniModulo(ByVal tipo As Integer, ByVal versione As Integer) As ImpostazioniModulo
+        For Each mod1 As ImpostazioniModulo In Moduli
+            If mod1.Tipo = tipo AndAlso mod1.Versione = versione Then Return mod1
+        Next
+        For Each mod1 As ImpostazioniModulo In ModuliRTU
+            If mod1.Tipo = tipo Then Return mod1
+        Next
+        Return Nothing
+    End Function
+
+    Public Function GetImpostazioniModuloMaster(ByVal nome As String) As ImpostazioniModulo
+        For Each mod1 As ImpostazioniModulo In ModuliMaster
+            If mod1.NomeTipo = nome Then Return mod1
+        Next
+        Return Nothing
+    End Function
+
+    Public Function GetImpostazioniModuloMaster(ByVal tipo As Integer) As ImpostazioniModulo
+        For Each mod1 As ImpostazioniModulo In ModuliMaster
+            If mod1.Tipo = tipo Then Return mod1
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' With versione left at 0, the base variant of each type is built.
+    ''' </summary>
+    Public Function GetNewModulo(ByVal tipo As Integer, Optional ByVal versione As Integer = 0) As ZNET.Moduli.Modulo
+        ' If no settings entry matches, iSet is Nothing. The module object is still built, but
+        ' the property copy below then raises NullReferenceException.
+        Dim iSet As ImpostazioniModulo = GetImpostazioniModulo(tipo, versione)
+        Dim mod1 As ZNET.Moduli.Modulo
+        ' The key packs version and type into one number as versione * 255 + tipo. Version 0
+        ' keeps the plain type number, so tipo 6 gives 6 (Z4TC). Version 1 adds 255, so tipo 6
+        ' gives 261 (Z4TC_1) and tipo 14 gives 269 (Z8AI_1). A new variant needs its case
+        ' value worked out the same way, and it must not match an existing one.
+        Select Case versione * 255 + tipo
+            Case 1 : mod1 = New Moduli.ZDIN
+            Case 2 : mod1 = New Moduli.ZDOUT
+            Case 3 : mod1 = New Moduli.ZDAQ
+            Case 4 : mod1 = New Moduli.ZPID
+            Case 6 : mod1 = New Moduli.Z4TC
+            Case 261 : mod1 = New Moduli.Z4TC_1
+            Case 7 : mod1 = New Moduli.Z4AI
+            Case 262 : mod1 = New Moduli.Z4AI_1
+            Case 10 : mod1 = New Moduli.Z10DIN
+            Case 13 : mod1 = New Moduli.Z10DOUT
+            Case 14 : mod1 = New Moduli.Z8AI
+            Case 269 : mod1 = New Moduli.Z8AI_1
+            Case 15 : mod1 = New Moduli.Z3AO
+            Case 270 : mod1 = New Moduli.Z3AO_1
+            Case 16 : mod1 = New Moduli.ZDIO
+            Case 19 : mod1 = New Moduli.Z203
+            Case 73 : mod1 = New Moduli.Z204
+            Case 80 : mod1 = New Moduli.Z4DI2AI2DO
+            Case 71 : mod1 = New Moduli.Z203_1
+            Case 22 : mod1 = New Moduli.Z4RTD2
+            Case 23 : mod1 = New Moduli.ZSG
+            Case 24 : mod1 = New Moduli.Z8TC
+            Case 26 : mod1 = New Moduli.S203T
+            Case 41 : mod1 = New Moduli.S203TA
+            Case 79 : mod1 = New Moduli.S203TAD
+            Case 25 : mod1 = New Moduli.S311
+            Case 38 : mod1 = New Moduli.S311D
+            Case 37 : mod1 = New Moduli.S401s
+            Case 32 : mod1 = New Moduli.ZC24DI
+            Case 33 : mod1 = New Moduli.ZC24DO
+            Case 34 : mod1 = New Moduli.ZC16DI8DO
+            Case 66 : mod1 = New Moduli.ZDAQPID
+            Case 1001 : mod1 = New Moduli.RTU1
+            Case 1002 : mod1 = New Moduli.RTU2
+            Case Else : Throw New Exception("Tipo modulo non ancora gestito!")
+        End Select
+        mod1.Tipo = iSet.Tipo
+        mod1.Versione = iSet.Versione
+        mod1.NomeTipo = iSet.NomeTipo
+        mod1.BloccoMax = iSet.BloccoMax
+        mod1.Inverted = iSet.Inverted
+        mod1.Variables = iSet.Variables.DeepClone(Of ZNET.Variabili.Variables)()
+        mod1.Registri = iSet.Registri.DeepClone(Of ZNET.Registri)()
+        mod1.Bits = iSet.Bits.DeepClone(Of ZNET.Variabili.VariablesBit)()
+        ' Each Variable and VariableBit held by the new module gets its Modulo pointed at
+        ' mod1. This runs after the lists are assigned so the links refer to the returned
+        ' object. Registri items get no such link.
+        For Each item As Variabili.Variable In mod1.Variables
+            item.Modulo = mod1
+        Next
+        For Each item As Variabili.VariableBit In mod1.Bits
+            item.Modulo = mod1
+        Next
+        Return mod1
+    End Function
+
+    Public Function GetNewModuloMaster(ByVal tipo As Integer) As Moduli.Modulo
+        Dim iSet As ImpostazioniModulo = GetImpostazioniModuloMaster(tipo)
+        Dim mod1 As ZNET.Moduli.Modulo
+        ' Only tipo 37 is handled as a master, giving S401. GetNewModulo maps the same tipo 37
+        ' to S401s.
+        Select Case tipo
+            Case 37 : mod1 = New Moduli.S401
+            Case Else : Throw New Exception("Tipo modulo Master non ancora gestito!")
+        End Select
+        ' Versione is not copied here, unlike GetNewModulo.
+        mod1.Tipo = iSet.Tipo
+        mod1.NomeTipo = iSet.NomeTipo
+        mod1.BloccoMax = iSet.BloccoMax
+        mod1.Inverted = iSet.Inverted
+        mod1.Variables = iSet.Variables.DeepClone(Of ZNET.Variabili.Variables)()
+        mod1.Registri = iSet.Registri.DeepClone(Of ZNET.Registri)()
+        mod1.Bits = iSet.Bits.DeepClone(Of ZNET.Variabili.VariablesBit)()
+        For Each item As Variabili.Variable In mod1.Variables
+            item.Modulo = mod1
+        Next
+        For Each item As Variabili.VariableBit In mod1.Bits
+            item.Modulo = mod1
+        Next
+        Return mod1
+    End Function
+
+End Class
+
+Public Class ImpostazioniModulo
+    Private mNomeTipo As String = String.Empty
+    Private mTipo As Integer
+    Private mVersione As Integer
+    Private mVersioneMin As Integer
+    Private mVersioneMax As Integer = 255
+    Private mBloccoMax As Integer
+    Private mInverted As Boolean
+    Private mCategoria As String = "D"
+    Private mRegistri As Registri
+    Private mVariables As Variabili.Variables
+    Private mBits As Variabili.VariablesBit
+
+    Public Property NomeTipo() As String
+        Get
+            Return mNomeTipo
+        End Get
+        Set(ByVal value As String)
+            mNomeTipo = value
+        End Set
+    End Property
+    Public Property Tipo() As Integer
+        Get
+            Return mTipo
+        End Get
+        Set(ByVal value As Integer)
+            mTipo = value
+        End Set
+    End Property
+    Public Property Versione() As Integer
+        Get
+            Return mVersione
+        End Get
+        Set(ByVal value As Integer)
+            mVersione = value
+        End Set
+    End Property
+    Public Property VersioneMin() As Integer
+        Get
+            Return mVersioneMin
+        End Get
+        Set(ByVal value As Integer)
+            mVersioneMin = value
+        End Set
+    End Property
+    Public Property VersioneMax() As Integer
+        Get
+            Return mVersioneMax
+        End Get
+        Set(ByVal value As Integer)
+            mVersioneMax = value
+        End Set
+    End Property
+    Public Property BloccoMax() As Integer
+        Get
+            Return mBloccoMax
+        End Get
+        Set(ByVal value As Integer)
+            mBloccoMax = value
+        End Set
+    End Property
+    Public Property Inverted() As Boolean
+        Get
+            Return mInverted
+        End Get
+        Set(ByVal value As Boolean)
+            mInverted = value
+        End Set
+    End Property
+
+    Public Property Categoria() As String
+        Get
+            Return mCategoria
+        End Get
+        Set(ByVal value As String)
+            mCategoria = value
+        End Set
+    End Property
+
+    Public Property Registri() As Registri
+        Get
+            Return mRegistri
+        End Get
+        Set(ByVal value As Registri)
+            mRegistri = value
+        End Set
+    End Property
+
+    Public Property Variables() As Variabili.Variables
+        Get
+            Return mVariables
+        End Get
+        Set(ByVal value As Variabili.Variables)
+            mVariables = value
+        End Set
+    End Property
+
+    Public Property Bits() As Variabili.VariablesBit
+        Get
+            Return mBits
+        End Get
+        Set(ByVal value As Variabili.VariablesBit)
+            mBits = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Both bounds are inclusive. With the defaults VersioneMin 0 and VersioneMax 255, any
+    ''' version from 0 to 255 is accepted.
+    ''' </summary>
+    Public Function IsVersionOK(ByVal versione As Integer) As Boolean
+        Return (versione >= Me.mVersioneMin AndAlso versione <= Me.mVersioneMax)
+    End Function
+
+    ''''''''''''''''''''''' CONSTRUCTORS
+    Public Sub New()
+    End Sub
+
+    ''' <summary>
+    ''' Versione, VersioneMin, VersioneMax and Categoria are not taken from the module. They
+    ''' keep their defaults of 0, 0, 255 and "D".
+    ''' </summary>
+    Public Sub New(ByVal modulo As Moduli.Modulo)
+        With modulo
+            Me.NomeTipo = .NomeTipo
+            Me.Tipo = .Tipo
+            Me.BloccoMax = .BloccoMax
+            Me.Inverted = .Inverted
+            Me.Registri = .Registri
+            Me.Variables = .Variables
+            Me.Bits = .Bits
+        End With
+    End Sub
+
+End Class
+
+''' <summary>
+''' Moduli below is an untyped ArrayList. XmlSerializer can only write and read its items for
+''' the types listed here, so a new item type needs its own XmlInclude.
+''' </summary>
+<System.Xml.Serialization.XmlInclude(GetType(ZNET.Registri)), _
+    System.Xml.Serialization.XmlInclude(GetType(ZNET.Variabili.VariableBit)), _
+    System.Xml.Serialization.XmlInclude(GetType(ZNET.Variabili.VariablesBit)), _
+    System.Xml.Serialization.XmlInclude(GetType(ImpostazioniModulo)), _
+    System.Xml.Serialization.XmlInclude(GetType(Registro)), _
+    System.Xml.Serialization.XmlInclude(GetType(ZNET.Variabili.Variable)), _
+    System.Xml.Serialization.XmlInclude(GetType(ZNET.Variabili.Variables))> Public Class ImpostazioniUser
+    Inherits UserSettingsBase
+    Public Moduli As ArrayList = New ArrayList
+
+    Public Sub New()
+    End Sub
+
+    Public Sub New(ByVal File As String)
+        MyBase.New(File)
+    End Sub
+
+    Public Shared Shadows Function Restore(ByVal file As String) As ImpostazioniUser
+        Return UserSettingsBase.Restore(Of ImpostazioniUser)(file)
+    End Function
+
+    Public Shared Shadows Function Restore(ByVal stream As Stream) As ImpostazioniUser
+        Return UserSettingsBase.Restore(Of ImpostazioniUser)(stream)
+    End Function
+    Public Shared Shadows Function Restore() As ImpostazioniUser
+        Return UserSettingsBase.Restore(Of ImpostazioniUser)()
+    End Function
+
+    ''' <summary>
+    ''' Each item is cast to ImpostazioniModulo in the loop. Any other object in Moduli raises
+    ''' InvalidCastException. The first name match wins.
+    ''' </summary>
+    Public Function GetModulo(ByVal nome As String) As ImpostazioniModulo
+        For Each mod1 As ImpostazioniModulo In Me.Moduli
+            If mod1.NomeTipo = nome Then Return mod1
+        Next
+        Return Nothing
+    End Function
+
+End Class
+
+Public Class DownloadState
+    Inherits UserSettingsBase
+    Private mStatoFiles As FileStateCollection
+    Private mNomeProgetto As String = String.Empty
+    Private mAutoreProgetto As String = String.Empty
+    Private mDataCreazione As DateTime
+    Private mDataUltimaModifica As DateTime
+    Private mVersione As String = String.Empty
+
+    Public Property NomeProgetto() As String
+        Get
+            Return mNomeProgetto
+        End Get
+        Set(ByVal value As String)
+            mNomeProgetto = value
+        End Set
+    End Property
+    Public Property AutoreProgetto() As String
+        Get
+            Return mAutoreProgetto
+        End Get
+        Set(ByVal value As String)
+            mAutoreProgetto = value
+        End Set
+    End Property
+    Public Property DataCreazione() As DateTime
+        Get
+            Return mDataCreazione
+        End Get
+        Set(ByVal value As DateTime)
+            mDataCreazione = value
+        End Set
+    End Property
+    Public Property DataUltimaModifica() As DateTime
+        Get
+            Return mDataUltimaModifica
+        End Get
+        Set(ByVal value As DateTime)
+            mDataUltimaModifica = value
+        End Set
+    End Property
+    Public Property Versione() As String
+        Get
+            Return mVersione
+        End Get
+        Set(ByVal value As String)
+            mVersione = value
+        End Set
+    End Property
+
+
+    Public ReadOnly Property StatoFiles() As FileStateCollection
+        Get
+            Return mStatoFiles
+        End Get
+    End Property
+
+    Public Sub New()
+        Init()
+    End Sub
+
+    Public Sub New(ByVal file As String)
+        MyBase.New(file)
+        Init()
+    End Sub
+
+    ''' <summary>
+    ''' Both constructors call Init, so StatoFiles is never Nothing after construction.
+    ''' </summary>
+    Private Sub Init()
+        mStatoFiles = New FileStateCollection
+    End Sub
+
+End Class
+
+Public Class FileState
+    Private mNomeFile As String
+    Private mCode As Integer
+    Private mData As DateTime
+
+    Public Property NomeFile() As String
+        Get
+            Return mNomeFile
+        End Get
+        Set(ByVal value As String)
+            mNomeFile = value
+        End Set
+    End Property
+    Public Property Code() As Integer
+        Get
+            Return mCode
+        End Get
+        Set(ByVal value As Integer)
+            mCode = value
+        End Set
+    End Property
+    Public Property Data() As DateTime
+        Get
+            Return mData
+        End Get
+        Set(ByVal value As DateTime)
+            mData = value
+        End Set
+    End Property
+
+    Public Sub New()
+    End Sub
+
+    Public Sub New(ByVal nomeFile As String, ByVal code As Integer, ByVal data As Date)
+        Me.NomeFile = nomeFile
+        Me.Code = code
+        Me.Data = data
+    End Sub
+
+    ''' <summary>
+    ''' The hash of the given string is compared with the stored Code. When they are equal,
+    ''' nothing changes and Data keeps the time of the last change. When they differ, the new
+    ''' hash is stored and Data becomes Now. file must not be Nothing.
+    ''' </summary>
+    Public Sub Update(ByVal file As String)
+        If file.GetHashCode = Me.Code Then Return
+        Me.Code = file.GetHashCode
+        Me.Data = Now
+    End Sub
+
+End Class
+
+Public Class FileStateCollection
+    Implements System.Collections.ICollection
+    Public coll As Collection = New Collection
+
+    ''' <summary>
+    ''' The VB Collection is 1-based. Removing item 1 once for each entry counted at the start
+    ''' empties it.
+    ''' </summary>
+    Public Sub Clear()
+        For i As Integer = 0 To Me.coll.Count - 1
+            Me.coll.Remove(1)
+        Next
+    End Sub
+
+    Public Sub Add(ByVal value As FileState)
+        ' NomeFile is the Collection key. Collection keys are compared without regard to case,
+        ' and adding a name already present raises ArgumentException.
+        Me.coll.Add(value, value.NomeFile)
+    End Sub
+
+    Public Sub Remove(ByVal key As String)
+        Me.coll.Remove(key)
+    End Sub
+
+    Public Sub Remove(ByVal index As Integer)
+        ' Callers use 0-based indexes, and the +1 maps them onto the 1-based Collection.
+        Me.coll.Remove(index + 1)
+    End Sub
+
+    ''' <summary>
+    ''' Reading a missing key is not an error. It creates a FileState with Code -1, stamped Now,
+    ''' and adds it to the collection. A lookup therefore changes Count. Any exception from the
+    ''' inner Collection lands here.
+    ''' </summary>
+    Default Public ReadOnly Property Item(ByVal key As String) As FileState
+        Get
+            Try
+                Return DirectCast(coll(key), FileState)
+            Catch ex As Exception
+                ' Code -1 makes the first Update with any other hash count as a change.
+                Dim fs As New FileState(key, -1, Now)
+                Me.Add(fs)
+                Return fs
+            End Try
+        End Get
+    End Property
+
+    Default Public ReadOnly Property Item(ByVal index As Integer) As FileState
+        Get
+            Return DirectCast(coll(index + 1), FileState)
+        End Get
+    End Property
+
+    Public Sub CopyTo(ByVal array As System.Array, ByVal index As Integer) Implements System.Collections.ICollection.CopyTo
+    End Sub
+
+    Public ReadOnly Property Count() As Integer Implements System.Collections.ICollection.Count
+        Get
+            Return Me.coll.Count
+        End Get
+    End Property
+
+    Public ReadOnly Property IsSynchronized() As Boolean Implements System.Collections.ICollection.IsSynchronized
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public ReadOnly Property SyncRoot() As Object Implements System.Collections.ICollection.SyncRoot
+        Get
+            Return Nothing
+        End Get
+    End Property
+
+    Public Function GetEnumerator() As System.Collections.IEnumerator Implements System.Collections.IEnumerable.GetEnumerator
+        Return coll.GetEnumerator()
+    End Function
+
+End Class
+
+Public Class Contatore
+    Private Const chContatoreRitentivo As String = "Rit"
+    Private Const chContatoreFisico As String = "Fis"
+    Private Const chIngressoFisico As String = "IngFis"
+    Private Const chIsContatoreFisico As String = "IsFis"
+    Private Const chReset As String = "Reset"
+
+    Private mContatoreRitentivo As String
+    Private mContatoreFisico As String
+    Private mIngressoFisico As String
+    Private mIsContatoreFisico As Boolean
+    Private mReset As String
+
+    Public Property Reset() As String
+        Get
+            Return mReset
+        End Get
+        Set(ByVal value As String)
+            mReset = value
+        End Set
+    End Property
+    Public Property ContatoreRitentivo() As String
+        Get
+            Return mContatoreRitentivo
+        End Get
+        Set(ByVal value As String)
+            mContatoreRitentivo = value
+        End Set
+    End Property
+    Public Property ContatoreFisico() As String
+        Get
+            Return mContatoreFisico
+        End Get
+        Set(ByVal value As String)
+            mContatoreFisico = value
+        End Set
+    End Property
+    Public Property IngressoFisico() As String
+        Get
+            Return mIngressoFisico
+        End Get
+        Set(ByVal value As String)
+            mIngressoFisico = value
+        End Set
+    End Property
+    Public Property IsContatoreFisico() As Boolean
+        Get
+            Return mIsContatoreFisico
+        End Get
+        Set(ByVal value As Boolean)
+            mIsContatoreFisico = value
+        End Set
+    End Property
+
+    Friend Sub WriteToIni(ByVal ini As INI, ByVal index As Integer)
+        ini.ScriviChiave(chContatoreRitentivo & index, mContatoreRitentivo)
+        ini.ScriviChiave(chContatoreFisico & index, mContatoreFisico)
+        ini.ScriviChiave(chIngressoFisico & index, mIngressoFisico)
+        ini.ScriviChiave(chIsContatoreFisico & index, mIsContatoreFisico)
+        ini.ScriviChiave(chReset & index, mReset)
+    End Sub
+
+    Friend Sub ReadFromIni(ByVal ini As INI, ByVal index As Integer)
+        mContatoreRitentivo = ini.LeggiChiave(chContatoreRitentivo & index, "")
+        mContatoreFisico = ini.LeggiChiave(chContatoreFisico & index, "")
+        mIngressoFisico = ini.LeggiChiave(chIngressoFisico & index, "")
+        mIsContatoreFisico = ini.LeggiChiave(chIsContatoreFisico & index, False)
+        mReset = ini.LeggiChiave(chReset & index, "")
+    End Sub
+End Class
+
+Public Class ContatoreCollection
+    Implements System.Collections.ICollection
+    Private list As ArrayList = New ArrayList()
+
+    Public Sub WriteToIni(ByVal ini As INI)
+        If ini Is Nothing Then Return
+        ' The caller's current section is saved and restored so the caller can keep writing
+        ' where it was.
+        Dim sez As String = ini.Sezione
+        ' The section name is the class name, so renaming ContatoreCollection changes where
+        ' counters are stored. Counters saved under the old name would then not be found.
+        ini.Sezione = Me.GetType().Name
+        ' Number holds the count, and keys are suffixed with the 0-based index. Index 0 writes
+        ' Rit0, Fis0, IngFis0, IsFis0 and Reset0. ReadFromIni expects the same layout.
+        ini.ScriviChiave("Number", Me.Count)
+        For idx As Integer = 0 To Me.Count - 1
+            Me.Item(idx).WriteToIni(ini, idx)
+        Next
+        ini.Sezione = sez
+    End Sub
+    ''' <summary>
+    ''' Items read here are appended to any already present, because the collection is not
+    ''' cleared first. A missing or zero Number adds nothing.
+    ''' </summary>
+    Public Sub ReadFromIni(ByVal ini As INI)
+        If ini Is Nothing Then Return
+        Dim sez As String = ini.Sezione
+        ini.Sezione = Me.GetType().Name
+        Dim nr As Integer = ini.LeggiChiave("Number", 0)
+        For idx As Integer = 0 To nr - 1
+            Dim cont As Contatore = New Contatore
+            cont.ReadFromIni(ini, idx)
+            Add(cont)
+        Next
+        ini.Sezione = sez
+    End Sub
+
+    ''' <summary>
+    ''' With no counters the result is an empty string, not an empty IF block. Instance names
+    ''' CNT_IO0, CNT_IO1, … follow list position, so ToDfb must see the counters in the same
+    ''' order.
+    ''' </summary>
+    Public Function ToLsf() As String
+        Dim s As String = ""
+        If Me.Count > 0 Then
+            s &= "IF NOT LeggiFlash THEN" & vbCrLf
+            For i As Integer = 0 To Me.Count - 1
+                Dim reset As String
+                ' An empty Reset is passed as the literal FALSE.
+                If Item(i).Reset = String.Empty Then
+                    reset = "FALSE"
+                Else
+                    reset = Item(i).Reset
+                End If
+                ' A physical counter passes its physical counter as the second argument, with
+                ' TRUE and FALSE after reset. Otherwise the call passes 0, reset, FALSE and
+                ' the physical input. For example, index 0 with Rit and Fis gives "
+                ' CNT_IO0(Rit,Fis,FALSE,TRUE,FALSE);".
+                If Item(i).IsContatoreFisico Then
+                    s &= "  CNT_IO" & i & "(" & Item(i).ContatoreRitentivo & "," & Item(i).ContatoreFisico & "," & reset & ",TRUE,FALSE);" & vbCrLf
+                Else
+                    s &= "  CNT_IO" & i & "(" & Item(i).ContatoreRitentivo & ",0," & reset & ",FALSE," & Item(i).IngressoFisico & ");" & vbCrLf
+                End If
+                s &= "  " & Item(i).ContatoreRitentivo & ":=CNT_IO" & i & ".VAL_CONT;" & vbCrLf & vbCrLf
+            Next
+            s &= "END_IF;" & vbCrLf
+        End If
+        Return s
+    End Function
+
+    Public Function ToDfb() As String
+        Dim s As String = String.Empty
+        If Me.Count > 0 Then
+            For i As Integer = 0 To Me.Count - 1
+                ' One declaration per counter, named CNT_IO<i> with the same indexes ToLsf
+                ' uses.
+                s &= "#F[1]" & "%+X0000" & "%CNT_IO" & i & "%CNT_IO%Generato tramite ZNET" & vbCrLf
+            Next
+        End If
+        Return s
+    End Function
+
+    Public Function GetEnumerator() As System.Collections.IEnumerator Implements System.Collections.IEnumerable.GetEnumerator
+        Return Me.list.GetEnumerator
+    End Function
+
+    Public ReadOnly Property Count() As Integer Implements System.Collections.ICollection.Count
+        Get
+            Return list.Count
+        End Get
+    End Property
+
+    Public ReadOnly Property IsSynchronized() As Boolean Implements System.Collections.ICollection.IsSynchronized
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public ReadOnly Property SyncRoot() As Object Implements System.Collections.ICollection.SyncRoot
+        Get
+            Return Nothing
+        End Get
+    End Property
+
+    Public Sub CopyTo(ByVal array As System.Array, ByVal index As Integer) Implements System.Collections.ICollection.CopyTo
+        list.CopyTo(array, index)
+    End Sub
+    Public Sub CopyTo(ByVal array() As Contatore, ByVal index As Integer)
+        list.CopyTo(array, index)
+    End Sub
+
+    ''' <summary>
+    ''' Returns the new index, or -1 if this same instance is already listed. Contatore does not
+    ''' override Equals, so the check compares references. Two separate counters with equal
+    ''' values are both added.
+    ''' </summary>
+    Public Function Add(ByVal cont As Contatore) As Integer
+        If Not Me.Contains(cont) Then
+            Return list.Add(cont)
+        Else
+            Return -1
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Items are removed from the front until none are left.
+    ''' </summary>
+    Public Sub Clear()
+        Do While Me.Count > 0
+            Me.RemoveAt(0)
+        Loop
+    End Sub
+
+    Public Function Contains(ByVal cont As Contatore) As Boolean
+        Return list.Contains(cont)
+    End Function
+
+    Public Function IndexOf(ByVal cont As Contatore) As Integer
+        Return list.IndexOf(cont)
+    End Function
+
+    Public Sub Remove(ByVal cont As Contatore)
+        list.Remove(cont)
+    End Sub
+
+    Public Sub RemoveAt(ByVal index As Integer)
+        list.RemoveAt(index)
+    End Sub
+
+    Default Public ReadOnly Property Item(ByVal index As Integer) As Contatore
+        Get
+            Return CType(list(index), Contatore)
+        End Get
+    End Property
+End Class

@@ -1,0 +1,1098 @@
+Option Strict On
+Option Explicit On
+Option Infer Off
+
+Imports System.ComponentModel
+Imports ZNET.Int
+Imports System.IO
+Imports System.IO.Ports
+Imports Landador.Utils
+Imports Landador.Configurazione
+Imports Microsoft.VisualBasic.ControlChars
+Imports System.Globalization
+Imports ZNET.Utils
+Imports ZNET.Codesys
+Imports System.Windows.Forms
+Imports ZNET.DataRec
+
+
+Partial Public Class TWS
+
+    ''' <summary>
+    ''' More than 84 channels always reports unavailable, whatever the options say. MaxChannels 0
+    ''' means the project sets no limit. Otherwise a new channel fits only while the count is below
+    ''' MaxChannels: with MaxChannels 16, 15 channels gives True and 16 gives False.
+    ''' </summary>
+    Public Function IsChannelAvailable() As Boolean
+        If DR.Tabelle.Channels.Count > 84 Then
+            Return False
+        ElseIf Opzioni.MaxChannels = 0 Then
+            Return True
+        Else
+            Return DR.Tabelle.Channels.Count < Opzioni.MaxChannels
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Drops channels whose module or variable is no longer in Moduli, then refreshes SlaveNumber
+    ''' on the remaining channels from their module variable's address. Formula channels are never
+    ''' removed or changed.
+    ''' </summary>
+    Public Sub UpdateSlaveNumber()
+        Dim ch As DataRecDS.ChannelsRow
+        Dim i As Integer
+
+        ' Walks backwards so that RemoveAt does not shift rows that are still to be visited.
+        For i = DR.Tabelle.Channels.Count - 1 To 0 Step -1
+            ch = DR.Tabelle.Channels(i)
+            If Not ch.ISFormula Then
+                If Not (ch.ModuleNumber >= 0 AndAlso ch.ModuleNumber <= Me.Moduli.Count - 1) Then
+                    DR.Tabelle.Channels.Rows.RemoveAt(i)
+                ElseIf ch.VariableNumber > Me.Moduli(ch.ModuleNumber).Variables.Count - 1 Then
+                    DR.Tabelle.Channels.Rows.RemoveAt(i)
+                End If
+            End If
+        Next
+
+        ' Must run after the pruning pass, because ModuleNumber is used here as an index with no
+        ' further range check.
+        For Each ch In DR.Tabelle.Channels
+            If Not ch.ISFormula Then
+                If ch.Bit < 0 Then
+                    ' CShort throws OverflowException if the module address falls outside the
+                    ' Int16 range.
+                    ch.SlaveNumber = CShort(Me.Moduli(ch.ModuleNumber).Variables(ch.VariableNumber).IndirizzoModulo)
+                Else
+                    ' When Bit is set, VariableNumber indexes Bits rather than Variables.
+                    ch.SlaveNumber = CShort(Me.Moduli(ch.ModuleNumber).Bits(ch.VariableNumber).Variabile.IndirizzoModulo)
+                End If
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' True only for ZNET projects that are neither Codesys nor Z_BRIDGE, which is the same result
+    ''' as IsAutomazioneImpianti.
+    ''' </summary>
+    Public ReadOnly Property IsTelecontrollo() As Boolean
+        Get
+            Dim ret As Boolean
+            Select Case TipoProgetto
+                Case Config.TipiProgetto.ZNET
+                    If IsCodesys Then
+                        ret = False
+                    ElseIf Target = TargetType.Z_BRIDGE Then
+                        ret = False
+                    Else
+                        ret = True
+                    End If
+                Case Else
+                    ret = False
+            End Select
+            Return ret
+        End Get
+    End Property
+
+    Public ReadOnly Property IsAutomazioneImpianti() As Boolean
+        Get
+            Dim ret As Boolean
+            Select Case TipoProgetto
+                Case Config.TipiProgetto.ZNET
+                    ret = Not (Target = TargetType.Z_BRIDGE OrElse IsCodesys)
+                Case Else
+                    ret = False
+            End Select
+            Return ret
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' IsVariabili, IsPPP and IsOPCServer share one rule: the project is ZNET and the target is not
+    ''' Z_BRIDGE. Codesys does not matter for these three.
+    ''' </summary>
+    Public ReadOnly Property IsVariabili() As Boolean
+        Get
+            Dim ret As Boolean
+            Select Case TipoProgetto
+                Case Config.TipiProgetto.ZNET
+                    ret = Not (Target = TargetType.Z_BRIDGE)
+                Case Else
+                    ret = False
+            End Select
+            Return ret
+        End Get
+    End Property
+
+    Public ReadOnly Property IsPPP() As Boolean
+        Get
+            If TipoProgetto = Config.TipiProgetto.ZNET Then
+                Return Not (Target = TargetType.Z_BRIDGE)
+            Else
+                Return False
+            End If
+        End Get
+    End Property
+
+    Public ReadOnly Property IsOPCServer() As Boolean
+        Get
+            Dim ret As Boolean
+            Select Case TipoProgetto
+                Case Config.TipiProgetto.ZNET
+                    ret = Not (Target = TargetType.Z_BRIDGE)
+                Case Else
+                    ret = False
+            End Select
+            Return ret
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Replaces the module list with one entry per imported module, in import order. An empty
+    ''' import leaves mModuli empty.
+    ''' </summary>
+    Public Sub ImportConfiguration(ByVal moduliImportati As List(Of ZNET.Moduli.Modulo))
+        Dim i As Integer
+        Dim nuoviModuli As List(Of ZNET.Moduli.Modulo)
+        Dim indiciNuovi As List(Of Integer)
+        Dim indirizzo As Integer
+        Dim modImp As ZNET.Moduli.Modulo
+        Dim ultimo As Integer
+
+        ' Backwards, so removing an entry does not skip the next one. An existing module stays
+        ' only if some import has the same Indirizzo, Tipo and Versione.
+        For i = mModuli.Count - 1 To 0 Step -1
+            Dim trovato As Boolean = False
+            Dim modEsistente As ZNET.Moduli.Modulo = mModuli(i)
+            For Each modImp In moduliImportati
+                If modImp.Indirizzo = modEsistente.Indirizzo AndAlso modImp.Tipo = modEsistente.Tipo AndAlso modImp.Versione = modEsistente.Versione Then
+                    trovato = True
+                End If
+            Next
+            modEsistente = Nothing
+            If Not trovato Then
+                mModuli.Remove(i)
+            End If
+        Next
+
+        nuoviModuli = New List(Of ZNET.Moduli.Modulo)
+        indiciNuovi = New List(Of Integer)
+        ultimo = moduliImportati.Count - 1
+        For i = 0 To ultimo
+            indirizzo = moduliImportati(i).Indirizzo
+            ' Checked against the list already pruned above. If a module still sits at this
+            ' address, the entry comes from AddressToModulo and not from the imported object.
+            If IsIndirizzoPresente(indirizzo) Then
+                nuoviModuli.Add(AddressToModulo(indirizzo))
+            Else
+                nuoviModuli.Add(moduliImportati(i))
+                indiciNuovi.Add(i)
+            End If
+        Next
+
+        mModuli.Clear()
+        For Each modImp In nuoviModuli
+            mModuli.Add(modImp)
+        Next
+
+        nuoviModuli.Clear()
+        indiciNuovi.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Clears the caller's list, then adds a Codesys module for each module that has one. Node IDs
+    ''' run consecutively from 0 in mModuli order. A module without a Codesys counterpart takes no
+    ''' ID, so three modules with the middle one skipped get IDs 0 and 1.
+    ''' </summary>
+    Public Sub ExportConfiguration(ByVal modules As List(Of _MODULE))
+        modules.Clear()
+        Dim nodeId As Integer = 0
+        Dim codesysModule As _MODULE
+        Dim modulo As ZNET.Moduli.Modulo
+
+        For Each modulo In mModuli
+            codesysModule = Config.GetCodesysModule(modulo)
+            If Not codesysModule Is Nothing Then
+                ' The first parameter carries the module address as text.
+                codesysModule.Parameters(0) = modulo.Indirizzo.ToString()
+                codesysModule._NODE_ID = nodeId
+                nodeId += 1
+                modules.Add(codesysModule)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Clears the caller's list first. Node numbering starts at 4. RTU I2C modules come first, from
+    ''' ModuloRTU1 and then from ModuloRTU2 only on Z_RTU_FULL. Modbus modules follow in mModuli
+    ''' order. The same index and node variables are passed to every call in that order.
+    ''' </summary>
+    Public Sub ExportConfiguration2(ByVal modules As List(Of _MODULE))
+        modules.Clear()
+        Dim nodeId As Integer
+        Dim idxIn As Integer = 0
+        Dim idxOut As Integer = 0
+        nodeId = 4
+        Dim codesysModule As _MODULE
+        Dim listaI2C As List(Of _MODULE)
+        Dim modulo As ZNET.Moduli.Modulo
+        Dim idxParam As Integer = 0
+
+        If IsRTU Then
+            listaI2C = ModuloRTU1.CodesysModuleI2C(idxIn, idxOut, nodeId, idxParam)
+            If listaI2C.Count > 0 Then
+                For Each codesysModule In listaI2C
+                    modules.Add(codesysModule)
+                Next
+            End If
+            If Target = TargetType.Z_RTU_FULL Then
+                listaI2C = ModuloRTU2.CodesysModuleI2C(idxIn, idxOut, nodeId, idxParam)
+                If listaI2C.Count > 0 Then
+                    For Each codesysModule In listaI2C
+                        modules.Add(codesysModule)
+                    Next
+                End If
+            End If
+        End If
+
+        For Each modulo In mModuli
+            codesysModule = modulo.CodesysModuleModbus(idxIn, idxOut, nodeId, idxParam)
+            If Not codesysModule Is Nothing Then
+                modules.Add(codesysModule)
+            End If
+        Next
+    End Sub
+
+    Public Property IsTargetDratefen() As Boolean
+        Get
+            Return mIsTargetDratefen
+        End Get
+        Set(ByVal value As Boolean)
+            mIsTargetDratefen = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Credentials for each access level. The PassFTP pair is the main user: it is always written
+    ''' first in PASSINI, and it has a non-empty default when reading.
+    ''' </summary>
+    Public Class Security
+
+        Private Const sezPassFTP As String = "PassFTP"
+        Private Const sezPassRead As String = "passread"
+        Private Const sezPassWrite As String = "passwrite"
+        Private Const sezPassRdfile As String = "passrdfile"
+        Private Const sezPassWrfile As String = "passwrfile"
+        Private Const sezPassSys As String = "passsys"
+
+        Private Const chUser As String = "user"
+        Private Const chPassword As String = "password"
+
+        Private Const SectionOpenChar As Char = "["c
+        Private Const SectionCloseChar As Char = "]"c
+        Private Const NameValueDelimChar As Char = "="c
+
+        ' L'utente FTP è l'utente principale
+        Private mParent As TWS
+
+        Private mUser, mPassword As String
+        Private mUserRead As String
+        Private mPasswordRead As String
+        Private mUserWrite As String
+        Private mPasswordWrite As String
+        Private mUserRdfile As String
+        Private mPasswordRdfile As String
+        Private mUserWrfile As String
+        Private mPasswordWrfile As String
+        Private mUserSys As String
+        Private mPasswordSys As String
+
+        Friend Sub New(ByVal t As TWS)
+            mParent = t
+        End Sub
+
+        Public Property User() As String
+            Get
+                Return mUser
+            End Get
+            Set(ByVal value As String)
+                mUser = value
+            End Set
+        End Property
+
+        Public Property Password() As String
+            Get
+                Return mPassword
+            End Get
+            Set(ByVal value As String)
+                mPassword = value
+            End Set
+        End Property
+
+        Public Property UserRead() As String
+            Get
+                Return mUserRead
+            End Get
+            Set(ByVal value As String)
+                mUserRead = value
+            End Set
+        End Property
+
+        Public Property PasswordRead() As String
+            Get
+                Return mPasswordRead
+            End Get
+            Set(ByVal value As String)
+                mPasswordRead = value
+            End Set
+        End Property
+
+        Public Property UserWrite() As String
+            Get
+                Return mUserWrite
+            End Get
+            Set(ByVal value As String)
+                mUserWrite = value
+            End Set
+        End Property
+
+        Public Property PasswordWrite() As String
+            Get
+                Return mPasswordWrite
+            End Get
+            Set(ByVal value As String)
+                mPasswordWrite = value
+            End Set
+        End Property
+
+        Public Property UserRdfile() As String
+            Get
+                Return mUserRdfile
+            End Get
+            Set(ByVal value As String)
+                mUserRdfile = value
+            End Set
+        End Property
+
+        Public Property PasswordRdfile() As String
+            Get
+                Return mPasswordRdfile
+            End Get
+            Set(ByVal value As String)
+                mPasswordRdfile = value
+            End Set
+        End Property
+
+        Public Property UserWrfile() As String
+            Get
+                Return mUserWrfile
+            End Get
+            Set(ByVal value As String)
+                mUserWrfile = value
+            End Set
+        End Property
+
+        Public Property PasswordWrfile() As String
+            Get
+                Return mPasswordWrfile
+            End Get
+            Set(ByVal value As String)
+                mPasswordWrfile = value
+            End Set
+        End Property
+
+        Public Property UserSys() As String
+            Get
+                Return mUserSys
+            End Get
+            Set(ByVal value As String)
+                mUserSys = value
+            End Set
+        End Property
+
+        Public Property PasswordSys() As String
+            Get
+                Return mPasswordSys
+            End Get
+            Set(ByVal value As String)
+                mPasswordSys = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Does nothing when ini is Nothing. Switches sections to read each level and restores the
+        ''' caller's section at the end. A missing key gives an empty string, except for the FTP
+        ''' pair.
+        ''' </summary>
+        Public Sub ReadFromIni(ByVal ini As INI)
+            If (ini Is Nothing) Then Exit Sub
+            With ini
+                Dim s As String = .Sezione
+                .Sezione = sezPassFTP
+                mUser = .LeggiChiave(chUser, "abc")
+                mPassword = .LeggiChiave(chPassword, "abc")
+
+                .Sezione = sezPassRead
+                mUserRead = .LeggiChiave(chUser, String.Empty)
+                mPasswordRead = .LeggiChiave(chPassword, String.Empty)
+
+                .Sezione = sezPassWrite
+                mUserWrite = .LeggiChiave(chUser, String.Empty)
+                mPasswordWrite = .LeggiChiave(chPassword, String.Empty)
+
+                .Sezione = sezPassRdfile
+                mUserRdfile = .LeggiChiave(chUser, String.Empty)
+                mPasswordRdfile = .LeggiChiave(chPassword, String.Empty)
+
+                .Sezione = sezPassWrfile
+                mUserWrfile = .LeggiChiave(chUser, String.Empty)
+                mPasswordWrfile = .LeggiChiave(chPassword, String.Empty)
+
+                .Sezione = sezPassSys
+                mUserSys = .LeggiChiave(chUser, String.Empty)
+                mPasswordSys = .LeggiChiave(chPassword, String.Empty)
+
+                .Sezione = s
+            End With
+        End Sub
+
+        ''' <summary>
+        ''' Empty or Nothing values are skipped, so no key is written for them. Clearing a field
+        ''' here therefore does not remove a value already held in the file.
+        ''' </summary>
+        Public Sub WriteToIni(ByVal ini As INI)
+            If (Not ini Is Nothing) Then
+                Dim s As String
+                With ini
+                    s = .Sezione
+                    .Sezione = sezPassFTP
+                    If Not String.IsNullOrEmpty(mUser) Then
+                        .ScriviChiave(chUser, mUser)
+                    End If
+                    If Not String.IsNullOrEmpty(mPassword) Then
+                        .ScriviChiave(chPassword, mPassword)
+                    End If
+
+                    .Sezione = sezPassRead
+                    If Not String.IsNullOrEmpty(mUserRead) Then
+                        .ScriviChiave(chUser, mUserRead)
+                    End If
+                    If Not String.IsNullOrEmpty(mPasswordRead) Then
+                        .ScriviChiave(chPassword, mPasswordRead)
+                    End If
+
+                    .Sezione = sezPassWrite
+                    If Not String.IsNullOrEmpty(mUserWrite) Then
+                        .ScriviChiave(chUser, mUserWrite)
+                    End If
+                    If Not String.IsNullOrEmpty(mPasswordWrite) Then
+                        .ScriviChiave(chPassword, mPasswordWrite)
+                    End If
+
+                    .Sezione = sezPassRdfile
+                    If Not String.IsNullOrEmpty(mUserRdfile) Then
+                        .ScriviChiave(chUser, mUserRdfile)
+                    End If
+                    If Not String.IsNullOrEmpty(mPasswordRdfile) Then
+                        .ScriviChiave(chPassword, mPasswordRdfile)
+                    End If
+
+                    .Sezione = sezPassWrfile
+                    If Not String.IsNullOrEmpty(mUserWrfile) Then
+                        .ScriviChiave(chUser, mUserWrfile)
+                    End If
+                    If Not String.IsNullOrEmpty(mPasswordWrfile) Then
+                        .ScriviChiave(chPassword, mPasswordWrfile)
+                    End If
+
+                    .Sezione = sezPassSys
+                    If Not String.IsNullOrEmpty(mUserSys) Then
+                        .ScriviChiave(chUser, mUserSys)
+                    End If
+                    If Not String.IsNullOrEmpty(mPasswordSys) Then
+                        .ScriviChiave(chPassword, mPasswordSys)
+                    End If
+
+                    .Sezione = s
+                End With
+            End If
+        End Sub
+
+        Private Const chPass As String = "pass"
+
+        ''' <summary>
+        ''' Builds the password file text. The main user and password come first with no section
+        ''' header and are written even when empty. Every other level gets a [section] block only
+        ''' when both its user and its password are non-empty. The key here is "pass", while the INI
+        ''' uses "password". Example: main u/p plus read level r/q gives user=u, pass=p, [passread],
+        ''' user=r, pass=q, each line ending in CrLf.
+        ''' </summary>
+        Public ReadOnly Property PASSINI() As String
+            Get
+                Dim ret As String
+                ret = String.Concat(chUser, NameValueDelimChar, mUser, CrLf)
+                ret = String.Concat(ret, chPass, NameValueDelimChar, mPassword, CrLf)
+
+                If (Not String.IsNullOrEmpty(mUserRead)) AndAlso (Not String.IsNullOrEmpty(mPasswordRead)) Then
+                    ret = String.Concat(ret, SectionOpenChar, sezPassRead, SectionCloseChar, CrLf)
+                    ret = String.Concat(ret, chUser, NameValueDelimChar, mUserRead, CrLf)
+                    ret = String.Concat(ret, chPass, NameValueDelimChar, mPasswordRead, CrLf)
+                End If
+
+                If (Not String.IsNullOrEmpty(mUserWrite)) AndAlso (Not String.IsNullOrEmpty(mPasswordWrite)) Then
+                    ret = String.Concat(ret, SectionOpenChar, sezPassWrite, SectionCloseChar, CrLf)
+                    ret = String.Concat(ret, chUser, NameValueDelimChar, mUserWrite, CrLf)
+                    ret = String.Concat(ret, chPass, NameValueDelimChar, mPasswordWrite, CrLf)
+                End If
+
+                If (Not String.IsNullOrEmpty(mUserRdfile)) AndAlso (Not String.IsNullOrEmpty(mPasswordRdfile)) Then
+                    ret = String.Concat(ret, SectionOpenChar, sezPassRdfile, SectionCloseChar, CrLf)
+                    ret = String.Concat(ret, chUser, NameValueDelimChar, mUserRdfile, CrLf)
+                    ret = String.Concat(ret, chPass, NameValueDelimChar, mPasswordRdfile, CrLf)
+                End If
+
+                If (Not String.IsNullOrEmpty(mUserWrfile)) AndAlso (Not String.IsNullOrEmpty(mPasswordWrfile)) Then
+                    ret = String.Concat(ret, SectionOpenChar, sezPassWrfile, SectionCloseChar, CrLf)
+                    ret = String.Concat(ret, chUser, NameValueDelimChar, mUserWrfile, CrLf)
+                    ret = String.Concat(ret, chPass, NameValueDelimChar, mPasswordWrfile, CrLf)
+                End If
+
+                If (Not String.IsNullOrEmpty(mUserSys)) AndAlso (Not String.IsNullOrEmpty(mPasswordSys)) Then
+                    ret = String.Concat(ret, SectionOpenChar, sezPassSys, SectionCloseChar, CrLf)
+                    ret = String.Concat(ret, chUser, NameValueDelimChar, mUserSys, CrLf)
+                    ret = String.Concat(ret, chPass, NameValueDelimChar, mPasswordSys, CrLf)
+                End If
+
+                Return ret
+            End Get
+        End Property
+
+    End Class
+
+    ''' <summary>
+    ''' General project options and window settings, kept in the Generale, sezTWS and Impostazioni
+    ''' Finestra sections. The notes live in a separate Note.txt file in the project folder.
+    ''' </summary>
+    Public Class OpzioniTWS 'OPTIONS
+
+        Private Const chIsSysLog As String = "IsSysLog"
+        Private Const chSyslogAddress As String = "SyslogAddress"
+        Private Const chIsDataRecorder As String = "IsDataRecorder"
+        Private Const chZprogIsEthernet As String = "ZprogIsEthernet"
+        Private Const chBloccoBaudrate As String = "BloccoBaudrate"
+        Private Const chFTPRetryEnabled As String = "FTPRetryEnabled"
+        Private Const chShowAllVar As String = "ShowAllVar"
+        Private Const chMaxChannels As String = "MaxChannels"
+        Private Const chS401_Avanzato As String = "S401_Avanzato"
+        Private Const sezImpostazioniFinestra As String = "Impostazioni Finestra"
+
+        Private mParent As TWS
+
+        Private mIsDataRecorder As Boolean
+        Private mMaxChannels As Integer
+        Private mZprogIsEthernet As Boolean = True
+        Private mBloccoBaudrate As Boolean = True
+        Private mS401_Avanzato As Boolean = False
+        Private mFTPRetryEnabled As Boolean = False
+
+        Private mShowAllVar As Boolean = False
+
+        Private mNomeProgetto, mAutoreProgetto As String
+        Private mDataCreazione, mDataUltimaModifica As DateTime
+        Private mNote As String
+        Private mIsSyslog As Boolean
+        Private mSyslogAddress As String
+
+        Public Property MaxChannels() As Integer
+            Get
+                Return mMaxChannels
+            End Get
+            Set(ByVal value As Integer)
+                mMaxChannels = value
+            End Set
+        End Property
+
+        Public Property IsDataRecorder() As Boolean
+            Get
+                Return mIsDataRecorder
+            End Get
+            Set(ByVal value As Boolean)
+                mIsDataRecorder = value
+            End Set
+        End Property
+        Public Property IsSyslog() As Boolean
+            Get
+                Return mIsSyslog
+            End Get
+            Set(ByVal value As Boolean)
+                mIsSyslog = value
+            End Set
+        End Property
+        Public Property SyslogAddress() As String
+            Get
+                Return mSyslogAddress
+            End Get
+            Set(ByVal value As String)
+                mSyslogAddress = value
+            End Set
+        End Property
+
+        Public Property ShowAllVar() As Boolean
+            Get
+                Return mShowAllVar
+            End Get
+            Set(ByVal value As Boolean)
+                mShowAllVar = value
+            End Set
+        End Property
+
+        Public Property NomeProgetto() As String
+            Get
+                Return mNomeProgetto
+            End Get
+            Set(ByVal value As String)
+                mNomeProgetto = value
+            End Set
+        End Property
+
+        Public Property AutoreProgetto() As String
+            Get
+                Return mAutoreProgetto
+            End Get
+            Set(ByVal value As String)
+                mAutoreProgetto = value
+            End Set
+        End Property
+
+        Public Property DataCreazione() As Date
+            Get
+                Return mDataCreazione
+            End Get
+            Set(ByVal value As Date)
+                mDataCreazione = value
+            End Set
+        End Property
+
+        Public Property DataUltimaModifica() As Date
+            Get
+                Return mDataUltimaModifica
+            End Get
+            Set(ByVal value As Date)
+                mDataUltimaModifica = value
+            End Set
+        End Property
+
+        Public Property Note() As String
+            Get
+                Return mNote
+            End Get
+            Set(ByVal value As String)
+                mNote = value
+            End Set
+        End Property
+
+
+        'Se TWS è su PC vero devo poter impostare la connessione ZPROG ad ETHERNET percè
+        'nella serie 480 le connessioni alla porta seriale sono SEMPRE MODBUS
+        'cioè è stata rimossa la possibilità di impostare la porta seriale come ZPROG
+
+        Public Property ZprogIsEthernet() As Boolean
+            Get
+                Return mZprogIsEthernet
+            End Get
+            Set(ByVal value As Boolean)
+                mZprogIsEthernet = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Reads False for any project type other than ZNET, whatever was stored.
+        ''' </summary>
+        Public Property BloccoBaudrate() As Boolean
+            Get
+                Return mBloccoBaudrate AndAlso mParent.TipoProgetto = Config.TipiProgetto.ZNET
+            End Get
+            Set(ByVal value As Boolean)
+                mBloccoBaudrate = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same ZNET gate as BloccoBaudrate: the stored value is kept but reads False outside ZNET.
+        ''' </summary>
+        Public Property FTPRetryEnabled() As Boolean
+            Get
+                Return mFTPRetryEnabled AndAlso mParent.TipoProgetto = Config.TipiProgetto.ZNET
+            End Get
+            Set(ByVal value As Boolean)
+                mFTPRetryEnabled = value
+            End Set
+        End Property
+        Public Property S401_Avanzato() As Boolean
+            Get
+                Return mS401_Avanzato
+            End Get
+            Set(ByVal value As Boolean)
+                mS401_Avanzato = value
+            End Set
+        End Property
+
+
+        Friend Sub New(ByVal t As TWS)
+            mParent = t
+        End Sub
+
+        Public Sub ReadFromIni(ByVal ini As INI)
+
+            If (ini Is Nothing) Then Exit Sub
+            Dim s As String = ini.Sezione
+            Dim noteFile As String
+
+            With Me
+                ini.Sezione = "Generale"
+                ' The project name defaults to the INI file name without its extension.
+                .NomeProgetto = ini.LeggiChiave("NomeProgetto", System.IO.Path.GetFileNameWithoutExtension(ini.File))
+                .AutoreProgetto = ini.LeggiChiave("AutoreProgetto", String.Empty)
+                Try
+                    ' The fallback text is formatted in the current culture but parsed with
+                    ' invariant info. Any parse failure ends in the catch and yields the current
+                    ' time.
+                    .DataCreazione = Date.Parse(ini.LeggiChiave("DataCreazione", Microsoft.VisualBasic.DateAndTime.Now.ToString), System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                Catch ex As Exception
+                    .DataCreazione = Microsoft.VisualBasic.DateAndTime.Now
+                End Try
+                Try
+                    .DataUltimaModifica = Date.Parse(ini.LeggiChiave("DataUltimaModifica", Microsoft.VisualBasic.DateAndTime.Now.ToString), System.Globalization.DateTimeFormatInfo.InvariantInfo)
+                Catch ex As Exception
+                    .DataUltimaModifica = Microsoft.VisualBasic.DateAndTime.Now
+                End Try
+
+                ini.Sezione = sezTWS
+                .mIsSyslog = ini.LeggiChiave(chIsSysLog, False)
+                .mSyslogAddress = ini.LeggiChiave(chSyslogAddress, "0.0.0.0")
+                .mIsDataRecorder = ini.LeggiChiave(chIsDataRecorder, False)
+                ' A missing key gives 16. A value of 0 means no limit in IsChannelAvailable.
+                .mMaxChannels = ini.LeggiChiave(chMaxChannels, 16)
+                ' CartellaProgetto is joined with no separator, so it must already end with one.
+                noteFile = mParent.CartellaProgetto & "Note.txt"
+                Try
+                    ' A missing or unreadable notes file gives empty notes instead of an error.
+                    .Note = Landador.Utils.FileUtils.ReadFromFile(noteFile)
+                Catch ex As Exception
+                    .Note = String.Empty
+                End Try
+
+                ini.Sezione = sezImpostazioniFinestra
+                .ZprogIsEthernet = ini.LeggiChiave(chZprogIsEthernet, True)
+                ' Setting through the property stores the raw value; the ZNET gate applies only
+                ' when reading.
+                .BloccoBaudrate = ini.LeggiChiave(chBloccoBaudrate, True)
+                .FTPRetryEnabled = ini.LeggiChiave(chFTPRetryEnabled, False)
+                .S401_Avanzato = ini.LeggiChiave(chS401_Avanzato, False)
+                .ShowAllVar = ini.LeggiChiave(chShowAllVar, False)
+            End With
+
+            ini.Sezione = s
+        End Sub
+
+        ''' <summary>
+        ''' Does nothing when ini is Nothing. Saving also stamps DataUltimaModifica with the current
+        ''' time.
+        ''' </summary>
+        Public Sub WriteToIni(ByVal ini As INI)
+
+            If (ini Is Nothing) Then Exit Sub
+            Dim s As String = ini.Sezione
+
+            With ini
+                .Sezione = "Generale"
+
+                .ScriviChiave("NomeProgetto", NomeProgetto)
+                .ScriviChiave("AutoreProgetto", AutoreProgetto)
+                .ScriviChiave("DataCreazione", DataCreazione.ToString(System.Globalization.DateTimeFormatInfo.InvariantInfo))
+                DataUltimaModifica = Now
+                .ScriviChiave("DataUltimaModifica", DataUltimaModifica.ToString(System.Globalization.DateTimeFormatInfo.InvariantInfo))
+
+                .Sezione = sezTWS
+                .ScriviChiave(chIsSysLog, mIsSyslog)
+                .ScriviChiave(chSyslogAddress, mSyslogAddress)
+                .ScriviChiave(chIsDataRecorder, mIsDataRecorder)
+                .ScriviChiave(chMaxChannels, mMaxChannels)
+                Try
+                    ' A failed notes write is only logged at Info level, and the remaining keys
+                    ' are still written.
+                    Landador.Utils.FileUtils.WriteToFile(Note, mParent.CartellaProgetto & "Note.txt")
+                Catch ex As Exception
+                    mParent.mLog.Scrivi(ex.Message, Landador.McLog.TipoLog.Info)
+                End Try
+
+                .Sezione = sezImpostazioniFinestra
+                .ScriviChiave(chZprogIsEthernet, ZprogIsEthernet)
+                ' Writes the gated getter values, so saving a non-ZNET project stores False here
+                ' even when True was set or read.
+                .ScriviChiave(chBloccoBaudrate, BloccoBaudrate)
+                .ScriviChiave(chFTPRetryEnabled, FTPRetryEnabled)
+                .ScriviChiave(chS401_Avanzato, S401_Avanzato)
+                .ScriviChiave(chShowAllVar, ShowAllVar)
+
+                .Sezione = s
+            End With
+        End Sub
+
+    End Class
+
+
+    Partial Public Class OptionsPPP 'OPZIONI PPP
+        'Gestione delle abilitazioni della connessione GPRS/UMTS/CDMA
+
+        'QUESTA CLASSE STESSO FUNZIONAMENTO DELLA CLASSE TARGET
+
+        Private Const sezPPP As String = "PPP"
+        Private Const chAbilitazione As String = "AbilitazionePPP"
+        Private Const chNome As String = "Nome"
+        Private Const chIndirizzo As String = "Indirizzo"
+        Private Const chIndirizzoLibero As String = "IndirizzoLibero"
+        Private Const chNetmask As String = "Netmask"
+        Private Const chDisconnect As String = "Disconnect"
+        Private Const chInit As String = "Init"
+        Private Const chLog As String = "Log"
+        Private Const chDebug As String = "Debug"
+        Private Const chPorta As String = "Porta"
+        Private Const chBaud_Rate As String = "Baud_Rate"
+
+        Private mParent As TWS
+        Private mAbilitazione As Boolean
+        Private mIndirizzoLibero As Boolean
+        Private mNome, mIndirizzo As String
+        Private mNetmask As String
+        Private mDisconnect, mInit As String
+        Private mLog, mDebug As Boolean
+        Private mPortaSeriale As Integer
+        Private mBaudrate As Integer
+
+        ''' <summary>
+        ''' Options file text for the link, empty when Abilitazione is False. The device line is
+        ''' fixed text. The speed line is the name that BaudratePPP gives for the Baudrate ID.
+        ''' </summary>
+        Public ReadOnly Property FileOptions() As String
+            Get
+                Dim sTxtFiles As String = String.Empty
+
+                If (Abilitazione) Then
+                    ' Common options:
+                    sTxtFiles &= "# Common options" & CrLf
+                    sTxtFiles &= "/dev/termios0" & CrLf
+                    sTxtFiles &= Config.GetNomeFromID(Config.Tabelle.BaudratePPP, Baudrate) & CrLf
+
+                    sTxtFiles &= "#xonxoff" & CrLf
+                    sTxtFiles &= "-crtscts" & CrLf
+                    sTxtFiles &= "serchan -3" & CrLf
+                    ' The "#" comments out only the debug line. Persist follows on its own line
+                    ' and is always active.
+                    If Not Debug Then
+                        sTxtFiles &= "#"
+                    End If
+                    sTxtFiles &= "debug" & CrLf & "persist" & CrLf
+                    ' The sense is inverted: Log True comments out nolog, which enables logging,
+                    ' while Log False keeps nolog.
+                    If Log Then
+                        sTxtFiles &= "#"
+                    End If
+                    sTxtFiles &= "nolog" & CrLf
+                    sTxtFiles &= "maxfail 0" & CrLf
+                    sTxtFiles &= "mtu 1500" & CrLf
+                    sTxtFiles &= "disconnect " & Disconnect & CrLf
+                    sTxtFiles &= "name " & Nome & CrLf & CrLf
+
+                    ' Server options:
+                    sTxtFiles &= "# Server options" & CrLf
+                    sTxtFiles &= "init " & Init & CrLf
+                    sTxtFiles &= "auth" & CrLf
+                    sTxtFiles &= "netmask " & Netmask & CrLf
+                    ' Address followed by a colon with nothing after it. It comes from Indirizzo,
+                    ' so it is the parent's TCP address unless IndirizzoLibero is set.
+                    sTxtFiles &= Indirizzo & ":" & CrLf
+
+                End If
+
+                Return sTxtFiles
+            End Get
+        End Property
+        '----------------------------------------------------------------------------
+
+
+        Public ReadOnly Property FileSecrets() As String
+            Get
+                ' Secrets file text, empty when disabled. Otherwise it holds a header and one line
+                ' per parent secret, and the server column is always Nome.
+                Dim sTxtFiles As String = ""
+                Dim Secret As SecretsPPP
+
+                If (Abilitazione) Then
+                    sTxtFiles &= "# client                            server            secret            IP address" & CrLf
+
+                    For Each Secret In mParent.Secrets
+
+                        ' PadRight only pads. A value longer than its width (34, 18, 18) pushes
+                        ' the later columns right instead of being cut.
+                        sTxtFiles &= "  " & _
+                            Secret.Utente.PadRight(34) & _
+                            Nome.PadRight(18) & _
+                            Secret.Password.PadRight(18) & _
+                            Secret.Indirizzo & CrLf
+                    Next
+
+                End If
+                Return sTxtFiles
+            End Get
+        End Property
+        '----------------------------------------------------------------------------
+
+        Public Property Abilitazione() As Boolean
+            Get
+                Return mAbilitazione
+            End Get
+            Set(ByVal value As Boolean)
+                mAbilitazione = value
+            End Set
+        End Property
+
+        Public Property IndirizzoLibero() As Boolean
+            Get
+                Return mIndirizzoLibero
+            End Get
+            Set(ByVal value As Boolean)
+                mIndirizzoLibero = value
+            End Set
+        End Property
+
+        Public Property Baudrate() As Integer
+            Get
+                Return mBaudrate
+            End Get
+            Set(ByVal value As Integer)
+                mBaudrate = value
+            End Set
+        End Property
+
+
+        Public Property Nome() As String
+            Get
+                Return mNome
+            End Get
+            Set(ByVal value As String)
+                mNome = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The getter ignores the stored value unless IndirizzoLibero is set, while the setter
+        ''' always stores it.
+        ''' </summary>
+        Public Property Indirizzo() As String
+            Get
+                If mIndirizzoLibero Then
+                    Return mIndirizzo
+                Else
+                    Return mParent.mIndirizzoTCP
+                End If
+
+            End Get
+            Set(ByVal value As String)
+                mIndirizzo = value
+            End Set
+        End Property
+
+        Public Property Netmask() As String
+            Get
+                Return mNetmask
+            End Get
+            Set(ByVal value As String)
+                mNetmask = value
+            End Set
+        End Property
+
+        Public Property Disconnect() As String
+            Get
+                Return mDisconnect
+            End Get
+            Set(ByVal value As String)
+                mDisconnect = value
+            End Set
+        End Property
+
+        Public Property Init() As String
+            Get
+                Return mInit
+            End Get
+            Set(ByVal value As String)
+                mInit = value
+            End Set
+        End Property
+
+        Public Property Log() As Boolean
+            Get
+                Return mLog
+            End Get
+            Set(ByVal value As Boolean)
+                mLog = value
+            End Set
+        End Property
+
+        Public Property Debug() As Boolean
+            Get
+                Return mDebug
+            End Get
+            Set(ByVal value As Boolean)
+                mDebug = value
+            End Set
+        End Property
+
+
+        Public Property PortaSeriale() As Integer
+            Get
+                Return mPortaSeriale
+            End Get
+            Set(ByVal value As Integer)
+                mPortaSeriale = value
+            End Set
+        End Property
+
+        Friend Sub New(ByVal t As TWS)
+            mParent = t
+        End Sub
+
+        ''' <summary>
+        ''' Does nothing when ini is Nothing. Writes the PPP section and then restores the caller's
+        ''' section.
+        ''' </summary>
+        Public Sub WriteToIni(ByVal ini As INI)
+            If (ini Is Nothing) Then Exit Sub
+
+            With Me
+                Dim s As String = ini.Sezione
+                ini.Sezione = sezPPP
+
+                ini.ScriviChiave(chAbilitazione, .Abilitazione)
+                ini.ScriviChiave(chIndirizzoLibero, .IndirizzoLibero)
+                ini.ScriviChiave(chNome, .Nome)
+                ' Writes the getter value, so without IndirizzoLibero this key receives the
+                ' parent's TCP address instead of the stored free address.
+                ini.ScriviChiave(chIndirizzo, .Indirizzo)
+                ini.ScriviChiave(chNetmask, .Netmask)
+                ini.ScriviChiave(chDisconnect, .Disconnect)
+                ini.ScriviChiave(chInit, .Init)
+                ini.ScriviChiave(chLog, .Log)
+                ini.ScriviChiave(chDebug, .Debug)
+
+                ini.ScriviChiave(chPorta, .PortaSeriale)
+                ini.ScriviChiave(chBaud_Rate, .Baudrate)
+
+                ini.Sezione = s
+            End With
+
+        End Sub
+
+
+    End Class
+
+End Class

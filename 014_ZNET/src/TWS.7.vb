@@ -1,0 +1,957 @@
+Option Strict On
+
+Imports Landador
+Imports Landador.Configurazione
+Imports Landador.Controlli
+Imports Landador.Collezioni
+Imports C1.C1Zip
+
+Partial Public Class TWS
+
+#Region "CLASSE PPP"
+    Partial Public Class OptionsPPP
+#Region "Costanti"
+#End Region
+
+#Region "Metodi"
+
+        Public Sub ReadFromIni(ByVal ini As INI)
+            If ini Is Nothing Then Exit Sub
+            ' The caller's current section is saved and restored, so the shared INI object keeps
+            ' pointing where the caller left it.
+            With Me
+                Dim s As String = ini.Sezione
+                ini.Sezione = sezPPP
+                ' Defaults used when a key is absent: PPP disabled, logging and debug on, port 2,
+                ' Baud_Rate value 3.
+                .Abilitazione = ini.LeggiChiave(chAbilitazione, False)
+                .IndirizzoLibero = ini.LeggiChiave(chIndirizzoLibero, False)
+                .Nome = ini.LeggiChiave(chNome, Res.CommonRes.PLCName)
+                .Indirizzo = ini.LeggiChiave(chIndirizzo, "10.0.0.10")
+                .Netmask = ini.LeggiChiave(chNetmask, "255.255.255.0")
+                .Disconnect = ini.LeggiChiave(chDisconnect, Config.Costante.StrPPPDisconnect)
+                .Init = ini.LeggiChiave(chInit, Config.Costante.StrPPPInit)
+                .Log = ini.LeggiChiave(chLog, True)
+                .Debug = ini.LeggiChiave(chDebug, True)
+                .PortaSeriale = ini.LeggiChiave(chPorta, 2)
+                .Baudrate = ini.LeggiChiave(chBaud_Rate, 3)
+                ini.Sezione = s
+            End With
+        End Sub
+
+#End Region
+    End Class
+#End Region
+
+    '*** SERIAL STRUCTURES ***'
+    Public Class SerialTWS
+#Region "Costanti"
+        Private Const chMode = "Mode"
+        Private Const chBaudrate = "Baudrate"
+        Private Const chParity = "Parity"
+        Private Const chLength = "Length"
+        Private Const chStopBit = "StopBit"
+        Private Const chModeHW = "ModeHW"
+        Private Const chTask = "Task"
+        Private Const chFirstSlave = "FirstSlave"
+        Private Const chLastSlave = "LastSlave"
+        Private Const chDelay = "Delay"
+        Private Const chRequestTimeout = "RequestTimeout"
+        Private Const chRequestNtry = "RequestNtry"
+
+        Private Const DefaultBaudRate As Integer = 38400
+
+#End Region
+
+#Region "Membri"
+        Private mParent As TWS
+
+        Private mNumber As Integer
+
+        Private mMode As ModeSerialTWS = ModeSerialTWS.RS232
+        Private mBaudRate As Integer = DefaultBaudRate
+        Private mParity As ParitySerialTWS = ParitySerialTWS.None
+        Private mLength As LengthSerialTWS = LengthSerialTWS.DataBit_8
+        Private mStopBit As StopBitSerialTWS = StopBitSerialTWS.StopBit_1
+        Private mModeHW As ModeHWSerialTWS = ModeHWSerialTWS.HalfDuplex
+
+        Private mTask As SerialTask = SerialTask.Libera
+
+        Private mFirstSlave As Integer
+        Private mLastSlave As Integer
+        ''' <summary>
+        ''' These field values apply only until ReadFromIni runs.
+        ''' </summary>
+        Private mDelay As Integer = NUM_TUNNEL_PROTOCOLS
+
+        Private mRequestTimeout As Integer = NUM_TUNNEL_PROTOCOLS
+        Private mRequestNtry As Integer
+
+#End Region
+
+#Region "Proprieta'"
+        Public ReadOnly Property Number() As Integer
+            Get
+                Return mNumber
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' On a Z_LWS target, only ports numbered 1 or lower exist. On every other target, all
+        ''' ports exist.
+        ''' </summary>
+        Public ReadOnly Property Exist() As Boolean
+            Get
+                If mParent.Target = TargetType.Z_LWS Then
+                    Return mNumber <= 1
+                Else
+                    Return True
+                End If
+            End Get
+        End Property
+
+        Public ReadOnly Property Parent() As TWS
+            Get
+                Return mParent
+            End Get
+        End Property
+
+        Public Property RequestTimeout() As Integer
+            Get
+                Return mRequestTimeout
+            End Get
+            Set(ByVal Value As Integer)
+                mRequestTimeout = Value
+            End Set
+        End Property
+
+        Public Property RequestNtry() As Integer
+            Get
+                Return mRequestNtry
+            End Get
+            Set(ByVal Value As Integer)
+                mRequestNtry = Value
+            End Set
+        End Property
+
+        Public Property Delay() As Integer
+            Get
+                Return mDelay
+            End Get
+            Set(ByVal Value As Integer)
+                mDelay = Value
+            End Set
+        End Property
+
+        Public Property FirstSlave() As Integer
+            Get
+                Return mFirstSlave
+            End Get
+            Set(ByVal Value As Integer)
+                mFirstSlave = Value
+            End Set
+        End Property
+
+        Public Property LastSlave() As Integer
+            Get
+                Return mLastSlave
+            End Get
+            Set(ByVal Value As Integer)
+                mLastSlave = Value
+            End Set
+        End Property
+
+        Public Property Task() As SerialTask
+            Get
+                Return mTask
+            End Get
+            Set(ByVal Value As SerialTask)
+                mTask = Value
+            End Set
+        End Property
+
+        Public ReadOnly Property ModeHW() As ModeHWSerialTWS
+            Get
+                Return mModeHW
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Only HalfDuplex maps to "Y". Every other mode gives "N".
+        ''' </summary>
+        Public ReadOnly Property ModeHWToString() As String
+            Get
+                Select Case mModeHW
+                    Case ModeHWSerialTWS.HalfDuplex : Return "Y"
+                    Case Else : Return "N"
+                End Select
+            End Get
+        End Property
+
+        Public Property StopBit() As StopBitSerialTWS
+            Get
+                Return mStopBit
+            End Get
+            Set(ByVal Value As StopBitSerialTWS)
+                mStopBit = Value
+            End Set
+        End Property
+
+        Public Property Length() As LengthSerialTWS
+            Get
+                Return mLength
+            End Get
+            Set(ByVal Value As LengthSerialTWS)
+                mLength = Value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Any value other than Even or Odd, including an unknown one, gives "N".
+        ''' </summary>
+        Public ReadOnly Property ParityToString() As String
+            Get
+                Select Case mParity
+                    Case ParitySerialTWS.Even : Return "E"
+                    Case ParitySerialTWS.Odd : Return "O"
+                    Case ParitySerialTWS.None : Return "N"
+                    Case Else : Return "N"
+                End Select
+            End Get
+        End Property
+        Public Property Parity() As ParitySerialTWS
+            Get
+                Return mParity
+            End Get
+            Set(ByVal Value As ParitySerialTWS)
+                mParity = Value
+            End Set
+        End Property
+
+        Public Property Mode() As ModeSerialTWS
+            Get
+                Return mMode
+            End Get
+            Set(ByVal Value As ModeSerialTWS)
+                mMode = Value
+            End Set
+        End Property
+
+        Public Property BaudRate() As Integer
+            Get
+                Return mBaudRate
+            End Get
+            Set(ByVal Value As Integer)
+                mBaudRate = Value
+            End Set
+        End Property
+#End Region
+
+#Region "Costruttori"
+        ''' <summary>
+        ''' The parent is needed by Exist, which depends on the parent's Target.
+        ''' </summary>
+        Friend Sub New(ByVal t As TWS, ByVal num As Integer)
+            mParent = t
+            mNumber = num
+        End Sub
+#End Region
+
+#Region "Metodi"
+        ''' <summary>
+        ''' Does nothing when ini is Nothing. Otherwise the caller's current section is restored at
+        ''' the end.
+        ''' </summary>
+        Public Sub ReadFromIni(ByVal ini As INI, ByVal numPorta As Integer)
+            If ini Is Nothing = False Then
+                Dim sec As String = ini.Sezione
+                ini.Sezione = sezSerial & numPorta
+
+                Try
+                    ' CType accepts any integer for an enum without a range check, so a stored
+                    ' value outside the enum passes through. These catches only cover a read that
+                    ' throws.
+                    mMode = CType(ini.LeggiChiave(chMode, 0), ModeSerialTWS)
+                Catch ex As Exception
+                    mMode = ModeSerialTWS.RS232
+                End Try
+
+                Try
+                    mBaudRate = ini.LeggiChiave(chBaudrate, DefaultBaudRate)
+                Catch ex As Exception
+                    mBaudRate = DefaultBaudRate
+                End Try
+
+                Try
+                    mParity = CType(ini.LeggiChiave(chParity, 0), ParitySerialTWS)
+                Catch ex As Exception
+                    mParity = ParitySerialTWS.None
+                End Try
+
+                Try
+                    mLength = CType(ini.LeggiChiave(chLength, 8), LengthSerialTWS)
+                Catch ex As Exception
+                    mLength = LengthSerialTWS.DataBit_8
+                End Try
+
+                Try
+                    mStopBit = CType(ini.LeggiChiave(chStopBit, 1), StopBitSerialTWS)
+                Catch ex As Exception
+                    mStopBit = StopBitSerialTWS.StopBit_1
+                End Try
+
+                Dim mckey As Integer
+                ' The ModeHW key that WriteToIni stores is not read back. Every read sets
+                ' HalfDuplex.
+                mModeHW = ModeHWSerialTWS.HalfDuplex
+
+                ' This must run after Mode has been read. When the Task key is absent (the -1
+                ' sentinel), port 1 becomes the Modbus master and its Mode is forced to RS485,
+                ' overriding whatever Mode key was read above.
+                Try
+                    ' A stored Task value is taken as is, and only a failed read falls back to
+                    ' Libera.
+                    mckey = ini.LeggiChiave(chTask, -1)
+                    If mckey = -1 Then
+                        If numPorta = 1 Then
+                            mTask = SerialTask.MasterModbus
+                            mMode = ModeSerialTWS.RS485
+                        Else
+                            mTask = SerialTask.Libera
+                        End If
+                    Else
+                        mTask = CType(mckey, SerialTask)
+                    End If
+                Catch ex As Exception
+                    mTask = SerialTask.Libera
+                End Try
+
+                ' Defaults when absent are slaves 1 to 254, and a delay of NUM_TUNNEL_PROTOCOLS.
+                mFirstSlave = ini.LeggiChiave(chFirstSlave, 1)
+                mLastSlave = ini.LeggiChiave(chLastSlave, 254)
+                mDelay = ini.LeggiChiave(chDelay, NUM_TUNNEL_PROTOCOLS)
+
+                ' When the key is absent, RequestTimeout takes its default from
+                ' Config.Costante.TWS.Parametro(7), not from the NUM_TUNNEL_PROTOCOLS value the
+                ' field starts with.
+                mRequestTimeout = ini.LeggiChiave(chRequestTimeout, Config.Costante.TWS.Parametro(7).Default)
+                mRequestNtry = ini.LeggiChiave(chRequestNtry, 0)
+
+                ini.Sezione = sec
+            End If
+
+        End Sub
+
+        ''' <summary>
+        ''' The section is whatever the caller passes, while ReadFromIni always uses sezSerial &amp;
+        ''' numPorta. To read a port back, the caller must pass that same name.
+        ''' </summary>
+        Public Sub WriteToIni(ByVal ini As INI, ByVal sezione As String)
+            If ini Is Nothing = False Then
+                Dim sec As String = ini.Sezione
+                ini.Sezione = sezione
+
+                ini.ScriviChiave(chMode, CInt(mMode))
+                ini.ScriviChiave(chBaudrate, mBaudRate)
+                ini.ScriviChiave(chParity, CInt(mParity))
+                ini.ScriviChiave(chLength, CInt(mLength))
+                ini.ScriviChiave(chStopBit, CInt(mStopBit))
+                ini.ScriviChiave(chModeHW, CInt(mModeHW))
+
+                ini.ScriviChiave(chTask, CInt(mTask))
+                ini.ScriviChiave(chFirstSlave, mFirstSlave)
+                ini.ScriviChiave(chLastSlave, mLastSlave)
+                ini.ScriviChiave(chDelay, mDelay)
+                ini.ScriviChiave(chRequestTimeout, mRequestTimeout)
+                ini.ScriviChiave(chRequestNtry, mRequestNtry)
+
+                ini.Sezione = sec
+            End If
+
+        End Sub
+#End Region
+    End Class
+
+
+    ''' <summary>
+    ''' Hands out variable indexes in three separate ranges: PLC above 0, IO above 3999 and flash
+    ''' above 6015. It also reads and writes the flash sizing.
+    ''' </summary>
+    Public Class GestioneFlash
+#Region "Costanti"
+        Private Const chNumVarFlash As String = "NumVarFlash"
+        Private Const chTimeUpdateFlash As String = "TimeUpdateFlash"
+        Private Const chIndicePLC As String = "IndicePLC"
+        Private Const chIndiceIO As String = "IndiceIO"
+        Private Const chIndiceFlash As String = "IndiceFlash"
+
+        Private Const OffsetPLC As Integer = 0
+        Private Const OffsetIO As Integer = OffsetPLC + 3999
+        Private Const VarFlashFisse As Integer = 16
+        ''' <summary>
+        ''' OffsetIO is 3999, so OffsetFlash is 3999 + 2000 + 16 = 6015. The VarFlashFisse slots
+        ''' come before the first counted flash index.
+        ''' </summary>
+        Private Const OffsetFlash As Integer = OffsetIO + 2000 + VarFlashFisse
+
+#End Region
+
+#Region "Variabili Membro"
+        Private mNumVarFlash As Integer
+        Private mTimeUpdateFlash As Integer
+        Private mIndicePLC As Integer = 0
+        Private mIndiceFlash As Integer = 0
+        Private mIndiceIO As Integer = 0
+#End Region
+
+#Region "Proprieta'"
+        Public ReadOnly Property Tk_flash() As String
+            Get
+                Dim res As String
+                ' The word count includes the fixed flash variables. For example, NumVarFlash =
+                ' 100 gives "NumeroWord:=116;", and TimeUpdateFlash = 5 gives "T_Update_Flash:=
+                ' t#5m;".
+                res = "NumeroWord:=" & (mNumVarFlash + VarFlashFisse) & ";" & vbCrLf
+                res &= "T_Update_Flash:= t#" & mTimeUpdateFlash & "m;" & vbCrLf
+                Return res
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' These are the last index issued for each kind, or the offset itself when nothing has
+        ''' been issued since the last reset or read.
+        ''' </summary>
+        Public ReadOnly Property IndicePLC() As Integer
+            Get
+                Return mIndicePLC + OffsetPLC
+            End Get
+        End Property
+
+        Public ReadOnly Property IndiceFlash() As Integer
+            Get
+                Return mIndiceFlash + OffsetFlash
+            End Get
+        End Property
+
+        Public ReadOnly Property IndiceIO() As Integer
+            Get
+                Return mIndiceIO + OffsetIO
+            End Get
+        End Property
+
+        Public Property NumVarFlash() As Integer
+            Get
+                Return mNumVarFlash
+            End Get
+            Set(ByVal Value As Integer)
+                mNumVarFlash = Value
+            End Set
+        End Property
+
+        Public Property TimeUpdateFlash() As Integer
+            Get
+                Return mTimeUpdateFlash
+            End Get
+            Set(ByVal Value As Integer)
+                mTimeUpdateFlash = Value
+            End Set
+        End Property
+
+#End Region
+
+#Region "metodi"
+        Friend Sub New()
+
+        End Sub
+
+        ''' <summary>
+        ''' The section is the class name, so renaming the type moves the settings to a different
+        ''' section. The stored counters are restored so that GetIndexNA continues from the saved
+        ''' values instead of restarting.
+        ''' </summary>
+        Public Sub ReadFromIni(ByVal ini As INI)
+            If ini Is Nothing Then Exit Sub
+            With Me
+                Dim s As String = ini.Sezione
+                ini.Sezione = Me.GetType.Name
+                Dim c As ClsCostanti.clsTws = Config.Costante.TWS
+                .mNumVarFlash = ini.LeggiChiave(chNumVarFlash, c.NumVarFlash.Default)
+                .mTimeUpdateFlash = ini.LeggiChiave(chTimeUpdateFlash, c.TimeUpdateFlash.Default)
+                .mIndiceFlash = ini.LeggiChiave(chIndiceFlash, 0)
+                .mIndiceIO = ini.LeggiChiave(chIndiceIO, 0)
+                .mIndicePLC = ini.LeggiChiave(chIndicePLC, 0)
+                c = Nothing
+                ini.Sezione = s
+            End With
+        End Sub
+
+
+        ''' <summary>
+        ''' The counters are saved together with the sizes, so the next ReadFromIni resumes the
+        ''' index sequence where it stopped.
+        ''' </summary>
+        Public Sub WriteToIni(ByVal ini As INI)
+            If ini Is Nothing Then Exit Sub
+            With Me
+                Dim s As String = ini.Sezione
+                ini.Sezione = Me.GetType.Name
+                ini.ScriviChiave(chNumVarFlash, .mNumVarFlash)
+                ini.ScriviChiave(chTimeUpdateFlash, .mTimeUpdateFlash)
+
+                ini.ScriviChiave(chIndiceFlash, .mIndiceFlash)
+                ini.ScriviChiave(chIndiceIO, .mIndiceIO)
+                ini.ScriviChiave(chIndicePLC, .mIndicePLC)
+
+                ini.Sezione = s
+            End With
+        End Sub
+
+        ''' <summary>
+        ''' Each call first advances the counter for that kind and then adds its offset, so after a
+        ''' reset the first results are 1 for PLC, 4000 for IO and 6016 for Flash. An unmatched tipo
+        ''' changes no counter and returns 0.
+        ''' </summary>
+        Public Function GetIndexNA(ByVal tipo As TipoIndiceNA) As Integer
+            Dim res As Integer
+            Select Case tipo
+                Case TipoIndiceNA.Flash
+                    mIndiceFlash += 1
+                    res = mIndiceFlash + OffsetFlash
+                Case TipoIndiceNA.IO
+                    mIndiceIO += 1
+                    res = mIndiceIO + OffsetIO
+                Case TipoIndiceNA.PLC
+                    mIndicePLC += 1
+                    res = mIndicePLC + OffsetPLC
+            End Select
+            Return res
+        End Function
+
+        ''' <summary>
+        ''' After a reset, the next GetIndexNA returns offset + 1 for each kind. Indexes handed out
+        ''' earlier can then be issued again.
+        ''' </summary>
+        Public Sub ResetIndexNA()
+            mIndicePLC = 0
+            mIndiceFlash = 0
+            mIndiceIO = 0
+        End Sub
+
+#End Region
+
+    End Class
+
+    ''' <summary>
+    ''' One set of status-message variables with their descriptions. Its Number is the one-based
+    ''' suffix used in the INI keys.
+    ''' </summary>
+    Public Class StatiSMS
+#Region "Membri"
+        Private mVarAna1 As String = String.Empty
+        Private mVarAna2 As String = String.Empty
+        Private mVarBool1 As String = String.Empty
+        Private mVarBool2 As String = String.Empty
+        Private mDescVarAna1 As String = String.Empty
+        Private mDescVarAna2 As String = String.Empty
+        Private mDescVarBool1 As String = String.Empty
+        Private mDescVarBool2 As String = String.Empty
+        Private mNumber As Integer
+#End Region
+
+#Region "Costruttori"
+        Friend Sub New(ByVal n As Integer)
+            mNumber = n
+        End Sub
+#End Region
+
+#Region "Proprieta'"
+        Public ReadOnly Property Number() As Integer
+            Get
+                Return mNumber
+            End Get
+        End Property
+        Public Property VarAna1() As String
+            Get
+                Return mVarAna1
+            End Get
+            Set(ByVal Value As String)
+                mVarAna1 = Value
+            End Set
+        End Property
+        Public Property VarAna2() As String
+            Get
+                Return mVarAna2
+            End Get
+            Set(ByVal Value As String)
+                mVarAna2 = Value
+            End Set
+        End Property
+        Public Property VarBool1() As String
+            Get
+                Return mVarBool1
+            End Get
+            Set(ByVal Value As String)
+                mVarBool1 = Value
+            End Set
+        End Property
+        Public Property VarBool2() As String
+            Get
+                Return mVarBool2
+            End Get
+            Set(ByVal Value As String)
+                mVarBool2 = Value
+            End Set
+        End Property
+
+        Public Property DescVarAna1() As String
+            Get
+                Return mDescVarAna1
+            End Get
+            Set(ByVal Value As String)
+                mDescVarAna1 = Value
+            End Set
+        End Property
+        Public Property DescVarAna2() As String
+            Get
+                Return mDescVarAna2
+            End Get
+            Set(ByVal Value As String)
+                mDescVarAna2 = Value
+            End Set
+        End Property
+        Public Property DescVarBool1() As String
+            Get
+                Return mDescVarBool1
+            End Get
+            Set(ByVal Value As String)
+                mDescVarBool1 = Value
+            End Set
+        End Property
+        Public Property DescVarBool2() As String
+            Get
+                Return mDescVarBool2
+            End Get
+            Set(ByVal Value As String)
+                mDescVarBool2 = Value
+            End Set
+        End Property
+#End Region
+
+    End Class
+
+    Partial Public Class CmdSMS
+        Public Const NUM_NUMERI_TELEFONICI As Integer = 5
+        Public Const NUM_VARIABILI As Integer = 16
+        Public Const NUM_SET_STATI As Integer = 3
+
+        ''' <summary>
+        ''' Up to 15 digits with an optional leading "+". The empty string also matches.
+        ''' </summary>
+        Public Const TEL_PATTERN As String = "^(\+?\d{0,15})$"
+        ''' <summary>
+        ''' Up to 32 word characters, and empty is accepted.
+        ''' </summary>
+        Public Const VAR_PATTERN As String = "^(\w{0,32})$"
+        ''' <summary>
+        ''' Up to 15 word characters, and empty is accepted.
+        ''' </summary>
+        Public Const CMD_PATTERN As String = "^(\w{0,15})$"
+        ''' <summary>
+        ''' Up to 32 characters of any kind except a line break, and empty is accepted.
+        ''' </summary>
+        Public Const DESC_PATTERN As String = "^(.{0,32})$"
+
+#Region "Costanti"
+        Private Const chAbilitazioneCmd As String = "Abilitazione"
+        Private Const chAbilitazioneStati As String = "AbilitazioneStati"
+        Private Const chNumeriTelefonici As String = "NumeriTelefonici"
+        Private Const chVariabili As String = "Variabili"
+        Private Const chCmd As String = "Cmd"
+        Private Const chCodice As String = "Codice"
+        Private Const chIntervalloRichieste As String = "IntervalloRichieste"
+        Private Const chNomeImpianto As String = "NomeImpianto"
+        Private Const chCentroServiziSMS As String = "CentroServiziSMS"
+        Private Const chTimeoutSMS As String = "TimeoutSMS"
+        Private Const chTimeoutSMSMax As String = "TimeoutSMSMax"
+        Private Const chRetrySMS As String = "RetrySMS"
+        Private Const chTimeSeparazione As String = "TimeSeparazione"
+        Private Const chIsDebug As String = "IsDebug"
+
+        Private Const chVarAna1 As String = "VarAna1"
+        Private Const chVarAna2 As String = "VarAna2"
+        Private Const chVarBool1 As String = "VarBool1"
+        Private Const chVarBool2 As String = "VarBool2"
+
+#End Region
+
+#Region "Membri"
+        Private mParent As TWS
+        Private mAbilitazioneCmd As Boolean
+        Private mAbilitazioneStati As Boolean
+        Private mIsDebug As Boolean
+
+        Private mNumeriTelefonici(NUM_NUMERI_TELEFONICI - 1) As String
+        Private mCmd(NUM_VARIABILI - 1) As String
+        Private mVariabili(NUM_VARIABILI - 1) As String
+
+        Private mStatiSMS(NUM_SET_STATI - 1) As StatiSMS
+
+        Private mCodice As String
+        Private mIntervalloRichieste As Integer
+        Private mNomeImpianto As String = ""
+        Private mCentroServiziSMS As String = ""
+        Private mTimeoutSMS As Integer = BLOCCO_MAX
+        Private mTimeoutSMSMax As Integer = 240
+        Private mRetrySMS As Integer = 30
+        Private mTimeSeparazione As Integer = 600
+#End Region
+
+#Region "Proprieta'"
+        ''' <summary>
+        ''' True when either the commands or the status messages are enabled.
+        ''' </summary>
+        Public ReadOnly Property Abilitazione() As Boolean
+            Get
+                Return mAbilitazioneCmd OrElse mAbilitazioneStati
+            End Get
+        End Property
+        Public Property AbilitazioneCmd() As Boolean
+            Get
+                Return mAbilitazioneCmd
+            End Get
+            Set(ByVal Value As Boolean)
+                mAbilitazioneCmd = Value
+            End Set
+        End Property
+        Public Property AbilitazioneStati() As Boolean
+            Get
+                Return mAbilitazioneStati
+            End Get
+            Set(ByVal Value As Boolean)
+                mAbilitazioneStati = Value
+            End Set
+        End Property
+        ''' <summary>
+        ''' The returned array is the internal one, so callers edit entries in place. These three
+        ''' arrays always have a fixed length.
+        ''' </summary>
+        Public ReadOnly Property NumeriTelefonici() As String()
+            Get
+                Return mNumeriTelefonici
+            End Get
+        End Property
+        Public ReadOnly Property Variabili() As String()
+            Get
+                Return mVariabili
+            End Get
+        End Property
+        Public ReadOnly Property Comandi() As String()
+            Get
+                Return mCmd
+            End Get
+        End Property
+        Public Property Codice() As String
+            Get
+                Return mCodice
+            End Get
+            Set(ByVal Value As String)
+                mCodice = Value
+            End Set
+        End Property
+        Public Property IntervalloRichieste() As Integer
+            Get
+                Return mIntervalloRichieste
+            End Get
+            Set(ByVal Value As Integer)
+                mIntervalloRichieste = Value
+            End Set
+        End Property
+
+        Public Property IsDebug() As Boolean
+            Get
+                Return mIsDebug
+            End Get
+            Set(ByVal value As Boolean)
+                mIsDebug = value
+            End Set
+        End Property
+
+        Public ReadOnly Property StatiSMS() As StatiSMS()
+            Get
+                Return mStatiSMS
+            End Get
+        End Property
+
+        Public Property TimeSeparazione() As Integer
+            Get
+                Return mTimeSeparazione
+            End Get
+            Set(ByVal value As Integer)
+                mTimeSeparazione = value
+            End Set
+        End Property
+
+        Public Property TimeoutSMS() As Integer
+            Get
+                Return mTimeoutSMS
+            End Get
+            Set(ByVal value As Integer)
+                mTimeoutSMS = value
+            End Set
+        End Property
+
+        Public Property TimeoutSMSMax() As Integer
+            Get
+                Return mTimeoutSMSMax
+            End Get
+            Set(ByVal value As Integer)
+                mTimeoutSMSMax = value
+            End Set
+        End Property
+
+        Public Property RetrySMS() As Integer
+            Get
+                Return mRetrySMS
+            End Get
+            Set(ByVal value As Integer)
+                mRetrySMS = value
+            End Set
+        End Property
+
+        Public Property CentroServiziSMS() As String
+            Get
+                Return mCentroServiziSMS
+            End Get
+            Set(ByVal value As String)
+                mCentroServiziSMS = value
+            End Set
+        End Property
+
+        Public Property NomeImpianto() As String
+            Get
+                Return mNomeImpianto
+            End Get
+            Set(ByVal value As String)
+                mNomeImpianto = value
+            End Set
+        End Property
+#End Region
+
+#Region "Costruttori"
+        ''' <summary>
+        ''' Sets are numbered 1 to NUM_SET_STATI. That number is the suffix used for their INI keys.
+        ''' </summary>
+        Friend Sub New(ByVal t As TWS)
+            For i As Integer = 0 To NUM_SET_STATI - 1
+                mStatiSMS(i) = New StatiSMS(i + 1)
+            Next
+            mParent = t
+        End Sub
+#End Region
+
+#Region "Metodi"
+        Public Sub ReadFromIni(ByVal ini As INI)
+            If ini Is Nothing Then Exit Sub
+            Dim sec As String = ini.Sezione
+            Dim i As Integer
+            ' The section is the class name, so renaming the type changes where these settings are
+            ' stored.
+            ini.Sezione = Me.GetType.Name
+            mAbilitazioneCmd = ini.LeggiChiave(chAbilitazioneCmd, False)
+            mCodice = ini.LeggiChiave(chCodice, "12345")
+            mIntervalloRichieste = ini.LeggiChiave(chIntervalloRichieste, 30)
+            ' The bounds 4 and 15 must match NUM_NUMERI_TELEFONICI - 1 and NUM_VARIABILI - 1, or
+            ' an index runs past the arrays. The same applies to the loops in WriteToIni.
+            For i = 0 To 4
+                mNumeriTelefonici(i) = ini.LeggiChiave(chNumeriTelefonici & i, "")
+            Next
+            For i = 0 To 15
+                mVariabili(i) = ini.LeggiChiave(chVariabili & i, "")
+            Next
+            For i = 0 To 15
+                mCmd(i) = ini.LeggiChiave(chCmd & i, "")
+            Next
+            With Me
+                .AbilitazioneStati = ini.LeggiChiave(chAbilitazioneStati, False)
+                .IsDebug = ini.LeggiChiave(chIsDebug, False)
+                .NomeImpianto = ini.LeggiChiave(chNomeImpianto, "")
+                .CentroServiziSMS = ini.LeggiChiave(chCentroServiziSMS, "")
+                .TimeoutSMS = ini.LeggiChiave(chTimeoutSMS, BLOCCO_MAX)
+                .TimeoutSMSMax = ini.LeggiChiave(chTimeoutSMSMax, 240)
+                .RetrySMS = ini.LeggiChiave(chRetrySMS, 30)
+                .TimeSeparazione = ini.LeggiChiave(chTimeSeparazione, 600)
+            End With
+            ' The three sets are created in the constructor, so mStatiSMS holds no Nothing entry
+            ' here. The bound 3 must match NUM_SET_STATI.
+            For i = 1 To 3
+                ' Keys are built by appending the one-based set number to the name. For example,
+                ' set 1 reads "VarAna11" and set 3 reads "DescVarBool23".
+                With mStatiSMS(i - 1)
+                    .VarAna1 = ini.LeggiChiave(chVarAna1 & i, String.Empty)
+                    .VarAna2 = ini.LeggiChiave(chVarAna2 & i, String.Empty)
+                    .VarBool1 = ini.LeggiChiave(chVarBool1 & i, String.Empty)
+                    .VarBool2 = ini.LeggiChiave(chVarBool2 & i, String.Empty)
+                    .DescVarAna1 = ini.LeggiChiave("DescVarAna1" & i, String.Empty)
+                    .DescVarAna2 = ini.LeggiChiave("DescVarAna2" & i, String.Empty)
+                    .DescVarBool1 = ini.LeggiChiave("DescVarBool1" & i, String.Empty)
+                    .DescVarBool2 = ini.LeggiChiave("DescVarBool2" & i, String.Empty)
+                End With
+            Next
+            ini.Sezione = sec
+        End Sub
+        ''' <summary>
+        ''' The caller's section is saved and restored. Enable flags and timings are always written,
+        ''' while list entries are written only when they are non-empty.
+        ''' </summary>
+        Public Sub WriteToIni(ByVal ini As INI)
+            If ini Is Nothing Then Exit Sub
+            Dim nome As String = ini.Sezione
+            Dim i As Integer
+            ini.Sezione = Me.GetType.Name
+            ini.ScriviChiave(chAbilitazioneCmd, mAbilitazioneCmd)
+            ini.ScriviChiave(chCodice, mCodice)
+            ini.ScriviChiave(chIntervalloRichieste, mIntervalloRichieste)
+            For i = 0 To 4
+                ' An empty entry writes no key, so whatever that key already holds in the file is
+                ' not overwritten by this call. A Nothing entry compares equal to String.Empty in
+                ' VB and is skipped the same way.
+                If mNumeriTelefonici(i) <> String.Empty Then ini.ScriviChiave(chNumeriTelefonici & i, mNumeriTelefonici(i))
+            Next
+            For i = 0 To 15
+                If mVariabili(i) <> String.Empty Then ini.ScriviChiave(chVariabili & i, mVariabili(i))
+            Next
+            For i = 0 To 15
+                If mCmd(i) <> String.Empty Then ini.ScriviChiave(chCmd & i, mCmd(i))
+            Next
+            With Me
+                ini.ScriviChiave(chAbilitazioneStati, .mAbilitazioneStati)
+                ini.ScriviChiave(chIsDebug, .mIsDebug)
+                ini.ScriviChiave(chNomeImpianto, .NomeImpianto)
+                ini.ScriviChiave(chCentroServiziSMS, .CentroServiziSMS)
+                ini.ScriviChiave(chTimeoutSMS, .TimeoutSMS.ToString)
+                ini.ScriviChiave(chTimeoutSMSMax, .TimeoutSMSMax.ToString)
+                ini.ScriviChiave(chRetrySMS, .RetrySMS.ToString)
+                ini.ScriviChiave(chTimeSeparazione, .TimeSeparazione)
+            End With
+            ' Same one-based key suffix as ReadFromIni. An empty field writes no key.
+            For i = 1 To 3
+                With mStatiSMS(i - 1)
+                    If .VarAna1 <> String.Empty Then ini.ScriviChiave(chVarAna1 & i, .VarAna1)
+                    If .VarAna2 <> String.Empty Then ini.ScriviChiave(chVarAna2 & i, .VarAna2)
+                    If .VarBool1 <> String.Empty Then ini.ScriviChiave(chVarBool1 & i, .VarBool1)
+                    If .VarBool2 <> String.Empty Then ini.ScriviChiave(chVarBool2 & i, .VarBool2)
+
+                    If .DescVarAna1 <> String.Empty Then ini.ScriviChiave("DescVarAna1" & i, .DescVarAna1)
+                    If .DescVarAna2 <> String.Empty Then ini.ScriviChiave("DescVarAna2" & i, .DescVarAna2)
+                    If .DescVarBool1 <> String.Empty Then ini.ScriviChiave("DescVarBool1" & i, .DescVarBool1)
+                    If .DescVarBool2 <> String.Empty Then ini.ScriviChiave("DescVarBool2" & i, .DescVarBool2)
+                End With
+            Next
+            ini.Sezione = nome
+        End Sub
+
+#End Region
+
+    End Class
+
+End Class

@@ -1,0 +1,1107 @@
+#Region " Imports "
+
+Imports System.IO
+Imports Landador.Configurazione
+
+#End Region ' Imports 
+
+Partial Public Class TWS
+
+#Region " Costanti "
+
+    Private Const BLOCCO_MAX As Integer = 60 'Dimensione massima dei blocchi di comandi da inviare al TWS nel procedimento di download 
+
+#Region " Gestione file ini "
+    ' non potendo creare due metodi "LeggiDaIni" e "ScriviAIni", poichè hanno la stessa segnatura, ma 
+    ' opearano su ini diversi, li implemento come
+    ' tipo ini.Metodo e non come Mtipo.ConIniMetodo
+
+    ' ini.Sezione
+    Private Const sezTWS As String = "TWS"
+    Private Const sezVariabili As String = "Variabili"
+    Private Const sezUtentiPPP As String = "UtentiPPP"
+    Private Const sezAllarmi As String = "Allarmi"
+    Private Const sezAllarmiAna As String = "AllarmiAna"
+    Private Const sezVarLog As String = "VarLog"
+    Private Const sezAllarmiStd As String = "AllarmiStd"
+    Private Const sezAllarmiAnaStd As String = "AllarmiAnaStd"
+    Private Const sezSerial As String = "Serial"
+    Private Const sezRTU1 As String = "RTU1"
+    Private Const sezRTU2 As String = "RTU2"
+    Private Const sezMaster As String = "Master"
+
+    ' ini.Chiave
+    Private Const chNomeApp As String = "NomeApp"
+    Private Const chIndirizzoTCP As String = "IndirizzoTCP"
+    Private Const chPortHTTP As String = "PortHTTP"
+    Private Const chPortFTP As String = "PortFTP"
+    Private Const chPortIsaGraf As String = "PortIsaGraf"
+    Private Const chNumero As String = "Numero"
+    Private Const chTimeoutTCP As String = "TimeoutTCP"
+
+    Private Const chProfilerFlags As String = "ProfilerFlags"
+    Private Const chHardware As String = "Hardware"
+    Private Const chTypeCPU As String = "TypeCPU"
+    Private Const chTypeRTU As String = "TypeRTU"
+    Private Const chIICFreq As String = "IICFreq"
+    Private Const chTarget As String = "Target"
+    Private Const chIsCodesys As String = "IsCodesys"
+    Private Const chEnableModbusTCP1 As String = "EnableModbusTCP1"
+    Private Const chEnableModbusTCP2 As String = "EnableModbusTCP2"
+    Private Const chEnableModbusTCP3 As String = "EnableModbusTCP3"
+    Private Const chModbusTCPPort1 As String = "ModbusTCPPort1"
+    Private Const chModbusTCPPort2 As String = "ModbusTCPPort2"
+    Private Const chModbusTCPPort3 As String = "ModbusTCPPort3"
+    Private Const chTimeoutModbusTCP1 As String = "TimeoutModbusTCP1"
+    Private Const chTimeoutModbusTCP2 As String = "TimeoutModbusTCP2"
+    Private Const chTimeoutModbusTCP3 As String = "TimeoutModbusTCP3"
+    Private Const chSlaveAddress As String = "SlaveAddress"
+    Private Const chSlaveAddressTCP As String = "SlaveAddressTCP"
+
+    Private Const chNumeroModuli As String = "NumeroModuli"
+    Private Const chModulo As String = "Modulo"
+    Private Const chVar As String = "Var"
+    Private Const chUtente As String = "Utente"
+    Private Const chPassword As String = "password"
+    Private Const chEnabled As String = "Enabled"
+    Private Const chTrigger As String = "Trigger"
+    Private Const chNumCampioni As String = "NumCampioni"
+    Private Const chPeriodoCamp As String = "PeriodoCamp"
+    Private Const chCSV As String = "CSV"
+#End Region ' Gestione file ini 
+
+#End Region ' Costanti 
+
+#Region " Variabili "
+
+    Private mLog As Landador.McLog.Log
+    Private mDR As New ZNET.DataRec.DataRecorder
+    Private mTipoProgetto As Config.TipiProgetto = Config.TipiProgetto.NONE
+
+    Private mTarget As TWS.TargetType = TWS.TargetType.Z_TWS03
+    Private mIsCodesys As Integer = -1
+    Private mIsTargetDratefen As Boolean = True
+
+    ' parametri di inizializzazione del master 
+    Private mIICFreq As Integer = 10
+    Private mProfilerFlags As Integer
+
+    Private mVarTWS() As Integer
+    Private mIndirizzoTCP As String
+    Private mPortHTTP As Integer
+    Private mPortFTP As Integer
+    Private mPortIsaGraf As Integer
+    Private mTimeoutTCP As Integer
+    Private mSicurezza As Security
+    Private mScanRate As Integer
+
+    Private mOccupazione As ArrayList = New ArrayList
+    ''' <summary>
+    ''' VB runs these field initializers before the constructor body, so OpzioniTWS, OptionsPPP and
+    ''' CmdSMS get this TWS while mVarTWS, mSerials entries and mSicurezza are still unset. They
+    ''' must not use those members during their own construction.
+    ''' </summary>
+    Private mOpzioni As OpzioniTWS = New OpzioniTWS(Me)
+    Private mPPP As OptionsPPP = New OptionsPPP(Me)
+    Private mComandiSMS As CmdSMS = New CmdSMS(Me)
+
+    ' database
+    Private mFileProgetto As String = String.Empty
+    Private mCartellaProgetto As String = String.Empty
+    Private mFileProgettoDR As String = String.Empty
+    Private mSerials() As SerialTWS = New SerialTWS(3) {}
+
+    ' fill from config file
+    Private mEnableModbusTCP1 As Boolean
+    Private mEnableModbusTCP2 As Boolean
+    Private mEnableModbusTCP3 As Boolean
+    Private mModbusTCPPort1 As Integer
+    Private mModbusTCPPort2 As Integer
+    Private mModbusTCPPort3 As Integer
+    Private mSlaveAddressTCP As Integer
+    Private mSlaveAddress As Integer
+    Private mTimeoutModbusTCP1 As Integer
+    Private mTimeoutModbusTCP2 As Integer
+    Private mTimeoutModbusTCP3 As Integer
+
+    ' Database tables
+    Private mMemoriaFlash As GestioneFlash = New GestioneFlash
+    Private mNumFileAllarmiStd As Integer
+    Private mContatori As ContatoreCollection = New ContatoreCollection
+    Private mContascatti As ContascattiCollection = New ContascattiCollection
+    Private mRotazionePompe As RotazionePompe = New RotazionePompe
+
+    Private mModuli As ZNET.Moduli.Moduli = New ZNET.Moduli.Moduli(Me)
+    Private mModuloRTU1 As ZNET.Moduli.Modulo
+    Private mModuloRTU2 As ZNET.Moduli.Modulo
+    Private mModuloMaster As ZNET.Moduli.Modulo
+    Private mVariabili As ZNET.Variabili.Variabili = New ZNET.Variabili.Variabili()
+    Private mVariables As New ZNET.Variabili.Variables
+    Private mAllarmiRTU As AllarmiRTU = New AllarmiRTU
+    Private mGruppoVarLog(3) As VarLogGroup
+    Private mVarLogEmail As VarLogEmail = New VarLogEmail()
+    Private mIEC870 As IEC870 = New IEC870(Me)
+#End Region ' Variabili 
+
+#Region " Costruttore "
+
+    Public Sub New(ByVal l As Landador.McLog.Log)
+        mLog = l
+        ' Config.Costante must exist before mVarTWS is sized, because the array length comes from
+        ' the number of TWS parameters it defines.
+        If Config.Costante Is Nothing Then Config.Init()
+        ' VarTWS indexes this array directly by EnumVarTWS. An enum value at or beyond the
+        ' parameter count throws IndexOutOfRangeException.
+        ReDim mVarTWS(Config.Costante.TWS.Parametro.Length - 1)
+        ' There are four serial ports, indexes 0 to 3, matching the array declared with upper
+        ' bound 3. Each port receives its own index.
+        For a As Integer = 0 To 3
+            mSerials(a) = New SerialTWS(Me, a)
+        Next
+        ' There are four logging groups, indexes 0 to 3. StampaVarLog accepts only these indexes.
+        For a As Integer = 0 To 3
+            mGruppoVarLog(a) = New VarLogGroup()
+        Next
+        mSicurezza = New Security(Me)
+    End Sub
+
+#End Region ' Costruttore 
+
+#Region " Properties "
+
+    Public ReadOnly Property IEC870 As IEC870
+        Get
+            Return mIEC870
+        End Get
+    End Property
+
+    Public Property Sicurezza() As TWS.Security
+        Get
+            Return mSicurezza
+        End Get
+        Set(ByVal value As TWS.Security)
+            mSicurezza = value
+        End Set
+    End Property
+
+#Region " Oggetti per il data recorder "
+
+    Public ReadOnly Property DR() As ZNET.DataRec.DataRecorder
+        Get
+            Return mDR
+        End Get
+    End Property
+
+    Public ReadOnly Property AllarmiRTU() As AllarmiRTU
+        Get
+            Return mAllarmiRTU
+        End Get
+    End Property
+
+    Public ReadOnly Property Variabili() As ZNET.Variabili.Variabili
+        Get
+            Return mVariabili
+        End Get
+    End Property
+
+    Public ReadOnly Property Variables() As ZNET.Variabili.Variables
+        Get
+            Return mVariables
+        End Get
+    End Property
+
+    Public Property ModuloRTU1() As ZNET.Moduli.Modulo
+        Get
+            Return mModuloRTU1
+        End Get
+        Set(ByVal AValue As ZNET.Moduli.Modulo)
+            ' The module gets its back-reference and registers its variable names before it is
+            ' stored. Assigning Nothing just clears the slot and touches nothing else.
+            If (AValue IsNot Nothing) Then
+                AValue.TWS = Me
+                AValue.AddVariableNames()
+            End If
+            mModuloRTU1 = AValue
+        End Set
+    End Property
+
+    Public Property ModuloRTU2() As ZNET.Moduli.Modulo
+        Get
+            Return mModuloRTU2
+        End Get
+        Set(ByVal AValue As ZNET.Moduli.Modulo)
+            If (AValue IsNot Nothing) Then
+                AValue.TWS = Me
+                AValue.AddVariableNames()
+            End If
+            mModuloRTU2 = AValue
+        End Set
+    End Property
+
+    Public Property ModuloMaster() As ZNET.Moduli.Modulo
+        Get
+            Return mModuloMaster
+        End Get
+        Set(ByVal AValue As ZNET.Moduli.Modulo)
+            ' Unlike the RTU modules, the master module gets only the back-reference.
+            ' AddVariableNames is not called for it.
+            If (AValue IsNot Nothing) Then
+                AValue.TWS = Me
+            End If
+            mModuloMaster = AValue
+        End Set
+    End Property
+
+#End Region ' Oggetti per il data recorder 
+
+    Public ReadOnly Property Moduli() As ZNET.Moduli.Moduli
+        Get
+            Return mModuli
+        End Get
+    End Property
+
+    Public ReadOnly Property Contatori() As ContatoreCollection
+        Get
+            Return mContatori
+        End Get
+    End Property
+
+    Public ReadOnly Property Contascatti() As ContascattiCollection
+        Get
+            Return mContascatti
+        End Get
+    End Property
+
+    Public ReadOnly Property RotazionePompe() As RotazionePompe
+        Get
+            Return mRotazionePompe
+        End Get
+    End Property
+
+    Public ReadOnly Property TipoProgetto() As Config.TipiProgetto
+        Get
+            Return mTipoProgetto
+        End Get
+    End Property
+
+    Public Property NumFileAllarmiStd() As Integer
+        Get
+            Return mNumFileAllarmiStd
+        End Get
+        Set(ByVal value As Integer)
+            mNumFileAllarmiStd = value
+        End Set
+    End Property
+
+    Private mTunnelEnabled As Boolean
+    Public Property TunnelEnabled() As Boolean
+        Get
+            Return mTunnelEnabled
+        End Get
+        Set(ByVal value As Boolean)
+            mTunnelEnabled = value
+        End Set
+    End Property
+
+    Private mTunnelName As String = String.Empty
+    Public Property TunnelName() As String
+        Get
+            Return mTunnelName
+        End Get
+        Set(ByVal value As String)
+            mTunnelName = value
+        End Set
+    End Property
+
+    Private mTunnelAddress As String = String.Empty
+    Public Property TunnelAddress() As String
+        Get
+            Return mTunnelAddress
+        End Get
+        Set(ByVal value As String)
+            mTunnelAddress = value
+        End Set
+    End Property
+
+    Private mTunnelPort As Integer = 3535
+    Public Property TunnelPort() As Integer
+        Get
+            Return mTunnelPort
+        End Get
+        Set(ByVal value As Integer)
+            mTunnelPort = value
+        End Set
+    End Property
+
+    Private mTunnelTimeoutWaitingPing As Integer = 300
+    Public Property TunnelTimeoutWaitingPing() As Integer
+        Get
+            Return mTunnelTimeoutWaitingPing
+        End Get
+        Set(ByVal value As Integer)
+            mTunnelTimeoutWaitingPing = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' This is the fixed number of tunnel protocol slots kept in memory and in the INI file.
+    ''' </summary>
+    Public Const NUM_TUNNEL_PROTOCOLS As Integer = 10
+    Private mTunnelProtocols As List(Of TunnelProtocol)
+    Public ReadOnly Property TunnelProtocols() As List(Of TunnelProtocol)
+        Get
+            ' The list is built lazily and always holds exactly NUM_TUNNEL_PROTOCOLS entries. Only
+            ' the entries' fields are overwritten later, never the list length.
+            If mTunnelProtocols Is Nothing Then
+                mTunnelProtocols = New List(Of TunnelProtocol)
+                For index As Integer = 0 To NUM_TUNNEL_PROTOCOLS - 1
+                    mTunnelProtocols.Add(New TunnelProtocol)
+                Next
+            End If
+            Return mTunnelProtocols
+        End Get
+    End Property
+
+    Private mTunnelDNS1 As String = String.Empty
+    Public Property TunnelDNS1() As String
+        Get
+            Return mTunnelDNS1
+        End Get
+        Set(ByVal value As String)
+            mTunnelDNS1 = value
+        End Set
+    End Property
+
+    Private mTunnelDNS1Enabled As Boolean
+    Public Property TunnelDNS1Enabled() As Boolean
+        Get
+            Return mTunnelDNS1Enabled
+        End Get
+        Set(ByVal value As Boolean)
+            mTunnelDNS1Enabled = value
+        End Set
+    End Property
+
+    Private mTunnelDNS2 As String = String.Empty
+    Public Property TunnelDNS2() As String
+        Get
+            Return mTunnelDNS2
+        End Get
+        Set(ByVal value As String)
+            mTunnelDNS2 = value
+        End Set
+    End Property
+
+    Private mTunnelDNS2Enabled As Boolean
+    Public Property TunnelDNS2Enabled() As Boolean
+        Get
+            Return mTunnelDNS2Enabled
+        End Get
+        Set(ByVal value As Boolean)
+            mTunnelDNS2Enabled = value
+        End Set
+    End Property
+
+#Region " Tunnel read/write "
+#Region " -- from INI config file "
+    Private Const sezTunnel As String = "Tunnel"
+    Private Const chTunnelEnabled As String = "Enabled"
+    Private Const chTunnelName As String = "Name"
+    Private Const chTunnelAddress As String = "Address"
+    Private Const chTunnelPort As String = "Port"
+    Private Const chTunnelProtEnabled As String = "ProtocolEnabled"
+    Private Const chTunnelProtName As String = "ProtocolName"
+    Private Const chTunnelProtAddress As String = "ProtocolAddress"
+    Private Const chTunnelProtPort As String = "ProtocolPort"
+    Private Const chTunnelTimeoutWaitingPing As String = "TimeoutWaitingPing"
+    Private Const chTunnelDNS1 As String = "DNS1"
+    Private Const chTunnelDNS1Enabled As String = "DNS1Enabled"
+    Private Const chTunnelDNS2 As String = "DNS2"
+    Private Const chTunnelDNS2Enabled As String = "DNS2Enabled"
+
+    ' legge i parametri TUNNEL di configurazione da INI
+    ' (vedi DEFAULT_PPP_CFG in config.inc)
+    '
+    Private Sub tunnelReadFromIni(ByVal ini As Landador.Configurazione.INI)
+        If ini IsNot Nothing Then
+            Dim oldSect As String
+            Dim prot As TunnelProtocol
+            With ini
+                ' The caller's current section is saved here and restored at the end, so code that
+                ' reads other keys after this call keeps reading from the section it had selected.
+                oldSect = .Sezione
+                .Sezione = sezTunnel
+                ' The key read here is chEnabled, whose text is "Enabled" just like
+                ' chTunnelEnabled, so it reads the Enabled key of the Tunnel section.
+                ' tunnelWriteToIni uses the same constant, which keeps reading and writing on one
+                ' key.
+                mTunnelEnabled = .LeggiChiave(chEnabled, False)
+                mTunnelName = .LeggiChiave(chTunnelName, String.Empty)
+                mTunnelAddress = .LeggiChiave(chTunnelAddress, String.Empty)
+                ' The defaults 3535 and 300 match the field initializers, so a missing key leaves
+                ' the same values a freshly built TWS has.
+                mTunnelPort = .LeggiChiave(chTunnelPort, 3535)
+                mTunnelTimeoutWaitingPing = .LeggiChiave(chTunnelTimeoutWaitingPing, 300)
+                ' Each protocol slot uses its index as a key suffix, for example ProtocolEnabled0
+                ' to ProtocolEnabled9. Changing NUM_TUNNEL_PROTOCOLS changes which keys are read
+                ' and written. Slots beyond the new count are then neither loaded nor saved.
+                For i As Integer = 0 To NUM_TUNNEL_PROTOCOLS - 1
+                    ' TunnelProtocols is used rather than the field because the getter creates the
+                    ' list of NUM_TUNNEL_PROTOCOLS entries on first use, so index i always exists
+                    ' here.
+                    prot = TunnelProtocols(i)
+                    prot.Enabled = .LeggiChiave(chTunnelProtEnabled & i, False)
+                    prot.Name = .LeggiChiave(chTunnelProtName & i, String.Empty)
+                    prot.Address = .LeggiChiave(chTunnelProtAddress & i, String.Empty)
+                    prot.Port = .LeggiChiave(chTunnelProtPort & i, 0)
+                Next
+                mTunnelDNS1Enabled = .LeggiChiave(chTunnelDNS1Enabled, False)
+                mTunnelDNS1 = .LeggiChiave(chTunnelDNS1, String.Empty)
+                mTunnelDNS2Enabled = .LeggiChiave(chTunnelDNS2Enabled, False)
+                mTunnelDNS2 = .LeggiChiave(chTunnelDNS2, String.Empty)
+                .Sezione = oldSect
+            End With
+        End If
+    End Sub
+
+
+    ' scrive i parametri TUNNEL di configurazione su INI
+    ' (vedi DEFAULT_PPP_CFG in config.inc)
+    '
+    Private Sub tunnelWriteToIni(ByVal ini As Landador.Configurazione.INI)
+        If ini IsNot Nothing Then
+            Dim oldSect As String
+            Dim prot As TunnelProtocol
+            With ini
+                oldSect = .Sezione
+                .Sezione = sezTunnel
+                .ScriviChiave(chEnabled, TunnelEnabled)
+                .ScriviChiave(chTunnelName, mTunnelName)
+                .ScriviChiave(chTunnelAddress, mTunnelAddress)
+                .ScriviChiave(chTunnelPort, mTunnelPort)
+                .ScriviChiave(chTunnelTimeoutWaitingPing, mTunnelTimeoutWaitingPing)
+                For i As Integer = 0 To NUM_TUNNEL_PROTOCOLS - 1
+                    prot = TunnelProtocols(i)
+                    .ScriviChiave(chTunnelProtEnabled & i, prot.Enabled)
+                    .ScriviChiave(chTunnelProtName & i, prot.Name)
+                    .ScriviChiave(chTunnelProtAddress & i, prot.Address)
+                    ' The port is written as an Integer so that it reads back through LeggiChiave
+                    ' with the Integer default 0.
+                    .ScriviChiave(chTunnelProtPort & i, CInt(prot.Port))
+                Next
+                .ScriviChiave(chTunnelDNS1Enabled, TunnelDNS1Enabled)
+                .ScriviChiave(chTunnelDNS1, mTunnelDNS1)
+                .ScriviChiave(chTunnelDNS2Enabled, TunnelDNS2Enabled)
+                .ScriviChiave(chTunnelDNS2, mTunnelDNS2)
+                .Sezione = oldSect
+            End With
+        End If
+    End Sub
+
+#End Region ' -- from INI config file 
+#End Region ' Tunnel read/write 
+
+    Public Property MemoriaFlash() As TWS.GestioneFlash
+        Get
+            Return mMemoriaFlash
+        End Get
+        Set(ByVal value As TWS.GestioneFlash)
+            mMemoriaFlash = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Ritorna l'identificativo del baudrate seriale del tws 
+    ''' </summary>
+    Public ReadOnly Property BaudrateID() As Integer
+        Get
+            ' The baud rate ID is taken from the serial port with index 1, the second of the four
+            ' ports.
+            Return Config.BaudrateToID(Serials(1).BaudRate)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Ritorna o assegna il target del TWS 
+    ''' </summary>
+    Public Property Target() As TWS.TargetType
+        Get
+            Return mTarget
+        End Get
+        Set(ByVal Value As TWS.TargetType)
+            mTarget = Value
+        End Set
+    End Property
+
+    Public Property IsCodesys() As Boolean
+        Get
+            ' mIsCodesys starts at -1, and the getter treats both -1 and 0 as False. After any
+            ' assignment the value is only 0 or 1, and -1 cannot be set again through this
+            ' property.
+            Return mIsCodesys = 1
+        End Get
+        Set(ByVal AValue As Boolean)
+            If AValue Then
+                mIsCodesys = 1
+            Else
+                mIsCodesys = 0
+            End If
+        End Set
+    End Property
+
+    Public ReadOnly Property IsRTU() As Boolean
+        Get
+            ' This covers the same two targets that drv and cnx treat as carrying their own RTU
+            ' modules.
+            Return mTarget = TWS.TargetType.Z_RTU_FULL OrElse mTarget = TWS.TargetType.Z_RTU_LIGHT
+        End Get
+    End Property
+
+    Public ReadOnly Property IsTWS0x() As Boolean
+        Get
+            Return mTarget = TWS.TargetType.Z_TWS03 OrElse mTarget = TWS.TargetType.Z_TWS_64
+        End Get
+    End Property
+
+    Public ReadOnly Property IsBridge() As Boolean
+        Get
+            Return mTarget = TWS.TargetType.Z_BRIDGE
+        End Get
+    End Property
+
+    Public ReadOnly Property IsLWS() As Boolean
+        Get
+            Return mTarget = TWS.TargetType.Z_LWS
+        End Get
+    End Property
+
+    Public Property IICFreq() As Integer
+        Get
+            Return mIICFreq
+        End Get
+        Set(ByVal value As Integer)
+            mIICFreq = value
+        End Set
+    End Property
+
+    Public Property SlaveAddressTCP() As Integer
+        Get
+            Return mSlaveAddressTCP
+        End Get
+        Set(ByVal value As Integer)
+            mSlaveAddressTCP = value
+        End Set
+    End Property
+
+    Public Property SlaveAddress() As Integer
+        Get
+            Return mSlaveAddress
+        End Get
+        Set(ByVal value As Integer)
+            mSlaveAddress = value
+        End Set
+    End Property
+
+    Public Property ModbusTCPPort1() As Integer
+        Get
+            Return mModbusTCPPort1
+        End Get
+        Set(ByVal Value As Integer)
+            mModbusTCPPort1 = Value
+        End Set
+    End Property
+
+    Public Property ModbusTCPPort2() As Integer
+        Get
+            Return mModbusTCPPort2
+        End Get
+        Set(ByVal Value As Integer)
+            mModbusTCPPort2 = Value
+        End Set
+    End Property
+
+    Public Property ModbusTCPPort3() As Integer
+        Get
+            Return mModbusTCPPort3
+        End Get
+        Set(ByVal Value As Integer)
+            mModbusTCPPort3 = Value
+        End Set
+    End Property
+
+    Public Property EnableModbusTCP1() As Boolean
+        Get
+            Return mEnableModbusTCP1
+        End Get
+        Set(ByVal Value As Boolean)
+            mEnableModbusTCP1 = Value
+        End Set
+    End Property
+
+    Public Property EnableModbusTCP2() As Boolean
+        Get
+            Return mEnableModbusTCP2
+        End Get
+        Set(ByVal Value As Boolean)
+            mEnableModbusTCP2 = Value
+        End Set
+    End Property
+
+    Public Property EnableModbusTCP3() As Boolean
+        Get
+            Return mEnableModbusTCP3
+        End Get
+        Set(ByVal Value As Boolean)
+            mEnableModbusTCP3 = Value
+        End Set
+    End Property
+
+    Public Property TimeoutModbusTCP1() As Integer
+        Get
+            Return mTimeoutModbusTCP1
+        End Get
+        Set(ByVal Value As Integer)
+            mTimeoutModbusTCP1 = Value
+        End Set
+    End Property
+
+    Public Property TimeoutModbusTCP2() As Integer
+        Get
+            Return mTimeoutModbusTCP2
+        End Get
+        Set(ByVal Value As Integer)
+            mTimeoutModbusTCP2 = Value
+        End Set
+    End Property
+
+    Public Property TimeoutModbusTCP3() As Integer
+        Get
+            Return mTimeoutModbusTCP3
+        End Get
+        Set(ByVal Value As Integer)
+            mTimeoutModbusTCP3 = Value
+        End Set
+    End Property
+
+    Public ReadOnly Property Serials() As TWS.SerialTWS()
+        Get
+            Return mSerials
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Nome completo del file DB del progetto corrente (impostando questa
+    ''' proprietà vengono impostati opportunamente anche la cartella del progetto
+    ''' e il file DR associato)
+    ''' </summary>
+    Public Property FileProgetto() As String
+        Get
+            Return mFileProgetto
+        End Get
+        Private Set(ByVal value As String)
+            mFileProgetto = value
+            ' An empty or Nothing project file clears the folder and the DR file together, so the
+            ' three values never point to different projects.
+            If String.IsNullOrEmpty(value) Then
+                mCartellaProgetto = String.Empty
+                mFileProgettoDR = String.Empty
+            Else
+                ' The folder keeps a trailing separator so paths such as CartellaProgetto &
+                ' "Export\..." can be built by plain concatenation. For example,
+                ' "D:\Impianti\ZNET844.db3" gives the folder "D:\Impianti\" and the DR file
+                ' "D:\Impianti\ZNET844" with the DR extension.
+                mCartellaProgetto = IO.Path.GetDirectoryName(mFileProgetto) & IO.Path.DirectorySeparatorChar
+                mFileProgettoDR = IO.Path.ChangeExtension(mFileProgetto, Res.CommonRes.ZNET_EXT_DR)
+            End If
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Nome della cartella contenente i file associati al progetto corrente
+    ''' La cartella e' determinata partendo dal nome completo del file DB
+    ''' </summary>
+    Public ReadOnly Property CartellaProgetto() As String
+        Get
+            Return mCartellaProgetto
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Nome completo del file DR ( ZNET844.DR) presente nella stessa cartella del progetto e associato
+    ''' a questo TWS 
+    ''' </summary>
+    Public ReadOnly Property FileProgettoDR() As String
+        Get
+            Return mFileProgettoDR
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Ritorna il nome completo del file progetto Codesys (ZNET844.PRO) presente 
+    ''' nella stessa cartella del file normale ZNET (ZNET844.db3)
+    ''' </summary>
+    Public ReadOnly Property FileProgettoCodesys() As String
+        Get
+            If String.IsNullOrEmpty(mFileProgetto) Then
+                Return String.Empty
+            Else
+                ' ChangeExtension replaces only the last extension, so "ZNET844.db3" becomes
+                ' "ZNET844.pro" in the same folder.
+                Return IO.Path.ChangeExtension(mFileProgetto, ".pro")
+            End If
+        End Get
+    End Property
+
+    Public ReadOnly Property PLC_CONFIGURATION_File() As String
+        Get
+            ' Without a project file there is no folder, so an empty string is returned rather
+            ' than a relative "Export\..." path.
+            If String.IsNullOrEmpty(mFileProgetto) Then
+                Return String.Empty
+            Else
+                Return CartellaProgetto & "Export\PLC CONFIGURATION.EXP"
+            End If
+        End Get
+    End Property
+
+    Public ReadOnly Property ZNET_IO_VARIABLES_File() As String
+        Get
+            If String.IsNullOrEmpty(mFileProgetto) Then
+                Return String.Empty
+            Else
+                Return CartellaProgetto & "Export\ZNET_IO_VARIABLES.EXP"
+            End If
+        End Get
+    End Property
+
+    Public ReadOnly Property Opzioni() As OpzioniTWS
+        Get
+            Return mOpzioni
+        End Get
+    End Property
+
+    Public ReadOnly Property PPP() As OptionsPPP
+        Get
+            Return mPPP
+        End Get
+    End Property
+
+    Public ReadOnly Property ComandiSMS() As CmdSMS
+        Get
+            Return mComandiSMS
+        End Get
+    End Property
+
+    Public ReadOnly Property GruppoVarLog() As VarLogGroup()
+        Get
+            Return mGruppoVarLog
+        End Get
+    End Property
+
+    Public ReadOnly Property VarLogEmail() As VarLogEmail
+        Get
+            Return mVarLogEmail
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' This is the default property, so an indexer on a TWS returns the enabled logging variables
+    ''' of that group. An index outside 0 to 3, or a disabled group, gives an empty list.
+    ''' </summary>
+    Default Public ReadOnly Property StampaVarLog(ByVal gruppo As Integer) As ArrayList
+        Get
+            Dim list As New ArrayList
+            If (gruppo < 0 OrElse gruppo >= 4) Then
+                Return list
+            End If
+            If (GruppoVarLog(gruppo).Enabled) Then
+                ' Each group is scanned over a fixed 20 variables, indexes 0 to 19, so every
+                ' group's Variabili must hold at least 20 entries.
+                For index As Integer = 0 To 19
+                    If (GruppoVarLog(gruppo).Variabili(index).Enabled) Then
+                        list.Add(GruppoVarLog(gruppo).Variabili(index))
+                    End If
+                Next
+            End If
+            Return list
+        End Get
+    End Property
+
+#End Region ' Properties 
+
+
+#Region " Allarmi "
+
+    Public Secrets As New ArrayList
+
+    'Stampa Allarmi nel database
+    Public Allarmi(7, 15) As Allarme
+    Public AllarmiAna(7, 15) As AllarmeAna
+    Public AllarmiStd As New ArrayList
+    Public AllarmiAnaStd As New ArrayList
+
+    Public ReadOnly Property StampaAllarmiDigitali(ByVal gruppo As Integer) As ArrayList
+        Get
+            Dim l As New ArrayList
+            If (gruppo < 0 OrElse gruppo >= 8) Then
+                Return l
+            End If
+
+            For allarme As Integer = 0 To 15
+                ' Any nonzero EnabledValue counts as enabled, not only 1.
+                If (Allarmi(gruppo, allarme).EnabledValue <> 0) Then
+                    l.Add(Allarmi(gruppo, allarme))
+                End If
+            Next
+            Return l
+        End Get
+    End Property
+
+    Public ReadOnly Property StampaAllarmiAnalogici(ByVal gruppo As Integer) As ArrayList
+        Get
+
+            Dim l As New ArrayList
+            If (gruppo < 0 OrElse gruppo >= 8) Then
+                Return l
+            End If
+
+            For allarme As Integer = 0 To 15
+                If (AllarmiAna(gruppo, allarme).EnabledValue <> 0) Then
+                    l.Add(AllarmiAna(gruppo, allarme))
+                End If
+            Next
+            Return l
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' This counts the same alarms that StampaAllarmiDigitali lists, so for a valid group it equals
+    ''' that list's Count.
+    ''' </summary>
+    Public ReadOnly Property AllarmiAbilitati(ByVal gruppo As Integer) As Integer
+        Get
+            If (gruppo < 0 OrElse gruppo > 7) Then
+                Return 0
+            End If
+
+            Dim tot As Integer = 0
+            For allarme As Integer = 0 To 15
+                If (Me.Allarmi(gruppo, allarme).EnabledValue <> 0) Then
+                    tot += 1
+                End If
+
+            Next
+
+            Return tot
+        End Get
+    End Property
+
+    Public ReadOnly Property AllarmiAnaAbilitati(ByVal gruppo As Integer) As Integer
+        Get
+            If (gruppo < 0 OrElse gruppo > 7) Then
+                Return 0
+            End If
+
+            Dim tot As Integer = 0
+            For allarme As Integer = 0 To 15
+                If (AllarmiAna(gruppo, allarme).EnabledValue <> 0) Then
+                    tot += 1
+                End If
+
+            Next
+
+            Return tot
+        End Get
+    End Property
+
+#End Region ' Allarmi 
+
+#Region " Moduli "
+
+    ''' <summary>
+    ''' This returns the lowest module address from 1 upward that no module uses. For example, with
+    ''' addresses 1, 2 and 4 taken it returns 3. The loop always ends because there are finitely
+    ''' many modules, but it rescans every module for each candidate address.
+    ''' </summary>
+    Private ReadOnly Property primoIndirizzoLibero() As Integer
+        Get
+            Dim address As Integer = 1
+            Do While True
+                Dim ok As Boolean = True
+                For Each mod_ As ZNET.Moduli.Modulo In Me.Moduli
+                    If (mod_.Indirizzo = address) Then
+                        ok = False
+                        Exit For
+                    End If
+                Next
+
+                If (ok) Then Return address
+                address += 1
+            Loop
+        End Get
+    End Property
+
+#End Region ' Moduli 
+
+#Region " Miscellaneous "
+
+    Public Property IndirizzoTCP() As String
+        Get
+            Return mIndirizzoTCP
+        End Get
+        Set(ByVal value As String)
+            mIndirizzoTCP = value
+            ' The address is stored first and then copied into the PPP address, unless PPP marks
+            ' its address as free. In that case PPP keeps its own value.
+            If Not Me.PPP.IndirizzoLibero Then
+                Me.PPP.Indirizzo = mIndirizzoTCP
+            End If
+
+        End Set
+    End Property
+
+    Public Property PortHTTP() As Integer
+        Get
+            Return mPortHTTP
+        End Get
+        Set(ByVal value As Integer)
+            mPortHTTP = value
+        End Set
+    End Property
+
+    Public Property PortFTP() As Integer
+        Get
+            Return mPortFTP
+        End Get
+        Set(ByVal value As Integer)
+            mPortFTP = value
+        End Set
+    End Property
+
+    Public Property PortIsaGraf() As Integer
+        Get
+            Return mPortIsaGraf
+        End Get
+        Set(ByVal value As Integer)
+            mPortIsaGraf = value
+        End Set
+    End Property
+
+    Public Property ProfilerFlags() As Integer
+        Get
+            Return mProfilerFlags
+        End Get
+        Set(ByVal value As Integer)
+            mProfilerFlags = value
+        End Set
+    End Property
+
+    Public Property ScanRate() As Integer
+        Get
+            Return mScanRate
+        End Get
+        Set(ByVal value As Integer)
+            mScanRate = value
+        End Set
+    End Property
+
+    Public Property TimeoutTCP() As Integer
+        Get
+            Return mTimeoutTCP
+        End Get
+        Set(ByVal value As Integer)
+            mTimeoutTCP = value
+        End Set
+    End Property
+
+    Public Property VarTWS(ByVal var As EnumVarTWS) As Integer
+        Get
+            Return mVarTWS(var)
+        End Get
+        Set(ByVal Valore As Integer)
+            mVarTWS(var) = Valore
+        End Set
+    End Property
+
+#End Region ' Miscellaneous 
+
+#Region " Protocollo Modbus "
+
+    ''' <summary>
+    ''' Ritorna il numero di moduli del progetto
+    ''' </summary>
+    Public ReadOnly Property NumeroModuli() As Integer
+        Get
+            ' This counts only the modules in Moduli. The RTU and master modules held in their own
+            ' properties are not included.
+            Return Me.Moduli.Count
+        End Get
+    End Property
+
+    Public ReadOnly Property drv() As String
+        Get
+            Dim str As String = String.Empty
+            Dim pos As Integer = 0
+            'ci vanno sempre ?
+            If (Me.Target = TWS.TargetType.Z_RTU_FULL OrElse Me.Target = TWS.TargetType.Z_RTU_LIGHT) Then
+                str &= Me.ModuloRTU1.drv(pos)
+                If (Me.Target = TWS.TargetType.Z_RTU_FULL) Then
+                    str &= Me.ModuloRTU2.drv(pos)
+                End If
+            End If
+
+            ' The same pos variable is passed to every module in sequence, RTU modules included,
+            ' so the order of this loop follows the order of the Moduli collection.
+            For Each mod_ As ZNET.Moduli.Modulo In Me.Moduli
+                str &= mod_.drv(pos)
+            Next
+            'aggiunto qui per l'ordinamento delle variabili lettura
+            If str.Length > 0 Then
+                Return str & "@END" & vbCrLf
+            Else
+                Return str
+            End If
+
+
+        End Get
+    End Property
+
+    Public ReadOnly Property cnx() As String
+        Get
+            Dim Str As String = ""
+            Dim Pos As Integer = 0
+
+            ' The target test and module order match drv, so connection blocks appear in the same
+            ' order as the driver blocks.
+            If (Me.Target = TWS.TargetType.Z_RTU_FULL OrElse Me.Target = TWS.TargetType.Z_RTU_LIGHT) Then
+                Str &= Me.ModuloRTU1.cnx(Pos)
+                If (Me.Target = TWS.TargetType.Z_RTU_FULL) Then
+                    Str &= Me.ModuloRTU2.cnx(Pos)
+                End If
+            End If
+
+            For Each modulo As ZNET.Moduli.Modulo In Me.Moduli
+                Str &= modulo.cnx(Pos)
+            Next
+
+            ' The connection text is wrapped in one "@AGEC0" / "@ENDAGEC0" pair of lines only when
+            ' it is not empty. An empty result stays empty.
+            If Str.Length > 0 Then
+                Str = "@AGEC0" & vbCrLf & Str & "@ENDAGEC0" & vbCrLf
+            End If
+
+            Return Str
+        End Get
+    End Property
+
+#End Region ' Protocollo Modbus 
+
+#Region " Versioni file DAT "
+
+    ' Stato del download
+    Public StatoDownload As DownloadState
+    Public OldStatoDownload As DownloadState
+
+#End Region ' Versioni file DAT 
+
+End Class
