@@ -544,11 +544,11 @@ namespace ControlliV2
 
             public void init(byte[] buf, int offset)
             {
-                anno = buf[0];
-                mese = buf[1];
-                giorno = buf[2];
-                ore = buf[3];
-                minuti = buf[4];
+                anno = buf[offset + 0];
+                mese = buf[offset + 1];
+                giorno = buf[offset + 2];
+                ore = buf[offset + 3];
+                minuti = buf[offset + 4];
             }
             //-----------calculated fields--------
 
@@ -801,12 +801,12 @@ namespace ControlliV2
             //--------------------------------------------------
             public void init(byte[] buf, int offset)
             {
-                motivo = buf[0];
-                anno = buf[1];
-                mese = buf[2];
-                giorno = buf[3];
-                ore = buf[4];
-                minuti = buf[5];
+                motivo = buf[offset + 0];
+                anno = buf[offset + 1];
+                mese = buf[offset + 2];
+                giorno = buf[offset + 3];
+                ore = buf[offset + 4];
+                minuti = buf[offset + 5];
             }
 
         }

@@ -39,6 +39,14 @@ namespace it.dratefen.updater
 
 
         public Updater(string url, string section_ver, string section_url, string exe_name)
+            : this(url, section_ver, section_url, exe_name, false)
+        {
+        }
+
+        /// <summary>
+        /// useUI: the unzip after the download shows the Waiter window as well.
+        /// </summary>
+        public Updater(string url, string section_ver, string section_url, string exe_name, bool useUI)
         {
             this.url = url;
             this.section_ver = section_ver;
@@ -46,7 +54,7 @@ namespace it.dratefen.updater
             this.exe_name = exe_name;
 
             checker = new UpdaterCheck();
-            downloader = new UpdaterDownloader();
+            downloader = new UpdaterDownloader(useUI);
         }
 
         public void Check(bool interactive, Version version)

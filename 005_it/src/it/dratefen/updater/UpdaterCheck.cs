@@ -37,7 +37,8 @@ namespace it.dratefen.updater
 
      
 
-                Version =
+                // "4.2.1.0" (dotted) or a prefix letter and four digits, "v4210".
+                Version = ver_value.Contains(".") ? new Version(ver_value) :
                     new Version(
                         Convert.ToInt32(ver_value.Substring(1, 1)),
                         Convert.ToInt32(ver_value.Substring(2, 1)),

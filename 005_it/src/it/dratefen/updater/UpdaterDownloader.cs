@@ -14,9 +14,11 @@ namespace it.dratefen.updater
         private Progress progress;
         private WebClient webClient;
         private OnUpdateDownloadCompleteHandler downloaded;
+        private bool useUI;
 
-        public UpdaterDownloader()
+        public UpdaterDownloader(bool useUI = false)
         {
+            this.useUI = useUI;
             this.progress = new Progress();
             this.webClient = new WebClient();
         }
@@ -70,7 +72,7 @@ namespace it.dratefen.updater
                 new DoWorkEventHandler(worker_DoWork),
                 null,
                 new RunWorkerCompletedEventHandler(worker_RunWorkerCompleted)
-                ,false
+                ,this.useUI
                 );
             
             worker.Run(null);
