@@ -1,0 +1,1391 @@
+#!/usr/bin/env python3
+"""genresx.py - writes the .resx resource file of every designer form/control of the parts.
+
+The first commit ships no .resx: every designer that builds a ComponentResourceManager
+(`resources.ApplyResources(Me.X, "X")`, `resources.GetObject("X.Image")`, ...) throws under Mono
+because the resource set is missing, and the layout (Location, Size, Text, Dock...) lived there.
+This script reads each designer file (class, namespace, controls, containment, the properties the
+code already sets) and writes the plainest working resource file for it:
+  - containers that evidently fill their parent get Dock=Fill (single big child, splitter layouts);
+  - the other controls are laid out in rows (label left, editor right, buttons at the bottom);
+  - captions are taken from the control names (lblIndirizzo -> "Indirizzo", btnOK -> "OK");
+  - images and icons are left out (GetObject returns Nothing); a tree root node gets a plain node.
+It also writes the strongly typed string/image tables (TestiLoc, Testi, My.Resources...): texts read
+from the keys, with the {0}.. placeholders their callers fill, and blank 16x16 pictures.
+Each file is named <namespace>.<Class>.resx (see resx_path) so that the SDK embeds it as
+<RootNamespace>.<namespace>.<Class>.resources, the name GetType(Class) asks for.
+
+Usage:  python3 tools/resx/genresx.py [--check] [part folder ...]
+        (no folder: every numbered part; --check: write nothing, print the plan and the names)
+"""
+import os
+import re
+import sys
+import glob
+import base64
+from xml.sax.saxutils import escape
+
+ROOT = os.path.normpath(os.path.join(os.path.dirname(os.path.abspath(__file__)), '..', '..'))
+GENERATED_MARK = 'genresx'
+
+# ----------------------------------------------------------------------------------------------
+# Control kinds, by the last segment of the type name
+# ----------------------------------------------------------------------------------------------
+STRIPS = {'MenuStrip', 'ToolStrip', 'StatusStrip', 'StatusBar', 'ToolBar', 'MenuBar', 'ToolBarContainer',
+          'ButtonBar', 'SandBarManager', 'SandDockManager', 'MainMenu'}
+SPLITTERS = {'Splitter', 'CollapsibleSplitter'}
+FILLERS = {'SplitContainer', 'TabControl', 'TreeView', 'DataGridView', 'DataGrid', 'C1TrueDBGrid', 'C1FlexGrid',
+           'ListView', 'ListViewEx', 'RichTextBox', 'WebBrowser', 'C1Chart', 'DockContainer', 'ExpBrowser',
+           'ShellFolderBrowser', 'Wizard', 'TaskFrame', 'NavigationBar', 'NavigationPane', 'LoggerControl',
+           'C1DockingTab', 'TrendControl', 'PrintPreviewControl', 'C1PrintPreviewControl', 'PropertyGrid',
+           'TableLayoutPanel', 'FlowLayoutPanel', 'AlarmControl', 'DockableWindow', 'C1FlexReport'}
+PAGED = {'TabControl', 'Wizard', 'C1DockingTab', 'NavigationBar', 'DockContainer'}
+CONTAINERS = {'Panel', 'GroupBox', 'PanelEx', 'BlendPanel', 'GroupBoxEx', 'TabPage', 'C1DockingTabPage',
+              'WizardPage', 'UserControl', 'SplitterPanel', 'ContentPanel'}
+LABELS = {'Label', 'LabelEx', 'LinkLabel'}
+EDITORS = {'TextBox', 'RegExTextBox2', 'MaskedTextBox', 'ComboBox', 'C1Combo', 'NumericUpDown', 'NumericUpDownEx',
+           'C1NumericEdit', 'DateTimePicker', 'TrackBar', 'ListBox', 'CheckedListBox', 'DomainUpDown',
+           'C1TextBox', 'C1DateEdit', 'ctlSelVar'}
+CHECKS = {'CheckBox', 'RadioButton', 'CheckBoxONOFF'}
+BUTTONS = {'Button', 'NavigationButton'}
+ITEMS = {'ToolStripMenuItem', 'ToolStripButton', 'ToolStripLabel', 'ToolStripStatusLabel', 'ToolStripDropDownButton',
+         'ToolStripSplitButton', 'MenuItem', 'ColumnHeader', 'ButtonItem', 'MenuButtonItem', 'MenuBarItem',
+         'StatusBarItem', 'ContextMenuBarItem', 'ExpListColumn', 'DataGridTextBoxColumn', 'DataGridBoolColumn',
+         'DataGridViewTextBoxColumn', 'DataGridViewCheckBoxColumn', 'DataGridViewComboBoxColumn', 'StatusBarPanel',
+         'ToolBarButton', 'TabPage'}
+NONVISUAL = {'ImageList', 'ToolTip', 'Timer', 'ContextMenuStrip', 'ContextMenu', 'BindingSource', 'ErrorProvider',
+             'OpenFileDialog', 'SaveFileDialog', 'FolderBrowserDialog', 'FileSystemWatcher', 'DataView', 'DataSet',
+             'HelpProvider', 'NotifyIcon', 'PrintDocument', 'ZnetImageList', 'BackgroundWorker', 'DataGridTableStyle',
+             'ColorDialog', 'FontDialog', 'PrintDialog', 'SerialPort', 'ToolStripSeparator', 'DsVariabili', 'ViewDS',
+             'DataRecDS', 'DsVarBase', 'dsS401', 'PageSetupDialog', 'PrintPreviewDialog', 'EventLog'}
+# default sizes (width, height)
+DEFAULT_SIZE = {
+    'TextBox': (160, 20), 'RegExTextBox2': (120, 20), 'MaskedTextBox': (120, 20), 'ComboBox': (160, 21),
+    'C1Combo': (160, 21), 'NumericUpDown': (80, 20), 'NumericUpDownEx': (80, 20), 'C1NumericEdit': (90, 20),
+    'DateTimePicker': (160, 20), 'TrackBar': (160, 45), 'ListBox': (200, 95), 'CheckedListBox': (200, 95),
+    'PictureBox': (64, 64), 'ProgressBar': (200, 20), 'ProgressSpinning': (24, 24), 'ThreeDLine': (300, 4),
+    'TreeView': (220, 300), 'ListView': (460, 240), 'ListViewEx': (460, 240), 'DataGridView': (520, 260),
+    'DataGrid': (520, 260), 'C1TrueDBGrid': (520, 260), 'C1FlexGrid': (520, 260), 'RichTextBox': (420, 200),
+    'WebBrowser': (520, 360), 'C1Chart': (480, 300), 'TabControl': (420, 300), 'NumericalDisplay2': (140, 40),
+}
+DIALOG_BUTTONS = {'ok', 'annulla', 'cancel', 'chiudi', 'applica', 'help', 'guida', 'esci', 'si', 'no', 'conferma',
+                  'aiuto', 'fine', 'avanti', 'indietro', 'close', 'abort', 'cancella_op'}
+# a few names whose words read better spelled out (Italian like the code)
+WORDS = {'ok': 'OK', 'ip': 'IP', 'com': 'COM', 'id': 'ID', 'ftp': 'FTP', 'sftp': 'SFTP', 'tcp': 'TCP', 'usb': 'USB',
+         'gsm': 'GSM', 'sms': 'SMS', 'plc': 'PLC', 'tws': 'TWS', 'pid': 'PID', 'ntc': 'NTC', 'rtu': 'RTU', 'dns': 'DNS',
+         'mac': 'MAC', 'url': 'URL', 'udp': 'UDP', 'gprs': 'GPRS', 'pin': 'PIN', 'apn': 'APN', 'html': 'HTML',
+         'ch': 'CH', 'ai': 'AI', 'ao': 'AO', 'di': 'DI', 'do': 'DO', 'io': 'I/O', 'dhcp': 'DHCP', 'smtp': 'SMTP'}
+
+CULTURES = {'it', 'en', 'de', 'fr', 'es', 'pt', 'ru', 'zh', 'ja', 'nl', 'pl', 'cs', 'ro', 'hu', 'tr', 'sv', 'da', 'fi'}
+
+TYPES = {
+    'size': 'System.Drawing.Size, System.Drawing',
+    'point': 'System.Drawing.Point, System.Drawing',
+    'dock': 'System.Windows.Forms.DockStyle, System.Windows.Forms',
+    'anchor': 'System.Windows.Forms.AnchorStyles, System.Windows.Forms',
+    'bool': 'System.Boolean, mscorlib',
+    'int': 'System.Int32, mscorlib',
+    'align': 'System.Drawing.ContentAlignment, System.Drawing',
+    'scroll': 'System.Windows.Forms.ScrollBars, System.Windows.Forms',
+    'start': 'System.Windows.Forms.FormStartPosition, System.Windows.Forms',
+}
+BINARY_MIME = 'application/x-microsoft.net.object.binary.base64'
+
+HEADER = ('<?xml version="1.0" encoding="utf-8"?>\n<root>\n'
+          '  <resheader name="resmimetype"><value>text/microsoft-resx</value></resheader>\n'
+          '  <resheader name="version"><value>2.0</value></resheader>\n'
+          '  <resheader name="reader"><value>System.Resources.ResXResourceReader, System.Windows.Forms, '
+          'Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089</value></resheader>\n'
+          '  <resheader name="writer"><value>System.Resources.ResXResourceWriter, System.Windows.Forms, '
+          'Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089</value></resheader>\n')
+
+
+def treenode_blob(text):
+    """Binary-formatter bytes (MS-NRBF) of a TreeNode holding only its Text: the serialized form
+    that ComponentResourceManager.GetObject hands back for a designer's root tree node."""
+    def lps(s):
+        b = s.encode('utf-8')
+        n, out = len(b), bytearray()
+        while True:
+            c = n & 0x7F
+            n >>= 7
+            out.append(c | (0x80 if n else 0))
+            if not n:
+                break
+        return bytes(out) + b
+
+    def i32(v):
+        return v.to_bytes(4, 'little', signed=True)
+    data = bytearray([0]) + i32(1) + i32(-1) + i32(1) + i32(0)
+    data += bytes([12]) + i32(2) + lps('System.Windows.Forms, Version=4.0.0.0, Culture=neutral, '
+                                        'PublicKeyToken=b77a5c561934e089')
+    data += bytes([5]) + i32(1) + lps('System.Windows.Forms.TreeNode') + i32(1) + lps('Text') + bytes([1]) + i32(2)
+    data += bytes([6]) + i32(3) + lps(text)
+    data += bytes([11])
+    return base64.b64encode(bytes(data)).decode('ascii')
+
+
+# ----------------------------------------------------------------------------------------------
+# Captions
+# ----------------------------------------------------------------------------------------------
+PREFIX_RE = re.compile(r'^(lbl|lab|label|txt|tb|cmb|cbo|cb|cmd|num|nud|ud|chk|ck|chb|rb|rdb|rbt|opt|btn|bt|but|grp|gb|'
+                       r'gbx|pnl|pn|tab|tc|tp|dtp|lst|lb|lv|tv|pb|pic|led|lnk|ll|mnu|mi|tsmi|tsb|tsl|tss|tsm|ts|cm|cms|'
+                       r'ctl|ctrl|c1|dg|dgv|grd|grid|prg|pbar|tbar|trk|nb|np|ps|sb|sbi|bi|mbi|col|ch|wp|wiz|dw|lbx|'
+                       r'rtb|msk|nd|ne|ddl|tlp|flp|spl|sl|ssl|tssl|tb|frm|pg|uc)(?=[A-Z0-9_])')
+GENERIC_RE = re.compile(r'^(Label|LabelEx|Button|CheckBox|RadioButton|GroupBox|GroupBoxEx|Panel|PanelEx|TabPage|'
+                        r'TextBox|ComboBox|NumericUpDown|PictureBox|ColumnHeader|MenuItem|ToolStripMenuItem|'
+                        r'ToolStripButton|LinkLabel|Led|CheckBoxONOFF|NumericUpDownEx|RegExTextBox2|ListBox|'
+                        r'ToolStripStatusLabel|ProgressBar|ButtonItem|MenuButtonItem|WizardPage|Splitter|ListView|'
+                        r'TreeView|DateTimePicker|BlendPanel|DataGridTextBoxColumn|ExpListColumn)_?\d*$')
+
+
+def stem(name):
+    n = re.sub(r'(ToolStripMenuItem|ToolStripButton|MenuItem|ToolStripLabel|ToolStripStatusLabel)\d*$', '', name)
+    if GENERIC_RE.match(n):
+        return ''
+    n = re.sub(r'^(lbl|txt|btn)(?=lbl|txt|btn)', '', n)     # lbllblX
+    m = PREFIX_RE.match(n)
+    if m and len(n) > len(m.group(0)):
+        n = n[len(m.group(0)):]
+    if len(n) > 3 and n[0].isupper() and n[:3].lower() in ('ctl', 'lbl', 'btn', 'txt', 'chk', 'frm') and \
+            (n[3].isupper() or n[3] in '_0123456789'):
+        n = n[3:]
+    mt = re.match(r'(TabPage|GroupBox|Label|Button|CheckBox|RadioButton|Panel|ComboBox|TextBox|ListView|TreeView)'
+                  r'(?=[A-Z0-9_])', n)
+    if mt and len(n) > len(mt.group(0)) and not n[len(mt.group(0)):].isdigit():
+        n = n[len(mt.group(0)):]
+    n = n.lstrip('_')
+    n2 = re.sub(r'_?(lbl|Lbl|LBL|Label)$', '', n)
+    return n2 if n2 else n
+
+
+def words(s):
+    s = s.replace('_', ' ')
+    parts = re.findall(r'[A-Z]+(?=[A-Z][a-zà-ù])|[A-Z]?[a-zà-ù]+|[A-Z]+|\d+', s)
+    out = []
+    for i, w in enumerate(parts):
+        lw = w.lower()
+        if lw in WORDS and not (i == 0 and lw in ('di', 'do', 'io') and len(parts) > 1):
+            out.append(WORDS[lw])
+        elif w.isupper() and len(w) > 1:
+            out.append(w)
+        elif i == 0:
+            out.append(w[0].upper() + w[1:])
+        else:
+            out.append(lw)
+    return ' '.join(out)
+
+
+def caption(name, parent_stem=''):
+    s = stem(name)
+    if not s or s.isdigit():
+        return ''
+    if parent_stem and s.lower().startswith(parent_stem.lower()) and len(s) > len(parent_stem):
+        s = s[len(parent_stem):]
+    return words(s)
+
+
+def text_width(t):
+    return 7 * len(t) + 10
+
+
+# ----------------------------------------------------------------------------------------------
+# Parsing
+# ----------------------------------------------------------------------------------------------
+class Ctl:
+    def __init__(self, name):
+        self.name = name
+        self.type = ''
+        self.parent = None          # container key
+        self.index = 0              # index in parent's Controls
+        self.cell = None            # TableLayoutPanel cell
+        self.children = []          # names in Controls.Add order
+        self.items = []             # menu/tool items (sub items)
+        self.applied = None         # resource key given to ApplyResources
+        self.code = {}              # properties the code sets -> value
+        self.order = 10 ** 6        # creation order
+        self.applied_line = -1
+        self.code_line = {}
+
+    @property
+    def short(self):
+        return self.type.split('.')[-1] if self.type else ''
+
+
+def read(path):
+    with open(path, encoding='utf-8-sig', errors='replace') as f:
+        text = f.read()
+    text = re.sub(r'[ \t]+_[ \t]*\r?\n', ' ', text)   # VB line continuations
+    return text.replace('\r', '')
+
+
+CLASS_RE = re.compile(r'^\s*(?:<[^>]*>\s*)?(?:(?:Partial|Public|Friend|Private|Protected|MustInherit|NotInheritable|'
+                      r'Shadows)\s+)*Class\s+(\w+)', re.I)
+NS_RE = re.compile(r'^\s*Namespace\s+([\w.]+)', re.I)
+ENDNS_RE = re.compile(r'^\s*End\s+Namespace\b', re.I)
+ENDCLASS_RE = re.compile(r'^\s*End\s+Class\b', re.I)
+CS_NS_RE = re.compile(r'^\s*namespace\s+([\w.]+)')
+CS_CLASS_RE = re.compile(r'^\s*(?:(?:public|internal|partial|private|sealed|static)\s+)*class\s+(\w+)')
+
+
+class Designer:
+    """One InitializeComponent that builds a ComponentResourceManager."""
+
+    def __init__(self, path, cls, ns, body, cs=False):
+        self.path, self.cls, self.ns, self.body, self.cs = path, cls, ns, body, cs
+        self.ctls = {}
+        self.getobj = []       # (key, cast type or None, 'obj'|'str', line)
+        self.this_code = {}
+        self.this_type = ''
+        self.parse()
+
+    def ctl(self, name):
+        if name not in self.ctls:
+            self.ctls[name] = Ctl(name)
+        return self.ctls[name]
+
+    def parse(self):
+        me = r'(?:Me|this)'
+        order = 0
+        for ln, line in enumerate(self.body.split('\n')):
+            s = line.strip().rstrip(';')
+            if not s or s.startswith("'") or s.startswith('//'):
+                continue
+            m = re.match(me + r'\.(\w+)\s*=\s*[Nn]ew\s+([\w.]+)', s)
+            if m and m.group(1) != 'components':
+                c = self.ctl(m.group(1))
+                c.type = m.group(2)
+                c.order = order
+                order += 1
+                continue
+            m = re.match(r'(?:Me|this)\.(\w+)((?:\.\w+)*)\.Controls\.Add\((?:Me|this)\.(\w+)(?:\s*,\s*(\d+)\s*,\s*(\d+))?\)', s)
+            if m:
+                pkey = m.group(1) + m.group(2)
+                self.add_child(pkey, m.group(3), (int(m.group(4)), int(m.group(5))) if m.group(4) else None)
+                continue
+            m = re.match(r'(?:Me|this)\.Controls\.Add\((?:Me|this)\.(\w+)\)', s)
+            if m:
+                self.add_child('$this', m.group(1))
+                continue
+            m = re.match(r'(?:(?:Me|this)\.(\w+)((?:\.\w+)*)\.|(?:Me|this)\.)Controls\.AddRange\(.*\{(.*)\}', s)
+            if m:
+                pkey = (m.group(1) + m.group(2)) if m.group(1) else '$this'
+                for n in re.findall(r'(?:Me|this)\.(\w+)', m.group(3)):
+                    self.add_child(pkey, n)
+                continue
+            m = re.match(r'(?:Me|this)\.(\w+)\.(?:TabPages|Pages)\.Add\((?:Me|this)\.(\w+)\)', s)
+            if m:
+                self.add_child(m.group(1), m.group(2))
+                continue
+            m = re.match(r'(?:Me|this)\.(\w+)\.(?:Items|DropDownItems|MenuItems|Columns|Buttons|Panels)\.AddRange\(.*\{(.*)\}', s)
+            if m:
+                for n in re.findall(r'(?:Me|this)\.(\w+)', m.group(2)):
+                    self.ctl(m.group(1)).items.append(n)
+                    self.ctl(n)
+            m = re.search(r'resources\.ApplyResources\((?:Me|this)(?:\.(\w+))?((?:\.\w+)*)\s*,\s*"([^"]+)"', s)
+            if m:
+                if m.group(1) is None:
+                    self.this_applied = m.group(3)
+                elif not m.group(2):
+                    self.ctl(m.group(1)).applied = m.group(3)
+                    self.ctl(m.group(1)).applied_line = ln
+                continue
+            for m in re.finditer(r'resources\.Get(Object|String)\("([^"]+)"\)', s):
+                cast = None
+                after = s[m.end():]
+                mc = re.match(r'\s*,\s*([\w.]+(?:\(\))?)\)', after)
+                if mc:
+                    cast = mc.group(1)
+                self.getobj.append((m.group(2), cast, m.group(1).lower(), s))
+            m = re.match(r'(?:Me|this)\.(\w+)\.(\w+)\s*=\s*(.*)', s)
+            if m:
+                self.ctl(m.group(1)).code[m.group(2)] = m.group(3)
+                self.ctl(m.group(1)).code_line[m.group(2)] = ln
+                continue
+            m = re.match(r'(?:Me|this)\.(\w+)\s*=\s*(.*)', s)
+            if m:
+                self.this_code[m.group(1)] = m.group(2)
+        # declared types in the whole file (for controls created elsewhere)
+        for m in re.finditer(r'WithEvents\s+(\w+)\s+As\s+(?:New\s+)?([\w.]+)', self.full_text):
+            if m.group(1) in self.ctls and not self.ctls[m.group(1)].type:
+                self.ctls[m.group(1)].type = m.group(2)
+
+    def add_child(self, pkey, name, cell=None):
+        c = self.ctl(name)
+        c.parent = pkey
+        c.cell = cell
+        plist = self.children_of(pkey)
+        c.index = len(plist)
+        plist.append(name)
+
+    def children_of(self, pkey):
+        if not hasattr(self, '_children'):
+            self._children = {}
+        return self._children.setdefault(pkey, [])
+
+
+def base_type(path, cls, cs):
+    """Base class of a partial class declared in another file of the same folder."""
+    folder = os.path.dirname(path)
+    for n in sorted(os.listdir(folder)):
+        if not n.lower().endswith('.cs' if cs else '.vb'):
+            continue
+        t = read(os.path.join(folder, n))
+        if cs:
+            m = re.search(r'class\s+%s\s*:\s*([\w.]+)' % re.escape(cls), t)
+        else:
+            m = re.search(r'Class\s+%s\b[^\n]*\n(?:\s*\n|\s*\'[^\n]*\n|\s*<[^\n]*\n)*\s*Inherits\s+([\w.]+)' % re.escape(cls), t, re.I)
+            if not m:
+                m = re.search(r'Class\s+%s\s*:\s*Inherits\s+([\w.]+)' % re.escape(cls), t, re.I)
+        if m:
+            return m.group(1)
+    return ''
+
+
+def find_designers(path, text):
+    """Every class in the file whose InitializeComponent builds a ComponentResourceManager."""
+    out = []
+    cs = path.lower().endswith('.cs')
+    lines = text.split('\n')
+    ns, cls_stack = [], []
+    i = 0
+    while i < len(lines):
+        line = lines[i]
+        code = line.split('//')[0] if cs else re.sub(r"'.*$", '', line)
+        if cs:
+            m = CS_NS_RE.match(code)
+            if m:
+                ns.append(m.group(1))
+            m = CS_CLASS_RE.match(code)
+            if m:
+                cls_stack = [m.group(1)]
+        else:
+            m = NS_RE.match(code)
+            if m:
+                ns.append(m.group(1))
+            elif ENDNS_RE.match(code):
+                ns and ns.pop()
+            m = CLASS_RE.match(code)
+            if m:
+                cls_stack.append(m.group(1))
+            elif ENDCLASS_RE.match(code):
+                cls_stack and cls_stack.pop()
+        m = re.search(r'ComponentResourceManager\((?:GetType|typeof)\(([\w.]+)\)\)', code)
+        if m and cls_stack:
+            j = i + 1
+            end = re.compile(r'^\s*(End\s+Sub|\}\s*$)', re.I) if not cs else re.compile(r'^\s{8}\}\s*$')
+            while j < len(lines) and not end.match(lines[j]):
+                j += 1
+            tname = m.group(1).split('.')[-1]
+            d = Designer.__new__(Designer)
+            d.full_text = text
+            Designer.__init__(d, path, tname, list(ns), '\n'.join(lines[i:j]), cs)
+            d.this_type = ''
+            mt = re.search(r'Inherits\s+([\w.]+)', text) if not cs else \
+                re.search(r'class\s+%s\s*:\s*([\w.]+)' % re.escape(tname), text)
+            d.this_type = mt.group(1) if mt else base_type(path, tname, cs)
+            out.append(d)
+            i = j
+        i += 1
+    return out
+
+
+# ----------------------------------------------------------------------------------------------
+# Layout
+# ----------------------------------------------------------------------------------------------
+NATURAL = {}     # class short name -> natural size of a project user control (from its own layout)
+
+
+def kind(c):
+    t = c.short
+    if t in NONVISUAL:
+        return 'none'
+    if t in STRIPS:
+        return 'strip'
+    if t in SPLITTERS:
+        return 'splitter'
+    if t == 'Led':
+        return 'value'      # an indicator: beside its label, or showing its own caption when alone
+    if t in LABELS:
+        b = c.code.get('BorderStyle', '')
+        if b and not b.endswith('None'):
+            return 'value'
+        return 'label'
+    if t in CHECKS:
+        return 'check'
+    if t in BUTTONS:
+        return 'button'
+    if t in EDITORS:
+        return 'editor'
+    if t in FILLERS:
+        return 'filler'
+    if c.children:
+        return 'container'
+    if t in CONTAINERS:
+        return 'container'
+    if t in ITEMS:
+        return 'item'
+    if t in NATURAL:
+        return 'block'
+    if t.startswith('ctl') or t.startswith('Ctl'):
+        return 'block'
+    return 'other'
+
+
+def side_hint(name):
+    """The side a panel's name puts it on (pnlHeader, pnlPulsanti, pbMargin...), or None."""
+    n = name.lower()
+    for words_, side in ((('header', 'testa', 'titolo', 'alto', 'top'), 'Top'),
+                         (('button', 'pulsant', 'bottom', 'basso', 'footer', 'piede'), 'Bottom'),
+                         (('margin', 'sinistr', 'left'), 'Left'), (('destr', 'right'), 'Right')):
+        if any(w in n for w in words_):
+            return side
+    return None
+
+
+class Layout:
+    def __init__(self, d):
+        self.d = d
+        self.res = {}          # key -> (type or None, value)
+        self.order = []
+
+    def put(self, key, typ, value):
+        typ = TYPES.get(typ, typ)
+        if key not in self.res:
+            self.order.append(key)
+        self.res[key] = (typ, value)
+
+    def can(self, c, prop):
+        return c.applied is not None and prop not in c.code
+
+    def set(self, c, prop, typ, value):
+        if self.can(c, prop):
+            self.put(c.applied + '.' + prop, typ, value)
+
+    # -- sizes ------------------------------------------------------------------------------
+    def text_of(self, c):
+        if c.name in self.texts:
+            return self.texts[c.name]
+        return caption(c.name)
+
+    def natural(self, c):
+        """Natural size of a control (containers: laid out first)."""
+        k = kind(c)
+        t = c.short
+        if c.name in self.sizes:
+            return self.sizes[c.name]
+        if k == 'container' or (k == 'filler' and self.d.children_of(c.name)):
+            w, h = self.layout_children(c.name, c)
+            if t in ('GroupBox', 'GroupBoxEx'):
+                w = max(w, text_width(self.texts.get(c.name) or caption(c.name)) + 24)
+            sz = (w, h)
+        elif t in DEFAULT_SIZE:
+            sz = DEFAULT_SIZE[t]
+            if t in ('TextBox', 'RegExTextBox2') and 'Multiline' in c.code:
+                sz = (300, 80)
+        elif k == 'label':
+            sz = (max(40, text_width(self.text_of(c))), 20)
+        elif k == 'value':
+            sz = (140, 20) if t != 'Led' else (max(60, text_width(caption(c.name)) + 22), 16)
+        elif k == 'check':
+            sz = (max(60, text_width(self.text_of(c)) + 22), 22)
+        elif k == 'button':
+            sz = (max(80, text_width(self.text_of(c)) + 12), 25)
+        elif k == 'filler':
+            sz = (480, 280)
+        elif t in NATURAL:
+            sz = NATURAL[t]
+        elif k == 'block':
+            sz = (300, 200)
+        else:
+            sz = (120, 22)
+        self.sizes[c.name] = sz
+        return sz
+
+    # -- containers ---------------------------------------------------------------------------
+    def layout_children(self, pkey, pctl):
+        """Lays out the children of one container; returns the natural client size it needs."""
+        names = self.d.children_of(pkey)
+        ctls = [self.d.ctls[n] for n in names]
+        vis = [c for c in ctls if kind(c) not in ('none', 'strip', 'item')]
+        strips = [c for c in ctls if kind(c) == 'strip']
+        extra_h = 26 * len(strips)
+        for c in strips:
+            self.texts_for(c)
+        ptype = pctl.short if pctl else self.d.this_type.split('.')[-1]
+        # TableLayoutPanel: cells place the children
+        if ptype == 'TableLayoutPanel':
+            cols = max([c.cell[0] for c in vis if c.cell] + [0]) + 1
+            rows = max([c.cell[1] for c in vis if c.cell] + [0]) + 1
+            cw, rh = 0, 0
+            for c in vis:
+                w, h = self.natural(c)
+                cw, rh = max(cw, w), max(rh, h)
+                self.set(c, 'Size', 'size', '%d, %d' % (w, h))
+                self.caption(c)
+            if pctl:
+                self.set(pctl, 'ColumnCount', 'int', str(cols))
+                self.set(pctl, 'RowCount', 'int', str(rows))
+            return cols * (cw + 6) + 6, rows * (rh + 6) + 6
+        if ptype in PAGED:
+            # tab pages, wizard pages, navigation panes: the owner sizes them, one shows at a time
+            w, h = 200, 100
+            for c in vis:
+                cw, ch = self.natural(c)
+                w, h = max(w, cw), max(h, ch)
+                self.caption(c)
+                if ptype != 'TabControl' and c.short not in ('TabPage',):
+                    self.set(c, 'Dock', 'dock', 'Fill')
+            return w + 10, h + 30
+        fixed = [c for c in vis if c.applied is None or 'Location' in c.code or 'Dock' in c.code]
+        free = [c for c in vis if c not in fixed]
+        for c in fixed:
+            self.natural(c)
+            self.caption(c)
+        if not free:
+            w = max([self.natural(c)[0] for c in fixed] + [200])
+            h = max([self.natural(c)[1] for c in fixed] + [100])
+            return w, h + extra_h
+        splitters = [c for c in free if kind(c) == 'splitter']
+        big = [c for c in free if kind(c) in ('filler', 'container', 'block')]
+        if splitters:
+            w, h = self.dock_layout(free)
+            return w, h + extra_h
+        if len(free) == 1 and big:
+            c = free[0]
+            self.fill(c)
+            w, h = self.natural(c)
+            return w, h + extra_h
+        if len(big) == len(free) and all(kind(c) == 'filler' for c in big):
+            w, h = 0, 0
+            for c in free:
+                self.fill(c)
+                cw, ch = self.natural(c)
+                w, h = max(w, cw), max(h, ch)
+            return w, h + extra_h
+        hints = [side_hint(c.name) for c in free]
+        if len(free) > 1 and all(hints) and all(kind(c) in ('container', 'other', 'block') for c in free):
+            # header/button/margin panels around a middle the owner fills at run time (wizard pages)
+            w = h = 0
+            for c, side in zip(free, hints):
+                cw, ch = self.natural(c)
+                self.set(c, 'Dock', 'dock', side)
+                self.set(c, 'Size', 'size', '%d, %d' % (cw, ch))
+                if side in ('Top', 'Bottom'):
+                    h += ch
+                    w = max(w, cw)
+                else:
+                    w += cw
+            return max(w + 200, 400), max(h + 200, 300) + extra_h
+        low = min(free, key=lambda c: c.index)
+        others = [c for c in free if c is not low]
+        if (kind(low) == 'filler' or low.short in ('TextBox', 'RichTextBox')) and others and \
+                all(kind(c) == 'container' for c in others):
+            w, h = self.dock_layout(free)
+            return w, h + extra_h
+        w, h = self.flow(free, pctl)
+        return w, h + extra_h
+
+    def fill(self, c):
+        self.set(c, 'Dock', 'dock', 'Fill')
+        if c.short in ('TextBox',) and self.can(c, 'Multiline'):
+            self.set(c, 'Multiline', 'bool', 'True')
+            self.set(c, 'ScrollBars', 'scroll', 'Both')
+        self.caption(c)
+
+    def dock_layout(self, free):
+        """Splitter layouts: docked side panels, the splitter beside them, the last one fills."""
+        order = sorted(free, key=lambda c: -c.index)   # docking order: last added docks first
+        fill = min([c for c in free if kind(c) != 'splitter'], key=lambda c: c.index)
+        fw, fh = self.natural(fill)
+        left = right = top = bottom = 0
+        prev_side = 'Left'
+        for c in order:
+            if c is fill:
+                continue
+            if kind(c) == 'splitter':
+                side = prev_side
+                if 'Dock' not in c.code:
+                    self.set(c, 'Dock', 'dock', side)
+                continue
+            side = self.side_of(c, order)
+            prev_side = side
+            w, h = self.natural(c)
+            if side in ('Left', 'Right'):
+                w = min(max(w, 200), 300)
+                self.set(c, 'Size', 'size', '%d, %d' % (w, max(h, 100)))
+                if side == 'Left':
+                    left += w + 4
+                else:
+                    right += w + 4
+            else:
+                h = min(max(h, 60), 220)
+                self.set(c, 'Size', 'size', '%d, %d' % (max(w, 100), h))
+                if side == 'Top':
+                    top += h + 4
+                else:
+                    bottom += h + 4
+            self.set(c, 'Dock', 'dock', side)
+            self.caption(c)
+        self.fill(fill)
+        return max(left + right + max(fw, 300), 900), max(top + bottom + max(fh, 200), 560)
+
+    def side_of(self, c, order):
+        n = c.name.lower()
+        for words_, side in ((('sinistr', 'left', 'sx'), 'Left'), (('destr', 'right', 'dx'), 'Right'),
+                             (('alto', 'top', 'sopra', 'testa', 'header'), 'Top'),
+                             (('bass', 'bottom', 'sotto', 'piede', 'footer', 'stato'), 'Bottom')):
+            if any(w in n for w in words_):
+                return side
+        i = order.index(c)
+        nxt = order[i + 1] if i + 1 < len(order) else None
+        if nxt is not None and kind(nxt) == 'splitter':
+            sn = nxt.name
+            if re.search(r'(?:O|Oriz|H|Horiz)\d*$', sn):
+                return 'Top'
+            return 'Left'
+        if kind(c) == 'container' and c.short != 'TabControl':
+            return 'Top'
+        return 'Left'
+
+    def flow(self, free, pctl):
+        """Rows: label | editor | extra; checks and blocks on their own row; dialog buttons at the bottom."""
+        items = sorted(free, key=lambda c: (c.order, -c.index))
+        pad_top = 20 if pctl is not None and pctl.short in ('GroupBox', 'GroupBoxEx') else 8
+        pstem = stem(pctl.name) if pctl else ''
+        # pair labels and editors
+        pair = {}
+        editors = [c for c in items if kind(c) in ('editor', 'value', 'other', 'block') and self.natural(c)[1] <= 60]
+        labels = [c for c in items if kind(c) == 'label']
+        by_stem = {}
+        for e in editors:
+            s = stem(e.name).lower()
+            if s and not s.isdigit():
+                by_stem.setdefault(s, e)
+        for l in labels:
+            s = stem(l.name).lower()
+            e = by_stem.get(s)
+            if e is not None and e.name not in pair:
+                pair[l.name], pair[e.name] = e, l
+        # runs of caption-less labels (Label1, Label2...) next to a run of editors: zip them in order
+        runs, cur = [], None
+        for c in items:
+            if c.name in pair:
+                tag = 'X'
+            elif kind(c) == 'label' and not self.text_of(c):
+                tag = 'L'
+            elif c in editors:
+                tag = 'E'
+            else:
+                tag = 'X'
+            if cur is None or cur[0] != tag:
+                cur = [tag, []]
+                runs.append(cur)
+            cur[1].append(c)
+        label_first = self.label_first
+        if label_first is None:
+            tags = [r[0] for r in runs if r[0] in 'LE']
+            label_first = not tags or tags[0] == 'L'
+        for i, (tag, run) in enumerate(runs):
+            if tag != 'L':
+                continue
+            for j in ((i + 1, i - 1) if label_first else (i - 1, i + 1)):
+                if 0 <= j < len(runs) and runs[j][0] == 'E' and any(e.name not in pair for e in runs[j][1]):
+                    free_e = [e for e in runs[j][1] if e.name not in pair]
+                    for l, e in zip(run, free_e):
+                        pair[l.name], pair[e.name] = e, l
+                    break
+        for i, c in enumerate(items):
+            if kind(c) != 'label' or c.name in pair:
+                continue
+            for j in ((i + 1, i - 1) if label_first else (i - 1, i + 1)):
+                if 0 <= j < len(items) and items[j] in editors and items[j].name not in pair:
+                    pair[c.name], pair[items[j].name] = items[j], c
+                    break
+        for c in labels:
+            if not self.text_of(c) and c.name in pair:
+                e = pair[c.name]
+                t = caption(e.name)
+                if t:
+                    self.texts[c.name] = t
+                    self.sizes.pop(c.name, None)
+        self.paired.update(pair)
+        dialog = [c for c in items if kind(c) == 'button' and stem(c.name).lower() in DIALOG_BUTTONS]
+        rows = []
+        done = set()
+        for c in items:
+            if c.name in done or c in dialog:
+                continue
+            k = kind(c)
+            if k == 'label' and c.name in pair:
+                e = pair[c.name]
+                rows.append(['pair', c, e])
+                done.update((c.name, e.name))
+            elif k in ('editor', 'value', 'other') and c.name in pair:
+                l = pair[c.name]
+                rows.append(['pair', l, c])
+                done.update((c.name, l.name))
+            elif k == 'button' and rows and rows[-1][0] == 'pair' and len(rows[-1]) == 3:
+                rows[-1].append(c)
+                done.add(c.name)
+            elif k == 'button' and rows and rows[-1][0] == 'buttons' and len(rows[-1]) < 5:
+                rows[-1].append(c)
+                done.add(c.name)
+            elif k == 'button':
+                rows.append(['buttons', c])
+                done.add(c.name)
+            elif k in ('editor', 'value', 'other') and self.natural(c)[0] <= 200:
+                rows.append(['pair', None, c])
+                done.add(c.name)
+            else:
+                rows.append(['single', c])
+                done.add(c.name)
+        # column groups (wrap long forms into several columns)
+        # wrap into columns of at most MAXH; a taller limit when the columns would get too wide
+        for MAXH in (520, 700, 900, 1400):
+            groups = self.split_rows(rows, MAXH)
+            if sum(self.group_width(g) + 14 for g in groups) <= 1000:
+                break
+        x0 = 8
+        total_w, total_h = 0, 0
+        nblocks = sum(1 for r in rows if r[0] == 'single' and kind(r[1]) in ('filler', 'container', 'block'))
+        for g in groups:
+            lw = max([self.natural(r[1])[0] for r in g if r[0] == 'pair' and r[1] is not None] + [0])
+            lw = min(lw, 240)
+            ew = max([self.natural(r[2])[0] for r in g if r[0] == 'pair'] + [0])
+            y = pad_top
+            gw = 0
+            for r in g:
+                rh = self.row_height(r)
+                if r[0] == 'pair':
+                    x = x0
+                    if r[1] is not None:
+                        self.place(r[1], x, y + (rh - 20) // 2, lw, 20)
+                    ex = x0 + (lw + 6 if lw else 0)
+                    w, h = self.natural(r[2])
+                    self.place(r[2], ex, y, w, h)
+                    xx = ex + ew + 6
+                    for b in r[3:]:
+                        bw, bh = self.natural(b)
+                        self.place(b, xx, y, bw, bh)
+                        xx += bw + 6
+                    gw = max(gw, xx - x0)
+                elif r[0] == 'buttons':
+                    xx = x0
+                    for b in r[1:]:
+                        bw, bh = self.natural(b)
+                        self.place(b, xx, y, bw, bh)
+                        xx += bw + 6
+                    gw = max(gw, xx - x0)
+                else:
+                    c = r[1]
+                    w, h = self.natural(c)
+                    self.place(c, x0, y, w, h)
+                    if kind(c) in ('filler',) and len(groups) == 1:
+                        anchor = 'Top, Left, Right' + (', Bottom' if nblocks == 1 else '')
+                        self.set(c, 'Anchor', 'anchor', anchor)
+                    gw = max(gw, w + 6)
+                y += rh + 6
+            total_w = max(total_w, x0 + gw)
+            total_h = max(total_h, y)
+            x0 += gw + 14
+        if dialog:
+            bws = [self.natural(b)[0] for b in dialog]
+            bw_total = sum(bws) + 6 * (len(dialog) - 1)
+            width = max(total_w, bw_total + 16)
+            xx = width - 8 - bw_total
+            y = total_h + 4
+            for b, bw in zip(dialog, bws):
+                self.place(b, xx, y, bw, 25)
+                self.set(b, 'Anchor', 'anchor', 'Bottom, Right')
+                xx += bw + 6
+            total_w, total_h = width, y + 25 + 8
+        return max(total_w, 60), max(total_h, 30)
+
+    def split_rows(self, rows, maxh):
+        groups, cur, hsum = [], [], 0
+        for r in rows:
+            rh = self.row_height(r)
+            if cur and hsum + rh > maxh and hsum > 150:
+                groups.append(cur)
+                cur, hsum = [], 0
+            cur.append(r)
+            hsum += rh + 6
+        if cur:
+            groups.append(cur)
+        return groups
+
+    def group_width(self, g):
+        lw = min(max([self.natural(r[1])[0] for r in g if r[0] == 'pair' and r[1] is not None] + [0]), 240)
+        ew = max([self.natural(r[2])[0] for r in g if r[0] == 'pair'] + [0])
+        w = 0
+        for r in g:
+            if r[0] == 'pair':
+                w = max(w, (lw + 6 if lw else 0) + ew + sum(self.natural(b)[0] + 6 for b in r[3:]))
+            elif r[0] == 'buttons':
+                w = max(w, sum(self.natural(b)[0] + 6 for b in r[1:]))
+            else:
+                w = max(w, self.natural(r[1])[0] + 6)
+        return w
+
+    def row_height(self, r):
+        cells = [c for c in r[1:] if c is not None]
+        return max(self.natural(c)[1] for c in cells)
+
+    def place(self, c, x, y, w, h):
+        self.set(c, 'Location', 'point', '%d, %d' % (x, y))
+        self.set(c, 'Size', 'size', '%d, %d' % (w, h))
+        self.sizes[c.name] = (w, h)
+        self.caption(c)
+
+    # -- captions -----------------------------------------------------------------------------
+    def caption(self, c, parent_stem=''):
+        k = kind(c)
+        t = c.short
+        if k == 'value':
+            self.set(c, 'Testo' if t == 'Led' else 'Text', None, '' if c.name in self.paired else caption(c.name))
+            return
+        if k in ('label', 'check', 'button', 'item') or t in ('GroupBox', 'GroupBoxEx', 'TabPage', 'C1DockingTabPage',
+                                                              'WizardPage', 'DockableWindow', 'NavigationPane'):
+            txt = self.texts.get(c.name) or caption(c.name, parent_stem)
+            if t in ('GroupBox', 'GroupBoxEx') and not txt:
+                caps = [self.texts.get(n) or caption(n) for n in self.d.children_of(c.name)]
+                caps = [x.split()[0] for x in caps if x]
+                if len(caps) > 1 and len(set(caps)) == 1:
+                    txt = caps[0]
+            if t == 'TabPage' and not txt:
+                kids = self.d.children_of(c.name)
+                if len(kids) == 1:
+                    txt = caption(kids[0]) or words(kids[0])
+                if not txt:
+                    m = re.search(r'(\d+)$', c.name)
+                    txt = 'Pagina %s' % m.group(1)[:1] if m else 'Pagina'
+            if txt or k in ('label',):
+                prop = 'HeaderText' if t.startswith('DataGrid') and 'Column' in t else 'Text'
+                self.set(c, prop, None, txt)
+            if t == 'ColumnHeader':
+                if not txt:
+                    m = re.search(r'(\d+)$', c.name)
+                    self.set(c, 'Text', None, 'Colonna %s' % (m.group(1) if m else ''))
+                self.set(c, 'Width', 'int', '120')
+            if t.startswith('ToolStrip') and txt:
+                self.set(c, 'ToolTipText', None, txt)
+                # image-only buttons have no image here: show the caption instead (ApplyResources runs
+                # after the designer's DisplayStyle line, so this value wins)
+                if c.code.get('DisplayStyle', '').endswith('.Image') and \
+                        c.code_line.get('DisplayStyle', 10 ** 6) < c.applied_line:
+                    self.put(c.applied + '.DisplayStyle',
+                             'System.Windows.Forms.ToolStripItemDisplayStyle, System.Windows.Forms', 'Text')
+
+    def texts_for(self, c, parent_stem=''):
+        """Captions of menu/tool items under a strip or menu (recursively)."""
+        for n in c.items:
+            it = self.d.ctls[n]
+            self.caption(it, parent_stem or stem(c.name))
+            self.texts_for(it, stem(it.name))
+        if c.short == 'ToolStrip' and any(self.d.ctls[n].applied and self.d.ctls[n].applied + '.DisplayStyle' in self.res
+                                          for n in c.items):
+            # buttons now show words, not icons: let the strip wrap them onto more rows
+            self.set(c, 'LayoutStyle', 'System.Windows.Forms.ToolStripLayoutStyle, System.Windows.Forms', 'Flow')
+
+    # -- the form ---------------------------------------------------------------------------------
+    def run(self):
+        self.sizes = {}
+        self.texts = {}
+        self.paired = {}
+        # the author's habit in this file: is a label created before its editor (lblX then txtX)?
+        first = later = 0
+        ed = {stem(c.name).lower(): c for c in self.d.ctls.values()
+              if kind(c) in ('editor', 'value') and stem(c.name)}
+        for c in self.d.ctls.values():
+            e = ed.get(stem(c.name).lower()) if kind(c) == 'label' and stem(c.name) else None
+            if e is not None:
+                if c.order < e.order:
+                    first += 1
+                else:
+                    later += 1
+        self.label_first = True if first > later else False if later > first else None
+        d = self.d
+        is_form = not re.search(r'UserControl|Control$|Panel|GroupBox|Label|TextBox|Button|ComboBox', d.this_type) \
+            and ('Form' in d.this_type or d.cls.lower().startswith('frm'))
+        this = Ctl('$this')
+        this.applied = getattr(d, 'this_applied', None)
+        this.code = d.this_code
+        this.type = d.this_type
+        w, h = self.layout_children('$this', None)
+        # items of menus and context menus that hang from no strip
+        for c in list(d.ctls.values()):
+            if c.items and kind(c) != 'strip':
+                self.texts_for(c)
+            if kind(c) == 'item' and c.applied and c.applied + '.Text' not in self.res and \
+                    c.applied + '.HeaderText' not in self.res:
+                self.caption(c)
+        # controls ApplyResources reaches that hang nowhere in the designer: a readable caption at least
+        for c in d.ctls.values():
+            if c.applied and c.parent is None and kind(c) in ('label', 'check', 'button', 'container'):
+                self.caption(c)
+        w, h = max(w, 200), max(h, 80)
+        scroll = False
+        if w > 1180 or h > 760:
+            w, h, scroll = min(w, 1180), min(h, 760), True
+        if this.applied:
+            if is_form:
+                if 'ClientSize' not in this.code and 'Size' not in this.code:
+                    self.put('$this.ClientSize', TYPES['size'], '%d, %d' % (w, h))
+                if 'Text' not in this.code:
+                    self.put('$this.Text', None, words(stem(d.cls) or d.cls))
+            elif 'Size' not in this.code:
+                self.put('$this.Size', TYPES['size'], '%d, %d' % (w, h))
+            if scroll and 'AutoScroll' not in this.code:
+                self.put('$this.AutoScroll', TYPES['bool'], 'True')
+        NATURAL[d.cls] = (w, h)
+        self.get_calls(is_form, (w, h))
+        return self
+
+    def get_calls(self, is_form, size):
+        """Values for resources.GetObject/GetString calls the code makes outside ApplyResources."""
+        d = self.d
+        for key, cast, how, line in d.getobj:
+            if key in self.res:
+                continue
+            obj, _, prop = key.rpartition('.')
+            c = d.ctls.get(obj)
+            if prop in ('Visible', 'Enabled'):
+                self.put(key, TYPES['bool'], 'True')
+            elif prop == 'Text' or (prop == 'Caption' and obj == '$this'):
+                self.put(key, None, words(stem(d.cls) or d.cls) if obj == '$this' else caption(obj))
+            elif prop in ('TextAlign',):
+                self.put(key, TYPES['align'], 'MiddleLeft')
+            elif prop in ('ImageAlign',):
+                self.put(key, TYPES['align'], 'MiddleCenter')
+            elif prop == 'ImageIndex':
+                self.put(key, TYPES['int'], '-1')
+            elif prop == 'PromptChar':
+                self.put(key, None, '_')
+            elif prop == 'AutoScaleBaseSize':
+                self.put(key, TYPES['size'], '5, 13')
+            elif prop == 'StartPosition':
+                self.put(key, TYPES['start'], 'CenterScreen')
+            elif prop == 'Anchor':
+                self.put(key, TYPES['anchor'], 'Top, Left')
+            elif prop == 'ClientSize' and obj == '$this':
+                self.put(key, TYPES['size'], '%d, %d' % size)
+            elif prop in ('Location', 'Size', 'TabIndex', 'Dock') and c is not None:
+                lay = self.sizes.get(obj)
+                if prop == 'Size' and lay:
+                    self.put(key, TYPES['size'], '%d, %d' % lay)
+                elif prop == 'TabIndex':
+                    self.put(key, TYPES['int'], str(max(c.index, 0)))
+            elif re.match(r'Items\d*$', prop):
+                self.put(key, None, self.item_text(obj, prop))
+            elif prop == 'Nodes':
+                self.put(key, BINARY_MIME, treenode_blob(caption(obj) or words(obj)))
+
+    def item_text(self, obj, prop):
+        """Combo items the designer adds from resources: named after their position."""
+        i = int(prop[5:] or 0)
+        n = obj.lower()
+        if 'stopbit' in n:
+            return str(i + 1)
+        if n.endswith('bit'):
+            return str(i)
+        if 'channel' in n or 'canal' in n:
+            return 'Canale %d' % (i + 1)
+        count = len([k for k, _, _, _ in self.d.getobj if re.match(re.escape(obj) + r'\.Items\d*$', k)])
+        if count == 2 and re.search(r'intelligente|enable|abilit', n):
+            return ('Disabilitato', 'Abilitato')[i]
+        return '%s %d' % (caption(obj) or 'Voce', i + 1)
+
+
+
+# ----------------------------------------------------------------------------------------------
+# Strongly typed resource classes (string tables, image tables)
+# ----------------------------------------------------------------------------------------------
+# parts whose tables other work covers: 002 (CommonRes), 012 (Landador: hidden strings, left alone)
+TABLE_SKIP = {'002_Dratefen', '012_Landador'}
+# Italian spelled out for the abbreviations the keys use
+ABBR = {'err': 'Errore', 'msg': 'Messaggio', 'num': 'Numero', 'desc': 'Descrizione', 'cnf': 'Configurazione',
+        'conf': 'Configurazione', 'param': 'Parametro', 'avv': 'Avviso', 'cmd': 'Comando', 'imp': 'Impostazioni',
+        'agg': 'Aggiornamento', 'lett': 'Lettura', 'scritt': 'Scrittura', 'tot': 'Totale', 'var': 'Variabile',
+        'vars': 'Variabili', 'dom': 'Domanda', 'ana': 'Analogico', 'dig': 'Digitale'}
+
+
+def png_blank(w=16, h=16):
+    import zlib
+    import struct
+
+    def chunk(tag, data):
+        return struct.pack('>I', len(data)) + tag + data + struct.pack('>I', zlib.crc32(tag + data) & 0xffffffff)
+    raw = b''.join(b'\x00' + b'\x00' * (4 * w) for _ in range(h))
+    return (b'\x89PNG\r\n\x1a\n' + chunk(b'IHDR', struct.pack('>IIBBBBB', w, h, 8, 6, 0, 0, 0)) +
+            chunk(b'IDAT', zlib.compress(raw, 9)) + chunk(b'IEND', b''))
+
+
+def ico_blank():
+    import struct
+    xor, mask = b'\x00' * (16 * 16 * 4), b'\xff' * (16 * 4)
+    bih = struct.pack('<IiiHHIIiiII', 40, 16, 32, 1, 32, 0, len(xor) + len(mask), 0, 0, 0, 0)
+    body = bih + xor + mask
+    return struct.pack('<HHH', 0, 1, 1) + struct.pack('<BBBBHHII', 16, 16, 0, 0, 1, 32, len(body), 22) + body
+
+
+BYTES_MIME = 'application/x-microsoft.net.object.bytearray.base64'
+BLANK = {'Bitmap': ('System.Drawing.Bitmap, System.Drawing', base64.b64encode(png_blank()).decode('ascii')),
+         'Image': ('System.Drawing.Bitmap, System.Drawing', base64.b64encode(png_blank()).decode('ascii')),
+         'Icon': ('System.Drawing.Icon, System.Drawing', base64.b64encode(ico_blank()).decode('ascii'))}
+
+
+def split_args(text):
+    """Top-level arguments of the call whose '(' was just read; None when it does not close."""
+    depth, cur, args, i, instr = 1, '', [], 0, False
+    while i < len(text):
+        ch = text[i]
+        if instr:
+            if ch == '"':
+                instr = False
+        elif ch == '"':
+            instr = True
+        elif ch == '(':
+            depth += 1
+        elif ch == ')':
+            depth -= 1
+            if depth == 0:
+                args.append(cur)
+                return [a for a in args if a.strip()]
+        elif ch == ',' and depth == 1:
+            args.append(cur)
+            cur = ''
+            i += 1
+            continue
+        cur += ch
+        i += 1
+    return None
+
+
+class Callers:
+    """How the code uses each table entry: how many values it formats into it, whether it is a filter."""
+
+    def __init__(self):
+        self.nargs = {}
+        self.filters = set()
+        for part in parts([]):
+            for dirpath, dirs, names in os.walk(os.path.join(ROOT, part)):
+                dirs[:] = [x for x in dirs if x not in ('bin', 'obj')]
+                for n in names:
+                    if n.lower().endswith('.vb'):
+                        self.scan(read(os.path.join(dirpath, n)))
+
+    def scan(self, t):
+        # Imports GEN = ZNET.TestiNs.TestiLoc.Common: GEN.X stands for Common.X
+        for m in re.finditer(r'^\s*Imports\s+(\w+)\s*=\s*[\w.]*?(\w+)\s*$', t, re.M):
+            t = re.sub(r'\b%s\.' % re.escape(m.group(1)), m.group(2) + '.', t)
+        for m in re.finditer(r'\b(\w+)\.(\w+)\.FormatWith\(', t):
+            a = split_args(t[m.end():])
+            if a is not None:
+                self.note(m.group(1), m.group(2), len(a))
+        for m in re.finditer(r'String\.Format\(\s*(?:\w+\.)*?(\w+)\.(\w+)\s*,', t):
+            a = split_args(t[m.end():])
+            if a is not None:
+                self.note(m.group(1), m.group(2), len(a))
+        for m in re.finditer(r'\.Filter\s*=\s*(?:\w+\.)*?(\w+)\.(\w+)\s*$', t, re.M):
+            self.filters.add((m.group(1), m.group(2)))
+
+    def note(self, cls, key, n):
+        self.nargs[(cls, key)] = max(n, self.nargs.get((cls, key), 0))
+
+
+def table_text(cls, key, nformat, callers):
+    """Text of a table entry read from its key (Italian like the code), with the {0}.. its callers fill."""
+    ws = re.findall(r'[A-Z]+(?=[A-Z][a-zà-ù])|[A-Z]?[a-zà-ù]+|[A-Z]+|\d+', key.replace('_', ' ')) or [key]
+    out = []
+    for i, w in enumerate(ws):
+        lw = w.lower()
+        if lw in ABBR:
+            w = ABBR[lw].lower()
+        elif lw in WORDS and len(lw) > 2:
+            w = WORDS[lw]
+        elif not (w.isupper() and len(w) > 1):
+            w = lw
+        out.append(w)
+    text = ' '.join(out)
+    text = text[0].upper() + text[1:]
+    n = max(nformat, callers.nargs.get((cls, key), 0))
+    if n:
+        text += ': ' + ', '.join('{%d}' % i for i in range(n))
+    if (cls, key) in callers.filters or re.search(r'(Filter|Filtro)$', key):
+        text = '%s (*.*)|*.*' % text
+    return text
+
+
+def find_tables(path):
+    """Strongly typed resource classes in a file: (class, namespaces, base name, [(key, kind)], {prop: nargs})."""
+    t = read(path)
+    if 'ResourceManager("' not in t:
+        return []
+    out = []
+    starts = [m for m in re.finditer(r'^\s*(?:<[^\n]*>\s*)?(?:(?:Partial|Public|Friend|Private|NotInheritable|Shadows)\s+)*'
+                                       r'(?:Class|Module)\s+(\w+)', t, re.M | re.I)]
+    for i, m in enumerate(starts):
+        seg = t[m.start(): starts[i + 1].start() if i + 1 < len(starts) else len(t)]
+        mb = re.search(r'ResourceManager\("([^"]+)"', seg)
+        if not mb:
+            continue
+        entries = []
+        for mp in re.finditer(r'Property\s+(\w+)\s*\(\)\s*As\s+([\w.]+)(.*?)End\s+Property', seg, re.S | re.I):
+            mg = re.search(r'Get(String|Object|Stream)\("([^"]+)"', mp.group(3))
+            if mg:
+                typ = mp.group(2).split('.')[-1]
+                entries.append((mg.group(2), 'str' if mg.group(1) == 'String' else typ))
+        fmts = {}
+        for mf in re.finditer(r'Function\s+(\w+)Format\s*\(([^)]*)\)', seg):
+            fmts[mf.group(1)] = len([a for a in mf.group(2).split(',') if a.strip()])
+        out.append((m.group(1), mb.group(1), entries, fmts))
+    return out
+
+
+def tables_of(part, rootns, callers):
+    """(manifest name, path, Layout-like entries) of every table class in a part."""
+    if part in TABLE_SKIP:
+        return []
+    res = []
+    for dirpath, dirs, names in os.walk(os.path.join(ROOT, part)):
+        dirs[:] = [x for x in dirs if x not in ('bin', 'obj')]
+        for n in sorted(names):
+            if not n.lower().endswith('.vb'):
+                continue
+            path = os.path.join(dirpath, n)
+            for cls, base, entries, fmts in find_tables(path):
+                if not entries:
+                    continue
+                lay = Layout.__new__(Layout)
+                lay.res, lay.order = {}, []
+                for key, kind_ in entries:
+                    if kind_ == 'str':
+                        if key == 'ReportDR':
+                            continue     # a report layout, not a text: left to the report stand-in
+                        lay.put(key, None, table_text(cls, key, fmts.get(key, 0), callers))
+                    elif kind_ in BLANK:
+                        typ, data = BLANK[kind_]
+                        lay.res[key] = ((typ, BYTES_MIME), data)
+                        lay.order.append(key)
+                if not lay.order:
+                    continue
+                if rootns and base.startswith(rootns + '.'):
+                    fname = base[len(rootns) + 1:]
+                elif not rootns:
+                    fname = base
+                else:
+                    fname = None
+                res.append((base + '.resources', path, fname, lay))
+    return res
+
+# ----------------------------------------------------------------------------------------------
+# Output
+# ----------------------------------------------------------------------------------------------
+def render(lay):
+    out = [HEADER]
+    for key in lay.order:
+        typ, value = lay.res[key]
+        name = escape(key, {'"': '&quot;'})
+        if isinstance(typ, tuple):
+            out.append('  <data name="%s" type="%s" mimetype="%s"><value>%s</value></data>\n' % (name, typ[0], typ[1], value))
+        elif typ == BINARY_MIME:
+            out.append('  <data name="%s" mimetype="%s"><value>%s</value></data>\n' % (name, typ, value))
+        elif typ:
+            out.append('  <data name="%s" type="%s"><value>%s</value></data>\n' % (name, typ, escape(value)))
+        else:
+            sp = ' xml:space="preserve"' if value != value.strip() else ''
+            out.append('  <data name="%s"%s><value>%s</value></data>\n' % (name, sp, escape(value)))
+    out.append('</root>\n')
+    return ''.join(out)
+
+
+def root_namespace(part):
+    for proj in glob.glob(os.path.join(ROOT, part, 'src', '*.vbproj')) + glob.glob(os.path.join(ROOT, part, '**', '*.csproj'), recursive=True):
+        with open(proj, encoding='utf-8-sig') as f:
+            m = re.search(r'<RootNamespace>([^<]*)</RootNamespace>', f.read())
+        if proj.endswith('.vbproj'):
+            return m.group(1).strip() if m else ''
+        return None     # C# (005): its csproj names the resource with a LogicalName
+    return ''
+
+
+def full_name(d, rootns):
+    """GetType(Class).FullName: RootNamespace + the file's namespaces, unless one starts with Global."""
+    parts_ = [rootns] if rootns else []
+    for n in d.ns:
+        if n.lower().startswith('global.'):
+            parts_ = [n[7:]]
+        else:
+            parts_.append(n)
+    return '.'.join(parts_ + [d.cls])
+
+
+def resx_path(d, rootns):
+    """Where the .resx goes so that the SDK names it <RootNamespace>.<ns>.<Class>.resources.
+
+    For net48 the SDK does not apply the DependentUpon convention (it is on for .NET Core 3+ only), and
+    the VB task names a resx from RootNamespace + its file name, without folders. So the file is named
+    after the class's namespace below RootNamespace and the class: Finestre.frmMain.resx in a part with
+    RootNamespace ZNET becomes ZNET.Finestre.frmMain.resources, the name GetType(frmMain) asks for.
+    C# (005): RootNamespace + folders + file name; the csproj there gives it a LogicalName.
+    """
+    folder = os.path.dirname(d.path)
+    if d.cs:
+        return os.path.join(folder, d.cls + '.resx')
+    full = full_name(d, rootns)
+    if rootns:
+        if not full.startswith(rootns + '.'):
+            return None
+        base = full[len(rootns) + 1:]
+    else:
+        base = full
+    segs = base.split('.')
+    if len(segs) > 1 and segs[-1].lower().split('-')[0] in CULTURES:
+        return None
+    return os.path.join(folder, base + '.resx')
+
+
+def manifest_name(d, rootns):
+    if d.cs:
+        return '.'.join(d.ns + [d.cls]) + '.resources'
+    return full_name(d, rootns) + '.resources'
+
+
+def is_form_resx(path):
+    """A form resource file of this script (keys like X.Location / $this.Text), not a string table."""
+    with open(path, encoding='utf-8-sig', errors='replace') as f:
+        t = f.read()
+    return bool(re.search(r'<data name="[^"]*\.(Location|Size|Text|Dock|ClientSize|Visible|Testo|Nodes|Items\d*)"', t)) \
+        or '<data ' not in t
+
+
+def parts(args):
+    if args:
+        return [a.rstrip('/') for a in args]
+    return sorted(p for p in os.listdir(ROOT) if re.match(r'\d{3}_', p) and os.path.isdir(os.path.join(ROOT, p)))
+
+
+def collect(part):
+    files = []
+    for dirpath, dirs, names in os.walk(os.path.join(ROOT, part)):
+        dirs[:] = [x for x in dirs if x not in ('bin', 'obj')]
+        for n in names:
+            if n.lower().endswith(('.vb', '.cs')):
+                files.append(os.path.join(dirpath, n))
+    out = []
+    for f in sorted(files):
+        with open(f, encoding='utf-8-sig', errors='replace') as fh:
+            raw = fh.read()
+        if 'ComponentResourceManager(' not in raw:
+            continue
+        out.extend(find_designers(f, read(f)))
+    return out
+
+
+def main(argv):
+    check = '--check' in argv
+    args = [a for a in argv if not a.startswith('--')]
+    plan = []
+    for part in parts(args):
+        rootns = root_namespace(part)
+        for d in collect(part):
+            plan.append((part, rootns, d))
+    # user controls first, so that their natural size is known where they are placed
+    for _ in range(2):
+        for part, rootns, d in plan:
+            Layout(d).run()
+    counts, names = {}, {}
+    written = []
+    callers = Callers()
+    tables = {}
+    for part in parts(args):
+        for mname, src, fname, lay in tables_of(part, root_namespace(part), callers):
+            tables.setdefault(part, {})[mname] = (src, fname, lay)
+    # 014 holds older copies of 008's tables: 008's copy is the one built
+    for mname in list(tables.get('014_ZNET', {})):
+        if mname in tables.get('008_ZNET', {}):
+            del tables['014_ZNET'][mname]
+    total = 0
+    for part, rootns, d in plan:
+        lay = Layout(d).run()
+        if not lay.order and not d.getobj:
+            continue
+        path = resx_path(d, rootns)
+        mname = manifest_name(d, rootns)
+        rel = os.path.relpath(d.path, ROOT)
+        if path is None:
+            # a namespace outside RootNamespace (Namespace Global.X): the vbproj must name it
+            path = os.path.join(os.path.dirname(d.path), mname[:-len('.resources')] + '.resx')
+            proj = os.path.join(ROOT, part, 'src')
+            print('LOGICALNAME %s/*.vbproj: <EmbeddedResource Update="%s" LogicalName="%s" />'
+                  % (part + '/src', os.path.relpath(path, proj), mname))
+        if (part, mname) in names:
+            print('DUPLICATE %s: %s and %s' % (mname, names[(part, mname)], rel))
+        names[(part, mname)] = rel
+        tab = tables.get(part, {}).pop(mname, None)
+        if tab is not None:
+            # a string table and a form under one name: one resource file holds both
+            for k in tab[2].order:
+                lay.order.append(k)
+                lay.res[k] = tab[2].res[k]
+        text = render(lay)
+        total += len(text.encode('utf-8'))
+        counts[part] = counts.get(part, 0) + 1
+        if check:
+            print('%s -> %s [%s] %d keys' % (rel, os.path.relpath(path, ROOT), mname, len(lay.order)))
+            continue
+        if os.path.exists(path):
+            with open(path, encoding='utf-8-sig', errors='replace') as f:
+                if not f.read().startswith(HEADER):
+                    print('KEPT (not written by this script) %s' % os.path.relpath(path, ROOT))
+                    continue
+        with open(path, 'w', encoding='utf-8', newline='\n') as f:
+            f.write(text)
+        written.append(os.path.abspath(path))
+    for part in sorted(tables):
+        for mname, (src, fname, lay) in sorted(tables[part].items()):
+            if (part, mname) in names:
+                print('DUPLICATE table %s: %s' % (mname, os.path.relpath(src, ROOT)))
+                continue
+            names[(part, mname)] = src
+            folder = os.path.dirname(src)
+            if fname is None:
+                path = os.path.join(folder, mname[:-len('.resources')] + '.resx')
+                print('LOGICALNAME %s/*.vbproj: <EmbeddedResource Update="%s" LogicalName="%s" />'
+                      % (part + '/src', os.path.relpath(path, os.path.join(ROOT, part, 'src')), mname))
+            else:
+                path = os.path.join(folder, fname + '.resx')
+            text = render(lay)
+            total += len(text.encode('utf-8'))
+            counts[part] = counts.get(part, 0) + 1
+            if check:
+                print('%s -> %s [%s] %d keys' % (os.path.relpath(src, ROOT), os.path.relpath(path, ROOT), mname,
+                                                 len(lay.order)))
+                continue
+            if os.path.exists(path) and os.path.abspath(path) not in written:
+                with open(path, encoding='utf-8-sig', errors='replace') as f:
+                    if not f.read().startswith(HEADER):
+                        print('KEPT (not written by this script) %s' % os.path.relpath(path, ROOT))
+                        continue
+            with open(path, 'w', encoding='utf-8', newline='\n') as f:
+                f.write(text)
+            written.append(os.path.abspath(path))
+    if not check and not args:
+        # files an earlier run wrote under a name no designer asks for any more
+        for part in parts([]):
+            for old in glob.glob(os.path.join(ROOT, part, '**', '*.resx'), recursive=True):
+                if os.path.abspath(old) in written:
+                    continue
+                with open(old, encoding='utf-8-sig', errors='replace') as f:
+                    head = f.read(len(HEADER))
+                if head == HEADER and is_form_resx(old):
+                    print('REMOVED stale %s' % os.path.relpath(old, ROOT))
+                    os.remove(old)
+    for p in sorted(counts):
+        print('%s: %d resx' % (p, counts[p]))
+    print('total %d files, %d bytes' % (sum(counts.values()), total))
+
+
+if __name__ == '__main__':
+    main(sys.argv[1:])
