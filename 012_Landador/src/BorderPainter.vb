@@ -307,6 +307,10 @@ Friend NotInheritable Class BorderPainter
                 DrawBump(graphics, bounds, colors)
             Case Border3DTypes.Etched
                 DrawEtched(graphics, bounds, colors)
+            Case Border3DTypes.BorderThin
+                Using p As New Pen(colors.DarkColor)
+                    graphics.DrawRectangle(p, bounds)
+                End Using
             Case Border3DTypes.None
                 Return
         End Select

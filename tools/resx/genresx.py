@@ -23,6 +23,7 @@ import re
 import sys
 import glob
 import base64
+import struct
 from xml.sax.saxutils import escape
 
 ROOT = os.path.normpath(os.path.join(os.path.dirname(os.path.abspath(__file__)), '..', '..'))
@@ -76,6 +77,25 @@ WORDS = {'ok': 'OK', 'ip': 'IP', 'com': 'COM', 'id': 'ID', 'ftp': 'FTP', 'sftp':
          'mac': 'MAC', 'url': 'URL', 'udp': 'UDP', 'gprs': 'GPRS', 'pin': 'PIN', 'apn': 'APN', 'html': 'HTML',
          'ch': 'CH', 'ai': 'AI', 'ao': 'AO', 'di': 'DI', 'do': 'DO', 'io': 'I/O', 'dhcp': 'DHCP', 'smtp': 'SMTP'}
 
+# Values a form or table needs that its designer/caller does not show: (part, manifest name) -> {key: text or
+# (TYPES key, text)}.
+# The ComponentOne stand-ins read these layout strings in their own plain formats (see stubs/ComponentOne).
+OVERRIDES = {
+    ('001_ZNET', 'ZNET.ctlGraph.resources'): {'g.PropBag': 'Series=8'},
+    ('001_ZNET', 'ZNET.frmMain.resources'): {'bb.Dock': ('dock', 'Fill')},     # the nav bar fills its dock window
+    ('001_ZNET', 'ZNET.ctlGenerale.resources'): {    # serial or TCP group on top, the code moves the folder group under it
+        'grbSerial.Location': ('point', '8, 36'), 'grbTCP.Location': ('point', '8, 36'),
+        'grbCartellaDownload.Location': ('point', '8, 249'), 'GroupBox2.Location': ('point', '8, 384')},
+    ('001_ZNET', 'ZNET.ctlDisplay.resources'): {     # page combo on top, the displays' panel grows with the view
+        'cmbPagine.Location': ('point', '54, 8'), 'dispContainer.Size': ('size', '198, 130'),
+        'dispContainer.Anchor': ('anchor', 'Top, Bottom, Left, Right')},
+    ('001_ZNET', 'ZNET.Testi.resources'): {
+        'rptAlarmTitolo': 'Report allarmi', 'rptCanale': 'Canale', 'rptDateTime': 'Data e ora', 'rptEvento': 'Evento',
+        # txtPage is a calculated field of the report stand-in: an expression of literals, Page and Pages
+        'rptPage': '"Pagina " & Page & " di " & Pages'},
+    ('016_EVLETIX', 'EVLETIX.AlarmControl.resources'): {'FlexGrid.ColumnInfo': 'Fixed=0'},
+}
+
 CULTURES = {'it', 'en', 'de', 'fr', 'es', 'pt', 'ru', 'zh', 'ja', 'nl', 'pl', 'cs', 'ro', 'hu', 'tr', 'sv', 'da', 'fi'}
 
 TYPES = {
@@ -124,6 +144,51 @@ def treenode_blob(text):
     data += bytes([11])
     return base64.b64encode(bytes(data)).decode('ascii')
 
+
+def imagelist_blob(count, cx, cy):
+    """Binary-formatter bytes (MS-NRBF) of an ImageListStreamer holding count blank, transparent cx*cy
+    images: the ImageList stream header ('IL', version, counts, size, colour, flags), the image strip as
+    a 32-bit bitmap and its mask as a 1-bit bitmap, run-length packed after the 'MSFt' mark (the form
+    the Windows Forms reader takes; each bitmap header counts its headers, the bits follow)."""
+    def lps(s):
+        b = s.encode('utf-8')
+        n, out = len(b), bytearray()
+        while True:
+            c = n & 0x7F
+            n >>= 7
+            out.append(c | (0x80 if n else 0))
+            if not n:
+                break
+        return bytes(out) + b
+
+    def bmp(w, h, bpp, fill):
+        stride = ((w * bpp + 31) // 32) * 4
+        pal = b'\x00\x00\x00\x00\xff\xff\xff\x00' if bpp == 1 else b''
+        off = 14 + 40 + len(pal)
+        return (b'BM' + struct.pack('<IHHI', off, 0, 0, off) +
+                struct.pack('<IiiHHIIiiII', 40, w, h, 1, bpp, 0, stride * h, 0, 0, 0, 0) + pal + bytes([fill]) * (stride * h))
+    cols = 4
+    rows = max(1, (count + cols - 1) // cols)
+    raw = struct.pack('<HHhhhhhIH4h', 0x4C49, 0x101, count, rows * cols, cols, cx, cy, 0xFFFFFFFF, 0x0021, -1, -1, -1, -1)
+    raw += bmp(cx * cols, cy * rows, 32, 0) + bmp(cx * cols, cy * rows, 1, 0xFF)
+    packed, i = bytearray(b'MSFt'), 0
+    while i < len(raw):
+        n = 1
+        while i + n < len(raw) and raw[i + n] == raw[i] and n < 255:
+            n += 1
+        packed += bytes([n, raw[i]])
+        i += n
+
+    def i32(v):
+        return v.to_bytes(4, 'little', signed=True)
+    data = bytearray([0]) + i32(1) + i32(-1) + i32(1) + i32(0)
+    data += bytes([12]) + i32(2) + lps('System.Windows.Forms, Version=4.0.0.0, Culture=neutral, '
+                                        'PublicKeyToken=b77a5c561934e089')
+    data += bytes([5]) + i32(1) + lps('System.Windows.Forms.ImageListStreamer') + i32(1) + lps('Data') + bytes([7, 2]) + i32(2)
+    data += bytes([9]) + i32(3)
+    data += bytes([15]) + i32(3) + i32(len(packed)) + bytes([2]) + bytes(packed)
+    data += bytes([11])
+    return base64.b64encode(bytes(data)).decode('ascii')
 
 # ----------------------------------------------------------------------------------------------
 # Captions
@@ -298,6 +363,10 @@ class Designer:
                     cast = mc.group(1)
                 self.getobj.append((m.group(2), cast, m.group(1).lower(), s))
             m = re.match(r'(?:Me|this)\.(\w+)\.(\w+)\s*=\s*(.*)', s)
+            if m and 'resources.GetObject("%s.' % m.group(1) in m.group(3):
+                # older designers read each property through GetObject: laid out like ApplyResources
+                self.ctl(m.group(1)).applied = self.ctl(m.group(1)).applied or m.group(1)
+                continue
             if m:
                 self.ctl(m.group(1)).code[m.group(2)] = m.group(3)
                 self.ctl(m.group(1)).code_line[m.group(2)] = ln
@@ -370,7 +439,7 @@ def find_designers(path, text):
                 cls_stack.append(m.group(1))
             elif ENDCLASS_RE.match(code):
                 cls_stack and cls_stack.pop()
-        m = re.search(r'ComponentResourceManager\((?:GetType|typeof)\(([\w.]+)\)\)', code)
+        m = re.search(r'ResourceManager\((?:GetType|typeof)\(([\w.]+)\)\)', code)
         if m and cls_stack:
             j = i + 1
             end = re.compile(r'^\s*(End\s+Sub|\}\s*$)', re.I) if not cs else re.compile(r'^\s{8}\}\s*$')
@@ -980,6 +1049,12 @@ class Layout:
                 self.put(key, None, self.item_text(obj, prop))
             elif prop == 'Nodes':
                 self.put(key, BINARY_MIME, treenode_blob(caption(obj) or words(obj)))
+            elif prop == 'ImageStream':
+                # an ImageList filled from resources: as many blank images as the designer names keys for
+                keys = [int(n) for n in re.findall(r'\b%s\.Images\.SetKeyName\((\d+)' % re.escape(obj), d.body)]
+                m = re.search(r'\b%s\.ImageSize\s*=\s*New\s+(?:System\.Drawing\.)?Size\((\d+),\s*(\d+)\)' % re.escape(obj), d.body)
+                self.put(key, BINARY_MIME, imagelist_blob(max(keys) + 1 if keys else 0, int(m.group(1)) if m else 16,
+                                                          int(m.group(2)) if m else 16))
 
     def item_text(self, obj, prop):
         """Combo items the designer adds from resources: named after their position."""
@@ -1277,7 +1352,7 @@ def collect(part):
     for f in sorted(files):
         with open(f, encoding='utf-8-sig', errors='replace') as fh:
             raw = fh.read()
-        if 'ComponentResourceManager(' not in raw:
+        if 'ComponentResourceManager(' not in raw and 'ResourceManager(GetType(' not in raw:
             continue
         out.extend(find_designers(f, read(f)))
     return out
@@ -1323,6 +1398,8 @@ def main(argv):
         if (part, mname) in names:
             print('DUPLICATE %s: %s and %s' % (mname, names[(part, mname)], rel))
         names[(part, mname)] = rel
+        for k, v in OVERRIDES.get((part, mname), {}).items():
+            lay.put(k, *(v if isinstance(v, tuple) else (None, v)))
         tab = tables.get(part, {}).pop(mname, None)
         if tab is not None:
             # a string table and a form under one name: one resource file holds both
@@ -1349,6 +1426,8 @@ def main(argv):
                 print('DUPLICATE table %s: %s' % (mname, os.path.relpath(src, ROOT)))
                 continue
             names[(part, mname)] = src
+            for k, v in OVERRIDES.get((part, mname), {}).items():
+                lay.put(k, *(v if isinstance(v, tuple) else (None, v)))
             folder = os.path.dirname(src)
             if fname is None:
                 path = os.path.join(folder, mname[:-len('.resources')] + '.resx')

@@ -91,6 +91,12 @@ Namespace Controlli
         ''' to local clients. (Requires BIF_USENEWUI.)
         ''' </summary>
         ShowShareable = &H8000
+
+        BIF_RETURNONLYFSDIRS = ReturnOnlyFSDirs
+        BROWSE_ONLY_DIRS = ReturnOnlyFSDirs
+        brsRetOnlyFS = ReturnOnlyFSDirs
+        SHOW_ONLY_SAFE_DIRS = DontGoBelowDomain
+        brsShowNewFolderButton = NewDialogStyle
     End Enum
 
 End Namespace

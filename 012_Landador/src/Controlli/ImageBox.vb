@@ -176,6 +176,7 @@ Namespace Background
     ''' Contains the options for showing windows that indicate the progress or activity of an operation
     ''' </summary>
     ''' <remarks></remarks>
+    <Flags()> _
     Public Enum WindowOptions
         ''' <summary>
         ''' Does not display a window.
@@ -191,7 +192,39 @@ Namespace Background
         ''' Displays a window containing an activity bar.
         ''' </summary>
         ''' <remarks>Set this option when the percentage completed is unknown.</remarks>
-        ActivityBar
+        ActivityBar = 2
+        ''' <summary>
+        ''' Shows the cancel button; pressing it raises Stato.Cancel.
+        ''' </summary>
+        ShowCancel = 4
+        ''' <summary>
+        ''' Disables the application's windows while the status window is open.
+        ''' </summary>
+        Modal = 8
+        ''' <summary>
+        ''' Displays a window with the message only.
+        ''' </summary>
+        Window = 16
+
+        ShowProgressBar = ProgressBar
+        DynamicProgress = ProgressBar
+        ShowPercent = ProgressBar
+        Indefinite = ActivityBar
+        Marquee = ActivityBar
+        CanCancel = ShowCancel
+        WithCancel = ShowCancel
+        Abortable = ShowCancel
+        AllowCancel = ShowCancel
+        CancelButton = ShowCancel
+        ShowCloseButton = ShowCancel
+        OnlyCancel = Window Or ShowCancel
+        NoCancel = Window
+        DisabilitaCancel = Window
+        Minimal = Window
+        Background = Window
+        BlockGUI = Modal
+        FullModal = Modal
+        WaitDialog = Modal Or ActivityBar
     End Enum
 
 End Namespace
@@ -232,6 +265,8 @@ Namespace Controlli
         ''' Testo specificato dall'utente.
         ''' </summary>
         UserText
+        Percentage = Percentual
+        Percent = Percentual
     End Enum
 
     ''' <summary>
@@ -308,6 +343,11 @@ Namespace Controlli
         ''' A column with a defined numeric value possibly retrieved through the ItemInvalidated event
         ''' </summary>
         CustomNumeric
+        FileName = Name
+        FileSize = Size
+        FileType = Type
+        DateModified = Modified
+        FileDate = Modified
     End Enum
 
     ''' <summary>
@@ -336,6 +376,8 @@ Namespace Controlli
         ''' The ExpCombo shows all the folders browed, starting from desktop.
         ''' </summary>
         AllFolders
+        Classic = AllFolders
+        ComboList = CurrentFolder
     End Enum
 
     ''' <summary>
@@ -381,6 +423,17 @@ Namespace Controlli
         ''' </summary>
         <LocalizedDescription("BlendStyle.BackwardDiagonal")> _
         BackwardDiagonal
+        ''' <summary>
+        ''' Vertical blend, from StartColor at both edges to FinishColor in the middle
+        ''' </summary>
+        Vertical_Symmetric = 4
+        ''' <summary>
+        ''' Vertical blend that keeps StartColor over the upper part and turns to FinishColor near the bottom, like a status bar
+        ''' </summary>
+        ToStatusBar = 5
+        Diagonal = ForwardDiagonal
+        Linear = Horizontal
+        LinearVertical = Vertical
     End Enum
 
     ''' <summary>
@@ -399,6 +452,12 @@ Namespace Controlli
         SunkenLite
         Bump
         Etched
+        ''' <summary>
+        ''' Single thin line in the dark control colour
+        ''' </summary>
+        BorderThin = 7
+        Flat = None
+        SoftElevated = RaisedLite
     End Enum
 
     ''' <summary>
@@ -459,6 +518,7 @@ Namespace Controlli
         Win9x
         DoubleDots
         Lines
+        Office2007
     End Enum
 
     ''' <summary>

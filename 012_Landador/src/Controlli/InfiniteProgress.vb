@@ -44,7 +44,7 @@ Namespace Controlli
         ''' Destination of the block image. Only X changes, and it restarts at 1 on wrap.
         ''' </summary>
         Private mRect As Rectangle
-        Private mImage As Drawing.Image
+        Private mImage As System.Drawing.Image
 
 #End Region
 

@@ -34,6 +34,7 @@ Namespace Controlli
 		Protected mBStyle As ButtonBorderStyle = ButtonBorderStyle.None
 		Protected mBorderColor As Color = SystemColors.Control
         Protected mVertical As Boolean = False
+        Private mStyle As StyleProperties
 
 #End Region
 
@@ -177,6 +178,19 @@ Namespace Controlli
             End Set
         End Property
 
+        ''' <summary>
+        ''' Bordo 3D (Border3DType) e sfondo sfumato (Blend) come nei PanelEx.
+        ''' </summary>
+        <Category("Appearance"), DesignerSerializationVisibility(DesignerSerializationVisibility.Content), Browsable(True)> _
+        Public ReadOnly Property Style() As StyleProperties
+            Get
+                If mStyle Is Nothing Then
+                    mStyle = New StyleProperties(Me)
+                End If
+                Return mStyle
+            End Get
+        End Property
+
 #End Region
 
 #Region " Overrides "
@@ -196,6 +210,7 @@ Namespace Controlli
                 g.FillRectangle(b, rect)
                 b.Dispose()
             End If
+            Style.PaintBackground(e)
             'border
             If mB3dstyle = Border3DStyle.Flat Then
                 ControlPaint.DrawBorder(g, rect, mBorderColor, mBStyle)
@@ -264,6 +279,7 @@ Namespace Controlli
                 ' In horizontal mode Label's own text drawing is used, including TextAlign.
                 MyBase.OnPaint(e)
             End If
+            Style.Paint(e)
 
         End Sub
 

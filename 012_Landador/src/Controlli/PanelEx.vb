@@ -60,6 +60,11 @@ Namespace Controlli
             Style.Paint(e)
         End Sub
 
+        Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
+            MyBase.OnPaintBackground(e)
+            Style.PaintBackground(e)
+        End Sub
+
     End Class
 
 End Namespace

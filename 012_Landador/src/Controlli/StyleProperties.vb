@@ -29,6 +29,9 @@ Namespace Controlli
         'bordi
         Private mGradient3DBorder As Gradient3DBorder
 
+        ' riempimento sfumato dello sfondo
+        Private mBlend As BlendFill
+
 #End Region
 
 #Region "Constructor"
@@ -41,6 +44,7 @@ Namespace Controlli
             mControl = ctl
             mAntiAlias = True
             mGradient3DBorder = New Gradient3DBorder(ctl)
+            mBlend = New BlendFill(ctl)
         End Sub
 
 #End Region
@@ -136,6 +140,17 @@ Namespace Controlli
             End Get
         End Property
 
+        ''' <summary>
+        ''' Sfondo sfumato, disegnato quando Blend.Enabled è True.
+        ''' </summary>
+        <Browsable(True), DesignerSerializationVisibility(DesignerSerializationVisibility.Content)> _
+        <Description("Imposta lo sfondo sfumato.")> _
+        Public ReadOnly Property Blend() As BlendFill
+            Get
+                Return mBlend
+            End Get
+        End Property
+
 #End Region
 
 #Region "Private member"
@@ -173,6 +188,11 @@ Namespace Controlli
 #End Region
 
 #Region "Friend member"
+
+        ' disegna lo sfondo sfumato, se abilitato
+        Friend Sub PaintBackground(ByVal e As PaintEventArgs)
+            If mBlend.Enabled Then mBlend.Fill(e.Graphics, mControl.ClientRectangle)
+        End Sub
 
         Friend Sub Paint(ByVal e As PaintEventArgs)
 

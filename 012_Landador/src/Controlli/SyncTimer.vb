@@ -381,6 +381,7 @@ Namespace Controlli
             Hours_8 = 60 * 60 * 8
             Hours_12 = 60 * 60 * 12
             Hours_24 = 60 * 60 * 24
+            Sec = Seconds_1
         End Enum
 
 #End Region

@@ -1,4 +1,4 @@
-Namespace Forms
+Namespace Finestre
 
 Partial Class frmAbout
     Inherits System.Windows.Forms.Form

@@ -136,7 +136,7 @@ Public Class NumPadControl
     ''' Standard.
     ''' </summary>
     Dim mStyle As Styles = Styles.Standard
-    Dim mBackgroundImage As Drawing.Image
+    Dim mBackgroundImage As System.Drawing.Image
     Dim mBackgroundKeyColor As Color = Color.Transparent
     Dim mForeKeyColor As Color = Color.Black
 

@@ -1,0 +1,154 @@
+Imports System.ComponentModel
+
+Namespace Background
+
+    ''' <summary>
+    ''' Finestra di attesa di un'operazione in background: messaggio, barra di avanzamento o di
+    ''' attività e pulsante Annulla, secondo le WindowOptions date a Show. Premere Annulla
+    ''' solleva Cancel; chi ha avviato l'operazione la annulla e chiama Close.
+    ''' Si può usare da qualsiasi thread: la finestra è aggiornata sul thread che l'ha aperta.
+    ''' </summary>
+    Public Class Stato
+        Inherits Component
+
+#Region "Eventi"
+        ''' <summary>L'utente ha premuto Annulla.</summary>
+        Public Event Cancel As EventHandler
+#End Region
+
+#Region "Campi"
+        Private WithEvents mForm As frmStatus
+        Private mText As String = String.Empty
+        Private mPercent As Single
+        Private mOptions As WindowOptions = WindowOptions.ProgressBar
+        ''' <summary>Finestre disabilitate da un'apertura Modal, riabilitate da Close.</summary>
+        Private ReadOnly mDisabilitate As New List(Of Form)
+#End Region
+
+#Region "Proprietà"
+        ''' <summary>Messaggio mostrato nella finestra.</summary>
+        Public Property Text() As String
+            Get
+                Return mText
+            End Get
+            Set(ByVal value As String)
+                mText = If(value, String.Empty)
+                sulThreadForm(AddressOf aggiorna)
+            End Set
+        End Property
+
+        ''' <summary>Avanzamento 0-100 mostrato dalla barra.</summary>
+        Public Property Percent() As Single
+            Get
+                Return mPercent
+            End Get
+            Set(ByVal value As Single)
+                mPercent = Math.Max(0, Math.Min(100, value))
+                sulThreadForm(AddressOf aggiorna)
+            End Set
+        End Property
+
+        ''' <summary>Aspetto della finestra alla prossima Show senza opzioni.</summary>
+        Public Property Options() As WindowOptions
+            Get
+                Return mOptions
+            End Get
+            Set(ByVal value As WindowOptions)
+                mOptions = value
+                sulThreadForm(AddressOf aggiorna)
+            End Set
+        End Property
+
+#End Region
+
+#Region "Apertura e chiusura"
+        Public Sub Show(ByVal text As String)
+            Show(text, mOptions)
+        End Sub
+
+        ''' <summary>
+        ''' Apre (o aggiorna, se già aperta) la finestra con il messaggio e le opzioni date.
+        ''' Con WindowOptions.None non mostra nulla.
+        ''' </summary>
+        Public Sub Show(ByVal text As String, ByVal options As WindowOptions)
+            mText = If(text, String.Empty)
+            mOptions = options
+            If options = WindowOptions.None Then Return
+            If mForm IsNot Nothing AndAlso Not mForm.IsDisposed AndAlso mForm.InvokeRequired Then
+                mForm.BeginInvoke(New Action(Of String, WindowOptions)(AddressOf Show), text, options)
+                Return
+            End If
+            If mForm Is Nothing OrElse mForm.IsDisposed Then
+                mForm = New frmStatus()
+                mForm.StartPosition = FormStartPosition.CenterScreen
+                mForm.ShowInTaskbar = False
+                mForm.TopMost = True
+            End If
+            aggiorna()
+            If (options And WindowOptions.Modal) = WindowOptions.Modal AndAlso mDisabilitate.Count = 0 Then
+                For Each f As Form In Application.OpenForms
+                    If f IsNot mForm AndAlso f.Enabled Then mDisabilitate.Add(f)
+                Next
+                For Each f As Form In mDisabilitate
+                    f.Enabled = False
+                Next
+            End If
+            If Not mForm.Visible Then mForm.Show()
+            mForm.BringToFront()
+        End Sub
+
+        ''' <summary>Chiude la finestra e riabilita le finestre bloccate.</summary>
+        Public Sub Close()
+            If mForm IsNot Nothing AndAlso Not mForm.IsDisposed AndAlso mForm.InvokeRequired Then
+                mForm.BeginInvoke(New MethodInvoker(AddressOf Close))
+                Return
+            End If
+            For Each f As Form In mDisabilitate
+                If Not f.IsDisposed Then f.Enabled = True
+            Next
+            mDisabilitate.Clear()
+            If mForm IsNot Nothing AndAlso Not mForm.IsDisposed Then
+                mForm.Close()
+                mForm.Dispose()
+            End If
+            mForm = Nothing
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then Close()
+            MyBase.Dispose(disposing)
+        End Sub
+#End Region
+
+#Region "Funzioni private"
+        Private Sub sulThreadForm(ByVal azione As MethodInvoker)
+            If mForm Is Nothing OrElse mForm.IsDisposed Then Return
+            If mForm.InvokeRequired Then
+                mForm.BeginInvoke(azione)
+            Else
+                azione()
+            End If
+        End Sub
+
+        ''' <summary>Porta testo, barra e pulsante della finestra allo stato corrente.</summary>
+        Private Sub aggiorna()
+            If mForm Is Nothing OrElse mForm.IsDisposed Then Return
+            Dim conBarra As Boolean = (mOptions And WindowOptions.ProgressBar) = WindowOptions.ProgressBar
+            Dim conAttivita As Boolean = Not conBarra AndAlso (mOptions And WindowOptions.ActivityBar) = WindowOptions.ActivityBar
+            mForm.lblStatus.Text = mText
+            mForm.lblStatus.Visible = True
+            mForm.ProgressBar.Visible = conBarra
+            If conBarra Then mForm.ProgressBar.Value = CInt(mPercent)
+            mForm.ActBar.Visible = conAttivita
+            mForm.lblActBar.Visible = conAttivita
+            mForm.btnAnnulla.Visible = (mOptions And WindowOptions.ShowCancel) = WindowOptions.ShowCancel
+        End Sub
+
+        Private Sub mForm_Completed() Handles mForm.Completed
+            RaiseEvent Cancel(Me, EventArgs.Empty)
+        End Sub
+#End Region
+
+    End Class
+
+End Namespace

@@ -1,0 +1,47 @@
+Imports Landador.Controlli
+Imports Landador.RegularExpressions
+Imports Xunit
+
+''' <summary>Input validation of the RegExTextBox2 fields through the predefined patterns.</summary>
+Public Class RegExpTests
+
+    <Fact>
+    Public Sub IpAddressField_AcceptsDottedQuads_AndRefusesTheRest()
+        Using tb As New RegExTextBox2()
+            tb.RegExType = RegExp.Patterns.IPAddress
+            tb.Text = "192.168.0.1"
+            Assert.True(tb.IsValid)
+            For Each bad As String In New String() {"256.1.1.1", "192.168.0", "192.168.0.1a", ""}
+                tb.Text = bad
+                Assert.False(tb.IsValid, bad)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IntegerField_ChecksThePatternAndTheRange()
+        Using tb As New RegExTextBox2()
+            tb.RegExType = RegExp.Patterns.Integer
+            tb.MinValue = "0"
+            tb.MaxValue = "10"
+            tb.Text = "5"
+            Assert.True(tb.IsValid)
+            tb.Text = "11"
+            Assert.False(tb.IsValid)
+            tb.Text = "1.5"
+            Assert.False(tb.IsValid)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Patterns_HonourZeroOrOneAndMaxLength()
+        Dim nome As New Text.RegularExpressions.Regex(RegExp.GetPattern(RegExp.Patterns.nome_variabile, True, True, True, 0))
+        Assert.True(nome.IsMatch(""))
+        Assert.True(nome.IsMatch("Var_1"))
+        Assert.False(nome.IsMatch("1Var"))
+        Dim testo As New Text.RegularExpressions.Regex(RegExp.GetPattern(RegExp.Patterns.Testo, True, True, False, 3))
+        Assert.True(testo.IsMatch("abc"))
+        Assert.False(testo.IsMatch("abcd"))
+    End Sub
+
+End Class
