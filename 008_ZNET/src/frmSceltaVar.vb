@@ -1,7 +1,7 @@
 Imports ZNET.Variabili
 Imports ZNET.TestiNs
 Imports ZNET.Moduli
-Imports ZNET.Res
+Imports Res
 Public Class frmSceltaVar
     Inherits System.Windows.Forms.Form
 

@@ -1,6 +1,5 @@
 #Region " imports "
 
-Imports Res = ObnoRen.ObnoRen
 
 #End Region
 

@@ -1,6 +1,5 @@
 #Region "Import"
 
-Imports Res = Landador.Risorse.Traduzioni
 Imports Landador.COM
 Imports Landador.Controlli
 Imports Landador.RegularExpressions

@@ -1,4 +1,3 @@
-Imports Res = ObnoRen.ObnoRen
 Imports System.IO
 
 Public Class frmSalvaMovicon

@@ -1,4 +1,3 @@
-Imports Res = ObnoRen.Res
 Public Class frmStartWiz
 
     Private mEP As New ErrorProvider(Me)

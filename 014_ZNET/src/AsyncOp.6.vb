@@ -10,7 +10,6 @@ Imports Landador.Utils
 Imports Landador.FTP
 Imports Landador.Background
 Imports Landador.Testi
-Imports Res = ObnoRen.Res
 Imports ZNET.Modbus
 
 #End Region

@@ -1,4 +1,4 @@
-Imports ZNET.Res
+Imports Res
 Imports System.Windows.Forms
 Imports System.Collections.Generic
 

@@ -1,4 +1,3 @@
-Imports Res = ObnoRen.Res
 
 Namespace ZNET
 Public Class frmNote

@@ -117,9 +117,29 @@ Namespace Res
         '''<summary>
         '''  Cerca una risorsa localizzata di tipo System.Drawing.Icon simile a (Icona).
         '''</summary>
+        Public Shared ReadOnly Property IconConsole() As System.Drawing.Icon
+            Get
+                Dim obj As Object = ResourceManager.GetObject("IconConsole", resourceCulture)
+                Return CType(obj,System.Drawing.Icon)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Cerca una risorsa localizzata di tipo System.Drawing.Icon simile a (Icona).
+        '''</summary>
         Public Shared ReadOnly Property IconDataRecorder() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("IconDataRecorder", resourceCulture)
+                Return CType(obj,System.Drawing.Icon)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Cerca una risorsa localizzata di tipo System.Drawing.Icon simile a (Icona).
+        '''</summary>
+        Public Shared ReadOnly Property IconEVLETIX() As System.Drawing.Icon
+            Get
+                Dim obj As Object = ResourceManager.GetObject("IconEVLETIX", resourceCulture)
                 Return CType(obj,System.Drawing.Icon)
             End Get
         End Property
@@ -157,6 +177,16 @@ Namespace Res
         '''<summary>
         '''  Cerca una risorsa localizzata di tipo System.Drawing.Icon simile a (Icona).
         '''</summary>
+        Public Shared ReadOnly Property IconWebEditor() As System.Drawing.Icon
+            Get
+                Dim obj As Object = ResourceManager.GetObject("IconWebEditor", resourceCulture)
+                Return CType(obj,System.Drawing.Icon)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Cerca una risorsa localizzata di tipo System.Drawing.Icon simile a (Icona).
+        '''</summary>
         Public Shared ReadOnly Property IconWebFactory() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("IconWebFactory", resourceCulture)
@@ -180,6 +210,16 @@ Namespace Res
         Public Shared ReadOnly Property Info() As String
             Get
                 Return ResourceManager.GetString("Info", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Cerca una risorsa localizzata di tipo System.Drawing.Bitmap.
+        '''</summary>
+        Public Shared ReadOnly Property LogoAboutConsole() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("LogoAboutConsole", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
         
@@ -226,6 +266,16 @@ Namespace Res
         '''<summary>
         '''  Cerca una risorsa localizzata di tipo System.Drawing.Bitmap.
         '''</summary>
+        Public Shared ReadOnly Property LogoAboutWebEditor() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("LogoAboutWebEditor", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Cerca una risorsa localizzata di tipo System.Drawing.Bitmap.
+        '''</summary>
         Public Shared ReadOnly Property LogoAboutZNET() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("LogoAboutZNET", resourceCulture)
@@ -240,6 +290,24 @@ Namespace Res
             Get
                 Dim obj As Object = ResourceManager.GetObject("LogoApplet", resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Cerca una stringa localizzata.
+        '''</summary>
+        Public Shared ReadOnly Property OPCServerCLSID() As String
+            Get
+                Return ResourceManager.GetString("OPCServerCLSID", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Cerca una stringa localizzata.
+        '''</summary>
+        Public Shared ReadOnly Property OPCServerFileName() As String
+            Get
+                Return ResourceManager.GetString("OPCServerFileName", resourceCulture)
             End Get
         End Property
         
@@ -348,6 +416,15 @@ Namespace Res
         Public Shared ReadOnly Property ZNET_ID() As String
             Get
                 Return ResourceManager.GetString("ZNET_ID", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Cerca una stringa localizzata.
+        '''</summary>
+        Public Shared ReadOnly Property ZNET_InstallFolder() As String
+            Get
+                Return ResourceManager.GetString("ZNET_InstallFolder", resourceCulture)
             End Get
         End Property
         

@@ -1,4 +1,4 @@
-Imports ZNET.Res.CommonRes
+Imports Res.CommonRes
 Imports Landador.Extensions.ControlExtensions
 Imports Landador.McLog
 

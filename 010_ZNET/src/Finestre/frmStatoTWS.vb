@@ -1,4 +1,3 @@
-Imports Res = ZNET.My.Resources
 Imports Landador.Extensions
 
 Namespace Finestre

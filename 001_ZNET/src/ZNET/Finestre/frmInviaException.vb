@@ -1,4 +1,3 @@
-Imports Res = ObnoRen
 Imports System.Net.Mail
 Imports Landador.Mail
 Imports Landador.Configurazione

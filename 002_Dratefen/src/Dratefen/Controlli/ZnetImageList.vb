@@ -1,6 +1,6 @@
 Imports Landador.Controlli
 
-Namespace ZNET.Controlli
+Namespace Dratefen.Controlli
 Public Class ZnetImageList
     Inherits Landador.Controlli.ImageListBase
 
@@ -99,6 +99,32 @@ Public Class ZnetImageList
         AddIcon("Scheduler", Icons.Calendar_05)
         AddIcon("Calibration", Icons.Tools_05)
         AddIcon("Canali", Icons.Canali)
+    End Sub
+
+    ''' <summary>
+    ''' True gives the control this component's image list, False takes it away. Menus, tool and
+    ''' status strips, buttons and labels take a list; other controls are left as they are.
+    ''' </summary>
+    Public Sub SetImageList(ByVal ctrl As System.Windows.Forms.Control, ByVal val As Boolean)
+        Dim il As ImageList = Nothing
+        If val Then il = Me.ImageList
+        If TypeOf ctrl Is ToolStrip Then
+            CType(ctrl, ToolStrip).ImageList = il
+        ElseIf TypeOf ctrl Is ButtonBase Then
+            CType(ctrl, ButtonBase).ImageList = il
+        ElseIf TypeOf ctrl Is Label Then
+            CType(ctrl, Label).ImageList = il
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Shows the image added under key on a menu or toolbar item. The image is set on the item
+    ''' itself, so items of drop-down menus, whose owner holds no list, show it too. An empty or
+    ''' unknown key leaves the item without an image.
+    ''' </summary>
+    Public Sub SetImageKeyTSI(ByVal item As ToolStripItem, ByVal key As String)
+        If String.IsNullOrEmpty(key) OrElse Not Me.ImageList.Images.ContainsKey(key) Then Return
+        item.Image = Me.ImageList.Images(key)
     End Sub
 
 End Class
