@@ -1,3 +1,5 @@
+Namespace TWS5
+
 ''' <summary>
 ''' Members take implicit values 0, 1, 2 in declaration order, so reordering renumbers them.
 ''' </summary>
@@ -6,3 +8,5 @@ Public Enum AreaCodesys
     I 'Eingäng
     Q 'Ausgäng
 End Enum
+
+End Namespace

@@ -565,10 +565,10 @@ Partial Public Class AsyncOp
         ' Register 8 in the internal copy is overwritten with &HCB00 and written to the module
         ' before register 9 is read. The write must stay ahead of that read.
         moduloInterno.Registri(8).ValoreUnsigned = &HCB00
-        ScriviRegistro(moduloInterno, moduloEsterno, 8, Sv:=True)
+        ScriviRegistro(moduloInterno, moduloEsterno, 8, disconnetti:=True)
         If cancellazione() Then Exit Sub
 
-        leggiRegistro(moduloEsterno, moduloInterno, 9, 0, Sv:=True)
+        leggiRegistro(moduloEsterno, moduloInterno, 9, 0, disconnetti:=True)
         If cancellazione() Then Exit Sub
 
         ' The three voltage flags are taken from indexes 8, 9 and 10 of register 9, so they

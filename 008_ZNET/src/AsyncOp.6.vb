@@ -6,7 +6,7 @@ Imports ZNET.TestiNs
 Imports Landador.Background
 
 Partial Public Class AsyncOp
-    Inherits AsyncOperation
+    Inherits Landador.Background.AsyncOperation
 
 
 #Region "Scrivi Uscite Modulo"

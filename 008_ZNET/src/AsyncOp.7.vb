@@ -54,8 +54,8 @@ Partial Public Class AsyncOp
 
     Private Sub ScriviRegistro(
         ByVal moduloInterno As Moduli.Modulo, ByVal moduloEsterno As Moduli.Modulo,
-        ByVal indexReg As Integer, ByVal check As Boolean, ByVal offset As Integer, ByVal disconnetti As Boolean,
-        ByVal throwException As Boolean
+        ByVal indexReg As Integer, Optional ByVal check As Boolean = False, Optional ByVal offset As Integer = 0, Optional ByVal disconnetti As Boolean = True,
+        Optional ByVal throwException As Boolean = True
            )
         ' ZprogIsEthernet picks the path: HTTP variables through the gateway, or direct serial
         ' Modbus. The two paths use different address formats.
@@ -124,8 +124,8 @@ Partial Public Class AsyncOp
     End Sub
     Public Sub ScriviRegistri(
         ByVal moduloInterno As Moduli.Modulo, ByVal moduloEsterno As Moduli.Modulo,
-        ByVal reg As Integer, ByVal numReg As Integer, ByVal check As Boolean,
-        ByVal offset As Integer, ByVal disconnetti As Boolean, ByVal throwException As Boolean
+        ByVal reg As Integer, ByVal numReg As Integer, Optional ByVal check As Boolean = False,
+        Optional ByVal offset As Integer = 0, Optional ByVal disconnetti As Boolean = True, Optional ByVal throwException As Boolean = True
            )
         If mTWS.Opzioni.ZprogIsEthernet Then
             If check Then checkModulo(moduloEsterno, disconnetti)
@@ -247,16 +247,6 @@ Partial Public Class AsyncOp
             mStato.Show(mProgressString, WindowOptions.Abortable)
         End If
     End Sub
-
-    ''' <summary>
-    ''' ConfigNonPresente covers a missing file or folder and, for the project check, a system.xml
-    ''' that points elsewhere.
-    ''' </summary>
-    Public Enum DownloadConfigEnum
-        OK
-        ConfigNonPresente
-        ErrPassword
-    End Enum
 
     Public Function CheckZnetProject(user As String, password As String) As DownloadConfigEnum
         OnLog("Check ZnetProject ...")

@@ -119,6 +119,17 @@ Partial Public Class AsyncOp
             Return mVersioneResult
         End Get
     End Property
+    ''' <summary>
+    ''' True when the operation addresses the master module, which ComSer reaches with the master
+    ''' port settings. The module catalogue of this version holds no master module, so no
+    ''' operation addresses one.
+    ''' </summary>
+    Public ReadOnly Property IsModuloMaster() As Boolean
+        Get
+            Return False
+        End Get
+    End Property
+
     Public ReadOnly Property ErrorOrCancel() As Boolean
         Get
             Return mErrorOrCancel
@@ -263,7 +274,7 @@ Partial Public Class AsyncOp
         End With
     End Sub
 
-    Private Sub checkModulo(ByVal m As Modulo, ByVal disconnetti As Boolean)
+    Private Sub checkModulo(ByVal m As Modulo, Optional ByVal disconnetti As Boolean = True)
         '----------------------------------------------------------
         'controllo se modulo è lo stesso della configurazione o fw updated
         Dim versioneZnet As Integer
@@ -524,7 +535,7 @@ Partial Public Class AsyncOp
     End Sub
 
 #Region "LeggiRegistro"
-    Private Sub leggiRegistro(ByVal moduloEsterno As Modulo, ByVal moduloInterno As Modulo, ByVal indexReg As Integer, ByVal offset As Integer, ByVal check As Boolean, ByVal disconnetti As Boolean)
+    Private Sub leggiRegistro(ByVal moduloEsterno As Modulo, ByVal moduloInterno As Modulo, ByVal indexReg As Integer, Optional ByVal offset As Integer = 0, Optional ByVal check As Boolean = False, Optional ByVal disconnetti As Boolean = True)
         'legge il registro indicato del modulo registro resti l'indirizzo interno
         If mTWS.Opzioni.ZprogIsEthernet Then '-------------- tu5, pannello, bridge, altri server
             Dim param(0) As String
@@ -572,7 +583,7 @@ Partial Public Class AsyncOp
         End If
     End Sub
 
-    Private Sub leggiRegistri(ByVal moduloEsterno As Modulo, ByVal moduloInterno As Modulo, ByVal indexReg As Integer, ByVal numero As Integer, ByVal check As Boolean, ByVal disconnetti As Boolean)
+    Private Sub leggiRegistri(ByVal moduloEsterno As Modulo, ByVal moduloInterno As Modulo, ByVal indexReg As Integer, ByVal numero As Integer, Optional ByVal check As Boolean = False, Optional ByVal disconnetti As Boolean = True)
         'legge il registro indicato del modulo registro resti l'indirizzo interno
         Dim i As Integer
 

@@ -82,6 +82,60 @@ Public Module Config
         T201DCHxxxMU = 138
         Z4RTD2SI = 164
         LAST = 165
+
+        ' Names other screens use for the values above.
+        ZSemGeneric = GENERICO
+        ModuloGenerico = GENERICO
+        TipoGenerico = GENERICO
+        TipoGenericoUtente = USER
+        NonValido = NONE
+        T201S6001 = S6001
+
+        ' Devices read and written by register layout only (AsyncOp.AggiornaDatiModulo): no
+        ' catalogue entry ships for them, so their codes follow LAST. A _V1 kind is the same code
+        ' one version up (Versione * 255 + Tipo).
+        CLM_MINI_A = 166
+        Z_TWS1 = 167
+        Z_TWS1_485 = 168
+        Z_TWS1_WIFI = 169
+        Z_TWCAN = 170
+        Z_PASS8WIFI_IO = 171
+        Z_TWS1_WIFI_H = 172
+        Z_TWS1_WIFI_IO_H = 173
+        CLM_M_CAR_P = 174
+        Z_PASS_X = 175
+        Z_PASS_X_WIFI_H = 176
+        Z_PASS_X_WIFI_IO_H = 177
+        TWS1_WIFI_IO_HS = 178
+        uMG1500x = 179
+        T201_SERIES = 180
+        Z_PASS8S = 181
+        TWS4_RTU_T201 = 182
+        PLC_VPA = 183
+        PLC_VPA_GMO = 184
+        Inverter = 185
+        Melcal = 186
+        TWS1_WIFI_IO_HSI = 187
+        TWS4IO_WIFI_DIgraySonda = 188
+        TWS4IO_WIFI_1T = 189
+        MilleGB = 190
+        Modbus_ID16_WiFi = 191
+        miniDPX234 = 192
+        miniPLC = 193
+        MiniPLC_V2 = 194
+        miniPLC_WIFI_HS = 195
+        uMG2000_Arg = 196
+        Inverter_TPG = 197
+        PASSX_TWS4 = 198
+        Z8NTBF_3x0_10V = 199
+        Z8NTBF_3x20ma = 200
+        Z8NTBF_3x4_20ma = 201
+        keyPLC_User = 202
+        CLM_M_CAR_P_V1 = 255 + CLM_M_CAR_P
+        Z_PASS_X_WIFI_IO_H_V1 = 255 + Z_PASS_X_WIFI_IO_H
+        uMG1500x_V1 = 255 + uMG1500x
+        T201_SERIES_V1 = 255 + T201_SERIES
+        Z_PASS8S_V1 = 255 + Z_PASS8S
     End Enum
 
     ''' <summary>
@@ -123,6 +177,13 @@ Public Module Config
     Public ReadOnly Property ParametriPsMaster() As ParametriCOMSeriale
         Get
             Return mParametriPsMaster
+        End Get
+    End Property
+
+    ''' <summary>Serial settings used when the modules are reached through a modem (ComSer.ConnettiModem).</summary>
+    Public ReadOnly Property ParametriPsModem() As ParametriCOMSeriale
+        Get
+            Return mParametriPsModem
         End Get
     End Property
 
@@ -171,6 +232,19 @@ Public Module Config
         End Get
         Set(ByVal Value As Boolean)
             mCheckUpdate = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' True when the program checks the software licence instead of the dongle. Saved in the
+    ''' settings file with the other options.
+    ''' </summary>
+    Public Property SoftwareLicence() As Boolean
+        Get
+            Return mSoftwareLicence
+        End Get
+        Set(ByVal value As Boolean)
+            mSoftwareLicence = value
         End Set
     End Property
 
@@ -324,6 +398,7 @@ Public Module Config
     Private mParametriPsSlave As New ParametriCOMSeriale
     Private mParametriPsMaster As New ParametriCOMSeriale
     Private mParametriPsJack As New ParametriCOMSeriale
+    Private mParametriPsModem As New ParametriCOMSeriale
     Private mParametriTcp As New ParametriTCP
     Private mHTMLHelp As New Landador.Configurazione.HTMLHelp(App.GetFileApp(Estensioni.HtmlHelp))
     Private mOperazioniAsincrone As AsyncOp
@@ -337,9 +412,36 @@ Public Module Config
     Private mIsModbusTCP As Boolean = False
     Private mIsJack As Boolean = False
 
+    ''' <summary>
+    ''' Kind of project. ZNET and ZNETIO are the two kinds this version creates and saves; the
+    ''' other names are the kinds the project wizards and the main form tell apart, after them.
+    ''' </summary>
     Public Enum TipiProgetto As Integer
         ZNET
         ZNETIO
+        ProgettoZnet = ZNET
+        TWS
+        TWS5
+        WizTWS5
+        PLC
+        CPU
+        RTU
+        uRTU
+        Full
+        Remote
+        NonWizard
+        ioZIMO
+        BaseIO
+        ControlUnit
+        AUTONOMO
+        MULTI_TARGET
+        FWSPLC
+        IECModMast
+        Isagraf
+        Zenon
+        ZNETSlave
+        VECCHIO
+        TALTALIN
     End Enum
 
     Private mLog As Landador.McLog.Log
@@ -354,6 +456,8 @@ Public Module Config
     Private chLanguage As String = "Language"
     Public chIsModbusTCP As String = "IsModbusTCP"
     Private chCheckUpdate As String = "CheckUpdate"
+    Private mSoftwareLicence As Boolean = False
+    Private chSoftwareLicence As String = "SoftwareLicence"
     Private chAutoscroll As String = "Autoscroll"
 
     Public Enum Languages
@@ -390,7 +494,7 @@ Public Module Config
         caricaImpostazioniGlobali(actualLanguage)
         setLanguage(Language)
         mCostante = ClsCostanti.Restore(getResourceStream("Costanti.xml"))
-        mImpostazioniModuli = Moduli.Impostazioni.Restore(getResourceStream("Moduli.xml"))
+        mImpostazioniModuli = Impostazioni.Restore(getResourceStream("Moduli.xml"))
         mTabelle = New TabelleDS
         Dim stm As Stream = getResourceStream("Tabelle.xml")
         Tabelle.ReadXml(stm)
@@ -463,6 +567,7 @@ Public Module Config
             inifile.ScriviChiave(chLanguage, mLanguage.ToString)
             inifile.ScriviChiave(chIsModbusTCP, mIsModbusTCP)
             inifile.ScriviChiave(chCheckUpdate, mCheckUpdate)
+            inifile.ScriviChiave(chSoftwareLicence, mSoftwareLicence)
             ' mLog must be set before this point. If it is not, the exception is caught and
             ' nothing is saved, because SaveFile is never reached.
             mAutoscroll = mLog.Autoscroll
@@ -475,6 +580,7 @@ Public Module Config
             mParametriPsSlave.WriteToIni(inifile, sezPSSlave)
             mParametriPsMaster.WriteToIni(inifile, sezPSMaster)
             mParametriPsJack.WriteToIni(inifile, sezPSJack)
+            mParametriPsModem.WriteToIni(inifile, sezModem)
             mParametriTcp.WriteToIni(inifile, sezTCPSlave)
             inifile.ScriviChiave(chAttesaInvioComandi, mAttesaInvioComandi)
             inifile.SaveFile()
@@ -631,6 +737,7 @@ Public Module Config
 
         mIsModbusTCP = FileIni.LeggiChiave(chIsModbusTCP, False)
         mCheckUpdate = FileIni.LeggiChiave(chCheckUpdate, True)
+        mSoftwareLicence = FileIni.LeggiChiave(chSoftwareLicence, False)
         mAutoscroll = FileIni.LeggiChiave(chAutoscroll, False)
 
         ' With actualLanguage the INI value is ignored. Only the UI culture named exactly "it"
@@ -668,6 +775,7 @@ Public Module Config
         mParametriPsSlave.ReadFromIni(FileIni, sezPSSlave)
         mParametriPsMaster.ReadFromIni(FileIni, sezPSMaster)
         mParametriPsJack.ReadFromIni(FileIni, sezPSJack)
+        mParametriPsModem.ReadFromIni(FileIni, sezModem)
         mParametriTcp.ReadFromIni(FileIni, sezTCPSlave)
         ' Defaults to 0 when the key is missing.
         mAttesaInvioComandi = FileIni.LeggiChiave(chAttesaInvioComandi, 0)
@@ -776,6 +884,16 @@ Public Module Config
                 Return Integer.Parse(GetNomeFromID(mTabelle.Baudrate, id))
         End Select
     End Function
+
+    ''' <summary>
+    ''' Items are appended from column 1 (the names), in row order, so SelectedIndex is the row
+    ''' index. The combo is not cleared first.
+    ''' </summary>
+    Public Sub CaricaCombo(ByVal cmb As ComboBox, ByVal dt As DataTable)
+        For i As Integer = 0 To dt.Rows.Count - 1
+            cmb.Items.Add(dt.Rows(i)(1))
+        Next
+    End Sub
 
     Public Function GetNomeFromID(ByVal dt As DataTable, ByVal ID As Integer) As String
         Dim dr As DataRow()
@@ -909,10 +1027,13 @@ Public Module Config
         End Set
     End Property
 
-    Public ReadOnly Property PathCodesys() As String
+    Public Property PathCodesys() As String
         Get
             Return mPathCodesys
         End Get
+        Set(ByVal Value As String)
+            mPathCodesys = Value
+        End Set
     End Property
 
     Public Property PathStraton() As String

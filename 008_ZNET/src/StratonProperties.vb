@@ -83,6 +83,8 @@ Public Class StratonProperties
         FtpSftp = 0
         Sftp = 1
         Ftp = 2
+        ''' <summary>Files go over the serial line (TWS4 mini RTU targets, no network).</summary>
+        FTPSerial = 3
     End Enum
 
 #End Region ' "FileTransferProtocol"
@@ -137,6 +139,8 @@ Public Class StratonProperties
         HttpHttps = 0
         Https = 1
         Http = 2
+        ''' <summary>No web server: the TWS4 mini RTU targets are configured over the serial line.</summary>
+        Serial = 3
     End Enum
 
 #End Region ' "WebServerProtocol"
@@ -1732,13 +1736,13 @@ Public Class StratonProperties
             ' DirectCast throw InvalidCastException.
             Dim miniRTU As Moduli.miniRTU = DirectCast(mParent.ModuloRTU1, Moduli.miniRTU)
             output &= FormatRow(miniRTU.SampleTime.ToString(), "#06 - ANx sample time (ms)")
-            output &= FormatRow(IIf(miniRTU.a_InputTypeIsCurrent(0), "1", "0").ToString(), "#07 - AN1 input type voltage(1)/current(0)")
+            output &= FormatRow(IIf(miniRTU.AI_TypeVoltage(0), "1", "0").ToString(), "#07 - AN1 input type voltage(1)/current(0)")
             output &= FormatRow(miniRTU.SamplesToAverage(0).ToString(), "#08 - AN1 Samples to average")
             output &= FormatRow(miniRTU.BeginScale(0).ToString(), "#09 - AN1 begin scale (uA/mV)")
             output &= FormatRow(miniRTU.EndScale(0).ToString(), "#10 - AN1 end scale (uA/mV)")
             output &= FormatRow(miniRTU.BeginScaleEng(0).ToString(), "#11 - AN1 eng begin scale")
             output &= FormatRow(miniRTU.EndScaleEng(0).ToString(), "#12 - AN1 eng end scale")
-            output &= FormatRow(IIf(miniRTU.a_InputTypeIsCurrent(1), "1", "0").ToString(), "#13 - AN2 input type voltage(1)/current(0)")
+            output &= FormatRow(IIf(miniRTU.AI_TypeVoltage(1), "1", "0").ToString(), "#13 - AN2 input type voltage(1)/current(0)")
             output &= FormatRow(miniRTU.SamplesToAverage(1).ToString(), "#14 - AN2 Samples to average")
             output &= FormatRow(miniRTU.BeginScale(1).ToString(), "#15 - AN2 begin scale (uA/mV)")
             output &= FormatRow(miniRTU.EndScale(1).ToString(), "#16 - AN2 end scale (uA/mV)")
@@ -1750,13 +1754,13 @@ Public Class StratonProperties
             ' makes DirectCast throw InvalidCastException.
             Dim tws As Moduli.Tws11 = DirectCast(mParent.ModuloRTU1, Moduli.Tws11)
             output &= FormatRow(tws.SampleTime.ToString(), "#06 - ANx sample time (ms)")
-            output &= FormatRow(IIf(tws.a_InputTypeIsCurrent(0), "1", "0").ToString(), "#07 - AN1 input type voltage(1)/current(0)")
+            output &= FormatRow(IIf(tws.AI_TypeVoltage(0), "1", "0").ToString(), "#07 - AN1 input type voltage(1)/current(0)")
             output &= FormatRow(tws.SamplesToAverage(0).ToString(), "#08 - AN1 Samples to average")
             output &= FormatRow(tws.BeginScale(0).ToString(), "#09 - AN1 begin scale (uA/mV)")
             output &= FormatRow(tws.EndScale(0).ToString(), "#10 - AN1 end scale (uA/mV)")
             output &= FormatRow(tws.BeginScaleEng(0).ToString(), "#11 - AN1 eng begin scale")
             output &= FormatRow(tws.EndScaleEng(0).ToString(), "#12 - AN1 eng end scale")
-            output &= FormatRow(IIf(tws.a_InputTypeIsCurrent(1), "1", "0").ToString(), "#13 - AN2 input type voltage(1)/current(0)")
+            output &= FormatRow(IIf(tws.AI_TypeVoltage(1), "1", "0").ToString(), "#13 - AN2 input type voltage(1)/current(0)")
             output &= FormatRow(tws.SamplesToAverage(1).ToString(), "#14 - AN2 Samples to average")
             output &= FormatRow(tws.BeginScale(1).ToString(), "#15 - AN2 begin scale (uA/mV)")
             output &= FormatRow(tws.EndScale(1).ToString(), "#16 - AN2 end scale (uA/mV)")

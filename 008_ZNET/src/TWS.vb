@@ -133,6 +133,9 @@ Public Class TWS
 
     Dim mTelecontrollo As Telecontrollo = New Telecontrollo(Me)
 
+    ''' <summary>Data recorder channels of the project, kept in the DR file beside the project file.</summary>
+    Dim mDR As New ZNET.DataRec.DataRecorder
+
     Dim mConnessioniS7 As New List(Of ZNET.S7.S7_Connection)
 
 
@@ -584,6 +587,25 @@ Public Class TWS
                 mCartellaProgetto = IO.Path.GetDirectoryName(mFileProgetto) & IO.Path.DirectorySeparatorChar
             End If
         End Set
+    End Property
+
+    ''' <summary>
+    ''' The data recorder settings and channels of the project (DR.exe opens the same file).
+    ''' </summary>
+    Public ReadOnly Property DR As ZNET.DataRec.DataRecorder
+        Get
+            Return mDR
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' File of the data recorder: the project file with the DR extension; empty without a project file.
+    ''' </summary>
+    Public ReadOnly Property FileProgettoDR As String
+        Get
+            If String.IsNullOrEmpty(mFileProgetto) Then Return String.Empty
+            Return Path.ChangeExtension(mFileProgetto, Res.CommonRes.ZNET_EXT_DR)
+        End Get
     End Property
 
     ''' <summary> 
@@ -1899,6 +1921,9 @@ Public Class TWS
 
         salvaFiles()
 
+        ' The recorder is written once it holds channels or already has its file.
+        If mDR.Tabelle.Channels.Count > 0 OrElse IO.File.Exists(FileProgettoDR) Then mDR.Save(FileProgettoDR)
+
         mLog.FileINI = file
         mLog.SalvaImpostazioni()
         ' Clearing the flag raises Modified once more.
@@ -2488,6 +2513,14 @@ Public Class TWS
                 ' The field is set directly, so no Modified event is raised at the end of a load.
                 mModificato = False
 
+            End If
+
+            ' The project's data recorder, when it has one; otherwise an empty recorder for this file.
+            If IO.File.Exists(FileProgettoDR) Then
+                mDR = ZNET.DataRec.DataRecorder.Restore(FileProgettoDR)
+            Else
+                mDR = New ZNET.DataRec.DataRecorder
+                mDR.File = FileProgettoDR
             End If
 
         Catch ex As Exception
@@ -3504,6 +3537,15 @@ Public Class TWS
 
     End Enum
 
+    ''' <summary>
+    ''' RTU module built into the PA mini (102) and micro (103) TWS4 models. No catalogue entry
+    ''' ships for them, so AggiungiModulo answers with TipoModuloNonGestito.
+    ''' </summary>
+    Public Enum ModuleType
+        RTU1_102 = -211
+        RTU1_103 = -212
+    End Enum
+
     Public Enum ReadResults
         OK
         Cancel
@@ -3541,6 +3583,20 @@ Public Class TWS
         R_PASS_S = 16
         Z_TWS4_RT = 17
         Z_PASS2S_RT = 18
+        ' Targets the new-project wizard and the TWS4 pages offer; TWS_NONE is a project without
+        ' a target (I/O modules only).
+        TWS_NONE = 0
+        Cnt_4C_RTU = 19
+        Cnt_TCP_RTU = 20
+        Cnt_TWS3_RTU = 21
+        TWS4_Mach4K_RTU = 22
+        PA_Mini_102 = 23
+        PA_Micro_103 = 24
+        TWS_T411viewCDS = 25
+        TWS_T411viewCDS_EC = 26
+        TWS_T411viewCDS_EP = 27
+        TWS_TMLIB = 28
+        TWS_TMV2 = 29
     End Enum
 
 

@@ -576,7 +576,7 @@ Public Class Tws5Properties
     ''' uni is "0" for UniGateway and "1" for zGateway. It is appended as text, not added as a
     ''' number.
     ''' </summary>
-    Private Function getMapCodesys(ByVal map As Integer, ByVal areaCodesys As AreaCodesys, ByVal isUni As Boolean) As String
+    Private Function getMapCodesys(ByVal map As Integer, ByVal areaCodesys As TWS5.AreaCodesys, ByVal isUni As Boolean) As String
         Dim str As String = String.Empty
         Dim rangeOffset As Integer = 0
         If areaCodesys = Tws5.AreaCodesys.M Then rangeOffset = CODESYS_COIL_OFFSET

@@ -1,3 +1,4 @@
+Namespace Finestre
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class ctlImpVarLogGroup
     Inherits System.Windows.Forms.UserControl
@@ -159,3 +160,4 @@ Partial Class ctlImpVarLogGroup
     Friend WithEvents cmbSeparatoreDecimale As ComboBox
     Friend WithEvents btnVariabileTrigger As Button
 End Class
+End Namespace

@@ -1,3 +1,5 @@
+Imports Landador.Extensions
+Namespace Finestre
 Public Class ctlImpVarLogGroup
     Private mTws As TWS
     Private mIndex As Integer
@@ -158,3 +160,4 @@ Public Class ctlImpVarLogGroup
         End If
     End Sub
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Finestre
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlLogFormat
     Inherits System.Windows.Forms.UserControl
@@ -90,3 +91,4 @@ Partial Class ctlLogFormat
     Friend WithEvents lblFormatoData As System.Windows.Forms.Label
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Finestre
 Public Class ctlLogFormat
     Private mTws As TWS
     Private mEP As New ErrorProvider(Me)
@@ -57,3 +58,4 @@ Public Class ctlLogFormat
 #End Region
 
 End Class
+End Namespace

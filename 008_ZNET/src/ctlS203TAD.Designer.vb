@@ -1,3 +1,5 @@
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlS203TAD
     Inherits System.Windows.Forms.UserControl
@@ -837,3 +839,4 @@ Partial Class ctlS203TAD
     Friend WithEvents lblStopBit As System.Windows.Forms.Label
 
 End Class
+End Namespace

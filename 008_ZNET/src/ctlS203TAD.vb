@@ -1,3 +1,7 @@
+Imports Landador.Extensions
+Imports Landador.Utils
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 ''' <summary>
 ''' Panel that shows an S203TAD module in the controls and writes them back. Most fields are
 ''' exchanged as plain combo indexes, so the item order in each combo is part of the stored format.
@@ -32,33 +36,33 @@ Public Class ctlS203TAD
         mDTFaseRitrasmessa1 = CType(Config.TabLingua.S203TAD_FaseRit, DataTable).Copy
         mDTFaseRitrasmessa2 = CType(Config.TabLingua.S203TAD_FaseRit, DataTable).Copy
 
-        Config.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate6)
+        ControlUtils.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate6)
         cmbStopBit.Items.Add("1")
         cmbStopBit.Items.Add("2")
 
-        Config.SetDataSourceCombo(cmbModel, Config.Tabelle.S203TAD_Type)
-        Config.SetDataSourceCombo(cmbInsertionType, Config.TabLingua.S203TAD_InputType)
+        ControlUtils.SetDataSourceCombo(cmbModel, Config.Tabelle.S203TAD_Type)
+        ControlUtils.SetDataSourceCombo(cmbInsertionType, Config.TabLingua.S203TAD_InputType)
 
         cmbTA.Items.Add(Landador.Testi.TestiComuni.No)
         cmbTA.Items.Add(Landador.Testi.TestiComuni.Si)
         cmbTV.Items.Add(Landador.Testi.TestiComuni.No)
         cmbTV.Items.Add(Landador.Testi.TestiComuni.Si)
 
-        Config.SetDataSourceCombo(cmbPowerFrequency, Config.TabLingua.Z203_1_Frequenza)
+        ControlUtils.SetDataSourceCombo(cmbPowerFrequency, Config.TabLingua.Z203_1_Frequenza)
 
-        Config.SetDataSourceCombo(cmbFaseRitrasmessa, mDTFaseRitrasmessa1)
-        Config.SetDataSourceCombo(cmbEnergyRatio, Config.Tabelle.S203TAD_Udm)
-        Config.SetDataSourceCombo(cmbRetrasmission, Config.TabLingua.S203TAD_Ritrasmessa)
-        Config.SetDataSourceCombo(cmbOutputType, Config.TabLingua.S203TAD_OutputType)
+        ControlUtils.SetDataSourceCombo(cmbFaseRitrasmessa, mDTFaseRitrasmessa1)
+        ControlUtils.SetDataSourceCombo(cmbEnergyRatio, Config.Tabelle.S203TAD_Udm)
+        ControlUtils.SetDataSourceCombo(cmbRetrasmission, Config.TabLingua.S203TAD_Ritrasmessa)
+        ControlUtils.SetDataSourceCombo(cmbOutputType, Config.TabLingua.S203TAD_OutputType)
 
-        Config.SetDataSourceCombo(cmbLogicDO, Config.TabLingua.S203TAD_LogicDO)
-        Config.SetDataSourceCombo(cmbFunzioneDO, Config.TabLingua.S203TAD_FunzioneDO)
-        Config.SetDataSourceCombo(cmbDOCounter, Config.TabLingua.S203TAD_CounterDO)
-        Config.SetDataSourceCombo(cmbDOPhase, mDTFaseRitrasmessa2)
+        ControlUtils.SetDataSourceCombo(cmbLogicDO, Config.TabLingua.S203TAD_LogicDO)
+        ControlUtils.SetDataSourceCombo(cmbFunzioneDO, Config.TabLingua.S203TAD_FunzioneDO)
+        ControlUtils.SetDataSourceCombo(cmbDOCounter, Config.TabLingua.S203TAD_CounterDO)
+        ControlUtils.SetDataSourceCombo(cmbDOPhase, mDTFaseRitrasmessa2)
 
         cmbLanguage.Items.Add("Inglese - English")
         cmbLanguage.Items.Add("Italiano - Italian")
-        Config.SetDataSourceCombo(cmbDisplayMode, Config.TabLingua.S203TAD_DisplayMode)
+        ControlUtils.SetDataSourceCombo(cmbDisplayMode, Config.TabLingua.S203TAD_DisplayMode)
 
         ' When the BloccoBaudrate option is set, the baud rate is shown but cannot be edited.
         cmbBaudRate.Enabled = Not mTws.Opzioni.BloccoBaudrate
@@ -71,7 +75,7 @@ Public Class ctlS203TAD
     <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
     <System.ComponentModel.Browsable(False)> _
-    Public ReadOnly Property OpAsincrona() As AsyncOp Implements IctlModulo.OpAsincrona
+    Public ReadOnly Property OpAsincrona() As AsyncOp
         Get
             ' In the designer this returns Nothing, so the shared asynchronous-operations object
             ' is never touched at design time.
@@ -95,11 +99,11 @@ Public Class ctlS203TAD
             .BaudRate = cmbBaudRate.SelectedValue
             .IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
             If rbNessuna.Checked Then
-                .Parità = 0
+                .Parity = 0
             ElseIf rbPari.Checked Then
-                .Parità = 1
+                .Parity = 1
             Else
-                .Parità = 2
+                .Parity = 2
             End If
             ' Index 0 means 1 stop bit and index 1 means 2 stop bits.
             .StopBits = cmbStopBit.SelectedIndex
@@ -151,11 +155,11 @@ Public Class ctlS203TAD
             ' energia
             Select Case cmbEnergyRatio.SelectedIndex
                 Case 0
-                    .ENERGY_RATIO = 1
+                    .ACTIVE_ENERGY_RATIO = 1
                 Case 1
-                    .ENERGY_RATIO = 1000
+                    .ACTIVE_ENERGY_RATIO = 1000
                 Case 2
-                    .ENERGY_RATIO = 1000000
+                    .ACTIVE_ENERGY_RATIO = 1000000
             End Select
             .LogicDO = cmbLogicDO.SelectedIndex
             ' Stored as Single. ModuloToCtl treats exactly 0F as "no energy pulse".
@@ -171,8 +175,8 @@ Public Class ctlS203TAD
         With CType(m, ZNET.Moduli.S203TAD)
 
             cmbBaudRate.SelectedValue = .BaudRate
-            Config.SetNumericUpDownValue(txtIndirizzoLetto, .IndirizzoReg)
-            Select Case .Parità
+            txtIndirizzoLetto.SetValue(.IndirizzoReg)
+            Select Case .Parity
                 Case 0
                     rbNessuna.Checked = True
                 Case 1
@@ -195,8 +199,8 @@ Public Class ctlS203TAD
                 cmbTA.SelectedIndex = 0
             End If
 
-            Config.SetNumericUpDownValue(txtCT_Ratio, .CT_Ratio)
-            Config.SetNumericUpDownValue(txtTV_Ratio, .TV_Ratio)
+            txtCT_Ratio.SetValue(.CT_Ratio)
+            txtTV_Ratio.SetValue(.TV_Ratio)
             ' A TV ratio of exactly 1 means no TV. Index 0 forces the value back to 1, so this
             ' never alters the ratio just loaded.
             If .TV_Ratio = 1 Then cmbTV.SelectedIndex = 0 Else cmbTV.SelectedIndex = 1
@@ -204,24 +208,24 @@ Public Class ctlS203TAD
 
 
             'tarature correnti
-            Config.SetNumericUpDownValue(txtTUCorrenteFaseA, .TARATURE_CURRENT_A)
-            Config.SetNumericUpDownValue(txtTUCorrenteFaseB, .TARATURE_CURRENT_B)
-            Config.SetNumericUpDownValue(txtTUCorrenteFaseC, .TARATURE_CURRENT_C)
+            txtTUCorrenteFaseA.SetValue(.TARATURE_CURRENT_A)
+            txtTUCorrenteFaseB.SetValue(.TARATURE_CURRENT_B)
+            txtTUCorrenteFaseC.SetValue(.TARATURE_CURRENT_C)
 
             ' tarature tensioni
-            Config.SetNumericUpDownValue(txtTUTensioneFaseA, .TARATURE_VOLTAGE_A)
-            Config.SetNumericUpDownValue(txtTUTensioneFaseB, .TARATURE_VOLTAGE_B)
-            Config.SetNumericUpDownValue(txtTUTensioneFaseC, .TARATURE_VOLTAGE_C)
+            txtTUTensioneFaseA.SetValue(.TARATURE_VOLTAGE_A)
+            txtTUTensioneFaseB.SetValue(.TARATURE_VOLTAGE_B)
+            txtTUTensioneFaseC.SetValue(.TARATURE_VOLTAGE_C)
 
             ' analogica
             cmbFaseRitrasmessa.SelectedIndex = .FaseRitrasmessa
             ' If the index changes, the handler resets the input scale to defaults. That is why
             ' the stored scales are loaded after it.
             cmbRetrasmission.SelectedIndex = .Retrasmission
-            Config.SetNumericUpDownValue(txtISI, .StartScaleIN)
-            Config.SetNumericUpDownValue(txtFSI, .EndScaleIN)
-            Config.SetNumericUpDownValue(txtISU, .StartScaleOUT)
-            Config.SetNumericUpDownValue(txtFSU, .EndScaleOUT)
+            txtISI.SetValue(.StartScaleIN)
+            txtFSI.SetValue(.EndScaleIN)
+            txtISU.SetValue(.StartScaleOUT)
+            txtFSU.SetValue(.EndScaleOUT)
 
             ' determino la selezione precedente
             If .OUTPUT_TYPE = 0 Then
@@ -245,7 +249,7 @@ Public Class ctlS203TAD
 
 
             ' energia
-            Select Case .ENERGY_RATIO
+            Select Case .ACTIVE_ENERGY_RATIO
                 Case 1000
                     cmbEnergyRatio.SelectedIndex = 1
                 Case 1000000
@@ -262,7 +266,7 @@ Public Class ctlS203TAD
             Else
                 cmbFunzioneDO.SelectedIndex = 1
             End If
-            Config.SetNumericUpDownValue(txtDOEnergyRatio, .DO_ENERGY_RATIO)
+            txtDOEnergyRatio.SetValue(.DO_ENERGY_RATIO)
             cmbDOCounter.SelectedIndex = .DO_COUNTER
             cmbDOPhase.SelectedIndex = .DO_PHASE
 
@@ -479,7 +483,7 @@ Public Class ctlS203TAD
         ' before sending.
         Dim mod2 As ZNET.Moduli.Modulo = mModulo.GetNewModulo()
         CtlToModulo(mod2)
-        OpAsincrona.BeginWriteConfigModulo(mModulo, mod2, 64, True)
+        OpAsincrona.BeginWriteConfigModulo(mModulo, mod2)
     End Sub
 
     Private Sub btnReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReset.Click
@@ -495,3 +499,4 @@ Public Class ctlS203TAD
     End Sub
 
 End Class
+End Namespace

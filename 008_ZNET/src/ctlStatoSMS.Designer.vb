@@ -1,3 +1,4 @@
+Namespace Finestre
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlStatoSMS
     Inherits System.Windows.Forms.UserControl
@@ -196,3 +197,4 @@ Partial Class ctlStatoSMS
     Friend WithEvents lblBordo As Landador.Controlli.LabelEx
 
 End Class
+End Namespace

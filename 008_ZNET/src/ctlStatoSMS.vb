@@ -2,6 +2,7 @@ Imports Landador.Controlli
 Imports Landador.Utils
 Imports Landador.Extensions
 Imports ZNET.TestiNs
+Namespace Finestre
 
 Public Class ctlStatoSMS
 
@@ -166,3 +167,4 @@ Public Class ctlStatoSMS
 #End Region
 
 End Class
+End Namespace

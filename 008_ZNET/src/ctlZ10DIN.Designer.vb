@@ -1,3 +1,5 @@
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlZ10DIN
     Inherits System.Windows.Forms.UserControl
@@ -292,3 +294,4 @@ Partial Class ctlZ10DIN
 
 
 End Class
+End Namespace

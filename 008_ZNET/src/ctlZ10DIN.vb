@@ -1,5 +1,8 @@
+Imports Landador.Utils
+Imports ZNET.Controlli
 Imports ZNET.Moduli
 Imports ZNET.TestiNs
+Namespace Moduli.Controlli
 
 Public Class ctlZ10DIN
     Implements IctlModulo
@@ -8,14 +11,14 @@ Public Class ctlZ10DIN
     Private mTws As TWS
     Private mLog As Landador.McLog.Log
 
-    Private mModulo As Moduli.Modulo
+    Private mModulo As Global.ZNET.Moduli.Modulo
     Private dtTipoMisura1 As DataTable
     Private dtTipoMisura2 As DataTable
 
 #End Region
 
 #Region "Costruttore"
-    Public Sub New(ByVal t As TWS, ByVal m As Moduli.Modulo, ByVal l As Landador.McLog.Log)
+    Public Sub New(ByVal t As TWS, ByVal m As Global.ZNET.Moduli.Modulo, ByVal l As Landador.McLog.Log)
         ' Chiamata richiesta da Progettazione Windows Form.
         InitializeComponent()
 
@@ -23,15 +26,15 @@ Public Class ctlZ10DIN
         mLog = l
         mModulo = m
 
-        Config.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate)
+        ControlUtils.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate)
 
         ' Separate copies keep the two combos from sharing one binding position, which would tie
         ' their selections together.
         dtTipoMisura1 = Config.TabLingua.TipoMisura10DIN.Copy
         dtTipoMisura2 = Config.TabLingua.TipoMisura10DIN.Copy
 
-        Config.SetDataSourceCombo(cmbTipoMisura1, dtTipoMisura1)
-        Config.SetDataSourceCombo(cmbTipoMisura2, dtTipoMisura2)
+        ControlUtils.SetDataSourceCombo(cmbTipoMisura1, dtTipoMisura1)
+        ControlUtils.SetDataSourceCombo(cmbTipoMisura2, dtTipoMisura2)
 
         ' riempio le combo degli ingressi
         cmbIngresso1.Items.Add(TestiLoc.frmModuli.Nessuno)
@@ -43,7 +46,7 @@ Public Class ctlZ10DIN
             cmbIngresso2.Items.Add(i)
         Next
 
-        Config.SetDataSourceCombo(cmbTotIng9_10, Config.TabLingua.Totalizzatori10DIN)
+        ControlUtils.SetDataSourceCombo(cmbTotIng9_10, Config.TabLingua.Totalizzatori10DIN)
         cmbBaudRate.Enabled = Not mTws.Opzioni.BloccoBaudrate
 
         ' This needs every combo to be filled first.
@@ -68,8 +71,8 @@ Public Class ctlZ10DIN
 
 #Region "Public"
     ' copia i dati dalla billetta al modulo
-    Public Sub CtlToModulo(ByVal m As Moduli.Modulo) Implements Moduli.IctlModulo.CtlToModulo
-        Dim mm As Moduli.Z10DIN
+    Public Sub CtlToModulo(ByVal m As Global.ZNET.Moduli.Modulo) Implements IctlModulo.CtlToModulo
+        Dim mm As Global.ZNET.Moduli.Z10DIN
         Dim i As Integer
 
         mm = m
@@ -81,14 +84,14 @@ Public Class ctlZ10DIN
         ' FILTRO
         mm.Registri(18).Valore = Short.Parse(txtFiltro.Text)
 
-        mm.Flag(Moduli.Z10DIN.EPRFLG.CountersInvert) = chkIngressiNegati.Checked
-        mm.Flag(Moduli.Z10DIN.EPRFLG.CounterDownCount) = chkConteggioIndietro.Checked
-        mm.Flag(Moduli.Z10DIN.EPRFLG.ResponseDelay) = chkRitardoRisposta.Checked
-        mm.Flag(Moduli.Z10DIN.EPRFLG.AutoZeroInput) = chkAutoAzzeramento.Checked
+        mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.IngressiInvertiti) = chkIngressiNegati.Checked
+        mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.ConteggioIndietro) = chkConteggioIndietro.Checked
+        mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.RitardoRisposta) = chkRitardoRisposta.Checked
+        mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.AutoAzzeramento) = chkAutoAzzeramento.Checked
 
         ' The parity flag is on unless none is selected. The odd flag is on only for odd parity.
-        mm.Flag(Moduli.Z10DIN.EPRFLG.Parity) = Not rbNessuna.Checked
-        mm.Flag(Moduli.Z10DIN.EPRFLG.OddParity) = rbDispari.Checked
+        mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.ParityAttiva) = Not rbNessuna.Checked
+        mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.ParityDispari) = rbDispari.Checked
 
         ' codifica ingressi 9 e 10
         mm.Registri(17).Valore = cmbIngresso1.SelectedIndex + CInt(cmbTipoMisura1.SelectedValue) * &H10 + cmbIngresso2.SelectedIndex * &H100 + CInt(cmbTipoMisura2.SelectedValue) * &H1000
@@ -96,14 +99,14 @@ Public Class ctlZ10DIN
         For i = 0 To 4
             ' Each of the five flags is set only when the combo value equals i + 1, so at most one
             ' is on, and a value of 0 clears all five.
-            mm.Flag(Moduli.Z10DIN.EPRFLG.Sampled1MinCntr3 + i) = CInt(cmbTotIng9_10.SelectedValue) = i + 1
+            mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.Tot9_10_1 + i) = CInt(cmbTotIng9_10.SelectedValue) = i + 1
         Next
 
     End Sub
 
     ' copia i dati del modulo nella billetta
-    Public Sub ModuloToCtl(ByVal m As Moduli.Modulo) Implements Moduli.IctlModulo.ModuloToCtl
-        Dim mm As Moduli.Z10DIN
+    Public Sub ModuloToCtl(ByVal m As Global.ZNET.Moduli.Modulo) Implements IctlModulo.ModuloToCtl
+        Dim mm As Global.ZNET.Moduli.Z10DIN
         Dim i As Integer
 
         mm = m
@@ -115,13 +118,13 @@ Public Class ctlZ10DIN
         cmbBaudRate.SelectedValue = mm.BaudRate
         txtIndirizzoLetto.Text = mm.IndirizzoReg.ToString
         txtFiltro.Text = mm.Registri(18).Valore.ToString
-        chkIngressiNegati.Checked = mm.Flag(Moduli.Z10DIN.EPRFLG.CountersInvert)
-        chkConteggioIndietro.Checked = mm.Flag(Moduli.Z10DIN.EPRFLG.CounterDownCount)
-        chkRitardoRisposta.Checked = mm.Flag(Moduli.Z10DIN.EPRFLG.ResponseDelay)
-        chkAutoAzzeramento.Checked = mm.Flag(Moduli.Z10DIN.EPRFLG.AutoZeroInput)
+        chkIngressiNegati.Checked = mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.IngressiInvertiti)
+        chkConteggioIndietro.Checked = mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.ConteggioIndietro)
+        chkRitardoRisposta.Checked = mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.RitardoRisposta)
+        chkAutoAzzeramento.Checked = mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.AutoAzzeramento)
 
-        If mm.Flag(Moduli.Z10DIN.EPRFLG.Parity) Then
-            If mm.Flag(Moduli.Z10DIN.EPRFLG.OddParity) Then
+        If mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.ParityAttiva) Then
+            If mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.ParityDispari) Then
                 rbDispari.Checked = True
             Else
                 rbPari.Checked = True
@@ -147,7 +150,7 @@ Public Class ctlZ10DIN
         cmbTotIng9_10.SelectedIndex = 0
         ' The first set flag wins. If none is set, index 0 stays selected.
         For i = 0 To 4
-            If mm.Flag(Moduli.Z10DIN.EPRFLG.Sampled1MinCntr3 + i) Then
+            If mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.Tot9_10_1 + i) Then
                 cmbTotIng9_10.SelectedValue = i + 1
                 Exit For
             End If
@@ -156,7 +159,7 @@ Public Class ctlZ10DIN
 #End Region
 
 #Region "Property"
-    Public ReadOnly Property IsOK() As Boolean Implements Moduli.IctlModulo.IsOK
+    Public ReadOnly Property IsOK() As Boolean Implements IctlModulo.IsOK
         Get
             Return True
         End Get
@@ -199,7 +202,7 @@ Public Class ctlZ10DIN
     End Sub
 
     Private Sub btnLeggiConfig_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnLeggiConfig.Click
-        Dim benModulo As Moduli.Modulo = mModulo.GetNewModulo
+        Dim benModulo As Global.ZNET.Moduli.Modulo = mModulo.GetNewModulo
         OpAsincrona.BeginReadConfigModulo(mModulo, benModulo)
         ' The controls are reloaded only when ModuloResult is set. Otherwise they are left as they
         ' were.
@@ -207,10 +210,10 @@ Public Class ctlZ10DIN
     End Sub
 
     Private Sub btnInviaConfig_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnInviaConfig.Click
-        Dim benModulo As Moduli.Modulo = mModulo.GetNewModulo
+        Dim benModulo As Global.ZNET.Moduli.Modulo = mModulo.GetNewModulo
         ' The controls fill a new module, so mModulo is not modified here.
         CtlToModulo(benModulo)
-        OpAsincrona.BeginWriteConfigModulo(mModulo, benModulo, &H40, True)
+        OpAsincrona.BeginWriteConfigModulo(mModulo, benModulo)
     End Sub
 
     Private Sub btnReset_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnReset.Click
@@ -230,3 +233,4 @@ Public Class ctlZ10DIN
 
 
 End Class
+End Namespace

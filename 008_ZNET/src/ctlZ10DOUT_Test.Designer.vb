@@ -1,3 +1,5 @@
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlZ10DOUT_Test
     Inherits System.Windows.Forms.UserControl
@@ -42,16 +44,16 @@ Partial Class ctlZ10DOUT_Test
         Me.Label31 = New System.Windows.Forms.Label()
         Me.Label32 = New System.Windows.Forms.Label()
         Me.Label33 = New System.Windows.Forms.Label()
-        Me.Uscita10 = New ZNET.CheckBoxONOFF()
-        Me.Uscita9 = New ZNET.CheckBoxONOFF()
-        Me.Uscita8 = New ZNET.CheckBoxONOFF()
-        Me.Uscita7 = New ZNET.CheckBoxONOFF()
-        Me.Uscita6 = New ZNET.CheckBoxONOFF()
-        Me.Uscita5 = New ZNET.CheckBoxONOFF()
-        Me.Uscita4 = New ZNET.CheckBoxONOFF()
-        Me.Uscita3 = New ZNET.CheckBoxONOFF()
-        Me.Uscita2 = New ZNET.CheckBoxONOFF()
-        Me.Uscita1 = New ZNET.CheckBoxONOFF()
+        Me.Uscita10 = New Global.ZNET.Controlli.CheckBoxONOFF()
+        Me.Uscita9 = New Global.ZNET.Controlli.CheckBoxONOFF()
+        Me.Uscita8 = New Global.ZNET.Controlli.CheckBoxONOFF()
+        Me.Uscita7 = New Global.ZNET.Controlli.CheckBoxONOFF()
+        Me.Uscita6 = New Global.ZNET.Controlli.CheckBoxONOFF()
+        Me.Uscita5 = New Global.ZNET.Controlli.CheckBoxONOFF()
+        Me.Uscita4 = New Global.ZNET.Controlli.CheckBoxONOFF()
+        Me.Uscita3 = New Global.ZNET.Controlli.CheckBoxONOFF()
+        Me.Uscita2 = New Global.ZNET.Controlli.CheckBoxONOFF()
+        Me.Uscita1 = New Global.ZNET.Controlli.CheckBoxONOFF()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
         Me.Label39 = New System.Windows.Forms.Label()
         Me.Label40 = New System.Windows.Forms.Label()
@@ -632,16 +634,16 @@ Partial Class ctlZ10DOUT_Test
     Friend WithEvents Label31 As System.Windows.Forms.Label
     Friend WithEvents Label32 As System.Windows.Forms.Label
     Friend WithEvents Label33 As System.Windows.Forms.Label
-    Friend WithEvents Uscita10 As ZNET.CheckBoxONOFF
-    Friend WithEvents Uscita9 As ZNET.CheckBoxONOFF
-    Friend WithEvents Uscita8 As ZNET.CheckBoxONOFF
-    Friend WithEvents Uscita7 As ZNET.CheckBoxONOFF
-    Friend WithEvents Uscita6 As ZNET.CheckBoxONOFF
-    Friend WithEvents Uscita5 As ZNET.CheckBoxONOFF
-    Friend WithEvents Uscita4 As ZNET.CheckBoxONOFF
-    Friend WithEvents Uscita3 As ZNET.CheckBoxONOFF
-    Friend WithEvents Uscita2 As ZNET.CheckBoxONOFF
-    Friend WithEvents Uscita1 As ZNET.CheckBoxONOFF
+    Friend WithEvents Uscita10 As Global.ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Uscita9 As Global.ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Uscita8 As Global.ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Uscita7 As Global.ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Uscita6 As Global.ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Uscita5 As Global.ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Uscita4 As Global.ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Uscita3 As Global.ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Uscita2 As Global.ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Uscita1 As Global.ZNET.Controlli.CheckBoxONOFF
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents Label39 As System.Windows.Forms.Label
     Friend WithEvents Label40 As System.Windows.Forms.Label
@@ -690,3 +692,4 @@ Partial Class ctlZ10DOUT_Test
     Friend WithEvents ps As Landador.Controlli.ProgressSpinning
 
 End Class
+End Namespace

@@ -1,3 +1,5 @@
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 Partial Public Class ctlZ10DOUT_Test
     Implements IctlModuloTest
 
@@ -7,11 +9,11 @@ Partial Public Class ctlZ10DOUT_Test
     ''' </summary>
     Private mTws As TWS
     Private mLog As Landador.McLog.Log
-    Private mModulo As Moduli.Modulo
+    Private mModulo As Global.ZNET.Moduli.Modulo
     Private mUsciteModificate As Boolean = False
 
 #Region "Costruttore e Load"
-    Public Sub New(ByVal t As TWS, ByVal m As Moduli.Modulo, ByVal l As Landador.McLog.Log)
+    Public Sub New(ByVal t As TWS, ByVal m As Global.ZNET.Moduli.Modulo, ByVal l As Landador.McLog.Log)
         MyBase.New()
 
         ' Chiamata richiesta da Progettazione Windows Form.
@@ -82,19 +84,19 @@ Partial Public Class ctlZ10DOUT_Test
 
     End Sub
 
-    Private Sub aggiornaDati(ByVal m As Moduli.Modulo)
+    Private Sub aggiornaDati(ByVal m As Global.ZNET.Moduli.Modulo)
 
         Try
 
-            Dim mc As Moduli.Z10DOUT = CType(m, Moduli.Z10DOUT)
+            Dim mc As Global.ZNET.Moduli.Z10DOUT = CType(m, Global.ZNET.Moduli.Z10DOUT)
             Dim ctlTest As Control
 
             With mc
                 'Status
-                ledCortocircuito.ColoreRosso = .StatusFlag(Moduli.Z10DOUT.STATUS_FLAG.Short_Circuit)
-                ledSovratemperatura.ColoreRosso = .StatusFlag(Moduli.Z10DOUT.STATUS_FLAG.Over_Temperature)
-                ledErrore.ColoreRosso = .StatusFlag(Moduli.Z10DOUT.STATUS_FLAG.Error)
-                ledSottosoglia.ColoreRosso = .StatusFlag(Moduli.Z10DOUT.STATUS_FLAG.Under_Threshold)
+                ledCortocircuito.ColoreRosso = .StatusFlag(Global.ZNET.Moduli.Z10DOUT.STATUS_FLAG.Cortocircuito)
+                ledSovratemperatura.ColoreRosso = .StatusFlag(Global.ZNET.Moduli.Z10DOUT.STATUS_FLAG.Sovratemperatura)
+                ledErrore.ColoreRosso = .StatusFlag(Global.ZNET.Moduli.Z10DOUT.STATUS_FLAG.Errori)
+                ledSottosoglia.ColoreRosso = .StatusFlag(Global.ZNET.Moduli.Z10DOUT.STATUS_FLAG.SottoSoglia)
 
                 'Uscite (le scrivo solo se non non le ho reimpostate !)
                 If mUsciteModificate = False Then
@@ -152,7 +154,7 @@ Partial Public Class ctlZ10DOUT_Test
         If chkAggiorna.Checked Then
             chkAggiorna.Text = TestiNs.TestiLoc.frmModuli.FineTest
             AddHandler OpAsincrona.Completed, AddressOf OA_Completed
-            Dim tmpMod As Moduli.Modulo = mModulo.GetNewModulo
+            Dim tmpMod As Global.ZNET.Moduli.Modulo = mModulo.GetNewModulo
             OpAsincrona.BeginAggiornaDatiModulo2(mModulo, tmpMod)
         Else
 
@@ -195,7 +197,7 @@ Partial Public Class ctlZ10DOUT_Test
                 ' through the Completed event.
                 Return
             Else
-                Dim tmpMod As Moduli.Modulo = mModulo.GetNewModulo
+                Dim tmpMod As Global.ZNET.Moduli.Modulo = mModulo.GetNewModulo
                 OpAsincrona.BeginAggiornaDatiModulo2(mModulo, tmpMod)
             End If
         Else
@@ -226,3 +228,4 @@ Partial Public Class ctlZ10DOUT_Test
         chkAggiorna.Text = TestiNs.TestiLoc.frmModuli.InizioTest
     End Sub
 End Class
+End Namespace

@@ -1,3 +1,5 @@
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlZ3AO_1
     Inherits System.Windows.Forms.UserControl
@@ -25,9 +27,9 @@ Partial Class ctlZ3AO_1
         Me.btnInviaConfig = New System.Windows.Forms.Button
         Me.gbImpostazioni = New System.Windows.Forms.GroupBox
         Me.gbSW = New System.Windows.Forms.GroupBox
-        Me.sw1_2 = New ZNET.ctlDipSwitch
-        Me.sw1_1 = New ZNET.ctlDipSwitch
-        Me.sw1_0 = New ZNET.ctlDipSwitch
+        Me.sw1_2 = New Global.ZNET.Controlli.ctlDipSwitch
+        Me.sw1_1 = New Global.ZNET.Controlli.ctlDipSwitch
+        Me.sw1_0 = New Global.ZNET.Controlli.ctlDipSwitch
         Me.Label16 = New System.Windows.Forms.Label
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.chkAttivazioneSicurezza = New System.Windows.Forms.CheckBox
@@ -154,7 +156,7 @@ Partial Class ctlZ3AO_1
         Me.sw1_2.MaximumSize = New System.Drawing.Size(16, 45)
         Me.sw1_2.MinimumSize = New System.Drawing.Size(16, 45)
         Me.sw1_2.Name = "sw1_2"
-        Me.sw1_2.Num = ZNET.ctlDipSwitch.DIP_Number.Nr_3
+        Me.sw1_2.Num = Global.ZNET.Controlli.ctlDipSwitch.DIP_Number.Nr_3
         '
         'sw1_1
         '
@@ -166,7 +168,7 @@ Partial Class ctlZ3AO_1
         Me.sw1_1.MaximumSize = New System.Drawing.Size(16, 45)
         Me.sw1_1.MinimumSize = New System.Drawing.Size(16, 45)
         Me.sw1_1.Name = "sw1_1"
-        Me.sw1_1.Num = ZNET.ctlDipSwitch.DIP_Number.Nr_2
+        Me.sw1_1.Num = Global.ZNET.Controlli.ctlDipSwitch.DIP_Number.Nr_2
         '
         'sw1_0
         '
@@ -178,7 +180,7 @@ Partial Class ctlZ3AO_1
         Me.sw1_0.MaximumSize = New System.Drawing.Size(16, 45)
         Me.sw1_0.MinimumSize = New System.Drawing.Size(16, 45)
         Me.sw1_0.Name = "sw1_0"
-        Me.sw1_0.Num = ZNET.ctlDipSwitch.DIP_Number.Nr_1
+        Me.sw1_0.Num = Global.ZNET.Controlli.ctlDipSwitch.DIP_Number.Nr_1
         '
         'Label16
         '
@@ -685,3 +687,4 @@ Partial Class ctlZ3AO_1
     Friend WithEvents sw1_0 As ctlDipSwitch
     Friend WithEvents Label16 As System.Windows.Forms.Label
 End Class
+End Namespace

@@ -1,6 +1,10 @@
+Imports Landador.Extensions
+Imports Landador.Utils
+Imports ZNET.Controlli
 Imports System.ComponentModel
 Imports ZNET.Risorse
 Imports ZNET.TestiNs
+Namespace Moduli.Controlli
 
 Public Class ctlZ3AO_1
     Implements IctlModulo
@@ -28,7 +32,7 @@ Public Class ctlZ3AO_1
         mModulo = m
 
         ' inizializzazione combobox
-        Config.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate)
+        ControlUtils.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate)
         ' Item order matters: index 0 means current and index 1 voltage, and both CtlToModulo and
         ' ModuloToCtl rely on that.
         cmbTipoUscita1.Items.Add(TestiLoc.Common.Corrente)
@@ -49,7 +53,7 @@ Public Class ctlZ3AO_1
     <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden), _
      Browsable(False), _
      EditorBrowsable(EditorBrowsableState.Never)> _
-    Public ReadOnly Property OpAsincrona() As ZNET.AsyncOp Implements ZNET.IctlModulo.OpAsincrona
+    Public ReadOnly Property OpAsincrona() As ZNET.AsyncOp
         Get
             ' In the designer, Nothing is returned so that the shared Config is never touched.
             If DesignMode Then
@@ -60,7 +64,7 @@ Public Class ctlZ3AO_1
         End Get
     End Property
 
-    Public Sub CtlToModulo(ByVal m As Moduli.Modulo) Implements IctlModulo.CtlToModulo
+    Public Sub CtlToModulo(ByVal m As Global.ZNET.Moduli.Modulo) Implements IctlModulo.CtlToModulo
         Dim md As ZNET.Moduli.Z3AO_1
         md = m
 
@@ -72,17 +76,15 @@ Public Class ctlZ3AO_1
         ' Parita
         'è definito in registro 4 FLAG
 
-        md.Flag(Moduli.Z3AO_1.EPRFLG.PRF_0_MODE_PARITY) = Not rbNessuna.Checked
+        md.Flag(Global.ZNET.Moduli.Z3AO_1.EPRFLG.ParityAttiva) = Not rbNessuna.Checked
         ' Two flags encode parity: none is False/False, even is True/False, odd is True/True.
         ' ModuloToCtl decodes the same pairs.
-        md.Flag(Moduli.Z3AO_1.EPRFLG.PRF_1_MODE_ODD_EVEN) = rbDispari.Checked
+        md.Flag(Global.ZNET.Moduli.Z3AO_1.EPRFLG.ParityDispari) = rbDispari.Checked
 
-        md.Flag(Moduli.Z3AO_1.EPRFLG.PRF_2_READ_DELAY) = chkRitardoRisposta.Checked
+        md.Flag(Global.ZNET.Moduli.Z3AO_1.EPRFLG.RitardoRisposta) = chkRitardoRisposta.Checked
 
-        md.Flag(Moduli.Z3AO_1.EPRFLG.PRF_7_SECRETE) = chkAttivazioneSicurezza.Checked
+        md.Flag(Global.ZNET.Moduli.Z3AO_1.EPRFLG.AttivazioneSicurezza) = chkAttivazioneSicurezza.Checked
 
-        ' in ogni caso NON accettiamo le richieste in broacast 
-        md.Flag(Moduli.Z3AO_1.EPRFLG.PRF_BRC_IGNORE) = True
 
         ' Timeout is stored in tenths: 2.5 becomes 25. The designer caps the box at 25.5 with 0.1
         ' steps.
@@ -135,7 +137,7 @@ Public Class ctlZ3AO_1
 
     End Sub
 
-    Public Sub ModuloToCtl(ByVal m As Moduli.Modulo) Implements IctlModulo.ModuloToCtl
+    Public Sub ModuloToCtl(ByVal m As Global.ZNET.Moduli.Modulo) Implements IctlModulo.ModuloToCtl
         Dim md As ZNET.Moduli.Z3AO_1
         md = m
 
@@ -150,8 +152,8 @@ Public Class ctlZ3AO_1
 
         ' parita
         ' si trova nel registro 4
-        If (md.Flag(Moduli.Z3AO_1.EPRFLG.PRF_0_MODE_PARITY)) Then
-            If (md.Flag(Moduli.Z3AO_1.EPRFLG.PRF_1_MODE_ODD_EVEN)) Then
+        If (md.Flag(Global.ZNET.Moduli.Z3AO_1.EPRFLG.ParityAttiva)) Then
+            If (md.Flag(Global.ZNET.Moduli.Z3AO_1.EPRFLG.ParityDispari)) Then
                 rbDispari.Checked = True
             Else
                 rbPari.Checked = True
@@ -160,12 +162,12 @@ Public Class ctlZ3AO_1
             rbNessuna.Checked = True
         End If
 
-        chkRitardoRisposta.Checked = md.Flag(Moduli.Z3AO_1.EPRFLG.PRF_2_READ_DELAY)
+        chkRitardoRisposta.Checked = md.Flag(Global.ZNET.Moduli.Z3AO_1.EPRFLG.RitardoRisposta)
 
-        chkAttivazioneSicurezza.Checked = md.Flag(Moduli.Z3AO_1.EPRFLG.PRF_7_SECRETE)
+        chkAttivazioneSicurezza.Checked = md.Flag(Global.ZNET.Moduli.Z3AO_1.EPRFLG.AttivazioneSicurezza)
 
         ' timeout
-        Config.SetNumericUpDownValue(Me.txtTimeout, md.Registri(2).Valore / 10)
+        Me.txtTimeout.SetValue(md.Registri(2).Valore / 10)
 
         ' uscita 01 corrente o tensione
         cmbTipoUscita1.SelectedIndex = Math.Abs(CInt(md.IsVoltage1))
@@ -175,43 +177,43 @@ Public Class ctlZ3AO_1
         ' when the index actually changes.
         If cmbTipoUscita1.SelectedIndex > 0 Then
             ' IN TENSIONE
-            Config.SetNumericUpDownValue(Me.txtIS1, md.Registri(11).Valore / 1000)
-            Config.SetNumericUpDownValue(Me.txtFS1, md.Registri(12).Valore / 1000)
+            Me.txtIS1.SetValue(md.Registri(11).Valore / 1000)
+            Me.txtFS1.SetValue(md.Registri(12).Valore / 1000)
         Else
             ' IN CORRENTE
-            Config.SetNumericUpDownValue(Me.txtIS1, md.Registri(17).Valore / 1000)
-            Config.SetNumericUpDownValue(Me.txtFS1, md.Registri(18).Valore / 1000)
+            Me.txtIS1.SetValue(md.Registri(17).Valore / 1000)
+            Me.txtFS1.SetValue(md.Registri(18).Valore / 1000)
         End If
 
         ' uscita 02 corrente o tensione
         cmbTipoUscita2.SelectedIndex = Math.Abs(CInt(md.IsVoltage2))
         If cmbTipoUscita2.SelectedIndex > 0 Then
             ' IN TENSIONE
-            Config.SetNumericUpDownValue(Me.txtIS2, md.Registri(13).Valore / 1000)
-            Config.SetNumericUpDownValue(Me.txtFS2, md.Registri(14).Valore / 1000)
+            Me.txtIS2.SetValue(md.Registri(13).Valore / 1000)
+            Me.txtFS2.SetValue(md.Registri(14).Valore / 1000)
         Else
             ' IN CORRENTE
-            Config.SetNumericUpDownValue(Me.txtIS2, md.Registri(19).Valore / 1000)
-            Config.SetNumericUpDownValue(Me.txtFS2, md.Registri(20).Valore / 1000)
+            Me.txtIS2.SetValue(md.Registri(19).Valore / 1000)
+            Me.txtFS2.SetValue(md.Registri(20).Valore / 1000)
         End If
 
         ' uscita 03 corrente o tensione
         cmbTipoUscita3.SelectedIndex = Math.Abs(CInt(md.IsVoltage3))
         If cmbTipoUscita3.SelectedIndex > 0 Then
             ' IN TENSIONE
-            Config.SetNumericUpDownValue(Me.txtIS3, md.Registri(15).Valore / 1000)
-            Config.SetNumericUpDownValue(Me.txtFS3, md.Registri(16).Valore / 1000)
+            Me.txtIS3.SetValue(md.Registri(15).Valore / 1000)
+            Me.txtFS3.SetValue(md.Registri(16).Valore / 1000)
         Else
             ' IN CORRENTE
-            Config.SetNumericUpDownValue(Me.txtIS3, md.Registri(21).Valore / 1000)
-            Config.SetNumericUpDownValue(Me.txtFS3, md.Registri(22).Valore / 1000)
+            Me.txtIS3.SetValue(md.Registri(21).Valore / 1000)
+            Me.txtFS3.SetValue(md.Registri(22).Valore / 1000)
         End If
 
 
         ' valori di default
-        Config.SetNumericUpDownValue(Me.txtDefault1, md.Registri(23).Valore / 100)
-        Config.SetNumericUpDownValue(Me.txtDefault2, md.Registri(24).Valore / 100)
-        Config.SetNumericUpDownValue(Me.txtDefault3, md.Registri(25).Valore / 100)
+        Me.txtDefault1.SetValue(md.Registri(23).Valore / 100)
+        Me.txtDefault2.SetValue(md.Registri(24).Valore / 100)
+        Me.txtDefault3.SetValue(md.Registri(25).Valore / 100)
 
 
     End Sub
@@ -255,14 +257,14 @@ Public Class ctlZ3AO_1
     End Sub
 
     Private Sub btnInviaConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInviaConfig.Click
-        Dim cO As Moduli.Modulo
+        Dim cO As Global.ZNET.Moduli.Modulo
         ' The settings are written onto a fresh module, so mModulo is left unchanged until the
         ' device write succeeds.
         cO = mModulo.GetNewModulo
 
         CtlToModulo(cO)
 
-        OpAsincrona.BeginWriteConfigModulo(mModulo, cO, &H40, True)
+        OpAsincrona.BeginWriteConfigModulo(mModulo, cO)
 
     End Sub
 
@@ -297,7 +299,7 @@ Public Class ctlZ3AO_1
     ''' </summary>
     Private Sub cmbTipoUscita1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTipoUscita1.SelectedIndexChanged
         ' cambio tipo di dato
-        Dim md As Moduli.Z3AO_1
+        Dim md As Global.ZNET.Moduli.Z3AO_1
         Dim vFS As Decimal, vIS As Decimal
 
 
@@ -338,14 +340,14 @@ Public Class ctlZ3AO_1
             vFS = md.Registri(18).Valore
         End If
 
-        Config.SetNumericUpDownValue(Me.txtIS1, vIS / 1000)
-        Config.SetNumericUpDownValue(Me.txtFS1, vFS / 1000)
+        Me.txtIS1.SetValue(vIS / 1000)
+        Me.txtFS1.SetValue(vFS / 1000)
 
     End Sub
 
     Private Sub cmbTipoUscita2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTipoUscita2.SelectedIndexChanged
         ' cambio tipo di dato
-        Dim md As Moduli.Z3AO_1
+        Dim md As Global.ZNET.Moduli.Z3AO_1
         Dim vFS As Decimal, vIS As Decimal
 
         If cmbTipoUscita2.SelectedIndex = 0 Then
@@ -385,14 +387,14 @@ Public Class ctlZ3AO_1
             vFS = md.Registri(20).Valore
         End If
 
-        Config.SetNumericUpDownValue(Me.txtIS2, vIS / 1000)
-        Config.SetNumericUpDownValue(Me.txtFS2, vFS / 1000)
+        Me.txtIS2.SetValue(vIS / 1000)
+        Me.txtFS2.SetValue(vFS / 1000)
 
     End Sub
 
     Private Sub cmbTipoUscita3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTipoUscita3.SelectedIndexChanged
         ' cambio tipo di dato
-        Dim md As Moduli.Z3AO_1
+        Dim md As Global.ZNET.Moduli.Z3AO_1
         Dim vFS As Decimal, vIS As Decimal
 
         If cmbTipoUscita3.SelectedIndex = 0 Then
@@ -431,8 +433,9 @@ Public Class ctlZ3AO_1
             vFS = md.Registri(22).Valore
         End If
 
-        Config.SetNumericUpDownValue(Me.txtIS3, vIS / 1000)
-        Config.SetNumericUpDownValue(Me.txtFS3, vFS / 1000)
+        Me.txtIS3.SetValue(vIS / 1000)
+        Me.txtFS3.SetValue(vFS / 1000)
 
     End Sub
 End Class
+End Namespace

@@ -1,3 +1,5 @@
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlZ3AO_1_Test
     Inherits System.Windows.Forms.UserControl
@@ -233,3 +235,4 @@ Partial Class ctlZ3AO_1_Test
     Friend WithEvents btnWrite As System.Windows.Forms.Button
 
 End Class
+End Namespace

@@ -1,5 +1,8 @@
+Imports Landador.Extensions
+Imports ZNET.Controlli
 Imports Landador.Utils
 Imports ZNET.TestiNs
+Namespace Moduli.Controlli
 
 Public Class ctlZ3AO_1_Test
     Implements IctlModuloTest
@@ -21,7 +24,7 @@ Public Class ctlZ3AO_1_Test
     <System.ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Never), _
     System.ComponentModel.Browsable(False), _
     System.ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Hidden)> _
-    Public ReadOnly Property OpAsincrona() As AsyncOp Implements IctlModuloTest.OpAsincrona
+    Public ReadOnly Property OpAsincrona() As AsyncOp
         Get
             ' Keeps the designer from reaching Config.
             If Me.DesignMode Then Return Nothing
@@ -61,7 +64,7 @@ Public Class ctlZ3AO_1_Test
 
                 ' Reverses the write scaling: register value 1234 shows as 12.34 percent.
                 dValore = m.Registri(4).Valore / CDec(100)
-                Config.SetNumericUpDownValue(Output1, dValore)
+                Output1.SetValue(dValore)
                 If modulo.IsVoltage1 Then
                     ' Maps 0 to 100 percent onto the channel's configured values at 0% and 100%.
                     lt = New LinearTransformation(0, 100, modulo.V_000_Out1, modulo.V_100_Out1)
@@ -71,7 +74,7 @@ Public Class ctlZ3AO_1_Test
                     lblValore1.Text = lt.F(dValore).ToString("0.000") & " mA"
                 End If
                 dValore = m.Registri(5).Valore / CDec(100)
-                Config.SetNumericUpDownValue(Output2, dValore)
+                Output2.SetValue(dValore)
                 If modulo.IsVoltage2 Then
                     lt = New LinearTransformation(0, 100, modulo.V_000_Out2, modulo.V_100_Out2)
                     lblValore2.Text = lt.F(dValore).ToString("0.000") & " V"
@@ -80,7 +83,7 @@ Public Class ctlZ3AO_1_Test
                     lblValore2.Text = lt.F(dValore).ToString("0.000") & " mA"
                 End If
                 dValore = m.Registri(6).Valore / CDec(100)
-                Config.SetNumericUpDownValue(Output3, dValore)
+                Output3.SetValue(dValore)
                 If modulo.IsVoltage3 Then
                     lt = New LinearTransformation(0, 100, modulo.V_000_Out3, modulo.V_100_Out3)
                     lblValore3.Text = lt.F(dValore).ToString("0.000") & " V"
@@ -188,3 +191,4 @@ Public Class ctlZ3AO_1_Test
         End If
     End Sub
 End Class
+End Namespace

@@ -1,3 +1,5 @@
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlZ4AI_1
     Inherits System.Windows.Forms.UserControl
@@ -575,3 +577,4 @@ Partial Class ctlZ4AI_1
     Friend WithEvents cmbSampleSpeed As System.Windows.Forms.ComboBox
 
 End Class
+End Namespace

@@ -1,7 +1,11 @@
+Imports Landador.Extensions
+Imports Landador.Utils
+Imports ZNET.Controlli
 Imports ZNET.Moduli
 Imports ZNET.TestiNs
 Imports ZNET.Risorse
 Imports System.ComponentModel
+Namespace Moduli.Controlli
 
 
 Public Class ctlZ4AI_1
@@ -36,8 +40,8 @@ Public Class ctlZ4AI_1
         mLog = l
         mModulo = m
 
-        Config.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate)
-        Config.SetDataSourceCombo(cmbSampleSpeed, Config.Tabelle.SampleSpeed)
+        ControlUtils.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate)
+        ControlUtils.SetDataSourceCombo(cmbSampleSpeed, Config.Tabelle.SampleSpeed)
 
         For cx As Integer = 0 To 3
             ' The filter's list index is the value itself, because CtlToModulo writes
@@ -72,20 +76,20 @@ Public Class ctlZ4AI_1
         ml.IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
         ml.RitardoRisposta = chkRitardoRisposta.Checked
         ' With no parity the odd flag is still written, and it is false in that case.
-        ml.ParitàAttiva = Not rbNessuna.Checked
-        ml.ParitàDispari = rbDispari.Checked
+        ml.ParityAttiva = Not rbNessuna.Checked
+        ml.ParityDispari = rbDispari.Checked
 
         ml.SampleSpeed = cmbSampleSpeed.SelectedIndex
 
         For i As Integer = 0 To 3
-            ml.InType(i) = CType(mCmbType(i).SelectedIndex, ModuliDefs.eIntype)
+            ml.InType(i) = mCmbType(i).SelectedIndex
             ' Decimal.ToInt16 throws outside -32768 to 32767. The control ranges, at most ±20000
             ' or ±32000, stay inside that.
-            ml.Registri(MODBUS_Z4AI.MB_FS0 + i).Valore = Decimal.ToInt16(mTxtFS(i).Value)
-            ml.Registri(MODBUS_Z4AI.MB_IS0 + i).Valore = Decimal.ToInt16(mTxtIS(i).Value)
-            ml.Registri(MODBUS_Z4AI.MB_FSN0 + i).Valore = Decimal.ToInt16(mTxtFSN(i).Value)
-            ml.Registri(MODBUS_Z4AI.MB_ISN0 + i).Valore = Decimal.ToInt16(mTxtISN(i).Value)
-            ml.Registri(MODBUS_Z4AI.MB_FILTRO0 + i).Valore = CShort(mCmbFiltro(i).SelectedIndex)
+            ml.Registri(Global.ZNET.Moduli.Z4AI_1.NReg.FSCALE1 + i).Valore = Decimal.ToInt16(mTxtFS(i).Value)
+            ml.Registri(Global.ZNET.Moduli.Z4AI_1.NReg.ISCALE1 + i).Valore = Decimal.ToInt16(mTxtIS(i).Value)
+            ml.Registri(Global.ZNET.Moduli.Z4AI_1.NReg.FST1 + i).Valore = Decimal.ToInt16(mTxtFSN(i).Value)
+            ml.Registri(Global.ZNET.Moduli.Z4AI_1.NReg.IST1 + i).Valore = Decimal.ToInt16(mTxtISN(i).Value)
+            ml.Registri(Global.ZNET.Moduli.Z4AI_1.NReg.INFILT1 + i).Valore = CShort(mCmbFiltro(i).SelectedIndex)
         Next
 
     End Sub
@@ -102,8 +106,8 @@ Public Class ctlZ4AI_1
         cmbBaudRate.SelectedValue = ml.BaudRate
         txtIndirizzoLetto.Text = ml.IndirizzoReg.ToString()
         chkRitardoRisposta.Checked = ml.RitardoRisposta
-        If ml.ParitàAttiva Then
-            If ml.ParitàDispari Then
+        If ml.ParityAttiva Then
+            If ml.ParityDispari Then
                 rbDispari.Checked = True
             Else
                 rbPari.Checked = True
@@ -120,11 +124,11 @@ Public Class ctlZ4AI_1
             ' them, so this order must stay.
             mCmbType(i).SelectedIndex = ml.InType(i)
             ' A register value outside 0 to 6 makes SelectedIndex throw.
-            mCmbFiltro(i).SelectedIndex = CShort(ml.Registri(MODBUS_Z4AI.MB_FILTRO0 + i).Valore)
-            Config.SetNumericUpDownValue(mTxtFS(i), ml.Registri(MODBUS_Z4AI.MB_FS0 + i).Valore)
-            Config.SetNumericUpDownValue(mTxtIS(i), ml.Registri(MODBUS_Z4AI.MB_IS0 + i).Valore)
-            Config.SetNumericUpDownValue(mTxtFSN(i), ml.Registri(MODBUS_Z4AI.MB_FSN0 + i).Valore)
-            Config.SetNumericUpDownValue(mTxtISN(i), ml.Registri(MODBUS_Z4AI.MB_ISN0 + i).Valore)
+            mCmbFiltro(i).SelectedIndex = CShort(ml.Registri(Global.ZNET.Moduli.Z4AI_1.NReg.INFILT1 + i).Valore)
+            mTxtFS(i).SetValue(ml.Registri(Global.ZNET.Moduli.Z4AI_1.NReg.FSCALE1 + i).Valore)
+            mTxtIS(i).SetValue(ml.Registri(Global.ZNET.Moduli.Z4AI_1.NReg.ISCALE1 + i).Valore)
+            mTxtFSN(i).SetValue(ml.Registri(Global.ZNET.Moduli.Z4AI_1.NReg.FST1 + i).Valore)
+            mTxtISN(i).SetValue(ml.Registri(Global.ZNET.Moduli.Z4AI_1.NReg.IST1 + i).Valore)
         Next
 
     End Sub
@@ -188,7 +192,7 @@ Public Class ctlZ4AI_1
         ' changed.
         Dim m As Modulo = mModulo.GetNewModulo
         CtlToModulo(m)
-        Me.OpAsincrona.BeginWriteConfigModulo(mModulo, m, 64, True)
+        Me.OpAsincrona.BeginWriteConfigModulo(mModulo, m)
     End Sub
 
     Private Sub btnReset_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnReset.Click
@@ -214,11 +218,11 @@ Public Class ctlZ4AI_1
                 mTxtFS(index).Maximum = 10000D
                 mLblFS(index).Text = "mV"
 
-                Config.SetNumericUpDownValue(mTxtIS(index), 0)
-                Config.SetNumericUpDownValue(mTxtFS(index), 10000)
+                mTxtIS(index).SetValue(0)
+                mTxtFS(index).SetValue(10000)
 
-                Config.SetNumericUpDownValue(mTxtISN(index), 0)
-                Config.SetNumericUpDownValue(mTxtFSN(index), 10000)
+                mTxtISN(index).SetValue(0)
+                mTxtFSN(index).SetValue(10000)
 
             Case Else
                 mTxtIS(index).Minimum = 0D
@@ -229,11 +233,11 @@ Public Class ctlZ4AI_1
 
                 ' Current defaults span 4000 to 20000 µA. Voltage defaults span 0 to 10000 mV.
                 ' Both map to an output of 0 to 10000.
-                Config.SetNumericUpDownValue(mTxtIS(index), 4000)
-                Config.SetNumericUpDownValue(mTxtFS(index), 20000)
+                mTxtIS(index).SetValue(4000)
+                mTxtFS(index).SetValue(20000)
 
-                Config.SetNumericUpDownValue(mTxtISN(index), 0)
-                Config.SetNumericUpDownValue(mTxtFSN(index), 10000)
+                mTxtISN(index).SetValue(0)
+                mTxtFSN(index).SetValue(10000)
         End Select
 
         Me.OnTextChanged(EventArgs.Empty)
@@ -251,3 +255,4 @@ Public Class ctlZ4AI_1
 
     End Sub
 End Class
+End Namespace

@@ -1,3 +1,5 @@
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlZ4RTD2
     Inherits System.Windows.Forms.UserControl
@@ -629,3 +631,4 @@ Partial Class ctlZ4RTD2
     Friend WithEvents chkJack As System.Windows.Forms.CheckBox
     Friend WithEvents lblCanale As System.Windows.Forms.Label
 End Class
+End Namespace

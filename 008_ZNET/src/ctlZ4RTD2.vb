@@ -1,9 +1,13 @@
+Imports Landador.Extensions
+Imports Landador.Utils
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 Public Class ctlZ4RTD2
     Implements IctlModulo
     Dim mTws As TWS
 
     Dim mLog As Landador.McLog.Log
-    Private mModulo As Moduli.Modulo
+    Private mModulo As Global.ZNET.Moduli.Modulo
 
     Public Sub New(ByVal t As TWS, ByVal m As ZNET.Moduli.Modulo, ByVal l As Landador.McLog.Log)
 
@@ -19,7 +23,7 @@ Public Class ctlZ4RTD2
         Me.mLog = l
         Me.mModulo = m
 
-        Config.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate)
+        ControlUtils.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate)
         Dim i As Integer
         Dim s As String
         Dim sList As String()
@@ -94,7 +98,7 @@ Public Class ctlZ4RTD2
 
 
     Public Sub CtlToModulo(ByVal m As ZNET.Moduli.Modulo) Implements ZNET.IctlModulo.CtlToModulo
-        Dim mod_ As Moduli.Z4RTD2
+        Dim mod_ As Global.ZNET.Moduli.Z4RTD2
         ' m must be a Z4RTD2, or this conversion fails at run time.
         mod_ = m
         mod_.BaudRate = Me.cmbBaudRate.SelectedValue
@@ -103,10 +107,10 @@ Public Class ctlZ4RTD2
         mod_.RitardoComunicazione() = CInt(txtRitardoComunicazione.Value)
 
 
-        ' If no parity button is checked, Parità keeps the value already in the module object.
-        If Me.rbNessuna.Checked Then mod_.Parità() = 0
-        If Me.rbPari.Checked Then mod_.Parità() = 1
-        If Me.rbDispari.Checked Then mod_.Parità() = 2
+        ' If no parity button is checked, Parity keeps the value already in the module object.
+        If Me.rbNessuna.Checked Then mod_.Parity() = 0
+        If Me.rbPari.Checked Then mod_.Parity() = 1
+        If Me.rbDispari.Checked Then mod_.Parity() = 2
         ' A single rejection combo drives all four channels. Index 1 (60 Hz) sets the flag to
         ' True.
         mod_.Reiezione60Hz(0) = Me.cmbReiezione.SelectedIndex = 1
@@ -145,13 +149,13 @@ Public Class ctlZ4RTD2
 
     End Sub
     Public Sub ModuloToCtl(ByVal m As ZNET.Moduli.Modulo) Implements ZNET.IctlModulo.ModuloToCtl
-        Dim mod_ As Moduli.Z4RTD2
+        Dim mod_ As Global.ZNET.Moduli.Z4RTD2
         mod_ = m
         Me.cmbBaudRate.SelectedValue = mod_.BaudRate
-        Config.SetNumericUpDownValue(Me.txtIndirizzoLetto, mod_.IndirizzoReg)
-        Config.SetNumericUpDownValue(Me.txtRitardoComunicazione, mod_.RitardoComunicazione())
+        Me.txtIndirizzoLetto.SetValue(mod_.IndirizzoReg)
+        Me.txtRitardoComunicazione.SetValue(mod_.RitardoComunicazione())
         ' Values other than 0 to 2 leave the radio buttons as they were.
-        Select Case mod_.Parità()
+        Select Case mod_.Parity()
             Case 0
                 Me.rbNessuna.Checked = True
             Case 1
@@ -263,7 +267,7 @@ Public Class ctlZ4RTD2
     End Sub
 
     Private Sub btnLeggiConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeggiConfig.Click
-        Dim mod_ As Moduli.Modulo
+        Dim mod_ As Global.ZNET.Moduli.Modulo
         mod_ = Me.mModulo.GetNewModulo
         Me.OpAsincrona.BeginReadConfigModulo(Me.mModulo, mod_)
         ' The controls are refreshed only when ModuloResult is set after the call. Otherwise the
@@ -272,12 +276,12 @@ Public Class ctlZ4RTD2
     End Sub
 
     Private Sub btnInviaConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInviaConfig.Click
-        Dim mod_ As Moduli.Modulo
+        Dim mod_ As Global.ZNET.Moduli.Modulo
         mod_ = Me.mModulo.GetNewModulo
         ' The values are written into a module object obtained from GetNewModulo and then passed
         ' to the write.
         Me.CtlToModulo(mod_)
-        Me.OpAsincrona.BeginWriteConfigModulo(Me.mModulo, mod_, 64, True)
+        Me.OpAsincrona.BeginWriteConfigModulo(Me.mModulo, mod_)
     End Sub
 
     Private Sub btnReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReset.Click
@@ -301,3 +305,4 @@ Public Class ctlZ4RTD2
     End Sub
 
 End Class
+End Namespace

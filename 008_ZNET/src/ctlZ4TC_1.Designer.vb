@@ -1,3 +1,5 @@
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlZ4TC_1
     Inherits System.Windows.Forms.UserControl
@@ -335,3 +337,4 @@ Partial Class ctlZ4TC_1
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents cmbSampleSpeed As System.Windows.Forms.ComboBox
 End Class
+End Namespace

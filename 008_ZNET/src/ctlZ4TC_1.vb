@@ -1,6 +1,9 @@
+Imports Landador.Utils
+Imports ZNET.Controlli
 Imports System.ComponentModel
 Imports Landador.Utility
 Imports Landador.McLog
+Namespace Moduli.Controlli
 
 ''' <summary>
 ''' Editor for a Z4TC_1 module. It fills its fields from the module on creation and builds a new
@@ -25,24 +28,24 @@ Public Class ctlZ4TC_1
         mLog = l
         mModulo = m
 
-        Config.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate)
+        ControlUtils.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate)
         For i As Integer = 0 To 3
             ' Each combo gets its own copy of the table, so the four inputs do not share one
             ' table.
             dtDescTipoIngresso(i) = Config.TabLingua.Z4TC2_TipoIngresso.Copy
         Next
-        Config.SetDataSourceCombo(cmbSampleSpeed, Config.Tabelle.SampleSpeed)
-        Config.SetDataSourceCombo(cmbTipoIngresso1, dtDescTipoIngresso(0))
-        Config.SetDataSourceCombo(cmbTipoIngresso2, dtDescTipoIngresso(1))
-        Config.SetDataSourceCombo(cmbTipoIngresso3, dtDescTipoIngresso(2))
-        Config.SetDataSourceCombo(cmbTipoIngresso4, dtDescTipoIngresso(3))
+        ControlUtils.SetDataSourceCombo(cmbSampleSpeed, Config.Tabelle.SampleSpeed)
+        ControlUtils.SetDataSourceCombo(cmbTipoIngresso1, dtDescTipoIngresso(0))
+        ControlUtils.SetDataSourceCombo(cmbTipoIngresso2, dtDescTipoIngresso(1))
+        ControlUtils.SetDataSourceCombo(cmbTipoIngresso3, dtDescTipoIngresso(2))
+        ControlUtils.SetDataSourceCombo(cmbTipoIngresso4, dtDescTipoIngresso(3))
         For i As Integer = 0 To 3
             dtFilter(i) = Config.Tabelle.FiltroIngressoAnalogico.Copy
         Next
-        Config.SetDataSourceCombo(cmbFiltro1, dtFilter(0))
-        Config.SetDataSourceCombo(cmbFiltro2, dtFilter(1))
-        Config.SetDataSourceCombo(cmbFiltro3, dtFilter(2))
-        Config.SetDataSourceCombo(cmbFiltro4, dtFilter(3))
+        ControlUtils.SetDataSourceCombo(cmbFiltro1, dtFilter(0))
+        ControlUtils.SetDataSourceCombo(cmbFiltro2, dtFilter(1))
+        ControlUtils.SetDataSourceCombo(cmbFiltro3, dtFilter(2))
+        ControlUtils.SetDataSourceCombo(cmbFiltro4, dtFilter(3))
 
         cmbBaudRate.Enabled = Not mTws.Opzioni.BloccoBaudrate
 
@@ -72,9 +75,9 @@ Public Class ctlZ4TC_1
         Z4.SampleSpeed = cmbSampleSpeed.SelectedIndex
         Z4.RitardoRisposta = chkRitardoRisposta.Checked
         Z4.EsclusioneTCaperta = chkEsclusioneTCaperta.Checked
-        ' With no parity, both radio buttons for parity are unchecked, so ParitàDispari is False.
-        Z4.ParitàAttiva = Not rbNessuna.Checked
-        Z4.ParitàDispari = rbDispari.Checked
+        ' With no parity, both radio buttons for parity are unchecked, so ParityDispari is False.
+        Z4.ParityAttiva = Not rbNessuna.Checked
+        Z4.ParityDispari = rbDispari.Checked
 
         ' Registers 3 to 6 hold the input types and 7 to 10 the filters, one per input.
         ' ModuloToCtl reads the same indices.
@@ -97,8 +100,8 @@ Public Class ctlZ4TC_1
         cmbSampleSpeed.SelectedIndex = Z4.SampleSpeed
         chkEsclusioneTCaperta.Checked = Z4.EsclusioneTCaperta
         chkRitardoRisposta.Checked = Z4.RitardoRisposta
-        If Z4.ParitàAttiva Then
-            If Z4.ParitàDispari Then
+        If Z4.ParityAttiva Then
+            If Z4.ParityDispari Then
                 rbDispari.Checked = True
             Else
                 rbPari.Checked = True
@@ -150,7 +153,7 @@ Public Class ctlZ4TC_1
         ' The values to send are built on a fresh module and leave mModulo untouched.
         Dim mTmp As ZNET.Moduli.Modulo = mModulo.GetNewModulo
         CtlToModulo(mTmp)
-        OpAsincrona.BeginWriteConfigModulo(mModulo, mTmp, 64, True)
+        OpAsincrona.BeginWriteConfigModulo(mModulo, mTmp)
     End Sub
 
     Private Sub btnReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReset.Click
@@ -169,3 +172,4 @@ Public Class ctlZ4TC_1
         btnInviaConfig.Text = TestiNs.TestiLoc.frmModuli.InviaConfig
     End Sub
 End Class
+End Namespace

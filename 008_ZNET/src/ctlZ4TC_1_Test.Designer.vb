@@ -1,3 +1,5 @@
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlZ4TC_1_Test
     Inherits System.Windows.Forms.UserControl
@@ -25,22 +27,22 @@ Partial Class ctlZ4TC_1_Test
         Me.chkAggiorna = New System.Windows.Forms.CheckBox()
         Me.ps = New Landador.Controlli.ProgressSpinning()
         Me.gbIngressiS = New System.Windows.Forms.GroupBox()
-        Me.ledStatusErrorGeneric = New ZNET.Led()
+        Me.ledStatusErrorGeneric = New Global.ZNET.Controlli.Led()
         Me.lblFS0 = New System.Windows.Forms.Label()
         Me.lblFS3 = New System.Windows.Forms.Label()
         Me.lblFS2 = New System.Windows.Forms.Label()
         Me.lblFS1 = New System.Windows.Forms.Label()
-        Me.LedUnderflow4 = New ZNET.Led()
-        Me.LedUnderflow3 = New ZNET.Led()
-        Me.LedUnderflow2 = New ZNET.Led()
+        Me.LedUnderflow4 = New Global.ZNET.Controlli.Led()
+        Me.LedUnderflow3 = New Global.ZNET.Controlli.Led()
+        Me.LedUnderflow2 = New Global.ZNET.Controlli.Led()
         Me.Label19 = New System.Windows.Forms.Label()
-        Me.LedUnderflow1 = New ZNET.Led()
-        Me.Overflow4 = New ZNET.Led()
-        Me.Overflow3 = New ZNET.Led()
-        Me.Overflow2 = New ZNET.Led()
+        Me.LedUnderflow1 = New Global.ZNET.Controlli.Led()
+        Me.Overflow4 = New Global.ZNET.Controlli.Led()
+        Me.Overflow3 = New Global.ZNET.Controlli.Led()
+        Me.Overflow2 = New Global.ZNET.Controlli.Led()
         Me.Label16 = New System.Windows.Forms.Label()
         Me.Label11 = New System.Windows.Forms.Label()
-        Me.Overflow1 = New ZNET.Led()
+        Me.Overflow1 = New Global.ZNET.Controlli.Led()
         Me.Label9 = New System.Windows.Forms.Label()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.Label14 = New System.Windows.Forms.Label()
@@ -319,17 +321,17 @@ Partial Class ctlZ4TC_1_Test
     Friend WithEvents chkAggiorna As System.Windows.Forms.CheckBox
     Friend WithEvents ps As Landador.Controlli.ProgressSpinning
     Friend WithEvents gbIngressiS As System.Windows.Forms.GroupBox
-    Friend WithEvents LedUnderflow4 As ZNET.Led
-    Friend WithEvents LedUnderflow3 As ZNET.Led
-    Friend WithEvents LedUnderflow2 As ZNET.Led
+    Friend WithEvents LedUnderflow4 As Global.ZNET.Controlli.Led
+    Friend WithEvents LedUnderflow3 As Global.ZNET.Controlli.Led
+    Friend WithEvents LedUnderflow2 As Global.ZNET.Controlli.Led
     Friend WithEvents Label19 As System.Windows.Forms.Label
-    Friend WithEvents LedUnderflow1 As ZNET.Led
-    Friend WithEvents Overflow4 As ZNET.Led
-    Friend WithEvents Overflow3 As ZNET.Led
-    Friend WithEvents Overflow2 As ZNET.Led
+    Friend WithEvents LedUnderflow1 As Global.ZNET.Controlli.Led
+    Friend WithEvents Overflow4 As Global.ZNET.Controlli.Led
+    Friend WithEvents Overflow3 As Global.ZNET.Controlli.Led
+    Friend WithEvents Overflow2 As Global.ZNET.Controlli.Led
     Friend WithEvents Label16 As System.Windows.Forms.Label
     Friend WithEvents Label11 As System.Windows.Forms.Label
-    Friend WithEvents Overflow1 As ZNET.Led
+    Friend WithEvents Overflow1 As Global.ZNET.Controlli.Led
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents Label14 As System.Windows.Forms.Label
@@ -342,6 +344,7 @@ Partial Class ctlZ4TC_1_Test
     Friend WithEvents lblFS3 As System.Windows.Forms.Label
     Friend WithEvents lblFS2 As System.Windows.Forms.Label
     Friend WithEvents lblFS1 As System.Windows.Forms.Label
-    Friend WithEvents ledStatusErrorGeneric As ZNET.Led
+    Friend WithEvents ledStatusErrorGeneric As Global.ZNET.Controlli.Led
 
 End Class
+End Namespace

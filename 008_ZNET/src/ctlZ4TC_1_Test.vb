@@ -1,16 +1,19 @@
+Imports Landador.Utils
+Imports ZNET.Controlli
 Imports Landador.McLog
 Imports Landador.Background
+Namespace Moduli.Controlli
 Public Class ctlZ4TC_1_Test
     Inherits System.Windows.Forms.UserControl
     Implements IctlModuloTest
 
     Dim mTws As TWS
     Dim mLog As Log
-    Dim mModulo As Moduli.Modulo
+    Dim mModulo As Global.ZNET.Moduli.Modulo
     Dim mUsciteModificate As Boolean = False
     Dim mLblFS As List(Of Label)
 
-    Public Sub New(ByVal t As TWS, ByVal m As Moduli.Modulo, ByVal l As Log)
+    Public Sub New(ByVal t As TWS, ByVal m As Global.ZNET.Moduli.Modulo, ByVal l As Log)
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
 
@@ -30,7 +33,7 @@ Public Class ctlZ4TC_1_Test
     <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
     <System.ComponentModel.Browsable(False)> _
-    Public ReadOnly Property OpAsincrona As AsyncOp Implements IctlModuloTest.OpAsincrona
+    Public ReadOnly Property OpAsincrona As AsyncOp
         Get
             ' The designer gets Nothing so Config is not touched at design time.
             If Me.DesignMode Then
@@ -42,11 +45,11 @@ Public Class ctlZ4TC_1_Test
     End Property
 
 
-    Private Sub aggiornaDati(ByVal m As Moduli.Modulo)
+    Private Sub aggiornaDati(ByVal m As Global.ZNET.Moduli.Modulo)
         Dim ctrl As Windows.Forms.Control = Nothing
         ' m must be a Z4TC_1; the implicit cast and updateLabel sit outside the Try, so a wrong
         ' type escapes this handler.
-        Dim z4tc As Moduli.Z4TC_1 = m
+        Dim z4tc As Global.ZNET.Moduli.Z4TC_1 = m
 
         Me.updateLabel(z4tc)
 
@@ -98,7 +101,7 @@ Public Class ctlZ4TC_1_Test
             Me.chkAggiorna.Text = TestiNs.TestiLoc.frmModuli.FineTest
 
             AddHandler CType(Me.OpAsincrona, AsyncOperation).Completed, AddressOf Me.OA_Completed
-            Dim mx As Moduli.Modulo = Me.mModulo.GetNewModulo
+            Dim mx As Global.ZNET.Moduli.Modulo = Me.mModulo.GetNewModulo
             Me.OpAsincrona.BeginAggiornaDatiModulo2(Me.mModulo, mx)
         Else
             ' The toggle stays disabled until the pending operation completes and OA_Completed
@@ -125,7 +128,7 @@ Public Class ctlZ4TC_1_Test
             If Me.mUsciteModificate Then
                 Me.mUsciteModificate = False
             Else
-                Dim mx As Moduli.Modulo = Me.mModulo.GetNewModulo
+                Dim mx As Global.ZNET.Moduli.Modulo = Me.mModulo.GetNewModulo
                 Me.OpAsincrona.BeginAggiornaDatiModulo2(Me.mModulo, mx)
             End If
         Else
@@ -157,7 +160,7 @@ Public Class ctlZ4TC_1_Test
     End Sub
 
     Private Sub ctl_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Enter
-        Me.updateLabel(CType(Me.mModulo, Moduli.Z4TC_1))
+        Me.updateLabel(CType(Me.mModulo, Global.ZNET.Moduli.Z4TC_1))
     End Sub
 
 #End Region
@@ -166,8 +169,8 @@ Public Class ctlZ4TC_1_Test
 #Region " Metodi Privati "
 
 
-    Private Sub updateLabel(ByVal m As Moduli.Modulo)
-        Dim zd As Moduli.Z4TC_1 = m
+    Private Sub updateLabel(ByVal m As Global.ZNET.Moduli.Modulo)
+        Dim zd As Global.ZNET.Moduli.Z4TC_1 = m
 
         For i As Integer = 0 To 3
             If zd.Registri(3 + i).Valore = 0 Then
@@ -183,3 +186,4 @@ Public Class ctlZ4TC_1_Test
 
 
 End Class
+End Namespace

@@ -1,3 +1,5 @@
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlZ8AI_1
     Inherits System.Windows.Forms.UserControl
@@ -978,3 +980,4 @@ Partial Class ctlZ8AI_1
     Friend WithEvents chkJack As System.Windows.Forms.CheckBox
 
 End Class
+End Namespace

@@ -1,12 +1,15 @@
+Imports Landador.Extensions
+Imports ZNET.Controlli
 Imports ZNET.TestiNs
 Imports Landador.Utils
+Namespace Moduli.Controlli
 
 Public Class ctlZ8AI_1
     Implements IctlModulo
 
     Private mTws As TWS
     Private mLog As Landador.McLog.Log
-    Private mModulo As Moduli.Modulo
+    Private mModulo As Global.ZNET.Moduli.Modulo
     Private mEP As New ErrorProvider(Me)
     Private mCmbFiltro As List(Of ComboBox)
     Private mCmbType As List(Of ComboBox)
@@ -16,7 +19,7 @@ Public Class ctlZ8AI_1
     Private mChkEnabled As List(Of CheckBox)
     Private mTxtFSN As List(Of NumericUpDown)
     Private mTxtISN As List(Of NumericUpDown)
-    Public Sub New(ByVal t As TWS, ByVal m As Moduli.Modulo, ByVal l As Landador.McLog.Log)
+    Public Sub New(ByVal t As TWS, ByVal m As Global.ZNET.Moduli.Modulo, ByVal l As Landador.McLog.Log)
         MyBase.New()
 
         InitializeComponent()
@@ -35,7 +38,7 @@ Public Class ctlZ8AI_1
         mLog = l
         mModulo = m
 
-        Config.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate)
+        ControlUtils.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate)
 
         ' This assumes each control list holds eight entries ordered by channel.
         For ind As Integer = 0 To 7
@@ -63,10 +66,10 @@ Public Class ctlZ8AI_1
             Return Config.OperazioniAsincrone
         End Get
     End Property
-    Public Sub CtlToModulo(ByVal m As Moduli.Modulo) Implements IctlModulo.CtlToModulo
+    Public Sub CtlToModulo(ByVal m As Global.ZNET.Moduli.Modulo) Implements IctlModulo.CtlToModulo
 
         ' m must be a Z8AI_1, otherwise the conversion throws InvalidCastException.
-        Dim mm As Moduli.Z8AI_1 = m
+        Dim mm As Global.ZNET.Moduli.Z8AI_1 = m
 
         mm.BaudRate = cmbBaudRate.SelectedValue
         mm.IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
@@ -98,13 +101,13 @@ Public Class ctlZ8AI_1
 
     End Sub
 
-    Public Sub ModuloToCtl(ByVal m As Moduli.Modulo) Implements IctlModulo.ModuloToCtl
+    Public Sub ModuloToCtl(ByVal m As Global.ZNET.Moduli.Modulo) Implements IctlModulo.ModuloToCtl
 
-        Dim mm As Moduli.Z8AI_1 = m
+        Dim mm As Global.ZNET.Moduli.Z8AI_1 = m
 
         cmbBaudRate.SelectedValue = mm.BaudRate
         txtIndirizzoLetto.Text = mm.IndirizzoReg.ToString()
-        Config.SetNumericUpDownValue(txtRitardoComunicazione, mm.RitardoComunicazione)
+        txtRitardoComunicazione.SetValue(mm.RitardoComunicazione)
         Select Case mm.Parity
             Case 0
                 rbNessuna.Checked = True
@@ -119,10 +122,10 @@ Public Class ctlZ8AI_1
             ' (voltage). Setting the index fires cmbType_SelectedIndexChanged, which sets the
             ' ranges and defaults, so the device values must be written after this line.
             mCmbType(ind).SelectedIndex = Math.Abs(CInt(mm.ChIsCurrent(ind)))
-            Config.SetNumericUpDownValue(mTxtIS(ind), CInt(mm.ISM(ind)))
-            Config.SetNumericUpDownValue(mTxtFS(ind), CInt(mm.FSM(ind)))
-            Config.SetNumericUpDownValue(mTxtISN(ind), CInt(mm.IST(ind)))
-            Config.SetNumericUpDownValue(mTxtFSN(ind), CInt(mm.FST(ind)))
+            mTxtIS(ind).SetValue(CInt(mm.ISM(ind)))
+            mTxtFS(ind).SetValue(CInt(mm.FSM(ind)))
+            mTxtISN(ind).SetValue(CInt(mm.IST(ind)))
+            mTxtFSN(ind).SetValue(CInt(mm.FST(ind)))
             ' TempoMisura must be 0..3, the positions of the four filter items.
             mCmbFiltro(ind).SelectedIndex = mm.TempoMisura(ind)
         Next
@@ -167,7 +170,7 @@ Public Class ctlZ8AI_1
     End Sub
     Private Sub btnLeggiConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeggiConfig.Click
 
-        Dim mm As Moduli.Modulo = mModulo.GetNewModulo
+        Dim mm As Global.ZNET.Moduli.Modulo = mModulo.GetNewModulo
 
         OpAsincrona.BeginReadConfigModulo(mModulo, mm)
 
@@ -180,9 +183,9 @@ Public Class ctlZ8AI_1
     Private Sub btnInviaConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInviaConfig.Click
         ' A new module is filled from the controls, so mModulo itself is left unchanged by
         ' sending.
-        Dim mm As Moduli.Modulo = mModulo.GetNewModulo
+        Dim mm As Global.ZNET.Moduli.Modulo = mModulo.GetNewModulo
         CtlToModulo(mm)
-        OpAsincrona.BeginWriteConfigModulo(mModulo, mm, &H40, True)
+        OpAsincrona.BeginWriteConfigModulo(mModulo, mm)
     End Sub
     Private Sub btnReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReset.Click
         OpAsincrona.BeginReset(mModulo)
@@ -214,20 +217,20 @@ Public Class ctlZ8AI_1
                 mTxtFS(ind).Minimum = -10000D
                 mTxtFS(ind).Maximum = 10000D
                 mLblFS(ind).Text = "mV"
-                Config.SetNumericUpDownValue(mTxtIS(ind), 0)
-                Config.SetNumericUpDownValue(mTxtFS(ind), 10000)
-                Config.SetNumericUpDownValue(mTxtISN(ind), 0)
-                Config.SetNumericUpDownValue(mTxtFSN(ind), 10000)
+                mTxtIS(ind).SetValue(0)
+                mTxtFS(ind).SetValue(10000)
+                mTxtISN(ind).SetValue(0)
+                mTxtFSN(ind).SetValue(10000)
             Case Else 'Corrente
                 mTxtIS(ind).Minimum = Decimal.Zero
                 mTxtIS(ind).Maximum = 20000D
                 mTxtFS(ind).Minimum = Decimal.Zero
                 mTxtFS(ind).Maximum = 20000D
                 mLblFS(ind).Text = "µA"
-                Config.SetNumericUpDownValue(mTxtIS(ind), 4000)
-                Config.SetNumericUpDownValue(mTxtFS(ind), 20000)
-                Config.SetNumericUpDownValue(mTxtISN(ind), 0)
-                Config.SetNumericUpDownValue(mTxtFSN(ind), 10000)
+                mTxtIS(ind).SetValue(4000)
+                mTxtFS(ind).SetValue(20000)
+                mTxtISN(ind).SetValue(0)
+                mTxtFSN(ind).SetValue(10000)
         End Select
 
         Me.OnTextChanged(EventArgs.Empty)
@@ -246,3 +249,4 @@ Public Class ctlZ8AI_1
         btnInviaConfig.Text = TestiNs.TestiLoc.frmModuli.InviaConfig
     End Sub
 End Class
+End Namespace

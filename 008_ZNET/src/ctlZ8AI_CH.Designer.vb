@@ -1,3 +1,5 @@
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlZ8AI_CH
     Inherits System.Windows.Forms.UserControl
@@ -288,3 +290,4 @@ Partial Class ctlZ8AI_CH
     End Sub
 
 End Class
+End Namespace

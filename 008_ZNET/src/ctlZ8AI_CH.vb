@@ -1,6 +1,9 @@
+Imports Landador.Extensions
+Imports ZNET.Controlli
 Imports System.Windows.Forms
 Imports ZNET.Moduli
 Imports ZNET.DS
+Namespace Moduli.Controlli
 
 Public Class ctlZ8AI_CH
 
@@ -56,14 +59,14 @@ Public Class ctlZ8AI_CH
         lblUdm2.Text = lblUdm1.Text
 
     End Sub
-    Public Sub ModuloToCtl(ByVal m As Moduli.Z8AI, ByVal canale As Integer)
+    Public Sub ModuloToCtl(ByVal m As Global.ZNET.Moduli.Z8AI, ByVal canale As Integer)
         caricaCombos()
 
         ' Each channel owns seven registers starting at 13 for channel 1, so channel 3 starts at
         ' 27. Offsets 0 to 4 hold ISM, FSM, IST, FST and the filter value.
-        Config.SetNumericUpDownValue(txtISM, m.Registri(13 + 7 * (canale - 1)).Valore)
-        Config.SetNumericUpDownValue(txtFSM, m.Registri(14 + 7 * (canale - 1)).Valore)
-        Config.SetNumericUpDownValue(txtFLTValue, m.Registri(17 + 7 * (canale - 1)).Valore)
+        txtISM.SetValue(m.Registri(13 + 7 * (canale - 1)).Valore)
+        txtFSM.SetValue(m.Registri(14 + 7 * (canale - 1)).Valore)
+        txtFLTValue.SetValue(m.Registri(17 + 7 * (canale - 1)).Valore)
         chkEnable.Checked = m.ACTIVE(canale)
 
         ' CInt(True) is -1 in VB, so Math.Abs turns a set flag into index 1; False gives 0.
@@ -79,8 +82,8 @@ Public Class ctlZ8AI_CH
 
         ' IST and FST are loaded after cmbPrec because selecting a precision overwrites them with
         ' its preset range, and the stored values must win.
-        Config.SetNumericUpDownValue(txtIST, m.Registri(15 + 7 * (canale - 1)).Valore)
-        Config.SetNumericUpDownValue(txtFST, m.Registri(16 + 7 * (canale - 1)).Valore)
+        txtIST.SetValue(m.Registri(15 + 7 * (canale - 1)).Valore)
+        txtFST.SetValue(m.Registri(16 + 7 * (canale - 1)).Valore)
 
     End Sub
 
@@ -124,7 +127,7 @@ Public Class ctlZ8AI_CH
     End Function
 
 
-    Public Sub CtlToModulo(ByVal m As Moduli.Z8AI, ByVal canale As Integer)
+    Public Sub CtlToModulo(ByVal m As Global.ZNET.Moduli.Z8AI, ByVal canale As Integer)
 
         ' CShort cannot overflow here, because every box is bounded to -32768..32767.
         m.Registri(13 + 7 * (canale - 1)).Valore = CShort(txtISM.Value)
@@ -233,3 +236,4 @@ Public Class ctlZ8AI_CH
         End Select
     End Sub
 End Class
+End Namespace

@@ -1,3 +1,5 @@
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlZ8TC
     Inherits System.Windows.Forms.UserControl
@@ -870,3 +872,4 @@ Partial Class ctlZ8TC
     Friend WithEvents chkJack As System.Windows.Forms.CheckBox
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
 End Class
+End Namespace

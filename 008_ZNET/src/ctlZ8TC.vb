@@ -1,4 +1,8 @@
+Imports Landador.Extensions
+Imports Landador.Utils
+Imports ZNET.Controlli
 Imports System.Windows.Forms
+Namespace Moduli.Controlli
 
 Public Class ctlZ8TC
     Implements IctlModulo
@@ -59,7 +63,7 @@ Public Class ctlZ8TC
             AddHandler mChkCompGF(i).CheckedChanged, AddressOf modifica
         Next
 
-        Config.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate)
+        ControlUtils.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate)
 
         Dim d() As String
 
@@ -129,7 +133,7 @@ Public Class ctlZ8TC
         End Get
     End Property
 
-    Public Sub CtlToModulo(ByVal m As ZNET.Moduli.Modulo)
+    Public Sub CtlToModulo(ByVal m As ZNET.Moduli.Modulo) Implements IctlModulo.CtlToModulo
         Dim c As ZNET.Moduli.Z8TC
         ' The cast throws if m is not a Z8TC.
         c = CType(m, ZNET.Moduli.Z8TC)
@@ -142,12 +146,12 @@ Public Class ctlZ8TC
 
         ' Parity codes: 0 none, 1 even, 2 odd. ModuloToCtl maps them back.
         If rbNessuna.Checked Then
-            c.Parità = 0
+            c.Parity = 0
         Else
             If rbPari.Checked Then
-                c.Parità = 1
+                c.Parity = 1
             Else
-                c.Parità = 2
+                c.Parity = 2
             End If
         End If
 
@@ -191,16 +195,16 @@ Public Class ctlZ8TC
         modificaUdm()
     End Sub
 
-    Public Sub ModuloToCtl(ByVal m As ZNET.Moduli.Modulo)
+    Public Sub ModuloToCtl(ByVal m As ZNET.Moduli.Modulo) Implements IctlModulo.ModuloToCtl
         Dim c As ZNET.Moduli.Z8TC
         c = CType(m, ZNET.Moduli.Z8TC)
 
         cmbBaudRate.SelectedValue = c.BaudRate
-        Config.SetNumericUpDownValue(txtIndirizzoLetto, c.IndirizzoReg)
-        Config.SetNumericUpDownValue(txtRitardoComunicazione, c.RitardoComunicazione)
+        txtIndirizzoLetto.SetValue(c.IndirizzoReg)
+        txtRitardoComunicazione.SetValue(c.RitardoComunicazione)
 
         ' An unknown code leaves the radio buttons as they were.
-        Select Case c.Parità
+        Select Case c.Parity
             Case 0
                 rbNessuna.Checked = True
             Case 1
@@ -323,7 +327,7 @@ Public Class ctlZ8TC
     End Sub
 
     Private Sub btnLeggiConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeggiConfig.Click
-        Dim m As Moduli.Modulo
+        Dim m As Global.ZNET.Moduli.Modulo
         m = Me.mModulo.GetNewModulo
         Me.OpAsincrona.BeginReadConfigModulo(Me.mModulo, m)
         ' The result is applied only when it is not Nothing.
@@ -331,10 +335,10 @@ Public Class ctlZ8TC
     End Sub
 
     Private Sub btnInviaConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInviaConfig.Click
-        Dim m As Moduli.Modulo
+        Dim m As Global.ZNET.Moduli.Modulo
         m = Me.mModulo.GetNewModulo
         Me.CtlToModulo(m)
-        Me.OpAsincrona.BeginWriteConfigModulo(Me.mModulo, m, 64, True)
+        Me.OpAsincrona.BeginWriteConfigModulo(Me.mModulo, m)
     End Sub
 
     Private Sub btnReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReset.Click
@@ -363,3 +367,4 @@ Public Class ctlZ8TC
         Me.btnInviaConfig.Text = TestiNs.TestiLoc.frmModuli.InviaConfig
     End Sub
 End Class
+End Namespace

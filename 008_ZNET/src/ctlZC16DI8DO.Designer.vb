@@ -1,3 +1,5 @@
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlZC16DI8DO
     Inherits System.Windows.Forms.UserControl
@@ -68,21 +70,21 @@ Partial Class ctlZC16DI8DO
         Me.lblHz = New System.Windows.Forms.Label
         Me.gbSafetyValues = New System.Windows.Forms.GroupBox
         Me.lblUscita7 = New System.Windows.Forms.Label
-        Me.chkSafety7 = New ZNET.CheckBoxONOFF
+        Me.chkSafety7 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita6 = New System.Windows.Forms.Label
-        Me.chkSafety6 = New ZNET.CheckBoxONOFF
+        Me.chkSafety6 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita5 = New System.Windows.Forms.Label
-        Me.chkSafety5 = New ZNET.CheckBoxONOFF
+        Me.chkSafety5 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita4 = New System.Windows.Forms.Label
-        Me.chkSafety4 = New ZNET.CheckBoxONOFF
+        Me.chkSafety4 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita3 = New System.Windows.Forms.Label
-        Me.chkSafety3 = New ZNET.CheckBoxONOFF
+        Me.chkSafety3 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita2 = New System.Windows.Forms.Label
-        Me.chkSafety2 = New ZNET.CheckBoxONOFF
+        Me.chkSafety2 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita1 = New System.Windows.Forms.Label
-        Me.chkSafety1 = New ZNET.CheckBoxONOFF
+        Me.chkSafety1 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita0 = New System.Windows.Forms.Label
-        Me.chkSafety0 = New ZNET.CheckBoxONOFF
+        Me.chkSafety0 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.chkJack = New System.Windows.Forms.CheckBox
         Me.gbIngressi.SuspendLayout()
         CType(Me.txtIS7, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -614,20 +616,21 @@ Partial Class ctlZC16DI8DO
     Friend WithEvents chkModbusFailModeON As System.Windows.Forms.CheckBox
     Friend WithEvents gbSafetyValues As System.Windows.Forms.GroupBox
     Friend WithEvents lblUscita7 As System.Windows.Forms.Label
-    Friend WithEvents chkSafety7 As ZNET.CheckBoxONOFF
+    Friend WithEvents chkSafety7 As Global.ZNET.Controlli.CheckBoxONOFF
     Friend WithEvents lblUscita6 As System.Windows.Forms.Label
-    Friend WithEvents chkSafety6 As ZNET.CheckBoxONOFF
+    Friend WithEvents chkSafety6 As Global.ZNET.Controlli.CheckBoxONOFF
     Friend WithEvents lblUscita5 As System.Windows.Forms.Label
-    Friend WithEvents chkSafety5 As ZNET.CheckBoxONOFF
+    Friend WithEvents chkSafety5 As Global.ZNET.Controlli.CheckBoxONOFF
     Friend WithEvents lblUscita4 As System.Windows.Forms.Label
-    Friend WithEvents chkSafety4 As ZNET.CheckBoxONOFF
+    Friend WithEvents chkSafety4 As Global.ZNET.Controlli.CheckBoxONOFF
     Friend WithEvents lblUscita3 As System.Windows.Forms.Label
-    Friend WithEvents chkSafety3 As ZNET.CheckBoxONOFF
+    Friend WithEvents chkSafety3 As Global.ZNET.Controlli.CheckBoxONOFF
     Friend WithEvents lblUscita2 As System.Windows.Forms.Label
-    Friend WithEvents chkSafety2 As ZNET.CheckBoxONOFF
+    Friend WithEvents chkSafety2 As Global.ZNET.Controlli.CheckBoxONOFF
     Friend WithEvents lblUscita1 As System.Windows.Forms.Label
-    Friend WithEvents chkSafety1 As ZNET.CheckBoxONOFF
+    Friend WithEvents chkSafety1 As Global.ZNET.Controlli.CheckBoxONOFF
     Friend WithEvents lblUscita0 As System.Windows.Forms.Label
-    Friend WithEvents chkSafety0 As ZNET.CheckBoxONOFF
+    Friend WithEvents chkSafety0 As Global.ZNET.Controlli.CheckBoxONOFF
 
 End Class
+End Namespace

@@ -1,4 +1,8 @@
+Imports Landador.Extensions
+Imports Landador.Utils
+Imports ZNET.Controlli
 Imports ZCTRIO = ZNET.Moduli.ZC16DI8DO
+Namespace Moduli.Controlli
 
 Public Class ctlZC16DI8DO
 
@@ -7,7 +11,7 @@ Public Class ctlZC16DI8DO
     Private mTws As TWS
     Private mLog As Landador.McLog.Log
 
-    Private mModulo As Moduli.Modulo
+    Private mModulo As Global.ZNET.Moduli.Modulo
 
     Private mEP As New ErrorProvider(Me)
 
@@ -15,9 +19,9 @@ Public Class ctlZC16DI8DO
     Private mTxtPreset As List(Of NumericUpDown)
 
     Private mLblUscite As List(Of Label)
-    Private mChkSafety As List(Of ZNET.CheckBoxONOFF)
+    Private mChkSafety As List(Of Global.ZNET.Controlli.CheckBoxONOFF)
 
-    Public Sub New(ByVal t As TWS, ByVal m As Moduli.Modulo, ByVal l As Landador.McLog.Log)
+    Public Sub New(ByVal t As TWS, ByVal m As Global.ZNET.Moduli.Modulo, ByVal l As Landador.McLog.Log)
         MyBase.New()
 
         'Chiamata richiesta da Progettazione Windows Form.
@@ -53,7 +57,7 @@ Public Class ctlZC16DI8DO
             AddHandler mChkSafety(i).CheckedChanged, AddressOf modifica
         Next
 
-        Config.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate3)
+        ControlUtils.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate3)
         cmbBaudRate.Enabled = Not mTws.Opzioni.BloccoBaudrate
 
         ' The baud combo is filled first, so ModuloToCtl can select the stored rate.
@@ -64,7 +68,7 @@ Public Class ctlZC16DI8DO
     <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never)> _
     <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
     <System.ComponentModel.Browsable(False)> _
-    Public ReadOnly Property OpAsincrona() As AsyncOp Implements IctlModulo.OpAsincrona
+    Public ReadOnly Property OpAsincrona() As AsyncOp
         Get
             ' In design mode this returns Nothing, so Config is not accessed in the designer.
             If DesignMode Then
@@ -75,7 +79,7 @@ Public Class ctlZC16DI8DO
         End Get
     End Property
 
-    Public Sub CtlToModulo(ByVal m As Moduli.Modulo) Implements IctlModulo.CtlToModulo
+    Public Sub CtlToModulo(ByVal m As Global.ZNET.Moduli.Modulo) Implements IctlModulo.CtlToModulo
         ' m must be a ZC16DI8DO module, because any other module type fails this conversion.
         Dim pc As ZCTRIO = m
         Dim i As Integer
@@ -108,13 +112,13 @@ Public Class ctlZC16DI8DO
         Next
     End Sub
 
-    Public Sub ModuloToCtl(ByVal m As Moduli.Modulo) Implements IctlModulo.ModuloToCtl
+    Public Sub ModuloToCtl(ByVal m As Global.ZNET.Moduli.Modulo) Implements IctlModulo.ModuloToCtl
         Dim pc As ZCTRIO = m
         Dim i As Integer
 
         cmbBaudRate.SelectedValue = pc.BaudRate
         txtIndirizzoLetto.Text = pc.IndirizzoReg.ToString
-        Config.SetNumericUpDownValue(txtRitardoComunicazione, pc.RitardoComunicazione)
+        txtRitardoComunicazione.SetValue(pc.RitardoComunicazione)
 
         ' Any parity code other than 0 or 2 shows as even, and saving then writes 1.
         Select Case pc.Parity
@@ -130,12 +134,12 @@ Public Class ctlZC16DI8DO
         lblFrequency.Text = ZCTRIO.GetFrequency(pc.FilterNumber).ToString("0.0")
 
         For i = 0 To 7
-            Config.SetNumericUpDownValue(mTxtPreset(i), pc.PresetCounter(i))
+            mTxtPreset(i).SetValue(pc.PresetCounter(i))
         Next
 
         chkLoadSafety.Checked = pc.ErrorModeLoadSafety
         chkModbusFailModeON.Checked = pc.ModbusFailModeON
-        Config.SetNumericUpDownValue(txtSafetyTimeout, pc.ModbusFailTimeout)
+        txtSafetyTimeout.SetValue(pc.ModbusFailTimeout)
         For i = 0 To 7
             mChkSafety(i).Checked = pc.ErrorModeValue(i)
         Next
@@ -177,7 +181,7 @@ Public Class ctlZC16DI8DO
 
     Private Sub btnLeggiConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles btnLeggiConfig.Click
-        Dim m As Moduli.Modulo
+        Dim m As Global.ZNET.Moduli.Modulo
 
         m = mModulo.GetNewModulo
         OpAsincrona.BeginReadConfigModulo(mModulo, m)
@@ -189,11 +193,11 @@ Public Class ctlZC16DI8DO
 
     Private Sub btnInviaConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles btnInviaConfig.Click
-        Dim m As Moduli.Modulo
+        Dim m As Global.ZNET.Moduli.Modulo
 
         m = mModulo.GetNewModulo
         CtlToModulo(m)
-        OpAsincrona.BeginWriteConfigModulo(mModulo, m, 64, True)
+        OpAsincrona.BeginWriteConfigModulo(mModulo, m)
 
     End Sub
 
@@ -228,3 +232,4 @@ Public Class ctlZC16DI8DO
 
     End Sub
 End Class
+End Namespace

@@ -1,3 +1,5 @@
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlZC24DI
     Inherits System.Windows.Forms.UserControl
@@ -415,3 +417,4 @@ Partial Class ctlZC24DI
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents lblHz As System.Windows.Forms.Label
 End Class
+End Namespace

@@ -1,3 +1,7 @@
+Imports Landador.Extensions
+Imports Landador.Utils
+Imports ZNET.Controlli
+Namespace Moduli.Controlli
 Public Class ctlZC24DI
     Implements IctlModulo
 
@@ -5,7 +9,7 @@ Public Class ctlZC24DI
 
     Private mTws As TWS
     Private mLog As Landador.McLog.Log
-    Private mModulo As Moduli.Modulo
+    Private mModulo As Global.ZNET.Moduli.Modulo
     Private mEP As New System.Windows.Forms.ErrorProvider(Me)
     Private mLblCH As List(Of Label)
     Private mTxtPreset As List(Of NumericUpDown)
@@ -14,7 +18,7 @@ Public Class ctlZC24DI
 
 #Region "Costruzione"
 
-    Public Sub New(ByVal t As TWS, ByVal m As Moduli.Modulo, ByVal l As Landador.McLog.Log)
+    Public Sub New(ByVal t As TWS, ByVal m As Global.ZNET.Moduli.Modulo, ByVal l As Landador.McLog.Log)
 
         ' Chiamata richiesta da Progettazione Windows Form.
         InitializeComponent()
@@ -36,7 +40,7 @@ Public Class ctlZC24DI
             mTxtPreset(i).Maximum = UInt32.MaxValue
         Next
 
-        Config.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate3)
+        ControlUtils.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate3)
         cmbBaudRate.Enabled = Not mTws.Opzioni.BloccoBaudrate
 
         ' This runs after the baud list is bound so that SelectedValue can find a match. Filling
@@ -63,8 +67,8 @@ Public Class ctlZC24DI
 
 #Region "Metodi"
 
-    Public Sub CtlToModulo(ByVal m As Moduli.Modulo) Implements IctlModulo.CtlToModulo
-        Dim mm As Moduli.ZC24DI = m
+    Public Sub CtlToModulo(ByVal m As Global.ZNET.Moduli.Modulo) Implements IctlModulo.CtlToModulo
+        Dim mm As Global.ZNET.Moduli.ZC24DI = m
 
         mm.BaudRate = cmbBaudRate.SelectedValue
         mm.IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
@@ -88,12 +92,12 @@ Public Class ctlZC24DI
         Next
     End Sub
 
-    Public Sub ModuloToCtl(ByVal m As Moduli.Modulo) Implements IctlModulo.ModuloToCtl
-        Dim mm As Moduli.ZC24DI = m
+    Public Sub ModuloToCtl(ByVal m As Global.ZNET.Moduli.Modulo) Implements IctlModulo.ModuloToCtl
+        Dim mm As Global.ZNET.Moduli.ZC24DI = m
 
         cmbBaudRate.SelectedValue = mm.BaudRate
         txtIndirizzoLetto.Text = mm.IndirizzoReg.ToString
-        Config.SetNumericUpDownValue(txtRitardoComunicazione, mm.RitardoComunicazione)
+        txtRitardoComunicazione.SetValue(mm.RitardoComunicazione)
         Select Case mm.Parity
             Case 0
                 rbNessuna.Checked = True
@@ -109,9 +113,9 @@ Public Class ctlZC24DI
         rbVeloci.Checked = Not (mm.FilteredCounter)
         ' FilterNumber must be 1..255, or the TrackBar rejects the value and throws.
         tbFiltro.Value = 256 - mm.FilterNumber
-        lblFrequency.Text = Moduli.ZC24DI.GetFrequency(mm.FilterNumber).ToString("0.0")
+        lblFrequency.Text = Global.ZNET.Moduli.ZC24DI.GetFrequency(mm.FilterNumber).ToString("0.0")
         For i As Integer = 0 To 7
-            Config.SetNumericUpDownValue(mTxtPreset(i), mm.PresetCounter(i))
+            mTxtPreset(i).SetValue(mm.PresetCounter(i))
         Next
 
     End Sub
@@ -139,7 +143,7 @@ Public Class ctlZC24DI
 #Region "Pulssanti"
 
     Private Sub btnLeggiConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeggiConfig.Click
-        Dim m As Moduli.Modulo = mModulo.GetNewModulo
+        Dim m As Global.ZNET.Moduli.Modulo = mModulo.GetNewModulo
         OpAsincrona.BeginReadConfigModulo(mModulo, m)
         ' When the result is Nothing, the controls stay as they were.
         If OpAsincrona.ModuloResult IsNot Nothing Then
@@ -148,9 +152,9 @@ Public Class ctlZC24DI
     End Sub
 
     Private Sub btnInviaConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInviaConfig.Click
-        Dim m As Moduli.Modulo = mModulo.GetNewModulo
+        Dim m As Global.ZNET.Moduli.Modulo = mModulo.GetNewModulo
         CtlToModulo(m)
-        OpAsincrona.BeginWriteConfigModulo(mModulo, m, 64, True)
+        OpAsincrona.BeginWriteConfigModulo(mModulo, m)
     End Sub
 
     Private Sub btnReset_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReset.Click
@@ -172,6 +176,7 @@ Public Class ctlZC24DI
 
 
     Private Sub tbFiltro_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbFiltro.ValueChanged
-        lblFrequency.Text = Moduli.ZC24DI.GetFrequency(256 - tbFiltro.Value).ToString("0.0")
+        lblFrequency.Text = Global.ZNET.Moduli.ZC24DI.GetFrequency(256 - tbFiltro.Value).ToString("0.0")
     End Sub
 End Class
+End Namespace

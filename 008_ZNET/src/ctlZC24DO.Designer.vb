@@ -1,6 +1,8 @@
+Imports ZNET.Controlli
 Imports System.Windows.Forms
 Imports ZNET.TestiNs
 Imports ZNET.Moduli
+Namespace Moduli.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlZC24DO
     Inherits System.Windows.Forms.UserControl
@@ -117,53 +119,53 @@ Partial Class ctlZC24DO
         Me.chkModbusFailModeON = New System.Windows.Forms.CheckBox
         Me.gbSafetyValues = New System.Windows.Forms.GroupBox
         Me.lblUscita23 = New System.Windows.Forms.Label
-        Me.chkSafety23 = New ZNET.CheckBoxONOFF
+        Me.chkSafety23 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita22 = New System.Windows.Forms.Label
-        Me.chkSafety22 = New ZNET.CheckBoxONOFF
+        Me.chkSafety22 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita21 = New System.Windows.Forms.Label
-        Me.chkSafety21 = New ZNET.CheckBoxONOFF
+        Me.chkSafety21 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita20 = New System.Windows.Forms.Label
-        Me.chkSafety20 = New ZNET.CheckBoxONOFF
+        Me.chkSafety20 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita19 = New System.Windows.Forms.Label
-        Me.chkSafety19 = New ZNET.CheckBoxONOFF
+        Me.chkSafety19 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita18 = New System.Windows.Forms.Label
-        Me.chkSafety18 = New ZNET.CheckBoxONOFF
+        Me.chkSafety18 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita17 = New System.Windows.Forms.Label
-        Me.chkSafety17 = New ZNET.CheckBoxONOFF
+        Me.chkSafety17 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita16 = New System.Windows.Forms.Label
-        Me.chkSafety16 = New ZNET.CheckBoxONOFF
+        Me.chkSafety16 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita15 = New System.Windows.Forms.Label
-        Me.chkSafety15 = New ZNET.CheckBoxONOFF
+        Me.chkSafety15 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita14 = New System.Windows.Forms.Label
-        Me.chkSafety14 = New ZNET.CheckBoxONOFF
+        Me.chkSafety14 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita13 = New System.Windows.Forms.Label
-        Me.chkSafety13 = New ZNET.CheckBoxONOFF
+        Me.chkSafety13 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita12 = New System.Windows.Forms.Label
-        Me.chkSafety12 = New ZNET.CheckBoxONOFF
+        Me.chkSafety12 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita11 = New System.Windows.Forms.Label
-        Me.chkSafety11 = New ZNET.CheckBoxONOFF
+        Me.chkSafety11 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita10 = New System.Windows.Forms.Label
-        Me.chkSafety10 = New ZNET.CheckBoxONOFF
+        Me.chkSafety10 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita9 = New System.Windows.Forms.Label
-        Me.chkSafety9 = New ZNET.CheckBoxONOFF
+        Me.chkSafety9 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita8 = New System.Windows.Forms.Label
-        Me.chkSafety8 = New ZNET.CheckBoxONOFF
+        Me.chkSafety8 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita7 = New System.Windows.Forms.Label
-        Me.chkSafety7 = New ZNET.CheckBoxONOFF
+        Me.chkSafety7 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita6 = New System.Windows.Forms.Label
-        Me.chkSafety6 = New ZNET.CheckBoxONOFF
+        Me.chkSafety6 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita5 = New System.Windows.Forms.Label
-        Me.chkSafety5 = New ZNET.CheckBoxONOFF
+        Me.chkSafety5 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita4 = New System.Windows.Forms.Label
-        Me.chkSafety4 = New ZNET.CheckBoxONOFF
+        Me.chkSafety4 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita3 = New System.Windows.Forms.Label
-        Me.chkSafety3 = New ZNET.CheckBoxONOFF
+        Me.chkSafety3 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita2 = New System.Windows.Forms.Label
-        Me.chkSafety2 = New ZNET.CheckBoxONOFF
+        Me.chkSafety2 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita1 = New System.Windows.Forms.Label
-        Me.chkSafety1 = New ZNET.CheckBoxONOFF
+        Me.chkSafety1 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.lblUscita0 = New System.Windows.Forms.Label
-        Me.chkSafety0 = New ZNET.CheckBoxONOFF
+        Me.chkSafety0 = New Global.ZNET.Controlli.CheckBoxONOFF
         Me.chkJack = New System.Windows.Forms.CheckBox
         Me.grpParità.SuspendLayout()
         CType(Me.txtIndirizzoLetto, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -871,3 +873,4 @@ Partial Class ctlZC24DO
 
     End Sub
 End Class
+End Namespace

@@ -1,12 +1,15 @@
+Imports Landador.Extensions
+Imports ZNET.Controlli
 Imports System.Windows.Forms
 Imports ZNET.TestiNs
 Imports ZNET.Moduli
 Imports Landador.Utils.ControlUtils
+Namespace Moduli.Controlli
 Public Class ctlZC24DO
     Inherits System.Windows.Forms.UserControl
     Implements IctlModulo
 
-    Sub New(ByVal t As TWS, ByVal m As Moduli.Modulo, ByVal l As Landador.McLog.Log)
+    Sub New(ByVal t As TWS, ByVal m As Global.ZNET.Moduli.Modulo, ByVal l As Landador.McLog.Log)
         MyBase.New()
         InitializeComponent()
         mLblCH = GetControlList(Of Label)(Me.gbSafetyValues, Me.lblUscita0)
@@ -36,7 +39,7 @@ Public Class ctlZC24DO
 #Region " IctlModulo "
 
     <System.ComponentModel.Browsable(False), System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Never), System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
-    Public ReadOnly Property OpAsincrona() As AsyncOp Implements IctlModulo.OpAsincrona
+    Public ReadOnly Property OpAsincrona() As AsyncOp
         Get
             ' This returns Nothing at design time, so the button handlers rely on running outside
             ' the designer.
@@ -48,7 +51,7 @@ Public Class ctlZC24DO
         End Get
     End Property
 
-    Public Sub CtlToModulo(ByVal m As Moduli.Modulo) Implements IctlModulo.CtlToModulo
+    Public Sub CtlToModulo(ByVal m As Global.ZNET.Moduli.Modulo) Implements IctlModulo.CtlToModulo
         With CType(m, ZC24DO)
             .BaudRate = cmbBaudRate.SelectedValue
             .IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
@@ -74,11 +77,11 @@ Public Class ctlZC24DO
 
     End Sub
 
-    Public Sub ModuloToCtl(ByVal m As Moduli.Modulo) Implements IctlModulo.ModuloToCtl
+    Public Sub ModuloToCtl(ByVal m As Global.ZNET.Moduli.Modulo) Implements IctlModulo.ModuloToCtl
         With CType(m, ZC24DO)
             cmbBaudRate.SelectedValue = .BaudRate
             txtIndirizzoLetto.Text = .IndirizzoReg.ToString
-            SetNumericUpDownValue(txtRitardoComunicazione, .RitardoComunicazione)
+            txtRitardoComunicazione.SetValue(.RitardoComunicazione)
 
             ' Parity codes must match CtlToModulo: 0 none, 1 even, 2 odd. Any code other than 0 or
             ' 2 shows as even.
@@ -94,7 +97,7 @@ Public Class ctlZC24DO
             chkLoadSafety.Checked = .ErrorModeLoadSafety
             chkModbusFailModeON.Checked = .ModbusFailModeON
 
-            SetNumericUpDownValue(txtSafetyTimeout, .ModbusFailTimeout)
+            txtSafetyTimeout.SetValue(.ModbusFailTimeout)
 
             For i As Integer = 0 To 23
                 mChkSafety(i).Checked = .ErrorModeValue(i)
@@ -117,7 +120,7 @@ Public Class ctlZC24DO
     Private mTws As TWS
     Private mLog As Landador.McLog.Log
 
-    Private mModulo As Moduli.Modulo
+    Private mModulo As Global.ZNET.Moduli.Modulo
 
     Private mEP As New ErrorProvider(Me)
 
@@ -139,7 +142,7 @@ Public Class ctlZC24DO
     End Sub
 
     Private Sub btnLeggiConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeggiConfig.Click
-        Dim m As Moduli.Modulo = mModulo.GetNewModulo
+        Dim m As Global.ZNET.Moduli.Modulo = mModulo.GetNewModulo
         OpAsincrona.BeginReadConfigModulo(mModulo, m)
         ' The controls change only when a result is present; otherwise they keep their current
         ' values.
@@ -147,9 +150,9 @@ Public Class ctlZC24DO
     End Sub
 
     Private Sub btnInviaConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInviaConfig.Click
-        Dim m As Moduli.Modulo = mModulo.GetNewModulo
+        Dim m As Global.ZNET.Moduli.Modulo = mModulo.GetNewModulo
         CtlToModulo(m)
-        OpAsincrona.BeginWriteConfigModulo(mModulo, m, &H40, True)
+        OpAsincrona.BeginWriteConfigModulo(mModulo, m)
     End Sub
 
     Private Sub btnReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReset.Click
@@ -168,3 +171,4 @@ Public Class ctlZC24DO
 
     End Sub
 End Class
+End Namespace

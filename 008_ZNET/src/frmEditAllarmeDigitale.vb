@@ -107,7 +107,7 @@ Public Class frmEditAllarmeDigitale
             ' A plain variable is checked before a bit variable with the same name.
             If v IsNot Nothing AndAlso v.IsOK Then
                 'se è una variabile di tipo bit allora disabilito il combo bit (forzatamente è settato a 0)
-                If v.TipoDato = Variabili.Variable.TipoDatoVariabileEnum.bit Then
+                If v.TipoDato = Variabili.TipiDatoVar.BOOL Then
                     ' Changing the index re-enters eventiValidazione once; setting the same index
                     ' again raises no event.
                     cmbBit.SelectedIndex = 0

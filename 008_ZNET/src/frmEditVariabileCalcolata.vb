@@ -1,3 +1,4 @@
+Imports Landador.Extensions
 Imports ZNET.TestiNs.TestiLoc.Allarme
 
 

@@ -4,6 +4,15 @@
 ''' </summary>
 Public Class frmOpzioniGenerali
 
+    Private mLanguageEdited As Boolean
+
+    ''' <summary>True once Apply has stored a language other than the one in use: the caller offers a restart.</summary>
+    Public ReadOnly Property LanguageEdited() As Boolean
+        Get
+            Return mLanguageEdited
+        End Get
+    End Property
+
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         ' The apply handler ignores its arguments, so passing Nothing is enough. Saving happens
         ' before closing.
@@ -14,16 +23,17 @@ Public Class frmOpzioniGenerali
     Private Sub btnApplica_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplica.Click
         ' The stored language is the list index, so it relies on the item order added in frm_Load
         ' (0 Italian, 1 English).
-        Config.Language = cmbLingua.SelectedIndex
+        Dim lingua As Config.Languages = CType(cmbLingua.SelectedIndex, Config.Languages)
+        If lingua <> Config.Language Then mLanguageEdited = True
+        Config.Language = lingua
 
         Config.CartellaProgetti = lblCartellaProgetti.Text
 
-        Config.PathProgrammi(Config.Programmi.WspmIsagrafOnline) = lblIsaGraf.Text
-        Config.PathProgrammi(Config.Programmi.Movicon) = lblMovicon.Text
-        Config.PathProgrammi(Config.Programmi.OPCServer) = lblOPCServer.Text
-        Config.PathProgrammi(Config.Programmi.OPCServerIO) = lblOPCServerIO.Text
-        Config.PathProgrammi(Config.Programmi.Codesys) = lblCodesys.Text
-        Config.PathProgrammi(Config.Programmi.TrendViewer) = lblTrendViewer.Text
+        ' The PLC workbench (Straton), Codesys and the web/trend viewer paths are kept in Config;
+        ' the OPC servers are found from their installation and only shown.
+        Config.PathStraton = lblIsaGraf.Text
+        Config.PathCodesys = lblCodesys.Text
+        Config.PathWebFactory = lblTrendViewer.Text
 
         Config.SalvaImpostazioniGlobali()
     End Sub
@@ -41,12 +51,12 @@ Public Class frmOpzioniGenerali
         cmbLingua.SelectedIndex = Config.Language
 
         lblCartellaProgetti.Text = Config.CartellaProgetti
-        lblIsaGraf.Text = Config.PathProgrammi(Config.Programmi.WspmIsagrafOnline)
-        lblMovicon.Text = Config.PathProgrammi(Config.Programmi.Movicon)
-        lblOPCServer.Text = Config.PathProgrammi(Config.Programmi.OPCServer)
-        lblOPCServerIO.Text = Config.PathProgrammi(Config.Programmi.OPCServerIO)
-        lblCodesys.Text = Config.PathProgrammi(Config.Programmi.Codesys)
-        lblTrendViewer.Text = Config.PathProgrammi(Config.Programmi.TrendViewer)
+        lblIsaGraf.Text = Config.PathStraton
+        lblMovicon.Text = String.Empty
+        lblOPCServer.Text = Config.PathOpcDaServer
+        lblOPCServerIO.Text = Config.PathOpcUaServer
+        lblCodesys.Text = Config.PathCodesys
+        lblTrendViewer.Text = Config.PathWebFactory
 
     End Sub
 

@@ -156,6 +156,9 @@ Public Class frmSetComModem
             End With
         Catch excpt As ManagementException
 
+        Catch excpt As NotImplementedException
+            ' Mono has no WMI: the query is not available and the list stays empty, as for a
+            ' failed query.
         End Try
 
         ' If the WMI query fails, the table comes back empty, so no port is offered and no modem

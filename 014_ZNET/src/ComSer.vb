@@ -49,10 +49,10 @@ Public Class ComSer
     ''' </summary>
     Public Function LeggiRegistri(ByVal indirizzoSlave As Integer, ByVal tipo As ZNET.Modbus.TipoVariabiliModbus, ByVal indirizzo As Integer, ByVal numValori As Integer) As Short()
         Connetti()
-        Dim cmd As Byte() = ZNET.Modbus.DriverModbus.ComandoLettura(ZNET.Modbus.Protocollo.ModbusRTU, getIndirizzoSlave(indirizzoSlave), tipo, indirizzo, numValori, TipoDiDati.eINT)
+        Dim cmd As Byte() = ZNET.Modbus.DriverModbus.ComandoLettura(ZNET.Modbus.Protocollo.ModbusRTU, getIndirizzoSlave(indirizzoSlave), tipo, indirizzo, numValori, TipoDiDati.INT)
         Dim response As Byte() = mCom.SendAndReceiveSync(cmd)
         If Not ZNET.Modbus.DriverModbus.CodiceDiErrore(ZNET.Modbus.Protocollo.ModbusRTU, response) Then
-            Dim valori As Object() = ZNET.Modbus.DriverModbus.ValoreVariabile(ZNET.Modbus.Protocollo.ModbusRTU, response, tipo, indirizzo, numValori, ZNET.Modbus.TipoDiDati.eINT)
+            Dim valori As Object() = ZNET.Modbus.DriverModbus.ValoreVariabile(ZNET.Modbus.Protocollo.ModbusRTU, response, tipo, indirizzo, numValori, ZNET.Modbus.TipoDiDati.INT)
             Dim values(numValori - 1) As Short
             If valori.Length = numValori Then
                 For i As Integer = 0 To numValori - 1
@@ -72,7 +72,7 @@ Public Class ComSer
     ''' </summary>
     Public Sub ScriviRegistro(ByVal indirizzoSlave As Integer, ByVal indirizzo As Integer, ByVal valore As Short)
         Connetti()
-        Dim cmd As Byte() = ZNET.Modbus.DriverModbus.ComandoScrittura(ZNET.Modbus.Protocollo.ModbusRTU, getIndirizzoSlave(indirizzoSlave), ZNET.Modbus.TipoVariabiliModbus.modbusOutputRegister, indirizzo, TipoDiDati.eINT, 0, valore)
+        Dim cmd As Byte() = ZNET.Modbus.DriverModbus.ComandoScrittura(ZNET.Modbus.Protocollo.ModbusRTU, getIndirizzoSlave(indirizzoSlave), ZNET.Modbus.TipoVariabiliModbus.modbusOutputRegister, indirizzo, TipoDiDati.INT, 0, valore)
         Dim response As Byte() = mCom.SendAndReceiveSync(cmd)
         If ZNET.Modbus.DriverModbus.CodiceDiErrore(ZNET.Modbus.Protocollo.ModbusRTU, response) Then
             Throw New Exception(ZNET.Modbus.DriverModbus.DescrizioneErrore)

@@ -7,6 +7,7 @@ Imports System.Text.RegularExpressions
 Imports Res
 Imports Landador
 Imports Landador.Background
+Imports Landador.Extensions
 Imports ZNET.TestiNs
 Imports C1.C1Zip
 
@@ -15,7 +16,7 @@ Imports C1.C1Zip
 ''' against the constants below; unexpected replies become exceptions with localized texts.
 ''' </summary>
 Public Class Http
-    Inherits AsyncOperation
+    Inherits Landador.Background.AsyncOperation
 
     ''' <summary>
     ''' These texts must match the device replies; all checks compare them case-insensitively.
@@ -60,6 +61,9 @@ Public Class Http
     Private mAddress As String
     Private mPort As Integer = 80
     Private mTimeout As Integer = 10000
+    Private mProtocol As HttpProtocol = HttpProtocol.Http
+    Private mTWS As TWS
+    Private mGetFileResult As String = String.Empty
 
     Public Event CommandCompleted As CommandCompletedEventHandler
     Public Event OperationCompleted As OperationCompletedEventHandler
@@ -69,12 +73,25 @@ Public Class Http
         [Stop]
         Restart
         Reset
+        StartTWS = Start
+        StopTWS = [Stop]
+        RestartTWS = Restart
+        ResetTWS = Reset
     End Enum
 
     Public Enum ComandiPLC
         Start
         [Stop]
         Restart
+        StartPLC = Start
+        StopPLC = [Stop]
+        RestartPLC = Restart
+    End Enum
+
+    ''' <summary>Scheme of the gateway's web server (TWS.ConnHttpProtocol).</summary>
+    Public Enum HttpProtocol
+        Http
+        Https
     End Enum
 
     Public Enum Operazione
@@ -89,6 +106,10 @@ Public Class Http
         ReadVariable
         WriteVariable
         DownloadAppVer
+        ReadStatoTWS = ReadTWSstatus
+        ReadStatoPLC = ReadPLCstatus
+        ControlTWS = TWScontrol
+        ControlPLC = PLCcontrol
     End Enum
 
     ''' <summary>
@@ -118,6 +139,13 @@ Public Class Http
         Public Codice As Integer
         Public Info As String
         Public Valore As String
+
+        ''' <summary>Code 0: Valore holds the value; otherwise Info holds the error.</summary>
+        Public ReadOnly Property IsOK() As Boolean
+            Get
+                Return Codice = 0
+            End Get
+        End Property
     End Structure
 
     Public ReadOnly Property GetIPResult() As String()
@@ -169,6 +197,22 @@ Public Class Http
         mPassword = password
     End Sub
 
+    ''' <summary>
+    ''' Client of the gateway at address:port over the given scheme, with the credentials and the
+    ''' request timeout (ms) of the project connection.
+    ''' </summary>
+    Public Sub New(ByVal address As String, ByVal protocol As HttpProtocol, ByVal port As Integer, ByVal user As String, ByVal password As String, ByVal timeout As Integer)
+        Me.New(address, port, user, password)
+        mProtocol = protocol
+        mTimeout = timeout
+    End Sub
+
+    Public Sub New(ByVal target As ISynchronizeInvoke, ByVal address As String, ByVal protocol As HttpProtocol, ByVal port As Integer, ByVal user As String, ByVal password As String, ByVal timeout As Integer)
+        Me.New(target, address, port, user, password)
+        mProtocol = protocol
+        mTimeout = timeout
+    End Sub
+
     Protected Overrides Sub DoWork()
 
         Try
@@ -180,7 +224,7 @@ Public Class Http
                     ' After a reset the logger restarts within ten seconds, so its status is not
                     ' read back; a localized message is returned instead.
                     If mComandoTWS = ComandiTWS.Reset Then
-                        mCommandResult = TestiLoc.frmMain.ResetTWSFormat(CommonRes.PLCName)
+                        mCommandResult = TestiLoc.frmMain.ResetTWS.FormatWith(CommonRes.PLCName)
                     Else
                         ' Start, Stop and Restart are followed by a fresh status read, so
                         ' CommandCompleted carries the state reached rather than the control
@@ -236,7 +280,7 @@ Public Class Http
         Dim str As String
         Dim cmd As String
 
-        cmd = "http://" + AddressPort + "/goform/readTWSstatus"
+        cmd = UrlBase + "/goform/readTWSstatus"
 
         Try
             str = convertStreamToString(getHttpStream(cmd))
@@ -271,7 +315,7 @@ Public Class Http
         Dim str As String
         Dim cmd As String
 
-        cmd = "http://" + AddressPort + "/goform/TWScontrol?stat="
+        cmd = UrlBase + "/goform/TWScontrol?stat="
 
 
         Select Case comando
@@ -325,7 +369,7 @@ Public Class Http
         Dim str As String
         Dim cmd As String
 
-        cmd = "http://" + AddressPort + "/goform/PLCcontrol?stat="
+        cmd = UrlBase + "/goform/PLCcontrol?stat="
 
         Select Case comando
             Case ComandiPLC.Start
@@ -371,7 +415,7 @@ Public Class Http
         Dim str As String
         Dim cmd As String
 
-        cmd = "http://" + AddressPort + "/goform/readPLCstatus"
+        cmd = UrlBase + "/goform/readPLCstatus"
 
         Try
             str = convertStreamToString(getHttpStream(cmd))
@@ -402,7 +446,7 @@ Public Class Http
         Dim ips() As String
         Dim i As Integer
 
-        cmd = "http://" + AddressPort + "/goform/getIP"
+        cmd = UrlBase + "/goform/getIP"
         Try
             str = convertStreamToString(getHttpStream(cmd))
         Catch ex As Exception
@@ -442,7 +486,7 @@ Public Class Http
 
         ' str is appended after "?" unchanged, so the caller supplies the whole query string,
         ' already encoded.
-        cmd = "http://" + AddressPort + "/goform/setIP?" + str
+        cmd = UrlBase + "/goform/setIP?" + str
 
         Try
             ret = convertStreamToString(getHttpStream(cmd))
@@ -471,7 +515,7 @@ Public Class Http
         Dim strs() As String
         Dim cmd As String
 
-        cmd = "http://" + AddressPort + "/goform/getclock"
+        cmd = UrlBase + "/goform/getclock"
 
         Try
             str = convertStreamToString(getHttpStream(cmd))
@@ -507,7 +551,7 @@ Public Class Http
         Dim ret As String
         Dim cmd As String
 
-        cmd = "http://" + AddressPort + "/goform/setclock?"
+        cmd = UrlBase + "/goform/setclock?"
         ' Fields are sent as plain numbers without padding; 9:05:07 gives sec=7&min=5&hour=9. The
         ' DateTime is used as is, with no time zone conversion.
         cmd = cmd & "sec=" & data.Second
@@ -552,7 +596,7 @@ Public Class Http
         Dim str As String
         Dim ind2 As Integer
 
-        cmd = "http://" + AddressPort + "/goform/readVariable?"
+        cmd = UrlBase + "/goform/readVariable?"
         ' Names go in as given, without URL encoding, numbered from 1. For example, "a" and "b"
         ' give "novars=2&var1=a&var2=b". An empty array sends novars=0 and returns an empty
         ' result.
@@ -620,7 +664,7 @@ Public Class Http
             Throw New Exception(TestiLoc.Http.ErrWriteVariable)
         End If
 
-        cmd = "http://" + AddressPort + "/goform/writeVariable?"
+        cmd = UrlBase + "/goform/writeVariable?"
         cmd = cmd & "novars=" & Variabili.Length
 
         For i = 0 To Variabili.Length - 1
@@ -793,6 +837,60 @@ Public Class Http
         End Set
     End Property
 
+    Public Property Protocol() As HttpProtocol
+        Get
+            Return mProtocol
+        End Get
+        Set(ByVal Value As HttpProtocol)
+            mProtocol = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Project the client works for; setting it takes the project's web scheme.
+    ''' </summary>
+    Public Property TWS() As TWS
+        Get
+            Return mTWS
+        End Get
+        Set(ByVal Value As TWS)
+            mTWS = Value
+            If mTWS IsNot Nothing Then mProtocol = mTWS.ConnHttpProtocol
+        End Set
+    End Property
+
+    ''' <summary>Operation started by the last Begin call.</summary>
+    Public ReadOnly Property Operation() As Operazione
+        Get
+            Return mOperazione
+        End Get
+    End Property
+
+    ''' <summary>Command of the last TWS control.</summary>
+    Public ReadOnly Property ComandoTWS() As ComandiTWS
+        Get
+            Return mComandoTWS
+        End Get
+    End Property
+
+    ''' <summary>Body of the last file read by GetFile.</summary>
+    Public ReadOnly Property GetFileResult() As String
+        Get
+            Return mGetFileResult
+        End Get
+    End Property
+
+    ''' <summary>Scheme, address and port: "http://address" or "https://address:8443".</summary>
+    Private ReadOnly Property UrlBase() As String
+        Get
+            If mProtocol = HttpProtocol.Https Then
+                Return "https://" + AddressPort
+            Else
+                Return "http://" + AddressPort
+            End If
+        End Get
+    End Property
+
     Private ReadOnly Property AddressPort() As String
         Get
             ' Port 80 is the HTTP default and is left out of the URL. With port 8080 the result is
@@ -811,6 +909,74 @@ Public Class Http
         If Not mReading AndAlso mReq IsNot Nothing Then
             mReq.Abort()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Text of the gateway's digital I/O page: one value per line.
+    ''' </summary>
+    Public Function ReadDigIO() As String
+        Return convertStreamToString(getHttpStream(UrlBase + "/goform/readDigIO"))
+    End Function
+
+    ''' <summary>
+    ''' Text of the gateway's I/O status page: the register values separated by blanks or line breaks.
+    ''' </summary>
+    Public Function ReadIOstatus() As String
+        Return convertStreamToString(getHttpStream(UrlBase + "/goform/readIOstatus"))
+    End Function
+
+    ''' <summary>
+    ''' Opens (Start) or closes (Stop) the window in which a cyber-secured gateway lets its
+    ''' configuration be read. Other commands are refused.
+    ''' </summary>
+    Public Sub ReadConf(ByVal comando As ComandiTWS)
+        Dim cmd As String = UrlBase + "/goform/readConf?stat="
+        Select Case comando
+            Case ComandiTWS.Start
+                cmd += "START"
+            Case ComandiTWS.Stop
+                cmd += "STOP"
+            Case Else
+                Throw New ArgumentException(comando.ToString)
+        End Select
+        convertStreamToString(getHttpStream(cmd))
+    End Sub
+
+    ''' <summary>
+    ''' Reads the file of the gateway's web root into GetFileResult. A missing file fails with the
+    ''' server's "Not Found", wrong credentials with "Unauthorized".
+    ''' </summary>
+    Public Sub GetFile(ByVal nomeFile As String)
+        mGetFileResult = convertStreamToString(getHttpStream(UrlBase + "/" + nomeFile))
+    End Sub
+
+    ''' <summary>
+    ''' Sends a local file to the gateway's web root under its own name (HTTP PUT with the
+    ''' client's credentials).
+    ''' </summary>
+    Public Sub SendFile(ByVal percorso As String)
+        Dim req As HttpWebRequest = CType(WebRequest.Create(UrlBase + "/" + Path.GetFileName(percorso)), HttpWebRequest)
+        req.Method = "PUT"
+        req.Timeout = mTimeout
+        req.Credentials = New NetworkCredential(mUser, mPassword)
+        Dim data As Byte() = File.ReadAllBytes(percorso)
+        req.ContentLength = data.Length
+        Try
+            Using st As Stream = req.GetRequestStream()
+                st.Write(data, 0, data.Length)
+            End Using
+            Using res As HttpWebResponse = CType(req.GetResponse(), HttpWebResponse)
+            End Using
+        Catch ex As WebException
+            If ex.Status = WebExceptionStatus.ProtocolError Then
+                Dim r As HttpWebResponse = CType(ex.Response, HttpWebResponse)
+                Throw New Exception("Protocol Error: " & r.StatusCode & " - " & r.StatusDescription)
+            ElseIf ex.Status = WebExceptionStatus.Timeout Then
+                Throw New Exception(TestiLoc.Http.Timeout)
+            Else
+                Throw New Exception(ex.Message + " - " + ex.Status.ToString)
+            End If
+        End Try
     End Sub
 
     Private Function getHttpStream(ByVal url As String) As System.IO.Stream

@@ -229,7 +229,7 @@ Public Class Registro
     ''' <summary>
     ''' Prefix depends on protocol and type, followed by address + offset padded to four digits.
     ''' For example, HREG4 with address 10 and offset 1 gives "HREG40011". An unmatched protocol
-    ''' or type leaves only the digits. The Landador protocol differs only for output registers.
+    ''' or type leaves only the digits. The IIC protocol differs only for output registers.
     ''' </summary>
     Public Overloads ReadOnly Property TipoIndirizzoToPLCINI(ByVal protocol As ZNET.Moduli.TipoProtocollo, Optional ByVal offset As Integer = 0) As String
         Get
@@ -246,7 +246,7 @@ Public Class Registro
                         Case Modbus.TipoVariabiliModbus.modbusOutputRegister
                             t = "HREG4"
                     End Select
-                Case ZNET.Moduli.TipoProtocollo.Landador
+                Case ZNET.Moduli.TipoProtocollo.IIC
                     Select Case Tipo
                         Case Modbus.TipoVariabiliModbus.modbusOutputDiscrete
                             t = "OUTP"

@@ -25,6 +25,9 @@ namespace C1.C1Zip
         private List<C1ZipEntry> List() { var l = new List<C1ZipEntry>(); mZip.Use(ZipArchiveMode.Read, a => { foreach (var e in a.Entries) l.Add(new C1ZipEntry(e)); }); return l; }
         public IEnumerator GetEnumerator() => List().GetEnumerator();
 
+        /// <summary>Adds every file of a folder and its subfolders.</summary>
+        public void AddFolder(string path) => AddFolder(path, "*.*", true);
+
         /// <summary>Adds the files of a folder (paths kept relative to the folder).</summary>
         public void AddFolder(string path, string searchPattern, bool includeSubfolders)
         {

@@ -56,7 +56,8 @@ Partial Class ButtonModulo
         '
         'lblUserName
         '
-        Me.lblUserName.BackColor = System.Drawing.Color.Transparent
+        ' LabelEx hides BackColor behind a read-only property; the Label's own colour is set.
+        CType(Me.lblUserName, System.Windows.Forms.Label).BackColor = System.Drawing.Color.Transparent
         Me.lblUserName.Font = New System.Drawing.Font("Arial Narrow", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblUserName.ForeColor = System.Drawing.SystemColors.Window
         Me.lblUserName.ImeMode = System.Windows.Forms.ImeMode.NoControl

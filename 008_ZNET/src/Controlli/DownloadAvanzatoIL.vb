@@ -14,7 +14,7 @@ Public Class DownloadAvanzatoIL
         Me.AddIcon("NuovaCartella", Icons.FolderNew_02)
         Me.AddIcon("Refresh", Icons.Refresh_01)
         Me.AddIcon("Cancella", Icons.Delete_02)
-        Me.AddIcon("Link", IconeApp.Link)
+        Me.AddIcon("Link", Risorse.IconeApp.Link)
     End Sub
 End Class
 End Namespace

@@ -42,8 +42,8 @@ Public Class ctlCMD
     Private Sub eventiValidazione(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctlComandiSMS.TextChanged
         ' Only RegExTextBox2 senders get an error marker; any sender still marks the panel
         ' modified.
-        If TypeOf sender Is Controlli.RegExTextBox2 Then
-            Dim rtxt As Controlli.RegExTextBox2 = sender
+        If TypeOf sender Is Landador.Controlli.RegExTextBox2 Then
+            Dim rtxt As Landador.Controlli.RegExTextBox2 = sender
             If rtxt.IsValid Then
                 mEP.SetError(rtxt, String.Empty)
             Else

@@ -35,8 +35,8 @@ Public Class ctlStatiSMS
     Private Sub eventiValidazione(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctlStatoSMS0.TextChanged, ctlStatoSMS1.TextChanged, ctlStatoSMS2.TextChanged
         ' An error icon is shown only for RegExTextBox2 senders; the buttons are re-evaluated for
         ' any sender.
-        If TypeOf sender Is Controlli.RegExTextBox2 Then
-            With CType(sender, Controlli.RegExTextBox2)
+        If TypeOf sender Is Landador.Controlli.RegExTextBox2 Then
+            With CType(sender, Landador.Controlli.RegExTextBox2)
                 If .IsValid Then
                     mEP.SetError(CType(sender, Control), String.Empty)
                 Else

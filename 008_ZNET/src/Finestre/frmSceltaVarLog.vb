@@ -76,12 +76,12 @@ Public Class frmSceltaVarLog
                         ' both set, all types are listed. With neither set, this loop adds
                         ' nothing.
                         If mBool Then
-                            If .TipoDato = ZNET.Variabili.TipiDatoVar.Boole Then
+                            If .TipoDato = ZNET.Variabili.TipiDatoVar.BOOL Then
                                 mDsVar.SceltaVarLog.AddSceltaVarLogRow(ZNET.TestiNs.TestiLoc.frmMain.VariabiliPLC, .Indirizzo, .ID, .TipoDato.ToString, .Nome, .Descrizione, .UdM)
                             End If
                         End If
                         If mAna Then
-                            If Not .TipoDato = ZNET.Variabili.TipiDatoVar.Boole Then
+                            If Not .TipoDato = ZNET.Variabili.TipiDatoVar.BOOL Then
                                 mDsVar.SceltaVarLog.AddSceltaVarLogRow(ZNET.TestiNs.TestiLoc.frmMain.VariabiliPLC, .Indirizzo, .ID, .TipoDato.ToString, .Nome, .Descrizione, .UdM)
                             End If
                         End If
@@ -113,12 +113,12 @@ Public Class frmSceltaVarLog
                     If .IsOK Then
                         If Not isPresent(.Nome) Then
                             If mBool Then
-                                If .TipoDato = ZNET.Variabili.TipiDatoVar.Boole Then
+                                If .TipoDato = ZNET.Variabili.TipiDatoVar.BOOL Then
                                     mDsVar.SceltaVarLog.AddSceltaVarLogRow(Modulo.NomeTipo, .Indirizzo, .ID, .TipoDato.ToString, .Nome, .Descrizione, .UdM)
                                 End If
                             End If
                             If mAna Then
-                                If Not .TipoDato = ZNET.Variabili.TipiDatoVar.Boole Then
+                                If Not .TipoDato = ZNET.Variabili.TipiDatoVar.BOOL Then
                                     mDsVar.SceltaVarLog.AddSceltaVarLogRow(Modulo.NomeTipo, .Indirizzo, .ID, .TipoDato.ToString, .Nome, .Descrizione, .UdM)
                                 End If
                             End If
@@ -146,14 +146,14 @@ Public Class frmSceltaVarLog
                     If .IsOK Then
                         If Not isPresent(.Nome) Then
                             If mBool Then
-                                If .TipoDato = ZNET.Variabili.TipiDatoVar.Boole Then
+                                If .TipoDato = ZNET.Variabili.TipiDatoVar.BOOL Then
                                     ' The module address is padded to width 2, so address 5 gives
                                     ' " 5 - " followed by NomeTipo.
                                     mDsVar.SceltaVarLog.AddSceltaVarLogRow(Modulo.Indirizzo.ToString.PadLeft(2) & " - " & Modulo.NomeTipo, .Indirizzo, .ID, .TipoDato.ToString, .Nome, .Descrizione, .UdM)
                                 End If
                             End If
                             If mAna Then
-                                If Not .TipoDato = ZNET.Variabili.TipiDatoVar.Boole Then
+                                If Not .TipoDato = ZNET.Variabili.TipiDatoVar.BOOL Then
                                     mDsVar.SceltaVarLog.AddSceltaVarLogRow(Modulo.Indirizzo.ToString.PadLeft(2) & " - " & Modulo.NomeTipo, .Indirizzo, .ID, .TipoDato.ToString, .Nome, .Descrizione, .UdM)
                                 End If
                             End If

@@ -17,6 +17,16 @@ Namespace Modbus
         ''' </summary>
         modbusInputRegister = 3 'Vedi scheda Processore per verificare ksi1 e ksi2
         modbusOutputRegister = 4 'Vedi scheda Processore per verificare ksh1 e ksh2
+
+        ' Names the module and register code uses for the same four kinds.
+        CoilOutput = modbusOutputCoil
+        modbusOutputDiscrete = modbusOutputCoil
+        InputDiscrete = modbusInputCoil
+        DiscreteInput = modbusInputCoil
+        modbusInputDiscrete = modbusInputCoil
+        Input = modbusInputRegister
+        InputRegister = modbusInputRegister
+        HoldingOutput = modbusOutputRegister
         'Ricordarsi di aggiornare anche in VariabiliModbus.vb
     End Enum
 

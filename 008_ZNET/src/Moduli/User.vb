@@ -5,7 +5,7 @@ Imports ZNET.TestiNs
 
 Namespace Moduli
   Public Class USER
-    Inherits Moduli.Modulo
+    Inherits Modulo
 
 
     Public Sub New(ByVal tipoModuloUser As String, ByVal impModuliUserPrj As ImpostazioniUser)
@@ -65,7 +65,7 @@ Namespace Moduli
       End Set
     End Property
 
-    Public Overrides Sub CopiaConfigurazione(m As Moduli.Modulo)
+    Public Overrides Sub CopiaConfigurazione(m As Modulo)
       If Tipo = m.Tipo AndAlso NomeTipo = m.NomeTipo Then
         ScanRate = m.ScanRate
         ScanRateOnError = m.ScanRateOnError

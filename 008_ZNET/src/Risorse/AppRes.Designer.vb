@@ -71,6 +71,16 @@ Namespace Risorse
         '''<summary>
         '''  Cerca una risorsa localizzata di tipo System.Drawing.Bitmap.
         '''</summary>
+        Public Shared ReadOnly Property dip_generic_on() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("dip_generic_on", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Cerca una risorsa localizzata di tipo System.Drawing.Bitmap.
+        '''</summary>
         Public Shared ReadOnly Property Foto_R_PASS_S() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("Foto_R_PASS_S", resourceCulture)

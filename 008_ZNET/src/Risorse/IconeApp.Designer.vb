@@ -92,6 +92,16 @@ Namespace Risorse
         '''<summary>
         '''  Cerca una risorsa localizzata di tipo System.Drawing.Icon simile a (Icona).
         '''</summary>
+        Public Shared ReadOnly Property Link() As System.Drawing.Icon
+            Get
+                Dim obj As Object = ResourceManager.GetObject("Link", resourceCulture)
+                Return CType(obj,System.Drawing.Icon)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Cerca una risorsa localizzata di tipo System.Drawing.Icon simile a (Icona).
+        '''</summary>
         Public Shared ReadOnly Property DownloadIsaGraf() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("DownloadIsaGraf", resourceCulture)

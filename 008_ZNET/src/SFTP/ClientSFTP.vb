@@ -17,7 +17,7 @@ Namespace SFTP
     ''' methods. Each background operation reports completion through an event.
     ''' </summary>
     Public NotInheritable Class ClientSFTP
-        Inherits AsyncOperation
+        Inherits Landador.Background.AsyncOperation
 
         Private Const DEFAULT_SFTP_PORT As Integer = 22
 

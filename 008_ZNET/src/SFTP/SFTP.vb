@@ -10,6 +10,11 @@ Namespace SFTP
         UploadFile
         DownloadFile
         ParentDirectory
+        ''' <summary>
+        ''' Deletion of a whole selection, handled by the file windows. ClientSFTP itself reports
+        ''' DeleteFile or RemoveDirectory for each item and never raises this value.
+        ''' </summary>
+        Delete
     End Enum
 
     ''' <summary>

@@ -49,7 +49,7 @@ Public Class VariablesBit
     ''' Looks v up with IndexOf. When it is not found, the index is -1 and MyBase.Item throws
     ''' ArgumentOutOfRangeException.
     ''' </summary>
-    Default Public Shadows ReadOnly Property Item(ByVal v As VariableBit) As VariableBit
+    Default Public Overloads ReadOnly Property Item(ByVal v As VariableBit) As VariableBit
         Get
             Dim index As Integer = MyBase.IndexOf(v)
             Return MyBase.Item(index)

@@ -193,15 +193,15 @@ Namespace Modbus
         ''' </summary>
         Private Function numeroBit(ByVal tipoDato As TipoDiDati) As Short
             Select Case tipoDato
-                Case TipoDiDati.eSTATUS
+                Case TipoDiDati.BOOL
                     Return BitInBit
-                Case TipoDiDati.eDIGIT, TipoDiDati.eBYTE
+                Case TipoDiDati.BOOL
                     Return BitInByte
-                Case TipoDiDati.eINT, TipoDiDati.eUINT
+                Case TipoDiDati.INT, TipoDiDati.UINT
                     Return BitInWord
-                Case TipoDiDati.eLONG, TipoDiDati.eFLOAT
+                Case TipoDiDati.DINT, TipoDiDati.UDINT, TipoDiDati.REAL
                     Return BitInLong
-                Case TipoDiDati.eDOUBLE
+                Case TipoDiDati.DOUBLE33
                     Return BitInDouble
             End Select
         End Function
@@ -211,12 +211,12 @@ Namespace Modbus
         ''' </summary>
         Private Function unitPerTipoDato(ByVal tipoDato As TipoDiDati) As Short
             Select Case tipoDato
-                Case TipoDiDati.eINT, TipoDiDati.eSTATUS, _
-                    TipoDiDati.eDIGIT, TipoDiDati.eUINT, TipoDiDati.eBYTE
+                Case TipoDiDati.INT, TipoDiDati.BOOL, _
+                    TipoDiDati.BOOL, TipoDiDati.UINT
                     Return 1
-                Case TipoDiDati.eLONG, TipoDiDati.eFLOAT
+                Case TipoDiDati.DINT, TipoDiDati.UDINT, TipoDiDati.REAL
                     Return 2
-                Case TipoDiDati.eDOUBLE
+                Case TipoDiDati.DOUBLE33
                     Return 4
             End Select
         End Function
@@ -228,7 +228,7 @@ Namespace Modbus
         ''' </summary>
         Private Function codiceFunzione(ByVal TipoVariabile As TipoVariabiliModbus, _
                                       Optional ByVal Scrittura As Boolean = False, _
-                                      Optional ByVal TipoDati As TipoDiDati = TipoDiDati.eINT) As CodiciFunzione
+                                      Optional ByVal TipoDati As TipoDiDati = TipoDiDati.INT) As CodiciFunzione
 
             If Scrittura Then
                 Select Case TipoVariabile
@@ -241,13 +241,13 @@ Namespace Modbus
                                MsgBoxStyle.Exclamation)
                         Return CodiciFunzione.Errore
                     Case TipoVariabiliModbus.modbusOutputCoil
-                        If TipoDati = TipoDiDati.eDIGIT Then
+                        If TipoDati = TipoDiDati.BOOL Then
                             Return CodiciFunzione.Force_Single_Coil
                         Else
                             Return CodiciFunzione.Force_Multiple_Coils
                         End If
                     Case TipoVariabiliModbus.modbusOutputRegister
-                        If TipoDati = TipoDiDati.eINT Or TipoDati = TipoDiDati.eUINT Then
+                        If TipoDati = TipoDiDati.INT Or TipoDati = TipoDiDati.UINT Then
                             Return CodiciFunzione.Preset_Single_Register
                         Else
                             Return CodiciFunzione.Preset_Multiple_Registers
@@ -288,10 +288,10 @@ Namespace Modbus
             Dim addChk As Integer = Nothing
 
             Select Case protocollo
-                Case protocollo.tcp
+                Case Protocollo.ModbusTCP
                     startIndex = 6
                     addChk = Nothing
-                Case protocollo.com
+                Case Protocollo.ModbusRTU
                     ' Nothing assigned to an Integer is 0.
                     startIndex = Nothing
                     addChk = 2
@@ -300,10 +300,10 @@ Namespace Modbus
             Select Case codiceFunzione(tipo, True, tipoDati)
                 Case CodiciFunzione.Preset_Single_Register
                     Select Case tipoDati
-                        Case TipoDiDati.eINT
+                        Case TipoDiDati.INT
                             ReDim bytCmd(startIndex + 5 + addChk)
                             bytTmp = GetBytes(CType(valore, Int16))
-                        Case TipoDiDati.eUINT
+                        Case TipoDiDati.UINT
                             ReDim bytCmd(startIndex + 5 + addChk)
                             bytTmp = GetBytes(CType(valore, UInt16))
                     End Select
@@ -313,19 +313,19 @@ Namespace Modbus
                     bytTmp.CopyTo(bytCmd, startIndex + 4)
                 Case CodiciFunzione.Preset_Multiple_Registers
                     Select Case tipoDati
-                        Case TipoDiDati.eINT
+                        Case TipoDiDati.INT
                             ReDim bytCmd(startIndex + 8 + addChk)
                             bytTmp = GetBytes(CType(valore, Int16))
-                        Case TipoDiDati.eUINT
+                        Case TipoDiDati.UINT
                             ReDim bytCmd(startIndex + 8 + addChk)
                             bytTmp = GetBytes(CType(valore, UInt16))
-                        Case TipoDiDati.eLONG
+                        Case TipoDiDati.DINT, TipoDiDati.UDINT
                             ReDim bytCmd(startIndex + 10 + addChk)
                             bytTmp = GetBytes(CType(valore, Int32))
-                        Case TipoDiDati.eFLOAT
+                        Case TipoDiDati.REAL
                             ReDim bytCmd(startIndex + 10 + addChk)
                             bytTmp = GetBytes(CType(valore, Single))
-                        Case TipoDiDati.eDOUBLE
+                        Case TipoDiDati.DOUBLE33
                             ReDim bytCmd(startIndex + 14 + addChk)
                             bytTmp = GetBytes(CType(valore, Double))
                     End Select
@@ -340,7 +340,7 @@ Namespace Modbus
                     bytTmp.CopyTo(bytCmd, startIndex + 4)
                 Case CodiciFunzione.Force_Multiple_Coils
                     Select Case tipoDati
-                        Case TipoDiDati.eDIGIT
+                        Case TipoDiDati.BOOL
                             ReDim bytCmd(startIndex + 7 + addChk)
                             bytTmp = GetBytes(CType(valore, Boolean))
                     End Select
@@ -362,14 +362,14 @@ Namespace Modbus
             bytTmp.CopyTo(bytCmd, startIndex + 2)
 
             Select Case protocollo
-                Case protocollo.tcp
+                Case Protocollo.ModbusTCP
                     ' Only the low byte of the transaction id is set; bytes 0, 2, 3 and 4 stay 0,
                     ' so ids repeat every 256 frames and the protocol id is 0.
                     bytCmd(1) = contatore
                     ' Length field counts unit id plus the rest of the frame, e.g. 6 for a
                     ' single-register write; it must fit in one byte.
                     bytCmd(5) = CByte(bytCmd.Length - startIndex)
-                Case protocollo.com
+                Case Protocollo.ModbusRTU
                     ' Must run last, after every other byte is set: the checksum covers everything
                     ' but the last two bytes and is written into them.
                     CRC(bytCmd, bytCmd.Length - 2).CopyTo(bytCmd, bytCmd.Length - 2)
@@ -397,10 +397,10 @@ Namespace Modbus
             Dim addChk As Integer = Nothing
 
             Select Case protocollo
-                Case protocollo.tcp
+                Case Protocollo.ModbusTCP
                     startIndex = 6
                     addChk = Nothing
-                Case protocollo.com
+                Case Protocollo.ModbusRTU
                     startIndex = Nothing
                     addChk = 2
             End Select
@@ -427,10 +427,10 @@ Namespace Modbus
             bytTmp.CopyTo(bytCmd, startIndex + 2)
 
             Select Case protocollo
-                Case protocollo.tcp
+                Case Protocollo.ModbusTCP
                     bytCmd(1) = contatore
                     bytCmd(5) = CByte(bytCmd.Length - startIndex)
-                Case protocollo.com
+                Case Protocollo.ModbusRTU
                     CRC(bytCmd, bytCmd.Length - 2).CopyTo(bytCmd, bytCmd.Length - 2)
             End Select
 
@@ -451,20 +451,20 @@ Namespace Modbus
                                         ByVal indirizzo As Integer, _
                                         ByVal numValori As Integer, _
                                         ByVal tipoDati As TipoDiDati, _
-                                        ByVal contatore As Byte) As Byte()
+                                        Optional ByVal contatore As Byte = 0) As Byte()
             Dim bytCmd() As Byte = Nothing
             Dim bytTmp() As Byte = Nothing
             Dim startIndex As Integer 'Indice iniziale -1 sulla queale scrivere i dati tramite BlockCopy
 
             Select Case protocollo
-                Case protocollo.tcp
+                Case Protocollo.ModbusTCP
                     ReDim bytCmd(11)
                     startIndex = 6
                     bytCmd(1) = contatore
                     ' The length of 6 depends only on the fixed frame size, so it can be set
                     ' before the body is filled.
                     bytCmd(5) = CByte(bytCmd.Length - 6)
-                Case protocollo.com
+                Case Protocollo.ModbusRTU
                     ReDim bytCmd(7)
                     startIndex = Nothing
             End Select
@@ -481,8 +481,8 @@ Namespace Modbus
             bytTmp.CopyTo(bytCmd, startIndex + 4)
 
             Select Case protocollo
-                Case protocollo.tcp
-                Case protocollo.com
+                Case Protocollo.ModbusTCP
+                Case Protocollo.ModbusRTU
                     CRC(bytCmd, bytCmd.Length - 2).CopyTo(bytCmd, bytCmd.Length - 2)
             End Select
 
@@ -518,9 +518,9 @@ Namespace Modbus
                     Dim ContLenTotale As Integer = CInt(numValori * numeroBit(tipoDati) / 8)
                     ReDim bytTmp(ContLenTotale - 1)
                     Select Case protocollo
-                        Case protocollo.tcp
+                        Case Protocollo.ModbusTCP
                             Array.Copy(bytRisposta, 9, bytTmp, 0, ContLenTotale)
-                        Case protocollo.com
+                        Case Protocollo.ModbusRTU
                             Array.Copy(bytRisposta, 3, bytTmp, 0, ContLenTotale)
                     End Select
                     ' Reversing the whole block turns the big-endian reply into the little-endian
@@ -533,15 +533,15 @@ Namespace Modbus
                         ' eFLOAT, 12 bytes: i=0 at 8, i=1 at 4, i=2 at 0.
                         indiceCorrenteBytValore = ContLenTotale - unitPerTipoDato(tipoDati) * 2 - i * unitPerTipoDato(tipoDati) * 2
                         Select Case tipoDati
-                            Case TipoDiDati.eINT
+                            Case TipoDiDati.INT
                                 risultato(i) = ToInt16(bytTmp, indiceCorrenteBytValore)
-                            Case TipoDiDati.eUINT
+                            Case TipoDiDati.UINT
                                 risultato(i) = ToUInt16(bytTmp, indiceCorrenteBytValore)
-                            Case TipoDiDati.eLONG
+                            Case TipoDiDati.DINT, TipoDiDati.UDINT
                                 risultato(i) = ToInt32(bytTmp, indiceCorrenteBytValore)
-                            Case TipoDiDati.eFLOAT
+                            Case TipoDiDati.REAL
                                 risultato(i) = ToSingle(bytTmp, indiceCorrenteBytValore)
-                            Case TipoDiDati.eDOUBLE
+                            Case TipoDiDati.DOUBLE33
                                 risultato(i) = ToDouble(bytTmp, indiceCorrenteBytValore)
                         End Select
                     Next
@@ -554,9 +554,9 @@ Namespace Modbus
                     Dim ContLenTotale As Integer = (numValori * numeroBit(tipoDati)) \ 8
                     ReDim bytTmp(ContLenTotale - 1)
                     Select Case protocollo
-                        Case protocollo.tcp
+                        Case Protocollo.ModbusTCP
                             Array.Copy(bytRisposta, 9, bytTmp, 0, ContLenTotale)
-                        Case protocollo.com
+                        Case Protocollo.ModbusRTU
                             Array.Copy(bytRisposta, 3, bytTmp, 0, ContLenTotale)
                     End Select
                     For i = 0 To risultato.Length - 1
@@ -590,14 +590,14 @@ Namespace Modbus
             mDescrizioneErrore = String.Empty
 
             Select Case protocollo
-                Case protocollo.tcp
+                Case Protocollo.ModbusTCP
                     ' Byte 5 is the header length field, counting the bytes after it; only this
                     ' low byte is compared.
                     If bytRisposta(5) <> CByte(bytRisposta.Length - 6) Then
                         mDescrizioneErrore = "Errore TCPIP: """ & "Numero di byte errato" & """"
                         Return True
                     End If
-                Case protocollo.com
+                Case Protocollo.ModbusRTU
                     n = bytRisposta.Length()
                     ' The checksum covers all but the last two bytes and must match them in order.
                     ' A reply under 2 bytes throws here.
@@ -609,9 +609,9 @@ Namespace Modbus
             End Select
 
             Select Case protocollo
-                Case protocollo.tcp
+                Case Protocollo.ModbusTCP
                     codiceFunzioneInizio = 6
-                Case protocollo.com
+                Case Protocollo.ModbusRTU
                     codiceFunzioneInizio = 0
             End Select
 
@@ -661,7 +661,7 @@ Namespace Modbus
                                              ByVal files() As FileModbus, _
                                              ByVal startIndex As Integer, _
                                              ByVal number As Integer, _
-                                             ByVal contatore As Byte) As Byte()
+                                             Optional ByVal contatore As Byte = 0) As Byte()
             Dim bytCmd() As Byte = Nothing
             Dim i As Integer
             Dim bytTmp() As Byte
@@ -670,13 +670,13 @@ Namespace Modbus
 
             Try
                 Select Case protocollo
-                    Case protocollo.tcp
+                    Case Protocollo.ModbusTCP
                         frameLen += 7
                         ReDim bytCmd(frameLen - 1)
                         offSetIniziale = 6
                         bytCmd(1) = contatore
                         bytCmd(5) = CByte(bytCmd.Length - 6)
-                    Case protocollo.com
+                    Case Protocollo.ModbusRTU
                         frameLen += 3
                         ReDim bytCmd(frameLen - 1)
                         offSetIniziale = Nothing
@@ -703,8 +703,8 @@ Namespace Modbus
                 Next
 
                 Select Case protocollo
-                    Case protocollo.tcp
-                    Case protocollo.com
+                    Case Protocollo.ModbusTCP
+                    Case Protocollo.ModbusRTU
                         CRC(bytCmd, bytCmd.Length - 2).CopyTo(bytCmd, bytCmd.Length - 2)
                 End Select
 
@@ -729,9 +729,9 @@ Namespace Modbus
             Try
 
                 Select Case protocollo
-                    Case protocollo.tcp
+                    Case Protocollo.ModbusTCP
                         offsetIn += 9
-                    Case protocollo.com
+                    Case Protocollo.ModbusRTU
                         offsetIn += 3
                 End Select
                 For i = 0 To number - 1
@@ -759,20 +759,20 @@ Namespace Modbus
                                               ByVal files() As FileModbus, _
                                               ByVal startIndex As Integer, _
                                               ByVal number As Integer, _
-                                              ByVal contatore As Byte) As Byte()
+                                              Optional ByVal contatore As Byte = 0) As Byte()
             Dim bytCmd() As Byte = Nothing
             Dim bytTmp() As Byte
             Dim offSet As Integer
             Dim frameLen As Integer = 9
             Try
                 Select Case protocollo
-                    Case protocollo.tcp
+                    Case Protocollo.ModbusTCP
                         frameLen += 7
                         ReDim bytCmd(frameLen - 1)
                         offSet = 6
                         bytCmd(1) = contatore
                         bytCmd(5) = CByte(bytCmd.Length - 6)
-                    Case protocollo.com
+                    Case Protocollo.ModbusRTU
                         frameLen += 3
                         ReDim bytCmd(frameLen - 1)
                         offSet = 0
@@ -796,8 +796,8 @@ Namespace Modbus
                 bytTmp.CopyTo(bytCmd, offSet + 8)
 
                 Select Case protocollo
-                    Case protocollo.tcp
-                    Case protocollo.com
+                    Case Protocollo.ModbusTCP
+                    Case Protocollo.ModbusRTU
                         CRC(bytCmd, bytCmd.Length - 2).CopyTo(bytCmd, bytCmd.Length - 2)
                 End Select
 
@@ -820,9 +820,9 @@ Namespace Modbus
             Dim offsetIn As Integer = 0
             Dim bytTmp(1) As Byte
             Select Case protocollo
-                Case protocollo.tcp
+                Case Protocollo.ModbusTCP
                     offsetIn += 9
-                Case protocollo.com
+                Case Protocollo.ModbusRTU
                     offsetIn += 3
             End Select
             offsetIn += 2

@@ -3,7 +3,7 @@ Imports Microsoft.VisualBasic.Strings
 Imports System.Threading
 Imports System.Reflection
 
-Namespace EVLETIX.DataRec
+Namespace ZNET.DataRec
 
     Public Module Configuration
 
@@ -30,7 +30,7 @@ Namespace EVLETIX.DataRec
 
         ''' <summary>
         ''' The resource is looked up under the first segment of this module's namespace, e.g.
-        ''' "EVLETIX.CostantiIT.xml". The namespace must contain a dot; otherwise IndexOf gives -1
+        ''' "ZNET.CostantiIT.xml". The namespace must contain a dot; otherwise IndexOf gives -1
         ''' and Substring throws.
         ''' </summary>
         Private Function getResourceStream(ByVal nome As String) As Stream

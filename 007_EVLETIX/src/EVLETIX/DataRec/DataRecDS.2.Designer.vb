@@ -1,4 +1,4 @@
-Namespace EVLETIX.DataRec
+Namespace ZNET.DataRec
 Partial Public Class DataRecDS
     Inherits Global.System.Data.DataSet
     

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Namespace EVLETIX.DataRec
+Namespace ZNET.DataRec
 Partial Public Class DataRecDS
     Inherits Global.System.Data.DataSet
     

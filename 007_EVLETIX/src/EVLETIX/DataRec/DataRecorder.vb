@@ -3,7 +3,7 @@ Imports Landador.Configurazione
 Imports System.Drawing
 Imports System.Xml.Serialization
 
-Namespace EVLETIX.DataRec
+Namespace ZNET.DataRec
 Public Class DataRecorder
   Inherits UserSettingsBase
 
@@ -619,8 +619,8 @@ Public Class DataRecorder
   Private Function getResourceStream(ByVal nome As String) As System.IO.Stream
     Dim asm As System.Reflection.Assembly
     asm = System.Reflection.Assembly.GetExecutingAssembly
-    ' The resource name is the first namespace segment, a dot, then the name. For EVLETIX.DataRec
-    ' and "DatiVuoto.xml" that gives "EVLETIX.DatiVuoto.xml". Nothing comes back if no resource
+    ' The resource name is the first namespace segment, a dot, then the name. For ZNET.DataRec
+    ' and "DatiVuoto.xml" that gives "ZNET.DatiVuoto.xml". Nothing comes back if no resource
     ' has that name.
     Dim space As String = MyBase.GetType().Namespace
     space = space.Substring(0, space.IndexOf("."c))

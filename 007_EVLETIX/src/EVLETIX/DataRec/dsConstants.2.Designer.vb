@@ -1,4 +1,4 @@
-Namespace EVLETIX.DataRec
+Namespace ZNET.DataRec
 Partial Public Class dsConstants
     Inherits Global.System.Data.DataSet
     

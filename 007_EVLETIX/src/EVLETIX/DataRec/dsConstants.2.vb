@@ -4,7 +4,7 @@ Option Explicit On
 Imports System
 
 
-Namespace EVLETIX.DataRec
+Namespace ZNET.DataRec
 Partial Public Class dsConstants
     Inherits Global.System.Data.DataSet
     

@@ -5,9 +5,15 @@ Namespace ZNET.DataRec
         Analog
     End Enum
 
+    ''' <summary>
+    ''' RTU, Serial and TCP are the names the data recorder's screens use for the same two values.
+    ''' </summary>
     Public Enum ConnectionType
         ModbusRTU
         ModbusTCP
+        RTU = ModbusRTU
+        Serial = ModbusRTU
+        TCP = ModbusTCP
     End Enum
 
     Public Enum Orientations

@@ -1,12 +1,11 @@
 Imports ZNET
-Namespace Global.EVLETIX.DS
+Namespace DS
 Partial Public Class DsVariabili
     Inherits Global.System.Data.DataSet
     
     Partial Public Class VarDigitalRow
         Inherits Global.System.Data.DataRow
         
-        Private tableVarDigital As VarDigitalDataTable
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
@@ -583,7 +582,6 @@ Partial Public Class DsVariabili
     Partial Public Class VarCalcolataRow
         Inherits Global.System.Data.DataRow
         
-        Private tableVarCalcolata As VarCalcolataDataTable
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _

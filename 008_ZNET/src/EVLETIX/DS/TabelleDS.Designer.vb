@@ -2,16 +2,14 @@ Option Strict Off
 Option Explicit On
 
 Imports ZNET
-Namespace Global.EVLETIX.DS
+Namespace DS
 Partial Public Class TabelleDS
     Inherits Global.System.Data.DataSet
     
     Partial Public Class S203TAD_UdmDataTable
         Inherits Global.System.Data.TypedTableBase(Of S203TAD_UdmRow)
         
-        Private columnID As Global.System.Data.DataColumn
         
-        Private columnNome As Global.System.Data.DataColumn
         
         <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
         Public Event S203TAD_UdmRowChanging As S203TAD_UdmRowChangeEventHandler
@@ -276,17 +274,9 @@ Partial Public Class TabelleDS
             End Get
         End Property
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event Baudrate6RowChanging As Baudrate6RowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event Baudrate6RowChanged As Baudrate6RowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event Baudrate6RowDeleting As Baudrate6RowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event Baudrate6RowDeleted As Baudrate6RowChangeEventHandler
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _

@@ -2,21 +2,15 @@ Option Strict Off
 Option Explicit On
 
 Imports ZNET
-Namespace Global.EVLETIX.DS
+Namespace DS
 Partial Public Class TabelleLinguaDS
     Inherits Global.System.Data.DataSet
     
     Partial Public Class S401_FunzioniDataTable
         Inherits Global.System.Data.TypedTableBase(Of S401_FunzioniRow)
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event S401_FunzioniRowChanging As S401_FunzioniRowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event S401_FunzioniRowDeleting As S401_FunzioniRowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event S401_FunzioniRowDeleted As S401_FunzioniRowChangeEventHandler
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
@@ -393,9 +387,7 @@ Partial Public Class TabelleLinguaDS
     Partial Public Class S203T_FaseRitDataTable
         Inherits Global.System.Data.TypedTableBase(Of S203T_FaseRitRow)
         
-        Private columnID As Global.System.Data.DataColumn
         
-        Private columnNome As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
@@ -457,17 +449,9 @@ Partial Public Class TabelleLinguaDS
             End Get
         End Property
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event S203T_FaseRitRowChanging As S203T_FaseRitRowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event S203T_FaseRitRowChanged As S203T_FaseRitRowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event S203T_FaseRitRowDeleting As S203T_FaseRitRowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event S203T_FaseRitRowDeleted As S203T_FaseRitRowChangeEventHandler
         
     End Class
     

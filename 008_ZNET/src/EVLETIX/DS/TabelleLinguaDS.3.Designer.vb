@@ -2,16 +2,14 @@ Option Strict Off
 Option Explicit On
 
 Imports ZNET
-Namespace Global.EVLETIX.DS
+Namespace DS
 Partial Public Class TabelleLinguaDS
     Inherits Global.System.Data.DataSet
     
     Partial Public Class Z204_OutSetDataTable
         Inherits Global.System.Data.TypedTableBase(Of Z204_OutSetRow)
         
-        Private columnID As Global.System.Data.DataColumn
         
-        Private columnNome As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
@@ -30,17 +28,9 @@ Partial Public Class TabelleLinguaDS
             End Get
         End Property
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event Z204_OutSetRowChanging As Z204_OutSetRowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event Z204_OutSetRowChanged As Z204_OutSetRowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event Z204_OutSetRowDeleting As Z204_OutSetRowChangeEventHandler
         
-        <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
-        Public Event Z204_OutSetRowDeleted As Z204_OutSetRowChangeEventHandler
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
@@ -225,9 +215,7 @@ Partial Public Class TabelleLinguaDS
     Partial Public Class S203TAD_InputTypeDataTable
         Inherits Global.System.Data.TypedTableBase(Of S203TAD_InputTypeRow)
         
-        Private columnID As Global.System.Data.DataColumn
         
-        Private columnNome As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _

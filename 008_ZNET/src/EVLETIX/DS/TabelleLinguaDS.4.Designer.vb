@@ -2,16 +2,14 @@ Option Strict Off
 Option Explicit On
 
 Imports ZNET
-Namespace Global.EVLETIX.DS
+Namespace DS
 Partial Public Class TabelleLinguaDS
     Inherits Global.System.Data.DataSet
     
     Partial Public Class S203TAD_LogicDODataTable
         Inherits Global.System.Data.TypedTableBase(Of S203TAD_LogicDORow)
         
-        Private columnID As Global.System.Data.DataColumn
         
-        Private columnNome As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _

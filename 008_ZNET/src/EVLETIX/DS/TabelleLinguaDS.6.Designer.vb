@@ -1,14 +1,12 @@
 Imports ZNET
-Namespace Global.EVLETIX.DS
+Namespace DS
 Partial Public Class TabelleLinguaDS
     Inherits Global.System.Data.DataSet
     
     Partial Public Class UPSModeDataTable
         Inherits Global.System.Data.TypedTableBase(Of UPSModeRow)
         
-        Private columnID As Global.System.Data.DataColumn
         
-        Private columnNome As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports ZNET
-Namespace Global.EVLETIX.DS
+Namespace DS
 Partial Public Class TabelleLinguaDS
     Inherits Global.System.Data.DataSet
     
@@ -357,9 +357,7 @@ Partial Public Class TabelleLinguaDS
     Partial Public Class S401_CifreDataTable
         Inherits Global.System.Data.TypedTableBase(Of S401_CifreRow)
         
-        Private columnID As Global.System.Data.DataColumn
         
-        Private columnNome As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _

@@ -91,7 +91,7 @@ Public Class ctlZDIN_1
 
 #Region "CtlToModulo / ModuloToCtl"
 
-  Public Sub CtlToModulo(ByVal m As Modulo) Implements Moduli.IctlModulo.CtlToModulo
+  Public Sub CtlToModulo(ByVal m As Modulo) Implements IctlModulo.CtlToModulo
     ' ---------------------------------------------------------------------------------
     ' Carica sul modulo le info presenti sulla form...se è stata già verificata
     ' ---------------------------------------------------------------------------------
@@ -115,7 +115,7 @@ Public Class ctlZDIN_1
     End If
   End Sub
 
-  Public Sub ModuloToCtl(ByVal m As Modulo) Implements Moduli.IctlModulo.ModuloToCtl
+  Public Sub ModuloToCtl(ByVal m As Modulo) Implements IctlModulo.ModuloToCtl
     ' ---------------------------------------------------------------------------------
     ' Carica sulla form le info lette dal modulo
     ' ---------------------------------------------------------------------------------
@@ -147,7 +147,7 @@ Public Class ctlZDIN_1
     End If
   End Sub
 
-  Public ReadOnly Property IsOK() As Boolean Implements Moduli.IctlModulo.IsOK
+  Public ReadOnly Property IsOK() As Boolean Implements IctlModulo.IsOK
     Get
       Return True
     End Get

@@ -8,9 +8,9 @@ Namespace Moduli.Controlli
 
         Private mTws As TWS
         Private mLog As Landador.McLog.Log
-        Private mModulo As Moduli.Modulo
+        Private mModulo As Modulo
 
-        Public Sub New(t As TWS, m As Moduli.Modulo, l As Landador.McLog.Log)
+        Public Sub New(t As TWS, m As Modulo, l As Landador.McLog.Log)
             InitializeComponent()
             mTws = t
             mLog = l

@@ -33,16 +33,14 @@ Public Class ctlS6001_Test
         mModulo = m
 
         ' Make control lists
-        With Landador.Utils.ControlUtils
-            mLblDI = .GetControlList(Of Label)(gbDI, lblDI0)
-            mDI = .GetControlList(Of CheckBoxONOFF)(gbDI, DI0)
+        mLblDI = Landador.Utils.ControlUtils.GetControlList(Of Label)(gbDI, lblDI0)
+        mDI = Landador.Utils.ControlUtils.GetControlList(Of CheckBoxONOFF)(gbDI, DI0)
 
-            mLblDO = .GetControlList(Of Label)(gbDO, lblDO0)
-            mDO = .GetControlList(Of CheckBoxONOFF)(gbDO, DO0)
+        mLblDO = Landador.Utils.ControlUtils.GetControlList(Of Label)(gbDO, lblDO0)
+        mDO = Landador.Utils.ControlUtils.GetControlList(Of CheckBoxONOFF)(gbDO, DO0)
 
-            mLblAI = .GetControlList(Of Label)(gbAI, lblAI0)
-            mAI = .GetControlList(Of Label)(gbAI, AI0)
-        End With
+        mLblAI = Landador.Utils.ControlUtils.GetControlList(Of Label)(gbAI, lblAI0)
+        mAI = Landador.Utils.ControlUtils.GetControlList(Of Label)(gbAI, AI0)
 
         Dim mm As S6001 = mModulo
 

@@ -45,7 +45,7 @@ Public Class ctlTws11_Test
         ' Throws InvalidCastException if the module is not a Tws11.
         Dim m11 As Tws11 = CType(m, Tws11)
         For i = 0 To mLblAiUdM.Count - 1
-            If m11.AI_mV(i) Then
+            If m11.AI_TypeVoltage(i) Then
                 mLblAiUdM(i).Text = "mV"
             Else
                 mLblAiUdM(i).Text = "μA"

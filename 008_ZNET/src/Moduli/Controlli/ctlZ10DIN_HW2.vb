@@ -100,6 +100,31 @@ Partial Public Class ctlZ10DIN_HW2
     m.FirmwareVersion = getVersionFromString(lblVerFW.Text)
   End Sub
 
+  ''' <summary>
+  ''' Copies the page into the module: the inverse of ModuloToCtl.
+  ''' </summary>
+  Public Sub CtlToModulo(ByVal m_base As Modulo) Implements IctlModulo.CtlToModulo
+    Dim m As Z10DIN_HW2 = DirectCast(m_base, Z10DIN_HW2)
+
+    getVersion(m)
+
+    m.BaudRate = CInt(cmbBaudRate.SelectedValue)
+    m.IndirizzoReg = Int32.Parse(txtIndirizzoLetto.Text)
+    m.Registri(18).Valore = Short.Parse(txtFiltro.Text)
+    m(Z10DIN_HW2.EPRFLG_HW2.NormalLogic) = chkIngressiNegati.Checked
+    m(Z10DIN_HW2.EPRFLG_HW2.UpDown1_8) = chkConteggioIndietro.Checked
+    m(Z10DIN_HW2.EPRFLG_HW2.AnswerDelay) = chkRitardoRisposta.Checked
+    ' Parity on unless None is selected; ParityMode True means odd.
+    m(Z10DIN_HW2.EPRFLG_HW2.IsParityActive) = Not rbNessuna.Checked
+    m(Z10DIN_HW2.EPRFLG_HW2.ParityMode) = rbDispari.Checked
+
+    ' Totalizing mode of inputs 9 and 10: only the flag of the chosen item (value x + 1) is set,
+    ' value 0 clears all five.
+    For x As Integer = 0 To 4
+      m(CType(Z10DIN_HW2.EPRFLG_HW2.FlagUpDown9Up10 + x, Z10DIN_HW2.EPRFLG_HW2)) = (CInt(cmbTotIng9_10.SelectedValue) = x + 1)
+    Next
+  End Sub
+
   Public Sub ModuloToCtl(ByVal m_base As Modulo) Implements IctlModulo.ModuloToCtl
     Dim m As Z10DIN_HW2 = DirectCast(m_base, Z10DIN_HW2)
 
@@ -133,7 +158,7 @@ Partial Public Class ctlZ10DIN_HW2
     ' The five totalizing-input flags are consecutive enum values. The first set flag picks item x
     ' + 1, and if none is set, index 0 stays selected.
     For x As Integer = 0 To 4
-      If m(CType(Z10DIN_HW2.EPRFLG_HW2.TotalizingInputNum1 + x, Z10DIN_HW2.EPRFLG_HW2)) Then
+      If m(CType(Z10DIN_HW2.EPRFLG_HW2.FlagUpDown9Up10 + x, Z10DIN_HW2.EPRFLG_HW2)) Then
         cmbTotIng9_10.SelectedValue = x + 1
         Exit For
       End If

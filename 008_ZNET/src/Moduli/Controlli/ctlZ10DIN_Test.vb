@@ -1,3 +1,5 @@
+Imports Landador
+Imports Landador.Controlli
 Imports Landador.Utils
 Imports System
 Imports System.Drawing

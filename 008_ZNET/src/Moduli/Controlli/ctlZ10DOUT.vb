@@ -133,12 +133,12 @@ Public Class ctlZ10DOUT
         zModulo.RitardoComunicazione = CInt(txtRitardoComunicazione.Value)
 
         If rbNessuna.Checked = True Then
-            zModulo.Parity = ModPackRTU.RTUSerialPortParities.MP_NO_PARITY
+            zModulo.Parity = ParitySeriale.Nessuna
         ElseIf rbPari.Checked = True Then
-            zModulo.Parity = ModPackRTU.RTUSerialPortParities.MP_EVEN_PARITY
+            zModulo.Parity = ParitySeriale.Pari
         Else
             ' Odd parity is also chosen when no parity radio button is checked.
-            zModulo.Parity = ModPackRTU.RTUSerialPortParities.MP_ODD_PARITY
+            zModulo.Parity = ParitySeriale.Dispari
         End If
 
         zModulo.SafetyTimeout = CDbl(txtSafetyTimeout.Value)
@@ -187,11 +187,11 @@ Public Class ctlZ10DOUT
 
         ' If the parity matches no case, the radio buttons keep their previous state.
         Select Case zModulo.Parity
-            Case ModPackRTU.RTUSerialPortParities.MP_NO_PARITY
+            Case ParitySeriale.Nessuna
                 Me.rbNessuna.Checked = True
-            Case ModPackRTU.RTUSerialPortParities.MP_EVEN_PARITY
+            Case ParitySeriale.Pari
                 Me.rbPari.Checked = True
-            Case ModPackRTU.RTUSerialPortParities.MP_ODD_PARITY
+            Case ParitySeriale.Dispari
                 Me.rbDispari.Checked = True
         End Select
         Me.txtSafetyTimeout.SetValue(CDec(zModulo.SafetyTimeout))

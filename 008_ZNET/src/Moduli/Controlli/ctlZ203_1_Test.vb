@@ -9,7 +9,7 @@ Public Class ctlZ203_1_Test
 	'Controllo per mostrare i dati e fare le operazioni elementari del tastierino
 	Private mTws As TWS
 	Private mLog As Landador.McLog.Log
-	Private mModulo As Moduli.Modulo
+	Private mModulo As Modulo
 	Private mUsciteModificate As Boolean = False
 
 	Private mLedArray As List(Of ZNET.Controlli.Led)

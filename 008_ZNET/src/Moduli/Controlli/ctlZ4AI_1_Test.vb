@@ -30,10 +30,10 @@ Public Class ctlZ4AI_1_Test
         Dim mCorr As Z4AI_1 = CType(m, Z4AI_1)
 
         Try
-            Overflow1.ColoreRosso = mCorr.Overflow(1)
-            Overflow2.ColoreRosso = mCorr.Overflow(2)
-            Overflow3.ColoreRosso = mCorr.Overflow(3)
-            Overflow4.ColoreRosso = mCorr.Overflow(4)
+            Overflow1.ColoreRosso = mCorr.StatusErrInputOverflow(1)
+            Overflow2.ColoreRosso = mCorr.StatusErrInputOverflow(2)
+            Overflow3.ColoreRosso = mCorr.StatusErrInputOverflow(3)
+            Overflow4.ColoreRosso = mCorr.StatusErrInputOverflow(4)
 
             LedUnderflow1.ColoreRosso = mCorr.StatusErrInputUnderflow(1)
             LedUnderflow2.ColoreRosso = mCorr.StatusErrInputUnderflow(2)

@@ -204,10 +204,10 @@ Public Class ctlZ4DI2AI2DO
         zAI4.TypeDin = cmbTypeDI.SelectedIndex
 
         ' Indexes 0..3 hold the filters of digital inputs 1..4.
-        zAI4(0) = txtFilterDI1.Value
-        zAI4(1) = txtFilterDI2.Value
-        zAI4(2) = txtFilterDI3.Value
-        zAI4(3) = txtFilterDI4.Value
+        zAI4.FilterDin(0) = txtFilterDI1.Value
+        zAI4.FilterDin(1) = txtFilterDI2.Value
+        zAI4.FilterDin(2) = txtFilterDI3.Value
+        zAI4.FilterDin(3) = txtFilterDI4.Value
 
         If chkDoutFailMode.Checked Then
             zAI4.DoutFailMode = 1
@@ -282,10 +282,10 @@ Public Class ctlZ4DI2AI2DO
 
         cmbTypeDI.SelectedIndex = zAI4.TypeDin
 
-        txtFilterDI1.SetValue(zAI4(0))
-        txtFilterDI2.SetValue(zAI4(1))
-        txtFilterDI3.SetValue(zAI4(2))
-        txtFilterDI4.SetValue(zAI4(3))
+        txtFilterDI1.SetValue(zAI4.FilterDin(0))
+        txtFilterDI2.SetValue(zAI4.FilterDin(1))
+        txtFilterDI3.SetValue(zAI4.FilterDin(2))
+        txtFilterDI4.SetValue(zAI4.FilterDin(3))
 
         ' Any non-zero mode counts as enabled, but CtlToModulo only ever writes 0 or 1.
         chkDoutFailMode.Checked = zAI4.DoutFailMode <> 0

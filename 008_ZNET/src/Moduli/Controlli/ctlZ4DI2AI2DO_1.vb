@@ -179,10 +179,10 @@ Public Class ctlZ4DI2AI2DO_1
         ' The input type is stored as an index, where 0 is NPN and 1 is PNP.
         mz.TypeDin = cmbTypeDI.SelectedIndex
         ' Indexes 0 to 3 hold the filters of digital inputs 1 to 4.
-        mz.Item(0) = Decimal.ToUInt16(txtFilterDI1.Value)
-        mz.Item(1) = Decimal.ToUInt16(txtFilterDI2.Value)
-        mz.Item(2) = Decimal.ToUInt16(txtFilterDI3.Value)
-        mz.Item(3) = Decimal.ToUInt16(txtFilterDI4.Value)
+        mz.FilterDin(0) = Decimal.ToUInt16(txtFilterDI1.Value)
+        mz.FilterDin(1) = Decimal.ToUInt16(txtFilterDI2.Value)
+        mz.FilterDin(2) = Decimal.ToUInt16(txtFilterDI3.Value)
+        mz.FilterDin(3) = Decimal.ToUInt16(txtFilterDI4.Value)
         If chkDoutFailMode.Checked Then
             mz.DoutFailMode = 1
         Else
@@ -241,10 +241,10 @@ Public Class ctlZ4DI2AI2DO_1
         txtFilterAI1.SetValue(mz.FilterAin1)
         txtFilterAI2.SetValue(mz.FilterAin2)
         cmbTypeDI.SelectedIndex = mz.TypeDin
-        txtFilterDI1.SetValue(mz.Item(0))
-        txtFilterDI2.SetValue(mz.Item(1))
-        txtFilterDI3.SetValue(mz.Item(2))
-        txtFilterDI4.SetValue(mz.Item(3))
+        txtFilterDI1.SetValue(mz.FilterDin(0))
+        txtFilterDI2.SetValue(mz.FilterDin(1))
+        txtFilterDI3.SetValue(mz.FilterDin(2))
+        txtFilterDI4.SetValue(mz.FilterDin(3))
         ' Any nonzero mode counts as enabled.
         chkDoutFailMode.Checked = (mz.DoutFailMode <> 0)
         txtFailTimeout.SetValue(mz.DoutFailTimeout)

@@ -439,56 +439,56 @@ Partial Class ctlZ8NTC
         '
         'pbDipSwitch8
         '
-        Me.pbDipSwitch8.Image = My.Resources.Resources.dip_generic_off
+        Me.pbDipSwitch8.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.pbDipSwitch8, "pbDipSwitch8")
         Me.pbDipSwitch8.Name = "pbDipSwitch8"
         Me.pbDipSwitch8.TabStop = False
         '
         'pbDipSwitch7
         '
-        Me.pbDipSwitch7.Image = My.Resources.Resources.dip_generic_off
+        Me.pbDipSwitch7.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.pbDipSwitch7, "pbDipSwitch7")
         Me.pbDipSwitch7.Name = "pbDipSwitch7"
         Me.pbDipSwitch7.TabStop = False
         '
         'pbDipSwitch6
         '
-        Me.pbDipSwitch6.Image = My.Resources.Resources.dip_generic_off
+        Me.pbDipSwitch6.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.pbDipSwitch6, "pbDipSwitch6")
         Me.pbDipSwitch6.Name = "pbDipSwitch6"
         Me.pbDipSwitch6.TabStop = False
         '
         'pbDipSwitch5
         '
-        Me.pbDipSwitch5.Image = My.Resources.Resources.dip_generic_off
+        Me.pbDipSwitch5.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.pbDipSwitch5, "pbDipSwitch5")
         Me.pbDipSwitch5.Name = "pbDipSwitch5"
         Me.pbDipSwitch5.TabStop = False
         '
         'pbDipSwitch4
         '
-        Me.pbDipSwitch4.Image = My.Resources.Resources.dip_generic_off
+        Me.pbDipSwitch4.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.pbDipSwitch4, "pbDipSwitch4")
         Me.pbDipSwitch4.Name = "pbDipSwitch4"
         Me.pbDipSwitch4.TabStop = False
         '
         'pbDipSwitch3
         '
-        Me.pbDipSwitch3.Image = My.Resources.Resources.dip_generic_off
+        Me.pbDipSwitch3.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.pbDipSwitch3, "pbDipSwitch3")
         Me.pbDipSwitch3.Name = "pbDipSwitch3"
         Me.pbDipSwitch3.TabStop = False
         '
         'pbDipSwitch2
         '
-        Me.pbDipSwitch2.Image = My.Resources.Resources.dip_generic_off
+        Me.pbDipSwitch2.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.pbDipSwitch2, "pbDipSwitch2")
         Me.pbDipSwitch2.Name = "pbDipSwitch2"
         Me.pbDipSwitch2.TabStop = False
         '
         'pbDipSwitch1
         '
-        Me.pbDipSwitch1.Image = My.Resources.Resources.dip_generic_off
+        Me.pbDipSwitch1.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.pbDipSwitch1, "pbDipSwitch1")
         Me.pbDipSwitch1.Name = "pbDipSwitch1"
         Me.pbDipSwitch1.TabStop = False

@@ -49,7 +49,7 @@ Public Class ctlZC24DO_Test
         Try
             With CType(mModulo, ZC24DO)
                 For i As Integer = 0 To mUscite.Count - 1
-                    .DO(i) = mUscite(i).Checked
+                    .Output(i) = mUscite(i).Checked
                 Next
             End With
 
@@ -65,7 +65,7 @@ Public Class ctlZC24DO_Test
             ' switches not yet written.
             If Not mUsciteModificate Then
                 For i As Integer = 0 To mUscite.Count - 1
-                    mUscite(i).Checked = .DO(i)
+                    mUscite(i).Checked = .Output(i)
                 Next i
                 ' Setting Checked above raises CheckedChanged, which sets the flag; clearing it
                 ' here keeps a refresh from counting as a user toggle.

@@ -57,7 +57,7 @@ Public Class ctlZDAQ
     <EditorBrowsable(ComponentModel.EditorBrowsableState.Never), _
     Browsable(False), _
     System.ComponentModel.DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
-    Public ReadOnly Property OpAsincrona() As SDK.AsyncOp
+    Public ReadOnly Property OpAsincrona() As AsyncOp
         Get
             ' In design mode the global asynchronous operations are not returned.
             If DesignMode = True Then
@@ -81,21 +81,21 @@ Public Class ctlZDAQ
         Dim cm As ZDAQ = DirectCast(m, ZDAQ)
         cm.BaudRate = CType(cmbBaudRate.SelectedValue, Integer)
         cm.IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
-        cm.Registri(ZDAQ.REG.ISCALA).Valore = Short.Parse(txtISCALA.Text)
-        cm.Registri(ZDAQ.REG.FSCALA).Valore = Short.Parse(txtFSCALA.Text)
-        cm.Registri(ZDAQ.REG.ISCAM).Valore = Short.Parse(txtISCAM.Text)
-        cm.Registri(ZDAQ.REG.FSCAM).Valore = Short.Parse(txtFSCAM.Text)
+        cm.Registri(ZDAQ.NReg.ISCALA).Valore = Short.Parse(txtISCALA.Text)
+        cm.Registri(ZDAQ.NReg.FSCALA).Valore = Short.Parse(txtFSCALA.Text)
+        cm.Registri(ZDAQ.NReg.ISCAM).Valore = Short.Parse(txtISCAM.Text)
+        cm.Registri(ZDAQ.NReg.FSCAM).Valore = Short.Parse(txtFSCAM.Text)
 
-        cm.Registri(ZDAQ.REG.SPAN).Valore = Short.Parse(txtSpan.Text)
-        cm.Registri(ZDAQ.REG.ZERO).Valore = Short.Parse(txtZero.Text)
+        cm.Registri(ZDAQ.NReg.STRIM).Valore = Short.Parse(txtSpan.Text)
+        cm.Registri(ZDAQ.NReg.ZTRIM).Valore = Short.Parse(txtZero.Text)
         cm.Filtro = CType(cmbFiltro.SelectedValue, Integer)
         ' This is the index into Costante.IngressiAnalogici, because the items were added in array
         ' order at 452.
         cm.TipoIngresso = cmbTipoIngresso.SelectedIndex
-        cm.EPR(ZDAQ.EPRFLG.EstrazioneRadice) = chkEstrazioneRadice.Checked
-        cm.EPR(ZDAQ.EPRFLG.QuattroFili) = chkQuattroFili.Checked
-        cm.EPR(ZDAQ.EPRFLG.RotturaSensore) = chkRotturaSensore.Checked
-        cm.EPR(ZDAQ.EPRFLG.RitardoRisposta) = chkRitardoRisposta.Checked
+        cm.Flag(ZDAQ.EPRFLG.EstrazioneRadice) = chkEstrazioneRadice.Checked
+        cm.Flag(ZDAQ.EPRFLG.QuattroFili) = chkQuattroFili.Checked
+        cm.Flag(ZDAQ.EPRFLG.RotturaSensore) = chkRotturaSensore.Checked
+        cm.Flag(ZDAQ.EPRFLG.RitardoRisposta) = chkRitardoRisposta.Checked
     End Sub
 
     ''' <summary>
@@ -108,32 +108,32 @@ Public Class ctlZDAQ
 
         ' The limits must be set before the values at 534-535. Otherwise the designer range of 50
         ' to 250 would clamp register values that fall outside it.
-        txtSpan.Minimum = cm.Registri(ZDAQ.REG.SPAN).Min
-        txtSpan.Maximum = cm.Registri(ZDAQ.REG.SPAN).Max
-        txtZero.Minimum = cm.Registri(ZDAQ.REG.ZERO).Min
-        txtZero.Maximum = cm.Registri(ZDAQ.REG.ZERO).Max
+        txtSpan.Minimum = cm.Registri(ZDAQ.NReg.STRIM).Min
+        txtSpan.Maximum = cm.Registri(ZDAQ.NReg.STRIM).Max
+        txtZero.Minimum = cm.Registri(ZDAQ.NReg.ZTRIM).Min
+        txtZero.Maximum = cm.Registri(ZDAQ.NReg.ZTRIM).Max
 
         cmbBaudRate.SelectedValue = cm.BaudRate
         txtIndirizzoLetto.Text = cm.IndirizzoReg.ToString
         ' For other types the four scale fields are not loaded here. They are filled by the
         ' input-type handler when the selection changes at 537.
         If cm.TipoIngresso < 3 Then
-            txtISCALA.Text = cm.Registri(ZDAQ.REG.ISCALA).Valore.ToString
-            txtFSCALA.Text = cm.Registri(ZDAQ.REG.FSCALA).Valore.ToString
-            txtISCAM.Text = cm.Registri(ZDAQ.REG.ISCAM).Valore.ToString
-            txtFSCAM.Text = cm.Registri(ZDAQ.REG.FSCAM).Valore.ToString
+            txtISCALA.Text = cm.Registri(ZDAQ.NReg.ISCALA).Valore.ToString
+            txtFSCALA.Text = cm.Registri(ZDAQ.NReg.FSCALA).Valore.ToString
+            txtISCAM.Text = cm.Registri(ZDAQ.NReg.ISCAM).Valore.ToString
+            txtFSCAM.Text = cm.Registri(ZDAQ.NReg.FSCAM).Valore.ToString
         End If
-        txtSpan.Text = cm.Registri(ZDAQ.REG.SPAN).Valore.ToString
-        txtZero.Text = cm.Registri(ZDAQ.REG.ZERO).Valore.ToString
+        txtSpan.Text = cm.Registri(ZDAQ.NReg.STRIM).Valore.ToString
+        txtZero.Text = cm.Registri(ZDAQ.NReg.ZTRIM).Valore.ToString
 
         ' This is set after the scales so the handler can overwrite them and apply the ranges for
         ' this type.
         cmbTipoIngresso.SelectedIndex = cm.TipoIngresso
         cmbFiltro.SelectedValue = cm.Filtro
-        chkEstrazioneRadice.Checked = cm.EPR(ZDAQ.EPRFLG.EstrazioneRadice)
-        chkQuattroFili.Checked = cm.EPR(ZDAQ.EPRFLG.QuattroFili)
-        chkRotturaSensore.Checked = cm.EPR(ZDAQ.EPRFLG.RotturaSensore)
-        chkRitardoRisposta.Checked = cm.EPR(ZDAQ.EPRFLG.RitardoRisposta)
+        chkEstrazioneRadice.Checked = cm.Flag(ZDAQ.EPRFLG.EstrazioneRadice)
+        chkQuattroFili.Checked = cm.Flag(ZDAQ.EPRFLG.QuattroFili)
+        chkRotturaSensore.Checked = cm.Flag(ZDAQ.EPRFLG.RotturaSensore)
+        chkRitardoRisposta.Checked = cm.Flag(ZDAQ.EPRFLG.RitardoRisposta)
     End Sub
 
     ''' <summary>

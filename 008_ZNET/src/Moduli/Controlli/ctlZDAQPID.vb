@@ -427,7 +427,7 @@ Public Class ctlZDAQPID
     Private Function isPID() As Boolean
         Dim mode As ZDAQPID.FuncModeEnum = CByte(cmbMode.SelectedIndex)
         ' The PID parameters apply both to pure PID mode and to ConvPID_DO.
-        If mode = ZDAQPID.FuncModeEnum.PID OrElse mode = ZDAQPID.FuncModeEnum.ConvPID_DO Then
+        If mode = ZDAQPID.FuncModeEnum.ConvPID_AO OrElse mode = ZDAQPID.FuncModeEnum.ConvPID_DO Then
             Return True
         Else
             Return False

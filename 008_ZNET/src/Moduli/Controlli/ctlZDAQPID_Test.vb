@@ -56,9 +56,9 @@ Public Class ctlZDAQPID_Test
     Private Sub aggiornaDati(ByVal m As Modulo)
         Dim mZDAQPID As ZDAQPID = m
         Try
-            ' LED i shows error bit i, so the list order must match the ErrCode indices.
+            ' LED i shows error bit i, so the list order must match the Errors bit indices.
             For i = 0 To mLedArray.Count - 1
-                mLedArray(i).ColoreRosso = mZDAQPID.ErrCode(i)
+                mLedArray(i).ColoreRosso = mZDAQPID.Errors(i)
             Next
 
             Dim f As String = "0.00"

@@ -284,65 +284,65 @@ Partial Class ctlZSG
         '
         'SW2_Dip8
         '
-        Me.SW2_Dip8.Image = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip8.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW2_Dip8, "SW2_Dip8")
-        Me.SW2_Dip8.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip8.InitialImage = Risorse.AppRes.dip_generic_off
         Me.SW2_Dip8.Name = "SW2_Dip8"
         Me.SW2_Dip8.TabStop = False
         '
         'SW2_Dip7
         '
-        Me.SW2_Dip7.Image = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip7.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW2_Dip7, "SW2_Dip7")
-        Me.SW2_Dip7.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip7.InitialImage = Risorse.AppRes.dip_generic_off
         Me.SW2_Dip7.Name = "SW2_Dip7"
         Me.SW2_Dip7.TabStop = False
         '
         'SW2_Dip6
         '
-        Me.SW2_Dip6.Image = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip6.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW2_Dip6, "SW2_Dip6")
-        Me.SW2_Dip6.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip6.InitialImage = Risorse.AppRes.dip_generic_off
         Me.SW2_Dip6.Name = "SW2_Dip6"
         Me.SW2_Dip6.TabStop = False
         '
         'SW2_Dip5
         '
-        Me.SW2_Dip5.Image = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip5.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW2_Dip5, "SW2_Dip5")
-        Me.SW2_Dip5.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip5.InitialImage = Risorse.AppRes.dip_generic_off
         Me.SW2_Dip5.Name = "SW2_Dip5"
         Me.SW2_Dip5.TabStop = False
         '
         'SW2_Dip4
         '
-        Me.SW2_Dip4.Image = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip4.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW2_Dip4, "SW2_Dip4")
-        Me.SW2_Dip4.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip4.InitialImage = Risorse.AppRes.dip_generic_off
         Me.SW2_Dip4.Name = "SW2_Dip4"
         Me.SW2_Dip4.TabStop = False
         '
         'SW2_Dip3
         '
-        Me.SW2_Dip3.Image = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip3.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW2_Dip3, "SW2_Dip3")
-        Me.SW2_Dip3.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip3.InitialImage = Risorse.AppRes.dip_generic_off
         Me.SW2_Dip3.Name = "SW2_Dip3"
         Me.SW2_Dip3.TabStop = False
         '
         'SW2_Dip2
         '
-        Me.SW2_Dip2.Image = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip2.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW2_Dip2, "SW2_Dip2")
-        Me.SW2_Dip2.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip2.InitialImage = Risorse.AppRes.dip_generic_off
         Me.SW2_Dip2.Name = "SW2_Dip2"
         Me.SW2_Dip2.TabStop = False
         '
         'SW2_Dip1
         '
-        Me.SW2_Dip1.Image = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip1.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW2_Dip1, "SW2_Dip1")
-        Me.SW2_Dip1.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW2_Dip1.InitialImage = Risorse.AppRes.dip_generic_off
         Me.SW2_Dip1.Name = "SW2_Dip1"
         Me.SW2_Dip1.TabStop = False
         '
@@ -393,9 +393,9 @@ Partial Class ctlZSG
         '
         'SW1_Dip8
         '
-        Me.SW1_Dip8.Image = My.Resources.Resources.dip_generic_off
+        Me.SW1_Dip8.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW1_Dip8, "SW1_Dip8")
-        Me.SW1_Dip8.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW1_Dip8.InitialImage = Risorse.AppRes.dip_generic_off
         Me.SW1_Dip8.Name = "SW1_Dip8"
         Me.SW1_Dip8.TabStop = False
         '
@@ -437,9 +437,9 @@ Partial Class ctlZSG
         '
         'SW1_Dip7
         '
-        Me.SW1_Dip7.Image = My.Resources.Resources.dip_generic_off
+        Me.SW1_Dip7.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW1_Dip7, "SW1_Dip7")
-        Me.SW1_Dip7.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW1_Dip7.InitialImage = Risorse.AppRes.dip_generic_off
         Me.SW1_Dip7.Name = "SW1_Dip7"
         Me.SW1_Dip7.TabStop = False
         '
@@ -494,9 +494,9 @@ Partial Class ctlZSG
         '
         'SW1_Dip6
         '
-        Me.SW1_Dip6.Image = My.Resources.Resources.dip_generic_off
+        Me.SW1_Dip6.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW1_Dip6, "SW1_Dip6")
-        Me.SW1_Dip6.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW1_Dip6.InitialImage = Risorse.AppRes.dip_generic_off
         Me.SW1_Dip6.Name = "SW1_Dip6"
         Me.SW1_Dip6.TabStop = False
         '
@@ -508,9 +508,9 @@ Partial Class ctlZSG
         '
         'SW1_Dip5
         '
-        Me.SW1_Dip5.Image = My.Resources.Resources.dip_generic_off
+        Me.SW1_Dip5.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW1_Dip5, "SW1_Dip5")
-        Me.SW1_Dip5.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW1_Dip5.InitialImage = Risorse.AppRes.dip_generic_off
         Me.SW1_Dip5.Name = "SW1_Dip5"
         Me.SW1_Dip5.TabStop = False
         '
@@ -522,9 +522,9 @@ Partial Class ctlZSG
         '
         'SW1_Dip4
         '
-        Me.SW1_Dip4.Image = My.Resources.Resources.dip_generic_off
+        Me.SW1_Dip4.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW1_Dip4, "SW1_Dip4")
-        Me.SW1_Dip4.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW1_Dip4.InitialImage = Risorse.AppRes.dip_generic_off
         Me.SW1_Dip4.Name = "SW1_Dip4"
         Me.SW1_Dip4.TabStop = False
         '
@@ -593,9 +593,9 @@ Partial Class ctlZSG
         '
         'SW1_Dip3
         '
-        Me.SW1_Dip3.Image = My.Resources.Resources.dip_generic_off
+        Me.SW1_Dip3.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW1_Dip3, "SW1_Dip3")
-        Me.SW1_Dip3.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW1_Dip3.InitialImage = Risorse.AppRes.dip_generic_off
         Me.SW1_Dip3.Name = "SW1_Dip3"
         Me.SW1_Dip3.TabStop = False
         '
@@ -668,9 +668,9 @@ Partial Class ctlZSG
         '
         'SW1_Dip2
         '
-        Me.SW1_Dip2.Image = My.Resources.Resources.dip_generic_off
+        Me.SW1_Dip2.Image = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW1_Dip2, "SW1_Dip2")
-        Me.SW1_Dip2.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW1_Dip2.InitialImage = Risorse.AppRes.dip_generic_off
         Me.SW1_Dip2.Name = "SW1_Dip2"
         Me.SW1_Dip2.TabStop = False
         '
@@ -784,8 +784,8 @@ Partial Class ctlZSG
         '
         'SW1_Dip1
         '
-        Me.SW1_Dip1.Image = My.Resources.Resources.dip_generic_off
-        Me.SW1_Dip1.InitialImage = My.Resources.Resources.dip_generic_off
+        Me.SW1_Dip1.Image = Risorse.AppRes.dip_generic_off
+        Me.SW1_Dip1.InitialImage = Risorse.AppRes.dip_generic_off
         resources.ApplyResources(Me.SW1_Dip1, "SW1_Dip1")
         Me.SW1_Dip1.Name = "SW1_Dip1"
         Me.SW1_Dip1.TabStop = False

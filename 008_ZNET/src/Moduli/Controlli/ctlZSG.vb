@@ -402,27 +402,27 @@ End Function
     ''' </summary>
     Private Sub StatoSW1(ByVal m As Modulo)
         Dim z As ZSG = m
-        Me.SW1_Dip1.Image = IIf(z.SW1(1), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
-        Me.SW1_Dip2.Image = IIf(z.SW1(2), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
-        Me.SW1_Dip3.Image = IIf(z.SW1(3), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
-        Me.SW1_Dip4.Image = IIf(z.SW1(4), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
-        Me.SW1_Dip5.Image = IIf(z.SW1(5), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
-        Me.SW1_Dip6.Image = IIf(z.SW1(6), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
-        Me.SW1_Dip7.Image = IIf(z.SW1(7), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
-        Me.SW1_Dip8.Image = IIf(z.SW1(8), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
+        Me.SW1_Dip1.Image = IIf(z.DIP1(1), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
+        Me.SW1_Dip2.Image = IIf(z.DIP1(2), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
+        Me.SW1_Dip3.Image = IIf(z.DIP1(3), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
+        Me.SW1_Dip4.Image = IIf(z.DIP1(4), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
+        Me.SW1_Dip5.Image = IIf(z.DIP1(5), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
+        Me.SW1_Dip6.Image = IIf(z.DIP1(6), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
+        Me.SW1_Dip7.Image = IIf(z.DIP1(7), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
+        Me.SW1_Dip8.Image = IIf(z.DIP1(8), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
 
     End Sub
 
     Private Sub StatoSW2(ByVal m As Modulo)
         Dim z As ZSG = m
-        Me.SW2_Dip1.Image = IIf(z.DIP2(1), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
-        Me.SW2_Dip2.Image = IIf(z.DIP2(2), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
-        Me.SW2_Dip3.Image = IIf(z.DIP2(3), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
-        Me.SW2_Dip4.Image = IIf(z.DIP2(4), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
-        Me.SW2_Dip5.Image = IIf(z.DIP2(5), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
-        Me.SW2_Dip6.Image = IIf(z.DIP2(6), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
-        Me.SW2_Dip7.Image = IIf(z.DIP2(7), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
-        Me.SW2_Dip8.Image = IIf(z.DIP2(8), My.Resources.dip_generic_on, My.Resources.dip_generic_off)
+        Me.SW2_Dip1.Image = IIf(z.DIP2(1), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
+        Me.SW2_Dip2.Image = IIf(z.DIP2(2), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
+        Me.SW2_Dip3.Image = IIf(z.DIP2(3), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
+        Me.SW2_Dip4.Image = IIf(z.DIP2(4), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
+        Me.SW2_Dip5.Image = IIf(z.DIP2(5), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
+        Me.SW2_Dip6.Image = IIf(z.DIP2(6), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
+        Me.SW2_Dip7.Image = IIf(z.DIP2(7), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
+        Me.SW2_Dip8.Image = IIf(z.DIP2(8), Risorse.AppRes.dip_generic_on, Risorse.AppRes.dip_generic_off)
     End Sub
 
 End Class

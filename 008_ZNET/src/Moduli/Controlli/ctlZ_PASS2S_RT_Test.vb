@@ -84,7 +84,7 @@ Public Class ctlZ_PASS2S_RT_Test
                 Next
 
                 For i As Integer = 0 To mAIN.Count - 1
-                    mAIN(i).Text = .AIN(i).ToString
+                    mAIN(i).Text = .AI(i).ToString
                 Next
 
                 ' Outputs the operator changed but has not yet sent keep their checkbox state.

@@ -4,7 +4,7 @@ Imports ZNET.Controlli
 
 Namespace Moduli.Controlli
 Public Class ctlZ_TWS4_RT_Test
-    Implements Moduli.Controlli.IctlModuloTest
+    Implements IctlModuloTest
 
     Private mTws As TWS
     Private mLog As Landador.McLog.Log
@@ -18,7 +18,7 @@ Public Class ctlZ_TWS4_RT_Test
     Private mDO As List(Of CheckBoxONOFF)
     Private mAIN As List(Of TextBox)
 
-    Public Sub New(t As TWS, m As Moduli.Modulo, l As Landador.McLog.Log)
+    Public Sub New(t As TWS, m As Modulo, l As Landador.McLog.Log)
         Me.InitializeComponent()
         Me.mTws = t
         Me.mLog = l
@@ -37,7 +37,7 @@ Public Class ctlZ_TWS4_RT_Test
         Me.checkOutputVar()
     End Sub
 
-    Public Sub CancelTest() Implements Moduli.Controlli.IctlModuloTest.CancelTest
+    Public Sub CancelTest() Implements IctlModuloTest.CancelTest
         Me.chkAggiorna.Checked = False
         If Me.OpAsincrona.IsRunning Then Me.OpAsincrona.Cancel()
     End Sub
@@ -92,7 +92,7 @@ Public Class ctlZ_TWS4_RT_Test
                 Next
                 ' Aggiornamento AIN
                 For i As Integer = 0 To mAIN.Count - 1
-                    mAIN(i).Text = .AIN(i).ToString
+                    mAIN(i).Text = .AI(i).ToString
                 Next
                 ' While the operator has pending output changes, the values read from the module
                 ' do not overwrite the switches.

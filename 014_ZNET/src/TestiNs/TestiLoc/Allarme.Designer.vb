@@ -570,5 +570,14 @@ Namespace TestiNs.TestiLoc
                 MyBase.New
             End Sub
         End Class
+        '''<summary>
+        '''  Cerca una stringa localizzata simile a &quot;NomeVariabileErrato&quot;.
+        '''</summary>
+        Public Shared ReadOnly Property NomeVariabileErrato() As String
+            Get
+                Return Allarme.ResourceManager.GetString("NomeVariabileErrato", _resourceCulture)
+            End Get
+        End Property
+
     End Class
 End Namespace

@@ -617,6 +617,423 @@ Public Class Common
         End Get
     End Property
 
+
+    Public Shared Function ConfNuovaFormat(ByVal arg0 As Object, ByVal arg1 As Object) As String
+        Return String.Format(_resourceCulture, ConfNuova, arg0, arg1)
+    End Function
+
+    Public Shared Function ConfVecchiaFormat(ByVal arg0 As Object, ByVal arg1 As Object) As String
+        Return String.Format(_resourceCulture, ConfVecchia, arg0, arg1)
+    End Function
+
+    Public Shared Function DettagliTWSFormat(ByVal arg0 As Object) As String
+        Return String.Format(_resourceCulture, DettagliTWS, arg0)
+    End Function
+
+    Public Shared Function ErrModuloDiversoFormat(ByVal arg0 As Object, ByVal arg1 As Object, ByVal arg2 As Object) As String
+        Return String.Format(_resourceCulture, ErrModuloDiverso, arg0, arg1, arg2)
+    End Function
+
+    Public Shared Function ErrModuloUserFormat(ByVal arg0 As Object, ByVal arg1 As Object) As String
+        Return String.Format(_resourceCulture, ErrModuloUser, arg0, arg1)
+    End Function
+
+    Public Shared Function ErrorComandiSMSFormat(ByVal arg0 As Object, ByVal arg1 As Object) As String
+        Return String.Format(_resourceCulture, ErrorComandiSMS, arg0, arg1)
+    End Function
+
+    Public Shared Function ErrorMTYPEFormat(ByVal arg0 As Object) As String
+        Return String.Format(_resourceCulture, ErrorMTYPE, arg0)
+    End Function
+
+    Public Shared Function IndirizzoPresenteFormat(ByVal arg0 As Object) As String
+        Return String.Format(_resourceCulture, IndirizzoPresente, arg0)
+    End Function
+
+    Public Shared Function MessaggioRiavvioFormat(ByVal arg0 As Object) As String
+        Return String.Format(_resourceCulture, MessaggioRiavvio, arg0)
+    End Function
+
+    Public Shared Function RicercaModuloFormat(ByVal arg0 As Object) As String
+        Return String.Format(_resourceCulture, RicercaModulo, arg0)
+    End Function
+
+    Public Shared Function StrLicFormat(ByVal arg0 As Object) As String
+        Return String.Format(_resourceCulture, StrLic, arg0)
+    End Function
+
+    Public Shared Function TitoloSFBFormat(ByVal arg0 As Object) As String
+        Return String.Format(_resourceCulture, TitoloSFB, arg0)
+    End Function
+
+    Public Shared Function UserModuleAddFormat(ByVal arg0 As Object) As String
+        Return String.Format(_resourceCulture, UserModuleAdd, arg0)
+    End Function
+
+    Public Shared Function UserModulePresentFormat(ByVal arg0 As Object) As String
+        Return String.Format(_resourceCulture, UserModulePresent, arg0)
+    End Function
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;Alto&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property Alto() As String
+        Get
+            Return ResourceManager.GetString("Alto", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;Analogica&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property Analogica() As String
+        Get
+            Return ResourceManager.GetString("Analogica", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;Avanzato&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property Avanzato() As String
+        Get
+            Return ResourceManager.GetString("Avanzato", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;Basso&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property Basso() As String
+        Get
+            Return ResourceManager.GetString("Basso", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;CartellaDeiProgetti&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property CartellaDeiProgetti() As String
+        Get
+            Return ResourceManager.GetString("CartellaDeiProgetti", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;ConfTroppoVecchia&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property ConfTroppoVecchia() As String
+        Get
+            Return ResourceManager.GetString("ConfTroppoVecchia", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;CreazioneArchivio&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property CreazioneArchivio() As String
+        Get
+            Return ResourceManager.GetString("CreazioneArchivio", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;DataBlockIndex&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property DataBlockIndex() As String
+        Get
+            Return ResourceManager.GetString("DataBlockIndex", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;Digitale&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property Digitale() As String
+        Get
+            Return ResourceManager.GetString("Digitale", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;Dimensione&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property Dimensione() As String
+        Get
+            Return ResourceManager.GetString("Dimensione", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;ImportErrorCSV&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property ImportErrorCSV() As String
+        Get
+            Return ResourceManager.GetString("ImportErrorCSV", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;IndirizzoIP&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property IndirizzoIP() As String
+        Get
+            Return ResourceManager.GetString("IndirizzoIP", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;ScanFrequency&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property ScanFrequency() As String
+        Get
+            Return ResourceManager.GetString("ScanFrequency", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;StratonEmptyProjectCopied&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property StratonEmptyProjectCopied() As String
+        Get
+            Return ResourceManager.GetString("StratonEmptyProjectCopied", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;StratonIpAddressUpdated&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property StratonIpAddressUpdated() As String
+        Get
+            Return ResourceManager.GetString("StratonIpAddressUpdated", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;StratonProjectBackup&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property StratonProjectBackup() As String
+        Get
+            Return ResourceManager.GetString("StratonProjectBackup", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;StratonProjectBuilded&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property StratonProjectBuilded() As String
+        Get
+            Return ResourceManager.GetString("StratonProjectBuilded", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;StratonProjectDeleted&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property StratonProjectDeleted() As String
+        Get
+            Return ResourceManager.GetString("StratonProjectDeleted", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;StratonProjectExported&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property StratonProjectExported() As String
+        Get
+            Return ResourceManager.GetString("StratonProjectExported", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;StratonProjectNoBuilded&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property StratonProjectNoBuilded() As String
+        Get
+            Return ResourceManager.GetString("StratonProjectNoBuilded", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;StratonProjectUTF8BeginConversion&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property StratonProjectUTF8BeginConversion() As String
+        Get
+            Return ResourceManager.GetString("StratonProjectUTF8BeginConversion", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;StratonProjectUTF8Converted&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property StratonProjectUTF8Converted() As String
+        Get
+            Return ResourceManager.GetString("StratonProjectUTF8Converted", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;StratonSharedMemoryAlert&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property StratonSharedMemoryAlert() As String
+        Get
+            Return ResourceManager.GetString("StratonSharedMemoryAlert", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;StratonVarComplesse&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property StratonVarComplesse() As String
+        Get
+            Return ResourceManager.GetString("StratonVarComplesse", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;StratonXMLimported&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property StratonXMLimported() As String
+        Get
+            Return ResourceManager.GetString("StratonXMLimported", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;StratonXMLupdated&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property StratonXMLupdated() As String
+        Get
+            Return ResourceManager.GetString("StratonXMLupdated", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;TelecontrolloTooManyVarsGlobal&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property TelecontrolloTooManyVarsGlobal() As String
+        Get
+            Return ResourceManager.GetString("TelecontrolloTooManyVarsGlobal", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;VariabiliDuplicate&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property VariabiliDuplicate() As String
+        Get
+            Return ResourceManager.GetString("VariabiliDuplicate", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;VaribiliCalcolate&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property VaribiliCalcolate() As String
+        Get
+            Return ResourceManager.GetString("VaribiliCalcolate", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;cmCancella&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property cmCancella() As String
+        Get
+            Return ResourceManager.GetString("cmCancella", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;cmEsporta&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property cmEsporta() As String
+        Get
+            Return ResourceManager.GetString("cmEsporta", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;cmImporta&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property cmImporta() As String
+        Get
+            Return ResourceManager.GetString("cmImporta", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;BadConfigZip&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property BadConfigZip() As String
+        Get
+            Return ResourceManager.GetString("BadConfigZip", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;BadConfigurationRevision&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property BadConfigurationRevision() As String
+        Get
+            Return ResourceManager.GetString("BadConfigurationRevision", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;Campo&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property Campo() As String
+        Get
+            Return ResourceManager.GetString("Campo", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;CreazioneArchivioOK&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property CreazioneArchivioOK() As String
+        Get
+            Return ResourceManager.GetString("CreazioneArchivioOK", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;ImpossibileLeggereConfigurazione&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property ImpossibileLeggereConfigurazione() As String
+        Get
+            Return ResourceManager.GetString("ImpossibileLeggereConfigurazione", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;InvioAnnullato&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property InvioAnnullato() As String
+        Get
+            Return ResourceManager.GetString("InvioAnnullato", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;OldLinuxVer&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property OldLinuxVer() As String
+        Get
+            Return ResourceManager.GetString("OldLinuxVer", _resourceCulture)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Cerca una stringa localizzata simile a &quot;Riga&quot;.
+    '''</summary>
+    Public Shared ReadOnly Property Riga() As String
+        Get
+            Return ResourceManager.GetString("Riga", _resourceCulture)
+        End Get
+    End Property
+
     Public Class ResourceNames
 
         Public Const Abilitato As String = "Abilitato"
@@ -810,62 +1227,5 @@ Public Class Common
         End Sub
 
     End Class
-
-    Public Shared Function ConfNuovaFormat(ByVal arg0 As Object, ByVal arg1 As Object) As String
-        Return String.Format(_resourceCulture, ConfNuova, arg0, arg1)
-    End Function
-
-    Public Shared Function ConfVecchiaFormat(ByVal arg0 As Object, ByVal arg1 As Object) As String
-        Return String.Format(_resourceCulture, ConfVecchia, arg0, arg1)
-    End Function
-
-    Public Shared Function DettagliTWSFormat(ByVal arg0 As Object) As String
-        Return String.Format(_resourceCulture, DettagliTWS, arg0)
-    End Function
-
-    Public Shared Function ErrModuloDiversoFormat(ByVal arg0 As Object, ByVal arg1 As Object, ByVal arg2 As Object) As String
-        Return String.Format(_resourceCulture, ErrModuloDiverso, arg0, arg1, arg2)
-    End Function
-
-    Public Shared Function ErrModuloUserFormat(ByVal arg0 As Object, ByVal arg1 As Object) As String
-        Return String.Format(_resourceCulture, ErrModuloUser, arg0, arg1)
-    End Function
-
-    Public Shared Function ErrorComandiSMSFormat(ByVal arg0 As Object, ByVal arg1 As Object) As String
-        Return String.Format(_resourceCulture, ErrorComandiSMS, arg0, arg1)
-    End Function
-
-    Public Shared Function ErrorMTYPEFormat(ByVal arg0 As Object) As String
-        Return String.Format(_resourceCulture, ErrorMTYPE, arg0)
-    End Function
-
-    Public Shared Function IndirizzoPresenteFormat(ByVal arg0 As Object) As String
-        Return String.Format(_resourceCulture, IndirizzoPresente, arg0)
-    End Function
-
-    Public Shared Function MessaggioRiavvioFormat(ByVal arg0 As Object) As String
-        Return String.Format(_resourceCulture, MessaggioRiavvio, arg0)
-    End Function
-
-    Public Shared Function RicercaModuloFormat(ByVal arg0 As Object) As String
-        Return String.Format(_resourceCulture, RicercaModulo, arg0)
-    End Function
-
-    Public Shared Function StrLicFormat(ByVal arg0 As Object) As String
-        Return String.Format(_resourceCulture, StrLic, arg0)
-    End Function
-
-    Public Shared Function TitoloSFBFormat(ByVal arg0 As Object) As String
-        Return String.Format(_resourceCulture, TitoloSFB, arg0)
-    End Function
-
-    Public Shared Function UserModuleAddFormat(ByVal arg0 As Object) As String
-        Return String.Format(_resourceCulture, UserModuleAdd, arg0)
-    End Function
-
-    Public Shared Function UserModulePresentFormat(ByVal arg0 As Object) As String
-        Return String.Format(_resourceCulture, UserModulePresent, arg0)
-    End Function
-
 End Class
 End Namespace

@@ -1,0 +1,65 @@
+Imports System.IO
+Imports Xunit
+Imports ZNET
+Imports ZNET.Moduli
+Imports ZNET.Variabili
+
+''' <summary>A project (TWS) saved to its file and opened again, as the main form saves and opens it.</summary>
+Public Class ProgettoTests
+
+    Private Shared Function nuovoLog() As Landador.McLog.Log
+        Return New Landador.McLog.Log("ZnetCore.Tests", Path.Combine(Path.GetTempPath(), "znetcore_tests.log"), Nothing)
+    End Function
+
+    <Fact>
+    Public Sub Progetto_SalvatoERiapertoConModuliEVariabili()
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(cartella)
+        Dim progetto As String = Path.Combine(cartella, "Prova.znet")
+        Try
+            ' A new project is opened as the main form opens it from the wizard: Leggi with
+            ' nuovo = True fills in the default settings.
+            Dim t As New TWS(nuovoLog())
+            Assert.Equal(TWS.ReadResults.OK, t.Leggi(progetto, True, TWS.TargetType.Z_TWS4))
+            t.IndirizzoTCP = "127.0.0.1"
+            t.ConnIndirizzoTCP = t.IndirizzoTCP
+            Dim ai As Z4AI = DirectCast(t.AggiungiModulo(Config.TipoModulo.Z4AI, 3, 0), Z4AI)
+            ai.RaddoppioVelocita = True
+            ai.Registri(Z4AI.NReg.FSCALE1).Valore = 10000
+            t.AggiungiModulo(Config.TipoModulo.ZDIN, 0, 1)
+
+            Dim v As New Variable
+            v.Nome = "Livello"
+            v.TipoDato = TipiDatoVar.INT
+            v.Descrizione = "Livello vasca"
+            v.Enabled = True
+            t.Variables.Add(v)
+
+            t.Salva(progetto)
+
+            Dim letto As New TWS(nuovoLog())
+            Assert.Equal(TWS.ReadResults.OK, letto.Leggi(progetto, False))
+            Assert.Equal(2, letto.Moduli.Count)
+
+            Dim ai2 As Z4AI = letto.Moduli.OfType(Of Z4AI)().Single()
+            Assert.Equal(3, ai2.Indirizzo)
+            Assert.True(ai2.RaddoppioVelocita)
+            Assert.Equal(CShort(10000), ai2.Registri(Z4AI.NReg.FSCALE1).Valore)
+
+            Dim din As ZDIN_1 = letto.Moduli.OfType(Of ZDIN_1)().Single()
+            Assert.Equal(1, din.Versione)
+            Assert.NotEqual(3, din.Indirizzo)
+
+            Dim v2 As Variable = letto.Variables.GetVariabileFromName("Livello")
+            Assert.NotNull(v2)
+            Assert.Equal(TipiDatoVar.INT, v2.TipoDato)
+            Assert.Equal("Livello vasca", v2.Descrizione)
+        Finally
+            Try
+                Directory.Delete(cartella, True)
+            Catch
+            End Try
+        End Try
+    End Sub
+
+End Class
