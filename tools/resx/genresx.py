@@ -1007,6 +1007,15 @@ class Layout:
                 self.put('$this.Size', TYPES['size'], '%d, %d' % (w, h))
             if scroll and 'AutoScroll' not in this.code:
                 self.put('$this.AutoScroll', TYPES['bool'], 'True')
+        # tab order: siblings by name, numbers compared as numbers (the code walks Uscita1, Uscita2... with GetNextControl)
+        groups = {}
+        for c in d.ctls.values():
+            if c.parent is not None and kind(c) != 'item':
+                groups.setdefault(c.parent, []).append(c)
+        for sibs in groups.values():
+            sibs.sort(key=lambda c: [int(t) if t.isdigit() else t.lower() for t in re.split(r'(\d+)', c.name)])
+            for i, c in enumerate(sibs):
+                self.set(c, 'TabIndex', TYPES['int'], str(i))
         NATURAL[d.cls] = (w, h)
         self.get_calls(is_form, (w, h))
         return self
@@ -1021,6 +1030,9 @@ class Layout:
             c = d.ctls.get(obj)
             if prop in ('Visible', 'Enabled'):
                 self.put(key, TYPES['bool'], 'True')
+            elif prop == 'Pattern':
+                # a RegExTextBox2 pattern; the RegExType the designer sets next rebuilds it
+                self.put(key, None, '^(.*)$')
             elif prop == 'Text' or (prop == 'Caption' and obj == '$this'):
                 self.put(key, None, words(stem(d.cls) or d.cls) if obj == '$this' else caption(obj))
             elif prop in ('TextAlign',):
