@@ -1810,6 +1810,30 @@ Partial Public Class TrendControl : Inherits System.Windows.Forms.UserControl
     End Function
 
     ''' <summary>
+    ''' Starts a drag-zoom in line mode: a left press inside the plot area keeps the data point under
+    ''' the mouse as one corner of the zoom and the screen point as the corner of the frame drawn.
+    ''' </summary>
+    Private Sub Chart_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If Not rbLineaCont.Checked OrElse e.Button <> System.Windows.Forms.MouseButtons.Left OrElse Not isMouseInPlotArea(e.Location) Then Return
+        Me.Chart.ChartGroups(0).CoordToDataCoord(e.X, e.Y, mStartPoint.X, mStartPoint.Y)
+        Me.sp = Me.Chart.PointToScreen(e.Location)
+        Me.mRectSize = Size.Empty
+        mDragging = True
+    End Sub
+
+    ''' <summary>
+    ''' While a drag-zoom runs, moves the dashed frame from the press point to the mouse: the old
+    ''' frame is drawn again to remove it, then the new one is drawn.
+    ''' </summary>
+    Private Sub Chart_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If Not mDragging Then Return
+        ControlPaint.DrawReversibleFrame(New Rectangle(Me.sp, Me.mRectSize), SystemColors.Control, FrameStyle.Dashed)
+        Dim p As Point = Me.Chart.PointToScreen(e.Location)
+        Me.mRectSize = New Size(p.X - Me.sp.X, p.Y - Me.sp.Y)
+        ControlPaint.DrawReversibleFrame(New Rectangle(Me.sp, Me.mRectSize), SystemColors.Control, FrameStyle.Dashed)
+    End Sub
+
+    ''' <summary>
     ''' Ends a drag-zoom in line mode: the dragged rectangle becomes the new axis range and the
     ''' shared time range. A right click cancels the drag without zooming.
     ''' </summary>

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Data.OleDb
 
-Namespace EVLETIX
+Namespace ZNET
 
     Public Class FunzioniDB
 

@@ -1,4 +1,4 @@
-Namespace EVLETIX
+Namespace ZNET
 Partial Class NumericalDisplay
     Inherits System.Windows.Forms.UserControl
 

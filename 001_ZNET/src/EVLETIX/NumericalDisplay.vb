@@ -1,6 +1,6 @@
-Imports EVLETIX.DataRec
+Imports ZNET.DataRec
 
-Namespace EVLETIX
+Namespace ZNET
 ''' <summary>
 ''' Shows one channel's name, unit and live value. A 1000 ms timer, enabled from construction,
 ''' refreshes the value. Double-clicking a direct child opens the property editor.
@@ -111,31 +111,31 @@ Public Class NumericalDisplay
                 ' Urgent levels light both markers on their side. An AlarmType not listed here
                 ' leaves the previous colours in place.
                 Select Case mCanale.AlarmType
-                    Case AlarmTypes.eUrgentH
+                    Case AlarmTypes.HighHigh
                         lblHighHigh.BackColor = RED
                         lblHigh.BackColor = RED
                         lblLow.BackColor = GREEN
                         lblLowLow.BackColor = GREEN
 
-                    Case AlarmTypes.eMinorH
+                    Case AlarmTypes.High
                         lblHighHigh.BackColor = GREEN
                         lblHigh.BackColor = RED
                         lblLow.BackColor = GREEN
                         lblLowLow.BackColor = GREEN
 
-                    Case AlarmTypes.eMinorL
+                    Case AlarmTypes.Low
                         lblHighHigh.BackColor = GREEN
                         lblHigh.BackColor = GREEN
                         lblLow.BackColor = RED
                         lblLowLow.BackColor = GREEN
 
-                    Case AlarmTypes.eUrgentL
+                    Case AlarmTypes.LowLow
                         lblHighHigh.BackColor = GREEN
                         lblHigh.BackColor = GREEN
                         lblLow.BackColor = RED
                         lblLowLow.BackColor = RED
 
-                    Case AlarmTypes.eNoAlarm
+                    Case AlarmTypes.None
                         lblHighHigh.BackColor = GREEN
                         lblHigh.BackColor = GREEN
                         lblLow.BackColor = GREEN

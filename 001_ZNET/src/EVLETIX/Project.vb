@@ -7,7 +7,7 @@ Imports Landador.Parser
 Imports Landador.Configurazione
 Imports Landador.McLog
 
-Namespace EVLETIX
+Namespace ZNET
 Partial Public Class Project
 
     ''' <summary>
@@ -146,7 +146,7 @@ Partial Public Class Project
         End Set
     End Property
 
-    Public ReadOnly Property TipoConnessione As EVLETIX.Modbus.Protocollo
+    Public ReadOnly Property TipoConnessione As ZNET.Modbus.Protocollo
         Get
             Return mDR.Protocollo
         End Get
@@ -183,7 +183,7 @@ Partial Public Class Project
 #Region "Timer Polling Variabili"
     Private Sub TimerPolling_Elapsed(ByVal sender As System.Object, ByVal e As System.Timers.ElapsedEventArgs) Handles mTimerPolling.Elapsed
         ' The timer can still fire once after a disconnect; the state check keeps it from sending.
-        If Stato = EVLETIX.StatoEnum.Connesso Then polling()
+        If Stato = ZNET.StatoEnum.Connesso Then polling()
     End Sub
 #End Region
 
@@ -335,7 +335,7 @@ Partial Public Class Project
                 polling()
             Else
                 mRetry += 1
-                If TipoConnessione = EVLETIX.Modbus.Protocollo.ModbusTCP Then
+                If TipoConnessione = ZNET.Modbus.Protocollo.ModbusTCP Then
                     ' Byte 1 is the low byte of the Modbus TCP transaction identifier, so each
                     ' resend carries a new id.
                     bytComando(1) = contatore_TCPIP()
@@ -360,7 +360,7 @@ Partial Public Class Project
             ' next poll is still requested; polling() checks the state itself.
             If Stato = StatoEnum.Connesso Then
                 mRetry = 0
-                If Not EVLETIX.Modbus.DriverModbus.CodiceDiErrore(TipoConnessione, e.Bytes) Then
+                If Not ZNET.Modbus.DriverModbus.CodiceDiErrore(TipoConnessione, e.Bytes) Then
                     Try
                         ' For a write, the reply only confirms it; no value is parsed from it.
                         If (c.InScrittura) Then
@@ -370,7 +370,7 @@ Partial Public Class Project
                                 InfoLog("Reset Output Channel: " & c.ChannelRow.Name)
                             End If
                         Else
-                            EVLETIX.Modbus.DriverModbus.ValoreVariabile(TipoConnessione, e.Bytes, c)
+                            ZNET.Modbus.DriverModbus.ValoreVariabile(TipoConnessione, e.Bytes, c)
                         End If
                         .Valido = True
                     Catch ex As Exception
@@ -378,7 +378,7 @@ Partial Public Class Project
                         .Valido = False
                     End Try
                 Else ' il response contiene un messaggio di errore
-                    Logger.Scrivi(EVLETIX.Modbus.DriverModbus.DescrizioneErrore, TipoLog.Avviso)
+                    Logger.Scrivi(ZNET.Modbus.DriverModbus.DescrizioneErrore, TipoLog.Avviso)
                     .Valido = False 'Variabile non valida
                 End If
                 .TimeStamp = Now
@@ -488,7 +488,7 @@ Partial Public Class Project
         ' With no channels, the channel index arithmetic (Mod Count) would divide by zero. The
         ' connection is dropped instead and the state is left at Errore.
         If mCanali.Count = 0 Then
-            Logger.Scrivi(EVLETIX.Risorse.Testi.NoVariabile, TipoLog.Avviso)
+            Logger.Scrivi(ZNET.Risorse.Testi.NoVariabile, TipoLog.Avviso)
             Disconnetti()
             Stato = StatoEnum.Errore
             Return False
@@ -505,7 +505,7 @@ Partial Public Class Project
 
     Private Sub polling()
         Try
-            If Stato = EVLETIX.StatoEnum.Connesso Then
+            If Stato = ZNET.StatoEnum.Connesso Then
                 If pollingDispositivo() Then
                     mTimerPolling.Start()
                 End If
@@ -556,9 +556,9 @@ Partial Public Class Project
 
             'Disegno Comando
             If c.Scrivi Then
-                bytComando = EVLETIX.Modbus.DriverModbus.ComandoScrittura(TipoConnessione, c, contatore_TCPIP)
+                bytComando = ZNET.Modbus.DriverModbus.ComandoScrittura(TipoConnessione, c, contatore_TCPIP)
             Else
-                bytComando = EVLETIX.Modbus.DriverModbus.ComandoLettura(TipoConnessione, c, contatore_TCPIP)
+                bytComando = ZNET.Modbus.DriverModbus.ComandoLettura(TipoConnessione, c, contatore_TCPIP)
             End If
 
             If Not bytComando Is Nothing Then
@@ -804,7 +804,7 @@ Partial Public Class Project
         FunzioniDB.EseguiComando(c, str)
     End Sub
 
-    Private Sub mSamplingTimer_Sample(ByVal sender As Object, ByVal e As EVLETIX.SampleEventArgs) Handles mSamplingTimer.Sample
+    Private Sub mSamplingTimer_Sample(ByVal sender As Object, ByVal e As ZNET.SampleEventArgs) Handles mSamplingTimer.Sample
         Dim i As Integer
         Try
             If e.Sampling Then
@@ -1224,8 +1224,8 @@ Partial Public Class Project
                     .Fields("txtPage").Text = Risorse.Testi.rptPage
                     .Document.PrinterSettings = settings
                 End With
-                rs.StampaElementi = ReportSettings.Elementi.Grafici
-                rs.Grafico = ReportSettings.TipoGrafico.Trend
+                rs.StampaElementi = ReportSettings.Elementi.Grafico
+                rs.Grafico = ReportSettings.TipoGrafico.LineaContinua
                 With mDR.Tabelle
                     For Each page2 As DataRec.DataRecDS.PagesRow In .Pages
                         If page2.ReportGraph Then

@@ -1,4 +1,4 @@
-Namespace EVLETIX
+Namespace ZNET
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlGraph
     Inherits System.Windows.Forms.UserControl
@@ -28,14 +28,14 @@ Partial Class ctlGraph
         Me.pnlBack = New Landador.Controlli.BlendPanel
         Me.chkNormalized = New System.Windows.Forms.CheckBox
         Me.pnlDisplay = New Landador.Controlli.BlendPanel
-        Me.nd0 = New EVLETIX.NumericalDisplay2
-        Me.nd1 = New EVLETIX.NumericalDisplay2
-        Me.nd2 = New EVLETIX.NumericalDisplay2
-        Me.nd3 = New EVLETIX.NumericalDisplay2
-        Me.nd4 = New EVLETIX.NumericalDisplay2
-        Me.nd5 = New EVLETIX.NumericalDisplay2
-        Me.nd6 = New EVLETIX.NumericalDisplay2
-        Me.nd7 = New EVLETIX.NumericalDisplay2
+        Me.nd0 = New ZNET.NumericalDisplay2
+        Me.nd1 = New ZNET.NumericalDisplay2
+        Me.nd2 = New ZNET.NumericalDisplay2
+        Me.nd3 = New ZNET.NumericalDisplay2
+        Me.nd4 = New ZNET.NumericalDisplay2
+        Me.nd5 = New ZNET.NumericalDisplay2
+        Me.nd6 = New ZNET.NumericalDisplay2
+        Me.nd7 = New ZNET.NumericalDisplay2
         Me.Label3 = New System.Windows.Forms.Label
         Me.cmbOrientamento = New System.Windows.Forms.ComboBox
         Me.Label2 = New System.Windows.Forms.Label
@@ -239,14 +239,14 @@ Partial Class ctlGraph
     Friend WithEvents cmbOrientamento As System.Windows.Forms.ComboBox
     Friend WithEvents pnlDisplay As Landador.Controlli.BlendPanel
     Friend WithEvents pnlBack As Landador.Controlli.BlendPanel
-    Friend WithEvents nd0 As EVLETIX.NumericalDisplay2
-    Friend WithEvents nd1 As EVLETIX.NumericalDisplay2
-    Friend WithEvents nd3 As EVLETIX.NumericalDisplay2
-    Friend WithEvents nd2 As EVLETIX.NumericalDisplay2
-    Friend WithEvents nd7 As EVLETIX.NumericalDisplay2
-    Friend WithEvents nd6 As EVLETIX.NumericalDisplay2
-    Friend WithEvents nd5 As EVLETIX.NumericalDisplay2
-    Friend WithEvents nd4 As EVLETIX.NumericalDisplay2
+    Friend WithEvents nd0 As ZNET.NumericalDisplay2
+    Friend WithEvents nd1 As ZNET.NumericalDisplay2
+    Friend WithEvents nd3 As ZNET.NumericalDisplay2
+    Friend WithEvents nd2 As ZNET.NumericalDisplay2
+    Friend WithEvents nd7 As ZNET.NumericalDisplay2
+    Friend WithEvents nd6 As ZNET.NumericalDisplay2
+    Friend WithEvents nd5 As ZNET.NumericalDisplay2
+    Friend WithEvents nd4 As ZNET.NumericalDisplay2
     Friend WithEvents chkNormalized As System.Windows.Forms.CheckBox
 End Class
 End Namespace

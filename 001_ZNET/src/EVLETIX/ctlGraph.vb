@@ -1,8 +1,8 @@
 Imports EVLETIX
-Imports EVLETIX.DataRec
+Imports ZNET.DataRec
 Imports C1.Win.C1Chart
 Imports System.Drawing.Drawing2D
-Namespace EVLETIX
+Namespace ZNET
 Public Class ctlGraph
 
     Public Sub New()
@@ -106,7 +106,7 @@ Public Class ctlGraph
         End Try
 
 
-        Dim display24Bit As Boolean = (mPaginaSelezionta.Type = DataRecDS.PageTypes.Digital24)
+        Dim display24Bit As Boolean = (mPaginaSelezionta.Type = PageTypes.Digital)
         ' Once handlers exist, setting Checked fires chkNormalized_CheckedChanged, but that
         ' handler writes back only when the value differs from the page row.
         chkNormalized.Checked = mPaginaSelezionta.Normalized
@@ -141,7 +141,7 @@ Public Class ctlGraph
         'Ciclo delle serie
         For d = 0 To cpRow.Length - 1
 
-            ' Digital24 pages plot only digital channels and other pages only non-digital ones.
+            ' Digital pages plot only digital channels and other pages only non-digital ones.
             ' Rows of the other kind are skipped without taking a series.
             If ChannelIsDigital(cpRow(d).ChannelsRow) = display24Bit Then
 
@@ -259,7 +259,7 @@ Public Class ctlGraph
         'Modifica 1.4.5 ---> intercettazione per non visualizzazione
         Try
             Dim canale As Channel
-            Dim display24Bit As Boolean = (mPaginaSelezionta.Type = DataRecDS.PageTypes.Digital24)
+            Dim display24Bit As Boolean = (mPaginaSelezionta.Type = PageTypes.Digital)
             Dim cd As ChartData = g.ChartGroups(0).ChartData
             Dim timePoints() As DateTime = mProgetto.TimePoints.ToArray
             Dim dc_DataPoints() As Single
@@ -311,7 +311,7 @@ Public Class ctlGraph
         ' Resize can arrive before Init, when there is no project yet.
         If mProgetto Is Nothing Then Exit Sub
 
-        If mProgetto.DR.Orientamento = Orientations.Orizzontale Then
+        If mProgetto.DR.Orientamento = Orientations.Horizontal Then
 
             g.ChartArea.Inverted = True
 

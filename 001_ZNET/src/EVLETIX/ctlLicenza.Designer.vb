@@ -1,4 +1,4 @@
-Namespace EVLETIX
+Namespace ZNET
 Partial Class ctlLicenza
     Inherits System.Windows.Forms.UserControl
 

@@ -1,5 +1,5 @@
 Imports Landador.Controlli
-Namespace EVLETIX
+Namespace ZNET
 Public Class ctlLicenza
 
     Sub New()
@@ -29,22 +29,22 @@ Public Class ctlLicenza
             lblVersioneMax.Text = lm.MajorVersionMax.ToString & "." & lm.MinorVersionMax.ToString("00")
 
             ' GetFunz indexes 0 to 3 fill lblOpzione1 to lblOpzione4 in order.
-            If lm.GetFunz(0) Then
+            If lm.Options(0) Then
                 lblOpzione1.Text = Risorse.Testi.Abilitato
             Else
                 lblOpzione1.Text = Risorse.Testi.Disabilitato
             End If
-            If lm.GetFunz(1) Then
+            If lm.Options(1) Then
                 lblOpzione2.Text = Risorse.Testi.Abilitato
             Else
                 lblOpzione2.Text = Risorse.Testi.Disabilitato
             End If
-            If lm.GetFunz(2) Then
+            If lm.Options(2) Then
                 lblOpzione3.Text = Risorse.Testi.Abilitato
             Else
                 lblOpzione3.Text = Risorse.Testi.Disabilitato
             End If
-            If lm.GetFunz(3) Then
+            If lm.Options(3) Then
                 lblOpzione4.Text = Risorse.Testi.Abilitato
             Else
                 lblOpzione4.Text = Risorse.Testi.Disabilitato

@@ -1,4 +1,4 @@
-Namespace EVLETIX
+Namespace ZNET
 Public Class ctlLog
     Public Sub New()
 

@@ -1,6 +1,6 @@
 Imports Landador.Utility
 
-Namespace EVLETIX
+Namespace ZNET
 ''' <summary>
 ''' Panel for editing pages and their channels; every change raises TextChanged so the host can tell
 ''' the data was modified.

@@ -1,4 +1,4 @@
-Namespace EVLETIX
+Namespace ZNET
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlReport
     Inherits System.Windows.Forms.UserControl

@@ -6,7 +6,7 @@ Imports System.Runtime.InteropServices
 
 #End Region
 
-Namespace EVLETIX
+Namespace ZNET
 Public Class ctlReport
 #Region " Interop "
 

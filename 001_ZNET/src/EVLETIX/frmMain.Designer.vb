@@ -1,4 +1,4 @@
-Namespace EVLETIX
+Namespace ZNET
 Partial Class frmMain
     Inherits System.Windows.Forms.Form
 
@@ -81,7 +81,7 @@ Partial Class frmMain
         Me.sbOra = New TD.SandBar.StatusBarItem
         Me.sdm = New TD.SandDock.SandDockManager
         Me.winLog = New TD.SandDock.DockableWindow
-        Me.ctlLog = New EVLETIX.ctlLog
+        Me.ctlLog = New ZNET.ctlLog
         Me.DockContainer1 = New TD.SandDock.DockContainer
         Me.NI = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.pnlMain = New Landador.Controlli.BlendPanel
@@ -91,7 +91,7 @@ Partial Class frmMain
         Me.DockContainer2 = New TD.SandDock.DockContainer
         Me.TimerLicenza = New System.Windows.Forms.Timer(Me.components)
         Me.fsw = New System.IO.FileSystemWatcher
-        Me.DrImageList = New EVLETIX.Controlli.DrImageList
+        Me.DrImageList = New ZNET.Controlli.DrImageList
         Me.topSandBarDock.SuspendLayout()
         Me.winLog.SuspendLayout()
         Me.DockContainer1.SuspendLayout()
@@ -633,7 +633,7 @@ Partial Class frmMain
     Friend WithEvents biResetOutput As TD.SandBar.ButtonItem
     Friend WithEvents nbReport As Divelements.Navisight.NavigationButton
     Friend WithEvents mnuVisualizzaReport As TD.SandBar.MenuButtonItem
-    Friend WithEvents DrImageList As EVLETIX.Controlli.DrImageList
+    Friend WithEvents DrImageList As ZNET.Controlli.DrImageList
     Friend WithEvents nbScheduler As Divelements.Navisight.NavigationButton
     Friend WithEvents mnuVisualizzaScheduler As TD.SandBar.MenuButtonItem
     Friend WithEvents fsw As System.IO.FileSystemWatcher

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports EVLETIX
-Imports EVLETIX.DataRec
-Imports EVLETIX.Risorse
+Imports ZNET.DataRec
+Imports ZNET.Risorse
 Imports Landador.McLog
 Imports Landador.Testi
 Imports Landador.Configurazione
@@ -12,7 +12,7 @@ Imports TD.SandDock.Rendering
 Imports Landador.Finestre
 Imports Landador.Controlli
 
-Namespace EVLETIX
+Namespace ZNET
 Public Class frmMain
     Inherits System.Windows.Forms.Form
 
@@ -282,7 +282,7 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuStrumentiLicense_Activate(ByVal sender As Object, ByVal e As EventArgs) Handles mnuStrumentiLicense.Activate
-        Dim r As New EVLETIX.frmRegMx
+        Dim r As New ZNET.frmRegMx
         r.ShowDialog(Me)
     End Sub
 

@@ -1,4 +1,4 @@
-Namespace EVLETIX
+Namespace ZNET
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmRegMx
     Inherits System.Windows.Forms.Form

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
-Imports EVLETIX.Risorse
+Imports ZNET.Risorse
 
-Namespace EVLETIX
+Namespace ZNET
 ''' <summary>
 ''' Shows the licence limits next to the points and version the application uses, so the two can be
 ''' compared.

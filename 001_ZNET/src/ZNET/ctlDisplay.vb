@@ -83,7 +83,7 @@ Public Class ctlDisplay
             Exit Sub
         End Try
 
-        Dim bShowDigital As Boolean = mPaginaSelezionta.Type = PageType.Digital
+        Dim bShowDigital As Boolean = mPaginaSelezionta.Type = PageTypes.Digital
 
         Dim tabCP = mTables.Pages.FindByIDPage(mProgetto.SelectedPage).GetChannelPageRows
         Dim vSort(tabCP.Length - 1) As Integer

@@ -173,7 +173,7 @@ Public Module modMain
 
 #Region " Canali "
     Friend Function ChannelIsDigital(ByVal c As DataRecDS.ChannelsRow) As Boolean
-        Return c.DataTypeRow.IDDataType = Canale.TipoDato.Digitale
+        Return c.DataTypeRow.IDDataType = Modbus.TipoDiDati.eDIGIT
     End Function
 #End Region
 

@@ -1,6 +1,6 @@
-Imports EVLETIX.Controlli
+Imports ZNET.Controlli
 
-Namespace EVLETIX.Controlli
+Namespace ZNET.Controlli
 ''' <summary>
 ''' Fills the shared toolbar image list. Each icon is registered under the string key passed to
 ''' AddIcon.

@@ -1,7 +1,7 @@
 Imports TD.SandBar
 Imports System.ComponentModel
 
-Namespace EVLETIX.Controlli
+Namespace ZNET.Controlli
 ''' <summary>
 ''' Gives each ToolBar a designer property that links it to this shared image list.
 ''' </summary>

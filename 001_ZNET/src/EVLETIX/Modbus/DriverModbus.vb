@@ -1,4 +1,4 @@
-Namespace EVLETIX.Modbus
+Namespace ZNET.Modbus
     ''' <summary>
     ''' Classe dedicata alla gestione delle problematiche ModBus e Mod-TCPIP
     ''' </summary>
@@ -305,8 +305,8 @@ Namespace EVLETIX.Modbus
                         ' Five bytes is the shortest valid RTU reply: address, function, exception
                         ' code and CRC.
                         If bytRisposta.Length < 5 Then
-                            Logger.WriteError(EVLETIX.Risorse.Testi.ControlloLunghezzaFormat(BitConverter.ToString(bytRisposta)))
-                            mDescrizioneErrore = EVLETIX.Risorse.Testi.ComErrorPochiByte
+                            Logger.WriteError(ZNET.Risorse.Testi.ControlloLunghezzaFormat(BitConverter.ToString(bytRisposta)))
+                            mDescrizioneErrore = ZNET.Risorse.Testi.ComErrorPochiByte
                             Return True
                         End If
                         Dim LenMsg As Integer = bytRisposta.Length

@@ -14,6 +14,9 @@ Namespace ZNET.Modbus
 	Public Enum Protocollo
 		ModbusRTU
 		ModbusTCP
+		' Names the Modbus frame builder (DriverModbus) uses for the same two protocols.
+		ModbusSeriale = ModbusRTU
+		ModbusTCPIP = ModbusTCP
 	End Enum
 
     Public Enum TipoDiDati
@@ -22,6 +25,9 @@ Namespace ZNET.Modbus
         eINT
         eLONG
         eSINGLE
+        ' Names DriverModbus uses for the 32-bit kinds (the DataType table calls them DINT and REAL).
+        eDINT = eLONG
+        eREAL = eSINGLE
     End Enum
 
     ''' <summary>
@@ -33,6 +39,11 @@ Namespace ZNET.Modbus
         modbusInputCoil = 1           'Input status    0x
         modbusInputRegister = 3       'Input registers 3x eremo non protetto
         modbusOutputRegister = 4      'Output registers 4x   eremo protetto
+        ' Names DriverModbus uses for the same four kinds.
+        eOutputCoil = modbusOutputCoil
+        eInputCoil = modbusInputCoil
+        eInputRegister = modbusInputRegister
+        eOutputRegister = modbusOutputRegister
     End Enum
 #End Region
 

@@ -5,7 +5,7 @@ Partial Friend Class ctlBarGraph
     'Questo passaggio è richiesto dalla Progettazione Windows Form.
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents lbl100 As EVLETIX.HTML.VerticalLabel
+    Friend WithEvents lbl100 As ZNET.HTML.VerticalLabel
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
             If Not (components Is Nothing) Then
@@ -19,7 +19,7 @@ Partial Friend Class ctlBarGraph
     'Può essere modificato in Progettazione Windows Form.  
     'Non modificarlo nell'editor del codice.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
-        Me.lbl100 = New EVLETIX.HTML.VerticalLabel
+        Me.lbl100 = New ZNET.HTML.VerticalLabel
         Me.SuspendLayout()
         '
         'lbl100

@@ -13,7 +13,7 @@ Partial Friend Class ctlBarGraph
         'visualizzazione
         lbl100.BackColor = o.BarColor
         ' Not (x <> Verticale) means x = Verticale, the same test RefreshCtl uses.
-        lbl100.Verticale = (Not o.Orientamento <> tipoOrientamento.Verticale)
+        lbl100.Verticale = (Not o.Orientamento <> jBarGraph.BarOrientation.VERTICAL)
         Me.Location = New Point(o.Left, o.Top)
         Me.Size = New Size(o.Width, o.Height)
 
@@ -59,7 +59,7 @@ Partial Friend Class ctlBarGraph
         MyBase.RefreshCtl()
         lbl100.Size = New Size(mJObject.Width, mJObject.Height)
         lbl100.BackColor = CType(JObject, jBarGraph).BarColor
-        lbl100.Verticale = (CType(JObject, jBarGraph).Orientamento = tipoOrientamento.Verticale)
+        lbl100.Verticale = (CType(JObject, jBarGraph).Orientamento = jBarGraph.BarOrientation.VERTICAL)
     End Sub
 
     Friend Overrides Sub SelezioneVariabili()

@@ -163,7 +163,7 @@ Partial Public Class frmHTMLMain
         Me.sbOra = New TD.SandBar.StatusBarItem
         Me.sdm = New TD.SandDock.SandDockManager
         Me.winLog = New TD.SandDock.DockableWindow
-        Me.ctlLog = New EVLETIX.HTML.ctlLog
+        Me.ctlLog = New ZNET.HTML.ctlLog
         Me.DockContainer1 = New TD.SandDock.DockContainer
         Me.Timer1Secondo = New System.Windows.Forms.Timer(Me.components)
         Me.dwForm = New TD.SandDock.DockableWindow
@@ -175,9 +175,9 @@ Partial Public Class frmHTMLMain
         Me.strumenti = New TD.SandDock.DockableWindow
         Me.tpStrumenti = New Landador.Controlli.TaskPane
         Me.tfOggBase = New Landador.Controlli.TaskFrame
-        Me.tbBase = New EVLETIX.HTML.toolBarBase
+        Me.tbBase = New ZNET.HTML.toolBarBase
         Me.tfOggAvanzati = New Landador.Controlli.TaskFrame
-        Me.tbAvanzati = New EVLETIX.HTML.ZToolBarAvanzato
+        Me.tbAvanzati = New ZNET.HTML.ZToolBarAvanzato
         Me.DockContainer2 = New TD.SandDock.DockContainer
         Me.bp = New Landador.Controlli.BlendPanel
         Me.MyImageList1 = New EVLETIX.HTML.Controlli.MyImageList

@@ -86,11 +86,11 @@ Public Class frmHTMLMain
             ' The .var file sits beside the ProgettoHTML folder: a\ProgettoHTML\b.ext becomes
             ' a\b.var. It is reread on every activation.
             Dim fileVars As String = Path.ChangeExtension(modMain.Progetto.File.Replace("ProgettoHTML\", ""), ".var")
-            modMain.mVarEVLETIX = LeggiVariabili(fileVars)
-            modMain.Progetto.IndirizzoTWS = modMain.mVarEVLETIX.IndirizzoTWS
-            modMain.Progetto.NomeUtente = modMain.mVarEVLETIX.NomeUtente
-            modMain.Progetto.Password = modMain.mVarEVLETIX.Password
-            modMain.Progetto.ModelloSO = modMain.mVarEVLETIX.ModelloOS
+            modMain.mVarZNET = LeggiVariabili(fileVars)
+            modMain.Progetto.IndirizzoTWS = modMain.mVarZNET.IndirizzoTWS
+            modMain.Progetto.NomeUtente = modMain.mVarZNET.NomeUtente
+            modMain.Progetto.Password = modMain.mVarZNET.Password
+            modMain.Progetto.ModelloSO = modMain.mVarZNET.ModelloOS
             ' LeggiVariabili sets mVarsDaAggiornare only when the file's write time changed, so
             ' the list is rebuilt once per change. The flag is cleared first.
             If mVarsDaAggiornare Then
@@ -101,11 +101,11 @@ Public Class frmHTMLMain
     End Sub
 
     'Mantiene le impostazioni della form e applica le impost nell'istanza di ImpostazioniFinestra
-    Public Property Impostazioni() As ImpostazioniFinestra
+    Public Property Impostazioni() As ZNET.HTML.ImpostazioniFinestra
         Get
             ' Position and size come from mLeft2..mHeight2, the last Normal-state bounds, so a
             ' maximized window saves its restore size.
-            Dim imp As New ImpostazioniFinestra
+            Dim imp As New ZNET.HTML.ImpostazioniFinestra
             With imp
                 .Left = mLeft2 : .Top = mTop2
                 .Width = mWidth2 : .Height = mHeight2
@@ -124,7 +124,7 @@ Public Class frmHTMLMain
             End With
             Return imp
         End Get
-        Set(ByVal value As ImpostazioniFinestra)
+        Set(ByVal value As ZNET.HTML.ImpostazioniFinestra)
             With value
                 Me.mnuStrumentiAvviaRidotto.Checked = .RidottoAIcona
                 ' Bounds are set before WindowState so a window restored as maximized keeps the
@@ -829,12 +829,12 @@ Public Class frmHTMLMain
             aSync.BeginConfigFromTWS()
             If aSync.ErrorOrCancel Then Exit Sub
             Select Case aSync.DownloadConfigResult
-                Case AsyncOp.DownloadConfigEnum.DirNotEmpty
+                Case AsyncOp.DownloadConfigEnum.ConfigNonPresente
                     DownConfigRemota = New DownloadState()
                 Case AsyncOp.DownloadConfigEnum.ErrPassword
                     modMain.Logger.Scrivi(Testi.ErrorePassword, TipoLog.Errore)
                     Exit Sub
-                Case AsyncOp.DownloadConfigEnum.Completed
+                Case AsyncOp.DownloadConfigEnum.OK
                     ' The manifest fetched from the device is read back from the temp folder under
                     ' the same name.
                     DownConfigRemota = UserSettingsBase.Restore(Of DownloadState)(Path.GetTempPath & "HTMLVERS.ini") 'altrimenti faccio il restore del file scaricato
@@ -926,9 +926,9 @@ Public Class frmHTMLMain
             Select Case aSync.UploadResult
                 Case AsyncOp.UploadProgettoEnum.ErrPassword
                     modMain.Logger.Scrivi(Testi.ErrorePassword, TipoLog.Errore)
-                Case AsyncOp.UploadProgettoEnum.Failed
+                Case AsyncOp.UploadProgettoEnum.ErrUpload
                     modMain.Logger.Scrivi(Testi.ErroreUpload, TipoLog.Errore)
-                Case AsyncOp.UploadProgettoEnum.Completed
+                Case AsyncOp.UploadProgettoEnum.OK
                     modMain.Logger.Scrivi(Testi.TrasferimentoOK, TipoLog.Informazione)
             End Select
         End If
@@ -1494,7 +1494,7 @@ Public Class frmHTMLMain
     '** Funzioni delle variabili **
     '******************************
     Private mVarsDaAggiornare As Boolean = False
-    Private Function LeggiVariabili(ByVal f As String) As DatiEVLETIX
+    Private Function LeggiVariabili(ByVal f As String) As DatiZNET
         If File.Exists(f) Then
             ' The write time is compared as ToString text, so two writes within the same second
             ' look unchanged. The first read always sets the flag because the stored text starts
@@ -1508,24 +1508,24 @@ Public Class frmHTMLMain
             ' The whole file is read into memory and deserialized from there, and the stream is
             ' closed in Finally.
             Dim objStreamReader As System.IO.FileStream = System.IO.File.OpenRead(f)
-            Dim sr As New System.Xml.Serialization.XmlSerializer(GetType(DatiEVLETIX))
+            Dim sr As New System.Xml.Serialization.XmlSerializer(GetType(DatiZNET))
             Try
                 Dim blockFile(CInt(objStreamReader.Length)) As Byte
                 objStreamReader.Read(blockFile, 0, CInt(objStreamReader.Length))
                 Dim memStream As New MemoryStream(blockFile)
                 memStream.Position = 0
-                Return CType(sr.Deserialize(memStream), DatiEVLETIX)
+                Return CType(sr.Deserialize(memStream), DatiZNET)
             Catch ex As Exception
                 ' A file that fails to deserialize is reported and replaced by an empty
-                ' DatiEVLETIX. A missing file also gives an empty one, without setting the update
+                ' DatiZNET. A missing file also gives an empty one, without setting the update
                 ' flag.
                 MsgBox(Testi.ImpossibileDeserializzare + vbNewLine + ex.ToString)
-                Return New DatiEVLETIX
+                Return New DatiZNET
             Finally
                 objStreamReader.Close()
             End Try
         Else
-            Return New DatiEVLETIX
+            Return New DatiZNET
         End If
     End Function
 

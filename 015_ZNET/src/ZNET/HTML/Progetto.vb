@@ -70,31 +70,31 @@ Namespace ZNET.HTML
         ''' Add does not check for duplicates, so the same page can appear more than once.
         ''' </summary>
         Public Function Add(ByVal value As PaginaS) As Integer
-            Return CollectionBase.List.Add(value)
+            Return List.Add(value)
         End Function
 
         Public Function Contains(ByVal value As PaginaS) As Boolean
-            Return CollectionBase.List.Contains(value)
+            Return List.Contains(value)
         End Function
 
         Public Sub CopyTo(ByVal array() As PaginaS, ByVal index As Integer)
-            CollectionBase.List.CopyTo(array, index)
+            List.CopyTo(array, index)
         End Sub
 
         Public Function IndexOf(ByVal value As PaginaS) As Integer
-            Return CollectionBase.List.IndexOf(value)
+            Return List.IndexOf(value)
         End Function
 
         Public Sub Insert(ByVal index As Integer, ByVal value As PaginaS)
-            CollectionBase.List.Insert(index, value)
+            List.Insert(index, value)
         End Sub
 
         Default Public Property Item(ByVal index As Integer) As PaginaS
             Get
-                Return CType(CollectionBase.List.Item(index), PaginaS)
+                Return CType(List.Item(index), PaginaS)
             End Get
             Set(ByVal value As PaginaS)
-                CollectionBase.List.Item(index) = value
+                List.Item(index) = value
             End Set
         End Property
 

@@ -333,9 +333,9 @@ Public Class Project
 					' in questo caso (pagina con webcam) dovrò usare una pagina html preconfezionata
 					' rimpiazzando le stringhe che identificano il nome delle webcam e 'immagine di 
 					' default con le immagini da visualizzare nella pagina
-					Dim jwebCams As webcam.jWebcamImages = Nothing
+					Dim jwebCams As jWebcamImages = Nothing
 					Try
-						jwebCams = DirectCast(pag.Oggetti(0), webcam.jWebcamImages)
+						jwebCams = DirectCast(pag.Oggetti(0), jWebcamImages)
 					Catch ex As Exception
 						Continue For
 					End Try
@@ -410,9 +410,9 @@ Public Class Project
 
 					' As for webcam pages, the first object must be a jGraficoTotalizzatori,
 					' otherwise the page's template is not filled.
-					Dim jgraficoTot As webplot.jGraficoTotalizzatori = Nothing
+					Dim jgraficoTot As jGraficoTotalizzatori = Nothing
 					Try
-						jgraficoTot = DirectCast(pag.Oggetti(0), webplot.jGraficoTotalizzatori)
+						jgraficoTot = DirectCast(pag.Oggetti(0), jGraficoTotalizzatori)
 					Catch ex As Exception
 						Continue For
 					End Try
@@ -664,52 +664,52 @@ Public Class Project
 										For Each ob As ObjectBase In coll
 											Select Case ob.Tipo
 												Case tipoApplet.BarGraph
-													Dim bg As webBarGraph.jBarGraph = DirectCast(ob, webBarGraph.jBarGraph)
+													Dim bg As jBarGraph = DirectCast(ob, jBarGraph)
 													Contenuto.Append(bg.GetHTML(i))
 													bg = Nothing
 
 												Case tipoApplet.LabelPanel
-													Dim graf As webLabelPanel.jLabelPanel = DirectCast(ob, webLabelPanel.jLabelPanel)
+													Dim graf As jLabelPanel = DirectCast(ob, jLabelPanel)
 													Contenuto.Append(graf.GetHTML(i))
 													graf = Nothing
 
 												Case tipoApplet.PlotGraph
-													Dim grafico As webPlot.jPlotGraph = DirectCast(ob, webPlot.jPlotGraph)
+													Dim grafico As jPlotGraph = DirectCast(ob, jPlotGraph)
 													Contenuto.Append(grafico.GetHTML()(i))
 													grafico = Nothing
 
 												Case tipoApplet.TrendGraph
-													Dim GrafTend As webTrendChart.jTrendGraph = DirectCast(ob, webTrendChart.jTrendGraph)
+													Dim GrafTend As jTrendGraph = DirectCast(ob, jTrendGraph)
 													Contenuto.Append(GrafTend.GetHTML(i))
 													GrafTend = Nothing
 
 												Case tipoApplet.VarPanel
-													Dim graf As webVarPanel.jVarPanel = DirectCast(ob, webVarPanel.jVarPanel)
+													Dim graf As jVarPanel = DirectCast(ob, jVarPanel)
 													Contenuto.Append(graf.GetHTML(i))
 													graf = Nothing
 
 												Case tipoApplet.Labels
-													Dim graf As webLabel.jLabel = DirectCast(ob, webLabel.jLabel)
+													Dim graf As jLabel = DirectCast(ob, jLabel)
 													Contenuto.Append(graf.GetHTML(i))
 													graf = Nothing
 
 												Case tipoApplet.Immagini
-													Dim img As webImage.jImage = DirectCast(ob, webImage.jImage)
+													Dim img As jImage = DirectCast(ob, jImage)
 													Contenuto.Append(img.GetHTML(i, pag.Nome))
 													img = Nothing
 
 												Case tipoApplet.Led
-													Dim led As webLed.jLed = DirectCast(ob, webLed.jLed)
+													Dim led As jLed = DirectCast(ob, jLed)
 													Contenuto.Append(led.GetHTML(i))
 													led = Nothing
 
 												Case tipoApplet.ButtonToggleVar
-													Dim but As webToggleButton.jButtonToggle = DirectCast(ob, webToggleButton.jButtonToggle)
+													Dim but As jButtonToggle = DirectCast(ob, jButtonToggle)
 													Contenuto.Append(but.GetHTML(i))
 													but = Nothing
 
 												Case tipoApplet.MultiImages
-													Dim multImg As webMultImage.jMultiImage = DirectCast(ob, webMultImage.jMultiImage)
+													Dim multImg As jMultiImage = DirectCast(ob, jMultiImage)
 													Contenuto.Append(multImg.GetHTML(i))
 													multImg = Nothing
 
@@ -724,11 +724,11 @@ Public Class Project
 							Contenuto.Append("</APPLET>" & vbCrLf)
 							Contenuto.Append(vbCrLf)
 
-							For Each creaOb As webCreator.jModulo In collCreator
+							For Each creaOb As jModulo In collCreator
 								Contenuto.Append(creaOb.GetHTML)
 							Next
 
-							For Each areaZoom As webScripts.jACPMsimulator In collScripts
+							For Each areaZoom As jACPMsimulator In collScripts
 								Contenuto.Append(areaZoom.GetHTML)
 							Next
 							Contenuto.Append(vbCrLf)
@@ -739,14 +739,14 @@ Public Class Project
 						' quindi inserisco il solo codice applet per il grafico
 						Contenuto.Append("<APPLET height=""" & pag.Height.ToString & """ width=""" & pag.Width.ToString & """ code=""PlotChart.PlotChart.class"" archive=""Plot.JAR"">" & vbCrLf)
 						Contenuto.Append("<PARAM NAME=""IPADDRESS"" VALUE=""http://" & Progetto.IndirizzoTWS & "/"">" & vbCrLf)
-						Contenuto.Append(CType(pag.Oggetti(0), webPlot.jPlotGraph).GetHTML)
+						Contenuto.Append(CType(pag.Oggetti(0), jPlotGraph).GetHTML)
 						Contenuto.Append("</APPLET>" & vbCrLf)
 						Contenuto.Append(vbCrLf)
 
 
 						' nome delle variabili in legenda
 						Dim stileFont As String = ""
-						For Each varGraf As webCommon.Variabile In CType(pag.Oggetti(0), webPlot.jPlotGraph).Variabili
+						For Each varGraf As Variabile In CType(pag.Oggetti(0), jPlotGraph).Variabili
 							' Color.GetBrightness returns a lightness from 0 to 1. Below 0.45 the
 							' legend text is made white so it stays readable on a dark pen colour.
 							' For example, navy (0,0,128) has a brightness of about 0.25 and gets

@@ -23,16 +23,16 @@ Partial Class frmSelMultiImages
 		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSelMultiImages))
 		Me.gbImages = New System.Windows.Forms.GroupBox
 		Me.Panel1 = New System.Windows.Forms.Panel
-		Me.CtlSelezionaImmagine10 = New ZNET.HTML.ctlSelezionaImmagine
-		Me.CtlSelezionaImmagine1 = New ZNET.HTML.ctlSelezionaImmagine
-		Me.CtlSelezionaImmagine9 = New ZNET.HTML.ctlSelezionaImmagine
-		Me.CtlSelezionaImmagine2 = New ZNET.HTML.ctlSelezionaImmagine
-		Me.CtlSelezionaImmagine6 = New ZNET.HTML.ctlSelezionaImmagine
-		Me.CtlSelezionaImmagine3 = New ZNET.HTML.ctlSelezionaImmagine
-		Me.CtlSelezionaImmagine8 = New ZNET.HTML.ctlSelezionaImmagine
-		Me.CtlSelezionaImmagine4 = New ZNET.HTML.ctlSelezionaImmagine
-		Me.CtlSelezionaImmagine7 = New ZNET.HTML.ctlSelezionaImmagine
-		Me.CtlSelezionaImmagine5 = New ZNET.HTML.ctlSelezionaImmagine
+		Me.CtlSelezionaImmagine10 = New EVLETIX.HTML.ctlSelezionaImmagine
+		Me.CtlSelezionaImmagine1 = New EVLETIX.HTML.ctlSelezionaImmagine
+		Me.CtlSelezionaImmagine9 = New EVLETIX.HTML.ctlSelezionaImmagine
+		Me.CtlSelezionaImmagine2 = New EVLETIX.HTML.ctlSelezionaImmagine
+		Me.CtlSelezionaImmagine6 = New EVLETIX.HTML.ctlSelezionaImmagine
+		Me.CtlSelezionaImmagine3 = New EVLETIX.HTML.ctlSelezionaImmagine
+		Me.CtlSelezionaImmagine8 = New EVLETIX.HTML.ctlSelezionaImmagine
+		Me.CtlSelezionaImmagine4 = New EVLETIX.HTML.ctlSelezionaImmagine
+		Me.CtlSelezionaImmagine7 = New EVLETIX.HTML.ctlSelezionaImmagine
+		Me.CtlSelezionaImmagine5 = New EVLETIX.HTML.ctlSelezionaImmagine
 		Me.fd = New System.Windows.Forms.OpenFileDialog
 		Me.btnChiudi = New System.Windows.Forms.Button
 		Me.SelVar = New ZNET.HTML.ctlSelVar
@@ -201,16 +201,16 @@ Partial Class frmSelMultiImages
     Friend WithEvents gbImages As System.Windows.Forms.GroupBox
     Friend WithEvents fd As System.Windows.Forms.OpenFileDialog
     Friend WithEvents btnChiudi As System.Windows.Forms.Button
-    Friend WithEvents CtlSelezionaImmagine10 As ZNET.HTML.ctlSelezionaImmagine
-    Friend WithEvents CtlSelezionaImmagine6 As ZNET.HTML.ctlSelezionaImmagine
-    Friend WithEvents CtlSelezionaImmagine9 As ZNET.HTML.ctlSelezionaImmagine
-    Friend WithEvents CtlSelezionaImmagine4 As ZNET.HTML.ctlSelezionaImmagine
-    Friend WithEvents CtlSelezionaImmagine8 As ZNET.HTML.ctlSelezionaImmagine
-    Friend WithEvents CtlSelezionaImmagine5 As ZNET.HTML.ctlSelezionaImmagine
-    Friend WithEvents CtlSelezionaImmagine7 As ZNET.HTML.ctlSelezionaImmagine
-    Friend WithEvents CtlSelezionaImmagine3 As ZNET.HTML.ctlSelezionaImmagine
-    Friend WithEvents CtlSelezionaImmagine2 As ZNET.HTML.ctlSelezionaImmagine
-    Friend WithEvents CtlSelezionaImmagine1 As ZNET.HTML.ctlSelezionaImmagine
+    Friend WithEvents CtlSelezionaImmagine10 As EVLETIX.HTML.ctlSelezionaImmagine
+    Friend WithEvents CtlSelezionaImmagine6 As EVLETIX.HTML.ctlSelezionaImmagine
+    Friend WithEvents CtlSelezionaImmagine9 As EVLETIX.HTML.ctlSelezionaImmagine
+    Friend WithEvents CtlSelezionaImmagine4 As EVLETIX.HTML.ctlSelezionaImmagine
+    Friend WithEvents CtlSelezionaImmagine8 As EVLETIX.HTML.ctlSelezionaImmagine
+    Friend WithEvents CtlSelezionaImmagine5 As EVLETIX.HTML.ctlSelezionaImmagine
+    Friend WithEvents CtlSelezionaImmagine7 As EVLETIX.HTML.ctlSelezionaImmagine
+    Friend WithEvents CtlSelezionaImmagine3 As EVLETIX.HTML.ctlSelezionaImmagine
+    Friend WithEvents CtlSelezionaImmagine2 As EVLETIX.HTML.ctlSelezionaImmagine
+    Friend WithEvents CtlSelezionaImmagine1 As EVLETIX.HTML.ctlSelezionaImmagine
     Friend WithEvents SelVar As ZNET.HTML.ctlSelVar
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
 End Class

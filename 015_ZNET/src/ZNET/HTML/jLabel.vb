@@ -5,7 +5,7 @@ Namespace ZNET.HTML
     ''' </summary>
     <Serializable()> _
     Public Class jLabel
-        Inherits Applets.ObjectBase
+        Inherits ObjectBase
         Private mLabel As String = "Testo"
         Private mLabelLink As String = ""
         Private mFont As New Font("Arial", 12)
@@ -40,7 +40,7 @@ Namespace ZNET.HTML
         End Function
 
         Public Sub New()
-            Tipo = Applets.tipoApplet.Label
+            Tipo = tipoApplet.Label
             Width = 70
             Height = 20
             ' The setter ignores assignments, so this placeholder is the only variable the label
@@ -51,21 +51,21 @@ Namespace ZNET.HTML
 
         <System.Xml.Serialization.XmlIgnore()> _
         <System.ComponentModel.Browsable(False)> _
-        Public Overrides Property Variabili() As Applets.VariableCollection
+        Public Overrides Property Variabili() As VariableCollection
             Get
                 Return Nothing
             End Get
-            Set(ByVal Value As Applets.VariableCollection)
+            Set(ByVal Value As VariableCollection)
             End Set
         End Property
 
         <System.ComponentModel.Browsable(False)> _
         <System.Xml.Serialization.XmlIgnore()> _
-            Public Overrides Property Variabile() As Applets.Variabile
+            Public Overrides Property Variabile() As Variabile
             Get
                 Return mVariabile
             End Get
-            Set(ByVal Value As Applets.Variabile)
+            Set(ByVal Value As Variabile)
             End Set
         End Property
 

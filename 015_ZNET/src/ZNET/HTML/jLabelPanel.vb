@@ -5,7 +5,7 @@ Namespace ZNET.HTML
     ''' </summary>
     <Serializable()> _
     Public Class jLabelPanel
-        Inherits Applets.ObjectBase
+        Inherits ObjectBase
         Private mLabel As String = "Testo"
         Private mStringaON As String = "ON"
         Private mStringaOFF As String = "OFF"
@@ -51,7 +51,7 @@ Namespace ZNET.HTML
         ''' Variabile on every call.
         ''' </summary>
         Public Sub New()
-            Tipo = Applets.tipoApplet.LabelPanel
+            Tipo = tipoApplet.LabelPanel
 
             Width = 80
             Height = 30
@@ -59,11 +59,11 @@ Namespace ZNET.HTML
 
         <System.Xml.Serialization.XmlIgnore()> _
         <System.ComponentModel.Browsable(False)> _
-        Public Overrides Property Variabili() As Applets.VariableCollection
+        Public Overrides Property Variabili() As VariableCollection
             Get
                 Return Nothing
             End Get
-            Set(ByVal Value As Applets.VariableCollection)
+            Set(ByVal Value As VariableCollection)
             End Set
         End Property
 

@@ -5,7 +5,7 @@ Namespace ZNET.HTML
     ''' </summary>
     <Serializable()> _
     Public Class jLed
-        Inherits Applets.ObjectBase
+        Inherits ObjectBase
 
         Private mVariabile As Variabile
         Private mONColor As Color
@@ -46,7 +46,7 @@ Namespace ZNET.HTML
         End Function
 
         Public Sub New()
-            Tipo = Applets.tipoApplet.Led
+            Tipo = tipoApplet.Led
             Width = 26
             Height = 26
         End Sub
@@ -99,11 +99,11 @@ Namespace ZNET.HTML
  
         <System.Xml.Serialization.XmlIgnore()> _
         <System.ComponentModel.Browsable(False)> _
-        Public Overrides Property Variabili() As Applets.VariableCollection
+        Public Overrides Property Variabili() As VariableCollection
             Get
                 Return Nothing
             End Get
-            Set(ByVal Value As Applets.VariableCollection)
+            Set(ByVal Value As VariableCollection)
             End Set
         End Property
 

@@ -4,7 +4,7 @@ Namespace ZNET.HTML
     ''' Serializable.
     ''' </summary>
     Public Class jModulo
-        Inherits Applets.ObjectBase
+        Inherits ObjectBase
 
         Private mTag_Name As String
         Private mMod_Ind As Integer

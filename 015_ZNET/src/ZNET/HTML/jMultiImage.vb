@@ -8,7 +8,7 @@ Namespace ZNET.HTML
     ''' </summary>
     <Serializable()> _
     Public Class jMultiImage
-        Inherits Applets.ObjectBase
+        Inherits ObjectBase
 
         ''' <summary>
         ''' Add links each item back to this list. Only items added this way clear their siblings
@@ -127,21 +127,21 @@ Namespace ZNET.HTML
 
         <System.Xml.Serialization.XmlIgnore()> _
         <System.ComponentModel.Browsable(False)> _
-        Public Overrides Property Variabili() As Applets.VariableCollection
+        Public Overrides Property Variabili() As VariableCollection
             Get
                 Return Nothing
             End Get
-            Set(ByVal Value As Applets.VariableCollection)
+            Set(ByVal Value As VariableCollection)
             End Set
         End Property
 
         <System.Xml.Serialization.XmlIgnore()> _
         <System.ComponentModel.Browsable(False)> _
-        Public Overrides Property Variabile() As Applets.Variabile
+        Public Overrides Property Variabile() As Variabile
             Get
                 Return mVariabile
             End Get
-            Set(ByVal Value As Applets.Variabile)
+            Set(ByVal Value As Variabile)
                 mVariabile = Value
             End Set
         End Property
@@ -170,7 +170,7 @@ Namespace ZNET.HTML
         End Property
 
         Public Sub New()
-            Tipo = Applets.tipoApplet.MultiImage
+            Tipo = tipoApplet.MultiImage
             Width = 200
             Height = 100
             mVariabile = New Variabile

@@ -4,8 +4,8 @@ Namespace ZNET.HTML
     ''' </summary>
     <Serializable()> _
     Public Class jPlotGraph
-        Inherits Applets.ObjectBase
-        Private mPlotVariable As Applets.VariableCollection
+        Inherits ObjectBase
+        Private mPlotVariable As VariableCollection
         Private mPlotReadInterval As Integer = 2000
         Private mPlotNumeroCampioni As Integer = 50
 
@@ -41,19 +41,19 @@ Namespace ZNET.HTML
         End Function
 
         Public Sub New()
-            Tipo = Applets.tipoApplet.PlotPanel
-            mPlotVariable = New Applets.VariableCollection
+            Tipo = tipoApplet.PlotPanel
+            mPlotVariable = New VariableCollection
             Width = 200
             Height = 150
         End Sub
 
         <System.Xml.Serialization.XmlIgnore()> _
         <System.ComponentModel.Browsable(False)> _
-        Public Overrides Property Variabile() As Applets.Variabile
+        Public Overrides Property Variabile() As Variabile
             Get
                 Return Nothing
             End Get
-            Set(ByVal Value As Applets.Variabile)
+            Set(ByVal Value As Variabile)
             End Set
         End Property
 
@@ -79,17 +79,17 @@ Namespace ZNET.HTML
 
         <GlobalizedCategoryAttribute("Progettazione", TableName:="ZNET.HTML.PropGridCategorie")> _
             <System.ComponentModel.Editor(GetType(EditorVariabili), GetType(System.Drawing.Design.UITypeEditor))> _
-            Public Overrides Property Variabili() As Applets.VariableCollection
+            Public Overrides Property Variabili() As VariableCollection
             Get
                 ' When Nothing has been assigned, a new empty collection is returned, so GetHTML
                 ' writes N_VARS 0 instead of failing.
                 If mPlotVariable IsNot Nothing Then
                     Return mPlotVariable
                 Else
-                    Return New Applets.VariableCollection()
+                    Return New VariableCollection()
                 End If
             End Get
-            Set(ByVal Value As Applets.VariableCollection)
+            Set(ByVal Value As VariableCollection)
                 mPlotVariable = Value
             End Set
         End Property

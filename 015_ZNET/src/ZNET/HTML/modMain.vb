@@ -58,14 +58,14 @@ Namespace ZNET.HTML
 
                 FormMain = New frmHTMLMain()
 
-                Logger = New Landador.McLog.Log("Log - Debug", CartellaImpostazioni & ZNET.HTML.Res.CommonRes.WebEditorName & ".LOG", FormMain.ctlLog.lvErrori)
+                Logger = New Landador.McLog.Log("Log - Debug", CartellaImpostazioni & Res.CommonRes.WebEditorName & ".LOG", FormMain.ctlLog.lvErrori)
 
                 Setting = New Settings()
 
                 ' If restoring the settings fails, the error is ignored. Setting keeps the default
                 ' instance and the logger keeps its own settings.
                 Try
-                    Setting = Settings.Restore(CartellaImpostazioni & ZNET.HTML.Res.CommonRes.WebEditorName & ".ini")
+                    Setting = Settings.Restore(CartellaImpostazioni & Res.CommonRes.WebEditorName & ".ini")
                     Logger.Impostazioni = Setting.SettingsLog
                     Logger.OrdineLVInvertito = True
 
@@ -113,7 +113,7 @@ Namespace ZNET.HTML
         Public ReadOnly Property CartellaImpostazioni() As String
             Get
                 If String.IsNullOrEmpty(mCartellaImpostazioni) Then
-                    mCartellaImpostazioni = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & ZNET.HTML.Res.CommonRes.ZNET_AppDataFolder
+                    mCartellaImpostazioni = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & Res.CommonRes.ZNET_AppDataFolder
                     If Not IO.Directory.Exists(mCartellaImpostazioni) Then
                         IO.Directory.CreateDirectory(mCartellaImpostazioni)
                     End If

@@ -11,19 +11,15 @@ Namespace My.Resources
     <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("DMKSoftware.CodeGenerators.Tools.StronglyTypedResourceBuilderEx", "2.7.0.0"),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.Reflection.Obfuscation(Exclude:=true, ApplyToMembers:=true)>  _
-    Public Class Resources
+    Public Module Resources
         
-        Private Shared _resourceManager As Global.System.Resources.ResourceManager
+        Private _resourceManager As Global.System.Resources.ResourceManager
         
-        Private Shared _internalSyncObject As Object
+        Private _internalSyncObject As Object
         
-        Private Shared _resourceCulture As Global.System.Globalization.CultureInfo
+        Private _resourceCulture As Global.System.Globalization.CultureInfo
         
-        Public Sub New()
-            MyBase.New
-        End Sub
-        
-        Public Shared ReadOnly Property InternalSyncObject() As Object
+        Public ReadOnly Property InternalSyncObject() As Object
             Get
                 If Object.ReferenceEquals(_internalSyncObject, Nothing) Then
                     Global.System.Threading.Interlocked.CompareExchange(_internalSyncObject, New Object(), Nothing)
@@ -36,7 +32,7 @@ Namespace My.Resources
         '''  Restituisce l'istanza di ResourceManager nella cache utilizzata da questa classe.
         '''</summary>
         <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Shared ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+        Public ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
             Get
                 If Object.ReferenceEquals(_resourceManager, Nothing) Then
                     SyncLock InternalSyncObject
@@ -54,7 +50,7 @@ Namespace My.Resources
         '''  ricerche di risorse eseguite utilizzando questa classe di risorse fortemente tipizzata.
         '''</summary>
         <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Shared Property Culture() As Global.System.Globalization.CultureInfo
+        Public Property Culture() As Global.System.Globalization.CultureInfo
             Get
                 Return _resourceCulture
             End Get
@@ -66,7 +62,7 @@ Namespace My.Resources
         '''<summary>
         '''  Cerca una stringa localizzata simile a Canale.
         '''</summary>
-        Public Shared ReadOnly Property Canale() As String
+        Public ReadOnly Property Canale() As String
             Get
                 Return ResourceManager.GetString("Canale", _resourceCulture)
             End Get
@@ -75,7 +71,7 @@ Namespace My.Resources
         '''<summary>
         '''  Cerca una stringa localizzata simile a Errore nella generazione del file.
         '''</summary>
-        Public Shared ReadOnly Property CSVErrore() As String
+        Public ReadOnly Property CSVErrore() As String
             Get
                 Return ResourceManager.GetString("CSVErrore", _resourceCulture)
             End Get
@@ -84,7 +80,7 @@ Namespace My.Resources
         '''<summary>
         '''  Cerca una stringa localizzata simile a CSV Generato: {0}.
         '''</summary>
-        Public Shared ReadOnly Property CSVGenerato() As String
+        Public ReadOnly Property CSVGenerato() As String
             Get
                 Return ResourceManager.GetString("CSVGenerato", _resourceCulture)
             End Get
@@ -93,7 +89,7 @@ Namespace My.Resources
         '''<summary>
         '''  Cerca una stringa localizzata simile a Data e Ora.
         '''</summary>
-        Public Shared ReadOnly Property DataOra() As String
+        Public ReadOnly Property DataOra() As String
             Get
                 Return ResourceManager.GetString("DataOra", _resourceCulture)
             End Get
@@ -102,7 +98,7 @@ Namespace My.Resources
         '''<summary>
         '''  Cerca una stringa localizzata simile a Connesso con il database.
         '''</summary>
-        Public Shared ReadOnly Property DBApertoCorrettamente() As String
+        Public ReadOnly Property DBApertoCorrettamente() As String
             Get
                 Return ResourceManager.GetString("DBApertoCorrettamente", _resourceCulture)
             End Get
@@ -111,7 +107,7 @@ Namespace My.Resources
         '''<summary>
         '''  Cerca una stringa localizzata simile a Attenzione Errore nell&apos;apertura del database.
         '''</summary>
-        Public Shared ReadOnly Property ErroreAperturaDB() As String
+        Public ReadOnly Property ErroreAperturaDB() As String
             Get
                 Return ResourceManager.GetString("ErroreAperturaDB", _resourceCulture)
             End Get
@@ -120,7 +116,7 @@ Namespace My.Resources
         '''<summary>
         '''  Cerca una stringa localizzata simile a Evento.
         '''</summary>
-        Public Shared ReadOnly Property Evento() As String
+        Public ReadOnly Property Evento() As String
             Get
                 Return ResourceManager.GetString("Evento", _resourceCulture)
             End Get
@@ -129,7 +125,7 @@ Namespace My.Resources
         '''<summary>
         '''  Cerca una stringa localizzata simile a Tempo.
         '''</summary>
-        Public Shared ReadOnly Property Tempo() As String
+        Public ReadOnly Property Tempo() As String
             Get
                 Return ResourceManager.GetString("Tempo", _resourceCulture)
             End Get
@@ -138,7 +134,7 @@ Namespace My.Resources
         '''<summary>
         '''  Cerca una stringa localizzata simile a Valore.
         '''</summary>
-        Public Shared ReadOnly Property Valore() As String
+        Public ReadOnly Property Valore() As String
             Get
                 Return ResourceManager.GetString("Valore", _resourceCulture)
             End Get
@@ -147,7 +143,7 @@ Namespace My.Resources
         '''<summary>
         '''  Cerca una stringa localizzata simile a Valori Analogici.
         '''</summary>
-        Public Shared ReadOnly Property Valori() As String
+        Public ReadOnly Property Valori() As String
             Get
                 Return ResourceManager.GetString("Valori", _resourceCulture)
             End Get
@@ -156,7 +152,7 @@ Namespace My.Resources
         '''<summary>
         '''  Cerca una stringa localizzata simile a CSV Generato: {0}.
         '''</summary>
-        Public Shared Function CSVGeneratoFormat(ByVal arg0 As Object) As String
+        Public Function CSVGeneratoFormat(ByVal arg0 As Object) As String
             Return String.Format(_resourceCulture, CSVGenerato, arg0)
         End Function
         
@@ -187,5 +183,5 @@ Namespace My.Resources
                 MyBase.New
             End Sub
         End Class
-    End Class
+    End Module
 End Namespace

@@ -1,0 +1,151 @@
+Imports System.IO
+Imports ZNET
+Imports ZNET.DataRec
+Imports Xunit
+
+''' <summary>
+''' The recording jobs of the DataRecorder as its Project and Channel classes run them: Modbus polling, formula
+''' channels, the per-window average/min/max written to the data file, the alarm bands, and the
+''' licence check that gates acquisition.
+''' </summary>
+Public Class ProgettoTests
+
+    ''' <summary>
+    ''' A demo project with an analog channel "Livello" (raw 0..1000 to 0..100) with alarm bands
+    ''' 10/20/80/90, and a formula channel "Doppio" = Livello * 2 + 1.
+    ''' </summary>
+    Private Function Progetto() As Project
+        Dim dr As New DataRecorder(Path.Combine(Path.GetTempPath(), "DR.Tests.zdr"))
+        dr.DemoMode = True
+        Dim t As DataRecDS = dr.Tabelle
+        t.Channels.Rows.Add(Riga(t.Channels, 1, "Livello", False, ""))
+        t.Channels.Rows.Add(Riga(t.Channels, 2, "Doppio", True, "Livello * 2 + 1"))
+        Return New Project(dr, New Control())
+    End Function
+
+    Private Function Riga(ByVal t As DataTable, ByVal id As Integer, ByVal nome As String, ByVal formula As Boolean, ByVal exp As String) As DataRow
+        Dim r As DataRow = t.NewRow
+        For Each c As DataColumn In t.Columns
+            If c.DataType Is GetType(Boolean) Then
+                r(c) = False
+            ElseIf c.DataType Is GetType(String) Then
+                r(c) = ""
+            ElseIf c.DataType Is GetType(Date) Then
+                r(c) = Date.Now
+            Else
+                r(c) = 0
+            End If
+        Next
+        r("IDChannel") = id : r("Name") = nome : r("Enabled") = True : r("SlaveNumber") = 1 : r("Address") = id
+        r("IDDataType") = Modbus.TipoDiDati.eINT : r("IDRegisterType") = Modbus.TipoVariabiliModbus.modbusOutputRegister
+        r("ISIng") = 0 : r("FSIng") = 1000 : r("ISTec") = 0 : r("FSTec") = 100
+        r("ISFormula") = formula : r("Formula") = exp
+        r("AlarmEnabled") = True : r("LowLow") = 10 : r("Low") = 20 : r("High") = 80 : r("HighHigh") = 90
+        r("IDUdM") = DBNull.Value
+        Return r
+    End Function
+
+    Private Sub Leggi(ByVal c As Channel, ByVal grezzo As Integer)
+        c.Value = grezzo
+        c.Valido = True
+    End Sub
+
+    <Fact>
+    Public Sub CanaleCalcolato_ValutaLaFormulaSuiValoriScalati()
+        Dim p As Project = Progetto()
+        Leggi(p.Canali("1"), 250)           ' 25.0 in engineering units
+
+        Dim doppio As Channel = p.Canali("2")
+        doppio.UpdateValue()
+
+        Assert.True(doppio.Valido)
+        Assert.Equal(51.0, doppio.ScaledValue, 6)
+    End Sub
+
+    <Fact>
+    Public Sub CanaleCalcolato_FormulaErrataRendeIlCanaleNonValido()
+        Dim p As Project = Progetto()
+        p.Canali("2").ChannelRow.Formula = "Livello * (2"
+        Leggi(p.Canali("1"), 250)
+
+        p.Canali("2").UpdateValue()
+
+        Assert.False(p.Canali("2").Valido)
+    End Sub
+
+    <Fact>
+    Public Sub Campionamento_MediaMinimoMassimoDellaFinestra()
+        Dim c As Channel = Progetto().Canali("1")
+        c.SamplingReset()
+        For Each grezzo As Integer In {100, 400, 250}
+            Leggi(c, grezzo)
+            c.SamplingSample()
+        Next
+
+        Assert.True(c.SamplingIsValid)
+        Assert.Equal(75.0, c.SamplingSum, 6)
+        Assert.Equal(10.0, c.SamplingMin, 6)
+        Assert.Equal(40.0, c.SamplingMax, 6)
+    End Sub
+
+    <Fact>
+    Public Sub Campionamento_UnCampioneNonValidoInvalidaLaFinestraFinoAlReset()
+        Dim c As Channel = Progetto().Canali("1")
+        c.SamplingReset()
+        Leggi(c, 100)
+        c.SamplingSample()
+        c.Valido = False
+        c.SamplingSample()
+        Leggi(c, 300)
+        c.SamplingSample()
+        Assert.False(c.SamplingIsValid)
+
+        c.SamplingReset()
+        c.SamplingSample()
+        Assert.True(c.SamplingIsValid)
+        Assert.Equal(30.0, c.SamplingSum, 6)
+    End Sub
+
+    <Fact>
+    Public Sub Allarmi_PassaggioDiBandaScriveUnEventoSoloAlCambio()
+        Dim c As Channel = Progetto().Canali("1")
+        c.TimeStamp = New Date(2013, 4, 12, 8, 30, 0)
+
+        Leggi(c, 850)                        ' 85: High band
+        Assert.True(c.AlarmWrite)
+        Assert.Equal(AlarmTypes.High, c.AlarmType)
+        Assert.Contains("'Livello'", c.AlarmQuery)
+        Assert.EndsWith("ON')", c.AlarmQuery)
+        Assert.False(c.AlarmWrite)           ' same band: no new event
+
+        Leggi(c, 500)                        ' back inside the bands
+        Assert.True(c.AlarmWrite)
+        Assert.Equal(AlarmTypes.None, c.AlarmType)
+        Assert.EndsWith("OFF')", c.AlarmQuery)
+    End Sub
+
+    <Fact>
+    Public Sub Modbus_RichiestaDiLetturaERispostaDecodificata()
+        Dim c As Channel = Progetto().Canali("1")
+
+        ' Holding register 1 of slave 1: TCP header with the counter as transaction id, then the PDU.
+        Assert.Equal(New Byte() {0, 5, 0, 0, 0, 6, 1, 3, 0, 0, 0, 1}, Modbus.DriverModbus.ComandoLettura(Modbus.Protocollo.ModbusTCP, c, 5))
+        ' The serial frame ends with the Modbus CRC, low byte first.
+        Assert.Equal(New Byte() {1, 3, 0, 0, 0, 1, &H84, &HA}, Modbus.DriverModbus.ComandoLettura(Modbus.Protocollo.ModbusRTU, c, 0))
+
+        Dim risposta() As Byte = {0, 5, 0, 0, 0, 5, 1, 3, 2, &HFF, &H9C}
+        Assert.False(Modbus.DriverModbus.CodiceDiErrore(Modbus.Protocollo.ModbusTCP, risposta))   ' False: a valid reply
+        Modbus.DriverModbus.ValoreVariabile(Modbus.Protocollo.ModbusTCP, risposta, c)
+        Assert.Equal(-100, CInt(c.Value))
+        Assert.Equal(-10.0, c.ScaledValue, 6)
+
+        ' An exception reply (function code with the high bit set) is rejected.
+        Assert.True(Modbus.DriverModbus.CodiceDiErrore(Modbus.Protocollo.ModbusTCP, New Byte() {0, 5, 0, 0, 0, 3, 1, &H83, 2}))
+    End Sub
+
+    <Fact>
+    Public Sub Licenza_SenzaChiaveNonConcedeLAcquisizione()
+        Assert.False(modMain.LicenzaOK())
+    End Sub
+
+End Class
