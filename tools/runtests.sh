@@ -4,7 +4,7 @@
 set -u
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
-dotnet build ZNET.sln -c Debug -nologo -v q || exit 1
+dotnet build ZNET.sln -c Debug -nologo -v q -clp:ErrorsOnly || exit 1
 runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 out=$(mktemp -d)
 rc=0
