@@ -3,11 +3,13 @@ Imports Landador.McLog
 Imports ZNET.Modbus
 
 ''' <summary>
-''' Sends Modbus RTU reads and writes to a module over a serial port or a dial-up modem line.
+''' Sends Modbus RTU reads and writes to a module over a serial port or a dial-up modem line, or
+''' Modbus TCP ones to Config.ParametriTcp when Config.IsModbusTCP is set.
 ''' Log writes are marshalled onto the thread of the synchronizing target.
 ''' </summary>
 Public Class ComSer
     Private mCom As COM2
+    Private mTcp As TCP
     Private mLog As Log
     Private mTarget As System.ComponentModel.ISynchronizeInvoke
     Private mParCorSer As ParametriCOMSeriale
@@ -25,6 +27,7 @@ Public Class ComSer
         mTarget = target
         mLog = l
         mCom = New COM2(mTarget)
+        mTcp = New TCP(mTarget)
     End Sub
     Protected ReadOnly Property Target() As System.ComponentModel.ISynchronizeInvoke
         Get
@@ -32,6 +35,27 @@ Public Class ComSer
         End Get
     End Property
 
+
+    ''' <summary>
+    ''' Modbus TCP is used when the settings ask for it and no modem call is active.
+    ''' </summary>
+    Private ReadOnly Property isTcp() As Boolean
+        Get
+            Return Config.IsModbusTCP AndAlso Not mIsModem
+        End Get
+    End Property
+    Private ReadOnly Property collegamento() As ConnectionBase
+        Get
+            If isTcp Then Return mTcp
+            Return mCom
+        End Get
+    End Property
+    Private ReadOnly Property protocollo() As ZNET.Modbus.Protocollo
+        Get
+            If isTcp Then Return ZNET.Modbus.Protocollo.ModbusTCP
+            Return ZNET.Modbus.Protocollo.ModbusRTU
+        End Get
+    End Property
 
     Private mModemConnected As Boolean = False
     Private mModemTelephon As String = String.Empty
@@ -49,10 +73,10 @@ Public Class ComSer
     ''' </summary>
     Public Function LeggiRegistri(ByVal indirizzoSlave As Integer, ByVal tipo As ZNET.Modbus.TipoVariabiliModbus, ByVal indirizzo As Integer, ByVal numValori As Integer) As Short()
         Connetti()
-        Dim cmd As Byte() = ZNET.Modbus.DriverModbus.ComandoLettura(ZNET.Modbus.Protocollo.ModbusRTU, getIndirizzoSlave(indirizzoSlave), tipo, indirizzo, numValori, TipoDiDati.INT)
-        Dim response As Byte() = mCom.SendAndReceiveSync(cmd)
-        If Not ZNET.Modbus.DriverModbus.CodiceDiErrore(ZNET.Modbus.Protocollo.ModbusRTU, response) Then
-            Dim valori As Object() = ZNET.Modbus.DriverModbus.ValoreVariabile(ZNET.Modbus.Protocollo.ModbusRTU, response, tipo, indirizzo, numValori, ZNET.Modbus.TipoDiDati.INT)
+        Dim cmd As Byte() = ZNET.Modbus.DriverModbus.ComandoLettura(protocollo, getIndirizzoSlave(indirizzoSlave), tipo, indirizzo, numValori, TipoDiDati.INT)
+        Dim response As Byte() = collegamento.SendAndReceiveSync(cmd)
+        If Not ZNET.Modbus.DriverModbus.CodiceDiErrore(protocollo, response) Then
+            Dim valori As Object() = ZNET.Modbus.DriverModbus.ValoreVariabile(protocollo, response, tipo, indirizzo, numValori, ZNET.Modbus.TipoDiDati.INT)
             Dim values(numValori - 1) As Short
             If valori.Length = numValori Then
                 For i As Integer = 0 To numValori - 1
@@ -72,9 +96,9 @@ Public Class ComSer
     ''' </summary>
     Public Sub ScriviRegistro(ByVal indirizzoSlave As Integer, ByVal indirizzo As Integer, ByVal valore As Short)
         Connetti()
-        Dim cmd As Byte() = ZNET.Modbus.DriverModbus.ComandoScrittura(ZNET.Modbus.Protocollo.ModbusRTU, getIndirizzoSlave(indirizzoSlave), ZNET.Modbus.TipoVariabiliModbus.modbusOutputRegister, indirizzo, TipoDiDati.INT, 0, valore)
-        Dim response As Byte() = mCom.SendAndReceiveSync(cmd)
-        If ZNET.Modbus.DriverModbus.CodiceDiErrore(ZNET.Modbus.Protocollo.ModbusRTU, response) Then
+        Dim cmd As Byte() = ZNET.Modbus.DriverModbus.ComandoScrittura(protocollo, getIndirizzoSlave(indirizzoSlave), ZNET.Modbus.TipoVariabiliModbus.modbusOutputRegister, indirizzo, TipoDiDati.INT, 0, valore)
+        Dim response As Byte() = collegamento.SendAndReceiveSync(cmd)
+        If ZNET.Modbus.DriverModbus.CodiceDiErrore(protocollo, response) Then
             Throw New Exception(ZNET.Modbus.DriverModbus.DescrizioneErrore)
         End If
     End Sub
@@ -83,9 +107,9 @@ Public Class ComSer
     ''' </summary>
     Public Sub ScriviRegistri(ByVal indirizzoSlave As Integer, ByVal indirizzo As Integer, ByVal valori As Short())
         Connetti()
-        Dim cmd As Byte() = ZNET.Modbus.DriverModbus.ComandoScritturaMultipla(ZNET.Modbus.Protocollo.ModbusRTU, getIndirizzoSlave(indirizzoSlave), indirizzo, 0, valori)
-        Dim response As Byte() = mCom.SendAndReceiveSync(cmd)
-        If ZNET.Modbus.DriverModbus.CodiceDiErrore(ZNET.Modbus.Protocollo.ModbusRTU, response) Then
+        Dim cmd As Byte() = ZNET.Modbus.DriverModbus.ComandoScritturaMultipla(protocollo, getIndirizzoSlave(indirizzoSlave), indirizzo, 0, valori)
+        Dim response As Byte() = collegamento.SendAndReceiveSync(cmd)
+        If ZNET.Modbus.DriverModbus.CodiceDiErrore(protocollo, response) Then
             Throw New Exception(ZNET.Modbus.DriverModbus.DescrizioneErrore)
         End If
     End Sub
@@ -106,6 +130,15 @@ Public Class ComSer
     ''' take effect only after a reconnect.
     ''' </summary>
     Public Sub Connetti()
+        If isTcp Then
+            If Not mTcp.IsConnected Then
+                With Config.ParametriTcp
+                    mTcp.SetTimeout(.Timeout)
+                    mTcp.ConnectSync(.Address, .Port, 0, 0, 0, StopBitEnum.One, 0)
+                End With
+            End If
+            Exit Sub
+        End If
         If Not mIsModem Then
             If Config.OperazioniAsincrone.IsModuloMaster Then mParCorSer = Config.ParametriPsMaster Else If Config.IsJack Then mParCorSer = Config.ParametriPsJack Else mParCorSer = Config.ParametriPsSlave
         End If
@@ -245,6 +278,7 @@ Public Class ComSer
         If mCom.IsConnected Then
             mCom.Disconnect()
         End If
+        If mTcp.IsConnected Then mTcp.Disconnect()
         mIsModem = False
         mModemConnected = False
     End Sub
@@ -255,7 +289,7 @@ Public Class ComSer
 
     Public ReadOnly Property InBufferCount() As Integer
         Get
-            Return mCom.InBufferCount
+            Return collegamento.InBufferCount
         End Get
     End Property
 

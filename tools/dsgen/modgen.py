@@ -5,7 +5,8 @@
 Moduli.xml is the XmlSerializer form of ZNET.Impostazioni: one ImpostazioniModulo per module kind
 that Impostazioni.GetNewModulo builds (type and version from its key, Versione * 255 + Tipo), with
 the register map taken from the module class's NReg enum (register i = enum value i, holding
-register at Modbus address i). The configuration (EEPROM) registers are those AsyncOp's
+register at Modbus address i + 1, 1-based as the driver and the identification read HREG40001
+count them). The configuration (EEPROM) registers are those AsyncOp's
 read_<module> routine reads; a kind without such a routine takes the registers before its STATUS
 register, without the identification/firmware registers. The RTU kinds keep their settings in
 the project file, not in registers, so none of their registers is a configuration register.
@@ -129,7 +130,7 @@ def modulo_xml(cls, tipo, versione, rtu):
               '          <Min>-32768</Min>',
               '          <Max>65535</Max>',
               '          <Valore>0</Valore>',
-              '          <TipoIndirizzo>4%s</TipoIndirizzo>' % str(i).rjust(4, '0'),
+              '          <TipoIndirizzo>4%s</TipoIndirizzo>' % str(i + 1).rjust(4, '0'),
               '        </Registro>']
     o += ['      </Registri>', '      <Variables />', '      <Bits />', '    </ImpostazioniModulo>']
     return o

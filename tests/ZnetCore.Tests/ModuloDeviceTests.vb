@@ -1,0 +1,128 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Threading
+Imports System.Windows.Forms
+Imports Xunit
+Imports ZNET
+Imports ZNET.Moduli
+
+''' <summary>
+''' The module jobs of the module page (read and write a module's configuration) run by AsyncOp
+''' against the Modbus TCP stand-in of stubs/modbus-device, seeded with a Z4AI at address 3
+''' (stubs/modbus-device/z4ai.json). The communication settings point the line at 127.0.0.1.
+''' </summary>
+Public Class ModuloDeviceTests
+
+    Private Shared Function percorsoStub(ByVal nome As String) As String
+        Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Do While d IsNot Nothing
+            Dim p As String = Path.Combine(d.FullName, "stubs", "modbus-device", nome)
+            If File.Exists(p) Then Return p
+            d = d.Parent
+        Loop
+        Throw New FileNotFoundException(nome)
+    End Function
+
+    ''' <summary>Runs the Begin call as the module page does and pumps messages until the job ends.</summary>
+    Private Shared Sub attendi(ByVal op As AsyncOp, ByVal avvia As Action)
+        avvia()
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Do While op.IsRunning AndAlso sw.ElapsedMilliseconds < 20000
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+        For i As Integer = 1 To 10
+            Application.DoEvents()
+        Next
+        Assert.False(op.IsRunning)
+    End Sub
+
+    <Fact>
+    Public Sub Z4AI_LeggiEScriviConfigurazioneSuModbusTcp()
+        ' The program's start loads the settings first; the line settings are changed after it.
+        If Config.Costante Is Nothing Then Config.Init(True)
+        Dim psi As New ProcessStartInfo("/usr/bin/python3", """" & percorsoStub("modbus_device.py") & """ 0 """ & percorsoStub("z4ai.json") & """ --durata 60")
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        Dim slave As Process = Process.Start(psi)
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
+        Dim eraTcp As Boolean = Config.IsModbusTCP
+        Dim tcp As ParametriTCP = Config.ParametriTcp
+        Dim prima() As Object = {tcp.Address, tcp.Port, tcp.Timeout}
+        Try
+            Dim riga = slave.StandardOutput.ReadLineAsync()
+            Assert.True(riga.Wait(10000), "the Modbus stand-in did not start")
+            Config.IsModbusTCP = True
+            tcp.Address = "127.0.0.1"
+            tcp.Port = Integer.Parse(riga.Result.Substring(riga.Result.LastIndexOf(":"c) + 1))
+            tcp.Timeout = 2000
+
+            Directory.CreateDirectory(cartella)
+            Dim t As New TWS(New Landador.McLog.Log("ZnetCore.Tests", Path.Combine(cartella, "test.log"), Nothing))
+            Assert.Equal(TWS.ReadResults.OK, t.Leggi(Path.Combine(cartella, "Prova.znet"), True, TWS.TargetType.Z_TWS4))
+            ' The modules are reached directly on the line, not through the TWS web server.
+            t.Opzioni.ZprogIsEthernet = False
+            Dim esterno As Z4AI = DirectCast(t.AggiungiModulo(Config.TipoModulo.Z4AI, 3, 0), Z4AI)
+
+            Using f As New Form
+                Dim h As IntPtr = f.Handle
+                Dim op As New AsyncOp(f, t.Log)
+                Dim errori As New List(Of String)
+                AddHandler op.Error, Sub(s, e) errori.Add(e.Message)
+                op.TWS = t
+
+                ' Read: the identification register is checked, then BAUDR..ISCALE4 are read.
+                Dim letto As Modulo = esterno.GetNewModulo
+                attendi(op, Sub() op.BeginReadConfigModulo(esterno, letto))
+                Assert.True(errori.Count = 0, String.Join("; ", errori))
+                Assert.False(op.ErrorOrCancel)
+                Dim r As Z4AI = DirectCast(op.ModuloResult, Z4AI)
+                Assert.Same(letto, r)
+                Assert.Equal(3, r.IndirizzoReg)
+                Assert.Equal(5, r.BaudRate)
+                Assert.True(r.RaddoppioVelocita)
+                Assert.True(r.RitardoRisposta)
+                Assert.False(r.ParityAttiva)
+                Assert.Equal(CShort(7), r.Registri(Z4AI.NReg.INFILT4).Valore)
+                Assert.Equal(CShort(20000), r.Registri(Z4AI.NReg.FSCALE1).Valore)
+                Assert.Equal(CShort(-1000), r.Registri(Z4AI.NReg.ISCALE2).Valore)
+                ' Live values are not configuration and are not read.
+                Assert.Equal(CShort(0), r.Registri(Z4AI.NReg.UCH1).Valore)
+
+                ' Write a changed configuration: every EEPROM register goes to its address + 64,
+                ' then the reset command to STATUS.
+                r.ParityAttiva = True
+                r.Registri(Z4AI.NReg.FSCALE1).Valore = 15000
+                r.Registri(Z4AI.NReg.INFILT1).Valore = 9
+                attendi(op, Sub() op.BeginWriteConfigModulo(esterno, r))
+                Assert.True(errori.Count = 0, String.Join("; ", errori))
+                Assert.False(op.ErrorOrCancel)
+
+                Dim banco() As Short = op.SerialPort.LeggiRegistri(3, Modbus.TipoVariabiliModbus.modbusOutputRegister, 2 + 64, 14)
+                op.SerialPort.Disconnetti()
+                For j As Integer = 0 To 13
+                    Assert.Equal(r.Registri(Z4AI.NReg.BAUDR + j).Valore, banco(j))
+                Next
+                Assert.Equal(CShort(&HE), banco(Z4AI.NReg.EPRFLG - 1))
+                Assert.Equal(CShort(15000), banco(Z4AI.NReg.FSCALE1 - 1))
+                Dim stato() As Short = op.SerialPort.LeggiRegistri(3, Modbus.TipoVariabiliModbus.modbusOutputRegister, Z4AI.NReg.STATUS + 1, 1)
+                op.SerialPort.Disconnetti()
+                Assert.Equal(esterno.Registri(Z4AI.NReg.STATUS).Valore, stato(0))
+                Assert.NotEqual(CShort(0), stato(0))
+            End Using
+        Finally
+            Config.IsModbusTCP = eraTcp
+            tcp.Address = CStr(prima(0))
+            tcp.Port = CInt(prima(1))
+            tcp.Timeout = CInt(prima(2))
+            If Not slave.HasExited Then slave.Kill()
+            slave.WaitForExit(5000)
+            slave.Dispose()
+            Try
+                Directory.Delete(cartella, True)
+            Catch
+            End Try
+        End Try
+    End Sub
+
+End Class
