@@ -5,7 +5,8 @@ Namespace Background
     ''' <summary>
     ''' Finestra di attesa di un'operazione in background: messaggio, barra di avanzamento o di
     ''' attività e pulsante Annulla, secondo le WindowOptions date a Show. Premere Annulla
-    ''' solleva Cancel; chi ha avviato l'operazione la annulla e chiama Close.
+    ''' solleva Cancel; chi ha avviato l'operazione la annulla e chiama Close. Show torna
+    ''' solo dopo Close.
     ''' Si può usare da qualsiasi thread: la finestra è aggiornata sul thread che l'ha aperta.
     ''' </summary>
     Public Class Stato
@@ -93,8 +94,19 @@ Namespace Background
                     f.Enabled = False
                 Next
             End If
-            If Not mForm.Visible Then mForm.Show()
-            mForm.BringToFront()
+            If mForm.Visible Then
+                mForm.BringToFront()
+                Return
+            End If
+            ' Come una finestra di dialogo: Show torna quando l'operazione chiude la finestra, così
+            ' il chiamante legge subito il risultato (es. ModuloResult dopo BeginReadConfigModulo).
+            Dim finestra As frmStatus = mForm
+            finestra.Show()
+            finestra.BringToFront()
+            Do While Not finestra.IsDisposed AndAlso finestra.Visible
+                Application.DoEvents()
+                Threading.Thread.Sleep(10)
+            Loop
         End Sub
 
         ''' <summary>Chiude la finestra e riabilita le finestre bloccate.</summary>
