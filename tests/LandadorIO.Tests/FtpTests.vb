@@ -72,7 +72,8 @@ Public Class FtpTests
 
         Dim ftp As ClientFTP = client()
         Assert.ThrowsAny(Of IOException)(Sub() ftp.DownloadFile("manca.txt", Path.Combine(Path.GetTempPath(), "manca.txt")))
-        Assert.ThrowsAny(Of IOException)(Sub() ftp.ChangeDirectory("manca"))
+        ' The callers (008 AsyncOp) tell the cases apart by the server's reply: "550 ..." leads the message.
+        Assert.StartsWith("550 ", Assert.ThrowsAny(Of IOException)(Sub() ftp.ChangeDirectory("manca")).Message)
         Assert.ThrowsAny(Of IOException)(Sub() ftp.UploadFile(Path.Combine(Path.GetTempPath(), "non_esiste_" & Guid.NewGuid().ToString("N"))))
         ftp.Logout()
     End Sub

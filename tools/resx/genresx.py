@@ -94,6 +94,20 @@ OVERRIDES = {
         # txtPage is a calculated field of the report stand-in: an expression of literals, Page and Pages
         'rptPage': '"Pagina " & Page & " di " & Pages'},
     ('016_EVLETIX', 'EVLETIX.AlarmControl.resources'): {'FlexGrid.ColumnInfo': 'Fixed=0'},
+    ('015_ZNET', 'EVLETIX.HTML.frmHTMLMain.resources'): {    # the task pane fills the tools window, the blend panel the page area
+        'tpStrumenti.Dock': ('dock', 'Fill'), 'bp.Dock': ('dock', 'Fill'), 'bb.Dock': ('dock', 'Bottom')},
+    # the variable picker (ctlSelVar: name, address, colour rows) needs 284x82; the dialogs grow around it
+    ('015_ZNET', 'ZNET.HTML.frmVar1.resources'): {
+        'SelVar.Size': ('size', '284, 82'), 'btnOK.Location': ('point', '212, 98'), '$this.ClientSize': ('size', '300, 131')},
+    ('015_ZNET', 'ZNET.HTML.frmVarN.resources'): {
+        'selVar.Size': ('size', '284, 82'), 'btnApplica.Location': ('point', '277, 240'), 'gb.Size': ('size', '365, 275'),
+        'btnOK.Location': ('point', '291, 293'), '$this.ClientSize': ('size', '379, 326')},
+    ('015_ZNET', 'ZNET.HTML.frmEditOggettiComplessi.resources'): {
+        'pnlEdit.Size': ('size', '400, 220'), 'selVar.Location': ('point', '8, 236'), 'selVar.Size': ('size', '284, 82'),
+        'btnAnnulla.Location': ('point', '240, 326'), 'btnOk.Location': ('point', '326, 326'), '$this.ClientSize': ('size', '414, 359')},
+    ('015_ZNET', 'ZNET.HTML.frmSelMultiImages.resources'): {
+        'gbImages.Size': ('size', '954, 560'), 'Panel1.AutoScroll': ('bool', 'True'), 'SelVar.Location': ('point', '8, 576'),
+        'SelVar.Size': ('size', '284, 82'), 'btnChiudi.Location': ('point', '880, 640'), '$this.ClientSize': ('size', '968, 673')},
 }
 
 CULTURES = {'it', 'en', 'de', 'fr', 'es', 'pt', 'ru', 'zh', 'ja', 'nl', 'pl', 'cs', 'ro', 'hu', 'tr', 'sv', 'da', 'fi'}

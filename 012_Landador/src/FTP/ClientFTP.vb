@@ -481,7 +481,7 @@ Namespace FTP
 
         Private Shared Sub attendi(ByVal r As Risposta, ByVal ParamArray codici As Integer())
             If Array.IndexOf(codici, r.Codice) < 0 Then
-                Throw New FtpReplyException("FTP " & r.Codice & " " & r.Testo)
+                Throw New FtpReplyException(r.Codice & " " & r.Testo)
             End If
         End Sub
 

@@ -9,7 +9,7 @@ Namespace ZNET.HTML
         Public Progetto As Project
         Public Setting As Settings
 
-        Public HTMLHelp As Landador.Configurazione.HTMLHelp
+        Public HTMLHelp As New Landador.Configurazione.HTMLHelp(Landador.Configurazione.App.GetFileApp(Landador.Configurazione.Estensioni.HTMLHelp))
         Public mVarZNET As DatiZNET
         Public Const HTMLVERS As String = "HTMLVERS.ini"
 
