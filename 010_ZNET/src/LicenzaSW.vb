@@ -283,3 +283,10 @@ Public Class LicenzaSW
     End Enum
 
 End Class
+
+''' <summary>
+''' Option bits of a licence (LicenzaSW.Options, LicenzaMx.Options): Opt1 enables the IEC features.
+''' </summary>
+Public Enum LicenceOptionEnum
+    Opt1 = 0
+End Enum

@@ -53,15 +53,15 @@ Public Class frmRegistrazione
         With lSW
             .Register(txtCodiceRegistrazione.Text)
             If .IsLicenced Then
-                If .License(LicenceOptionEnum.Opt1) Then
+                If .Options(LicenceOptionEnum.Opt1) Then
                     lblOption1.Text = TestiLoc.Common.Abilitato
                 Else
                     lblOption1.Text = TestiLoc.Common.Disabilitato
                 End If
                 Select Case .LicenceType
-                    Case LicenzaSW.LicenceTypeEnum.Corporate
+                    Case LicenzaSW.LicenceTypeEnum.LicenseCorporate
                         lblLicenceType.Text = TestiLoc.Common.LicenzaCorporate
-                    Case LicenzaSW.LicenceTypeEnum.Single
+                    Case LicenzaSW.LicenceTypeEnum.LicenseSingle
                         lblLicenceType.Text = TestiLoc.Common.LicenzaSingola
                 End Select
             Else

@@ -3,7 +3,7 @@ Imports ZNET.Finestre
 Public Module modMain
     Private mMainLog As Landador.McLog.Log
     Private WithEvents mPlcTWS As TWS
-    Private mFormMain As frmMain
+    Private mFormMain As Finestre.frmMain
     Friend mApp As My.MyApp
 
 
@@ -22,7 +22,7 @@ Public Module modMain
         End Set
     End Property
 
-    Public ReadOnly Property FormMain() As frmMain
+    Public ReadOnly Property FormMain() As Finestre.frmMain
         Get
             Return mFormMain
         End Get
@@ -41,7 +41,7 @@ Public Module modMain
         ' steps take the log.
         Config.Init(False, Nothing)
 
-        mFormMain = New frmMain
+        mFormMain = New Finestre.frmMain
 
         mMainLog = New Landador.McLog.Log("Log1", Config.FileLog, FormMain.ctlLog)
         mMainLog.Autoscroll = Config.Autoscroll
@@ -59,5 +59,38 @@ Public Module modMain
     Private Sub mPlcTWS_Modified() Handles mPlcTWS.Modified
         mFormMain.SetText()
     End Sub
+
+#Region "Licenza"
+
+    ''' <summary>
+    ''' Hardware key of Z-NET4 (application 1004). Without the dongle library or a key it reads
+    ''' "not licensed".
+    ''' </summary>
+    Friend lm As New LicenzaMx(1004)
+
+    ''' <summary>
+    ''' Software licence, registered in frmRegistrazione.
+    ''' </summary>
+    Friend lSW As New LicenzaSW
+
+    ''' <summary>
+    ''' Checks the licence in use: the software one when Config.SoftwareLicence is set, otherwise
+    ''' the dongle, which is searched again on every call.
+    ''' </summary>
+    Friend Function LicenzaOK() As Boolean
+        If Config.SoftwareLicence Then Return lSW.CheckLicense(0)
+        lm.FindLicence()
+        Return lm.CheckLicense(0)
+    End Function
+
+    ''' <summary>
+    ''' IEC option (bit Opt1) of the licence in use; False while that licence is missing.
+    ''' </summary>
+    Friend Function LicenzaIEC_OK() As Boolean
+        If Config.SoftwareLicence Then Return lSW.IsLicenced AndAlso lSW.Options(LicenceOptionEnum.Opt1)
+        Return lm.IsLicenced AndAlso lm.Options(LicenceOptionEnum.Opt1)
+    End Function
+
+#End Region
 
 End Module

@@ -81,6 +81,10 @@ WORDS = {'ok': 'OK', 'ip': 'IP', 'com': 'COM', 'id': 'ID', 'ftp': 'FTP', 'sftp':
 # (TYPES key, text)}.
 # The ComponentOne stand-ins read these layout strings in their own plain formats (see stubs/ComponentOne).
 OVERRIDES = {
+    # the wizard parses these fields when it creates the project: the defaults of Costanti.xml
+    ('010_ZNET', 'ZNET.Finestre.frmNuovoProgettoWiz.resources'): {
+        'txtTimeoutTCP.Text': '3000', 'txtTimeoutTCP4.Text': '3000', 'txtTimeout4.Text': '500',
+        'txtIndirizzoTCP.Text': '127.0.0.1', 'txtIndirizzoTCP4.Text': '127.0.0.1'},
     ('001_ZNET', 'ZNET.ctlGraph.resources'): {'g.PropBag': 'Series=8'},
     ('001_ZNET', 'ZNET.frmMain.resources'): {'bb.Dock': ('dock', 'Fill')},     # the nav bar fills its dock window
     ('001_ZNET', 'ZNET.ctlGenerale.resources'): {    # serial or TCP group on top, the code moves the folder group under it

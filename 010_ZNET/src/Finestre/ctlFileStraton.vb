@@ -27,11 +27,11 @@ Public Class ctlFileStraton
 		' targets leave the digio text empty.
 		With PlcTWS
 			' Digio Transferer:
-			If .Target = TWS.TargetType.TWS4_IO_IRQ Then Me.txtDigio_confTxt.Text = CType(.ModuloRTU1, Moduli.R_PASS_S).DigioConfTxt
-			If .Target = TWS.TargetType.ZETIO2 Then Me.txtDigio_confTxt.Text = CType(.ModuloRTU1, Moduli.Z_TWS4_RT).DigioConfTxt
-			If .Target = TWS.TargetType.ZETPASS2S_IO_IRQ_RTU_OPC Then Me.txtDigio_confTxt.Text = CType(.ModuloRTU1, Moduli.Z_PASS2S_RT).DigioConfTxt
-			If .Target = TWS.TargetType.ZETPASS2S_IO_IRQ Then Me.txtDigio_confTxt.Text = CType(.ModuloRTU1, Moduli.Z_PASS2S_IO).DigioConfTxt
-			If .Target = TWS.TargetType.TWS4_IO Then Me.txtDigio_confTxt.Text = CType(.ModuloRTU1, Moduli.TWS4_IO).DigioConfTxt
+			If .Target = TWS.TargetType.R_PASS_S Then Me.txtDigio_confTxt.Text = CType(.ModuloRTU1, Moduli.R_PASS_S).DigioConfTxt
+			If .Target = TWS.TargetType.Z_TWS4_RT Then Me.txtDigio_confTxt.Text = CType(.ModuloRTU1, Moduli.Z_TWS4_RT).DigioConfTxt
+			If .Target = TWS.TargetType.Z_PASS2S_RT Then Me.txtDigio_confTxt.Text = CType(.ModuloRTU1, Moduli.Z_PASS2S_RT).DigioConfTxt
+			If .Target = TWS.TargetType.Z_PASS2S_2 Then Me.txtDigio_confTxt.Text = CType(.ModuloRTU1, Moduli.Z_PASS2S_IO).DigioConfTxt
+			If .Target = TWS.TargetType.Z_TWS4_2 Then Me.txtDigio_confTxt.Text = CType(.ModuloRTU1, Moduli.TWS4_IO).DigioConfTxt
 			If .IsDDNS Then Me.txtDdns_confTxt.Text = .ParametriStraton.DdnsConfTxt
 		End With
 		Me.txtMbConf.Text = PlcTWS.MbConf
@@ -55,11 +55,11 @@ Public Class ctlFileStraton
 
 	Private Sub frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 		With PlcTWS
-			' The last matching assignment wins, so a mini RTU that is also TWS4_IO_IRQ or RT ends
+			' The last matching assignment wins, so a mini RTU that is also R_PASS_S or RT ends
 			' up with "14", not "0".
 			.ParametriStraton.LinuxSetupTxtVersion = "13"
 			If .IsMiniRTU Then .ParametriStraton.LinuxSetupTxtVersion = "0"
-			If .Target = TWS.TargetType.TWS4_IO_IRQ OrElse .IsRT Then .ParametriStraton.LinuxSetupTxtVersion = "14"
+			If .Target = TWS.TargetType.R_PASS_S OrElse .IsRT Then .ParametriStraton.LinuxSetupTxtVersion = "14"
 
 			' Pages are removed rather than hidden, so they leave the tab strip; updateFile still
 			' fills their text boxes.
@@ -67,7 +67,7 @@ Public Class ctlFileStraton
 				tc.TabPages.Remove(tpSetupUserTxt)
 				tc.TabPages.Remove(tpMobile_RouterTxt)
 			End If
-			If Not (.Target = TWS.TargetType.TWS4_IO_IRQ OrElse .Target = TWS.TargetType.ZETPASS2S_IO_IRQ OrElse .Target = TWS.TargetType.TWS4_IO OrElse .IsRT) Then
+			If Not (.Target = TWS.TargetType.R_PASS_S OrElse .Target = TWS.TargetType.Z_PASS2S_2 OrElse .Target = TWS.TargetType.Z_TWS4_2 OrElse .IsRT) Then
 				tc.TabPages.Remove(tpDigio_confTxt)
 			End If
 			If Not .IsDDNS Then tc.TabPages.Remove(tpDdns_confTxt)

@@ -125,7 +125,7 @@ Partial Public Class ctlTWS4
         End With
 
         cmbDnsMode.Items.Add(TestiLoc.Moduli.Statico)
-        cmbDnsMode.Items.Add(StratonProperties.DnsModeType.Eth0DHCP.ToString)
+        cmbDnsMode.Items.Add(StratonProperties.DnsModeType.DHCP.ToString)
 
         With cmbApnMode.Items
             .Add(TestiLoc.Moduli.Automatico)

@@ -38,9 +38,9 @@ Partial Public Class ctlTWS4
                 txtNTPPrimaryServer.Text = .PrimaryNTPServer
                 txtNTPSecondaryServer.Text = .SecondaryNTPServer
 
-                ' Any mode other than VpnMode1 shows as index 1, and applying index 1 always
-                ' stores VpnMode3.
-                If .VpnMode = StratonProperties.VpnModeType.VpnMode1 Then
+                ' Any mode other than OpenVpn shows as index 1, and applying index 1 always
+                ' stores VpnBox.
+                If .VpnMode = StratonProperties.VpnModeType.OpenVpn Then
                     cmbVpnMode.SelectedIndex = 0
                 Else
                     cmbVpnMode.SelectedIndex = 1
@@ -193,8 +193,8 @@ Partial Public Class ctlTWS4
 
     Private Sub showOperator(target As TWS.TargetType)
 
-        ' The operator fields are editable only for TWSRT.
-        txtOperatorMode.Enabled = target = TWS.TargetType.TWSRT
+        ' The operator fields are editable only for Z_PASS2S_2.
+        txtOperatorMode.Enabled = target = TWS.TargetType.Z_PASS2S_2
         txtOperatorName.Enabled = txtOperatorMode.Enabled
 
         With mTWS.ParametriStraton
@@ -233,34 +233,34 @@ Partial Public Class ctlTWS4
             End With
 
             Select Case .Target
-                Case TWS.TargetType.TWSST9PASS2S
+                Case TWS.TargetType.S6001
                     ' A module is created only when it is missing or of another type, so
                     ' reapplying the same target keeps the existing module and its settings. The
                     ' I/O panel is reinitialised right after, so it shows the new module.
                     If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> -100 Then
                         .ModuloRTU1 = .AggiungiModulo(-100, 0, 0, "")
                     End If
-                Case TWS.TargetType.TWSRT
+                Case TWS.TargetType.Z_PASS2S_2
                     If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> -103 Then
                         .ModuloRTU1 = .AggiungiModulo(-103, 0, 0, "")
                         ctlZ_PASS2S_2.Init(mTWS)
                     End If
-                Case TWS.TargetType.RTS
+                Case TWS.TargetType.R_PASS_S
                     If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> -105 Then
                         .ModuloRTU1 = .AggiungiModulo(-105, 0, 0, "")
                         ctlR_PASS_S.Init(mTWS)
                     End If
-                Case TWS.TargetType.TWSST4IO
+                Case TWS.TargetType.Z_TWS4_2
                     If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> -104 Then
                         .ModuloRTU1 = .AggiungiModulo(-104, 0, 0, "")
                         ctlTWS4_IO.Init(mTWS)
                     End If
-                Case TWS.TargetType.ZST4RT
+                Case TWS.TargetType.Z_TWS4_RT
                     If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> -106 Then
                         .ModuloRTU1 = .AggiungiModulo(-106, 0, 0, "")
                         ctlZ_TWS4_RT.Init(mTWS)
                     End If
-                Case TWS.TargetType.ZPASS2SRTU1
+                Case TWS.TargetType.Z_PASS2S_RT
                     If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> -107 Then
                         .ModuloRTU1 = .AggiungiModulo(-107, 0, 0, "")
                         ctlZ_PASS2S_RT.Init(mTWS)
@@ -290,9 +290,9 @@ Partial Public Class ctlTWS4
                 .PrimaryNTPServer = txtNTPPrimaryServer.Text
                 .SecondaryNTPServer = txtNTPSecondaryServer.Text
                 If cmbVpnMode.SelectedIndex = 0 Then
-                    .VpnMode = StratonProperties.VpnModeType.VpnMode1
+                    .VpnMode = StratonProperties.VpnModeType.OpenVpn
                 Else
-                    .VpnMode = StratonProperties.VpnModeType.VpnMode3
+                    .VpnMode = StratonProperties.VpnModeType.VpnBox
                 End If
                 .VPN = chkVPNEnable.Checked
 
@@ -383,9 +383,9 @@ Partial Public Class ctlTWS4
 
             End With
 
-            ' The UPS mode is saved only for RTS. Other targets keep whatever value is stored,
+            ' The UPS mode is saved only for R_PASS_S. Other targets keep whatever value is stored,
             ' even if the combo was changed.
-            If .Target = TWS.TargetType.RTS AndAlso cmbUpsMode.SelectedIndex <> .ParametriStraton.UpsMode Then
+            If .Target = TWS.TargetType.R_PASS_S AndAlso cmbUpsMode.SelectedIndex <> .ParametriStraton.UpsMode Then
                 .ParametriStraton.UpsMode = cmbUpsMode.SelectedIndex
                 .ParametriStraton.IsReboot = True
             End If
@@ -407,19 +407,19 @@ Partial Public Class ctlTWS4
             ' cleared here.
             With .ParametriStraton
                 Select Case mTWS.Target
-                    Case TWS.TargetType.TWSRT
+                    Case TWS.TargetType.Z_PASS2S_2
                         ctlZ_PASS2S_2.FromCtl()
                         .IsReboot = .IsReboot OrElse ctlZ_PASS2S_2.IsReboot
-                    Case TWS.TargetType.TWSST4IO
+                    Case TWS.TargetType.Z_TWS4_2
                         ctlTWS4_IO.FromCtl()
                         .IsReboot = .IsReboot OrElse ctlTWS4_IO.IsReboot
-                    Case TWS.TargetType.RTS
+                    Case TWS.TargetType.R_PASS_S
                         ctlR_PASS_S.FromCtl()
                         .IsReboot = .IsReboot OrElse ctlR_PASS_S.IsReboot
-                    Case TWS.TargetType.ZST4RT
+                    Case TWS.TargetType.Z_TWS4_RT
                         ctlZ_TWS4_RT.FromCtl()
                         .IsReboot = .IsReboot OrElse ctlZ_TWS4_RT.IsReboot
-                    Case TWS.TargetType.ZPASS2SRTU1
+                    Case TWS.TargetType.Z_PASS2S_RT
                         ctlZ_PASS2S_RT.FromCtl()
                         .IsReboot = .IsReboot OrElse ctlZ_PASS2S_RT.IsReboot
                 End Select
@@ -456,25 +456,25 @@ Partial Public Class ctlTWS4
         ctlZ_TWS4_RT.Visible = False
         ctlZ_PASS2S_RT.Visible = False
 
-        If mTWS.Target = TWS.TargetType.TWSRT Then
+        If mTWS.Target = TWS.TargetType.Z_PASS2S_2 Then
             If Not TC.TabPages.Contains(mTpIO) Then TC.TabPages.Add(mTpIO)
             ctlZ_PASS2S_2.Visible = True
             ctlZ_PASS2S_2.Init(mTWS)
-        ElseIf mTWS.Target = TWS.TargetType.TWSST4IO Then
+        ElseIf mTWS.Target = TWS.TargetType.Z_TWS4_2 Then
             If Not TC.TabPages.Contains(mTpIO) Then TC.TabPages.Add(mTpIO)
             ctlTWS4_IO.Visible = True
             ctlTWS4_IO.Init(mTWS)
-        ElseIf mTWS.Target = TWS.TargetType.RTS Then
+        ElseIf mTWS.Target = TWS.TargetType.R_PASS_S Then
             If Not TC.TabPages.Contains(mTpIO) Then TC.TabPages.Add(mTpIO)
             ctlR_PASS_S.Visible = True
             ctlR_PASS_S.Left = 0
             ctlR_PASS_S.Init(mTWS)
-        ElseIf mTWS.Target = TWS.TargetType.ZST4RT Then
+        ElseIf mTWS.Target = TWS.TargetType.Z_TWS4_RT Then
             If Not TC.TabPages.Contains(mTpIO) Then TC.TabPages.Add(mTpIO)
             ctlZ_TWS4_RT.Visible = True
             ctlZ_TWS4_RT.Left = 0
             ctlZ_TWS4_RT.Init(mTWS)
-        ElseIf mTWS.Target = TWS.TargetType.ZPASS2SRTU1 Then
+        ElseIf mTWS.Target = TWS.TargetType.Z_PASS2S_RT Then
             If Not TC.TabPages.Contains(mTpIO) Then TC.TabPages.Add(mTpIO)
             ctlZ_PASS2S_RT.Visible = True
             ctlZ_PASS2S_RT.Left = 0
@@ -581,7 +581,7 @@ Handles _
 
         Dim settori As New List(Of ctlSerial)
         For fr = 0 To availableSerials - 1
-            If mCtlSerial(fr).Task = TWS.SerialTask.ModBusRTU Then
+            If mCtlSerial(fr).Task = TWS.SerialTask.MasterModbus Then
                 settori.Add(mCtlSerial(fr))
             Else
                 mCtlSerial(fr).SetModbusRangeOK(True)

@@ -244,7 +244,7 @@ Partial Public Class ctlTWS4
             ' value is new at that point, so modifica's IsDDNS test reflects the previous model.
             With mTWS
                 .Target = newTarget
-                ' UPS mode is reset to 0 for every model; only PA_Z_PASS2_2_16 shows it again.
+                ' UPS mode is reset to 0 for every model; only R_PASS_S shows it again.
                 .ParametriStraton.UpsMode = 0
                 gbUpsMode.Visible = False
 
@@ -306,9 +306,9 @@ Partial Public Class ctlTWS4
                         cmbTarget.SelectedValue = .Target
                     End If
                 Else
-                    If newTarget = TWS.TargetType.TWS4_14 OrElse newTarget = TWS.TargetType.Linux_TWS4_Device OrElse newTarget = TWS.TargetType.PA_Z_PASS2_2_15 Then
+                    If newTarget = TWS.TargetType.Z_TWS4_2 OrElse newTarget = TWS.TargetType.Z_TWS4 OrElse newTarget = TWS.TargetType.Z_PASS2S_2 Then
                         cmbModoEthernet.Enabled = True
-                    ElseIf newTarget = TWS.TargetType.PA_Z_PASS2_2_16 Then
+                    ElseIf newTarget = TWS.TargetType.R_PASS_S Then
                         gbUpsMode.Visible = True
                         cmbUpsMode.Enabled = True
                         ' UPS mode is forced to 0 and locked while the modem choice differs from
@@ -353,7 +353,7 @@ Partial Public Class ctlTWS4
     Private Sub setUpsMode()
         Dim targetEnum As Integer = CInt(cmbTarget.SelectedValue)
         With mTWS.ParametriStraton
-            If targetEnum = TWS.TargetType.PA_Z_PASS2_2_16 Then
+            If targetEnum = TWS.TargetType.R_PASS_S Then
                 If CType(cmbModemAvailable.SelectedValue, Integer) <> .ModemAvailable Then
                     cmbUpsMode.SelectedIndex = 0
                     cmbUpsMode.Enabled = False
@@ -367,11 +367,11 @@ Partial Public Class ctlTWS4
         Dim targetEnum As TWS.TargetType = CType(cmbTarget.SelectedValue, TWS.TargetType)
         ' These models are forced to modem index 0. The RT models are locked too, keeping the
         ' index set for them in cmbTarget_SelectedIndexChanged.
-        If targetEnum = TWS.TargetType.TWS3_8 OrElse targetEnum = TWS.TargetType.Linux_TWS4_Device OrElse targetEnum = TWS.TargetType.PA_Z_PASS2_2_15 Then
+        If targetEnum = TWS.TargetType.Z_PASS2S OrElse targetEnum = TWS.TargetType.Z_TWS4 OrElse targetEnum = TWS.TargetType.Z_PASS2S_2 Then
             cmbModemAvailable.SelectedIndex = 0
         End If
 
-        cmbModemAvailable.Enabled = targetEnum <> TWS.TargetType.TWS3_8 AndAlso targetEnum <> TWS.TargetType.Linux_TWS4_Device AndAlso targetEnum <> TWS.TargetType.PA_Z_PASS2_2_15 AndAlso
+        cmbModemAvailable.Enabled = targetEnum <> TWS.TargetType.Z_PASS2S AndAlso targetEnum <> TWS.TargetType.Z_TWS4 AndAlso targetEnum <> TWS.TargetType.Z_PASS2S_2 AndAlso
             targetEnum <> TWS.TargetType.Z_TWS4_RT AndAlso targetEnum <> TWS.TargetType.Z_PASS2S_RT
 
         ' Index 0 enables PPP. Any other index clears and locks PPP and network redundancy, so
@@ -449,9 +449,9 @@ Partial Public Class ctlTWS4
 
             If Config.OperazioniAsincrone.DownloadConfigResult = AsyncOp.DownloadConfigEnum.OK Then
                 needsRestart = True
-            ElseIf Config.OperazioniAsincrone.DownloadConfigResult = AsyncOp.DownloadConfigEnum.Fallito Then
+            ElseIf Config.OperazioniAsincrone.DownloadConfigResult = AsyncOp.DownloadConfigEnum.GeneralError Then
                 needsRestart = False
-            ElseIf Config.OperazioniAsincrone.DownloadConfigResult = AsyncOp.DownloadConfigEnum.UtenteDiverso Then
+            ElseIf Config.OperazioniAsincrone.DownloadConfigResult = AsyncOp.DownloadConfigEnum.ErrPassword Then
                 showUserPasswordForm = True
             End If
             If showUserPasswordForm Then
@@ -501,7 +501,7 @@ Partial Public Class ctlTWS4
             MainLog.WriteInfo(TestiNs.TestiLoc.Common.ImpossibileLeggereConfigurazione) : Exit Sub
         End If
         ' Set before the revision comparison below, which checks setup(0) against this value.
-        If mTWS.Target = TWS.TargetType.PA_Z_PASS2_2_16 OrElse mTWS.Target = TWS.TargetType.Z_TWS4_RT OrElse mTWS.Target = TWS.TargetType.Z_PASS2S_RT Then
+        If mTWS.Target = TWS.TargetType.R_PASS_S OrElse mTWS.Target = TWS.TargetType.Z_TWS4_RT OrElse mTWS.Target = TWS.TargetType.Z_PASS2S_RT Then
             mTWS.ParametriStraton.LinuxSetupTxtVersion = "14"
         End If
 
@@ -510,11 +510,11 @@ Partial Public Class ctlTWS4
         Dim setupUser As List(Of String) = StratonProperties.DecodeTxt(configPath & "setupUser.txt")
         Dim mobile_router As List(Of String) = StratonProperties.DecodeTxt(configPath & "mobile_router.txt")
         Dim digio_conf As New List(Of String)
-        If mTWS.Target = TWS.TargetType.PA_Z_PASS2_2_16 OrElse
-            mTWS.Target = TWS.TargetType.PA_Z_PASS2_2_15 OrElse
+        If mTWS.Target = TWS.TargetType.R_PASS_S OrElse
+            mTWS.Target = TWS.TargetType.Z_PASS2S_2 OrElse
             mTWS.Target = TWS.TargetType.Z_TWS4_RT OrElse
             mTWS.Target = TWS.TargetType.Z_PASS2S_RT OrElse
-            mTWS.Target = TWS.TargetType.TWS4_14 Then
+            mTWS.Target = TWS.TargetType.Z_TWS4_2 Then
             digio_conf = StratonProperties.DecodeTxt(configPath & "digio_conf.txt")
         Else
             digio_conf.Add("0")
@@ -553,9 +553,9 @@ Partial Public Class ctlTWS4
             If updateUI Then
                 configToFrm(setup, setupUser, mobile_router)
                 vpnFileToFrm(vpnPath)
-                If mTWS.Target = TWS.TargetType.PA_Z_PASS2_2_16 Then ctlR_PASS_S.ConfigToFrm(digio_conf)
-                If mTWS.Target = TWS.TargetType.PA_Z_PASS2_2_15 Then ctlZ_PASS2S_2.ConfigToFrm(digio_conf)
-                If mTWS.Target = TWS.TargetType.TWS4_14 Then ctlTWS4_IO.ConfigToFrm(digio_conf)
+                If mTWS.Target = TWS.TargetType.R_PASS_S Then ctlR_PASS_S.ConfigToFrm(digio_conf)
+                If mTWS.Target = TWS.TargetType.Z_PASS2S_2 Then ctlZ_PASS2S_2.ConfigToFrm(digio_conf)
+                If mTWS.Target = TWS.TargetType.Z_TWS4_2 Then ctlTWS4_IO.ConfigToFrm(digio_conf)
                 If mTWS.Target = TWS.TargetType.Z_TWS4_RT Then ctlZ_TWS4_RT.ConfigToFrm(digio_conf)
                 If mTWS.Target = TWS.TargetType.Z_PASS2S_RT Then ctlZ_PASS2S_RT.ConfigToFrm(digio_conf)
                 If mTWS.IsDDNS Then
@@ -564,9 +564,9 @@ Partial Public Class ctlTWS4
             Else
                 configToStraton(setup, setupUser, mobile_router)
                 vpnFileToStraton(vpnPath)
-                If mTWS.Target = TWS.TargetType.PA_Z_PASS2_2_16 Then ctlR_PASS_S.ConfigToStraton(digio_conf)
-                If mTWS.Target = TWS.TargetType.PA_Z_PASS2_2_15 Then ctlZ_PASS2S_2.ConfigToStraton(digio_conf)
-                If mTWS.Target = TWS.TargetType.TWS4_14 Then ctlTWS4_IO.ConfigToStraton(digio_conf)
+                If mTWS.Target = TWS.TargetType.R_PASS_S Then ctlR_PASS_S.ConfigToStraton(digio_conf)
+                If mTWS.Target = TWS.TargetType.Z_PASS2S_2 Then ctlZ_PASS2S_2.ConfigToStraton(digio_conf)
+                If mTWS.Target = TWS.TargetType.Z_TWS4_2 Then ctlTWS4_IO.ConfigToStraton(digio_conf)
                 If mTWS.Target = TWS.TargetType.Z_TWS4_RT Then ctlZ_TWS4_RT.ConfigToStraton(digio_conf)
                 If mTWS.Target = TWS.TargetType.Z_PASS2S_RT Then ctlZ_PASS2S_RT.ConfigToStraton(digio_conf)
                 If mTWS.IsDDNS Then

@@ -665,9 +665,9 @@ Partial Public Class ctlTWS4
                 Case 36
                     If (Integer.TryParse(riga, valore)) Then
                         If (valore = 2) Then
-                            pStratonProperty.VpnMode = StratonProperties.VpnModeType.OpenSsl
+                            pStratonProperty.VpnMode = StratonProperties.VpnModeType.VpnBox
                         Else
-                            pStratonProperty.VpnMode = StratonProperties.VpnModeType.WethernetSslPlus
+                            pStratonProperty.VpnMode = StratonProperties.VpnModeType.OpenVpn
                         End If
                     End If
                 Case 37

@@ -65,7 +65,7 @@ Partial Public Class ctlTWS4_Mini : Implements IChiusura
         ' inizializza come una usercontrol
         CtlMiniRTU.Dock = DockStyle.Fill
 
-        mIsMiniRTU = mTWS.Target = TWS.TargetType.Cnt_TWS4_Mini_RTU
+        mIsMiniRTU = mTWS.Target = TWS.TargetType.Z_MINIRTU
 
     End Sub
 
@@ -179,7 +179,7 @@ Partial Public Class ctlTWS4_Mini : Implements IChiusura
             End If
 
             If .ModuloRTU1 Is Nothing Then
-                If .Target = TWS.TargetType.Cnt_TWS4_Mini_RTU Then
+                If .Target = TWS.TargetType.Z_MINIRTU Then
                     .ModuloRTU1 = .AggiungiModulo(Moduli.TipoModulo.mtWS4_Mini_485, Nothing, Nothing, "")
                 Else
                     .ModuloRTU1 = .AggiungiModulo(Moduli.TipoModulo.mtWS4_Mini_UO, Nothing, Nothing, "")
@@ -285,9 +285,9 @@ Partial Public Class ctlTWS4_Mini : Implements IChiusura
             txtDelayBetweenRetries.TextChanged, chkPingEnable.CheckedChanged
         ' Only RegExTextBox2 senders get an error icon. Every other sender just marks the panel
         ' modified.
-        If TypeOf sender Is RegExTextBox2 Then
+        If TypeOf sender Is Landador.Controlli.RegExTextBox2 Then
             ' Se è il campo IP, mostra messaggio con la corretta formattazione da inserire
-            Dim controllo As RegExTextBox2 = CType(sender, RegExTextBox2)
+            Dim controllo As Landador.Controlli.RegExTextBox2 = CType(sender, Landador.Controlli.RegExTextBox2)
             If controllo.IsValid Then
                 mEP.SetError(controllo, String.Empty)
             Else
@@ -407,8 +407,8 @@ Partial Public Class ctlTWS4_Mini : Implements IChiusura
 
         ' Any target other than the two Mini types needs a different panel. After confirmation the
         ' model is switched and this panel closes.
-        If Not nuovoTarget = TWS.TargetType.Cnt_TWS4_Mini_RTU AndAlso
-            Not nuovoTarget = TWS.TargetType.Cnt_TWS4_Mini_UO Then
+        If Not nuovoTarget = TWS.TargetType.Z_MINIRTU AndAlso
+            Not nuovoTarget = TWS.TargetType.Z_TWS11 Then
             Dim t As TWS = mTWS
 
             If MessageBox.Show(TestiNs.TestiLoc.frmMain.CambioCPU,
@@ -481,15 +481,15 @@ Partial Public Class ctlTWS4_Mini : Implements IChiusura
             End If
         Else
 
-            If nuovoTarget = TWS.TargetType.Cnt_TWS4_Mini_RTU Then
+            If nuovoTarget = TWS.TargetType.Z_MINIRTU Then
                 gbPPP.Enabled = True
-                CtlMiniRTU.Target = TWS.TargetType.Cnt_TWS4_Mini_RTU
+                CtlMiniRTU.Target = TWS.TargetType.Z_MINIRTU
             Else
                 ' Unchecking ping makes modifica() skip the txtTestPing check while the group is
                 ' disabled.
                 chkPingEnable.Checked = False
                 gbPPP.Enabled = False
-                CtlMiniRTU.Target = TWS.TargetType.Cnt_TWS4_Mini_UO
+                CtlMiniRTU.Target = TWS.TargetType.Z_TWS11
             End If
             modifica()
         End If

@@ -76,9 +76,9 @@ Public Class ctlUSERpre
         ' Items must stay in TypeIO value order, because SelectedIndex is cast to and from TypeIO
         ' in applica, toFrm and the register type handler.
         With cmbTipoIO.Items
-            .Add(Variabili.TypeIO.ReadWrite.ToString)
-            .Add(Variabili.TypeIO.Read.ToString)
-            .Add(Variabili.TypeIO.Write.ToString)
+            .Add(Variabili.TypeIO.Out.ToString)
+            .Add(Variabili.TypeIO.In.ToString)
+            .Add(Variabili.TypeIO.InOut.ToString)
         End With
 
         Variabili.Functions.AddDataType(cmbTipoDato, False)
@@ -188,9 +188,9 @@ Public Class ctlUSERpre
             Select Case Modbus.DriverModbus.IndexToTipoVarModbus(cmbTipoRegistro.SelectedIndex)
                 ' Input types can only be read, so the direction is forced to Read and locked.
                 Case Modbus.TipoVariabiliModbus.DiscreteInput, Modbus.TipoVariabiliModbus.InputRegister
-                    .SelectedIndex = CInt(Variabili.TypeIO.Read)
+                    .SelectedIndex = CInt(Variabili.TypeIO.In)
                     .Enabled = False
-                Case Modbus.TipoVariabiliModbus.Coil, Modbus.TipoVariabiliModbus.HoldingRegister
+                Case Modbus.TipoVariabiliModbus.modbusOutputCoil, Modbus.TipoVariabiliModbus.modbusOutputRegister
                     .Enabled = True
             End Select
         End With
@@ -294,7 +294,7 @@ Public Class ctlUSERpre
         txtDescrizione.Text = var.Descrizione
         ' The register type must be set before the data type and the direction, because its
         ' handler rebuilds the data type list and may force the direction.
-        cmbTipoRegistro.SelectedIndex = Modbus.DriverModbus.TipoVarModbusToIndex(var.TipoRegistro)
+        cmbTipoRegistro.SelectedIndex = Modbus.DriverModbus.TipoVarModbusToIndex(CType(var.TipoRegistro, Modbus.TipoVariabiliModbus))
         txtIndirizzo.Text = var.NumRegistro.ToString
         cmbTipoDato.Text = var.TipoDato.ToString
         cmbTipoIO.SelectedIndex = CInt(var.TipoIO)
@@ -647,7 +647,7 @@ Public Class ctlUSERpre
         ' file says.
         If varTemp.TipoRegistro = Modbus.TipoVariabiliModbus.DiscreteInput OrElse _
            varTemp.TipoRegistro = Modbus.TipoVariabiliModbus.InputRegister Then
-            varTemp.TipoIO = Variabili.TypeIO.Read
+            varTemp.TipoIO = Variabili.TypeIO.In
         End If
 
 

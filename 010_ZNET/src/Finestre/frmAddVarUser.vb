@@ -3,7 +3,7 @@ Imports ZNET.Modbus
 
 Namespace Finestre
 Public Class frmAddVarUser
-    Public VariabiliNuove As New Variabili.Variables(Variabili.VariableType.RealTime, mTWS)
+    Public VariabiliNuove As New Variabili.Variables(Variabili.VariableType.Modules, mTWS)
     Private mTWS As TWS
     Private mEP As New System.Windows.Forms.ErrorProvider(Me)
 
@@ -50,9 +50,9 @@ Public Class frmAddVarUser
                     .TipoDato = mTipoVar
                     .Descrizione = Me.txtDescrizione.Text
                     If Me.chkIsInput.Checked Then
-                        .TipoIO = Variabili.TypeIO.Input
+                        .TipoIO = Variabili.TypeIO.In
                     Else
-                        .TipoIO = Variabili.TypeIO.Output
+                        .TipoIO = Variabili.TypeIO.Out
                     End If
                     .Enabled = True
                     ' Name is prefix, index zero-padded to nudCifre digits, then suffix: "T", 7, 3
@@ -74,9 +74,9 @@ Public Class frmAddVarUser
                 .TipoDato = Me.cmbTipoDato.SelectedItem
                 .Descrizione = Me.txtDescrizione.Text
                 If Me.chkIsInput.Checked Then
-                    .TipoIO = Variabili.TypeIO.Input
+                    .TipoIO = Variabili.TypeIO.In
                 Else
-                    .TipoIO = Variabili.TypeIO.Output
+                    .TipoIO = Variabili.TypeIO.Out
                 End If
                 .Enabled = True
                 .Nome = Me.txtNome.Text
@@ -136,20 +136,20 @@ Public Class frmAddVarUser
         ' from the new list.
         ZNET.Variabili.Functions.AddDataType(Me.cmbTipoDato, Not (Me.cmbTipoRegistro.SelectedIndex > 1))
         Select Case DriverModbus.IndexToTipoVarModbus(Me.cmbTipoRegistro.SelectedIndex)
-            Case TipoVariabiliModbus.ERCoils
+            Case TipoVariabiliModbus.modbusOutputCoil
                 Me.chkIsInput.Checked = True
                 Me.chkIsInput.Enabled = False
                 Me.cmbTipoDato.Enabled = False
                 Me.cmbTipoDato.SelectedIndex = 0
-            Case TipoVariabiliModbus.ERDiscreteInput
+            Case TipoVariabiliModbus.DiscreteInput
                 Me.chkIsInput.Enabled = True
                 Me.cmbTipoDato.Enabled = False
                 Me.cmbTipoDato.SelectedIndex = 0
-            Case TipoVariabiliModbus.ERInputRegister
+            Case TipoVariabiliModbus.InputRegister
                 Me.chkIsInput.Checked = True
                 Me.chkIsInput.Enabled = False
                 Me.cmbTipoDato.Enabled = True
-            Case TipoVariabiliModbus.ERHoldingRegister
+            Case TipoVariabiliModbus.modbusOutputRegister
                 Me.chkIsInput.Enabled = True
                 Me.cmbTipoDato.Enabled = True
         End Select

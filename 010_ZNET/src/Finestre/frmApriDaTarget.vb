@@ -70,8 +70,8 @@ Public Class frmApriDaTarget
     Private Sub validazione(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIndirizzoTCP.TextChanged, txtTimeoutTCP.TextChanged, txtPassword.TextChanged, txtUser.TextChanged
 
 
-        If (TypeOf sender Is Controlli.RegExTextBox2) Then
-            Dim txt As Controlli.RegExTextBox2 = CType(sender, Controlli.RegExTextBox2)
+        If (TypeOf sender Is Landador.Controlli.RegExTextBox2) Then
+            Dim txt As Landador.Controlli.RegExTextBox2 = CType(sender, Landador.Controlli.RegExTextBox2)
             If txt.IsValid Then
                 mEP.SetError(txt, String.Empty)
             Else
@@ -366,7 +366,7 @@ Public Class frmApriDaTarget
     Private Sub sftp_CommandCompleted(ByVal sender As Object, ByVal e As ZNET.SFTP.CommandCompletedEventArgs) Handles mSftp.CommandCompleted
 
         Select Case e.Command
-            Case ComandiSFTP.EseguiLogout
+            Case ComandiSFTP.Logout
 
                 mStato.Close()
                 If mIsOk Then

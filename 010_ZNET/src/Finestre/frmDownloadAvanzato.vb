@@ -756,10 +756,10 @@ Public Class frmDownloadAvanzato
 		Select Case e.Command
 			Case ComandiSFTP.Delete
 				mStato.Close()
-			Case ComandiSFTP.CambiaCartella, ComandiSFTP.CartellaParent
+			Case ComandiSFTP.ChangeDirectory, ComandiSFTP.ParentDirectory
 				mClientSftp.BeginGetList()
 				mStato.Text = TestiComuni.AttenderePrego
-			Case ComandiSFTP.DeleteFile, ComandiSFTP.RemoveCartella
+			Case ComandiSFTP.DeleteFile, ComandiSFTP.RemoveDirectory
 				mFileIndex += 1
 				If mFileIndex < mFileCount AndAlso Not mCancel Then
 					elimina(lvFTP.SelectedItems(mFileIndex))
@@ -767,7 +767,7 @@ Public Class frmDownloadAvanzato
 					mClientSftp.BeginGetList()
 					mStato.Text = TestiComuni.AttenderePrego
 				End If
-			Case ComandiSFTP.CreateCartella, ComandiSFTP.Rinomina
+			Case ComandiSFTP.CreateDirectory, ComandiSFTP.RenameFile
 				mClientSftp.BeginGetList()
 				mStato.Text = TestiComuni.AttenderePrego
 			Case ComandiSFTP.DownloadFile

@@ -28,7 +28,6 @@ Partial Public Class frmMain
     Private mIsProgettoAperto As Boolean = False
     Private mFileProgetto As String = String.Empty
     Private mShowNoConfirm As Boolean = False
-    Private mConn As New COM2(Me)
 
     'Inserito per fixare bug quando apro nuovo progetto e aggiungo nuova variabile da Variabile
     'Sono in FWCSV.getNomeFileAccounts
@@ -301,7 +300,7 @@ Partial Public Class frmMain
                             .ConnIndirizzoTCP = .IndirizzoTCP
                             .TimeoutTCP = Integer.Parse(CType(nuovo.txtTimeoutTCP4, TextBox).Text)
 
-                            .ParametriStraton.FileTransferProtocol = StratonProperties.FileTransferProtocolType.FTPDefault  'Ftp
+                            .ParametriStraton.FileTransferProtocol = StratonProperties.FileTransferProtocolType.Ftp
                             If .IsRT OrElse .HasCyberSec Then
                                 ' RT and HasCyberSec targets replace the FTP default with SFTP for
                                 ' the device's transfer protocol.
@@ -363,7 +362,7 @@ Partial Public Class frmMain
                     Me.salvaProgetto(mFileProgetto)
 
                     Select Case .TipoProgetto
-                        Case Config.TipiProgetto.Full
+                        Case Config.TipiProgetto.ZNET
                             Select Case nuovo.Scansione
                                 Case frmNuovoProgettoWiz.TipoScansione.Nessuna
                                     ' Continua
@@ -383,7 +382,7 @@ Partial Public Class frmMain
 
                             End Select
 
-                        Case Config.TipiProgetto.Remote
+                        Case Config.TipiProgetto.ZNETIO
                             ' COM setup repeats until a module search returns OK. Cancelling the
                             ' COM dialog ends the loop with no search.
                             While New frmSetCOM(modMain.PlcTWS).ShowDialog = Windows.Forms.DialogResult.OK

@@ -350,6 +350,21 @@ Partial Public Class frmMain
         frm = Nothing
     End Sub
 
+    ''' <summary>
+    ''' Opens the licence dialog in use. Its licence-type button closes it with Cancel after
+    ''' switching Config.SoftwareLicence, and the other dialog opens then.
+    ''' </summary>
+    Private Sub miAiutoLicenza_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miAiutoLicenza.Click
+        Dim software As Boolean
+        Do
+            software = Config.SoftwareLicence
+            Dim frm As Form
+            If software Then frm = New frmRegistrazione Else frm = New frmRegMx
+            frm.ShowDialog(Me)
+            frm.Dispose()
+        Loop While software <> Config.SoftwareLicence
+    End Sub
+
     Private Sub miAiutoUpdate_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles miAiutoUpdate.Click
         Me.checkUpdate(True)
     End Sub
@@ -360,7 +375,10 @@ Partial Public Class frmMain
     Private Sub checkUpdate(ByVal showNoConfirm As Boolean)
         ' The updater is created once, and its events are wired through WithEvents.
         If mUpdater Is Nothing Then
-            mUpdater = New it.dratefen.ui.updater.Updater(Me.UpdateUrl, Me.UpdateSectionVersion, Me.UpdateSectionUrl, String.Empty, False)
+            Dim ini As New Landador.Configurazione.INI(Config.FileImpostazioni)
+            ini.LoadFile()
+            ini.Sezione = Config.sezImpostazioni
+            mUpdater = New it.dratefen.updater.Updater(ini.LeggiChiave(chUpdateUrl, Me.UpdateUrl), Me.UpdateSectionVersion, Me.UpdateSectionUrl, String.Empty, False)
         End If
         ' This is remembered so the "no new version" dialog appears only when the check was
         ' started with True, as the Help menu does.
@@ -384,7 +402,7 @@ Partial Public Class frmMain
         Return True
     End Function
 
-    Private Sub mUpdater_OnUpdateAvailable(ByVal sender As Object, ByVal e As it.dratefen.ui.updater.OnUpdateAvailableHandlerEventArgs) Handles mUpdater.OnUpdateAvailable
+    Private Sub mUpdater_OnUpdateAvailable(ByVal sender As Object, ByVal e As it.dratefen.updater.OnUpdateAvailableHandlerEventArgs) Handles mUpdater.OnUpdateAvailable
         ' Checks that are not interactive show nothing.
         If e.Interactive = False Then Exit Sub
         Dim frm As New Dratefen.Finestre.frmUpdate
@@ -408,12 +426,12 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub mUpdater_OnUpdateDownloaded(ByVal sender As Object, ByVal e As it.dratefen.ui.updater.OnUpdateDownloadCompleteHandlerEventArgs) Handles mUpdater.OnUpdateDownloaded
+    Private Sub mUpdater_OnUpdateDownloaded(ByVal sender As Object, ByVal e As it.dratefen.updater.OnUpdateDownloadCompleteHandlerEventArgs) Handles mUpdater.OnUpdateDownloaded
         If e.Error Then
             MessageBox.Show(Dratefen.Testi.TestiCommon.UpdateError2, "Z-NET4", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
             ' The downloaded executable is launched only when the download reports no error.
-            it.dratefen.ui.updater.ProcessStarter.Open(e.Exe, True)
+            it.dratefen.updater.ProcessStarter.Open(e.Exe, True)
         End If
     End Sub
 #End Region
@@ -492,7 +510,7 @@ Partial Public Class frmMain
         tbCodesysProject.Visible = False
         tbStratonProject.Visible = False
         tbSep5.Visible = False
-        tbOPCServerIO.Visible = Config.OpcServerToStart <> OpcServerToStartType.nessuno
+        tbOPCServerIO.Visible = Config.OpcServerToStart <> Config.OpcServerType.None
         tbWebFacory.Visible = False
 
         tbCodesys.Visible = True
@@ -510,7 +528,7 @@ Partial Public Class frmMain
         With PlcTWS
             ' Connection, compile, network and most online items exist only for non-wizard
             ' projects.
-            Dim statiNonWiz As Boolean = .TipoProgetto = Config.TipiProgetto.NonWizard
+            Dim statiNonWiz As Boolean = .TipoProgetto = Config.TipiProgetto.ZNET
 
             ' toolbar
             tbNuovo.Visible = False
@@ -528,7 +546,7 @@ Partial Public Class frmMain
             tbStratonProject.Enabled = StratonHelper.IsStratonInstalled
             ' The separator is shown when either engineering-project button is visible.
             tbSep5.Visible = tbCodesysProject.Visible Or tbStratonProject.Visible
-            tbOPCServerIO.Visible = Config.OpcServerToStart <> OpcServerToStartType.nessuno
+            tbOPCServerIO.Visible = Config.OpcServerToStart <> Config.OpcServerType.None
             Me.tbWebFacory.Visible = .IsLinux
 
             Me.tbCodesys.Visible = .IsCodesys
@@ -567,8 +585,8 @@ Partial Public Class frmMain
             ' Enabled is only updated for non-wizard projects. Otherwise these items are hidden.
             ' Compiling needs Codesys for TWS5 or Straton for the TWS4 family.
             If statiNonWiz Then
-                Dim b As Boolean = (Me.PlcTWS.IsTWS5 AndAlso Codesys.CodesysHelper.IsCodesysInstalled) OrElse
-                    (Me.PlcTWS.IsTWS4_Family AndAlso StratonHelper.IsStratonInstalled)
+                Dim b As Boolean = (PlcTWS.IsTWS5 AndAlso Codesys.CodesysHelper.IsCodesysInstalled) OrElse
+                    (PlcTWS.IsTWS4_Family AndAlso StratonHelper.IsStratonInstalled)
                 miOnlineCompilaProgetto.Enabled = b
                 tbCompilaProgetto.Enabled = b
 
@@ -591,7 +609,7 @@ Partial Public Class frmMain
         'GetProcessesByName puo' restituire un'eccezione, quindi messo try catch
         Dim process As Process()
         Try
-            process = Process.GetProcessesByName(nome)
+            process = Diagnostics.Process.GetProcessesByName(nome)
         Catch ex As Exception
             MainLog.WriteError(ex.Message)
             Return
@@ -630,7 +648,7 @@ Partial Public Class frmMain
                 If workingdirectory.Length > 0 Then
                     psi.WorkingDirectory = workingdirectory
                 End If
-                Process.Start(psi)
+                Diagnostics.Process.Start(psi)
             Else
                 MessageBox.Show(TestiLoc.frmMain.FileNonEsiste.FormatWith(path), Landador.Testi.TestiComuni.Errore, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
@@ -712,7 +730,7 @@ Partial Public Class frmMain
             ' time the layout is loaded, whatever option was saved.
             If .TipoProgetto = Config.TipiProgetto.WizTWS5 Then
                 .Opzioni.ZprogIsEthernet = False
-                .Target = TWS.TargetType.TWS5
+                .Target = TWS.TargetType.Z_TWS5
             End If
         End With
 

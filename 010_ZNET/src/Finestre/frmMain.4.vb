@@ -21,7 +21,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub apriProgetto(ByVal file As String, Optional ByVal lFD As frmNuovoProgettoWiz = Nothing)
 
-        Dim lTipoTarget As TWS.TargetType = TWS.TargetType.Minirtu 'Default: Minirtu
+        Dim lTipoTarget As TWS.TargetType = TWS.TargetType.Z_MINIRTU 'Default: Minirtu
         If lFD Is Nothing Then
             If Not IO.File.Exists(file) Then
                 MainLog.WriteError(TestiNs.TestiLoc.frmMain.FileNonTrovato.FormatWith(file))
@@ -44,11 +44,11 @@ Partial Public Class frmMain
             Select Case (PlcTWS.Leggi(file, lFD IsNot Nothing, lTipoTarget))
                 ' An aborted read discards the project without showing the log. The read errors
                 ' below do show it.
-                Case TWS.ReadResults.Abortito
+                Case TWS.ReadResults.Cancel
                     PlcTWS = Nothing
                     Exit Sub
-                Case TWS.ReadResults.ErroreApertura,
-                     TWS.ReadResults.FileCorrotto
+                Case TWS.ReadResults.Exception,
+                     TWS.ReadResults.Errors
                     PlcTWS = Nothing
                     ShowFinestraDiLog()
                     Exit Sub
@@ -378,7 +378,7 @@ Partial Public Class frmMain
     ''' Rebuilds all side trees from PlcTWS on every call, so PlcTWS must not be Nothing. Panes are
     ''' added or removed to match the project type and options.
     ''' </summary>
-    Public Sub AggiornaTV() Implements IAggiornaModuli.AggiornaTV
+    Public Sub AggiornaTV()
 
         abilitazioneMenu()
 
@@ -408,12 +408,12 @@ Partial Public Class frmMain
 
             Select Case .TipoProgetto
 
-                Case Config.TipiProgetto.CPU
+                Case Config.TipiProgetto.ZNET
                     'Aggiunge la CPU
                     nd = New TreeNode(TestiNs.TestiLoc.frmMain.CPU, ListaIconeTV.CPU, ListaIconeTV.CPU)
                     tvHW.Nodes.Add(nd)
 
-                Case Config.TipiProgetto.RTU        'RTU non supportato nelle WebServer.
+                Case Config.TipiProgetto.ZNETIO        'RTU non supportato nelle WebServer.
 
             End Select
 
@@ -439,7 +439,7 @@ Partial Public Class frmMain
             Next
 
             'Aggiunge le variabili
-            If .TipoProgetto = Config.TipiProgetto.CPU Then
+            If .TipoProgetto = Config.TipiProgetto.ZNET Then
 
                 addNavigationPane(npVariabili, tvVariabili, Landador.Testi.TestiComuni.Variabili, _
                                   ListaIconeTV.Variabili)
@@ -497,11 +497,11 @@ Partial Public Class frmMain
                         tn = New TreeNode("mobile_router.txt", ListaIconeTV.FileIniStraton, ListaIconeTV.FileIniStraton)
                         nd.Nodes.Add(tn)
 
-                        If .Target = TWS.TargetType.TWS_201 OrElse
-                           .Target = TWS.TargetType.TWS_202 OrElse
-                           .Target = TWS.TargetType.TWS_203 OrElse
-                           .Target = TWS.TargetType.TWS_220 OrElse
-                           .Target = TWS.TargetType.TWS_221 Then
+                        If .Target = TWS.TargetType.Z_PASS2S_2 OrElse
+                           .Target = TWS.TargetType.R_PASS_S OrElse
+                           .Target = TWS.TargetType.Z_PASS2S_RT OrElse
+                           .Target = TWS.TargetType.Z_TWS4_RT OrElse
+                           .Target = TWS.TargetType.Z_TWS4_2 Then
                             'Configurazione degli ingressi e relè integrati nelle WebServer.
                             tn = New TreeNode("digio_conf.txt", ListaIconeTV.FileIniStraton, ListaIconeTV.FileIniStraton)
                             nd.Nodes.Add(tn)
@@ -820,7 +820,7 @@ Partial Public Class frmMain
             Dim ctlNew As Control = Nothing
 
             Select Case m.Tipo
-                Case ModuloIO.Tipi_Modulo.USER_PRE
+                Case Config.TipoModulo.USER
                     ctlNew = New ctlUSERpre(PlcTWS, m)
 
                 Case Else

@@ -147,7 +147,7 @@ Partial Public Class frmMain
                     ctrl = New ctlVariablesS7(PlcTWS)
                 Case ElencoControlli.TWS
                     If PlcTWS.IsTWS4_Family Then
-                        If PlcTWS.Target = TWS.TargetType.TWS_Mini OrElse PlcTWS.Target = TWS.TargetType.Mini4 Then
+                        If PlcTWS.IsMiniRTU Then
                             ctrl = New ctlTWS4_Mini(PlcTWS)
                         Else
                             ctrl = New ctlTWS4(PlcTWS)
@@ -246,7 +246,7 @@ Partial Public Class frmMain
             mConn.SetTimeout(5000)
             ' Serial settings are 115200 baud, 8 data bits, one stop bit and no parity. The port
             ' is the COM number listed in cmbSeriali.
-            mConn.Connect(String.Empty, 0, Integer.Parse(Me.cmbSeriali.Text), 115200, 8, StopBitEnum.stop1, ParityEnum.None)
+            mConn.Connect(String.Empty, 0, Integer.Parse(Me.cmbSeriali.Text), 115200, 8, StopBitEnum.stop1, Modbus.ParityEnum.None)
         Else
             chiudiDebug()
         End If
@@ -365,13 +365,13 @@ Partial Public Class frmMain
                 result = Config.OperazioniAsincrone.DownloadConfigResult
                 ' Any other result leaves both flags False, so nothing is sent.
                 Select Case result
-                    Case AsyncOp.DownloadConfigEnum.ConfigDownloaded
+                    Case AsyncOp.DownloadConfigEnum.OK
                         configFromTws = True
                         frm1.Init(PlcTWS, configFromTwsPath)
                         File.Delete(configFromTwsPath)
-                    Case AsyncOp.DownloadConfigEnum.ConfigNotFound
+                    Case AsyncOp.DownloadConfigEnum.ConfigNonPresente
                         configNonConf = True
-                    Case AsyncOp.DownloadConfigEnum.BadUser
+                    Case AsyncOp.DownloadConfigEnum.ErrPassword
                         interrompi = True
                 End Select
 
@@ -448,13 +448,13 @@ Partial Public Class frmMain
 
                 result = Config.OperazioniAsincrone.DownloadConfigResult
                 Select Case result
-                    Case AsyncOp.DownloadConfigEnum.ConfigDownloaded
+                    Case AsyncOp.DownloadConfigEnum.OK
                         configFromTws = True
                         frm1.Init(PlcTWS, DestFile)
                         File.Delete(DestFile)
-                    Case AsyncOp.DownloadConfigEnum.ConfigNotFound
+                    Case AsyncOp.DownloadConfigEnum.ConfigNonPresente
                         configNonConf = True
-                    Case AsyncOp.DownloadConfigEnum.BadUser
+                    Case AsyncOp.DownloadConfigEnum.ErrPassword
                         interrompi = True
                 End Select
 
@@ -490,7 +490,7 @@ Partial Public Class frmMain
                 If Not Config.OperazioniAsincrone.ErrorOrCancel Then
                     result = Config.OperazioniAsincrone.DownloadConfigResult
                     Select Case result
-                        Case AsyncOp.DownloadConfigEnum.ConfigDownloaded
+                        Case AsyncOp.DownloadConfigEnum.OK
                             Dim fwRel As String = FileUtils.ReadFromFile(DestFile).Trim
                             If fwRel.IsNotEmptyOrWhiteSpace AndAlso fwRel.Length >= 3 Then
                                 PlcTWS.ParametriStraton.FirmwareRelease = fwRel
@@ -557,9 +557,9 @@ Partial Public Class frmMain
                     Return
                 End If
                 Select Case Config.OperazioniAsincrone.DownloadConfigResult
-                    Case AsyncOp.DownloadConfigEnum.ConfigNotFound
+                    Case AsyncOp.DownloadConfigEnum.ConfigNonPresente
                         configNonConf = True
-                    Case AsyncOp.DownloadConfigEnum.BadUser
+                    Case AsyncOp.DownloadConfigEnum.ErrPassword
                         interrompi = True
                 End Select
 
@@ -600,13 +600,13 @@ Partial Public Class frmMain
 
                     result = Config.OperazioniAsincrone.DownloadConfigResult
                     Select Case result
-                        Case AsyncOp.DownloadConfigEnum.ConfigDownloaded
+                        Case AsyncOp.DownloadConfigEnum.OK
                             configFromTws = True
                             frm1.Init(PlcTWS, configFromTwsPath)
                             File.Delete(configFromTwsPath)
-                        Case AsyncOp.DownloadConfigEnum.ConfigNotFound
+                        Case AsyncOp.DownloadConfigEnum.ConfigNonPresente
                             configNonConf = True
-                        Case AsyncOp.DownloadConfigEnum.BadUser
+                        Case AsyncOp.DownloadConfigEnum.ErrPassword
                             interrompi = True
                     End Select
 

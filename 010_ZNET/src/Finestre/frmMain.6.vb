@@ -255,7 +255,7 @@ Namespace Finestre
         End Sub
 
 
-        Public Sub AggiungiModuloRTU(ByVal m As Modulo) Implements IAggiornaModuli.AggiungiModuloRTU
+        Public Sub AggiungiModuloRTU(ByVal m As Modulo)
             Dim p As New ButtonModulo(m)
             ' Slot 1 is reserved for the RTU button so it always precedes the module buttons. The
             ' list must already hold slot 0, or Insert(1) throws.
@@ -265,7 +265,7 @@ Namespace Finestre
             AddHandler p.DoppioClick, AddressOf moduliDoppioClick
         End Sub
 
-        Public Sub AggiungiModulo(ByVal m As Modulo) Implements IAggiornaModuli.AggiungiModulo
+        Public Sub AggiungiModulo(ByVal m As Modulo)
 
             Dim p As New ButtonModulo(m)
             p.ContextMenuStrip = cmElimina
@@ -279,7 +279,7 @@ Namespace Finestre
             AddHandler p.DragDrop, New System.Windows.Forms.DragEventHandler(AddressOf moduliDragDrop)
         End Sub
 
-        Public Sub EliminaModulo() Implements IAggiornaModuli.EliminaModulo
+        Public Sub EliminaModulo()
             ' seleziona ultimo pulsante
             Dim p = mPulsanti(mPulsanti.Count - 1)
             ' Rimuove gestori degli eventi del controllo
@@ -292,7 +292,7 @@ Namespace Finestre
             mPulsanti.RemoveAt(mPulsanti.Count - 1)
         End Sub
 
-        Public Sub EliminaModuloRTU() Implements IAggiornaModuli.EliminaModuloRTU
+        Public Sub EliminaModuloRTU()
             Dim p = mPulsanti(1)
             ' Rimuove gestori degli eventi del controllo
             RemoveHandler p.DoppioClick, AddressOf moduliDoppioClick
@@ -309,7 +309,7 @@ Namespace Finestre
             Dim index As Integer = 1
 
             Dim tws = PlcTWS
-            If tws.TipoProgetto = TipiProgetto.TWS5 Then
+            If tws.TipoProgetto = TipiProgetto.ZNET Then
                 mPulsanteTWS.Modulo = Nothing
                 mPulsanteTWS.TWS = tws
             End If
@@ -351,7 +351,7 @@ Namespace Finestre
             ' aggiungo i moduli
             Dim tws = PlcTWS
             Select Case tws.TipoProgetto
-                Case TipiProgetto.TWS5
+                Case TipiProgetto.ZNET
                     ' pulsante tws
                     With mPulsanteTWS
                         .TWS = PlcTWS
@@ -363,7 +363,7 @@ Namespace Finestre
                         AggiungiModuloRTU(tws.ModuloRTU1)
                     End If
 
-                Case TipiProgetto.PLC
+                Case TipiProgetto.ZNETIO
                     ' pulsante tws dummy
                     With mPulsanteTWS
                         .TWS = Nothing

@@ -275,6 +275,18 @@ Namespace Finestre
 			DR_UdM = 24
 			DR_Passa = 25
 			VariabiliS7 = 26
+			' Nodes of the trees built in AggiornaTV, on the images above.
+			ConfHW = Hardware
+			Moduli = IO
+			Serie = Cartella
+			FileIniStraton = INI
+			FileINI5 = INI
+			FileOPC = OPCServer
+			Telecontr1 = Telecontrollo
+			Telecontr2 = ComandiSMS
+			Telecontr3 = StatiSMS
+			Telecontr4 = AllarmeLogo
+			VarLog = LogDati
 		End Enum
 	End Class
 

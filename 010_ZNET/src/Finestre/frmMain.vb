@@ -81,8 +81,13 @@ Partial Public Class frmMain
 
 #End Region
 
-    Private WithEvents mUpdater As it.dratefen.ui.updater.Updater
+    Private WithEvents mUpdater As it.dratefen.updater.Updater
     Private Const UpdateUrl As String = "http://updates.example/Software/ZNET4/v2/znet4_ver.xml"
+    ''' <summary>
+    ''' Key of the settings file (section Impostazioni) that holds the update address; UpdateUrl
+    ''' when it is not set.
+    ''' </summary>
+    Private Const chUpdateUrl As String = "UpdateUrl"
     ''' <summary>
     ''' Paths of the two values read from the XML file at UpdateUrl. They must match the layout of
     ''' that file, or neither the version nor the download address will be found.
@@ -94,7 +99,7 @@ Partial Public Class frmMain
     ''' Assigning a new object to a WithEvents field moves its Handles handlers to the new object.
     ''' The old connection is only detached; the assignment does not close it.
     ''' </summary>
-    Private WithEvents mConn As Landador.DriverIO.COM2
+    Private WithEvents mConn As New Landador.DriverIO.COM2(Me)
     ''' <summary>
     ''' While this is set it keeps a file open. It must be closed or disposed, or buffered text that
     ''' was never flushed is lost and the file handle stays open.

@@ -120,8 +120,8 @@ Partial Public Class frmNuovoProgettoWiz
     End Sub
 
     Private Sub validazione(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNomeProgetto.TextChanged
-        If TypeOf sender Is RegExTextBox2 Then
-            Dim txt As RegExTextBox2 = CType(sender, RegExTextBox2)
+        If TypeOf sender Is Landador.Controlli.RegExTextBox2 Then
+            Dim txt As Landador.Controlli.RegExTextBox2 = CType(sender, Landador.Controlli.RegExTextBox2)
             If txt.IsValid Then
                 mEP.SetError(txt, String.Empty)
             Else
@@ -161,7 +161,7 @@ Partial Public Class frmNuovoProgettoWiz
 
     Private Sub btnProjectIO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProjectIO.Click
         'Creo un progetto di sola IO Zimo
-        creaProgetto(Config.TipiProgetto.ioZIMO, False, TargetType.TWS_NONE)
+        creaProgetto(Config.TipiProgetto.ZNETIO, False, TargetType.TWS_NONE)
     End Sub
 
     Private Sub btnCodesys_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCodesys.Click
@@ -193,17 +193,17 @@ Partial Public Class frmNuovoProgettoWiz
 
     Private Sub btnInserimentoOffline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInserimentoOffline.Click
         mScansione = TipoScansione.InserimentoOffline
-        creaProgetto(Config.TipiProgetto.tws5, mIsCodesys, mTarget)
+        creaProgetto(Config.TipiProgetto.ZNET, mIsCodesys, mTarget)
     End Sub
 
     Private Sub btnInserimentoBus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInserimentoBus.Click
         mScansione = TipoScansione.ScansioneBus
-        creaProgetto(Config.TipiProgetto.tws5, mIsCodesys, mTarget)
+        creaProgetto(Config.TipiProgetto.ZNET, mIsCodesys, mTarget)
     End Sub
 
     Private Sub btnProgettoVuoto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProgettoVuoto.Click
         mScansione = TipoScansione.Nessuna
-        creaProgetto(Config.TipiProgetto.tws5, mIsCodesys, mTarget)
+        creaProgetto(Config.TipiProgetto.ZNET, mIsCodesys, mTarget)
     End Sub
 #End Region
 
@@ -304,7 +304,7 @@ Partial Public Class frmNuovoProgettoWiz
 
     Private Sub wizard_ClickFinish(ByVal sender As Object, ByVal e As System.EventArgs) Handles wizard.ClickFinish
         'creo il progetto tws5
-        creaProgetto(Config.TipiProgetto.tws5, mIsCodesys, mTarget)
+        creaProgetto(Config.TipiProgetto.ZNET, mIsCodesys, mTarget)
     End Sub
 
     Private Sub cmbFtpPrococol_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbFtpPrococol.SelectedIndexChanged

@@ -46,7 +46,7 @@ Public Class frmParametriConnessione
             ElseIf .IsMiniRTU Then
                 gbSicurezza.Text &= "HTTP"
                 txtCGIPort.Enabled = True
-                txtCGIPort.SetValue(.ConnPort)
+                txtCGIPort.SetValue(.ConnHttpPort)
             Else
                 gbSicurezza.Text &= "FTP"
             End If
@@ -66,7 +66,7 @@ Public Class frmParametriConnessione
             .TimeoutTCP = Decimal.ToInt32(txtTimeoutTCP.Value)
             .ConnUser = txtUser.Text
             .ConnPassword = txtPassword.Text
-            .ConnPort = Decimal.ToInt32(txtCGIPort.Value)
+            .ConnHttpPort = Decimal.ToInt32(txtCGIPort.Value)
         End With
         mModificato = False
     End Sub

@@ -234,15 +234,15 @@ Public Class frmTrovaModuli
     Private Sub async_Completed(ByVal sender As Object, ByVal e As EventArgs)
         ' Completed fires for both operations; the transfer is followed by a 1 s pause before the
         ' first probe.
-        If mAsync.OperazioneCorrente = Operazione.MBCONF_TO_TWS_CFG Then
+        If mAsync.OperazioneCorrente = Operazione.MbConfToTWS Then
             System.Threading.Thread.Sleep(1000)
             checkMod()
             Return
         End If
 
         Dim tipomodulo As TipoModulo = mAsync.TrovaModuloResult
-        ' Error means nothing answered at this address: nothing is listed and the scan moves on.
-        If tipomodulo <> TipoModulo.[Error] Then
+        ' NONE means nothing answered at this address: nothing is listed and the scan moves on.
+        If tipomodulo <> TipoModulo.NONE Then
             'il modulo è stato trovato e posso inizializzarlo
             Dim item As New ListViewItem(mIndirizzoCorrente.ToString)
             If tipomodulo = TipoModulo.NonValido Then

@@ -35,7 +35,7 @@ Public Class frmWizardModTWS5
 
         lblBaudrate.Text = TestiNs.TestiLoc.frmWizardModuli.Baudrate.FormatWith("TWS")
         lblInserimentoModuli.Text = TestiNs.TestiLoc.frmWizardModuli.InserimentoModuli
-        If mTWS.TipoProgetto = TipiProgetto.TWS Then
+        If mTWS.TipoProgetto = TipiProgetto.ZNET Then
             lblFine.Text = ZNET.TestiNs.TestiLoc.frmWizardModuli.Fine.FormatWith("TWS")
         Else
             lblFine.Text = ZNET.TestiNs.TestiLoc.frmWizardModuli.FineSeriale

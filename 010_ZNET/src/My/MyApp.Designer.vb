@@ -15,7 +15,7 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.modMain.FormMain
+            Me.MainForm = Global.ZNET.modMain.FormMain
         End Sub
     End Class
 End Namespace

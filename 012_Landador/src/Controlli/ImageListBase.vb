@@ -64,6 +64,26 @@ Namespace Controlli
             End If
         End Sub
 
+        ''' <summary>
+        ''' Dà (True) o toglie (False) la lista al controllo, come la proprietà ImageList che il
+        ''' designer legge dalle risorse.
+        ''' </summary>
+        Public Sub SetImageList(ByVal ctrl As Control, ByVal val As Boolean)
+            Dim il As ImageList = If(val, mImageList, Nothing)
+            If TypeOf ctrl Is ToolStrip Then
+                CType(ctrl, ToolStrip).ImageList = il
+            ElseIf TypeOf ctrl Is ButtonBase Then
+                CType(ctrl, ButtonBase).ImageList = il
+            ElseIf TypeOf ctrl Is Label Then
+                CType(ctrl, Label).ImageList = il
+            End If
+        End Sub
+
+        ''' <summary>Come SetImageList, per le icone piccole di una ListView.</summary>
+        Public Sub SetSmallImageList(ByVal lv As ListView, ByVal val As Boolean)
+            lv.SmallImageList = If(val, mImageList, Nothing)
+        End Sub
+
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)
             If disposing Then mImageList.Dispose()
             MyBase.Dispose(disposing)

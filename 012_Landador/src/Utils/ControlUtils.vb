@@ -18,16 +18,18 @@ Namespace Utils
         End Sub
 
         ''' <summary>
-        ''' Carica la ComboBox: da una tabella (valore = prima colonna, testo = seconda) o da un
-        ''' elenco di elementi, nell'ordine.
+        ''' Carica la ComboBox: da una tabella (il testo della seconda colonna di ogni riga, che i
+        ''' chiamanti leggono e scelgono con SelectedItem) o da un elenco di elementi, nell'ordine.
         ''' </summary>
         Public Sub LoadComboBox(ByVal cb As ComboBox, ByVal items As Object)
-            If TypeOf items Is DataTable Then
-                SetDataSourceCombo(cb, DirectCast(items, DataTable))
-                Return
-            End If
             cb.DataSource = Nothing
             cb.Items.Clear()
+            If TypeOf items Is DataTable Then
+                For Each r As DataRow In DirectCast(items, DataTable).Rows
+                    If r.RowState <> DataRowState.Deleted Then cb.Items.Add(r(1).ToString)
+                Next
+                Return
+            End If
             For Each o As Object In DirectCast(items, IEnumerable)
                 cb.Items.Add(o)
             Next
