@@ -354,6 +354,7 @@ Public Module Config
     Private Const chPathWebFactory As String = "PathWebFactory"
     Private Const chPathStraton As String = "PathStraton"
     Private Const chOpcServerToStart As String = "OpcServerToStart"
+    Private Const chDrToStart As String = "DrToStart"
     Private Const chAttesaInvioComandi As String = "AttesaInvioComandi"
 
     Public Const chBaseVar As String = "_Variables"
@@ -471,6 +472,15 @@ Public Module Config
         UA = 1 'UA = Unified Architecture
     End Enum
 
+    ''' <summary>
+    ''' Quale DataRecorder avvia la Console (DR.exe, DR_OPC.exe o DR_OPCUA.exe).
+    ''' </summary>
+    Public Enum DrType
+        Standard = 0
+        OPC = 1
+        OPCUA = 2
+    End Enum
+
   
     Private mCodesysModules As List(Of Codesys._MODULE)
     Private mIndirizziIP As New List(Of String)
@@ -480,6 +490,7 @@ Public Module Config
     Private mPathOpcDaServer As String = String.Empty ' Path dell'OPC Server DA
     Private mPathOpcUaServer As String = String.Empty ' Path dell'OPC Server UA
     Private mOpcServerToStart As OpcServerType = OpcServerType.None ' Server da avviare (DA, UA)
+    Private mDrToStart As DrType = DrType.Standard ' DataRecorder da avviare dalla Console
 
 #Region " Init "
     ''' <summary>
@@ -577,6 +588,7 @@ Public Module Config
             inifile.ScriviChiave(chPathWebFactory, mPathWebFactory)
             inifile.ScriviChiave(chPathStraton, mPathStraton)
             inifile.ScriviChiave(chOpcServerToStart, CInt(mOpcServerToStart))
+            inifile.ScriviChiave(chDrToStart, CInt(mDrToStart))
             mParametriPsSlave.WriteToIni(inifile, sezPSSlave)
             mParametriPsMaster.WriteToIni(inifile, sezPSMaster)
             mParametriPsJack.WriteToIni(inifile, sezPSJack)
@@ -730,6 +742,8 @@ Public Module Config
                 mOpcServerToStart = OpcServerType.DA
             End If
         End If
+
+        mDrToStart = CType(FileIni.LeggiChiave(chDrToStart, CInt(DrType.Standard)), DrType)
 
         mIsDebug = FileIni.LeggiChiave(chIsDebug, False)
 
@@ -1063,6 +1077,18 @@ Public Module Config
         End Get
         Set
             mOpcServerToStart = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' DataRecorder che la Console avvia per un file (chiave "DrToStart" delle impostazioni).
+    ''' </summary>
+    Public Property DrToStart() As DrType
+        Get
+            Return mDrToStart
+        End Get
+        Set
+            mDrToStart = Value
         End Set
     End Property
 

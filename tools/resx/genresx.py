@@ -98,6 +98,8 @@ OVERRIDES = {
         # txtPage is a calculated field of the report stand-in: an expression of literals, Page and Pages
         'rptPage': '"Pagina " & Page & " di " & Pages'},
     ('016_EVLETIX', 'EVLETIX.AlarmControl.resources'): {'FlexGrid.ColumnInfo': 'Fixed=0'},
+    # the console's grid: header column, DataRecorder file name, the "Apri" button column
+    ('011_ZNET', 'ZNET.Finestre.frmMainConsole.resources'): {'grid.ColumnInfo': 'Fixed=1|Width=22|Name=File;Width=400|Name=Apri;Width=120'},
     ('015_ZNET', 'EVLETIX.HTML.frmHTMLMain.resources'): {    # the task pane fills the tools window, the blend panel the page area
         'tpStrumenti.Dock': ('dock', 'Fill'), 'bp.Dock': ('dock', 'Fill'), 'bb.Dock': ('dock', 'Bottom')},
     # the variable picker (ctlSelVar: name, address, colour rows) needs 284x82; the dialogs grow around it
