@@ -84,7 +84,18 @@ OVERRIDES = {
     # the wizard parses these fields when it creates the project: the defaults of Costanti.xml
     ('010_ZNET', 'ZNET.Finestre.frmNuovoProgettoWiz.resources'): {
         'txtTimeoutTCP.Text': '3000', 'txtTimeoutTCP4.Text': '3000', 'txtTimeout4.Text': '500',
-        'txtIndirizzoTCP.Text': '127.0.0.1', 'txtIndirizzoTCP4.Text': '127.0.0.1'},
+        'txtIndirizzoTCP.Text': '127.0.0.1', 'txtIndirizzoTCP4.Text': '127.0.0.1',
+        # the pages sit between the wizard's 130 header and 86 button panel: room for the tallest page (pgSetting4)
+        '$this.ClientSize': ('size', '438, 600')},
+    # the code hides the master port on CPU projects and lifts gb4 and the bottom edge by its height:
+    # master and gb4 are the only controls under the top row
+    ('008_ZNET', 'ZNET.Finestre.frmSetCOM.resources'): {
+        'chkIsModbusTCP.Location': ('point', '8, 8'), 'gbConnessioneTCP.Location': ('point', '8, 36'),
+        'ctlPsSlave.Location': ('point', '270, 8'), 'ctlPsJackFrontale.Location': ('point', '532, 8'),
+        'ctlPsMaster.Location': ('point', '8, 304'), 'gb4.Location': ('point', '8, 600'),
+        'btnAnnulla.Location': ('point', '447, 656'), 'btnOK.Location': ('point', '533, 656'),
+        'btnHelp.Location': ('point', '619, 656'), 'btnApplica.Location': ('point', '705, 656'),
+        '$this.ClientSize': ('size', '793, 689')},
     ('001_ZNET', 'ZNET.ctlGraph.resources'): {'g.PropBag': 'Series=8'},
     ('001_ZNET', 'ZNET.frmMain.resources'): {'bb.Dock': ('dock', 'Fill')},     # the nav bar fills its dock window
     ('001_ZNET', 'ZNET.ctlGenerale.resources'): {    # serial or TCP group on top, the code moves the folder group under it
