@@ -96,6 +96,11 @@ OVERRIDES = {
         'btnAnnulla.Location': ('point', '447, 656'), 'btnOK.Location': ('point', '533, 656'),
         'btnHelp.Location': ('point', '619, 656'), 'btnApplica.Location': ('point', '705, 656'),
         '$this.ClientSize': ('size', '793, 689')},
+    # the code walks Default1 and Mask1 with GetNextControl and casts the next nine to CheckBox: each is followed by
+    # nine of the unnamed checkboxes (CheckBox1-9 after Default1, CheckBox10-18 after Mask1), past the labels
+    ('008_ZNET', 'ZNET.Moduli.Controlli.ctlZ10DOUT.resources'): {
+        k + '.TabIndex': ('int', str(40 + i)) for i, k in enumerate(
+            ['Default1'] + ['CheckBox%d' % n for n in range(1, 10)] + ['Mask1'] + ['CheckBox%d' % n for n in range(10, 19)])},
     ('001_ZNET', 'ZNET.ctlGraph.resources'): {'g.PropBag': 'Series=8'},
     ('001_ZNET', 'ZNET.frmMain.resources'): {'bb.Dock': ('dock', 'Fill')},     # the nav bar fills its dock window
     ('001_ZNET', 'ZNET.ctlGenerale.resources'): {    # serial or TCP group on top, the code moves the folder group under it
