@@ -7,19 +7,18 @@ export MONO_IOMAP=all
 dotnet build ZNET.sln -c Debug -nologo -v q -clp:ErrorsOnly || exit 1
 runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 # one Xvfb display of our own for all the test assemblies
-n=90; while [ -e /tmp/.X$n-lock ]; do n=$((n+1)); done
-Xvfb :$n -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
+out=$(mktemp -d)
+Xvfb -displayfd 3 -screen 0 1280x1024x24 -nolisten tcp 3>"$out/display" >/dev/null 2>&1 &
 xpid=$!
 trap 'kill $xpid 2>/dev/null' EXIT
-export DISPLAY=:$n
-sleep 1
-out=$(mktemp -d)
+for i in $(seq 100); do [ -s "$out/display" ] && break; sleep 0.1; done
+export DISPLAY=:$(head -1 "$out/display")
 rc=0
 for proj in $(dotnet sln ZNET.sln list | tr '\\' / | grep '^tests/'); do
   name=$(basename "${proj%.*}")
   dll=$(dirname "$proj")/bin/Debug/$name.dll
   [ -f "$dll" ] || { echo "missing $dll"; rc=1; continue; }
-  timeout 900 mono "$runner" "$dll" -noshadow -xml "$out/$name.xml" || rc=1
+  timeout 300 mono "$runner" "$dll" -noshadow -xml "$out/$name.xml" || rc=1
 done
 python3 - "$out" <<'PY'
 import glob, sys, xml.etree.ElementTree as ET
