@@ -579,9 +579,8 @@ Public Module Config
             inifile.ScriviChiave(chIsModbusTCP, mIsModbusTCP)
             inifile.ScriviChiave(chCheckUpdate, mCheckUpdate)
             inifile.ScriviChiave(chSoftwareLicence, mSoftwareLicence)
-            ' mLog must be set before this point. If it is not, the exception is caught and
-            ' nothing is saved, because SaveFile is never reached.
-            mAutoscroll = mLog.Autoscroll
+            ' Without a log (Init called without one, as the Console does) the last value stays.
+            If mLog IsNot Nothing Then mAutoscroll = mLog.Autoscroll
             inifile.ScriviChiave(chAutoscroll, mAutoscroll)
             inifile.ScriviChiave(chCartellaProgetti, mCartellaProgetti)
             inifile.ScriviChiave(chPathCodesys, mPathCodesys)

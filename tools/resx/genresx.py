@@ -1131,6 +1131,9 @@ ABBR = {'err': 'Errore', 'msg': 'Messaggio', 'num': 'Numero', 'desc': 'Descrizio
         'conf': 'Configurazione', 'param': 'Parametro', 'avv': 'Avviso', 'cmd': 'Comando', 'imp': 'Impostazioni',
         'agg': 'Aggiornamento', 'lett': 'Lettura', 'scritt': 'Scrittura', 'tot': 'Totale', 'var': 'Variabile',
         'vars': 'Variabili', 'dom': 'Domanda', 'ana': 'Analogico', 'dig': 'Digitale'}
+# texts that 015's frmErrori splits on ";" into error; object; position "x,y"; page (Project.controllaVariabili)
+ERROR_FIELDS = {('Testi', 'NoVariabile'): ';{0};{1},{2};{3}', ('Testi', 'NoVariabili'): ';{0};{1},{2};{3}',
+                ('Testi', 'VarNonTrovata'): ': {0};{1};{2},{3};{4}'}
 
 
 def png_blank(w=16, h=16):
@@ -1233,6 +1236,8 @@ def table_text(cls, key, nformat, callers):
     text = ' '.join(out)
     text = text[0].upper() + text[1:]
     n = max(nformat, callers.nargs.get((cls, key), 0))
+    if (cls, key) in ERROR_FIELDS:
+        return text + ERROR_FIELDS[(cls, key)]
     if n:
         text += ': ' + ', '.join('{%d}' % i for i in range(n))
     if (cls, key) in callers.filters or re.search(r'(Filter|Filtro)$', key):

@@ -131,6 +131,7 @@ Namespace Finestre
 
     Private Sub leggiProgetto()
       Me.chiudiProgetto()
+      aggiornaFileRecenti(mFileProgetto)
       mCartellaProgetto = Path.GetDirectoryName(mFileProgetto) & Path.DirectorySeparatorChar
       Dim filelist As List(Of String) = New List(Of String)
       filelist.AddRange(Directory.GetFiles(mCartellaProgetto, "*" & Res.CommonRes.ZNET_EXT_DR))
@@ -165,7 +166,7 @@ Namespace Finestre
     End Sub
 
     Private Sub chiudiProgetto()
-      ' An empty folder means no project is open. The grid, buttons and recent list are left
+      ' An empty folder means no project is open. The grid and buttons are left
       ' untouched then.
       If Not mCartellaProgetto.IsEmptyOrWhiteSpace Then 'Progetto aperto
         mCartellaProgetto = String.Empty
@@ -179,9 +180,6 @@ Namespace Finestre
           .Rows.Fixed = 1
           .Rows.Count = .Rows.Fixed
         End With
-        ' mFileProgetto has already been set by the caller of leggiProgetto, so this records the
-        ' file being opened, not the one being closed.
-        aggiornaFileRecenti(mFileProgetto)
         Me.miFileChiudi.Visible = False
         Me.tbChiudi.Visible = False
         SetText()

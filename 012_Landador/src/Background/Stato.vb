@@ -7,7 +7,8 @@ Namespace Background
     ''' attività e pulsante Annulla, secondo le WindowOptions date a Show. Premere Annulla
     ''' solleva Cancel; chi ha avviato l'operazione la annulla e chiama Close. Show torna
     ''' solo dopo Close.
-    ''' Si può usare da qualsiasi thread: la finestra è aggiornata sul thread che l'ha aperta.
+    ''' Si può usare da qualsiasi thread: la finestra è aggiornata sul thread che l'ha aperta, e
+    ''' una Close che arriva da un altro thread, anche prima che la finestra si veda, fa tornare Show.
     ''' </summary>
     Public Class Stato
         Inherits Component
@@ -24,6 +25,10 @@ Namespace Background
         Private mOptions As WindowOptions = WindowOptions.ProgressBar
         ''' <summary>Finestre disabilitate da un'apertura Modal, riabilitate da Close.</summary>
         Private ReadOnly mDisabilitate As New List(Of Form)
+        ''' <summary>Thread che apre la finestra (quello che ha creato l'oggetto, fino alla prima Show).</summary>
+        Private mThreadFinestra As Threading.Thread = Threading.Thread.CurrentThread
+        ''' <summary>Close chiesta da un altro thread quando la finestra non poteva riceverla: la esegue Show.</summary>
+        Private mChiusuraRichiesta As Boolean
 #End Region
 
 #Region "Proprietà"
@@ -79,6 +84,7 @@ Namespace Background
                 mForm.BeginInvoke(New Action(Of String, WindowOptions)(AddressOf Show), text, options)
                 Return
             End If
+            mThreadFinestra = Threading.Thread.CurrentThread
             If mForm Is Nothing OrElse mForm.IsDisposed Then
                 mForm = New frmStatus()
                 mForm.StartPosition = FormStartPosition.CenterScreen
@@ -104,6 +110,7 @@ Namespace Background
             finestra.Show()
             finestra.BringToFront()
             Do While Not finestra.IsDisposed AndAlso finestra.Visible
+                If mChiusuraRichiesta Then Close()
                 Application.DoEvents()
                 Threading.Thread.Sleep(10)
             Loop
@@ -111,10 +118,20 @@ Namespace Background
 
         ''' <summary>Chiude la finestra e riabilita le finestre bloccate.</summary>
         Public Sub Close()
-            If mForm IsNot Nothing AndAlso Not mForm.IsDisposed AndAlso mForm.InvokeRequired Then
-                mForm.BeginInvoke(New MethodInvoker(AddressOf Close))
+            Dim aperta As frmStatus = mForm
+            If aperta IsNot Nothing AndAlso Not aperta.IsDisposed AndAlso aperta.InvokeRequired Then
+                Try
+                    aperta.BeginInvoke(New MethodInvoker(AddressOf Close))
+                Catch ex As InvalidOperationException
+                    ' La finestra è stata chiusa nel frattempo.
+                End Try
                 Return
             End If
+            If Threading.Thread.CurrentThread IsNot mThreadFinestra Then
+                mChiusuraRichiesta = True
+                Return
+            End If
+            mChiusuraRichiesta = False
             For Each f As Form In mDisabilitate
                 If Not f.IsDisposed Then f.Enabled = True
             Next
@@ -137,7 +154,7 @@ Namespace Background
             If mForm Is Nothing OrElse mForm.IsDisposed Then Return
             If mForm.InvokeRequired Then
                 mForm.BeginInvoke(azione)
-            Else
+            ElseIf Threading.Thread.CurrentThread Is mThreadFinestra Then
                 azione()
             End If
         End Sub

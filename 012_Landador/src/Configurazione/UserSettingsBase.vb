@@ -93,10 +93,11 @@ Namespace Configurazione
             Dim cartella As String = Path.GetDirectoryName(Path.GetFullPath(file))
             If Not Directory.Exists(cartella) Then Directory.CreateDirectory(cartella)
             If mBackupFile AndAlso IO.File.Exists(file) Then IO.File.Copy(file, file & ".bak", True)
+            ' File è già quello nuovo mentre le proprietà sono lette (es. le cartelle che ne derivano).
+            mFile = file
             ' Scritto prima in memoria: un errore di serializzazione non tronca il file esistente.
             Dim xml() As Byte = serializza()
             IO.File.WriteAllBytes(file, xml)
-            mFile = file
         End Sub
 #End Region
 

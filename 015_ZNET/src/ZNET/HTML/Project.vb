@@ -281,8 +281,12 @@ Public Class Project
 
 				' The logo is written only if missing, so an existing LogoApplet.gif in the HTML
 				' folder is kept.
+				' Written through a FileStream, so the path is resolved as every other file here is
+				' (Mono's GDI+ takes a file name as it stands, backslashes included).
 				If Not System.IO.File.Exists(cartellaHTML & "\LogoApplet.gif") Then
-					Res.CommonRes.LogoApplet.Save(cartellaHTML & "\LogoApplet.gif")
+					Using fs As New System.IO.FileStream(cartellaHTML & "\LogoApplet.gif", System.IO.FileMode.Create)
+						Res.CommonRes.LogoApplet.Save(fs, System.Drawing.Imaging.ImageFormat.Gif)
+					End Using
 				End If
 
 			Catch ex As Exception

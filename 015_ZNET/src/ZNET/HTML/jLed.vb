@@ -8,8 +8,8 @@ Namespace ZNET.HTML
         Inherits ObjectBase
 
         Private mVariabile As Variabile
-        Private mONColor As Color
-        Private mOFFColor As Color
+        Private mONColor As Color = Color.Green
+        Private mOFFColor As Color = Color.Red
 
         Private Function Parameter2HTML(ByVal name As String, ByVal value As String) As String
             ' This is the same prefix as jLabelPanel, so the index i must not repeat across lamps
@@ -39,7 +39,7 @@ Namespace ZNET.HTML
             strHTML.Append(Parameter2HTML("FONTSIZE" & i, "12"))
             strHTML.Append(Parameter2HTML("FONTNAME" & i, "Arial"))
             strHTML.Append(Parameter2HTML("FONTCOLOR" & i, "FFFFFF"))
-            ' The colours are not set in the constructor, so until edited they are Color.Empty.
+            ' Until edited the colours are those of a toggle button: green on, red off.
             strHTML.Append(Parameter2HTML("ONCOLOR" & i, GetHexColor(ON_Color)))
             strHTML.Append(Parameter2HTML("OFFCOLOR" & i, GetHexColor(OFF_Color)))
             Return strHTML.ToString

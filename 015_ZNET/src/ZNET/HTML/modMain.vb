@@ -80,7 +80,7 @@ Namespace ZNET.HTML
                 ' The trailing separator lets the plain concatenations below form valid paths.
                 If Not dir.EndsWith(Path.DirectorySeparatorChar) Then dir &= Path.DirectorySeparatorChar
 
-                progetto = dir & "ProgettoHTML\ProgettoHTML.zhtml"
+                progetto = dir & "ProgettoHTML\ProgettoHTML.zHTML"
 
                 If Not Directory.Exists(dir & "ProgettoHTML") Then
                     Directory.CreateDirectory(dir & "ProgettoHTML")
