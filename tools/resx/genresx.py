@@ -116,6 +116,9 @@ OVERRIDES = {
     ('016_EVLETIX', 'EVLETIX.AlarmControl.resources'): {'FlexGrid.ColumnInfo': 'Fixed=0'},
     # the console's grid: header column, DataRecorder file name, the "Apri" button column
     ('011_ZNET', 'ZNET.Finestre.frmMainConsole.resources'): {'grid.ColumnInfo': 'Fixed=1|Width=22|Name=File;Width=400|Name=Apri;Width=120'},
+    # the error list: frmErrori fills columns 0-3 by index and names them on Load
+    ('015_ZNET', 'ZNET.HTML.frmErrori.resources'): {
+        'fg.ColumnInfo': 'Fixed=0|Name=Errore;Width=200|Name=Oggetto;Width=100|Name=Pagina;Width=100|Name=Posizione;Width=80'},
     ('015_ZNET', 'EVLETIX.HTML.frmHTMLMain.resources'): {    # the task pane fills the tools window, the blend panel the page area
         'tpStrumenti.Dock': ('dock', 'Fill'), 'bp.Dock': ('dock', 'Fill'), 'bb.Dock': ('dock', 'Bottom')},
     # the variable picker (ctlSelVar: name, address, colour rows) needs 284x82; the dialogs grow around it
