@@ -101,6 +101,24 @@ Public Class AsyncOperationTests
     End Sub
 
     <Fact>
+    Public Sub Stato_ShowTorna_QuandoUnAltroThreadChiudePrimaCheLaFinestraSiVeda()
+        ' the operation ends on its own thread before its caller opens the wait window
+        Dim tornato As New ManualResetEvent(False)
+        Dim ui As New Thread(Sub()
+                                 Dim stato As New Landador.Background.Stato()
+                                 Dim fine As New Thread(AddressOf stato.Close)
+                                 fine.Start()
+                                 fine.Join()
+                                 stato.Show("Attendere", Landador.Background.WindowOptions.WaitDialog)
+                                 tornato.Set()
+                             End Sub)
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
+        ui.Start()
+        Assert.True(tornato.WaitOne(10000), "Show did not return")
+    End Sub
+
+    <Fact>
     Public Sub Fails_WhenDoWorkThrows()
         Dim op As New Prova With {.Lavoro = Sub(p) Throw New IO.IOException("porta chiusa")}
         Assert.Equal("Failed: porta chiusa", esegui(op))

@@ -32,6 +32,22 @@ Public Class DataRecTests
     End Function
 
     <Fact>
+    Public Sub NuovoDataRecorder_SalvatoERiletto_ScaricaAccantoAlFile()
+        Dim cartella As String = IO.Path.Combine(IO.Path.GetTempPath(), "datarec_" & Guid.NewGuid.ToString("N"))
+        Dim file As String = IO.Path.Combine(cartella, "Linea1" & Res.CommonRes.ZNET_EXT_DR)
+        Try
+            Dim dr As New DataRecorder()
+            canale(dr, "Pressione", 1)
+            dr.Save(file)
+            Dim r As DataRecorder = DataRecorder.Restore(file)
+            Assert.Equal(IO.Path.Combine(cartella, "Download"), r.CartellaDownload)
+            Assert.Equal("Pressione", r.Tabelle.Channels(0).Name)
+        Finally
+            IO.Directory.Delete(cartella, True)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub VistaCanali_CopiaIColonneEINomiCollegati()
         Dim dr As New DataRecorder
         canale(dr, "Temperatura", 2)

@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Threading
+Imports System.Windows.Forms
 Imports EVLETIX.HTML
 Imports ZNET.HTML
 Imports Xunit
@@ -47,6 +48,137 @@ Public Class EditorWebTests
         l.Left = x
         l.Top = y
         Return l
+    End Function
+
+    ''' <summary>A Z-NET project with one module and the three variables the pages bind.</summary>
+    Private Shared Function DatiImpianto() As DatiZNET
+        Dim d As New DatiZNET()
+        Dim m As New Modulo()
+        m.Tipo = "Z4AI"
+        For Each v As String() In {New String() {"Pressione", "40001", "INT"}, New String() {"Livello", "40002", "FLOAT"}, New String() {"Pompa1", "40003", "BIT"}}
+            Dim vz As New VariabileZNET()
+            vz.VarName = v(0) : vz.VarAddress = v(1) : vz.VarType = v(2)
+            m.Variabili.Add(vz)
+        Next
+        d.Moduli.Add(m)
+        Return d
+    End Function
+
+    Private Shared Function Legata(ByVal o As ObjectBase, ByVal nome As String, ByVal indirizzo As String) As ObjectBase
+        Dim v As New Variabile()
+        v.VarName = nome
+        v.VarLabel = indirizzo
+        o.Variabile = v
+        Return o
+    End Function
+
+    ''' <summary>Two pages, Impianto (the home page: a LED and a toggle) and Pompe (a toggle), all bound.</summary>
+    Private Shared Sub DuePagine()
+        modMain.mVarZNET = DatiImpianto()
+        Dim home As New Page(TipoPagina.Vuota)
+        home.Nome = "Impianto"
+        home.IsHome = True
+        home.Oggetti.Add(Legata(New jLed(), "Pompa1", "40003"))
+        home.Oggetti.Add(Legata(New jButtonToggle(), "Pressione", "40001"))
+        Dim pompe As New Page(TipoPagina.Vuota)
+        pompe.Nome = "Pompe"
+        pompe.Oggetti.Add(Legata(New jButtonToggle(), "Livello", "40002"))
+        modMain.Progetto.Pagine.Add(home)
+        modMain.Progetto.Pagine.Add(pompe)
+        modMain.Progetto.HomePage = home.Nome
+    End Sub
+
+    ''' <summary>Clicks the toolbar button with the given text, as the user does.</summary>
+    Private Shared Sub Clicca(ByVal c As Control, ByVal testo As String)
+        For Each figlio As Control In c.Controls
+            If TypeOf figlio Is ToolStrip Then
+                For Each voce As ToolStripItem In CType(figlio, ToolStrip).Items
+                    If voce.Text = testo Then voce.PerformClick() : Return
+                Next
+            End If
+            Clicca(figlio, testo)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ProgettoSalvato_SiRiapreConLePagineEGliOggettiLegati()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = Apri(cartella)
+                  Try
+                      DuePagine()
+                      Clicca(f, "Salva")
+                      f.Dispose()
+
+                      f = Startup.GetHTLMForm(cartella)
+                      Dim pagine As PageCollection = modMain.Progetto.Pagine
+                      Assert.Equal(2, pagine.Count)
+                      Assert.Equal("Impianto", modMain.Progetto.HomePage)
+                      Dim led As jLed = CType(pagine(0).Oggetti(0), jLed)
+                      Assert.Equal("Pompa1", led.Variabile.VarName)
+                      ' a LED nobody coloured keeps its colours through the file
+                      Assert.Equal("008000", Metodi.GetHexColor(led.ON_Color))
+                      Assert.Equal("FF0000", Metodi.GetHexColor(led.OFF_Color))
+                      Assert.Equal("Pressione", pagine(0).Oggetti(1).Variabile.VarName)
+                      Assert.Equal("Livello", pagine(1).Oggetti(0).Variabile.VarName)
+                  Finally
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Scarica_SulDispositivoSenzaFileDiVersione_CaricaLePagineEPoiLaVersione()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim radice As String = NuovaCartella()
+                  ' the device's FTP side (stubs/tws-ftp) on 127.0.0.1:21, where the editor's client connects
+                  Dim psi As New ProcessStartInfo("/usr/bin/python3", """" & PercorsoStub() & """ """ & radice & """ --porta 21")
+                  psi.UseShellExecute = False
+                  psi.RedirectStandardOutput = True
+                  Dim tws As Process = Process.Start(psi)
+                  Dim f As frmHTMLMain = Apri(cartella)
+                  ' the transfer reports to the window's thread, as it does once the editor is shown
+                  Dim h As IntPtr = f.Handle
+                  ' answers "No" to the questions (the zip copy) as soon as they show
+                  Dim risposte As New Windows.Forms.Timer With {.Interval = 100}
+                  AddHandler risposte.Tick, Sub()
+                                                For Each d As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                                    If d.GetType().Name = "MessageBoxForm" Then d.BeginInvoke(Sub() d.DialogResult = DialogResult.No)
+                                                Next
+                                            End Sub
+                  Try
+                      Assert.True(tws.StandardOutput.ReadLineAsync().Wait(10000), "the FTP stand-in did not start")
+                      DuePagine()
+                      modMain.Progetto.IndirizzoTWS = "127.0.0.1"
+                      modMain.Progetto.NomeUtente = "admin"
+                      modMain.Progetto.Password = "admin"
+                      risposte.Start()
+
+                      Clicca(f, "Scarica")
+
+                      Dim web As String = Path.Combine(radice, "WEB")
+                      Assert.True(File.Exists(Path.Combine(web, "index.html")))
+                      Assert.True(File.Exists(Path.Combine(web, "Pompe.html")))
+                      Assert.True(File.Exists(Path.Combine(web, "HTMLVERS.ini")))
+                      Assert.False(File.Exists(Path.Combine(web, "htmlProject.zip")))
+                  Finally
+                      risposte.Dispose()
+                      tws.Kill()
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                      Directory.Delete(radice, True)
+                  End Try
+              End Sub)
+    End Sub
+
+    Private Shared Function PercorsoStub() As String
+        Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Do Until File.Exists(Path.Combine(d.FullName, "stubs", "tws-ftp", "tws_ftp.py"))
+            d = d.Parent
+        Loop
+        Return Path.Combine(d.FullName, "stubs", "tws-ftp", "tws_ftp.py")
     End Function
 
     <Fact>
