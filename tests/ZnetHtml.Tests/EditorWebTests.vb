@@ -65,10 +65,7 @@ Public Class EditorWebTests
     End Function
 
     Private Shared Function Legata(ByVal o As ObjectBase, ByVal nome As String, ByVal indirizzo As String) As ObjectBase
-        Dim v As New Variabile()
-        v.VarName = nome
-        v.VarLabel = indirizzo
-        o.Variabile = v
+        o.Variabile = New Variabile() With {.VarName = nome, .VarLabel = indirizzo}
         Return o
     End Function
 
