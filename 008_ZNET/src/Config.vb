@@ -91,42 +91,42 @@ Public Module Config
         NonValido = NONE
         T201S6001 = S6001
 
-        ' Devices read and written by register layout only (AsyncOp.AggiornaDatiModulo): no
-        ' catalogue entry ships for them, so their codes follow LAST. A _V1 kind is the same code
-        ' one version up (Versione * 255 + Tipo).
-        CLM_MINI_A = 166
-        Z_TWS1 = 167
-        Z_TWS1_485 = 168
-        Z_TWS1_WIFI = 169
-        Z_TWCAN = 170
-        Z_PASS8WIFI_IO = 171
-        Z_TWS1_WIFI_H = 172
-        Z_TWS1_WIFI_IO_H = 173
-        CLM_M_CAR_P = 174
-        Z_PASS_X = 175
-        Z_PASS_X_WIFI_H = 176
-        Z_PASS_X_WIFI_IO_H = 177
-        TWS1_WIFI_IO_HS = 178
-        uMG1500x = 179
-        T201_SERIES = 180
-        Z_PASS8S = 181
-        TWS4_RTU_T201 = 182
-        PLC_VPA = 183
-        PLC_VPA_GMO = 184
-        Inverter = 185
-        Melcal = 186
-        TWS1_WIFI_IO_HSI = 187
-        TWS4IO_WIFI_DIgraySonda = 188
+        ' Names AsyncOp.AggiornaDatiModulo reads the live registers under: each stands for the
+        ' catalogue module whose registers its reads cover. A _V1 kind is the same code one version
+        ' up (Versione * 255 + Tipo). The kinds that read nothing have no catalogue entry and follow LAST.
+        CLM_MINI_A = ZDAQPID
+        Z_TWS1 = ZC16DI8DO
+        Z_TWS1_485 = ZC24DO
+        Z_TWS1_WIFI = ZC24DI
+        Z_TWCAN = S401s
+        Z_PASS8WIFI_IO = ZDIO
+        Z_TWS1_WIFI_H = ZDIN
+        Z_TWS1_WIFI_IO_H = 255 + ZDIN
+        CLM_M_CAR_P = Z10DIN
+        Z_PASS_X = ZDOUT
+        Z_PASS_X_WIFI_H = Z10DOUT
+        Z_PASS_X_WIFI_IO_H = Z8AI
+        TWS1_WIFI_IO_HS = ZDAQ
+        uMG1500x = Z3AO
+        T201_SERIES = Z4AI
+        Z_PASS8S = Z4TC
+        TWS4_RTU_T201 = ZPID
+        PLC_VPA = Z4RTD2
+        PLC_VPA_GMO = Z4RTD2SI
+        Inverter = Z8TC
+        Melcal = Z203
+        TWS1_WIFI_IO_HSI = Z204
+        TWS4IO_WIFI_DIgraySonda = Z4DI2AI2DO
         TWS4IO_WIFI_1T = 189
-        MilleGB = 190
-        Modbus_ID16_WiFi = 191
-        miniDPX234 = 192
-        miniPLC = 193
-        MiniPLC_V2 = 194
-        miniPLC_WIFI_HS = 195
-        uMG2000_Arg = 196
-        Inverter_TPG = 197
-        PASSX_TWS4 = 198
+        MilleGB = 255 + Z4DI2AI2DO_1
+        Modbus_ID16_WiFi = Z5DI2DO
+        miniDPX234 = Z203_1
+        miniPLC = ZSG
+        MiniPLC_V2 = ZSG2
+        miniPLC_WIFI_HS = T201DCHxxxM
+        uMG2000_Arg = T201DCHxxxMU
+        Inverter_TPG = S203TAD
+        PASSX_TWS4 = Z8NTC
         Z8NTBF_3x0_10V = 199
         Z8NTBF_3x20ma = 200
         Z8NTBF_3x4_20ma = 201
@@ -416,6 +416,7 @@ Public Module Config
     ''' <summary>
     ''' Kind of project. ZNET and ZNETIO are the two kinds this version creates and saves; the
     ''' other names are the kinds the project wizards and the main form tell apart, after them.
+    ''' WizTWS5 is the main form's name of the I/O project, whose modules its TWS5 wizard sets up.
     ''' </summary>
     Public Enum TipiProgetto As Integer
         ZNET
@@ -423,7 +424,7 @@ Public Module Config
         ProgettoZnet = ZNET
         TWS
         TWS5
-        WizTWS5
+        WizTWS5 = ZNETIO
         PLC
         CPU
         RTU

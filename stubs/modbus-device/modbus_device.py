@@ -12,9 +12,11 @@ Function codes: 1, 2 (bits), 3, 4 (registers; input and holding registers share 
 
 Usage: modbus_device.py PORT [SEED.json] [--durata SECONDS]
   PORT 0 picks a free port. The first line on stdout is "pronto 127.0.0.1:<port>".
-  SEED.json: {"moduli": [{"indirizzo": 3, "registri": {"0": 1792, "1": 1283}, "bit": {"0": 1}}]}
+  SEED.json: {"moduli": [{"indirizzo": 3, "registri": {"0": 1792, "1": 1283}, "bit": {"0": 1}, "stato": 15}]}
   with register/bit addresses as on the wire (0-based); register 0 is a module's identification
   (type in the high byte, firmware version in the low byte). Without a seed, unit 1 is empty.
+  As the modules do, a configuration written at register + 64 takes effect at the reset, a write to
+  the status register "stato": each register written at a + 64 since the last reset is then read at a.
   The slave stops by itself after --durata seconds (default 120), or when killed.
 """
 import json
@@ -28,7 +30,17 @@ lock = threading.Lock()
 
 
 def nuovo_banco():
-    return {"reg": [0] * 65536, "bit": bytearray(65536)}
+    return {"reg": [0] * 65536, "bit": bytearray(65536), "stato": None, "eeprom": set()}
+
+
+def scritto(b, ind):
+    """After a register write: note an EEPROM image register, or load the image at a reset."""
+    if ind >= 64:
+        b["eeprom"].add(ind)
+    elif ind == b["stato"]:
+        for a in b["eeprom"]:
+            b["reg"][a - 64] = b["reg"][a]
+        b["eeprom"].clear()
 
 
 def carica(percorso):
@@ -40,6 +52,8 @@ def carica(percorso):
             b["reg"][int(a)] = int(v) & 0xFFFF
         for a, v in m.get("bit", {}).items():
             b["bit"][int(a)] = 1 if int(v) else 0
+        if "stato" in m:
+            b["stato"] = int(m["stato"])
 
 
 def errore(fc, codice):
@@ -72,6 +86,7 @@ def esegui(b, pdu):
             b["bit"][ind] = 1 if v else 0
         else:
             b["reg"][ind] = v
+            scritto(b, ind)
         return bytes(pdu[:5])
     if fc in (15, 16):
         ind, n, nb = struct.unpack(">HHB", pdu[1:6])
@@ -82,6 +97,7 @@ def esegui(b, pdu):
         for i in range(n):
             if fc == 16:
                 b["reg"][ind + i] = struct.unpack(">H", pdu[6 + 2 * i:8 + 2 * i])[0]
+                scritto(b, ind + i)
             else:
                 b["bit"][ind + i] = (pdu[6 + i // 8] >> (i % 8)) & 1
         return struct.pack(">BHH", fc, ind, n)

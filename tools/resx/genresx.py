@@ -86,7 +86,12 @@ OVERRIDES = {
         'txtTimeoutTCP.Text': '3000', 'txtTimeoutTCP4.Text': '3000', 'txtTimeout4.Text': '500',
         'txtIndirizzoTCP.Text': '127.0.0.1', 'txtIndirizzoTCP4.Text': '127.0.0.1',
         # the pages sit between the wizard's 130 header and 86 button panel: room for the tallest page (pgSetting4)
-        '$this.ClientSize': ('size', '438, 600')},
+        '$this.ClientSize': ('size', '438, 600'),
+        # the name starts empty, which the name check refuses: the buttons it enables start disabled
+        'btnProjectIO.Enabled': ('bool', 'False'), 'btnProjectCPU.Enabled': ('bool', 'False')},
+    ('008_ZNET', 'ZNET.Finestre.frmSalvaConNome.resources'): {'btnOK.Enabled': ('bool', 'False')},
+    # three panes side by side: wider than most of the screen, so it opens centred on it
+    ('010_ZNET', 'ZNET.Finestre.frmDownloadAvanzato.resources'): {'$this.StartPosition': ('start', 'CenterScreen')},
     # the code hides the master port on CPU projects and lifts gb4 and the bottom edge by its height:
     # master and gb4 are the only controls under the top row
     ('008_ZNET', 'ZNET.Finestre.frmSetCOM.resources'): {
@@ -622,16 +627,18 @@ class Layout:
         if ptype == 'TableLayoutPanel':
             cols = max([c.cell[0] for c in vis if c.cell] + [0]) + 1
             rows = max([c.cell[1] for c in vis if c.cell] + [0]) + 1
-            cw, rh = 0, 0
+            # each column as wide as its widest cell, each row as tall as its tallest one
+            cw, rh = [0] * cols, [0] * rows
             for c in vis:
                 w, h = self.natural(c)
-                cw, rh = max(cw, w), max(rh, h)
+                x, y = c.cell or (0, 0)
+                cw[x], rh[y] = max(cw[x], w), max(rh[y], h)
                 self.set(c, 'Size', 'size', '%d, %d' % (w, h))
                 self.caption(c)
             if pctl:
                 self.set(pctl, 'ColumnCount', 'int', str(cols))
                 self.set(pctl, 'RowCount', 'int', str(rows))
-            return cols * (cw + 6) + 6, rows * (rh + 6) + 6
+            return sum(cw) + 6 * cols + 6, sum(rh) + 6 * rows + 6
         if ptype in PAGED:
             # tab pages, wizard pages, navigation panes: the owner sizes them, one shows at a time
             w, h = 200, 100
@@ -641,6 +648,9 @@ class Layout:
                 self.caption(c)
                 if ptype != 'TabControl' and c.short not in ('TabPage',):
                     self.set(c, 'Dock', 'dock', 'Fill')
+            if ptype == 'Wizard':
+                # Landador's wizard shows its pages between a 130 high header and an 86 high button panel
+                return max(w + 10, 456), h + 130 + 86
             return w + 10, h + 30
         fixed = [c for c in vis if c.applied is None or 'Location' in c.code or 'Dock' in c.code]
         free = [c for c in vis if c not in fixed]
@@ -1133,13 +1143,13 @@ ABBR = {'err': 'Errore', 'msg': 'Messaggio', 'num': 'Numero', 'desc': 'Descrizio
         'vars': 'Variabili', 'dom': 'Domanda', 'ana': 'Analogico', 'dig': 'Digitale'}
 
 
-def png_blank(w=16, h=16):
+def png_blank(w=16, h=16, rgba=(0, 0, 0, 0)):
     import zlib
     import struct
 
     def chunk(tag, data):
         return struct.pack('>I', len(data)) + tag + data + struct.pack('>I', zlib.crc32(tag + data) & 0xffffffff)
-    raw = b''.join(b'\x00' + b'\x00' * (4 * w) for _ in range(h))
+    raw = b''.join(b'\x00' + bytes(rgba) * w for _ in range(h))
     return (b'\x89PNG\r\n\x1a\n' + chunk(b'IHDR', struct.pack('>IIBBBBB', w, h, 8, 6, 0, 0, 0)) +
             chunk(b'IDAT', zlib.compress(raw, 9)) + chunk(b'IEND', b''))
 
@@ -1156,6 +1166,11 @@ BYTES_MIME = 'application/x-microsoft.net.object.bytearray.base64'
 BLANK = {'Bitmap': ('System.Drawing.Bitmap, System.Drawing', base64.b64encode(png_blank()).decode('ascii')),
          'Image': ('System.Drawing.Bitmap, System.Drawing', base64.b64encode(png_blank()).decode('ascii')),
          'Icon': ('System.Drawing.Icon, System.Drawing', base64.b64encode(ico_blank()).decode('ascii'))}
+# the module tiles (ButtonModulo) take their width from these pictures: the 46x175 panel their labels sit on,
+# a plain fill under the white type name
+for _key, _rgba in (('ModuloDratefen', (22, 108, 203, 255)), ('ModuloUser', (96, 96, 96, 255))):
+    OVERRIDES.setdefault(('008_ZNET', 'ZNET.AppRes.resources'), {})[_key] = (
+        (BLANK['Bitmap'][0], BYTES_MIME), base64.b64encode(png_blank(46, 175, _rgba)).decode('ascii'))
 
 
 def split_args(text):

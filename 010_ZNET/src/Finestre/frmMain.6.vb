@@ -290,6 +290,8 @@ Namespace Finestre
             p.Dispose()
 
             mPulsanti.RemoveAt(mPulsanti.Count - 1)
+            ' The last "Elimina modulo" entry goes with the last button; AggiornaModuli relabels the rest.
+            miEliminaModulo.DropDownItems.RemoveAt(miEliminaModulo.DropDownItems.Count - 1)
         End Sub
 
         Public Sub EliminaModuloRTU()
