@@ -7,7 +7,8 @@ Imports ZNET
 Imports ZNET.Moduli
 
 ''' <summary>
-''' The module jobs of the module page (read and write a module's configuration) run by AsyncOp
+''' The module jobs of the module page (read and write a module's configuration, poll its live
+''' readings on the Test tab) run by AsyncOp
 ''' against the Modbus TCP stand-in of stubs/modbus-device, seeded with a Z4AI at address 3
 ''' (stubs/modbus-device/z4ai.json). The communication settings point the line at 127.0.0.1.
 ''' </summary>
@@ -38,7 +39,7 @@ Public Class ModuloDeviceTests
     End Sub
 
     <Fact>
-    Public Sub Z4AI_LeggiEScriviConfigurazioneSuModbusTcp()
+    Public Sub Z4AI_LeggiScriviConfigurazioneELetturaDatiSuModbusTcp()
         ' The program's start loads the settings first; the line settings are changed after it.
         If Config.Costante Is Nothing Then Config.Init(True)
         Dim psi As New ProcessStartInfo("/usr/bin/python3", """" & percorsoStub("modbus_device.py") & """ 0 """ & percorsoStub("z4ai.json") & """ --durata 60")
@@ -109,6 +110,23 @@ Public Class ModuloDeviceTests
                 op.SerialPort.Disconnetti()
                 Assert.Equal(esterno.Registri(Z4AI.NReg.STATUS).Valore, stato(0))
                 Assert.NotEqual(CShort(0), stato(0))
+
+                ' The reset loads the written configuration: a new read shows it.
+                attendi(op, Sub() op.BeginReadConfigModulo(esterno, esterno.GetNewModulo))
+                Dim riletto As Z4AI = DirectCast(op.ModuloResult, Z4AI)
+                Assert.True(riletto.ParityAttiva)
+                Assert.Equal(CShort(15000), riletto.Registri(Z4AI.NReg.FSCALE1).Valore)
+                Assert.Equal(CShort(9), riletto.Registri(Z4AI.NReg.INFILT1).Valore)
+
+                ' The Test page polls the live readings, STATUS to UCH4, and sees them change.
+                attendi(op, Sub() op.BeginAggiornaDatiModulo2(esterno, esterno.GetNewModulo))
+                Assert.Equal(CShort(812), op.ModuloResult.Registri(Z4AI.NReg.NCH1).Valore)
+                Assert.Equal(CShort(1), op.ModuloResult.Registri(Z4AI.NReg.UCH4).Valore)
+                op.SerialPort.ScriviRegistro(3, Z4AI.NReg.NCH1 + 1, 1234)
+                op.SerialPort.Disconnetti()
+                attendi(op, Sub() op.BeginAggiornaDatiModulo2(esterno, esterno.GetNewModulo))
+                Assert.Equal(CShort(1234), op.ModuloResult.Registri(Z4AI.NReg.NCH1).Valore)
+                Assert.True(errori.Count = 0, String.Join("; ", errori))
             End Using
         Finally
             Config.IsModbusTCP = eraTcp

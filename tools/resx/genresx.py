@@ -90,6 +90,9 @@ OVERRIDES = {
         # the name starts empty, which the name check refuses: the buttons it enables start disabled
         'btnProjectIO.Enabled': ('bool', 'False'), 'btnProjectCPU.Enabled': ('bool', 'False')},
     ('008_ZNET', 'ZNET.Finestre.frmSalvaConNome.resources'): {'btnOK.Enabled': ('bool', 'False')},
+    # the trees wait hidden in the module strip until addNavigationPane moves them into a pane and shows them
+    ('010_ZNET', 'ZNET.Finestre.frmMain.resources'): {
+        k + '.Visible': ('bool', 'False') for k in ('tvFile', 'tvVariabili', 'tvTelecontrollo')},
     # three panes side by side: wider than most of the screen, so it opens centred on it
     ('010_ZNET', 'ZNET.Finestre.frmDownloadAvanzato.resources'): {'$this.StartPosition': ('start', 'CenterScreen')},
     # the code hides the master port on CPU projects and lifts gb4 and the bottom edge by its height:
@@ -1043,6 +1046,9 @@ class Layout:
         scroll = False
         if w > 1180 or h > 760:
             w, h, scroll = min(w, 1180), min(h, 760), True
+        if re.match(r'ctl\w+_Test$', d.cls) and not is_form:
+            # a module's test page fills the Test tab of ctlModulo, shorter than its column of readings
+            scroll = True
         if this.applied:
             if is_form:
                 if 'ClientSize' not in this.code and 'Size' not in this.code:
