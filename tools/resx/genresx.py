@@ -1172,8 +1172,8 @@ BYTES_MIME = 'application/x-microsoft.net.object.bytearray.base64'
 BLANK = {'Bitmap': ('System.Drawing.Bitmap, System.Drawing', base64.b64encode(png_blank()).decode('ascii')),
          'Image': ('System.Drawing.Bitmap, System.Drawing', base64.b64encode(png_blank()).decode('ascii')),
          'Icon': ('System.Drawing.Icon, System.Drawing', base64.b64encode(ico_blank()).decode('ascii'))}
-# the module tiles (ButtonModulo) take their width from these pictures: the 46x175 panel their labels sit on,
-# a plain fill under the white type name
+# the module tiles (ButtonModulo) take their width from these pictures: the 46x175 panel their type name and
+# address sit on, in a plain fill
 for _key, _rgba in (('ModuloDratefen', (22, 108, 203, 255)), ('ModuloUser', (96, 96, 96, 255))):
     OVERRIDES.setdefault(('008_ZNET', 'ZNET.AppRes.resources'), {})[_key] = (
         (BLANK['Bitmap'][0], BYTES_MIME), base64.b64encode(png_blank(46, 175, _rgba)).decode('ascii'))
