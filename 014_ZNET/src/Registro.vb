@@ -330,6 +330,15 @@ End Class
         End Get
     End Property
 
+    ''' <summary>
+    ''' The register at index, the same as Item(index).
+    ''' </summary>
+    Public ReadOnly Property Registro(ByVal index As Integer) As Registro
+        Get
+            Return Item(index)
+        End Get
+    End Property
+
     Public Function IndexOf(ByVal r As Registro) As Integer
         Return InnerList.IndexOf(r)
     End Function
