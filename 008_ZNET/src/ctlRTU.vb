@@ -1,6 +1,7 @@
 Imports ZNET.Config
 Imports ZNET.TestiNs
 Imports ZNET.Moduli
+Imports Landador.Utils
 
 Public Class ctlRTU
     Implements IctlModulo
@@ -65,7 +66,7 @@ Public Class ctlRTU
     <ComponentModel.Browsable(False), _
 ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Hidden), _
     ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Never)> _
-Public ReadOnly Property OpAsincrona() As AsyncOp Implements IctlModulo.OpAsincrona
+Public ReadOnly Property OpAsincrona() As AsyncOp
         Get
             ' There are no asynchronous operations in the designer, so Nothing is returned there.
             If Me.DesignMode Then Return Nothing
@@ -141,7 +142,7 @@ Public ReadOnly Property OpAsincrona() As AsyncOp Implements IctlModulo.OpAsincr
         ' CtlToModulo.
         Dim temp As Modulo = mModulo.GetNewModulo
         CtlToModulo(temp)
-        Me.OpAsincrona.BeginWriteConfigModulo(mModulo, temp, 0, False)
+        Me.OpAsincrona.BeginWriteConfigModulo(mModulo, temp)
     End Sub
 
     Private Sub btnLeggiConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeggiConfig.Click

@@ -8,6 +8,7 @@ Imports C1.Win.C1List
 Imports Landador.Controlli
 Imports ZNET.Strumenti
 Imports ZNET.Moduli
+Imports Landador.Utils
 
 Partial Public Class ctlRTU2
     Implements IctlModulo
@@ -65,7 +66,7 @@ Partial Public Class ctlRTU2
     End Sub
 
     <Browsable(False), EditorBrowsable(EditorBrowsableState.Never), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
-Public ReadOnly Property OpAsincrona() As AsyncOp Implements IctlModulo.OpAsincrona
+Public ReadOnly Property OpAsincrona() As AsyncOp
         Get
             ' At design time this returns Nothing, so the designer never reaches Config.
             If Me.DesignMode Then
@@ -141,7 +142,7 @@ Public ReadOnly Property OpAsincrona() As AsyncOp Implements IctlModulo.OpAsincr
         Dim m As Moduli.Modulo = mModulo.GetNewModulo
 
         CtlToModulo(m)
-        OpAsincrona.BeginWriteConfigModulo(mModulo, m, 0, False)
+        OpAsincrona.BeginWriteConfigModulo(mModulo, m)
     End Sub
     Private Sub btnLeggiConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeggiConfig.Click
         Dim m As Moduli.Modulo = mModulo.GetNewModulo

@@ -1,3 +1,4 @@
+Imports ZNET.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlRTU2_Test
     Inherits System.Windows.Forms.UserControl
@@ -26,10 +27,10 @@ Partial Class ctlRTU2_Test
         Me.Label10 = New System.Windows.Forms.Label
         Me.Output1 = New System.Windows.Forms.NumericUpDown
         Me.GroupBox3 = New System.Windows.Forms.GroupBox
-        Me.Uscita4 = New ZNET.CheckBoxONOFF
-        Me.Uscita3 = New ZNET.CheckBoxONOFF
-        Me.Uscita2 = New ZNET.CheckBoxONOFF
-        Me.Uscita1 = New ZNET.CheckBoxONOFF
+        Me.Uscita4 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Uscita3 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Uscita2 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Uscita1 = New ZNET.Controlli.CheckBoxONOFF
         Me.Label23 = New System.Windows.Forms.Label
         Me.Label24 = New System.Windows.Forms.Label
         Me.Label25 = New System.Windows.Forms.Label
@@ -41,20 +42,20 @@ Partial Class ctlRTU2_Test
         Me.lblValore2 = New System.Windows.Forms.Label
         Me.lblValore1 = New System.Windows.Forms.Label
         Me.gbIngressi = New System.Windows.Forms.GroupBox
-        Me.Ingresso8 = New ZNET.CheckBoxONOFF
-        Me.Ingresso7 = New ZNET.CheckBoxONOFF
-        Me.Ingresso6 = New ZNET.CheckBoxONOFF
+        Me.Ingresso8 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Ingresso7 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Ingresso6 = New ZNET.Controlli.CheckBoxONOFF
         Me.Label14 = New System.Windows.Forms.Label
         Me.Label15 = New System.Windows.Forms.Label
         Me.Label16 = New System.Windows.Forms.Label
         Me.Label17 = New System.Windows.Forms.Label
         Me.Label18 = New System.Windows.Forms.Label
         Me.Label19 = New System.Windows.Forms.Label
-        Me.Ingresso5 = New ZNET.CheckBoxONOFF
-        Me.Ingresso4 = New ZNET.CheckBoxONOFF
-        Me.Ingresso3 = New ZNET.CheckBoxONOFF
-        Me.Ingresso2 = New ZNET.CheckBoxONOFF
-        Me.Ingresso1 = New ZNET.CheckBoxONOFF
+        Me.Ingresso5 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Ingresso4 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Ingresso3 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Ingresso2 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Ingresso1 = New ZNET.Controlli.CheckBoxONOFF
         Me.lblTot5 = New System.Windows.Forms.Label
         Me.lblTot4 = New System.Windows.Forms.Label
         Me.lblTot3 = New System.Windows.Forms.Label

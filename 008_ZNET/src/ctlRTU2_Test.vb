@@ -1,3 +1,5 @@
+Imports Landador.Extensions
+Imports ZNET.Controlli
 Public Class ctlRTU2_Test
     Implements IctlModuloTest
 
@@ -95,7 +97,7 @@ Public Class ctlRTU2_Test
                 a = Output1.Minimum
             End If
 
-            Config.SetNumericUpDownValue(Output1, a)
+            ControlExtensions.SetValue(Output1, a)
         End If
         mUsciteModificate = salvaStato
     End Sub

@@ -30,16 +30,16 @@ Partial Class ctlRTU_Test
         Me.GroupBox6 = New System.Windows.Forms.GroupBox
         Me.Label45 = New System.Windows.Forms.Label
         Me.Label43 = New System.Windows.Forms.Label
-        Me.chkValoreModem = New ZNET.UtilityZNET.CheckBoxONOFF
-        Me.chkStatoModem = New ZNET.UtilityZNET.CheckBoxONOFF
+        Me.chkValoreModem = New ZNET.Controlli.CheckBoxONOFF
+        Me.chkStatoModem = New ZNET.Controlli.CheckBoxONOFF
         Me.GroupBox5 = New System.Windows.Forms.GroupBox
         Me.Label46 = New System.Windows.Forms.Label
         Me.lblTensioneAlimentazione = New System.Windows.Forms.Label
         Me.GroupBox3 = New System.Windows.Forms.GroupBox
-        Me.Uscita4 = New ZNET.UtilityZNET.CheckBoxONOFF
-        Me.Uscita3 = New ZNET.UtilityZNET.CheckBoxONOFF
-        Me.Uscita2 = New ZNET.UtilityZNET.CheckBoxONOFF
-        Me.Uscita1 = New ZNET.UtilityZNET.CheckBoxONOFF
+        Me.Uscita4 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Uscita3 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Uscita2 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Uscita1 = New ZNET.Controlli.CheckBoxONOFF
         Me.Label23 = New System.Windows.Forms.Label
         Me.Label24 = New System.Windows.Forms.Label
         Me.Label25 = New System.Windows.Forms.Label
@@ -51,20 +51,20 @@ Partial Class ctlRTU_Test
         Me.Label22 = New System.Windows.Forms.Label
         Me.lblValore2 = New System.Windows.Forms.Label
         Me.gbIngressi = New System.Windows.Forms.GroupBox
-        Me.Ingresso8 = New ZNET.UtilityZNET.CheckBoxONOFF
-        Me.Ingresso7 = New ZNET.UtilityZNET.CheckBoxONOFF
-        Me.Ingresso6 = New ZNET.UtilityZNET.CheckBoxONOFF
+        Me.Ingresso8 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Ingresso7 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Ingresso6 = New ZNET.Controlli.CheckBoxONOFF
         Me.Label14 = New System.Windows.Forms.Label
         Me.Label15 = New System.Windows.Forms.Label
         Me.Label16 = New System.Windows.Forms.Label
         Me.Label17 = New System.Windows.Forms.Label
         Me.Label18 = New System.Windows.Forms.Label
         Me.Label19 = New System.Windows.Forms.Label
-        Me.Ingresso5 = New ZNET.UtilityZNET.CheckBoxONOFF
-        Me.Ingresso4 = New ZNET.UtilityZNET.CheckBoxONOFF
-        Me.Ingresso3 = New ZNET.UtilityZNET.CheckBoxONOFF
-        Me.Ingresso2 = New ZNET.UtilityZNET.CheckBoxONOFF
-        Me.Ingresso1 = New ZNET.UtilityZNET.CheckBoxONOFF
+        Me.Ingresso5 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Ingresso4 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Ingresso3 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Ingresso2 = New ZNET.Controlli.CheckBoxONOFF
+        Me.Ingresso1 = New ZNET.Controlli.CheckBoxONOFF
         Me.lblTot5 = New System.Windows.Forms.Label
         Me.lblTot4 = New System.Windows.Forms.Label
         Me.lblTot3 = New System.Windows.Forms.Label
@@ -642,16 +642,16 @@ Partial Class ctlRTU_Test
     Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
     Friend WithEvents Label45 As System.Windows.Forms.Label
     Friend WithEvents Label43 As System.Windows.Forms.Label
-    Friend WithEvents chkValoreModem As ZNET.UtilityZNET.CheckBoxONOFF
-    Friend WithEvents chkStatoModem As ZNET.UtilityZNET.CheckBoxONOFF
+    Friend WithEvents chkValoreModem As ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents chkStatoModem As ZNET.Controlli.CheckBoxONOFF
     Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
     Friend WithEvents Label46 As System.Windows.Forms.Label
     Friend WithEvents lblTensioneAlimentazione As System.Windows.Forms.Label
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
-    Friend WithEvents Uscita4 As ZNET.UtilityZNET.CheckBoxONOFF
-    Friend WithEvents Uscita3 As ZNET.UtilityZNET.CheckBoxONOFF
-    Friend WithEvents Uscita2 As ZNET.UtilityZNET.CheckBoxONOFF
-    Friend WithEvents Uscita1 As ZNET.UtilityZNET.CheckBoxONOFF
+    Friend WithEvents Uscita4 As ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Uscita3 As ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Uscita2 As ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Uscita1 As ZNET.Controlli.CheckBoxONOFF
     Friend WithEvents Label23 As System.Windows.Forms.Label
     Friend WithEvents Label24 As System.Windows.Forms.Label
     Friend WithEvents Label25 As System.Windows.Forms.Label
@@ -663,20 +663,20 @@ Partial Class ctlRTU_Test
     Friend WithEvents Label22 As System.Windows.Forms.Label
     Friend WithEvents lblValore2 As System.Windows.Forms.Label
     Friend WithEvents gbIngressi As System.Windows.Forms.GroupBox
-    Friend WithEvents Ingresso8 As ZNET.UtilityZNET.CheckBoxONOFF
-    Friend WithEvents Ingresso7 As ZNET.UtilityZNET.CheckBoxONOFF
-    Friend WithEvents Ingresso6 As ZNET.UtilityZNET.CheckBoxONOFF
+    Friend WithEvents Ingresso8 As ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Ingresso7 As ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Ingresso6 As ZNET.Controlli.CheckBoxONOFF
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents Label15 As System.Windows.Forms.Label
     Friend WithEvents Label16 As System.Windows.Forms.Label
     Friend WithEvents Label17 As System.Windows.Forms.Label
     Friend WithEvents Label18 As System.Windows.Forms.Label
     Friend WithEvents Label19 As System.Windows.Forms.Label
-    Friend WithEvents Ingresso5 As ZNET.UtilityZNET.CheckBoxONOFF
-    Friend WithEvents Ingresso4 As ZNET.UtilityZNET.CheckBoxONOFF
-    Friend WithEvents Ingresso3 As ZNET.UtilityZNET.CheckBoxONOFF
-    Friend WithEvents Ingresso2 As ZNET.UtilityZNET.CheckBoxONOFF
-    Friend WithEvents Ingresso1 As ZNET.UtilityZNET.CheckBoxONOFF
+    Friend WithEvents Ingresso5 As ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Ingresso4 As ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Ingresso3 As ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Ingresso2 As ZNET.Controlli.CheckBoxONOFF
+    Friend WithEvents Ingresso1 As ZNET.Controlli.CheckBoxONOFF
     Friend WithEvents lblTot5 As System.Windows.Forms.Label
     Friend WithEvents lblTot4 As System.Windows.Forms.Label
     Friend WithEvents lblTot3 As System.Windows.Forms.Label

@@ -2,6 +2,7 @@ Imports ZNET.Moduli
 Imports ZNET.Risorse
 Imports Landador.Utils
 Imports Landador.MCLog
+Imports Landador.Extensions
 
 Public Class ctlRTU_Test
     Implements IctlModuloTest
@@ -80,7 +81,7 @@ Public ReadOnly Property OpAsincrona() As AsyncOp
         For i = 0 To 7
             ' Like the other loops, this walks controls with GetNextControl, so it depends on the
             ' tab order of consecutive fields.
-            CType(c, Label).Text = mr.Registri(M_RTU_RD_INGRESSI2.DI8_Counter + i).ValoreUnsigned.ToString
+            CType(c, Label).Text = mr.Registri(RTU1.NReg.MIS_DI1 + i).ValoreUnsigned.ToString
             c = GetNextControl(c, True)
         Next
         'aggiorno  uscite
@@ -93,17 +94,17 @@ Public ReadOnly Property OpAsincrona() As AsyncOp
         End If
 
         'Aggiorno Ingressi Counter
-        lblValore1.Text = mr.Registri(M_RTU_RD_COUNTERS.IA1_2).Valore.ToString
-        lblValore2.Text = mr.Registri(M_RTU_RD_COUNTERS.IA2_2).Valore.ToString
+        lblValore1.Text = mr.Registri(RTU1.NReg.MIS_AI1).Valore.ToString
+        lblValore2.Text = mr.Registri(RTU1.NReg.MIS_AI2).Valore.ToString
 
         'aggiorno out1
         If Not mUsciteModificate Then
-            Dim val1 As Short = mr.Registri(M_RTU_WR_USCITE.CmdWord).Valore
+            Dim val1 As Short = mr.Registri(RTU1.NReg.VAL_PWM).Valore
             ' Any value outside Minimum..Maximum is replaced with Minimum, because
             ' NumericUpDown.Value rejects values out of range.
             If val1 < CInt(Output1.Minimum) Then val1 = CInt(Output1.Minimum)
             If val1 > CInt(Output1.Maximum) Then val1 = CInt(Output1.Minimum)
-            Config.SetNumericUpDownValue(Me.Output1, val1)
+            ControlExtensions.SetValue(Me.Output1, val1)
 
         End If
 

@@ -1,3 +1,5 @@
+Imports Landador.Utils
+Imports Landador.Extensions
 Public Class ctlS203T
     Inherits System.Windows.Forms.UserControl
     Implements IctlModulo
@@ -17,9 +19,9 @@ Public Class ctlS203T
         mModulo = m
 
         'Carico le combo
-        Config.SetDataSourceCombo(Me.cmbBaudRate, Config.Tabelle.Baudrate)
-        Config.SetDataSourceCombo(Me.cmbFaseRitrasmessa, Config.TabLingua.S203T_FaseRit)
-        Config.SetDataSourceCombo(Me.cmbTA, Config.TabLingua.S203T_TA)
+        ControlUtils.SetDataSourceCombo(Me.cmbBaudRate, Config.Tabelle.Baudrate)
+        ControlUtils.SetDataSourceCombo(Me.cmbFaseRitrasmessa, Config.TabLingua.S203T_FaseRit)
+        ControlUtils.SetDataSourceCombo(Me.cmbTA, Config.TabLingua.S203T_TA)
 
         Me.cmbBaudRate.Enabled = Not mTws.Opzioni.BloccoBaudrate
         ' The combos must be loaded first, because ModuloToCtl selects their entries by value.
@@ -47,11 +49,11 @@ Public Class ctlS203T
         mod2.RitardoComunicazione = Me.txtRitardoComunicazione.Value
         ' Any radio state other than None or Even is stored as odd parity, including none checked.
         If rbNessuna.Checked = True Then
-            mod2.Parità = Moduli.Modulo.enuParity.NoParity
+            mod2.Parità = ParitySeriale.Nessuna
         ElseIf rbPari.Checked = True Then
-            mod2.Parità = Moduli.Modulo.enuParity.EvenParity
+            mod2.Parità = ParitySeriale.Pari
         Else
-            mod2.Parità = Moduli.Modulo.enuParity.OddParity
+            mod2.Parità = ParitySeriale.Dispari
         End If
 
         mod2.FaseRitrasmessa = Me.cmbFaseRitrasmessa.SelectedValue
@@ -65,16 +67,16 @@ Public Class ctlS203T
         Dim mod2 As Moduli.S203T = m
 
         cmbBaudRate.SelectedValue = mod2.BaudRate
-        Config.SetNumericUpDownValue(txtIndirizzoLetto, mod2.IndirizzoReg)
-        Config.SetNumericUpDownValue(txtRitardoComunicazione, mod2.RitardoComunicazione)
+        ControlExtensions.SetValue(txtIndirizzoLetto, mod2.IndirizzoReg)
+        ControlExtensions.SetValue(txtRitardoComunicazione, mod2.RitardoComunicazione)
 
         ' A parity value outside these three leaves the radio buttons as they were.
         Select Case mod2.Parità
-            Case Moduli.Modulo.enuParity.NoParity
+            Case ParitySeriale.Nessuna
                 rbNessuna.Checked = True
-            Case Moduli.Modulo.enuParity.EvenParity
+            Case ParitySeriale.Pari
                 rbPari.Checked = True
-            Case Moduli.Modulo.enuParity.OddParity
+            Case ParitySeriale.Dispari
                 rbDispari.Checked = True
         End Select
 
@@ -87,9 +89,9 @@ Public Class ctlS203T
             cmbTA.SelectedValue = 0
         End If
 
-        Config.SetNumericUpDownValue(txtRapportoSpire, CDec(mod2.RapportoSpireTA))
-        Config.SetNumericUpDownValue(txtHI_T, CDec(mod2.ValoreMassimoRitrasmesso))
-        Config.SetNumericUpDownValue(txtLO_T, CDec(mod2.ValoreMinimoRitrasmesso))
+        ControlExtensions.SetValue(txtRapportoSpire, CDec(mod2.RapportoSpireTA))
+        ControlExtensions.SetValue(txtHI_T, CDec(mod2.ValoreMassimoRitrasmesso))
+        ControlExtensions.SetValue(txtLO_T, CDec(mod2.ValoreMinimoRitrasmesso))
 
         chkCompensazione.Checked = mod2.IsFreqCompensata
     End Sub
@@ -128,7 +130,7 @@ Public Class ctlS203T
         ' The form values go into a fresh module, and the current one is passed alongside it for
         ' the write.
         CtlToModulo(newMod)
-        OpAsincrona.BeginWriteConfigModulo(mModulo, newMod, &H40, True)
+        OpAsincrona.BeginWriteConfigModulo(mModulo, newMod)
 
     End Sub
 

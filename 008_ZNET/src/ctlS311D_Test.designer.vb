@@ -1,3 +1,4 @@
+Imports ZNET.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlS311D_Test
     Inherits System.Windows.Forms.UserControl
@@ -28,19 +29,19 @@ Partial Class ctlS311D_Test
         Me.lblMisFreq = New System.Windows.Forms.Label
         Me.Label58 = New System.Windows.Forms.Label
         Me.lblValoreTot = New System.Windows.Forms.Label
-        Me.ledAllarme1 = New ZNET.Led
+        Me.ledAllarme1 = New ZNET.Controlli.Led
         Me.Label24 = New System.Windows.Forms.Label
-        Me.ledAllarme2 = New ZNET.Led
+        Me.ledAllarme2 = New ZNET.Controlli.Led
         Me.Label25 = New System.Windows.Forms.Label
-        Me.ledFuoriRangeAlto = New ZNET.Led
+        Me.ledFuoriRangeAlto = New ZNET.Controlli.Led
         Me.Label22 = New System.Windows.Forms.Label
-        Me.ledFreqTooHigh = New ZNET.Led
+        Me.ledFreqTooHigh = New ZNET.Controlli.Led
         Me.Label5 = New System.Windows.Forms.Label
-        Me.ledErroreEEPROM = New ZNET.Led
+        Me.ledErroreEEPROM = New ZNET.Controlli.Led
         Me.Label4 = New System.Windows.Forms.Label
-        Me.ledPredittoreAttivato = New ZNET.Led
+        Me.ledPredittoreAttivato = New ZNET.Controlli.Led
         Me.Label14 = New System.Windows.Forms.Label
-        Me.ledAvariaTotalizzatore = New ZNET.Led
+        Me.ledAvariaTotalizzatore = New ZNET.Controlli.Led
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
         Me.lblValoreDisplay = New System.Windows.Forms.Label

@@ -1,3 +1,4 @@
+Imports ZNET.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ctlS311_Test
     Inherits System.Windows.Forms.UserControl
@@ -44,26 +45,26 @@ Partial Class ctlS311_Test
         Me.lblMisPT100 = New System.Windows.Forms.Label
         Me.Label49 = New System.Windows.Forms.Label
         Me.lblMisTermocoppia = New System.Windows.Forms.Label
-        Me.ledAllarme1 = New ZNET.Led
+        Me.ledAllarme1 = New ZNET.Controlli.Led
         Me.Label24 = New System.Windows.Forms.Label
-        Me.ledAllarme2 = New ZNET.Led
+        Me.ledAllarme2 = New ZNET.Controlli.Led
         Me.Label25 = New System.Windows.Forms.Label
-        Me.ledFuoriRangeAlto = New ZNET.Led
+        Me.ledFuoriRangeAlto = New ZNET.Controlli.Led
         Me.Label22 = New System.Windows.Forms.Label
-        Me.ledFuoriRangeBasso = New ZNET.Led
+        Me.ledFuoriRangeBasso = New ZNET.Controlli.Led
         Me.Label23 = New System.Windows.Forms.Label
-        Me.ledAvariaTermometroInit = New ZNET.Led
+        Me.ledAvariaTermometroInit = New ZNET.Controlli.Led
         Me.Label5 = New System.Windows.Forms.Label
-        Me.ledErroreEEPROM = New ZNET.Led
+        Me.ledErroreEEPROM = New ZNET.Controlli.Led
         Me.Label4 = New System.Windows.Forms.Label
-        Me.ledAvariaTermometro = New ZNET.Led
+        Me.ledAvariaTermometro = New ZNET.Controlli.Led
         Me.Label14 = New System.Windows.Forms.Label
-        Me.ledAvariaIntegratore = New ZNET.Led
+        Me.ledAvariaIntegratore = New ZNET.Controlli.Led
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label6 = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
         Me.Label21 = New System.Windows.Forms.Label
-        Me.ledBurnOut = New ZNET.Led
+        Me.ledBurnOut = New ZNET.Controlli.Led
         Me.lblValoreDisplay = New System.Windows.Forms.Label
         Me.lblMisPotenziometro = New System.Windows.Forms.Label
         Me.gbIngressi.SuspendLayout()

@@ -1,3 +1,4 @@
+Imports ZNET.Controlli
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmS401Funzioni
     Inherits System.Windows.Forms.Form
@@ -69,7 +70,7 @@ Partial Class frmS401Funzioni
         Me.chkHI_HYST_ENABLED = New System.Windows.Forms.CheckBox
         Me.lblDataType = New System.Windows.Forms.Label
         Me.LabelEx8 = New Landador.Controlli.LabelEx
-        Me.RecordSelector = New ZNET.RecordSelector
+        Me.RecordSelector = New ZNET.Controlli.RecordSelector
         Me.btnSpecialChar = New System.Windows.Forms.Button
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.gbOffset.SuspendLayout()
@@ -430,7 +431,7 @@ Partial Class frmS401Funzioni
         resources.ApplyResources(Me.RecordSelector, "RecordSelector")
         Me.RecordSelector.Name = "RecordSelector"
         Me.RecordSelector.ShowRefreshButton = False
-        Me.RecordSelector.TipoImmagini = ZNET.RecordSelector.ImageType.Color
+        Me.RecordSelector.TipoImmagini = ZNET.Controlli.RecordSelector.ImageType.Color
         '
         'btnSpecialChar
         '

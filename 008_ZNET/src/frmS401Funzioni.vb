@@ -2,6 +2,8 @@ Imports System.ComponentModel
 Imports ZNET.DS
 Imports ZNET.BLS
 Imports ZNET.TestiNs
+Imports Landador.Utils
+Imports ZNET.Controlli
 
 Public Class frmS401Funzioni
 
@@ -49,7 +51,7 @@ Public Class frmS401Funzioni
 
         Me.Icon = Res.CommonRes.IconZNET
 
-        Config.SetDataSourceCombo(cmbOperationCode, Config.TabLingua.S401_Funzioni)
+        ControlUtils.SetDataSourceCombo(cmbOperationCode, Config.TabLingua.S401_Funzioni)
         Config.CaricaCombo(cmbCifreDecimali, Config.TabLingua.S401_Cifre)
 
         ' preparo il bindingSource
@@ -465,13 +467,13 @@ Public Class frmS401Funzioni
             oper = Config.Tabelle.S401_OP.FindByID(opCode)
 
             If oper.IsBool Then
-                Config.SetDataSourceCombo(cmbInputID1, mDS.InputID1_Bool)
-                Config.SetDataSourceCombo(cmbInputID2, mDS.InputID2_Bool)
-                Config.SetDataSourceCombo(cmbInputID3, mDS.InputID3_Bool)
+                ControlUtils.SetDataSourceCombo(cmbInputID1, mDS.InputID1_Bool)
+                ControlUtils.SetDataSourceCombo(cmbInputID2, mDS.InputID2_Bool)
+                ControlUtils.SetDataSourceCombo(cmbInputID3, mDS.InputID3_Bool)
             Else
-                Config.SetDataSourceCombo(cmbInputID1, mDS.InputID1_Int)
-                Config.SetDataSourceCombo(cmbInputID2, mDS.InputID2_Int)
-                Config.SetDataSourceCombo(cmbInputID3, mDS.InputID3_Int)
+                ControlUtils.SetDataSourceCombo(cmbInputID1, mDS.InputID1_Int)
+                ControlUtils.SetDataSourceCombo(cmbInputID2, mDS.InputID2_Int)
+                ControlUtils.SetDataSourceCombo(cmbInputID3, mDS.InputID3_Int)
             End If
 
             ' For a boolean output, the scaling radios are relabelled as logic polarity: Int32

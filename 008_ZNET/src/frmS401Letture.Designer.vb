@@ -60,7 +60,7 @@ Partial Class frmS401Letture
         Me.txtScale = New C1.Win.C1Input.C1NumericEdit()
         Me.btnSpecialChar = New System.Windows.Forms.Button()
         Me.mDS = New ZNET.dsS401()
-        Me.RecordSelector = New ZNET.RecordSelector()
+        Me.RecordSelector = New ZNET.Controlli.RecordSelector()
         Me.chkS401_Avanzato = New System.Windows.Forms.CheckBox()
         Me.gbVariabile.SuspendLayout()
         Me.gbOrdinamento.SuspendLayout()
@@ -385,7 +385,7 @@ Partial Class frmS401Letture
         resources.ApplyResources(Me.RecordSelector, "RecordSelector")
         Me.RecordSelector.Name = "RecordSelector"
         Me.RecordSelector.ShowRefreshButton = False
-        Me.RecordSelector.TipoImmagini = ZNET.RecordSelector.ImageType.Color
+        Me.RecordSelector.TipoImmagini = ZNET.Controlli.RecordSelector.ImageType.Color
         '
         'chkS401_Avanzato
         '
@@ -442,7 +442,7 @@ Partial Class frmS401Letture
     Protected WithEvents btnAnnulla As System.Windows.Forms.Button
     Friend WithEvents txtNome As Landador.Controlli.RegExTextBox2
     Friend WithEvents txtUdm As Landador.Controlli.RegExTextBox2
-    Friend WithEvents RecordSelector As ZNET.RecordSelector
+    Friend WithEvents RecordSelector As ZNET.Controlli.RecordSelector
     Friend WithEvents LabelEx1 As Landador.Controlli.LabelEx
     Friend WithEvents LabelEx2 As Landador.Controlli.LabelEx
     Friend WithEvents LabelEx3 As Landador.Controlli.LabelEx

@@ -1,5 +1,9 @@
 Imports ZNET.Variabili
 Imports ZNET.Moduli
+Imports Landador.Utils
+Imports Landador.Extensions
+Imports ZNET.Controlli
+Imports ZNET.Finestre
 
 
 Public Class frmS401Letture
@@ -24,8 +28,8 @@ Public Class frmS401Letture
         mS401 = m
         mIndex = index
         mDS = m.DataSetS401
-        Config.SetDataSourceCombo(cmbRegisterType, Config.Tabelle.ModbusType)
-        Config.SetDataSourceCombo(cmbDataType, Config.Tabelle.S401DataType)
+        ControlUtils.SetDataSourceCombo(cmbRegisterType, Config.Tabelle.ModbusType)
+        ControlUtils.SetDataSourceCombo(cmbDataType, Config.Tabelle.S401DataType)
         Config.CaricaCombo(cmbCifreDecimali, Config.TabLingua.S401_Cifre)
     End Sub
 
@@ -443,7 +447,7 @@ Public Class frmS401Letture
 
         f = New frmSceltaVariabile(mTWS, True, False)
         If f.ShowDialog() = DialogResult.OK Then
-            Config.SetNumericUpDownValue(txtIndirizzoSlave, mTWS.Moduli(f.IndiceModulo).Indirizzo)
+            ControlExtensions.SetValue(txtIndirizzoSlave, mTWS.Moduli(f.IndiceModulo).Indirizzo)
 
             lblModuleNumber.Text = mTWS.Moduli(f.IndiceModulo).ToString
             If f.Bit < 0 Then
@@ -481,7 +485,7 @@ Public Class frmS401Letture
                 End If
                 cmbRegisterType.SelectedValue = vb.Variabile.TipoRegistro
 
-                Config.SetNumericUpDownValue(txtIndirizzo, vb.Variabile.NumRegistro)
+                ControlExtensions.SetValue(txtIndirizzo, vb.Variabile.NumRegistro)
             End If
 
             txtNome.Focus()

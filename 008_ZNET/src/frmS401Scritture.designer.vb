@@ -1,3 +1,4 @@
+Imports ZNET.Controlli
 <Global.System.Diagnostics.CodeAnalysis.SuppressMessage("Microsoft.Naming", "CA1726")> _
 Partial Class frmS401Scritture
     Inherits System.Windows.Forms.Form
@@ -250,7 +251,7 @@ Partial Class frmS401Scritture
         resources.ApplyResources(Me.RecordSelector, "RecordSelector")
         Me.RecordSelector.Name = "RecordSelector"
         Me.RecordSelector.ShowRefreshButton = False
-        Me.RecordSelector.TipoImmagini = ZNET.RecordSelector.ImageType.Color
+        Me.RecordSelector.TipoImmagini = ZNET.Controlli.RecordSelector.ImageType.Color
         '
         'lblRegAddress4XXXX
         '
@@ -306,7 +307,7 @@ Partial Class frmS401Scritture
     End Sub
     Protected WithEvents btnOK As System.Windows.Forms.Button
     Protected WithEvents btnAnnulla As System.Windows.Forms.Button
-    Friend WithEvents RecordSelector As ZNET.RecordSelector
+    Friend WithEvents RecordSelector As ZNET.Controlli.RecordSelector
     Friend WithEvents LabelEx3 As Landador.Controlli.LabelEx
     Friend WithEvents LabelEx4 As Landador.Controlli.LabelEx
     Friend WithEvents LabelEx8 As Landador.Controlli.LabelEx

@@ -1,4 +1,7 @@
 Imports ZNET.Moduli.S401
+Imports Landador.Utils
+Imports Landador.Extensions
+Imports ZNET.Controlli
 
 Public Class frmS401Scritture
     Inherits System.Windows.Forms.Form
@@ -31,14 +34,14 @@ Public Class frmS401Scritture
         dtRegTypeAll.Rows.RemoveAt(2) 'Discrete Input
         dtRegTypeAll.Rows.RemoveAt(1) 'Coil Status
         dtRegTypeAll.AcceptChanges()
-        Config.SetDataSourceCombo(cmbRegisterType, dtRegTypeAll)
+        ControlUtils.SetDataSourceCombo(cmbRegisterType, dtRegTypeAll)
         ' Index 1 is the register type that aggiornaControlli forces when the type is locked, and
         ' the only one that shows the bit selector.
         cmbRegisterType.SelectedIndex = 1
         'Combo data type
-        Config.SetDataSourceCombo(cmbDataType, Config.Tabelle.S401OutDataType)
-        Config.SetDataSourceCombo(cmbTriggerMode, Config.TabLingua.S401_TriggerMode)
-        Config.SetDataSourceCombo(cmbInputID, mDS.InputID)
+        ControlUtils.SetDataSourceCombo(cmbDataType, Config.Tabelle.S401OutDataType)
+        ControlUtils.SetDataSourceCombo(cmbTriggerMode, Config.TabLingua.S401_TriggerMode)
+        ControlUtils.SetDataSourceCombo(cmbInputID, mDS.InputID)
         mBindMan = CType(Me.BindingContext(mDS, "Scritture"), CurrencyManager)
         ' Set only after the data sources and binding manager exist, so handlers fired while the
         ' combos are filled do not run aggiornaControlli or isInputIDBoolean against a half-built
@@ -84,9 +87,9 @@ Public Class frmS401Scritture
             cmbTriggerMode.SelectedIndex = row2.TriggerMode
             ' Stays 0 unless the record uses trigger mode 2.
             txtWordAllarme.Value = 0 'valore di default 0
-            Config.SetNumericUpDownValue(txtIndirizzoSlave, row2.SlaveAddress)
+            ControlExtensions.SetValue(txtIndirizzoSlave, row2.SlaveAddress)
             cmbRegisterType.SelectedValue = row2.Type
-            Config.SetNumericUpDownValue(txtIndirizzo, row2.Address)
+            ControlExtensions.SetValue(txtIndirizzo, row2.Address)
             rbMSW.Checked = row2.IsMSWfirst
             rbLSW.Checked = Not row2.IsMSWfirst
 
