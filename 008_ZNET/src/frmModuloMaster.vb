@@ -3,7 +3,7 @@ Imports ZNET.Moduli
 Partial Public Class frmModuloMaster
     Implements IChiusura
 
-    Private mTws As Moduli.TWS
+    Private mTws As TWS
     Private mLog As Landador.McLog.Log
 
 
@@ -21,10 +21,10 @@ Partial Public Class frmModuloMaster
     ''' Every editor placed in ctlMod must implement both IctlModulo and IChiusura, or these casts
     ''' throw. With no editor, the data counts as valid.
     ''' </summary>
-    Public ReadOnly Property DatiOK() As Boolean
+    Public ReadOnly Property DatiOK() As Boolean Implements IChiusura.DatiOK
         Get
             If ctlMod IsNot Nothing Then
-                Return CType(ctlMod, Controlli.IctlModulo).IsOK
+                Return CType(ctlMod, IctlModulo).IsOK
             End If
 
             Return True
@@ -54,7 +54,7 @@ Partial Public Class frmModuloMaster
 
 #End Region
 
-    Public Sub New(ByVal t As Moduli.TWS, ByVal m As Moduli.Modulo, ByVal l As Landador.McLog.Log)
+    Public Sub New(ByVal t As TWS, ByVal m As Moduli.Modulo, ByVal l As Landador.McLog.Log)
         InitializeComponent()
 
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
@@ -68,7 +68,7 @@ Partial Public Class frmModuloMaster
         ' Only S401 gets an editor. Any other type leaves the form empty, so Modificato is False
         ' and Salva does nothing.
         Select Case m.Tipo
-            Case Moduli.Modulo.TipoModulo.S401
+            Case Config.TipoModulo.S401s
                 ctlMod = New ctlS401(t, m, l)
         End Select
 

@@ -327,13 +327,13 @@ Public Class frmS401Funzioni
 
     Private Sub recordSelector_ButtonClick(ByVal btn As RecordSelector.RecordSelectorButtons) Handles RecordSelector.ButtonClick
         Select Case btn
-            Case RecordSelector.RecordSelectorButtons.First
+            Case RecordSelector.RecordSelectorButtons.FirstRecord
                 mBindMan.Position = 0
-            Case RecordSelector.RecordSelectorButtons.Previous
+            Case RecordSelector.RecordSelectorButtons.PreviousRecord
                 mBindMan.Position -= 1
-            Case RecordSelector.RecordSelectorButtons.[Next]
+            Case RecordSelector.RecordSelectorButtons.NextRecord
                 mBindMan.Position += 1
-            Case RecordSelector.RecordSelectorButtons.Last
+            Case RecordSelector.RecordSelectorButtons.LastRecord
                 mBindMan.Position = mBindMan.Count - 1
             Case RecordSelector.RecordSelectorButtons.NewRecord
                 ' The View row is created before AddNew with key Count + 20, which is the key
@@ -344,7 +344,7 @@ Public Class frmS401Funzioni
                 Me.updateSelector(True)
                 ' Default focus on the Text Control
                 txtNome.Focus()
-            Case RecordSelector.RecordSelectorButtons.Delete
+            Case RecordSelector.RecordSelectorButtons.DeleteRecord
                 Try
                     ' The current position is passed, so the position-to-View-key mapping depends
                     ' on how RemoveFunzione renumbers the rows.
@@ -354,7 +354,6 @@ Public Class frmS401Funzioni
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
                 End Try
             Case RecordSelector.RecordSelectorButtons.Save
-            Case RecordSelector.RecordSelectorButtons.Update
                 Try
                     If currentRow() IsNot Nothing Then
                         ' Both rows are edited together. AcceptChanges leaves the function row

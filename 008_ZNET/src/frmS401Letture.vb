@@ -79,9 +79,9 @@ Public Class frmS401Letture
             txtNome.Text = String.Empty
             txtUdm.Text = String.Empty
             txtIndirizzoSlave.Value = 1
-            cmbRegisterType.SelectedValue = Modbus.TipoVariabiliModbus.ReadAnalogOutput
+            cmbRegisterType.SelectedValue = Modbus.TipoVariabiliModbus.modbusOutputRegister
             txtIndirizzo.Value = txtIndirizzo.Minimum
-            cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.S401_Float
+            cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Float
             chkAverageEnabled.Checked = False
             rbMSW.Checked = True
             rbLSW.Checked = False
@@ -115,7 +115,7 @@ Public Class frmS401Letture
                     cmbDataType.SelectedValue = .InputType
                     chkAverageEnabled.Checked = .IsAverageEnabled
                 Else
-                    cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.S401_Float
+                    cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Float
                     chkAverageEnabled.Checked = False
                 End If
 
@@ -199,7 +199,7 @@ Public Class frmS401Letture
                 .IsAverageEnabled = chkAverageEnabled.Checked
             Else
                 ' Boolean types always store ByteUnSigned, while record2Form shows Float for them.
-                .InputType = Moduli.S401.InputTypeEnum.S401_ByteUnSigned
+                .InputType = Moduli.S401.InputTypeEnum.Bool
                 .IsAverageEnabled = False
             End If
             .IsMSWfirst = rbMSW.Checked
@@ -259,13 +259,13 @@ Public Class frmS401Letture
 
     Private Sub recordSelector_ButtonClick(ByVal btn As RecordSelector.RecordSelectorButtons) Handles RecordSelector.ButtonClick
         Select Case btn
-            Case RecordSelector.RecordSelectorButtons.First
+            Case RecordSelector.RecordSelectorButtons.FirstRecord
                 mBindMan.Position = 0
-            Case RecordSelector.RecordSelectorButtons.Prev
+            Case RecordSelector.RecordSelectorButtons.PreviousRecord
                 mBindMan.Position -= 1
-            Case RecordSelector.RecordSelectorButtons.Succ
+            Case RecordSelector.RecordSelectorButtons.NextRecord
                 mBindMan.Position += 1
-            Case RecordSelector.RecordSelectorButtons.Last
+            Case RecordSelector.RecordSelectorButtons.LastRecord
                 mBindMan.Position = mBindMan.Count - 1
             Case RecordSelector.RecordSelectorButtons.NewRecord
                 ' The view row is added with Data_ID equal to the current count, which becomes the
@@ -283,7 +283,6 @@ Public Class frmS401Letture
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
                 End Try
-            Case RecordSelector.RecordSelectorButtons.EndSave
             Case RecordSelector.RecordSelectorButtons.Save
                 Try
                     If Not Me.currentRow Is Nothing Then
@@ -303,7 +302,7 @@ Public Class frmS401Letture
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
                 End Try
 
-            Case RecordSelector.RecordSelectorButtons.Abort
+            Case RecordSelector.RecordSelectorButtons.Cancel
                 ' Same cleanup as on closing. If the cancelled record was the only one, a fresh
                 ' record is started so the form never shows an empty list.
                 If Not (Me.currentRow Is Nothing OrElse Me.currentRow.RowState <> DataRowState.Detached) Then
@@ -336,13 +335,13 @@ Public Class frmS401Letture
             ' Types not listed keep the previous Maximum. Lowering Maximum below the current Value
             ' makes NumericUpDown clamp the Value down.
             Select Case rt
-                Case Modbus.TipoVariabiliModbus.ReadStatus
+                Case Modbus.TipoVariabiliModbus.modbusOutputCoil
                     txtIndirizzo.Maximum = 10000
-                Case Modbus.TipoVariabiliModbus.ReadHoldingRegister
+                Case Modbus.TipoVariabiliModbus.modbusInputCoil
                     txtIndirizzo.Maximum = 55535
-                Case Modbus.TipoVariabiliModbus.ReadAnalogInput
+                Case Modbus.TipoVariabiliModbus.modbusInputRegister
                     txtIndirizzo.Maximum = 30001
-                Case Modbus.TipoVariabiliModbus.ReadAnalogOutput
+                Case Modbus.TipoVariabiliModbus.modbusOutputRegister
                     txtIndirizzo.Maximum = 59999
             End Select
         End If
@@ -466,15 +465,15 @@ Public Class frmS401Letture
                 txtIndirizzo.Value = checkNumericUpDown(txtIndirizzo, v.NumRegistro)
 
                 Select Case v.TipoDato
-                    Case TipiDatoVar.Signed, TipiDatoVar.Unsigned
+                    Case TipiDatoVar.INT, TipiDatoVar.UINT
 
-                        cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.S401_ByteSigned
-                    Case TipiDatoVar.Float
+                        cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Int_16
+                    Case TipiDatoVar.REAL
 
-                        cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.S401_Float
-                    Case TipiDatoVar.Int32
+                        cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Float
+                    Case TipiDatoVar.DINT
 
-                        cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.S401_Long
+                        cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Int_32
                 End Select
             Else
                 vb = mTWS.Moduli(f.IndiceModulo).Bits(f.IndiceVariabile)
@@ -573,7 +572,7 @@ Public Class frmS401Letture
             Me.txtIndirizzoSlave.Enabled = False
             Me.cmbRegisterType.Enabled = False
             Me.txtIndirizzoSlave.Value = 248
-            Me.cmbRegisterType.SelectedValue = ZNET.Modbus.TipoVariabiliModbus.ReadAnalogOutput
+            Me.cmbRegisterType.SelectedValue = ZNET.Modbus.TipoVariabiliModbus.modbusOutputRegister
         Else
             Me.txtIndirizzoSlave.Enabled = True
             Me.cmbRegisterType.Enabled = True

@@ -64,7 +64,7 @@ Public Class frmS401Scritture
             'new
             cmbInputID.SelectedIndex = 0
             txtIndirizzoSlave.Value = 1
-            cmbRegisterType.SelectedValue = Modbus.TipoVariabiliModbus.REG4X
+            cmbRegisterType.SelectedValue = Modbus.TipoVariabiliModbus.modbusOutputRegister
             txtIndirizzo.Value = 1
             'produce evento
             cmbBit.SelectedIndex = 0
@@ -73,7 +73,7 @@ Public Class frmS401Scritture
             'produce evento
             txtWordAllarme.Value = CShort(0)
             rbIs_THR_HI.Checked = True 'Is_THR_HI
-            cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Word
+            cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Int_16
             rbMSW.Checked = True
             rbLSW.Checked = False
             chkTriggerEnabled.Checked = False
@@ -96,13 +96,13 @@ Public Class frmS401Scritture
             ' Mirrors the branches of form2Record: boolean source, then trigger mode below 2
             ' (threshold), mode 2 (alarm word), other modes, no trigger.
             If isInputIDBoolean(row2.Data_ID) Then
-                cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Word
+                cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Int_16
                 If row2.Type > 0 Then  'type = word e doubleword non hanno bit
                     cmbBit.SelectedIndex = row2.NumBit
                 End If
             ElseIf row2.TriggerEnabled Then
                 If row2.TriggerMode < 2 Then
-                    cmbDataType.SelectedValue = Moduli.S401.OutputTypeEnum.Word
+                    cmbDataType.SelectedValue = Moduli.S401.OutputTypeEnum.Int_16
                     If row2.Type > 0 Then  'type = word e doubleword non hanno bit
                         cmbBit.SelectedIndex = row2.NumBit
                     End If
@@ -214,13 +214,13 @@ Public Class frmS401Scritture
 
     Private Sub recordSelector_ButtonClick(ByVal btn As RecordSelector.RecordSelectorButtons) Handles RecordSelector.ButtonClick
         Select Case btn
-            Case RecordSelector.RecordSelectorButtons.First
+            Case RecordSelector.RecordSelectorButtons.FirstRecord
                 mBindMan.Position = 0
-            Case RecordSelector.RecordSelectorButtons.Previous
+            Case RecordSelector.RecordSelectorButtons.PreviousRecord
                 mBindMan.Position -= 1
-            Case RecordSelector.RecordSelectorButtons.Next
+            Case RecordSelector.RecordSelectorButtons.NextRecord
                 mBindMan.Position += 1
-            Case RecordSelector.RecordSelectorButtons.Last
+            Case RecordSelector.RecordSelectorButtons.LastRecord
                 mBindMan.Position = mBindMan.Count - 1
             Case RecordSelector.RecordSelectorButtons.NewRecord
                 ' AddNew raises CurrentChanged, which fills the form for the new row before it is

@@ -4,11 +4,31 @@ Namespace Moduli
 
     ''' <summary>
     ''' Members of the older module base (014) that its RTU1, RTU2, S203T, S203TA, S311, S311D and S401
-    ''' modules override or set: the bus protocol, the print parameters and the load with the old-format flag.
+    ''' modules and the older module windows (frmModulo, frmModuloMaster) use: the bus protocol, the print
+    ''' parameters, the load with the old-format flag, the refresh time and the window open on the module.
     ''' </summary>
     Partial Public Class Modulo
 
 #Region " Protocollo e stampa "
+        ''' <summary>
+        ''' Window open on the module (frmModulo/frmModuloMaster set it and clear it on closing)
+        ''' </summary>
+        Public RefForm As System.Windows.Forms.Form
+
+        ''' <summary>
+        ''' refreshTime (ms)
+        ''' </summary>
+        Private mRefreshTime As Integer
+
+        Public Property RefreshTime() As Integer
+            Get
+                Return mRefreshTime
+            End Get
+            Set(ByVal Value As Integer)
+                mRefreshTime = Value
+            End Set
+        End Property
+
         ''' <summary>
         ''' Protocollo utilizzato dal modulo
         ''' </summary>
