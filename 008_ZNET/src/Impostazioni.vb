@@ -179,6 +179,19 @@ Inherits UserSettingsBase
 				Modulo = New ZNET.Moduli.T201DCHxxxM
 			Case 115
 				Modulo = New ZNET.Moduli.Z8NTC
+			' Modules of the older generation (014), with their pages in frmModulo
+			Case 26
+				Modulo = New ZNET.Moduli.S203T
+			Case 41
+				Modulo = New ZNET.Moduli.S203TA
+			Case 25
+				Modulo = New ZNET.Moduli.S311
+			Case 38
+				Modulo = New ZNET.Moduli.S311D
+			Case 1001
+				Modulo = New ZNET.Moduli.RTU1
+			Case 1002
+				Modulo = New ZNET.Moduli.RTU2
 
 			Case 256
 				Modulo = New ZNET.Moduli.ZDIN_1

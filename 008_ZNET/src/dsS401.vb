@@ -149,32 +149,46 @@ Partial Public Class dsS401
         Protected Sub New(ByVal nome As String)
             Me.TableName = nome
             Me.columnSlaveAddress = New Global.System.Data.DataColumn("SlaveAddress", GetType(Byte))
+            Me.columnSlaveAddress.DefaultValue = CByte(0)
             MyBase.Columns.Add(Me.columnSlaveAddress)
             Me.columnAddress = New Global.System.Data.DataColumn("Address", GetType(Integer))
+            Me.columnAddress.DefaultValue = 0
             MyBase.Columns.Add(Me.columnAddress)
             Me.columnType = New Global.System.Data.DataColumn("Type", GetType(Integer))
+            Me.columnType.DefaultValue = 0
             MyBase.Columns.Add(Me.columnType)
             Me.columnInputType = New Global.System.Data.DataColumn("InputType", GetType(Integer))
+            Me.columnInputType.DefaultValue = 0
             MyBase.Columns.Add(Me.columnInputType)
             Me.columnIsMSWfirst = New Global.System.Data.DataColumn("IsMSWfirst", GetType(Boolean))
+            Me.columnIsMSWfirst.DefaultValue = False
             MyBase.Columns.Add(Me.columnIsMSWfirst)
             Me.columnIsScaleTypeInt32 = New Global.System.Data.DataColumn("IsScaleTypeInt32", GetType(Boolean))
+            Me.columnIsScaleTypeInt32.DefaultValue = False
             MyBase.Columns.Add(Me.columnIsScaleTypeInt32)
             Me.columnIsOffsetTypeInt32 = New Global.System.Data.DataColumn("IsOffsetTypeInt32", GetType(Boolean))
+            Me.columnIsOffsetTypeInt32.DefaultValue = False
             MyBase.Columns.Add(Me.columnIsOffsetTypeInt32)
             Me.columnIsAverageEnabled = New Global.System.Data.DataColumn("IsAverageEnabled", GetType(Boolean))
+            Me.columnIsAverageEnabled.DefaultValue = False
             MyBase.Columns.Add(Me.columnIsAverageEnabled)
             Me.columnOffsetFloat = New Global.System.Data.DataColumn("OffsetFloat", GetType(Single))
+            Me.columnOffsetFloat.DefaultValue = 0.0F
             MyBase.Columns.Add(Me.columnOffsetFloat)
             Me.columnOffsetLong = New Global.System.Data.DataColumn("OffsetLong", GetType(Integer))
+            Me.columnOffsetLong.DefaultValue = 0
             MyBase.Columns.Add(Me.columnOffsetLong)
             Me.columnScaleFloat = New Global.System.Data.DataColumn("ScaleFloat", GetType(Single))
+            Me.columnScaleFloat.DefaultValue = 0.0F
             MyBase.Columns.Add(Me.columnScaleFloat)
             Me.columnScaleLong = New Global.System.Data.DataColumn("ScaleLong", GetType(Integer))
+            Me.columnScaleLong.DefaultValue = 0
             MyBase.Columns.Add(Me.columnScaleLong)
             Me.columnDescription = New Global.System.Data.DataColumn("Description", GetType(String))
+            Me.columnDescription.DefaultValue = String.Empty
             MyBase.Columns.Add(Me.columnDescription)
             Me.columnUdm = New Global.System.Data.DataColumn("Udm", GetType(String))
+            Me.columnUdm.DefaultValue = String.Empty
             MyBase.Columns.Add(Me.columnUdm)
         End Sub
 
@@ -484,64 +498,94 @@ Partial Public Class dsS401
         Protected Sub New(ByVal nome As String)
             Me.TableName = nome
             Me.columnOperationCode = New Global.System.Data.DataColumn("OperationCode", GetType(Byte))
+            Me.columnOperationCode.DefaultValue = CByte(0)
             MyBase.Columns.Add(Me.columnOperationCode)
             Me.columnInputID1 = New Global.System.Data.DataColumn("InputID1", GetType(Byte))
+            Me.columnInputID1.DefaultValue = CByte(0)
             MyBase.Columns.Add(Me.columnInputID1)
             Me.columnInputID2 = New Global.System.Data.DataColumn("InputID2", GetType(Byte))
+            Me.columnInputID2.DefaultValue = CByte(0)
             MyBase.Columns.Add(Me.columnInputID2)
             Me.columnInputID3 = New Global.System.Data.DataColumn("InputID3", GetType(Byte))
+            Me.columnInputID3.DefaultValue = CByte(0)
             MyBase.Columns.Add(Me.columnInputID3)
             Me.columnIsThresholdEnabled = New Global.System.Data.DataColumn("IsThresholdEnabled", GetType(Boolean))
+            Me.columnIsThresholdEnabled.DefaultValue = False
             MyBase.Columns.Add(Me.columnIsThresholdEnabled)
             Me.columnIsScaleTypeInt32 = New Global.System.Data.DataColumn("IsScaleTypeInt32", GetType(Boolean))
+            Me.columnIsScaleTypeInt32.DefaultValue = False
             MyBase.Columns.Add(Me.columnIsScaleTypeInt32)
             Me.columnIsOffsetTypeInt32 = New Global.System.Data.DataColumn("IsOffsetTypeInt32", GetType(Boolean))
+            Me.columnIsOffsetTypeInt32.DefaultValue = False
             MyBase.Columns.Add(Me.columnIsOffsetTypeInt32)
             Me.columnIsOutTypeBoolean = New Global.System.Data.DataColumn("IsOutTypeBoolean", GetType(Boolean))
+            Me.columnIsOutTypeBoolean.DefaultValue = False
             MyBase.Columns.Add(Me.columnIsOutTypeBoolean)
             Me.columnOffsetFloat = New Global.System.Data.DataColumn("OffsetFloat", GetType(Single))
+            Me.columnOffsetFloat.DefaultValue = 0.0F
             MyBase.Columns.Add(Me.columnOffsetFloat)
             Me.columnOffsetLong = New Global.System.Data.DataColumn("OffsetLong", GetType(Integer))
+            Me.columnOffsetLong.DefaultValue = 0
             MyBase.Columns.Add(Me.columnOffsetLong)
             Me.columnScaleFloat = New Global.System.Data.DataColumn("ScaleFloat", GetType(Single))
+            Me.columnScaleFloat.DefaultValue = 0.0F
             MyBase.Columns.Add(Me.columnScaleFloat)
             Me.columnScaleLong = New Global.System.Data.DataColumn("ScaleLong", GetType(Integer))
+            Me.columnScaleLong.DefaultValue = 0
             MyBase.Columns.Add(Me.columnScaleLong)
             Me.columnDescription = New Global.System.Data.DataColumn("Description", GetType(String))
+            Me.columnDescription.DefaultValue = String.Empty
             MyBase.Columns.Add(Me.columnDescription)
             Me.columnUdm = New Global.System.Data.DataColumn("Udm", GetType(String))
+            Me.columnUdm.DefaultValue = String.Empty
             MyBase.Columns.Add(Me.columnUdm)
             Me.columnHI_THR_ENABLED = New Global.System.Data.DataColumn("HI_THR_ENABLED", GetType(Boolean))
+            Me.columnHI_THR_ENABLED.DefaultValue = False
             MyBase.Columns.Add(Me.columnHI_THR_ENABLED)
             Me.columnHI_THR_IsInt32 = New Global.System.Data.DataColumn("HI_THR_IsInt32", GetType(Boolean))
+            Me.columnHI_THR_IsInt32.DefaultValue = False
             MyBase.Columns.Add(Me.columnHI_THR_IsInt32)
             Me.columnHI_HYST_ENABLED = New Global.System.Data.DataColumn("HI_HYST_ENABLED", GetType(Boolean))
+            Me.columnHI_HYST_ENABLED.DefaultValue = False
             MyBase.Columns.Add(Me.columnHI_HYST_ENABLED)
             Me.columnHI_HYST_IsInt32 = New Global.System.Data.DataColumn("HI_HYST_IsInt32", GetType(Boolean))
+            Me.columnHI_HYST_IsInt32.DefaultValue = False
             MyBase.Columns.Add(Me.columnHI_HYST_IsInt32)
             Me.columnLO_THR_ENABLED = New Global.System.Data.DataColumn("LO_THR_ENABLED", GetType(Boolean))
+            Me.columnLO_THR_ENABLED.DefaultValue = False
             MyBase.Columns.Add(Me.columnLO_THR_ENABLED)
             Me.columnLO_THR_IsInt32 = New Global.System.Data.DataColumn("LO_THR_IsInt32", GetType(Boolean))
+            Me.columnLO_THR_IsInt32.DefaultValue = False
             MyBase.Columns.Add(Me.columnLO_THR_IsInt32)
             Me.columnLO_HYST_ENABLED = New Global.System.Data.DataColumn("LO_HYST_ENABLED", GetType(Boolean))
+            Me.columnLO_HYST_ENABLED.DefaultValue = False
             MyBase.Columns.Add(Me.columnLO_HYST_ENABLED)
             Me.columnLO_HYST_IsInt32 = New Global.System.Data.DataColumn("LO_HYST_IsInt32", GetType(Boolean))
+            Me.columnLO_HYST_IsInt32.DefaultValue = False
             MyBase.Columns.Add(Me.columnLO_HYST_IsInt32)
             Me.columnHI_THR_Float = New Global.System.Data.DataColumn("HI_THR_Float", GetType(Single))
+            Me.columnHI_THR_Float.DefaultValue = 0.0F
             MyBase.Columns.Add(Me.columnHI_THR_Float)
             Me.columnHI_THR_Long = New Global.System.Data.DataColumn("HI_THR_Long", GetType(Integer))
+            Me.columnHI_THR_Long.DefaultValue = 0
             MyBase.Columns.Add(Me.columnHI_THR_Long)
             Me.columnHI_HYST_Float = New Global.System.Data.DataColumn("HI_HYST_Float", GetType(Single))
+            Me.columnHI_HYST_Float.DefaultValue = 0.0F
             MyBase.Columns.Add(Me.columnHI_HYST_Float)
             Me.columnHI_HYST_Long = New Global.System.Data.DataColumn("HI_HYST_Long", GetType(Integer))
+            Me.columnHI_HYST_Long.DefaultValue = 0
             MyBase.Columns.Add(Me.columnHI_HYST_Long)
             Me.columnLO_THR_Float = New Global.System.Data.DataColumn("LO_THR_Float", GetType(Single))
+            Me.columnLO_THR_Float.DefaultValue = 0.0F
             MyBase.Columns.Add(Me.columnLO_THR_Float)
             Me.columnLO_THR_Long = New Global.System.Data.DataColumn("LO_THR_Long", GetType(Integer))
+            Me.columnLO_THR_Long.DefaultValue = 0
             MyBase.Columns.Add(Me.columnLO_THR_Long)
             Me.columnLO_HYST_Float = New Global.System.Data.DataColumn("LO_HYST_Float", GetType(Single))
+            Me.columnLO_HYST_Float.DefaultValue = 0.0F
             MyBase.Columns.Add(Me.columnLO_HYST_Float)
             Me.columnLO_HYST_Long = New Global.System.Data.DataColumn("LO_HYST_Long", GetType(Integer))
+            Me.columnLO_HYST_Long.DefaultValue = 0
             MyBase.Columns.Add(Me.columnLO_HYST_Long)
         End Sub
 
@@ -1072,26 +1116,37 @@ Partial Public Class dsS401
         Protected Sub New(ByVal nome As String)
             Me.TableName = nome
             Me.columnSlaveAddress = New Global.System.Data.DataColumn("SlaveAddress", GetType(Byte))
+            Me.columnSlaveAddress.DefaultValue = CByte(0)
             MyBase.Columns.Add(Me.columnSlaveAddress)
             Me.columnAddress = New Global.System.Data.DataColumn("Address", GetType(Integer))
+            Me.columnAddress.DefaultValue = 0
             MyBase.Columns.Add(Me.columnAddress)
             Me.columnType = New Global.System.Data.DataColumn("Type", GetType(Integer))
+            Me.columnType.DefaultValue = 0
             MyBase.Columns.Add(Me.columnType)
             Me.columnData_ID = New Global.System.Data.DataColumn("Data_ID", GetType(Byte))
+            Me.columnData_ID.DefaultValue = CByte(0)
             MyBase.Columns.Add(Me.columnData_ID)
             Me.columnTriggerEnabled = New Global.System.Data.DataColumn("TriggerEnabled", GetType(Boolean))
+            Me.columnTriggerEnabled.DefaultValue = False
             MyBase.Columns.Add(Me.columnTriggerEnabled)
             Me.columnIs_THR_LO = New Global.System.Data.DataColumn("Is_THR_LO", GetType(Boolean))
+            Me.columnIs_THR_LO.DefaultValue = False
             MyBase.Columns.Add(Me.columnIs_THR_LO)
             Me.columnTriggerMode = New Global.System.Data.DataColumn("TriggerMode", GetType(Integer))
+            Me.columnTriggerMode.DefaultValue = 0
             MyBase.Columns.Add(Me.columnTriggerMode)
             Me.columnIsMSWfirst = New Global.System.Data.DataColumn("IsMSWfirst", GetType(Boolean))
+            Me.columnIsMSWfirst.DefaultValue = False
             MyBase.Columns.Add(Me.columnIsMSWfirst)
             Me.columnOutputType = New Global.System.Data.DataColumn("OutputType", GetType(Integer))
+            Me.columnOutputType.DefaultValue = 0
             MyBase.Columns.Add(Me.columnOutputType)
             Me.columnNumBit = New Global.System.Data.DataColumn("NumBit", GetType(Byte))
+            Me.columnNumBit.DefaultValue = CByte(0)
             MyBase.Columns.Add(Me.columnNumBit)
             Me.columnAlarmWord = New Global.System.Data.DataColumn("AlarmWord", GetType(Short))
+            Me.columnAlarmWord.DefaultValue = CShort(0)
             MyBase.Columns.Add(Me.columnAlarmWord)
         End Sub
 
@@ -1329,10 +1384,13 @@ Partial Public Class dsS401
         Protected Sub New(ByVal nome As String)
             Me.TableName = nome
             Me.columnEnabled = New Global.System.Data.DataColumn("Enabled", GetType(Boolean))
+            Me.columnEnabled.DefaultValue = False
             MyBase.Columns.Add(Me.columnEnabled)
             Me.columnMode = New Global.System.Data.DataColumn("Mode", GetType(Integer))
+            Me.columnMode.DefaultValue = 0
             MyBase.Columns.Add(Me.columnMode)
             Me.columnData_ID = New Global.System.Data.DataColumn("Data_ID", GetType(Byte))
+            Me.columnData_ID.DefaultValue = CByte(0)
             MyBase.Columns.Add(Me.columnData_ID)
             Me.Constraints.Add(New Global.System.Data.UniqueConstraint("ViewKey1", New Global.System.Data.DataColumn() {Me.columnData_ID}, True))
         End Sub
@@ -1457,14 +1515,19 @@ Partial Public Class dsS401
         Protected Sub New(ByVal nome As String)
             Me.TableName = nome
             Me.columnEnabled = New Global.System.Data.DataColumn("Enabled", GetType(Boolean))
+            Me.columnEnabled.DefaultValue = False
             MyBase.Columns.Add(Me.columnEnabled)
             Me.columnMode = New Global.System.Data.DataColumn("Mode", GetType(Integer))
+            Me.columnMode.DefaultValue = 0
             MyBase.Columns.Add(Me.columnMode)
             Me.columnData_ID = New Global.System.Data.DataColumn("Data_ID", GetType(Byte))
+            Me.columnData_ID.DefaultValue = CByte(0)
             MyBase.Columns.Add(Me.columnData_ID)
             Me.columnOrdine = New Global.System.Data.DataColumn("Ordine", GetType(Integer))
+            Me.columnOrdine.DefaultValue = 0
             MyBase.Columns.Add(Me.columnOrdine)
             Me.columnNome = New Global.System.Data.DataColumn("Nome", GetType(String))
+            Me.columnNome.DefaultValue = String.Empty
             MyBase.Columns.Add(Me.columnNome)
         End Sub
 
@@ -1611,8 +1674,10 @@ Partial Public Class dsS401
         Protected Sub New(ByVal nome As String)
             Me.TableName = nome
             Me.columnID = New Global.System.Data.DataColumn("ID", GetType(Integer))
+            Me.columnID.DefaultValue = 0
             MyBase.Columns.Add(Me.columnID)
             Me.columnDescription = New Global.System.Data.DataColumn("Description", GetType(String))
+            Me.columnDescription.DefaultValue = String.Empty
             MyBase.Columns.Add(Me.columnDescription)
         End Sub
 

@@ -33,6 +33,11 @@ for f in sorted(os.listdir(os.path.join(SRC, 'Moduli'))):
     t = read(os.path.join(SRC, 'Moduli', f))
     for m in re.finditer(r'^\s*(?:Partial\s+)?Public\s+Class\s+(\w+)(.*?)^\s*End\s+Class', t, re.S | re.M):
         classes[m.group(1)] = classes.get(m.group(1), '') + m.group(0)
+# the module classes ZNET.vbproj links from 014 (the older generation's RTU1, S203T, S311...)
+for f in re.findall(r'<Compile Include="([^"]*014_ZNET[^"]*Moduli[^"]*\.vb)"', read(os.path.join(SRC, 'ZNET.vbproj'))):
+    t = read(os.path.normpath(os.path.join(SRC, f.replace('\\', '/'))))
+    for m in re.finditer(r'^\s*(?:Partial\s+)?Public\s+Class\s+(\w+)(.*?)^\s*End\s+Class', t, re.S | re.M):
+        classes.setdefault(m.group(1), m.group(0))
 
 
 def nreg(cls):
@@ -85,7 +90,7 @@ NON_CONFIG = {'MACHINE_ID', 'MTYPEVERS', 'FIRMWARE_VERSION', 'FW_CODE', 'HARDWAR
 CATEGORIE = {
     'D': 'ZDIN ZDIN_1 ZDOUT Z10DIN Z10DIN_HW2 Z10DOUT ZDIO ZC24DI ZC24DO ZC16DI8DO Z5DI2DO'.split(),
     'A': 'ZDAQ ZPID Z4TC Z4TC_1 Z4AI Z4AI_1 Z8AI Z8AI_1 Z3AO Z3AO_1 Z4RTD2 Z4RTD2SI ZSG ZSG2 Z8TC Z8NTC ZDAQPID Z4DI2AI2DO Z4DI2AI2DO_1'.split(),
-    'I': 'Z203 Z203_1 Z204 S203TAD S401s T201DCHxxxM T201DCHxxxMU'.split(),
+    'I': 'Z203 Z203_1 Z204 S203TAD S203T S203TA S311 S311D S401s T201DCHxxxM T201DCHxxxMU'.split(),
 }
 
 
@@ -145,7 +150,8 @@ for key, cls in keys:
     if key < 0:
         rtu.append((key, cls))
         continue
-    versione, tipo = divmod(key, 255)
+    # keys from 1000 up (RTU1, RTU2) are types of their own, not a version of a lower type
+    versione, tipo = divmod(key, 255) if key < 1000 else (0, key)
     x += modulo_xml(cls, tipo, versione, False)
 x += ['  </Moduli>', '  <ModuliRTU>']
 for key, cls in rtu:

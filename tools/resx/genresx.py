@@ -1100,6 +1100,9 @@ class Layout:
             elif prop == 'ImageStream':
                 # an ImageList filled from resources: as many blank images as the designer names keys for
                 keys = [int(n) for n in re.findall(r'\b%s\.Images\.SetKeyName\((\d+)' % re.escape(obj), d.body)]
+                # and as many as the controls showing its images index (ImageIndex of a control whose ImageList it is)
+                for user in re.findall(r'Me\.(\w+)\.ImageList\s*=\s*Me\.%s\b' % re.escape(obj), d.body):
+                    keys += [int(n) for n in re.findall(r'Me\.%s\.ImageIndex\s*=\s*(\d+)' % re.escape(user), d.body)]
                 m = re.search(r'\b%s\.ImageSize\s*=\s*New\s+(?:System\.Drawing\.)?Size\((\d+),\s*(\d+)\)' % re.escape(obj), d.body)
                 self.put(key, BINARY_MIME, imagelist_blob(max(keys) + 1 if keys else 0, int(m.group(1)) if m else 16,
                                                           int(m.group(2)) if m else 16))
