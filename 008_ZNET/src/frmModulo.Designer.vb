@@ -46,7 +46,7 @@ Partial Class frmModulo
         Me.dgVarDig = New C1.Win.C1TrueDBGrid.C1TrueDBGrid
         Me.tpTest = New TD.SandDock.TabPage
         Me.mVarBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.mDsVarBase = New ZNET.DsVarBase
+        Me.mDsVarBase = New ZNET.DS.DsVarBase
         Me.pnlPulsanti.SuspendLayout()
         Me.TC.SuspendLayout()
         Me.tpParametri.SuspendLayout()
@@ -297,6 +297,6 @@ Partial Class frmModulo
     Protected WithEvents tpTest As TD.SandDock.TabPage
     Friend WithEvents btnHelp As System.Windows.Forms.Button
     Friend WithEvents mVarBindingSource As System.Windows.Forms.BindingSource
-    Friend WithEvents mDsVarBase As ZNET.DsVarBase
+    Friend WithEvents mDsVarBase As ZNET.DS.DsVarBase
 
 End Class

@@ -5,6 +5,7 @@ Imports Landador.Controlli
 Imports ZNET.Variabili
 Imports ZNET.Config
 Imports System.Windows.Forms
+Imports ZNET.Moduli.Controlli
 
 Public Class frmModulo
     Implements IChiusura
@@ -265,9 +266,9 @@ Public Class frmModulo
             .Columns("Descrizione Utente").Caption = ZNET.TestiNs.TestiLoc.IntestazioniTabelle.DescrizioneUtente
             .Columns("DescrizioneFissa").Caption = ZNET.TestiNs.TestiLoc.IntestazioniTabelle.Descrizione
             .Columns("TipoDato").Caption = ZNET.TestiNs.TestiLoc.IntestazioniTabelle.TipoDato
-            .Columns("IsPlcIni").Caption = ZNET.TestiNs.TestiLoc.IntestazioniTabelle.Enabled
+            .Columns("Enabled").Caption = ZNET.TestiNs.TestiLoc.IntestazioniTabelle.Enabled
             .Columns("Nome").Caption = ZNET.TestiNs.TestiLoc.IntestazioniTabelle.Nome
-            .Columns("IsInputIsagraf").Caption = ZNET.TestiNs.TestiLoc.IntestazioniTabelle.Input
+            .Columns("TipoIO").Caption = ZNET.TestiNs.TestiLoc.IntestazioniTabelle.Input
         End With
 
         ' dgVar goes through mVarBindingSource so that impostaFiltro can hide rows. dgVarDig binds
@@ -310,22 +311,22 @@ Public Class frmModulo
             Dim varDS As Variabili.Variable = var
             Dim desc As String
             Select Case ZNET.Config.Language
-                Case ZNET.Config.Languages.Usa
+                Case ZNET.Config.Languages.English
                     desc = varDS.DescrizioneFissaEN
                 Case Else
                     desc = varDS.DescrizioneFissa
             End Select
 
             mDsVarBase.Var.AddVarRow( _
-            varDS.IsPlcINI, _
+            varDS.Enabled, _
             varDS.Indirizzo, _
             varDS.ID, _
             varDS.TipoDato.ToString, _
             varDS.Nome, _
             varDS.Descrizione, _
-            varDS.IsInputIsaGraf, _
-            impostazioni.Variables(i).IsPlcINI, _
-            desc)
+            varDS.TipoIO, _
+            desc, _
+            impostazioni.Variables(i).Enabled)
             i = i + 1
         Next
 
@@ -405,16 +406,16 @@ Public Class frmModulo
         ' binding source and does not change the table indexes.
         For i As Integer = 0 To mModulo.Variables.Count - 1
             Dim var As Variable = mModulo.Variables(i)
-            Dim vardb As DsVarBase.VarRow = mDsVarBase.Var.Item(i)
-            var.IsPlcINI = vardb.IsPlcIni
+            Dim vardb As DS.DsVarBase.VarRow = mDsVarBase.Var.Item(i)
+            var.Enabled = vardb.Enabled
             var.Nome = vardb.Nome
             var.Descrizione = vardb.Descrizione
-            var.IsInputIsagraf = vardb.IsInputIsagraf
+            var.TipoIO = CType(vardb.TipoIO, TypeIO)
         Next
 
         For i As Integer = 0 To mModulo.Bits.Count - 1
             Dim var As VariableBit = mModulo.Bits(i)
-            Dim vardb As DsVarBase.VarBitRow = mDsVarBase.VarBit.Item(i)
+            Dim vardb As DS.DsVarBase.VarBitRow = mDsVarBase.VarBit.Item(i)
             var.Enabled = vardb.Enabled
             var.Nome = vardb.Nome
             var.Descrizione = vardb.Descrizione
@@ -422,11 +423,11 @@ Public Class frmModulo
             ' variable's name. Otherwise the parent is only enabled.
             If mTws.IsCodesys Then
                 If (var.Enabled = True) Then
-                    var.Variabile.IsPlcINI = True
+                    var.Variabile.Enabled = True
                     var.Variabile.Nome = String.Empty
                 End If
             Else
-                If var.Enabled Then var.Variabile.IsPlcINI = True
+                If var.Enabled Then var.Variabile.Enabled = True
             End If
 
             ' Copies the parent's name back into its grid row. This assumes Variabile.Index equals
@@ -570,9 +571,9 @@ Public Class frmModulo
             If mTws.Opzioni.ShowAllVar Then
                 mVarBindingSource.Filter = String.Empty
             Else
-                ' Without ShowAllVar, only rows that are enabled, or have IsPlcIniDefault set,
+                ' Without ShowAllVar, only rows that are enabled, or enabled by default (IsDefault),
                 ' stay visible.
-                mVarBindingSource.Filter = "IsPlcIni = True OR IsPlcIniDefault = True"
+                mVarBindingSource.Filter = "Enabled = True OR IsDefault = True"
             End If
         End If
     End Sub
@@ -612,7 +613,7 @@ Public Class frmModulo
         btnApplica_Click(Nothing, Nothing)
     End Sub
 
-    Public Sub Reload() Implements IChiusura.Reload
+    Public Sub Reload()
         'reload...
         If Not Me.ctlMod Is Nothing Then DirectCast(ctlMod, IctlModulo).ModuloToCtl(mModulo)
 

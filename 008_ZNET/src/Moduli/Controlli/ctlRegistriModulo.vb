@@ -348,6 +348,46 @@ Namespace Moduli.Controlli
         End Sub
     End Class
 
+    ''' <summary>Configuration page of the S203TA module (register table), opened by frmModulo.</summary>
+    Public Class ctlS203TA
+        Inherits ctlRegistriModulo
+        Public Sub New(ByVal t As TWS, ByVal m As Modulo, ByVal l As Landador.McLog.Log)
+            MyBase.New(t, m, l)
+        End Sub
+    End Class
+
+    ''' <summary>Configuration page of the S311 module (register table), opened by frmModulo.</summary>
+    Public Class ctlS311
+        Inherits ctlRegistriModulo
+        Public Sub New(ByVal t As TWS, ByVal m As Modulo, ByVal l As Landador.McLog.Log)
+            MyBase.New(t, m, l)
+        End Sub
+    End Class
+
+    ''' <summary>Configuration page of the S311D module (register table), opened by frmModulo.</summary>
+    Public Class ctlS311D
+        Inherits ctlRegistriModulo
+        Public Sub New(ByVal t As TWS, ByVal m As Modulo, ByVal l As Landador.McLog.Log)
+            MyBase.New(t, m, l)
+        End Sub
+    End Class
+
+    ''' <summary>Test page of the S203T module (register table), opened by frmModulo.</summary>
+    Public Class ctlS203T_Test
+        Inherits ctlRegistriModulo_Test
+        Public Sub New(ByVal t As TWS, ByVal m As Modulo, ByVal l As Landador.McLog.Log)
+            MyBase.New(t, m, l)
+        End Sub
+    End Class
+
+    ''' <summary>Test page of the S203TA module (register table), opened by frmModulo.</summary>
+    Public Class ctlS203TA_Test
+        Inherits ctlRegistriModulo_Test
+        Public Sub New(ByVal t As TWS, ByVal m As Modulo, ByVal l As Landador.McLog.Log)
+            MyBase.New(t, m, l)
+        End Sub
+    End Class
+
 #End Region
 
 End Namespace
