@@ -4,6 +4,7 @@ Imports System.Environment
 Imports System.Windows.Forms
 Imports IO = System.IO
 Imports DIAG = System.Diagnostics
+Imports Landador.Extensions
 
 Namespace Codesys
     Public Module modCodesys
@@ -15,11 +16,11 @@ Namespace Codesys
         ''' </summary>
         Public Sub CheckCodesysProject(ByVal tws As TWS)
             Dim cartellaProgetto As String = tws.CartellaProgetto
-            If (Not IO.File.Exists(tws.FileProgettoCodesys)) Then
+            If (Not IO.File.Exists(tws.ParametriTws5.FileProgettoCodesys)) Then
                 If (tws.IsTargetDratefen) Then
-                    IO.File.Copy(Landador.Configurazione.App.Directory & "Codesys\NewProjectDratefen.pro", tws.FileProgettoCodesys)
+                    IO.File.Copy(Landador.Configurazione.App.Directory & "Codesys\NewProjectDratefen.pro", tws.ParametriTws5.FileProgettoCodesys)
                 Else
-                    IO.File.Copy(Landador.Configurazione.App.Directory & "Codesys\NewProject.pro", tws.FileProgettoCodesys)
+                    IO.File.Copy(Landador.Configurazione.App.Directory & "Codesys\NewProject.pro", tws.ParametriTws5.FileProgettoCodesys)
                 End If
             End If
             If Not IO.Directory.Exists(cartellaProgetto & "Export") Then
@@ -30,7 +31,7 @@ Namespace Codesys
         Public Sub ExportConfiguration(ByVal tws As TWS)
             ' Only the file name is written. The project is found because the tool runs with
             ' CartellaProgetto as its working directory, which is also where Export is resolved.
-            Dim script As String = "file open " & System.IO.Path.GetFileName(tws.FileProgettoCodesys) & vbNewLine
+            Dim script As String = "file open " & System.IO.Path.GetFileName(tws.ParametriTws5.FileProgettoCodesys) & vbNewLine
             script += "query off ok" & vbNewLine
             script += "project expmul Export" & vbNewLine
             script += "file close" & vbNewLine
@@ -38,18 +39,18 @@ Namespace Codesys
             ' Overwrites the shared script file. The command-line argument below names it again
             ' literally, so the two must stay equal.
             WriteToFile(script, tws.CartellaProgetto & mScript)
-            avviaApplicazione("xxx", PathProgrammi(PathProgrammiEnum.Codesys), "/batch /noinfo /cmd """ & tws.CartellaProgetto & "Script.txt""", tws.CartellaProgetto)
+            avviaApplicazione("xxx", Config.PathCodesys, "/batch /noinfo /cmd """ & tws.CartellaProgetto & "Script.txt""", tws.CartellaProgetto)
         End Sub
 
         Public Sub ImportConfiguration(ByVal tws As TWS)
-            Dim script As String = "file open " & IO.Path.GetFileName(tws.FileProgettoCodesys) & vbNewLine
+            Dim script As String = "file open " & IO.Path.GetFileName(tws.ParametriTws5.FileProgettoCodesys) & vbNewLine
             script += "query off ok" & vbNewLine
-            script += "project import """ & tws.PLC_CONFIGURATION_File & """" & vbNewLine
-            script += "project import """ & tws.ZNET_IO_VARIABLES_File & """" & vbNewLine
+            script += "project import """ & tws.ParametriTws5.PLC_CONFIGURATION_Export_File & """" & vbNewLine
+            script += "project import """ & tws.ParametriTws5.ZNET_IO_VARIABLES_File & """" & vbNewLine
             script += "file close" & vbNewLine
             script += "file quit" & vbNewLine
             WriteToFile(script, tws.CartellaProgetto & mScript)
-            avviaApplicazione("xxx", PathProgrammi(PathProgrammiEnum.Codesys), "/batch /noinfo /cmd """ & tws.CartellaProgetto & "Script.txt""", tws.CartellaProgetto)
+            avviaApplicazione("xxx", Config.PathCodesys, "/batch /noinfo /cmd """ & tws.CartellaProgetto & "Script.txt""", tws.CartellaProgetto)
         End Sub
 
         ''' <summary>
@@ -98,7 +99,7 @@ Namespace Codesys
                     p = DIAG.Process.Start(psi)
                     p.WaitForExit()
                 Else
-                    MessageBox.Show(TestiNs.TestiLoc.frmMain.FileNonEsisteFormat(path), Landador.Testi.TestiComuni.Errore, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show(TestiNs.TestiLoc.frmMain.FileNonEsiste.FormatWith(path), Landador.Testi.TestiComuni.Errore, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If
 
