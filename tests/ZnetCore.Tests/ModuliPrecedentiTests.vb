@@ -1,0 +1,62 @@
+Imports System.IO
+Imports Xunit
+Imports ZNET
+Imports ZNET.Moduli
+
+''' <summary>
+''' Modules of the older generation (014's RTU1 and S203T) built as the program builds them, from the
+''' module catalogue through Impostazioni.GetNewModulo: their register maps and the configuration
+''' they keep in the project file.
+''' </summary>
+Public Class ModuliPrecedentiTests
+
+    Private Shared Function nuovo(ByVal tipo As Integer) As Modulo
+        If Config.Costante Is Nothing Then Config.Init(True)
+        Return Config.ImpostazioniModuli.GetNewModulo(tipo)
+    End Function
+
+    <Fact>
+    Public Sub RTU1_UsciteIngressiETensioneSuiLoroRegistri()
+        Dim m As RTU1 = DirectCast(nuovo(1001), RTU1)
+        Assert.Equal(25, m.Registri.Count)
+        Assert.Equal("VAL_PWM", m.Registri(RTU1.NReg.VAL_PWM).Nome)
+        ' Outputs are bits 0-3 of VAL_DO, inputs bits 0-7 of STATUS; the supply is in tenths of a volt.
+        m(2) = True
+        Assert.Equal(CShort(4), m.Registri(RTU1.NReg.VAL_DO).Valore)
+        m.Registri(RTU1.NReg.STATUS).Valore = &H81
+        Assert.True(m.StatoDI(0))
+        Assert.False(m.StatoDI(1))
+        Assert.True(m.StatoDI(7))
+        m.Registri(RTU1.NReg.MIS_PWRF).Valore = 2305
+        Assert.Equal(230.5F, m.PWRF)
+        Assert.ThrowsAny(Of Exception)(Function() m(4))
+    End Sub
+
+    <Fact>
+    Public Sub S203T_ConfigurazioneSalvataERicaricataUguale()
+        Dim m As S203T = DirectCast(nuovo(26), S203T)
+        m.Indirizzo = 9
+        m.RapportoSpireTA = 40.5F
+        m.ValoreMassimoRitrasmesso = 500.0F
+        m.IsFreqCompensata = True
+
+        Dim percorso As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N") & ".ini")
+        Try
+            Dim ini As New Landador.Configurazione.INI(percorso)
+            m.Salva(ini, "Modulo1")
+            ini.SaveFile()
+
+            Dim letto As S203T = DirectCast(nuovo(26), S203T)
+            Dim ini2 As New Landador.Configurazione.INI(percorso)
+            ini2.LoadFile()
+            letto.Carica(ini2, "Modulo1")
+            Assert.Equal(9, letto.Indirizzo)
+            Assert.Equal(40.5F, letto.RapportoSpireTA)
+            Assert.Equal(500.0F, letto.ValoreMassimoRitrasmesso)
+            Assert.True(letto.IsFreqCompensata)
+        Finally
+            If File.Exists(percorso) Then File.Delete(percorso)
+        End Try
+    End Sub
+
+End Class
