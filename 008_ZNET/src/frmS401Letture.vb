@@ -28,7 +28,7 @@ Public Class frmS401Letture
         mS401 = m
         mIndex = index
         mDS = m.DataSetS401
-        ControlUtils.SetDataSourceCombo(cmbRegisterType, Config.Tabelle.ModbusType)
+        ControlUtils.SetDataSourceCombo(cmbRegisterType, Modbus.DriverModbus.TabellaTipiVarModbus())
         ControlUtils.SetDataSourceCombo(cmbDataType, Config.Tabelle.S401DataType)
         Config.CaricaCombo(cmbCifreDecimali, Config.TabLingua.S401_Cifre)
     End Sub

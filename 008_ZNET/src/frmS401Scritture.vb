@@ -28,7 +28,7 @@ Public Class frmS401Scritture
     Private Sub frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = Res.CommonRes.IconZNET
         'Combo Register Type 
-        dtRegTypeAll = CType(Config.Tabelle.ModbusType.Copy, ZNET.DS.TabelleDS.ModbusTypeDataTable)
+        dtRegTypeAll = Modbus.DriverModbus.TabellaTipiVarModbus()
         ' Row 2 is removed before row 1 because removing row 1 first would shift the second target
         ' down to index 1.
         dtRegTypeAll.Rows.RemoveAt(2) 'Discrete Input

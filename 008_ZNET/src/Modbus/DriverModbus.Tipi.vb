@@ -76,6 +76,20 @@ Namespace Modbus
             End Select
         End Function
 
+        ''' <summary>
+        ''' Copy of Config.Tabelle.ModbusType whose IDs are the register kinds themselves (0, 1, 3, 4)
+        ''' instead of their positions: the list of the dialogs that store the kind (the S401 reads and writes).
+        ''' </summary>
+        Public Function TabellaTipiVarModbus() As DS.TabelleDS.ModbusTypeDataTable
+            Dim dt As DS.TabelleDS.ModbusTypeDataTable = CType(Config.Tabelle.ModbusType.Copy, DS.TabelleDS.ModbusTypeDataTable)
+            ' From the last row down, so that no ID takes one that another row still holds.
+            For i As Integer = dt.Count - 1 To 0 Step -1
+                dt(i).ID = IndexToTipoVarModbus(dt(i).ID)
+            Next
+            dt.AcceptChanges()
+            Return dt
+        End Function
+
 #End Region
 
     End Module
