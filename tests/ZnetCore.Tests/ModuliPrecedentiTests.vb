@@ -4,9 +4,9 @@ Imports ZNET
 Imports ZNET.Moduli
 
 ''' <summary>
-''' Modules of the older generation (014's RTU1 and S203T) built as the program builds them, from the
-''' module catalogue through Impostazioni.GetNewModulo: their register maps and the configuration
-''' they keep in the project file.
+''' Modules of the older generation (014's RTU1, S203T and the S401 master): RTU1 and S203T built as the
+''' program builds them, from the module catalogue through Impostazioni.GetNewModulo; their register
+''' maps and the configuration they keep in the project file or edit through a DataSet.
 ''' </summary>
 Public Class ModuliPrecedentiTests
 
@@ -57,6 +57,33 @@ Public Class ModuliPrecedentiTests
         Finally
             If File.Exists(percorso) Then File.Delete(percorso)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub S401_DisplayRiscrittoDalDataSetConservaIlModo()
+        ' An S401 master with every slot free (255), as its screens receive it.
+        Dim m As New S401
+        For i As Integer = 0 To S401.NReg.VIEW + S401.NUM_VIEW \ 2 - 1
+            m.Registri.Add(New Registro()).Valore = -1
+        Next
+        m.ToDataSet()
+        With m.DataSetS401
+            Assert.Equal(0, .View.Count)
+            .View.AddViewRow(True, S401.ViewModeEnum.CifreDecimali_2, 0)
+            .View.AddViewRow(False, S401.ViewModeEnum.Automatico, 21)
+        End With
+        ' What ctlS401's Salva writes into the registers, then reads back.
+        m.FromDataSet()
+        m.ToDataSet()
+        With m.DataSetS401.View
+            Assert.Equal(2, .Count)
+            Assert.Equal(S401.ViewModeEnum.CifreDecimali_2, CType(.Item(0).Mode, S401.ViewModeEnum))
+            Assert.Equal(CByte(0), .Item(0).Data_ID)
+            Assert.True(.Item(0).Enabled)
+            Assert.Equal(S401.ViewModeEnum.Automatico, CType(.Item(1).Mode, S401.ViewModeEnum))
+            Assert.Equal(CByte(21), .Item(1).Data_ID)
+            Assert.False(.Item(1).Enabled)
+        End With
     End Sub
 
 End Class

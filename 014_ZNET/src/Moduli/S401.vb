@@ -2068,6 +2068,13 @@ Namespace Moduli
             End Get
             Set(ByVal Value As ViewModeEnum)
                 checkV(i)
+                i -= 1
+                ' Bits 6-5 of the slot's byte; the enable bit and the data ID are kept.
+                If i Mod 2 = 0 Then
+                    Me.Registri(NReg.VIEW + i \ 2).HiByte = CByte((Me.Registri(NReg.VIEW + i \ 2).HiByte And &H9F) Or ((Value And 3) << 5))
+                Else
+                    Me.Registri(NReg.VIEW + i \ 2).LoByte = CByte((Me.Registri(NReg.VIEW + i \ 2).LoByte And &H9F) Or ((Value And 3) << 5))
+                End If
             End Set
         End Property
         ''' <summary>
