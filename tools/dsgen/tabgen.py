@@ -80,6 +80,9 @@ TABELLE = {
                    ('N', -200.0, 1300.0, 1, 4), ('R', -50.0, 1768.0, 1, 5), ('S', -50.0, 1768.0, 1, 6), ('B', 250.0, 1820.0, 1, 7)],
     # Indexes from ctlT201DCHxxxM(U).cmbModello_SelectedIndexChanged: the model sets the input scale limit.
     'T201_Modello': [(0, '50 A'), (1, '100 A'), (2, '300 A'), (3, '300 A'), (4, '600 A')],
+    # the S401 master's read and write data types: Moduli.S401.InputTypeEnum and OutputTypeEnum
+    'S401DataType': [(i, n) for i, n in enumerate(['Int 16', 'Bool', 'Int 32', 'Float'])],
+    'S401OutDataType': [(i, n) for i, n in enumerate(['Bool', 'Int 16', 'Int 32', 'Float'])],
     'S401_OP': [(i, n, b, ob) for i, (n, b, ob) in enumerate([(1, False, False), (2, False, False), (2, True, True), (1, True, True)])],
 }
 
@@ -104,6 +107,11 @@ LINGUA = {
     # Indexes from ctlS203TAD.ModuloToCtl/CtlToModulo: 0, 1, 4 voltage (OUTPUT_TYPE 0), 2, 3, 5 current.
     'S203TAD_OutputType': bil(['0..10 V', '0..5 V', '0..20 mA', '4..20 mA', 'Tensione (scala libera)', 'Corrente (scala libera)'],
                               ['0..10 V', '0..5 V', '0..20 mA', '4..20 mA', 'Voltage (custom scale)', 'Current (custom scale)']),
+    # the S401 master's display digits and write triggers: Moduli.S401.ViewModeEnum and TriggerModeEnum
+    'S401_Cifre': bil(['Automatico', '1 cifra decimale', '2 cifre decimali', '3 cifre decimali'],
+                      ['Automatic', '1 decimal digit', '2 decimal digits', '3 decimal digits']),
+    'S401_TriggerMode': bil(['Bool 1', 'Bool 0', 'Word utente', 'Valore associato'],
+                            ['Bool 1', 'Bool 0', 'User word', 'Associated value']),
     'ModoLedZ10DOUT': bil(['Stato uscita', 'Diagnostica'], ['Output state', 'Diagnostics']),
     'ZDAQPID_TipoUscita': [(0, '0..10 V', '0..10 V', 0.0, 10.0, 'V'), (1, '0..20 mA', '0..20 mA', 0.0, 20.0, 'mA'),
                            (2, '4..20 mA', '4..20 mA', 4.0, 20.0, 'mA')],
