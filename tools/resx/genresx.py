@@ -124,6 +124,8 @@ OVERRIDES = {
         'cmbCifreDecimali.Size': '150, 21', 'LabelEx5.Size': '100, 20', 'lbllblModuleNumber.Size': '110, 20',
         'lblModuleNumber.Size': '60, 20', 'lbllblVariableNumber.Size': '110, 20', 'chkLettInterna.Size': '110, 22',
         '$this.ClientSize': '767, 150'}.items()]),
+    # the S401 master's window holds only the page its code docks in it (the tabs of reads, functions, writes, display)
+    ('008_ZNET', 'ZNET.frmModuloMaster.resources'): {'$this.ClientSize': ('size', '760, 420')},
     ('001_ZNET', 'ZNET.ctlGraph.resources'): {'g.PropBag': 'Series=8'},
     ('001_ZNET', 'ZNET.frmMain.resources'): {'bb.Dock': ('dock', 'Fill')},     # the nav bar fills its dock window
     ('001_ZNET', 'ZNET.ctlGenerale.resources'): {    # serial or TCP group on top, the code moves the folder group under it
