@@ -2,6 +2,8 @@ Imports System.ComponentModel
 Imports ZNET.DS
 Imports ZNET.BLS
 Imports ZNET.TestiNs
+Imports Landador.Utils
+Imports ZNET.Controlli
 
 Public Class frmS401Funzioni
 
@@ -49,7 +51,7 @@ Public Class frmS401Funzioni
 
         Me.Icon = Res.CommonRes.IconZNET
 
-        Config.SetDataSourceCombo(cmbOperationCode, Config.TabLingua.S401_Funzioni)
+        ControlUtils.SetDataSourceCombo(cmbOperationCode, Config.TabLingua.S401_Funzioni)
         Config.CaricaCombo(cmbCifreDecimali, Config.TabLingua.S401_Cifre)
 
         ' preparo il bindingSource
@@ -325,13 +327,13 @@ Public Class frmS401Funzioni
 
     Private Sub recordSelector_ButtonClick(ByVal btn As RecordSelector.RecordSelectorButtons) Handles RecordSelector.ButtonClick
         Select Case btn
-            Case RecordSelector.RecordSelectorButtons.First
+            Case RecordSelector.RecordSelectorButtons.FirstRecord
                 mBindMan.Position = 0
-            Case RecordSelector.RecordSelectorButtons.Previous
+            Case RecordSelector.RecordSelectorButtons.PreviousRecord
                 mBindMan.Position -= 1
-            Case RecordSelector.RecordSelectorButtons.[Next]
+            Case RecordSelector.RecordSelectorButtons.NextRecord
                 mBindMan.Position += 1
-            Case RecordSelector.RecordSelectorButtons.Last
+            Case RecordSelector.RecordSelectorButtons.LastRecord
                 mBindMan.Position = mBindMan.Count - 1
             Case RecordSelector.RecordSelectorButtons.NewRecord
                 ' The View row is created before AddNew with key Count + 20, which is the key
@@ -342,7 +344,7 @@ Public Class frmS401Funzioni
                 Me.updateSelector(True)
                 ' Default focus on the Text Control
                 txtNome.Focus()
-            Case RecordSelector.RecordSelectorButtons.Delete
+            Case RecordSelector.RecordSelectorButtons.DeleteRecord
                 Try
                     ' The current position is passed, so the position-to-View-key mapping depends
                     ' on how RemoveFunzione renumbers the rows.
@@ -352,7 +354,6 @@ Public Class frmS401Funzioni
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
                 End Try
             Case RecordSelector.RecordSelectorButtons.Save
-            Case RecordSelector.RecordSelectorButtons.Update
                 Try
                     If currentRow() IsNot Nothing Then
                         ' Both rows are edited together. AcceptChanges leaves the function row
@@ -465,13 +466,13 @@ Public Class frmS401Funzioni
             oper = Config.Tabelle.S401_OP.FindByID(opCode)
 
             If oper.IsBool Then
-                Config.SetDataSourceCombo(cmbInputID1, mDS.InputID1_Bool)
-                Config.SetDataSourceCombo(cmbInputID2, mDS.InputID2_Bool)
-                Config.SetDataSourceCombo(cmbInputID3, mDS.InputID3_Bool)
+                ControlUtils.SetDataSourceCombo(cmbInputID1, mDS.InputID1_Bool)
+                ControlUtils.SetDataSourceCombo(cmbInputID2, mDS.InputID2_Bool)
+                ControlUtils.SetDataSourceCombo(cmbInputID3, mDS.InputID3_Bool)
             Else
-                Config.SetDataSourceCombo(cmbInputID1, mDS.InputID1_Int)
-                Config.SetDataSourceCombo(cmbInputID2, mDS.InputID2_Int)
-                Config.SetDataSourceCombo(cmbInputID3, mDS.InputID3_Int)
+                ControlUtils.SetDataSourceCombo(cmbInputID1, mDS.InputID1_Int)
+                ControlUtils.SetDataSourceCombo(cmbInputID2, mDS.InputID2_Int)
+                ControlUtils.SetDataSourceCombo(cmbInputID3, mDS.InputID3_Int)
             End If
 
             ' For a boolean output, the scaling radios are relabelled as logic polarity: Int32

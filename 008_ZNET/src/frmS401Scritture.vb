@@ -1,4 +1,7 @@
 Imports ZNET.Moduli.S401
+Imports Landador.Utils
+Imports Landador.Extensions
+Imports ZNET.Controlli
 
 Public Class frmS401Scritture
     Inherits System.Windows.Forms.Form
@@ -25,20 +28,20 @@ Public Class frmS401Scritture
     Private Sub frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = Res.CommonRes.IconZNET
         'Combo Register Type 
-        dtRegTypeAll = CType(Config.Tabelle.ModbusType.Copy, ZNET.DS.TabelleDS.ModbusTypeDataTable)
+        dtRegTypeAll = Modbus.DriverModbus.TabellaTipiVarModbus()
         ' Row 2 is removed before row 1 because removing row 1 first would shift the second target
         ' down to index 1.
         dtRegTypeAll.Rows.RemoveAt(2) 'Discrete Input
         dtRegTypeAll.Rows.RemoveAt(1) 'Coil Status
         dtRegTypeAll.AcceptChanges()
-        Config.SetDataSourceCombo(cmbRegisterType, dtRegTypeAll)
+        ControlUtils.SetDataSourceCombo(cmbRegisterType, dtRegTypeAll)
         ' Index 1 is the register type that aggiornaControlli forces when the type is locked, and
         ' the only one that shows the bit selector.
         cmbRegisterType.SelectedIndex = 1
         'Combo data type
-        Config.SetDataSourceCombo(cmbDataType, Config.Tabelle.S401OutDataType)
-        Config.SetDataSourceCombo(cmbTriggerMode, Config.TabLingua.S401_TriggerMode)
-        Config.SetDataSourceCombo(cmbInputID, mDS.InputID)
+        ControlUtils.SetDataSourceCombo(cmbDataType, Config.Tabelle.S401OutDataType)
+        ControlUtils.SetDataSourceCombo(cmbTriggerMode, Config.TabLingua.S401_TriggerMode)
+        ControlUtils.SetDataSourceCombo(cmbInputID, mDS.InputID)
         mBindMan = CType(Me.BindingContext(mDS, "Scritture"), CurrencyManager)
         ' Set only after the data sources and binding manager exist, so handlers fired while the
         ' combos are filled do not run aggiornaControlli or isInputIDBoolean against a half-built
@@ -61,7 +64,7 @@ Public Class frmS401Scritture
             'new
             cmbInputID.SelectedIndex = 0
             txtIndirizzoSlave.Value = 1
-            cmbRegisterType.SelectedValue = Modbus.TipoVariabiliModbus.REG4X
+            cmbRegisterType.SelectedValue = Modbus.TipoVariabiliModbus.modbusOutputRegister
             txtIndirizzo.Value = 1
             'produce evento
             cmbBit.SelectedIndex = 0
@@ -70,7 +73,7 @@ Public Class frmS401Scritture
             'produce evento
             txtWordAllarme.Value = CShort(0)
             rbIs_THR_HI.Checked = True 'Is_THR_HI
-            cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Word
+            cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Int_16
             rbMSW.Checked = True
             rbLSW.Checked = False
             chkTriggerEnabled.Checked = False
@@ -84,22 +87,22 @@ Public Class frmS401Scritture
             cmbTriggerMode.SelectedIndex = row2.TriggerMode
             ' Stays 0 unless the record uses trigger mode 2.
             txtWordAllarme.Value = 0 'valore di default 0
-            Config.SetNumericUpDownValue(txtIndirizzoSlave, row2.SlaveAddress)
+            ControlExtensions.SetValue(txtIndirizzoSlave, row2.SlaveAddress)
             cmbRegisterType.SelectedValue = row2.Type
-            Config.SetNumericUpDownValue(txtIndirizzo, row2.Address)
+            ControlExtensions.SetValue(txtIndirizzo, row2.Address)
             rbMSW.Checked = row2.IsMSWfirst
             rbLSW.Checked = Not row2.IsMSWfirst
 
             ' Mirrors the branches of form2Record: boolean source, then trigger mode below 2
             ' (threshold), mode 2 (alarm word), other modes, no trigger.
             If isInputIDBoolean(row2.Data_ID) Then
-                cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Word
+                cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Int_16
                 If row2.Type > 0 Then  'type = word e doubleword non hanno bit
                     cmbBit.SelectedIndex = row2.NumBit
                 End If
             ElseIf row2.TriggerEnabled Then
                 If row2.TriggerMode < 2 Then
-                    cmbDataType.SelectedValue = Moduli.S401.OutputTypeEnum.Word
+                    cmbDataType.SelectedValue = Moduli.S401.OutputTypeEnum.Int_16
                     If row2.Type > 0 Then  'type = word e doubleword non hanno bit
                         cmbBit.SelectedIndex = row2.NumBit
                     End If
@@ -211,13 +214,13 @@ Public Class frmS401Scritture
 
     Private Sub recordSelector_ButtonClick(ByVal btn As RecordSelector.RecordSelectorButtons) Handles RecordSelector.ButtonClick
         Select Case btn
-            Case RecordSelector.RecordSelectorButtons.First
+            Case RecordSelector.RecordSelectorButtons.FirstRecord
                 mBindMan.Position = 0
-            Case RecordSelector.RecordSelectorButtons.Previous
+            Case RecordSelector.RecordSelectorButtons.PreviousRecord
                 mBindMan.Position -= 1
-            Case RecordSelector.RecordSelectorButtons.Next
+            Case RecordSelector.RecordSelectorButtons.NextRecord
                 mBindMan.Position += 1
-            Case RecordSelector.RecordSelectorButtons.Last
+            Case RecordSelector.RecordSelectorButtons.LastRecord
                 mBindMan.Position = mBindMan.Count - 1
             Case RecordSelector.RecordSelectorButtons.NewRecord
                 ' AddNew raises CurrentChanged, which fills the form for the new row before it is
