@@ -5,7 +5,7 @@ Imports Landador.Extensions
 ''' <summary>
 ''' Classe che definisce un Target Z-Net
 ''' </summary>
-Public Class TWS
+Partial Public Class TWS
     ''' <summary>
     ''' Numero massimo di blocchi di comando
     ''' archiviati in zprog

@@ -541,417 +541,57 @@ Partial Public Class TWS
 
     End Class
 
+
+#Region " Enum "
     ''' <summary>
-    ''' One set of status-message variables with their descriptions. Its Number is the one-based
-    ''' suffix used in the INI keys.
+    ''' Member values equal the number of data bits.
     ''' </summary>
-    Public Class StatiSMS
-#Region "Membri"
-        Private mVarAna1 As String = String.Empty
-        Private mVarAna2 As String = String.Empty
-        Private mVarBool1 As String = String.Empty
-        Private mVarBool2 As String = String.Empty
-        Private mDescVarAna1 As String = String.Empty
-        Private mDescVarAna2 As String = String.Empty
-        Private mDescVarBool1 As String = String.Empty
-        Private mDescVarBool2 As String = String.Empty
-        Private mNumber As Integer
-#End Region
+    Public Enum LengthSerialTWS As Integer
+        DataBit_7 = 7
+        DataBit_8 = 8
+    End Enum
 
-#Region "Costruttori"
-        Friend Sub New(ByVal n As Integer)
-            mNumber = n
-        End Sub
-#End Region
+    Public Enum ModeSerialTWS As Integer
+        RS232 = 0
+        RS485 = 1
+    End Enum
 
-#Region "Proprieta'"
-        Public ReadOnly Property Number() As Integer
-            Get
-                Return mNumber
-            End Get
-        End Property
-        Public Property VarAna1() As String
-            Get
-                Return mVarAna1
-            End Get
-            Set(ByVal Value As String)
-                mVarAna1 = Value
-            End Set
-        End Property
-        Public Property VarAna2() As String
-            Get
-                Return mVarAna2
-            End Get
-            Set(ByVal Value As String)
-                mVarAna2 = Value
-            End Set
-        End Property
-        Public Property VarBool1() As String
-            Get
-                Return mVarBool1
-            End Get
-            Set(ByVal Value As String)
-                mVarBool1 = Value
-            End Set
-        End Property
-        Public Property VarBool2() As String
-            Get
-                Return mVarBool2
-            End Get
-            Set(ByVal Value As String)
-                mVarBool2 = Value
-            End Set
-        End Property
+    Public Enum ParitySerialTWS As Integer
+        None = 0
+        Even = 1
+        Odd = 2
+    End Enum
 
-        Public Property DescVarAna1() As String
-            Get
-                Return mDescVarAna1
-            End Get
-            Set(ByVal Value As String)
-                mDescVarAna1 = Value
-            End Set
-        End Property
-        Public Property DescVarAna2() As String
-            Get
-                Return mDescVarAna2
-            End Get
-            Set(ByVal Value As String)
-                mDescVarAna2 = Value
-            End Set
-        End Property
-        Public Property DescVarBool1() As String
-            Get
-                Return mDescVarBool1
-            End Get
-            Set(ByVal Value As String)
-                mDescVarBool1 = Value
-            End Set
-        End Property
-        Public Property DescVarBool2() As String
-            Get
-                Return mDescVarBool2
-            End Get
-            Set(ByVal Value As String)
-                mDescVarBool2 = Value
-            End Set
-        End Property
-#End Region
+    Public Enum ReadResults As Integer
+        OK = 0
+        Cancel = 1
+        Exception = 2
+        Errors = 3
+    End Enum
 
-    End Class
+    Public Enum SerialTask As Integer
+        Libera = 0
+        MasterModbus = 1
+        SlaveModbus = 2
+    End Enum
 
-    Partial Public Class CmdSMS
-        Public Const NUM_NUMERI_TELEFONICI As Integer = 5
-        Public Const NUM_VARIABILI As Integer = 16
-        Public Const NUM_SET_STATI As Integer = 3
+    ''' <summary>
+    ''' Member values equal the number of stop bits.
+    ''' </summary>
+    Public Enum StopBitSerialTWS As Integer
+        StopBit_1 = 1
+        StopBit_2 = 2
+    End Enum
 
-        ''' <summary>
-        ''' Up to 15 digits with an optional leading "+". The empty string also matches.
-        ''' </summary>
-        Public Const TEL_PATTERN As String = "^(\+?\d{0,15})$"
-        ''' <summary>
-        ''' Up to 32 word characters, and empty is accepted.
-        ''' </summary>
-        Public Const VAR_PATTERN As String = "^(\w{0,32})$"
-        ''' <summary>
-        ''' Up to 15 word characters, and empty is accepted.
-        ''' </summary>
-        Public Const CMD_PATTERN As String = "^(\w{0,15})$"
-        ''' <summary>
-        ''' Up to 32 characters of any kind except a line break, and empty is accepted.
-        ''' </summary>
-        Public Const DESC_PATTERN As String = "^(.{0,32})$"
-
-#Region "Costanti"
-        Private Const chAbilitazioneCmd As String = "Abilitazione"
-        Private Const chAbilitazioneStati As String = "AbilitazioneStati"
-        Private Const chNumeriTelefonici As String = "NumeriTelefonici"
-        Private Const chVariabili As String = "Variabili"
-        Private Const chCmd As String = "Cmd"
-        Private Const chCodice As String = "Codice"
-        Private Const chIntervalloRichieste As String = "IntervalloRichieste"
-        Private Const chNomeImpianto As String = "NomeImpianto"
-        Private Const chCentroServiziSMS As String = "CentroServiziSMS"
-        Private Const chTimeoutSMS As String = "TimeoutSMS"
-        Private Const chTimeoutSMSMax As String = "TimeoutSMSMax"
-        Private Const chRetrySMS As String = "RetrySMS"
-        Private Const chTimeSeparazione As String = "TimeSeparazione"
-        Private Const chIsDebug As String = "IsDebug"
-
-        Private Const chVarAna1 As String = "VarAna1"
-        Private Const chVarAna2 As String = "VarAna2"
-        Private Const chVarBool1 As String = "VarBool1"
-        Private Const chVarBool2 As String = "VarBool2"
+    Public Enum TargetType As Integer
+        Z_BRIDGE = 0
+        Z_LWS = 1
+        Z_TWS03 = 2
+        Z_RTU_LIGHT = 3
+        Z_RTU_FULL = 4
+        Z_TWS_64 = 5
+    End Enum
 
 #End Region
-
-#Region "Membri"
-        Private mParent As TWS
-        Private mAbilitazioneCmd As Boolean
-        Private mAbilitazioneStati As Boolean
-        Private mIsDebug As Boolean
-
-        Private mNumeriTelefonici(NUM_NUMERI_TELEFONICI - 1) As String
-        Private mCmd(NUM_VARIABILI - 1) As String
-        Private mVariabili(NUM_VARIABILI - 1) As String
-
-        Private mStatiSMS(NUM_SET_STATI - 1) As StatiSMS
-
-        Private mCodice As String
-        Private mIntervalloRichieste As Integer
-        Private mNomeImpianto As String = ""
-        Private mCentroServiziSMS As String = ""
-        Private mTimeoutSMS As Integer = BLOCCO_MAX
-        Private mTimeoutSMSMax As Integer = 240
-        Private mRetrySMS As Integer = 30
-        Private mTimeSeparazione As Integer = 600
-#End Region
-
-#Region "Proprieta'"
-        ''' <summary>
-        ''' True when either the commands or the status messages are enabled.
-        ''' </summary>
-        Public ReadOnly Property Abilitazione() As Boolean
-            Get
-                Return mAbilitazioneCmd OrElse mAbilitazioneStati
-            End Get
-        End Property
-        Public Property AbilitazioneCmd() As Boolean
-            Get
-                Return mAbilitazioneCmd
-            End Get
-            Set(ByVal Value As Boolean)
-                mAbilitazioneCmd = Value
-            End Set
-        End Property
-        Public Property AbilitazioneStati() As Boolean
-            Get
-                Return mAbilitazioneStati
-            End Get
-            Set(ByVal Value As Boolean)
-                mAbilitazioneStati = Value
-            End Set
-        End Property
-        ''' <summary>
-        ''' The returned array is the internal one, so callers edit entries in place. These three
-        ''' arrays always have a fixed length.
-        ''' </summary>
-        Public ReadOnly Property NumeriTelefonici() As String()
-            Get
-                Return mNumeriTelefonici
-            End Get
-        End Property
-        Public ReadOnly Property Variabili() As String()
-            Get
-                Return mVariabili
-            End Get
-        End Property
-        Public ReadOnly Property Comandi() As String()
-            Get
-                Return mCmd
-            End Get
-        End Property
-        Public Property Codice() As String
-            Get
-                Return mCodice
-            End Get
-            Set(ByVal Value As String)
-                mCodice = Value
-            End Set
-        End Property
-        Public Property IntervalloRichieste() As Integer
-            Get
-                Return mIntervalloRichieste
-            End Get
-            Set(ByVal Value As Integer)
-                mIntervalloRichieste = Value
-            End Set
-        End Property
-
-        Public Property IsDebug() As Boolean
-            Get
-                Return mIsDebug
-            End Get
-            Set(ByVal value As Boolean)
-                mIsDebug = value
-            End Set
-        End Property
-
-        Public ReadOnly Property StatiSMS() As StatiSMS()
-            Get
-                Return mStatiSMS
-            End Get
-        End Property
-
-        Public Property TimeSeparazione() As Integer
-            Get
-                Return mTimeSeparazione
-            End Get
-            Set(ByVal value As Integer)
-                mTimeSeparazione = value
-            End Set
-        End Property
-
-        Public Property TimeoutSMS() As Integer
-            Get
-                Return mTimeoutSMS
-            End Get
-            Set(ByVal value As Integer)
-                mTimeoutSMS = value
-            End Set
-        End Property
-
-        Public Property TimeoutSMSMax() As Integer
-            Get
-                Return mTimeoutSMSMax
-            End Get
-            Set(ByVal value As Integer)
-                mTimeoutSMSMax = value
-            End Set
-        End Property
-
-        Public Property RetrySMS() As Integer
-            Get
-                Return mRetrySMS
-            End Get
-            Set(ByVal value As Integer)
-                mRetrySMS = value
-            End Set
-        End Property
-
-        Public Property CentroServiziSMS() As String
-            Get
-                Return mCentroServiziSMS
-            End Get
-            Set(ByVal value As String)
-                mCentroServiziSMS = value
-            End Set
-        End Property
-
-        Public Property NomeImpianto() As String
-            Get
-                Return mNomeImpianto
-            End Get
-            Set(ByVal value As String)
-                mNomeImpianto = value
-            End Set
-        End Property
-#End Region
-
-#Region "Costruttori"
-        ''' <summary>
-        ''' Sets are numbered 1 to NUM_SET_STATI. That number is the suffix used for their INI keys.
-        ''' </summary>
-        Friend Sub New(ByVal t As TWS)
-            For i As Integer = 0 To NUM_SET_STATI - 1
-                mStatiSMS(i) = New StatiSMS(i + 1)
-            Next
-            mParent = t
-        End Sub
-#End Region
-
-#Region "Metodi"
-        Public Sub ReadFromIni(ByVal ini As INI)
-            If ini Is Nothing Then Exit Sub
-            Dim sec As String = ini.Sezione
-            Dim i As Integer
-            ' The section is the class name, so renaming the type changes where these settings are
-            ' stored.
-            ini.Sezione = Me.GetType.Name
-            mAbilitazioneCmd = ini.LeggiChiave(chAbilitazioneCmd, False)
-            mCodice = ini.LeggiChiave(chCodice, "12345")
-            mIntervalloRichieste = ini.LeggiChiave(chIntervalloRichieste, 30)
-            ' The bounds 4 and 15 must match NUM_NUMERI_TELEFONICI - 1 and NUM_VARIABILI - 1, or
-            ' an index runs past the arrays. The same applies to the loops in WriteToIni.
-            For i = 0 To 4
-                mNumeriTelefonici(i) = ini.LeggiChiave(chNumeriTelefonici & i, "")
-            Next
-            For i = 0 To 15
-                mVariabili(i) = ini.LeggiChiave(chVariabili & i, "")
-            Next
-            For i = 0 To 15
-                mCmd(i) = ini.LeggiChiave(chCmd & i, "")
-            Next
-            With Me
-                .AbilitazioneStati = ini.LeggiChiave(chAbilitazioneStati, False)
-                .IsDebug = ini.LeggiChiave(chIsDebug, False)
-                .NomeImpianto = ini.LeggiChiave(chNomeImpianto, "")
-                .CentroServiziSMS = ini.LeggiChiave(chCentroServiziSMS, "")
-                .TimeoutSMS = ini.LeggiChiave(chTimeoutSMS, BLOCCO_MAX)
-                .TimeoutSMSMax = ini.LeggiChiave(chTimeoutSMSMax, 240)
-                .RetrySMS = ini.LeggiChiave(chRetrySMS, 30)
-                .TimeSeparazione = ini.LeggiChiave(chTimeSeparazione, 600)
-            End With
-            ' The three sets are created in the constructor, so mStatiSMS holds no Nothing entry
-            ' here. The bound 3 must match NUM_SET_STATI.
-            For i = 1 To 3
-                ' Keys are built by appending the one-based set number to the name. For example,
-                ' set 1 reads "VarAna11" and set 3 reads "DescVarBool23".
-                With mStatiSMS(i - 1)
-                    .VarAna1 = ini.LeggiChiave(chVarAna1 & i, String.Empty)
-                    .VarAna2 = ini.LeggiChiave(chVarAna2 & i, String.Empty)
-                    .VarBool1 = ini.LeggiChiave(chVarBool1 & i, String.Empty)
-                    .VarBool2 = ini.LeggiChiave(chVarBool2 & i, String.Empty)
-                    .DescVarAna1 = ini.LeggiChiave("DescVarAna1" & i, String.Empty)
-                    .DescVarAna2 = ini.LeggiChiave("DescVarAna2" & i, String.Empty)
-                    .DescVarBool1 = ini.LeggiChiave("DescVarBool1" & i, String.Empty)
-                    .DescVarBool2 = ini.LeggiChiave("DescVarBool2" & i, String.Empty)
-                End With
-            Next
-            ini.Sezione = sec
-        End Sub
-        ''' <summary>
-        ''' The caller's section is saved and restored. Enable flags and timings are always written,
-        ''' while list entries are written only when they are non-empty.
-        ''' </summary>
-        Public Sub WriteToIni(ByVal ini As INI)
-            If ini Is Nothing Then Exit Sub
-            Dim nome As String = ini.Sezione
-            Dim i As Integer
-            ini.Sezione = Me.GetType.Name
-            ini.ScriviChiave(chAbilitazioneCmd, mAbilitazioneCmd)
-            ini.ScriviChiave(chCodice, mCodice)
-            ini.ScriviChiave(chIntervalloRichieste, mIntervalloRichieste)
-            For i = 0 To 4
-                ' An empty entry writes no key, so whatever that key already holds in the file is
-                ' not overwritten by this call. A Nothing entry compares equal to String.Empty in
-                ' VB and is skipped the same way.
-                If mNumeriTelefonici(i) <> String.Empty Then ini.ScriviChiave(chNumeriTelefonici & i, mNumeriTelefonici(i))
-            Next
-            For i = 0 To 15
-                If mVariabili(i) <> String.Empty Then ini.ScriviChiave(chVariabili & i, mVariabili(i))
-            Next
-            For i = 0 To 15
-                If mCmd(i) <> String.Empty Then ini.ScriviChiave(chCmd & i, mCmd(i))
-            Next
-            With Me
-                ini.ScriviChiave(chAbilitazioneStati, .mAbilitazioneStati)
-                ini.ScriviChiave(chIsDebug, .mIsDebug)
-                ini.ScriviChiave(chNomeImpianto, .NomeImpianto)
-                ini.ScriviChiave(chCentroServiziSMS, .CentroServiziSMS)
-                ini.ScriviChiave(chTimeoutSMS, .TimeoutSMS.ToString)
-                ini.ScriviChiave(chTimeoutSMSMax, .TimeoutSMSMax.ToString)
-                ini.ScriviChiave(chRetrySMS, .RetrySMS.ToString)
-                ini.ScriviChiave(chTimeSeparazione, .TimeSeparazione)
-            End With
-            ' Same one-based key suffix as ReadFromIni. An empty field writes no key.
-            For i = 1 To 3
-                With mStatiSMS(i - 1)
-                    If .VarAna1 <> String.Empty Then ini.ScriviChiave(chVarAna1 & i, .VarAna1)
-                    If .VarAna2 <> String.Empty Then ini.ScriviChiave(chVarAna2 & i, .VarAna2)
-                    If .VarBool1 <> String.Empty Then ini.ScriviChiave(chVarBool1 & i, .VarBool1)
-                    If .VarBool2 <> String.Empty Then ini.ScriviChiave(chVarBool2 & i, .VarBool2)
-
-                    If .DescVarAna1 <> String.Empty Then ini.ScriviChiave("DescVarAna1" & i, .DescVarAna1)
-                    If .DescVarAna2 <> String.Empty Then ini.ScriviChiave("DescVarAna2" & i, .DescVarAna2)
-                    If .DescVarBool1 <> String.Empty Then ini.ScriviChiave("DescVarBool1" & i, .DescVarBool1)
-                    If .DescVarBool2 <> String.Empty Then ini.ScriviChiave("DescVarBool2" & i, .DescVarBool2)
-                End With
-            Next
-            ini.Sezione = nome
-        End Sub
-
-#End Region
-
-    End Class
 
 End Class

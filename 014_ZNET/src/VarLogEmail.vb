@@ -1,5 +1,6 @@
 Imports System.Globalization
 Imports Landador.Configurazione
+Imports EVLETIX
 
 
 ''' <summary>
