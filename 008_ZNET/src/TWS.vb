@@ -2751,7 +2751,7 @@ Partial Public Class TWS
     ''' <summary> 
     ''' Sezione [Generale] dei progetti MB.* e ZPROG.* e RTU.*
     ''' </summary>
-    Public Class OpzioniTWS
+    Partial Public Class OpzioniTWS
 
         Const chIsSysLog As String = "IsSysLog"
         Const chSyslogAddress As String = "SyslogAddress"

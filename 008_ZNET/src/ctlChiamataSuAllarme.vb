@@ -81,7 +81,7 @@ Public Class ctlChiamataSuAllarme
             txtPasswordCSA.Text = .PasswordCSA
             txtStringaModemCSA.Text = .StringaModemCSA
             txtIndirizzoChiamante.Text = .IndirizzoTCPChiamante
-            Config.SetNumericUpDownValue(txtTimeoutCSA, .TimeoutCSA)
+            Landador.Extensions.SetValue(txtTimeoutCSA, .TimeoutCSA)
             chkCSA.Checked = .ChiamataSuAllarme
         End With
 

@@ -94,63 +94,63 @@ Public Class ctlPompa
         ' The dispatch is by control Name, so a renamed button no longer matches any Case.
         Select Case CType(sender, Button).Name
             Case "btnVarAM"
-                Dim frmPop As New frmSceltaVar(mTWS, False, True, True, True)
+                Dim frmPop As New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If frmPop.ShowDialog = DialogResult.OK Then
                     txtVarAM.Text = frmPop.VariabileSelezionata
                 End If
             Case "btnVarAUX1"
-                Dim frmPop As New frmSceltaVar(mTWS, False, True, True, True)
+                Dim frmPop As New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If frmPop.ShowDialog = DialogResult.OK Then
                     txtVarAUX1.Text = frmPop.VariabileSelezionata
                 End If
             Case "btnVarAUX2"
-                Dim frmPop As New frmSceltaVar(mTWS, False, True, True, True)
+                Dim frmPop As New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If frmPop.ShowDialog = DialogResult.OK Then
                     txtVarAUX2.Text = frmPop.VariabileSelezionata
                 End If
             Case "btnVarCMD"
-                Dim frmPop As New frmSceltaVar(mTWS, False, True, True, True)
+                Dim frmPop As New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If frmPop.ShowDialog = DialogResult.OK Then
                     txtVarCMD.Text = frmPop.VariabileSelezionata
                 End If
             Case "btnVarCMDON"
-                Dim frmPop As New frmSceltaVar(mTWS, False, True, True, True)
+                Dim frmPop As New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If frmPop.ShowDialog = DialogResult.OK Then
                     txtVarCMDON.Text = frmPop.VariabileSelezionata
                 End If
             Case "btnVarDISC"
-                Dim frmPop As New frmSceltaVar(mTWS, False, True, True, True)
+                Dim frmPop As New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If frmPop.ShowDialog = DialogResult.OK Then
                     txtVarDISC.Text = frmPop.VariabileSelezionata
                 End If
             Case "btnVarRST"
-                Dim frmPop As New frmSceltaVar(mTWS, False, True, True, True)
+                Dim frmPop As New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If frmPop.ShowDialog = DialogResult.OK Then
                     txtVarRST.Text = frmPop.VariabileSelezionata
                 End If
             Case "btnVarRUN"
-                Dim frmPop As New frmSceltaVar(mTWS, False, True, True, True)
+                Dim frmPop As New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If frmPop.ShowDialog = DialogResult.OK Then
                     txtVarRUN.Text = frmPop.VariabileSelezionata
                 End If
             Case "btnVarSCADA"
-                Dim frmPop As New frmSceltaVar(mTWS, False, True, True, True)
+                Dim frmPop As New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If frmPop.ShowDialog = DialogResult.OK Then
                     txtVarSCADA.Text = frmPop.VariabileSelezionata
                 End If
             Case "btnVarSTATUS"
                 ' Only the STATUS picker is opened with different flags from all the others.
-                Dim frmPop As New frmSceltaVar(mTWS, True, False, True, True)
+                Dim frmPop As New Finestre.frmSceltaVar(mTWS, True, False, True)
                 If frmPop.ShowDialog = DialogResult.OK Then
                     txtVarSTATUS.Text = frmPop.VariabileSelezionata
                 End If
             Case "btnVarTERM"
-                Dim frmPop As New frmSceltaVar(mTWS, False, True, True, True)
+                Dim frmPop As New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If frmPop.ShowDialog = DialogResult.OK Then
                     txtVarTERM.Text = frmPop.VariabileSelezionata
                 End If
             Case "btnVarInputContatore"
-                Dim frmPop As New frmSceltaVar(mTWS, False, True, True, True)
+                Dim frmPop As New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If frmPop.ShowDialog = DialogResult.OK Then
                     txtVarInputContatore.Text = frmPop.VariabileSelezionata
                 End If

@@ -39,12 +39,12 @@ Public Class ctlSMSAlarm
         With mTWS.AllarmiRTU
             txtNomeImpianto.Text = .NomeImpianto
             txtCentroServiziSMS.Text = .CentroServiziSMS
-            Config.SetNumericUpDownValue(txtTimeoutSMS, .TimeoutSMS)
-            Config.SetNumericUpDownValue(txtTimeoutSMSMax, .TimeoutSMSMax)
-            Config.SetNumericUpDownValue(txtRetrySMS, .RetrySMS)
+            Landador.Extensions.SetValue(txtTimeoutSMS, .TimeoutSMS)
+            Landador.Extensions.SetValue(txtTimeoutSMSMax, .TimeoutSMSMax)
+            Landador.Extensions.SetValue(txtRetrySMS, .RetrySMS)
             ' TimeSeparazione is kept in seconds while the box shows minutes. Decimal.Divide keeps
             ' any fraction, so 600 s shows as 10 and 90 s as 1.5.
-            Config.SetNumericUpDownValue(txtTimeSeparazione, Decimal.Divide(.TimeSeparazione, 60))
+            Landador.Extensions.SetValue(txtTimeSeparazione, Decimal.Divide(.TimeSeparazione, 60))
             cmbFormatoSMS.SelectedValue = .FormatoSMS
             chkDebugON.Checked = .DebugON
             ' NumeriSMS, SMS and DescGruppo need at least eight entries. Panel group n uses index

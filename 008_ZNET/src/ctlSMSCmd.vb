@@ -160,7 +160,7 @@ Public Class ctlSMSCmd
             Exit Sub
         End If
 
-        Dim sel As New frmSceltaVar(mTWS, False, True, True, True)
+        Dim sel As New Finestre.frmSceltaVar(mTWS, False, True, True)
         If sel.ShowDialog() = DialogResult.OK Then
             Dim b As Control = CType(sender, Control)
             ' The variable box sits just before its button in tab order.

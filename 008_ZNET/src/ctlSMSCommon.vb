@@ -33,7 +33,7 @@ Public Class ctlSMSCommon
         mCmdSMS = mTWS.ComandiSMS
         With mCmdSMS
             txtCodice.Text = .Codice
-            Config.SetNumericUpDownValue(txtIntervalloRichieste, .IntervalloRichieste)
+            Landador.Extensions.SetValue(txtIntervalloRichieste, .IntervalloRichieste)
             chkEnabled.Checked = .AbilitazioneCmd
             chkEnabledStati.Checked = .AbilitazioneStati
             chkDebugON.Checked = .IsDebug

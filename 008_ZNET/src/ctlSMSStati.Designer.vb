@@ -21,9 +21,9 @@ Partial Class ctlSMSStati
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ctlSMSStati))
-        Me.CtlStatoSMS1 = New ZNET.ctlStatoSMS
-        Me.CtlStatoSMS2 = New ZNET.ctlStatoSMS
-        Me.CtlStatoSMS3 = New ZNET.ctlStatoSMS
+        Me.CtlStatoSMS1 = New Finestre.ctlStatoSMS
+        Me.CtlStatoSMS2 = New Finestre.ctlStatoSMS
+        Me.CtlStatoSMS3 = New Finestre.ctlStatoSMS
         Me.Label51 = New System.Windows.Forms.Label
         Me.Label52 = New System.Windows.Forms.Label
         Me.Label45 = New System.Windows.Forms.Label
@@ -244,10 +244,10 @@ Partial Class ctlSMSStati
     Friend WithEvents txtCentroServiziSMS As Landador.Controlli.RegExTextBox2
     Friend WithEvents Label50 As System.Windows.Forms.Label
     Friend WithEvents txtNomeImpianto As Landador.Controlli.RegExTextBox2
-    Friend WithEvents CtlStatoSMS1 As ZNET.ctlStatoSMS
-    Friend WithEvents CtlStatoSMS2 As ZNET.ctlStatoSMS
+    Friend WithEvents CtlStatoSMS1 As Finestre.ctlStatoSMS
+    Friend WithEvents CtlStatoSMS2 As Finestre.ctlStatoSMS
     Friend WithEvents Label51 As System.Windows.Forms.Label
     Friend WithEvents Label52 As System.Windows.Forms.Label
-    Friend WithEvents CtlStatoSMS3 As ZNET.ctlStatoSMS
+    Friend WithEvents CtlStatoSMS3 As Finestre.ctlStatoSMS
 
 End Class

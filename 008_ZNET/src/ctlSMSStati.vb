@@ -33,16 +33,16 @@ Public Class ctlSMSStati
         With mCmdSMS
             Me.txtNomeImpianto.Text = .NomeImpianto
             Me.txtCentroServiziSMS.Text = .CentroServiziSMS
-            Config.SetNumericUpDownValue(Me.txtTimeoutSMS, .TimeoutSMS)
-            Config.SetNumericUpDownValue(Me.txtTimeoutSMSMax, .TimeoutSMSMax)
-            Config.SetNumericUpDownValue(Me.txtRetrySMS, .RetrySMS)
+            Landador.Extensions.SetValue(Me.txtTimeoutSMS, .TimeoutSMS)
+            Landador.Extensions.SetValue(Me.txtTimeoutSMSMax, .TimeoutSMSMax)
+            Landador.Extensions.SetValue(Me.txtRetrySMS, .RetrySMS)
             ' TimeSeparazione is held in seconds but edited in minutes. Integer division drops the
             ' remainder, so 150 s shows as 2 and is saved back as 120.
-            Config.SetNumericUpDownValue(Me.txtTimeSeparazione, .TimeSeparazione \ 60)
+            Landador.Extensions.SetValue(Me.txtTimeSeparazione, .TimeSeparazione \ 60)
             ' Stati SMS
-            Me.CtlStatoSMS1.TwsToCtl(mTWS, .StatiSMS(0))
-            Me.CtlStatoSMS2.TwsToCtl(mTWS, .StatiSMS(1))
-            Me.CtlStatoSMS3.TwsToCtl(mTWS, .StatiSMS(2))
+            Me.CtlStatoSMS1.ToCtl(mTWS, 0)
+            Me.CtlStatoSMS2.ToCtl(mTWS, 1)
+            Me.CtlStatoSMS3.ToCtl(mTWS, 2)
 
         End With
     End Sub
@@ -61,9 +61,9 @@ Public Class ctlSMSStati
             .TimeoutSMSMax = Convert.ToInt32(Me.txtTimeoutSMSMax.Value)
             .RetrySMS = Convert.ToInt32(Me.txtRetrySMS.Value)
             .TimeSeparazione = Convert.ToInt32(Me.txtTimeSeparazione.Value) * 60
-            Me.CtlStatoSMS1.CtlToTws()
-            Me.CtlStatoSMS2.CtlToTws()
-            Me.CtlStatoSMS3.CtlToTws()
+            Me.CtlStatoSMS1.FromCtl()
+            Me.CtlStatoSMS2.FromCtl()
+            Me.CtlStatoSMS3.FromCtl()
         End With
     End Sub
 

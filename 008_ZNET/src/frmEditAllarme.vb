@@ -47,7 +47,7 @@ Public Class frmEditAllarme
             cmbBit.SelectedIndex = .Bit
             chkEnabledSMS.Checked = .EnabledSMS
             chkEnabledMAIL.Checked = .EnabledMAIL
-            Config.SetNumericUpDownValue(txtDurataFiltro, .DurataFiltro)
+            Landador.Extensions.SetValue(txtDurataFiltro, .DurataFiltro)
             chkNegato.Checked = .Negato
             chkSMSRientro.Checked = .SMSRientro
         End With
@@ -140,7 +140,7 @@ Public Class frmEditAllarme
 
     Private Sub btnSceltaVariabile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSceltaVariabile.Click
 
-        Dim frm As New frmSceltaVar(mTWS, True, True, True, True)
+        Dim frm As New Finestre.frmSceltaVar(mTWS, True, True, True)
         If (frm.ShowDialog() = Windows.Forms.DialogResult.OK) Then
             ' A name the user already typed is kept; only an empty name takes the variable's name.
             If txtNome.Text = "" Then

@@ -47,7 +47,7 @@ Public Class frmEditAllarmeAna
             chkEnabledMAIL.Checked = .EnabledMAIL
             txtSogliaInf.Text = .SogliaInf.ToString
             txtSogliaSup.Text = .SogliaSup.ToString
-            SetNumericUpDownValue(txtDurataFiltro, .DurataFiltro)
+            Landador.Extensions.SetValue(txtDurataFiltro, .DurataFiltro)
             ' Called by hand after the checkboxes are loaded; the TextChanged calls fired earlier
             ' ran before the stored flags were applied, so a disabled box could otherwise stay
             ' checked.
@@ -125,7 +125,7 @@ Public Class frmEditAllarmeAna
 #Region "Bottoni variabili"
 
     Private Sub btnSceltaVariabile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSceltaVariabile.Click
-        Dim f As New frmSceltaVar(mTWS, True, False, True, True)
+        Dim f As New Finestre.frmSceltaVar(mTWS, True, False, True)
         If f.ShowDialog() = DialogResult.OK Then
             ' The name is filled before the variable so txtNome is no longer empty when setting
             ' txtNomeVar runs ControlloNome; SMS is then checked only if that call enabled it.

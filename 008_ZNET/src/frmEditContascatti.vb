@@ -10,10 +10,10 @@ Imports Landador.Controlli.CommonDialogs
 Public Class frmEditContascatti
     'ZNET.frmEditContascatti
     Private mTWS As TWS
-    Private mRow As DsVariabili.ContascattiRow
+    Private mRow As DS.DsVariabili.ContascattiRow
     Private EP As New ErrorProvider(Me)
 
-    Public Sub New(ByVal row As DsVariabili.ContascattiRow, ByVal plc As TWS)
+    Public Sub New(ByVal row As DS.DsVariabili.ContascattiRow, ByVal plc As TWS)
 
         InitializeComponent()
 
@@ -31,7 +31,7 @@ Public Class frmEditContascatti
 #Region " Event handler "
 
     Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = Landador.Controlli.CommonDialogs.Res.CommonRes.IconZNET
+        Me.Icon = Res.CommonRes.IconZNET
         Init()
 
     End Sub
@@ -109,34 +109,34 @@ Public Class frmEditContascatti
         ' The choice goes by control Name, so renaming a button silently stops its picker from
         ' opening.
         If btnName = "btnOre" Then
-            Dim A As New frmSceltaVar(mTWS, True, False, True, True)
+            Dim A As New Finestre.frmSceltaVar(mTWS, True, False, True)
             ' On cancel the text box keeps its value.
             If A.ShowDialog = DialogResult.OK Then
                 Me.txtOre.Text = A.VariabileSelezionata
             End If
         ElseIf btnName = "btnMin" Then
-            Dim A As New frmSceltaVar(mTWS, True, False, True, True)
+            Dim A As New Finestre.frmSceltaVar(mTWS, True, False, True)
             If A.ShowDialog = DialogResult.OK Then
                 Me.txtMin.Text = A.VariabileSelezionata
             End If
         ElseIf btnName = "btnSec" Then
-            Dim A As New frmSceltaVar(mTWS, True, False, True, True)
+            Dim A As New Finestre.frmSceltaVar(mTWS, True, False, True)
             If A.ShowDialog = DialogResult.OK Then
                 Me.txtSec.Text = A.VariabileSelezionata
             End If
         ElseIf btnName = "btnAvviamenti" Then
-            Dim A As New frmSceltaVar(mTWS, True, False, True, True)
+            Dim A As New Finestre.frmSceltaVar(mTWS, True, False, True)
             If A.ShowDialog = DialogResult.OK Then
                 Me.txtAvviamenti.Text = A.VariabileSelezionata
             End If
         ElseIf btnName = "btnReset" Then
             ' Reset and Input open the picker with different flags than the four counters.
-            Dim A As New frmSceltaVar(mTWS, False, True, True, True)
+            Dim A As New Finestre.frmSceltaVar(mTWS, False, True, True)
             If A.ShowDialog = DialogResult.OK Then
                 Me.txtReset.Text = A.VariabileSelezionata
             End If
         ElseIf btnName = "btnInput" Then
-            Dim A As New frmSceltaVar(mTWS, False, True, True, True)
+            Dim A As New Finestre.frmSceltaVar(mTWS, False, True, True)
             If A.ShowDialog = DialogResult.OK Then
                 Me.txtInput.Text = A.VariabileSelezionata
             End If

@@ -2,7 +2,7 @@ Public Class frmEditContatore
 
 #Region " Codice generato da Progettazione Windows Form "
 
-    Public Sub New(ByVal row As DsVariabili.ContatoriRow, ByVal plc As TWS)
+    Public Sub New(ByVal row As DS.DsVariabili.ContatoriRow, ByVal plc As TWS)
         MyBase.New()
 
         'Chiamata richiesta da Progettazione Windows Form.
@@ -12,7 +12,7 @@ Public Class frmEditContatore
     End Sub
 
     Private mTWS As TWS
-    Private mRow As DsVariabili.ContatoriRow
+    Private mRow As DS.DsVariabili.ContatoriRow
 
     Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = Res.CommonRes.IconZNET
@@ -107,22 +107,22 @@ Public Class frmEditContatore
             Case "btnContatoreRitentivo"
                 ' The two counter pickers and the input/reset pickers pass different flag sets;
                 ' keep each set with its field.
-                Dim dlg As New frmSceltaVar(mTWS, True, False, True, True)
+                Dim dlg As New Finestre.frmSceltaVar(mTWS, True, False, True)
                 If dlg.ShowDialog = DialogResult.OK Then
                     txtContatoreRitentivo.Text = dlg.VariabileSelezionata
                 End If
             Case "btnContatoreModulo"
-                Dim dlg As New frmSceltaVar(mTWS, True, False, True, True)
+                Dim dlg As New Finestre.frmSceltaVar(mTWS, True, False, True)
                 If dlg.ShowDialog = DialogResult.OK Then
                     txtContatoreModulo.Text = dlg.VariabileSelezionata
                 End If
             Case "btnIngressoDigitale"
-                Dim dlg As New frmSceltaVar(mTWS, False, True, True, True)
+                Dim dlg As New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If dlg.ShowDialog = DialogResult.OK Then
                     txtIngressoDigitale.Text = dlg.VariabileSelezionata
                 End If
             Case "btnReset"
-                Dim dlg As New frmSceltaVar(mTWS, False, True, True, True)
+                Dim dlg As New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If dlg.ShowDialog = DialogResult.OK Then
                     txtReset.Text = dlg.VariabileSelezionata
                 End If

@@ -18,11 +18,11 @@ Partial Class frmEditVarIEC
 
     Protected WithEvents btnOK As System.Windows.Forms.Button
     Protected WithEvents btnAnnulla As System.Windows.Forms.Button
-    Friend WithEvents RecordSelector As ZNET.RecordSelector
+    Friend WithEvents RecordSelector As ZNET.Controlli.RecordSelector
     Protected WithEvents btnSelezionaVariabile As System.Windows.Forms.Button
     Friend WithEvents lblVariableName As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents DsVar As ZNET.DsVariabili
+    Friend WithEvents DsVar As ZNET.DS.DsVariabili
     Friend WithEvents TabelleDS1 As ZNET.DS.TabelleDS
     Friend WithEvents cmbTypeID As C1.Win.C1List.C1Combo
     Friend WithEvents txtQuantity As System.Windows.Forms.NumericUpDown
@@ -49,7 +49,7 @@ Partial Class frmEditVarIEC
         Me.btnSelezionaVariabile = New System.Windows.Forms.Button
         Me.lblVariableName = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
-        Me.DsVar = New ZNET.DsVariabili
+        Me.DsVar = New ZNET.DS.DsVariabili
         Me.txtQuantity = New System.Windows.Forms.NumericUpDown
         Me.txtThreshold = New System.Windows.Forms.NumericUpDown
         Me.Label6 = New System.Windows.Forms.Label
@@ -64,7 +64,7 @@ Partial Class frmEditVarIEC
         Me.Label2 = New System.Windows.Forms.Label
         Me.cmbTypeID = New C1.Win.C1List.C1Combo
         Me.TabelleDS1 = New ZNET.DS.TabelleDS
-        Me.RecordSelector = New ZNET.RecordSelector
+        Me.RecordSelector = New ZNET.Controlli.RecordSelector
         CType(Me.DsVar, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtQuantity, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtThreshold, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -229,7 +229,7 @@ Partial Class frmEditVarIEC
         resources.ApplyResources(Me.RecordSelector, "RecordSelector")
         Me.RecordSelector.Name = "RecordSelector"
         Me.RecordSelector.ShowRefreshButton = False
-        Me.RecordSelector.TipoImmagini = ZNET.RecordSelector.ImageType.Color
+        Me.RecordSelector.TipoImmagini = ZNET.Controlli.RecordSelector.ImageType.Color
         '
         'frmEditVarIEC
         '

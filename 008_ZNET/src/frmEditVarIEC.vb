@@ -81,7 +81,7 @@ Public Class frmEditVarIEC
 
 
     Private Sub Record2Form()
-        Dim dr As DsVariabili.VarIECRow = CurrentRow()
+        Dim dr As DS.DsVariabili.VarIECRow = CurrentRow()
         If dr Is Nothing Then
             abilitazione(False)
             cmbTypeID.SelectedIndex = -1
@@ -89,18 +89,18 @@ Public Class frmEditVarIEC
         Else
             abilitazione(True)
             cmbTypeID.SelectedValue = dr.TypeID
-            Config.SetNumericUpDownValue(txtAddress, dr.Address)
-            Config.SetNumericUpDownValue(txtThreshold, dr.Threshold)
-            Config.SetNumericUpDownValue(txtQuantity, dr.Quantity)
-            Config.SetNumericUpDownValue(txtLowLimit, dr.LowLimit)
-            Config.SetNumericUpDownValue(txtHiLimit, dr.HiLimit)
+            Landador.Extensions.SetValue(txtAddress, dr.Address)
+            Landador.Extensions.SetValue(txtThreshold, dr.Threshold)
+            Landador.Extensions.SetValue(txtQuantity, dr.Quantity)
+            Landador.Extensions.SetValue(txtLowLimit, dr.LowLimit)
+            Landador.Extensions.SetValue(txtHiLimit, dr.HiLimit)
             lblVariableName.Text = dr.VariableName
         End If
     End Sub
 
     Private Sub Form2Record()
         ' A current row must exist here. Callers reach this only through Save.
-        Dim dr As DsVariabili.VarIECRow = CurrentRow()
+        Dim dr As DS.DsVariabili.VarIECRow = CurrentRow()
 
         dr.TypeID = CInt(cmbTypeID.SelectedValue)
         dr.Address = Decimal.ToInt32(txtAddress.Value)
@@ -121,7 +121,7 @@ Public Class frmEditVarIEC
     ''' OK survive. OK saves in its Click handler, which runs before the form closes.
     ''' </summary>
     Private Sub frm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        RecordSelector_ButtonClick(RecordSelector.RecordSelectorButtons.Cancel)
+        RecordSelector_ButtonClick(Controlli.RecordSelector.RecordSelectorButtons.Cancel)
     End Sub
 
     Private Sub UpdateSelector(ByVal modificato As Boolean)
@@ -134,30 +134,30 @@ Public Class frmEditVarIEC
         btnOK.Enabled = isOK
     End Sub
 
-    Private Sub RecordSelector_ButtonClick(ByVal btn As RecordSelector.RecordSelectorButtons) _
+    Private Sub RecordSelector_ButtonClick(ByVal btn As Controlli.RecordSelector.RecordSelectorButtons) _
     Handles RecordSelector.ButtonClick
         Select Case btn
-            Case RecordSelector.RecordSelectorButtons.GotoFirst
+            Case Controlli.RecordSelector.RecordSelectorButtons.FirstRecord
                 ' CurrencyManager keeps Position within 0 to Count - 1, so stepping past either
                 ' end stays on the end record.
                 bindMan.Position = 0
 
-            Case RecordSelector.RecordSelectorButtons.GotoPrev
+            Case Controlli.RecordSelector.RecordSelectorButtons.PreviousRecord
                 bindMan.Position -= 1
 
-            Case RecordSelector.RecordSelectorButtons.GotoNext
+            Case Controlli.RecordSelector.RecordSelectorButtons.NextRecord
                 bindMan.Position += 1
 
-            Case RecordSelector.RecordSelectorButtons.GotoLast
+            Case Controlli.RecordSelector.RecordSelectorButtons.LastRecord
                 bindMan.Position = bindMan.Count - 1
 
-            Case RecordSelector.RecordSelectorButtons.Record_AddNew
+            Case Controlli.RecordSelector.RecordSelectorButtons.NewRecord
                 bindMan.AddNew()
                 Me.Record2Form()
                 Me.UpdateSelector(True)
                 btnSelezionaVariabile_Click(Nothing, Nothing)
 
-            Case RecordSelector.RecordSelectorButtons.Record_Remove
+            Case Controlli.RecordSelector.RecordSelectorButtons.DeleteRecord
                 Try
                     bindMan.RemoveAt(bindMan.Position)
                     Me.UpdateSelector(False)
@@ -165,10 +165,7 @@ Public Class frmEditVarIEC
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
                 End Try
 
-            Case RecordSelector.RecordSelectorButtons.Record_Clone
-                ' niente, in questa maschera non si usa
-
-            Case RecordSelector.RecordSelectorButtons.Save
+            Case Controlli.RecordSelector.RecordSelectorButtons.Save
                 Try
                     ' The row is put in edit mode before the fields are written, so EndCurrentEdit
                     ' commits them together and Cancel can still undo them until then.
@@ -180,7 +177,7 @@ Public Class frmEditVarIEC
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
                 End Try
 
-            Case RecordSelector.RecordSelectorButtons.Cancel
+            Case Controlli.RecordSelector.RecordSelectorButtons.Cancel
                 ' Cancelling a row added but never saved removes it, and the form is then reloaded
                 ' from whatever is current.
                 bindMan.CancelCurrentEdit()
@@ -204,7 +201,7 @@ Public Class frmEditVarIEC
     End Sub
 
     Private Sub btnSelezionaVariabile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelezionaVariabile.Click
-        Dim f As frmSceltaVar = New frmSceltaVar(mTws, True, True, True, True)
+        Dim f As Finestre.frmSceltaVar = New Finestre.frmSceltaVar(mTws, True, True, True)
         If f.ShowDialog() = DialogResult.OK Then
             lblVariableName.Text = f.VariabileSelezionata
         End If
@@ -213,10 +210,10 @@ Public Class frmEditVarIEC
     End Sub
 
 
-    Private Function CurrentRow() As DsVariabili.VarIECRow
+    Private Function CurrentRow() As DS.DsVariabili.VarIECRow
         ' With no rows this returns Nothing, and Record2Form then disables every field.
         If bindMan.Count > 0 Then
-            Return CType(CType(bindMan.Current, DataRowView).Row, DsVariabili.VarIECRow)
+            Return CType(CType(bindMan.Current, DataRowView).Row, DS.DsVariabili.VarIECRow)
         Else
             Return Nothing
         End If
@@ -230,7 +227,7 @@ Public Class frmEditVarIEC
     End Function
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        RecordSelector_ButtonClick(RecordSelector.RecordSelectorButtons.Save)
+        RecordSelector_ButtonClick(Controlli.RecordSelector.RecordSelectorButtons.Save)
     End Sub
 
 

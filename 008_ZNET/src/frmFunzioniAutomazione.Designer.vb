@@ -28,7 +28,7 @@ Partial Class frmFunzioniAutomazione
     Me.grdContatori = New C1.Win.C1TrueDBGrid.C1TrueDBGrid
     Me.CM = New System.Windows.Forms.ContextMenu
     Me.mnuCancella = New System.Windows.Forms.MenuItem
-    Me.DsTab = New ZNET.DsVariabili
+    Me.DsTab = New ZNET.DS.DsVariabili
     Me.tpContascatti = New TD.SandDock.TabPage
     Me.grdContascatti = New C1.Win.C1TrueDBGrid.C1TrueDBGrid
     Me.CMD = New System.Windows.Forms.ContextMenu
@@ -202,7 +202,7 @@ Partial Class frmFunzioniAutomazione
   Friend WithEvents tpContascatti As TD.SandDock.TabPage
   Friend WithEvents grdContatori As C1.Win.C1TrueDBGrid.C1TrueDBGrid
   Friend WithEvents grdContascatti As C1.Win.C1TrueDBGrid.C1TrueDBGrid
-  Friend WithEvents DsTab As ZNET.DsVariabili
+  Friend WithEvents DsTab As ZNET.DS.DsVariabili
   Friend WithEvents btnAdd As System.Windows.Forms.Button
 
 End Class

@@ -197,7 +197,7 @@ Public Class frmFunzioniAutomazione
     If Me.tc.SelectedIndex = 0 Then
       ' The new row is detached and is only added to the table if the edit dialog returns OK.
       ' Its fields are set to empty strings so the editor can read them without hitting DBNull.
-      Dim r As DsVariabili.ContatoriRow = DsTab.Contatori.NewRow
+      Dim r As DS.DsVariabili.ContatoriRow = DsTab.Contatori.NewRow
       With r
         .ContatoreRitentivo = ""
         .ContatoreFisico = ""
@@ -211,7 +211,7 @@ Public Class frmFunzioniAutomazione
         Me.grdContatori.Refresh()
       End If
     Else
-      Dim r As DsVariabili.ContascattiRow = DsTab.Contascatti.NewRow
+      Dim r As DS.DsVariabili.ContascattiRow = DsTab.Contascatti.NewRow
       With r
         .Ore = ""
         .Min = ""

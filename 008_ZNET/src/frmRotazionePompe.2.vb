@@ -89,7 +89,7 @@ Partial Public Class frmRotazionePompe
             ' When rotation is disabled, only the check box is loaded, and the other controls keep
             ' their current content.
             If .Abilitazione Then
-                Config.SetNumericUpDownValue(Me.nudNumeroPompe, .NumeroPompe)
+                Landador.Extensions.SetValue(Me.nudNumeroPompe, .NumeroPompe)
                 Me.chkVarFAULT.Checked = .FaultIsBlocking
                 Me.chkVarINTRUSIONE.Checked = .InvioSmsIntrusione
                 Me.txtVarRitardoON.Text = .RitardoAccensione

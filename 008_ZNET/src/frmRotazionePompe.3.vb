@@ -103,37 +103,37 @@ Partial Class frmRotazionePompe
         ' do nothing. A cancelled selector leaves the text box unchanged.
         Select Case CType(sender, Control).Name
             Case "btnVarNOEE"
-                With New frmSceltaVar(mTWS, False, True, True, True)
+                With New Finestre.frmSceltaVar(mTWS, False, True, True)
                     If .ShowDialog = DialogResult.OK Then txtVarNOEE.Text = .VariabileSelezionata
                 End With
             Case "btnVarAUTSTAZ"
-                With New frmSceltaVar(mTWS, False, True, True, True)
+                With New Finestre.frmSceltaVar(mTWS, False, True, True)
                     If .ShowDialog = DialogResult.OK Then txtVarAUTSTAZ.Text = .VariabileSelezionata
                 End With
             Case "btnVarBATT"
-                With New frmSceltaVar(mTWS, False, True, True, True)
+                With New Finestre.frmSceltaVar(mTWS, False, True, True)
                     If .ShowDialog = DialogResult.OK Then txtVarBATT.Text = .VariabileSelezionata
                 End With
             Case "btnVarFAULT"
-                With New frmSceltaVar(mTWS, False, True, True, True)
+                With New Finestre.frmSceltaVar(mTWS, False, True, True)
                     If .ShowDialog = DialogResult.OK Then txtVarFAULT.Text = .VariabileSelezionata
                 End With
             Case "btnVarGallMax"
-                With New frmSceltaVar(mTWS, False, True, True, True)
+                With New Finestre.frmSceltaVar(mTWS, False, True, True)
                     If .ShowDialog = DialogResult.OK Then txtVarGallMax.Text = .VariabileSelezionata
                 End With
             Case "btnVarGallMin"
-                With New frmSceltaVar(mTWS, False, True, True, True)
+                With New Finestre.frmSceltaVar(mTWS, False, True, True)
                     If .ShowDialog = DialogResult.OK Then txtVarGallMin.Text = .VariabileSelezionata
                 End With
             Case "btnVarINTRUSIONE"
-                With New frmSceltaVar(mTWS, False, True, True, True)
+                With New Finestre.frmSceltaVar(mTWS, False, True, True)
                     If .ShowDialog = DialogResult.OK Then txtVarINTRUSIONE.Text = .VariabileSelezionata
                 End With
             Case "btnVarSoglia"
                 ' These are the same selector arguments as in txtSogliaAna_DoubleClick. Every
                 ' other button here uses the arguments of txtSogliaDig_DoubleClick.
-                With New frmSceltaVar(mTWS, True, False, True, True)
+                With New Finestre.frmSceltaVar(mTWS, True, False, True)
                     If .ShowDialog = DialogResult.OK Then txtVarSoglia.Text = .VariabileSelezionata
                 End With
         End Select
@@ -157,7 +157,7 @@ Partial Class frmRotazionePompe
     ''' </summary>
     Private Sub txtSogliaAna_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Not mTWS Is Nothing Then
-            With New frmSceltaVar(mTWS, True, False, True, True)
+            With New Finestre.frmSceltaVar(mTWS, True, False, True)
                 If .ShowDialog = DialogResult.OK Then CType(sender, Landador.Controlli.RegExTextBox2).Text = .VariabileSelezionata
             End With
         End If
@@ -170,7 +170,7 @@ Partial Class frmRotazionePompe
         txtSogliaDigON7.DoubleClick, txtSogliaDigON8.DoubleClick
 
         If Not mTWS Is Nothing Then
-            With New frmSceltaVar(mTWS, False, True, True, True)
+            With New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If .ShowDialog = DialogResult.OK Then CType(sender, Landador.Controlli.RegExTextBox2).Text = .VariabileSelezionata
             End With
         End If

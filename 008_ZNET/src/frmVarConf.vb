@@ -51,8 +51,8 @@ Public Class frmVarConf
             .AddRange(New Object() {"1", "2"})
         End With
 
-        Config.SetNumericUpDownValue(txtNumeroWord, mPlcTWS.MemoriaFlash.NumVarFlash)
-        Config.SetNumericUpDownValue(txtUpdateFlash, mPlcTWS.MemoriaFlash.TimeUpdateFlash)
+        Landador.Extensions.SetValue(txtNumeroWord, mPlcTWS.MemoriaFlash.NumVarFlash)
+        Landador.Extensions.SetValue(txtUpdateFlash, mPlcTWS.MemoriaFlash.TimeUpdateFlash)
 
         ' Configurazione IEC870
         IEC2Frm()
@@ -179,15 +179,15 @@ Public Class frmVarConf
             cmbAddressFieldLinkSize.SelectedItem = .AddressFieldLinkSize
             cmbInformationObjectAddressSize.SelectedItem = .InformationObjectAddressSize
 
-            Config.SetNumericUpDownValue(txtAddressFieldLink, .AddressFieldLink)
+            Landador.Extensions.SetValue(txtAddressFieldLink, .AddressFieldLink)
             ' The port items are "0" to "3" in order, so the index equals the port number and must
             ' be within 0 to 3.
             cmbPort.SelectedIndex = .Port
-            Config.SetNumericUpDownValue(txtOriginatorAddress, .OriginatorAddress)
-            Config.SetNumericUpDownValue(txtScanTime, .ScanTime)
+            Landador.Extensions.SetValue(txtOriginatorAddress, .OriginatorAddress)
+            Landador.Extensions.SetValue(txtScanTime, .ScanTime)
             ' Sizes are compared as strings because the combo items are strings.
             cmbCommonAddressASDUSize.SelectedItem = .CommonAddressASDUSize.ToString
-            Config.SetNumericUpDownValue(txtCommonAddressASDU, .CommonAddressASDU)
+            Landador.Extensions.SetValue(txtCommonAddressASDU, .CommonAddressASDU)
         End With
     End Sub
 

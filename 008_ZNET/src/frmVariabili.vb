@@ -264,8 +264,8 @@ Public Class frmVariabili
         Me.txtIndirizzo.Text = var.NumRegistro.ToString
         cmbScritturaMultipla.SelectedIndex = Math.Abs(CInt(var.ScritturaMultipla))
 
-        Config.SetNumericUpDownValue(txtIndiceBit, var.BitIndex)
-        Config.SetNumericUpDownValue(txtElementiArray, var.ElementiArray)
+        Landador.Extensions.SetValue(txtIndiceBit, var.BitIndex)
+        Landador.Extensions.SetValue(txtElementiArray, var.ElementiArray)
         chkInvertito.Checked = var.Inverted
         chkIsTrend.Checked = var.IsTrend
         Me.cmbTipoDato.Text = var.TipoDato
@@ -575,7 +575,7 @@ Public Class frmVariabili
     End Sub
 
     Private Sub btnScegliVariabile_Click(sender As Object, e As EventArgs) Handles btnScegliVariabile.Click
-        With New frmSceltaVar(mPlcTWS, True, False, False, False)
+        With New Finestre.frmSceltaVar(mPlcTWS, True, False, False)
             If .ShowDialog = DialogResult.OK Then
                 If String.IsNullOrEmpty(txtNome.Text) Then
                     txtNome.Text = .Variabile.Nome

@@ -23,7 +23,7 @@ Partial Class frmVariabiliIEC
     Friend WithEvents btnHelp As System.Windows.Forms.Button
     Friend WithEvents tpIEC As TD.SandDock.TabPage
     Friend WithEvents grd As C1.Win.C1TrueDBGrid.C1TrueDBGrid
-    Friend WithEvents DsVar As ZNET.DsVariabili
+    Friend WithEvents DsVar As ZNET.DS.DsVariabili
     Friend WithEvents btnAddVariable As System.Windows.Forms.Button
     Friend WithEvents CM As System.Windows.Forms.ContextMenu
     Friend WithEvents mnuCancella As System.Windows.Forms.MenuItem
@@ -45,7 +45,7 @@ Partial Class frmVariabiliIEC
         Me.grd = New C1.Win.C1TrueDBGrid.C1TrueDBGrid
         Me.CM = New System.Windows.Forms.ContextMenu
         Me.mnuCancella = New System.Windows.Forms.MenuItem
-        Me.DsVar = New ZNET.DsVariabili
+        Me.DsVar = New ZNET.DS.DsVariabili
         Me.Panel1.SuspendLayout()
         Me.tc.SuspendLayout()
         Me.tpIEC.SuspendLayout()

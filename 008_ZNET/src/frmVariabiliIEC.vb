@@ -3,7 +3,7 @@ Public Class frmVariabiliIEC
 
     Private lModificato As Boolean
     Private mPlcTWS As TWS
-    Private WithEvents mTabVarIEC As DsVariabili.VarIECDataTable
+    Private WithEvents mTabVarIEC As DS.DsVariabili.VarIECDataTable
 
     Public Sub New(ByVal t As TWS)
         MyBase.New()
@@ -17,7 +17,7 @@ Public Class frmVariabiliIEC
     End Sub
 
 
-    Private Sub caricaTabella(ByVal tab As DsVariabili.VarIECDataTable, ByVal vars As VariabiliIEC)
+    Private Sub caricaTabella(ByVal tab As DS.DsVariabili.VarIECDataTable, ByVal vars As VariabiliIEC)
         Dim v As VariableIEC
         For Each v In vars
             With v
@@ -73,7 +73,7 @@ Public Class frmVariabiliIEC
         If Not lModificato Then Exit Sub
 
         Dim i As Integer
-        Dim riga As DsVariabili.VarIECRow
+        Dim riga As DS.DsVariabili.VarIECRow
         Dim var As VariableIEC
 
         'rimette le cose come sono in mPLCTWS
@@ -249,11 +249,11 @@ Public Class frmVariabiliIEC
         modifica()
     End Sub
 
-    Private Sub mTabVarIEC_VarIECRowChanged(ByVal sender As System.Object, ByVal e As ZNET.DsVariabili.VarIECRowChangeEvent) Handles mTabVarIEC.VarIECRowChanged
+    Private Sub mTabVarIEC_VarIECRowChanged(ByVal sender As System.Object, ByVal e As ZNET.DS.DsVariabili.VarIECRowChangeEvent) Handles mTabVarIEC.VarIECRowChanged
         modifica()
     End Sub
 
-    Private Sub mTabVarIEC_VarIECRowDeleted(ByVal sender As System.Object, ByVal e As ZNET.DsVariabili.VarIECRowChangeEvent) Handles mTabVarIEC.VarIECRowDeleted
+    Private Sub mTabVarIEC_VarIECRowDeleted(ByVal sender As System.Object, ByVal e As ZNET.DS.DsVariabili.VarIECRowChangeEvent) Handles mTabVarIEC.VarIECRowDeleted
         modifica()
     End Sub
 

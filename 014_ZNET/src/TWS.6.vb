@@ -19,21 +19,6 @@ Imports ZNET.DataRec
 Partial Public Class TWS
 
     ''' <summary>
-    ''' More than 84 channels always reports unavailable, whatever the options say. MaxChannels 0
-    ''' means the project sets no limit. Otherwise a new channel fits only while the count is below
-    ''' MaxChannels: with MaxChannels 16, 15 channels gives True and 16 gives False.
-    ''' </summary>
-    Public Function IsChannelAvailable() As Boolean
-        If DR.Tabelle.Channels.Count > 84 Then
-            Return False
-        ElseIf Opzioni.MaxChannels = 0 Then
-            Return True
-        Else
-            Return DR.Tabelle.Channels.Count < Opzioni.MaxChannels
-        End If
-    End Function
-
-    ''' <summary>
     ''' Drops channels whose module or variable is no longer in Moduli, then refreshes SlaveNumber
     ''' on the remaining channels from their module variable's address. Formula channels are never
     ''' removed or changed.
@@ -601,15 +586,6 @@ Partial Public Class TWS
         Private mNote As String
         Private mIsSyslog As Boolean
         Private mSyslogAddress As String
-
-        Public Property MaxChannels() As Integer
-            Get
-                Return mMaxChannels
-            End Get
-            Set(ByVal value As Integer)
-                mMaxChannels = value
-            End Set
-        End Property
 
         Public Property IsDataRecorder() As Boolean
             Get
