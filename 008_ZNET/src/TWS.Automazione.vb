@@ -1,3 +1,5 @@
+Imports Landador.Configurazione
+
 ''' <summary>
 ''' Members of the older configurator's TWS that its telecontrol and automation screens use (SMS
 ''' commands and states, alarm sending of the RTU, counters, pump rotation, IEC 870).
@@ -11,6 +13,7 @@ Partial Public Class TWS
     Private mContascatti As ContascattiCollection = New ContascattiCollection
     Private mRotazionePompe As RotazionePompe = New RotazionePompe
     Private mIEC870 As IEC870 = New IEC870(Me)
+    Private mModuloRTU2 As ZNET.Moduli.Modulo
 
     Public ReadOnly Property ComandiSMS() As CmdSMS
         Get
@@ -62,6 +65,42 @@ Partial Public Class TWS
             Return DR.Tabelle.Channels.Count < Opzioni.MaxChannels
         End If
     End Function
+
+    Public Property ModuloRTU2() As ZNET.Moduli.Modulo
+        Get
+            Return mModuloRTU2
+        End Get
+        Set(ByVal AValue As ZNET.Moduli.Modulo)
+            If (AValue IsNot Nothing) Then
+                AValue.TWS = Me
+                AValue.AddVariableNames()
+            End If
+            mModuloRTU2 = AValue
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Writes the alarm sending, SMS commands, counters, pump rotation and IEC 870 settings into the
+    ''' project file, each in its own section (Salva calls it).
+    ''' </summary>
+    Private Sub AutomazioneWriteToIni(ByVal ini As INI)
+        mAllarmiRTU.WriteToIni(ini)
+        mComandiSMS.WriteToIni(ini)
+        mContatori.WriteToIni(ini)
+        mContascatti.WriteToIni(ini)
+        mRotazionePompe.WriteToIni(ini)
+        mIEC870.WriteToIni(ini)
+    End Sub
+
+    ''' <summary>Reads back what AutomazioneWriteToIni wrote (Leggi calls it).</summary>
+    Private Sub AutomazioneReadFromIni(ByVal ini As INI)
+        mAllarmiRTU.ReadFromIni(ini)
+        mComandiSMS.ReadFromIni(ini)
+        mContatori.ReadFromIni(ini)
+        mContascatti.ReadFromIni(ini)
+        mRotazionePompe.ReadFromIni(ini)
+        mIEC870.ReadFromIni(ini)
+    End Sub
 
     Partial Public Class OpzioniTWS
         Public Property MaxChannels() As Integer

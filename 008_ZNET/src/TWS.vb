@@ -1868,6 +1868,7 @@ Partial Public Class TWS
                     myI.CancellaSezione(TWS.chModulo & j)
                 Next
 
+                AutomazioneWriteToIni(myI)
                 mTelecontrollo.WriteToIni(myI)
 
             Case Config.TipiProgetto.ZNETIO
@@ -2445,6 +2446,7 @@ Partial Public Class TWS
                         End Try
                     Next
 
+                    AutomazioneReadFromIni(progetto)
                     mTelecontrollo.ReadFromIni(progetto)
 
                 Case Config.TipiProgetto.ZNETIO

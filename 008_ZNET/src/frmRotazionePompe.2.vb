@@ -13,9 +13,10 @@ Partial Public Class frmRotazionePompe
     ''' <summary>
     ''' The configuration being edited. FormToTWS writes the form values into its RotazionePompe.
     ''' </summary>
-    Private mTWS As ZNET.Classi.TWS
+    Private mTWS As TWS
     Private _risposta As Boolean = False
     Private _tutti As Boolean = False
+    Private lModificato As Boolean
     Private EP As New ErrorProvider(Me)
 
 #End Region
@@ -96,11 +97,11 @@ Partial Public Class frmRotazionePompe
                 Me.txtVarRitardoOFF.Text = .RitardoSpegnimento
                 ' If TipoAlgoritmo matches none of the cases, no radio button is changed.
                 Select Case .TipoAlgoritmo
-                    Case RotazionePompe.EnumTipoAlgoritmo.Tempo
+                    Case RotazionePompe.EnumTipoAlgoritmo.TempoFunzionamento
                         Me.rbAlgTempo.Checked = True
                     Case RotazionePompe.EnumTipoAlgoritmo.Priorita
                         Me.rbAlgPriorita.Checked = True
-                    Case RotazionePompe.EnumTipoAlgoritmo.AvviamentiPompe
+                    Case RotazionePompe.EnumTipoAlgoritmo.AlternanzaSemplice
                         Me.rbAlgAvviamenti.Checked = True
                 End Select
                 Me.txtVarAUTSTAZ.Text = .VariabileAUTSTAZ
@@ -113,8 +114,8 @@ Partial Public Class frmRotazionePompe
                 Me.txtVarSoglia.Text = .VariabileSogliaAnalogica
 
                 ' Carico nelle proprietà dei PLC i valori delle soglie
-                If .TipoAlgoritmo = RotazionePompe.EnumTipoAlgoritmo.AvviamentiPompe Or _
-                    .TipoAlgoritmo = RotazionePompe.EnumTipoAlgoritmo.Tempo Then
+                If .TipoAlgoritmo = RotazionePompe.EnumTipoAlgoritmo.AlternanzaSemplice Or _
+                    .TipoAlgoritmo = RotazionePompe.EnumTipoAlgoritmo.TempoFunzionamento Then
                     Me.txtSogliaAnaON1.Text = .SoglieAnalogicheON(1)
                     Me.txtSogliaAnaON2.Text = .SoglieAnalogicheON(2)
                     Me.txtSogliaAnaON3.Text = .SoglieAnalogicheON(3)
@@ -153,7 +154,7 @@ Partial Public Class frmRotazionePompe
                 For i As Integer = 1 To .NumeroPompe
                     ' Tab page i holds the control for pump i, while the pump settings in the TWS
                     ' are zero-based, so pump 1 maps to setting 0. Tab 0 holds no pump.
-                    CType(tc.TabPages(i).Controls("ctlPompa" & i), ControlliTWS.ctlPompa).SetImpostazioniPompa(mTWS, i - 1)
+                    CType(tc.TabPages(i).Controls("ctlPompa" & i), ctlPompa).SetImpostazioniPompa(mTWS, i - 1)
                 Next
             End If
         End With
@@ -175,11 +176,11 @@ Partial Public Class frmRotazionePompe
                 .RitardoSpegnimento = Me.txtVarRitardoOFF.Text
                 ' If no algorithm button is checked, TipoAlgoritmo keeps its stored value.
                 If Me.rbAlgAvviamenti.Checked Then
-                    .TipoAlgoritmo = RotazionePompe.EnumTipoAlgoritmo.AvviamentiPompe
+                    .TipoAlgoritmo = RotazionePompe.EnumTipoAlgoritmo.AlternanzaSemplice
                 ElseIf Me.rbAlgPriorita.Checked Then
                     .TipoAlgoritmo = RotazionePompe.EnumTipoAlgoritmo.Priorita
                 ElseIf Me.rbAlgTempo.Checked Then
-                    .TipoAlgoritmo = RotazionePompe.EnumTipoAlgoritmo.Tempo
+                    .TipoAlgoritmo = RotazionePompe.EnumTipoAlgoritmo.TempoFunzionamento
                 End If
                 .VariabileAUTSTAZ = Me.txtVarAUTSTAZ.Text
                 .VariabileBATT = Me.txtVarBATT.Text
@@ -191,8 +192,8 @@ Partial Public Class frmRotazionePompe
                 .VariabileSogliaAnalogica = Me.txtVarSoglia.Text
 
                 ' Salvo le proprietà dei PLC i valori delle soglie
-                If .TipoAlgoritmo = RotazionePompe.EnumTipoAlgoritmo.AvviamentiPompe Or _
-                    .TipoAlgoritmo = RotazionePompe.EnumTipoAlgoritmo.Tempo Then
+                If .TipoAlgoritmo = RotazionePompe.EnumTipoAlgoritmo.AlternanzaSemplice Or _
+                    .TipoAlgoritmo = RotazionePompe.EnumTipoAlgoritmo.TempoFunzionamento Then
                     .SoglieAnalogicheON(1) = Me.txtSogliaAnaON1.Text
                     .SoglieAnalogicheON(2) = Me.txtSogliaAnaON2.Text
                     .SoglieAnalogicheON(3) = Me.txtSogliaAnaON3.Text
@@ -231,21 +232,21 @@ Partial Public Class frmRotazionePompe
                 For i = 1 To Convert.ToInt32(Me.nudNumeroPompe.Value)
                     ' Only the first NumeroPompe entries of Pompe are overwritten. Entries past
                     ' the current count keep whatever they held before.
-                    .Pompe(i - 1) = CType(tc.TabPages(i).Controls("ctlPompa" & i), ControlliTWS.ctlPompa).GetImpostazioniPompa()
+                    .Pompe(i - 1) = CType(tc.TabPages(i).Controls("ctlPompa" & i), ctlPompa).GetImpostazioniPompa()
                 Next
             End If
         End With
     End Sub
 
     Private Function IsConfOKxGenerazioneVariabili() As Boolean
-        Return mTWS.Target = TWS.TargetType.RTU
+        Return mTWS.IsRTU1
     End Function
 
     ''' <summary>
     ''' Decides the upper limit of the pump count.
     ''' </summary>
     Private Function IsRTU() As Boolean
-        Return mTWS.Target = TWS.TargetType.RTU
+        Return mTWS.IsRTU1
     End Function
 
     Private Sub btnApplica_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -298,14 +299,14 @@ Partial Public Class frmRotazionePompe
         ' Rendo visibili tutte e sole le schede necessarie all'impianto (ovvero le prime tot pompe)
         For i As Integer = 1 To numero
             If tc.TabPages(i).Controls("ctlPompa" & i) IsNot Nothing Then
-                CType(tc.TabPages(i).Controls("ctlPompa" & i), ControlliTWS.ctlPompa).Abilitazione = True
+                CType(tc.TabPages(i).Controls("ctlPompa" & i), ctlPompa).Abilitazione = True
                 ' Only the enabled pumps receive the TWS reference.
-                CType(tc.TabPages(i).Controls("ctlPompa" & i), ControlliTWS.ctlPompa).TWS = mTWS
+                CType(tc.TabPages(i).Controls("ctlPompa" & i), ctlPompa).TWS = mTWS
             End If
         Next
         ' Nascondo tutte e solo le schede non necessarie all'impianto (ovvero pompe dalla tot in poi)
         For i As Integer = numero + 1 To 8
-            If tc.TabPages(i).Controls("ctlPompa" & i) IsNot Nothing Then CType(tc.TabPages(i).Controls("ctlPompa" & i), ControlliTWS.ctlPompa).Abilitazione = False
+            If tc.TabPages(i).Controls("ctlPompa" & i) IsNot Nothing Then CType(tc.TabPages(i).Controls("ctlPompa" & i), ctlPompa).Abilitazione = False
         Next
     End Sub
 

@@ -586,30 +586,30 @@ Partial Class frmRotazionePompe
         With mTWS
             Dim iDB As Integer = 1
             For i As Integer = 0 To .RotazionePompe.NumeroPompe - 1
-                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileAUX1, Variabili.TipiDatoVar.ANALOGICA, iDB, False)
-                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileAUX2, Variabili.TipiDatoVar.ANALOGICA, iDB, False)
-                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileSCADA, Variabili.TipiDatoVar.ANALOGICA, iDB, False)
-                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileCMDON, Variabili.TipiDatoVar.ANALOGICA, iDB, False)
-                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileTDISC, Variabili.TipiDatoVar.DIGITALE, iDB, False)
-                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileRST, Variabili.TipiDatoVar.ANALOGICA, iDB, False)
-                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileTMAXWORK, Variabili.TipiDatoVar.DIGITALE, iDB, False)
-                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileTMAXPAUSE, Variabili.TipiDatoVar.DIGITALE, iDB, False)
-                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileSTATUS, Variabili.TipiDatoVar.DIGITALE, iDB, False)
-                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileDISC, Variabili.TipiDatoVar.ANALOGICA, iDB, False)
+                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileAUX1, Variabili.TipiDatoVar.BOOL, iDB, False)
+                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileAUX2, Variabili.TipiDatoVar.BOOL, iDB, False)
+                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileSCADA, Variabili.TipiDatoVar.BOOL, iDB, False)
+                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileCMDON, Variabili.TipiDatoVar.BOOL, iDB, False)
+                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileTDISC, Variabili.TipiDatoVar.INT, iDB, False)
+                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileRST, Variabili.TipiDatoVar.BOOL, iDB, False)
+                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileTMAXWORK, Variabili.TipiDatoVar.INT, iDB, False)
+                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileTMAXPAUSE, Variabili.TipiDatoVar.INT, iDB, False)
+                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileSTATUS, Variabili.TipiDatoVar.INT, iDB, False)
+                InserisciVariabile(.RotazionePompe.GetPompa(i).VariabileDISC, Variabili.TipiDatoVar.BOOL, iDB, False)
                 '-----------------------NUOVE VARIABILI
-                InserisciVariabile("P" & i + 1 & "_HOUR", Variabili.TipiDatoVar.DIGITALE, iDB, True)
+                InserisciVariabile("P" & i + 1 & "_HOUR", Variabili.TipiDatoVar.INT, iDB, True)
                 ' & binds looser than +, so i + 1 is added first: for i = 0 these names are
                 ' P1_HOUR, P1_MIN, P1_SEC and P1_NUMAVV. The four counters passed True are
                 ' retained and flashed; RSTCON is not.
-                InserisciVariabile("P" & i + 1 & "_MIN", Variabili.TipiDatoVar.DIGITALE, iDB, True)
-                InserisciVariabile("P" & i + 1 & "_SEC", Variabili.TipiDatoVar.DIGITALE, iDB, True)
-                InserisciVariabile("P" & i + 1 & "_NUMAVV", Variabili.TipiDatoVar.DIGITALE, iDB, True)
-                InserisciVariabile("P" & i + 1 & "_RSTCON", Variabili.TipiDatoVar.ANALOGICA, iDB, False)
+                InserisciVariabile("P" & i + 1 & "_MIN", Variabili.TipiDatoVar.INT, iDB, True)
+                InserisciVariabile("P" & i + 1 & "_SEC", Variabili.TipiDatoVar.INT, iDB, True)
+                InserisciVariabile("P" & i + 1 & "_NUMAVV", Variabili.TipiDatoVar.INT, iDB, True)
+                InserisciVariabile("P" & i + 1 & "_RSTCON", Variabili.TipiDatoVar.BOOL, iDB, False)
 
             Next
-            InserisciVariabile(.RotazionePompe.VariabileFAULT, Variabili.TipiDatoVar.ANALOGICA, iDB, False)
-            InserisciVariabile(.RotazionePompe.RitardoAccensione, Variabili.TipiDatoVar.DIGITALE, iDB, False)
-            InserisciVariabile(.RotazionePompe.RitardoSpegnimento, Variabili.TipiDatoVar.DIGITALE, iDB, False)
+            InserisciVariabile(.RotazionePompe.VariabileFAULT, Variabili.TipiDatoVar.BOOL, iDB, False)
+            InserisciVariabile(.RotazionePompe.RitardoAccensione, Variabili.TipiDatoVar.INT, iDB, False)
+            InserisciVariabile(.RotazionePompe.RitardoSpegnimento, Variabili.TipiDatoVar.INT, iDB, False)
 
 
             '--------------------Nuove variabili------------------------------
@@ -617,8 +617,8 @@ Partial Class frmRotazionePompe
                 ' ON thresholds are read one index ahead of OFF. For j = 0 that is ON item 1 and
                 ' OFF item 0, so N pumps use ON 1..N and OFF 0..N-1. Entries with an empty name
                 ' are skipped and take no address.
-                If .RotazionePompe.SoglieAnalogicheON.Item(j + 1).Length > 0 Then InserisciVariabile(.RotazionePompe.SoglieAnalogicheON.Item(j + 1), Variabili.TipiDatoVar.DIGITALE, iDB, False)
-                If .RotazionePompe.SoglieAnalogicheOFF.Item(j).Length > 0 Then InserisciVariabile(.RotazionePompe.SoglieAnalogicheOFF.Item(j), Variabili.TipiDatoVar.DIGITALE, iDB, False)
+                If .RotazionePompe.SoglieAnalogicheON(j + 1).Length > 0 Then InserisciVariabile(.RotazionePompe.SoglieAnalogicheON(j + 1), Variabili.TipiDatoVar.INT, iDB, False)
+                If .RotazionePompe.SoglieAnalogicheOFF(j).Length > 0 Then InserisciVariabile(.RotazionePompe.SoglieAnalogicheOFF(j), Variabili.TipiDatoVar.INT, iDB, False)
             Next
         End With
     End Sub
@@ -694,17 +694,17 @@ Partial Class frmRotazionePompe
     ''' </summary>
     Private Sub RichiestaSovrascrittura(ByVal var1 As String, ByVal var2 As String)
         If Not _tutti Then
-            With New frmRichiestaSovrascrivi(var1, var2)
+            With New Finestre.frmRichiestaSovrascrivi(var1, var2)
                 If .ShowDialog = DialogResult.OK Then
                     Select Case .GetRisposta
-                        Case frmRichiestaSovrascrivi.Risposta.Si
+                        Case Finestre.frmRichiestaSovrascrivi.Risposta.Si
                             _risposta = True
-                        Case frmRichiestaSovrascrivi.Risposta.SiTutti
+                        Case Finestre.frmRichiestaSovrascrivi.Risposta.SI_TUTTI
                             _tutti = True
                             _risposta = True
-                        Case frmRichiestaSovrascrivi.Risposta.No
+                        Case Finestre.frmRichiestaSovrascrivi.Risposta.No
                             _risposta = False
-                        Case frmRichiestaSovrascrivi.Risposta.NoTutti
+                        Case Finestre.frmRichiestaSovrascrivi.Risposta.NO_TUTTI
                             _tutti = True
                             _risposta = False
                         Case Else

@@ -54,8 +54,9 @@ Public Class RotazionePompe
     Private _varGALMIN As String
 
     ''' <summary>
-    ''' VB array bounds are inclusive, so each threshold array holds 9 entries (0 to 8). The INI
-    ''' methods persist only indexes 0 to 7.
+    ''' VB array bounds are inclusive, so each threshold array holds 9 entries (0 to 8), and the INI
+    ''' methods persist all of them: the form keeps pump n's ON thresholds at n (1 to 8) and its OFF
+    ''' thresholds at n - 1.
     ''' </summary>
     Private _soglieAnaON(8) As String
     Private _soglieAnaOFF(8) As String
@@ -319,17 +320,17 @@ Public Class RotazionePompe
             ini.ScriviChiave(chSmsIntr, _SMSINTRUSIONE)
             ini.ScriviChiave(chVarGallMax, _varGALMAX)
             ini.ScriviChiave(chVarGallMin, _varGALMIN)
-            ' Keys carry the index as a suffix, from "SoglieAnaON0" to "SoglieAnaON7".
-            For i As Integer = 0 To 7
+            ' Keys carry the index as a suffix, from "SoglieAnaON0" to "SoglieAnaON8".
+            For i As Integer = 0 To MAX_NUM_POMPE
                 ini.ScriviChiave(chSoglieAnaON & i, _soglieAnaON(i))
             Next
-            For i As Integer = 0 To 7
+            For i As Integer = 0 To MAX_NUM_POMPE
                 ini.ScriviChiave(chSoglieAnaOFF & i, _soglieAnaOFF(i))
             Next
-            For i As Integer = 0 To 7
+            For i As Integer = 0 To MAX_NUM_POMPE
                 ini.ScriviChiave(chSoglieDigON & i, _soglieDigON(i))
             Next
-            For i As Integer = 0 To 7
+            For i As Integer = 0 To MAX_NUM_POMPE
                 ini.ScriviChiave(chSoglieDigOFF & i, _soglieDigOFF(i))
             Next
             For i As Integer = 0 To _numeroPompe - 1
@@ -370,16 +371,16 @@ Public Class RotazionePompe
             _SMSINTRUSIONE = ini.LeggiChiave(chSmsIntr, False)
             _varGALMAX = ini.LeggiChiave(chVarGallMax, "")
             _varGALMIN = ini.LeggiChiave(chVarGallMin, "")
-            For i As Integer = 0 To 7
+            For i As Integer = 0 To MAX_NUM_POMPE
                 _soglieAnaON(i) = ini.LeggiChiave(chSoglieAnaON & i, "")
             Next
-            For i As Integer = 0 To 7
+            For i As Integer = 0 To MAX_NUM_POMPE
                 _soglieAnaOFF(i) = ini.LeggiChiave(chSoglieAnaOFF & i, "")
             Next
-            For i As Integer = 0 To 7
+            For i As Integer = 0 To MAX_NUM_POMPE
                 _soglieDigON(i) = ini.LeggiChiave(chSoglieDigON & i, "")
             Next
-            For i As Integer = 0 To 7
+            For i As Integer = 0 To MAX_NUM_POMPE
                 _soglieDigOFF(i) = ini.LeggiChiave(chSoglieDigOFF & i, "")
             Next
             For i As Integer = 0 To _numeroPompe - 1

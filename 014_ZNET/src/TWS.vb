@@ -133,7 +133,6 @@ Partial Public Class TWS
 
     Private mModuli As ZNET.Moduli.Moduli = New ZNET.Moduli.Moduli(Me)
     Private mModuloRTU1 As ZNET.Moduli.Modulo
-    Private mModuloRTU2 As ZNET.Moduli.Modulo
     Private mModuloMaster As ZNET.Moduli.Modulo
     Private mVariabili As ZNET.Variabili.Variabili = New ZNET.Variabili.Variabili()
     Private mVariables As New ZNET.Variabili.Variables
@@ -222,19 +221,6 @@ Partial Public Class TWS
                 AValue.AddVariableNames()
             End If
             mModuloRTU1 = AValue
-        End Set
-    End Property
-
-    Public Property ModuloRTU2() As ZNET.Moduli.Modulo
-        Get
-            Return mModuloRTU2
-        End Get
-        Set(ByVal AValue As ZNET.Moduli.Modulo)
-            If (AValue IsNot Nothing) Then
-                AValue.TWS = Me
-                AValue.AddVariableNames()
-            End If
-            mModuloRTU2 = AValue
         End Set
     End Property
 

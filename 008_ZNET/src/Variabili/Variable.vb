@@ -7,7 +7,7 @@ Imports ZNET.Modbus
 
 Namespace Variabili
     <Serializable()> _
-    Public Class Variable
+    Partial Public Class Variable
 
         ''' <summary>
         ''' Check valid name 

@@ -26,22 +26,14 @@ Namespace Variabili
         Dim mNumRegistro As Integer
         Dim mTipoDato As TipiDatoVar
         Dim mElementiArray As Integer
-        Dim mGruppoOPC As Integer
-        Dim mNetworkAddress As Integer
-        Dim mIsPlcINI As Boolean
         Dim mIsOPC As Boolean
-        Dim mIsMovicon As Boolean
-        Dim mIsIsaGraf As Boolean
         Dim mIsCodesys As Boolean
-        Dim mIsInputIsaGraf As Boolean
         Dim mScaled As Boolean
         Dim mISIng As Double
         Dim mFSIng As Double
         Dim mISTec As Double
         Dim mFSTec As Double
         Dim mRetain As Boolean
-        Dim mFlash As Boolean
-        Dim mIsPublic As Boolean
         Dim mUdM As String
         Friend mNotazionePerc As String = String.Empty
 #End Region
@@ -131,15 +123,6 @@ Namespace Variabili
             End Get
         End Property
 
-        <XmlIgnore()> Public Property IsPublic() As Boolean
-            Get
-                Return mIsPublic
-            End Get
-            Set(ByVal Value As Boolean)
-                mIsPublic = Value
-            End Set
-        End Property
-
         <XmlIgnore()> Public Property UdM() As String
             Get
                 Return mUdM
@@ -155,15 +138,6 @@ Namespace Variabili
             End Get
             Set(ByVal Value As Boolean)
                 mRetain = Value
-            End Set
-        End Property
-
-        <XmlIgnore()> Public Property Flash() As Boolean
-            Get
-                Return mFlash
-            End Get
-            Set(ByVal Value As Boolean)
-                mFlash = Value
             End Set
         End Property
 
@@ -486,43 +460,6 @@ Namespace Variabili
             End Get
         End Property
 
-        <XmlIgnore()> Public Property GruppoLetturaOPC() As Integer
-            Get
-                Return mGruppoOPC
-            End Get
-            Set(ByVal Value As Integer)
-                mGruppoOPC = Value
-            End Set
-        End Property
-
-        <XmlIgnore()> Public Property NetworkAddress() As Integer
-            Get
-                Return mNetworkAddress
-            End Get
-            Set(ByVal Value As Integer)
-                mNetworkAddress = Value
-            End Set
-        End Property
-
-        ''' <summary>
-        ''' The publishing flags form a chain: IsMovicon needs IsOPC, and IsOPC and IsIsaGraf need
-        ''' IsPlcINI. Clearing IsPlcINI clears the other three; setting it to True changes nothing
-        ''' else. Writing the fields directly skips this chain.
-        ''' </summary>
-        Public Property IsPlcINI() As Boolean
-            Get
-                Return mIsPlcINI
-            End Get
-            Set(ByVal Value As Boolean)
-                If Not Value Then
-                    mIsMovicon = False
-                    mIsOPC = False
-                    mIsIsaGraf = False
-                End If
-                mIsPlcINI = Value
-            End Set
-        End Property
-
         ''' <summary>
         ''' Clearing OPC also clears Movicon, and setting it raises IsPlcINI, which keeps the chain
         ''' described on IsPlcINI.
@@ -541,56 +478,6 @@ Namespace Variabili
             End Set
         End Property
 
-        Public Property IsIsaGraf() As Boolean
-            Get
-                Return mIsIsaGraf
-            End Get
-            Set(ByVal Value As Boolean)
-                If Value Then
-                    mIsPlcINI = True
-                End If
-                mIsIsaGraf = Value
-            End Set
-        End Property
-
-
-        ''' <summary>
-        ''' Register types 1 and 3 are always inputs: the getter returns True for them whatever is
-        ''' stored, and the setter stores True. For other types the stored flag counts, so set
-        ''' TipoRegistro or TipoIndirizzo before this property. A flag forced to True while the type
-        ''' was 1 or 3 stays True after the type changes to 0 or 4.
-        ''' </summary>
-        Public Property IsInputIsaGraf() As Boolean
-            Get
-                If TipoRegistro = 1 Or TipoRegistro = 3 Then
-                    Return True
-                End If
-                Return mIsInputIsaGraf
-            End Get
-            Set(ByVal Value As Boolean)
-                If TipoRegistro = 1 Or TipoRegistro = 3 Then
-                    mIsInputIsaGraf = True
-                Else
-                    mIsInputIsaGraf = Value
-                End If
-            End Set
-        End Property
-
-        ''' <summary>
-        ''' Setting Movicon raises both OPC and IsPlcINI; clearing it leaves them as they are.
-        ''' </summary>
-        <XmlIgnore()> Public Property IsMovicon() As Boolean
-            Get
-                Return mIsMovicon
-            End Get
-            Set(ByVal Value As Boolean)
-                If Value Then
-                    mIsOPC = True
-                    mIsPlcINI = True
-                End If
-                mIsMovicon = Value
-            End Set
-        End Property
 
 #End Region
         
