@@ -77,6 +77,24 @@ WORDS = {'ok': 'OK', 'ip': 'IP', 'com': 'COM', 'id': 'ID', 'ftp': 'FTP', 'sftp':
          'mac': 'MAC', 'url': 'URL', 'udp': 'UDP', 'gprs': 'GPRS', 'pin': 'PIN', 'apn': 'APN', 'html': 'HTML',
          'ch': 'CH', 'ai': 'AI', 'ao': 'AO', 'di': 'DI', 'do': 'DO', 'io': 'I/O', 'dhcp': 'DHCP', 'smtp': 'SMTP'}
 
+def ctlsmscmd_order():
+    """ctlSMSCmd walks its boxes with GetNextControl: the five phone numbers from txtNumTel0, then 16 rows of
+    command, variable, its button and result label from txtCmd0 (the unnamed ones in the designer's order, last
+    first), numbered past the labels. Each row on one line; the captionless labels moved to the right."""
+    o = {k + '.TabIndex': ('int', str(100 + i)) for i, k in enumerate(['txtNumTel0'] + ['RegExTextBox%d' % n for n in range(1, 5)])}
+    righe = zip(['txtCmd0'] + ['RegExTextBox%d' % n for n in list(range(34, 20, -1)) + [9]],
+                ['txtVariabile0'] + ['RegExTextBox%d' % n for n in [8, 7, 6, 5, 12, 11, 10, 20, 19, 18, 17, 16, 15, 14, 13]],
+                ['btnVariabile0'] + ['Button%d' % n for n in [2, 4, 3, 8, 7, 6, 5, 16, 15, 14, 13, 12, 11, 10, 9]],
+                ['Label%d' % n for n in [28, 29, 31, 30, 35, 34, 33, 32, 43, 42, 41, 40, 39, 38, 37, 36]])
+    for r, riga in enumerate(righe):
+        for c, k in enumerate(riga):
+            o[k + '.TabIndex'] = ('int', str(200 + 4 * r + c))
+            o[k + '.Location'] = ('point', '%d, %d' % ((60, 190, 320, 430)[c], 20 + 26 * r))
+    for i, k in enumerate(['Label44', 'Label19', 'Label20', 'Label21', 'Label22', 'Label23', 'Label24', 'Label25', 'Label27']):
+        o[k + '.Location'] = ('point', '620, %d' % (20 + 26 * i))
+    return o
+
+
 # Values a form or table needs that its designer/caller does not show: (part, manifest name) -> {key: text or
 # (TYPES key, text)}.
 # The ComponentOne stand-ins read these layout strings in their own plain formats (see stubs/ComponentOne).
@@ -101,6 +119,7 @@ OVERRIDES = {
     ('008_ZNET', 'ZNET.Moduli.Controlli.ctlZ10DOUT.resources'): {
         k + '.TabIndex': ('int', str(40 + i)) for i, k in enumerate(
             ['Default1'] + ['CheckBox%d' % n for n in range(1, 10)] + ['Mask1'] + ['CheckBox%d' % n for n in range(10, 19)])},
+    ('008_ZNET', 'ZNET.ctlSMSCmd.resources'): ctlsmscmd_order(),
     ('001_ZNET', 'ZNET.ctlGraph.resources'): {'g.PropBag': 'Series=8'},
     ('001_ZNET', 'ZNET.frmMain.resources'): {'bb.Dock': ('dock', 'Fill')},     # the nav bar fills its dock window
     ('001_ZNET', 'ZNET.ctlGenerale.resources'): {    # serial or TCP group on top, the code moves the folder group under it
