@@ -10,13 +10,13 @@ Public Class frmEditAllarme
     Inherits System.Windows.Forms.Form
 #End Region
 
-    Private mAllarme As Allarme
+    Private mAllarme As AllarmeDigitale
     Private mTWS As TWS
 
 #Region " Costructors "
 
     Private EP As New ErrorProvider(Me)
-    Public Sub New(ByVal all As Allarme, ByVal plc As TWS)
+    Public Sub New(ByVal all As AllarmeDigitale, ByVal plc As TWS)
         ' Chiamata richiesta da Progettazione Windows Form
         InitializeComponent()
         mAllarme = all
@@ -45,11 +45,11 @@ Public Class frmEditAllarme
             ' Items 0 to 15 are added in Form_Load before Init runs; a stored Bit outside that
             ' range throws here.
             cmbBit.SelectedIndex = .Bit
-            chkEnabledSMS.Checked = .EnabledSMS
-            chkEnabledMAIL.Checked = .EnabledMAIL
+            chkEnabledSMS.Checked = .InvioSMS
+            chkEnabledMAIL.Checked = .InvioEmail
             Landador.Extensions.SetValue(txtDurataFiltro, .DurataFiltro)
             chkNegato.Checked = .Negato
-            chkSMSRientro.Checked = .SMSRientro
+            chkSMSRientro.Checked = .InvioSuRientro
         End With
         ' Runs the variable check after loading so the checkboxes match the stored variable; it
         ' unchecks SMS and mail when that variable can't send them, so saving then drops those
@@ -64,8 +64,8 @@ Public Class frmEditAllarme
     ''' </summary>
     Public Sub Save()
         With mAllarme
-            .EnabledSMS = chkEnabledSMS.Checked
-            .EnabledMAIL = chkEnabledMAIL.Checked
+            .InvioSMS = chkEnabledSMS.Checked
+            .InvioEmail = chkEnabledMAIL.Checked
             .Nome = txtNome.Text
             .Descrizione = txtDescrizione.Text
             .NomeVar = txtNomeVar.Text
@@ -74,7 +74,7 @@ Public Class frmEditAllarme
             ' The value lies between 1 and 1800, so CInt cannot overflow.
             .DurataFiltro = CInt(txtDurataFiltro.Value)
             .Negato = chkNegato.Checked
-            .SMSRientro = chkSMSRientro.Checked
+            .InvioSuRientro = chkSMSRientro.Checked
         End With
     End Sub
 #End Region
@@ -101,13 +101,13 @@ Public Class frmEditAllarme
             Dim variabile As Variable = mTWS.GetVariabileFromName(txtNomeVar.Text)
             Dim variabileBit As Variabili.VariableBit = mTWS.GetVariabileBitFromName(txtNomeVar.Text)
             If Not variabile Is Nothing AndAlso variabile.IsIsaGraf AndAlso _
-                (variabile.TipoDato = TipiDatoVar.Bit OrElse _
-                 variabile.TipoDato = TipiDatoVar.Byte OrElse _
-                 variabile.TipoDato = TipiDatoVar.Word OrElse _
-                 variabile.TipoDato = TipiDatoVar.Dword) Then
+                (variabile.TipoDato = TipiDatoVar.BOOL OrElse _
+                 variabile.TipoDato = TipiDatoVar.USINT OrElse _
+                 variabile.TipoDato = TipiDatoVar.UINT OrElse _
+                 variabile.TipoDato = TipiDatoVar.UDINT) Then
                 chkEnabledSMS.Enabled = True
                 chkEnabledMAIL.Enabled = True
-                If variabile.TipoDato = TipiDatoVar.Bit Then
+                If variabile.TipoDato = TipiDatoVar.BOOL Then
                     cmbBit.SelectedIndex = 0
                     ' A Bit variable has only bit 0, so the choice is locked.
                     cmbBit.Enabled = False

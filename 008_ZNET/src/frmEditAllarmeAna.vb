@@ -5,7 +5,7 @@ Public Class frmEditAllarmeAna
 
 #Region "MyMembers"
 
-    Private mAllarme As AllarmeAna
+    Private mAllarme As AllarmeAnalogico
     Private mTWS As TWS
     Private EP As New System.Windows.Forms.ErrorProvider(Me)
 
@@ -16,7 +16,7 @@ Public Class frmEditAllarmeAna
     ''' Usa il costruttore per assegnare l'oggetto alla form. Viene considerato un go puntatore all'oggetto che viene modificato
     ''' direttamente e non passa per il metodo set_Value della form.
     ''' </summary>
-    Public Sub New(ByVal all As AllarmeAna, ByVal plc As TWS)
+    Public Sub New(ByVal all As AllarmeAnalogico, ByVal plc As TWS)
         MyBase.New()
 
         'This call is required by the Windows Form Designer.
@@ -43,8 +43,8 @@ Public Class frmEditAllarmeAna
             txtNome.Text = .Nome
             txtDescrizione.Text = .Descrizione
             txtNomeVar.Text = .NomeVar
-            chkEnabledSMS.Checked = .EnabledSMS
-            chkEnabledMAIL.Checked = .EnabledMAIL
+            chkEnabledSMS.Checked = .InvioSMS
+            chkEnabledMAIL.Checked = .InvioEmail
             txtSogliaInf.Text = .SogliaInf.ToString
             txtSogliaSup.Text = .SogliaSup.ToString
             Landador.Extensions.SetValue(txtDurataFiltro, .DurataFiltro)
@@ -61,8 +61,8 @@ Public Class frmEditAllarmeAna
 #Region "Salvataggio"
     Public Sub Save()
         With mAllarme
-            .EnabledSMS = chkEnabledSMS.Checked
-            .EnabledMAIL = chkEnabledMAIL.Checked
+            .InvioSMS = chkEnabledSMS.Checked
+            .InvioEmail = chkEnabledMAIL.Checked
             .Nome = txtNome.Text
             .Descrizione = txtDescrizione.Text
             .NomeVar = txtNomeVar.Text

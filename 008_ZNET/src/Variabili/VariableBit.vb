@@ -10,7 +10,7 @@ Namespace Variabili
 ''' that list changes which variable the bit refers to.
 ''' </summary>
 <Serializable()> _
-Public Class VariableBit
+Partial Public Class VariableBit
 
 #Region "Membri"
     Private Const chEnabled As String = "Enabled"

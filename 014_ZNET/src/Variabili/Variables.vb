@@ -172,12 +172,8 @@ Namespace Variabili
 		Private mNome As String
 		Private mDescrizione As String
 		Private mBit As Integer
-		Private mIsPublic As Boolean
 		Private mIsOPC As Boolean
-		Private mGruppoOPC As Integer
-		Private mNetworkAddress As Integer
 
-		Private mIsMovicon As Boolean
 
 		Public Sub New(ByVal str As String)
 			MyClass.New()
@@ -188,40 +184,6 @@ Namespace Variabili
 			mNome = ""
 			mDescrizione = ""
 		End Sub
-
-		''' <summary>
-		''' Setting True also sets the field behind IsOPC, so Movicon always implies OPC. Enabled is
-		''' not touched on this path.
-		''' </summary>
-		Public Property IsMovicon() As Boolean
-			Get
-				Return mIsMovicon
-			End Get
-			Set(ByVal Value As Boolean)
-				If Value = True Then
-					mIsOPC = True
-				End If
-				mIsMovicon = Value
-			End Set
-		End Property
-
-		Public Property GruppoLetturaOPC() As Integer
-			Get
-				Return mGruppoOPC
-			End Get
-			Set(ByVal Value As Integer)
-				mGruppoOPC = Value
-			End Set
-		End Property
-
-		Public Property NetworkAddress() As Integer
-			Get
-				Return mNetworkAddress
-			End Get
-			Set(ByVal Value As Integer)
-				mNetworkAddress = Value
-			End Set
-		End Property
 
 		''' <summary>
 		''' False also clears Movicon to keep Movicon implying OPC. True forces the enabled field
@@ -238,15 +200,6 @@ Namespace Variabili
 					mEnabled = True
 				End If
 				mIsOPC = Value
-			End Set
-		End Property
-
-		Public Property IsPublic() As Boolean
-			Get
-				Return mIsPublic
-			End Get
-			Set(ByVal Value As Boolean)
-				mIsPublic = Value
 			End Set
 		End Property
 
@@ -381,19 +334,6 @@ Namespace Variabili
 				v = Nothing
 			End If
 		End Sub
-
-		''' <summary>
-		''' Reads Variabile, so Modulo must be set or this throws.
-		''' </summary>
-		Public ReadOnly Property IsDLO() As Boolean
-			Get
-				Return Me.Variabile.IsIsaGraf AndAlso _
-				Me.Variabile.IsPlcINI AndAlso _
-				Not String.IsNullOrEmpty(Me.Variabile.Nome) AndAlso _
-				Me.Enabled AndAlso _
-				Not String.IsNullOrEmpty(Me.Nome)
-			End Get
-		End Property
 
 		'PER CODESYS
 		Public ReadOnly Property IsCodesys() As Boolean
