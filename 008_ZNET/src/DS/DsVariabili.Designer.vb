@@ -327,6 +327,12 @@ Partial Public Class DsVariabili
                 Me.tableVarCalcolata.InitVars
             End If
         End If
+        Me.tableContatori = CType(MyBase.Tables("Contatori"),ContatoriDataTable)
+        If (initTable = true) Then
+            If (Not (Me.tableContatori) Is Nothing) Then
+                Me.tableContatori.InitVars
+            End If
+        End If
     End Sub
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
@@ -352,6 +358,8 @@ Partial Public Class DsVariabili
         MyBase.Tables.Add(Me.tableSceltaVarLog)
         Me.tableVarCalcolata = New VarCalcolataDataTable()
         MyBase.Tables.Add(Me.tableVarCalcolata)
+        Me.tableContatori = New ContatoriDataTable()
+        MyBase.Tables.Add(Me.tableContatori)
     End Sub
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

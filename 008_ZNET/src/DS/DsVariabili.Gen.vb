@@ -7,6 +7,193 @@ Namespace DS
 Partial Public Class DsVariabili
     Inherits Global.System.Data.DataSet
 
+    Private tableContatori As ContatoriDataTable
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property Contatori() As ContatoriDataTable
+        Get
+            Return Me.tableContatori
+        End Get
+    End Property
+
+    Public Delegate Sub ContatoriRowChangeEventHandler(ByVal sender As Object, ByVal e As ContatoriRowChangeEvent)
+
+    Partial Public Class ContatoriDataTable
+
+    End Class
+
+    Partial Public Class ContatoriRow
+        Inherits Global.System.Data.DataRow
+
+        Private tableContatori As ContatoriDataTable
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableContatori = CType(Me.Table,ContatoriDataTable)
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Property ContatoreRitentivo() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableContatori.ContatoreRitentivoColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ContatoreRitentivo' in table 'Contatori' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableContatori.ContatoreRitentivoColumn) = value
+            End Set
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsContatoreRitentivoNull() As Boolean
+            Return Me.IsNull(Me.tableContatori.ContatoreRitentivoColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetContatoreRitentivoNull()
+            Me(Me.tableContatori.ContatoreRitentivoColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Property ContatoreFisico() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableContatori.ContatoreFisicoColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ContatoreFisico' in table 'Contatori' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableContatori.ContatoreFisicoColumn) = value
+            End Set
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsContatoreFisicoNull() As Boolean
+            Return Me.IsNull(Me.tableContatori.ContatoreFisicoColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetContatoreFisicoNull()
+            Me(Me.tableContatori.ContatoreFisicoColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Property IngressoFisico() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableContatori.IngressoFisicoColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'IngressoFisico' in table 'Contatori' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableContatori.IngressoFisicoColumn) = value
+            End Set
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIngressoFisicoNull() As Boolean
+            Return Me.IsNull(Me.tableContatori.IngressoFisicoColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIngressoFisicoNull()
+            Me(Me.tableContatori.IngressoFisicoColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Property IsContatoreFisico() As Boolean
+            Get
+                Try
+                    Return CType(Me(Me.tableContatori.IsContatoreFisicoColumn),Boolean)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'IsContatoreFisico' in table 'Contatori' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableContatori.IsContatoreFisicoColumn) = value
+            End Set
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIsContatoreFisicoNull() As Boolean
+            Return Me.IsNull(Me.tableContatori.IsContatoreFisicoColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIsContatoreFisicoNull()
+            Me(Me.tableContatori.IsContatoreFisicoColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Property Reset() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableContatori.ResetColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Reset' in table 'Contatori' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableContatori.ResetColumn) = value
+            End Set
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsResetNull() As Boolean
+            Return Me.IsNull(Me.tableContatori.ResetColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetResetNull()
+            Me(Me.tableContatori.ResetColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ContatoriRowChangeEvent
+        Inherits Global.System.EventArgs
+        Private eventRow As ContatoriRow
+        Private eventAction As Global.System.Data.DataRowAction
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub New(ByVal row As ContatoriRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property Row() As ContatoriRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+
+    Partial Public Class VarTableDataTable
+
+    End Class
+
+    Partial Public Class VarTableRow
+
+    End Class
+
+    Partial Public Class VarTableRowChangeEvent
+    End Class
+
+    Partial Public Class VarDigitalDataTable
+
+    End Class
+
+    Partial Public Class VarDigitalRow
+
+    End Class
+
+    Partial Public Class VarDigitalRowChangeEvent
+    End Class
+
+    Partial Public Class SceltaVarDataTable
+
+    End Class
+
+    Partial Public Class SceltaVarRow
+
+    End Class
+
+    Partial Public Class SceltaVarRowChangeEvent
+    End Class
 
     Partial Public Class ContascattiDataTable
 
@@ -46,6 +233,17 @@ Partial Public Class DsVariabili
     Partial Public Class VarIECRowChangeEvent
     End Class
 
+    Partial Public Class SceltaVarLogDataTable
+
+    End Class
+
+    Partial Public Class SceltaVarLogRow
+
+    End Class
+
+    Partial Public Class SceltaVarLogRowChangeEvent
+    End Class
+
     Partial Public Class VarCalcolataDataTable
 
     End Class
@@ -63,50 +261,6 @@ Partial Public Class DsVariabili
     End Class
 
     Partial Public Class VarCalcolataRowChangeEvent
-    End Class
-
-    Partial Public Class VarTableDataTable
-
-    End Class
-
-    Partial Public Class VarTableRow
-
-    End Class
-
-    Partial Public Class VarTableRowChangeEvent
-    End Class
-
-    Partial Public Class SceltaVarDataTable
-
-    End Class
-
-    Partial Public Class SceltaVarRow
-
-    End Class
-
-    Partial Public Class SceltaVarRowChangeEvent
-    End Class
-
-    Partial Public Class SceltaVarLogDataTable
-
-    End Class
-
-    Partial Public Class SceltaVarLogRow
-
-    End Class
-
-    Partial Public Class SceltaVarLogRowChangeEvent
-    End Class
-
-    Partial Public Class VarDigitalDataTable
-
-    End Class
-
-    Partial Public Class VarDigitalRow
-
-    End Class
-
-    Partial Public Class VarDigitalRowChangeEvent
     End Class
 
 End Class
