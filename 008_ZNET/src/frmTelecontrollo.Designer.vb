@@ -22,7 +22,7 @@ Partial Class frmTelecontrollo
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmTelecontrollo))
         Me.tc = New TD.SandDock.TabControl
         Me.tpLogDati = New TD.SandDock.TabPage
-        Me.CtlLogDati = New ZNET.ctlLogDati
+        Me.CtlLogDati = New Finestre.ctlLogDati(mPlcTWS)
         Me.tpChiamata = New TD.SandDock.TabPage
         Me.CtlChiamataSuAllarme = New ZNET.ctlChiamataSuAllarme
         Me.tpCmdSMS = New TD.SandDock.TabPage
@@ -140,7 +140,7 @@ Partial Class frmTelecontrollo
     End Sub
     Friend WithEvents tc As TD.SandDock.TabControl
     Friend WithEvents tpLogDati As TD.SandDock.TabPage
-    Friend WithEvents CtlLogDati As ctlLogDati
+    Friend WithEvents CtlLogDati As Finestre.ctlLogDati
     Friend WithEvents tpChiamata As TD.SandDock.TabPage
     Friend WithEvents tpCmdSMS As TD.SandDock.TabPage
     Friend WithEvents CtlComandiSMS As ctlSMSCommon

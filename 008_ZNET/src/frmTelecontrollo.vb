@@ -7,18 +7,18 @@ Public Class frmTelecontrollo
     Private mPlcTWS As TWS
 
     Sub New(ByVal PlcTWS As TWS)
+        ' The data-log panel is built on the project, so it is known before the designer runs.
+        mPlcTWS = PlcTWS
 
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
         Me.FormBorderStyle = FormBorderStyle.None
-        mPlcTWS = PlcTWS
 
     End Sub
 
     Private Sub frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        CtlLogDati.TwsToCtl(mPlcTWS)
         CtlChiamataSuAllarme.TwsToCtl(mPlcTWS)
         CtlComandiSMS.TwsToCtl(mPlcTWS)
 
@@ -30,7 +30,7 @@ Public Class frmTelecontrollo
     End Sub
 
     Private Sub btnApplica_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplica.Click
-        CtlLogDati.CtlToTws()
+        CtlLogDati.Salva()
         CtlComandiSMS.CtlToTws()
         CtlChiamataSuAllarme.CtlToTws()
         lModificato = False
@@ -65,7 +65,7 @@ Public Class frmTelecontrollo
     End Sub
 
     Private Function OK() As Boolean
-        Return CtlComandiSMS.IsOK AndAlso CtlLogDati.IsOK AndAlso CtlChiamataSuAllarme.IsOK
+        Return CtlComandiSMS.IsOK AndAlso CtlLogDati.DatiOK AndAlso CtlChiamataSuAllarme.IsOK
     End Function
 
     Private Sub frm_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
