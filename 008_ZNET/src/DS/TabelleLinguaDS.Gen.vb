@@ -7,62 +7,7 @@ Namespace DS
 Partial Public Class TabelleLinguaDS
     Inherits Global.System.Data.DataSet
 
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S311_BurnOut() As S311_BurnOutDataTable
-        Get
-            Return Me.tableS311_BurnOut
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S311_Cifre() As S311_CifreDataTable
-        Get
-            Return Me.tableS311_Cifre
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property ZDIO_Mode() As ZDIO_ModeDataTable
-        Get
-            Return Me.tableZDIO_Mode
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property ZDIO_RitardoAllarme() As ZDIO_RitardoAllarmeDataTable
-        Get
-            Return Me.tableZDIO_RitardoAllarme
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S203T_TA() As S203T_TADataTable
-        Get
-            Return Me.tableS203T_TA
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property Z4TC2_TipoIngresso() As Z4TC2_TipoIngressoDataTable
-        Get
-            Return Me.tableZ4TC2_TipoIngresso
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property StratonModemAvailable() As StratonModemAvailableDataTable
-        Get
-            Return Me.tableStratonModemAvailable
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property ScrittureModbus() As ScrittureModbusDataTable
-        Get
-            Return Me.tableScrittureModbus
-        End Get
-    End Property
+    Private tableFormatiSMS As FormatiSMSDataTable
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
     Public ReadOnly Property Z8AI_CM() As Z8AI_CMDataTable
@@ -86,9 +31,331 @@ Partial Public Class TabelleLinguaDS
     End Property
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property Z8AI_Prec() As Z8AI_PrecDataTable
+    Public ReadOnly Property TipoMisuraRTU_DI() As TipoMisuraRTU_DIDataTable
         Get
-            Return Me.tableZ8AI_Prec
+            Return Me.tableTipoMisuraRTU_DI
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property TipoMisuraRTU_AI() As TipoMisuraRTU_AIDataTable
+        Get
+            Return Me.tableTipoMisuraRTU_AI
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property ZDIO_Mode() As ZDIO_ModeDataTable
+        Get
+            Return Me.tableZDIO_Mode
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property ZDIO_RitardoAllarme() As ZDIO_RitardoAllarmeDataTable
+        Get
+            Return Me.tableZDIO_RitardoAllarme
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property MaxChannels() As MaxChannelsDataTable
+        Get
+            Return Me.tableMaxChannels
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property uRTU_FreqCamp() As uRTU_FreqCampDataTable
+        Get
+            Return Me.tableuRTU_FreqCamp
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property uRTU_AccensioneModem() As uRTU_AccensioneModemDataTable
+        Get
+            Return Me.tableuRTU_AccensioneModem
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property Z4RTD2_Filtro() As Z4RTD2_FiltroDataTable
+        Get
+            Return Me.tableZ4RTD2_Filtro
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property Z4RTD2_Fault() As Z4RTD2_FaultDataTable
+        Get
+            Return Me.tableZ4RTD2_Fault
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property Z203_GrandezzaRitrasmessa() As Z203_GrandezzaRitrasmessaDataTable
+        Get
+            Return Me.tableZ203_GrandezzaRitrasmessa
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property Z203_TipoSegnale() As Z203_TipoSegnaleDataTable
+        Get
+            Return Me.tableZ203_TipoSegnale
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property ZSG_FreqCamp() As ZSG_FreqCampDataTable
+        Get
+            Return Me.tableZSG_FreqCamp
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property TipoMisuraRTU_DO() As TipoMisuraRTU_DODataTable
+        Get
+            Return Me.tableTipoMisuraRTU_DO
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property ZSG_TipoIO() As ZSG_TipoIODataTable
+        Get
+            Return Me.tableZSG_TipoIO
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property ZSG_CompOut() As ZSG_CompOutDataTable
+        Get
+            Return Me.tableZSG_CompOut
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S311_TipoIngresso() As S311_TipoIngressoDataTable
+        Get
+            Return Me.tableS311_TipoIngresso
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S311_TipoAllarme() As S311_TipoAllarmeDataTable
+        Get
+            Return Me.tableS311_TipoAllarme
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S311_UscitaRitrasmessa() As S311_UscitaRitrasmessaDataTable
+        Get
+            Return Me.tableS311_UscitaRitrasmessa
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S311_BurnOut() As S311_BurnOutDataTable
+        Get
+            Return Me.tableS311_BurnOut
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S311_Cifre() As S311_CifreDataTable
+        Get
+            Return Me.tableS311_Cifre
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S401_Cifre() As S401_CifreDataTable
+        Get
+            Return Me.tableS401_Cifre
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S401_Funzioni() As S401_FunzioniDataTable
+        Get
+            Return Me.tableS401_Funzioni
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S203T_FaseRit() As S203T_FaseRitDataTable
+        Get
+            Return Me.tableS203T_FaseRit
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S203T_TA() As S203T_TADataTable
+        Get
+            Return Me.tableS203T_TA
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property Z4TC2_TipoIngresso() As Z4TC2_TipoIngressoDataTable
+        Get
+            Return Me.tableZ4TC2_TipoIngresso
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S311D_TipoIngresso() As S311D_TipoIngressoDataTable
+        Get
+            Return Me.tableS311D_TipoIngresso
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property ZSG_Mode() As ZSG_ModeDataTable
+        Get
+            Return Me.tableZSG_Mode
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property ZDAQPID_TipoIngresso() As ZDAQPID_TipoIngressoDataTable
+        Get
+            Return Me.tableZDAQPID_TipoIngresso
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property ZDAQPID_Mode() As ZDAQPID_ModeDataTable
+        Get
+            Return Me.tableZDAQPID_Mode
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property ZDAQPID_TipoUscita() As ZDAQPID_TipoUscitaDataTable
+        Get
+            Return Me.tableZDAQPID_TipoUscita
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property Z203_1_GrandezzaRitrasmessa() As Z203_1_GrandezzaRitrasmessaDataTable
+        Get
+            Return Me.tableZ203_1_GrandezzaRitrasmessa
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property Z203_1_Frequenza() As Z203_1_FrequenzaDataTable
+        Get
+            Return Me.tableZ203_1_Frequenza
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property Z203_1_TipoUscita() As Z203_1_TipoUscitaDataTable
+        Get
+            Return Me.tableZ203_1_TipoUscita
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property Z204_InputScale() As Z204_InputScaleDataTable
+        Get
+            Return Me.tableZ204_InputScale
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property Z204_OutSet() As Z204_OutSetDataTable
+        Get
+            Return Me.tableZ204_OutSet
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S203TAD_InputType() As S203TAD_InputTypeDataTable
+        Get
+            Return Me.tableS203TAD_InputType
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S203TAD_FaseRit() As S203TAD_FaseRitDataTable
+        Get
+            Return Me.tableS203TAD_FaseRit
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S203TAD_Ritrasmessa() As S203TAD_RitrasmessaDataTable
+        Get
+            Return Me.tableS203TAD_Ritrasmessa
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S203TAD_OutputType() As S203TAD_OutputTypeDataTable
+        Get
+            Return Me.tableS203TAD_OutputType
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S203TAD_LogicDO() As S203TAD_LogicDODataTable
+        Get
+            Return Me.tableS203TAD_LogicDO
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S203TAD_FunzioneDO() As S203TAD_FunzioneDODataTable
+        Get
+            Return Me.tableS203TAD_FunzioneDO
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S203TAD_CounterDO() As S203TAD_CounterDODataTable
+        Get
+            Return Me.tableS203TAD_CounterDO
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property S203TAD_DisplayMode() As S203TAD_DisplayModeDataTable
+        Get
+            Return Me.tableS203TAD_DisplayMode
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property StratonModemAvailable() As StratonModemAvailableDataTable
+        Get
+            Return Me.tableStratonModemAvailable
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property ScrittureModbus() As ScrittureModbusDataTable
+        Get
+            Return Me.tableScrittureModbus
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property NTP_SyncFrequency() As NTP_SyncFrequencyDataTable
+        Get
+            Return Me.tableNTP_SyncFrequency
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property TelecontrolloDeleteAfter() As TelecontrolloDeleteAfterDataTable
+        Get
+            Return Me.tableTelecontrolloDeleteAfter
         End Get
     End Property
 
@@ -121,219 +388,9 @@ Partial Public Class TabelleLinguaDS
     End Property
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property TipoMisuraRTU_AI() As TipoMisuraRTU_AIDataTable
-        Get
-            Return Me.tableTipoMisuraRTU_AI
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property TipoMisuraRTU_DO() As TipoMisuraRTU_DODataTable
-        Get
-            Return Me.tableTipoMisuraRTU_DO
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S203TAD_FunzioneDO() As S203TAD_FunzioneDODataTable
-        Get
-            Return Me.tableS203TAD_FunzioneDO
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S203TAD_CounterDO() As S203TAD_CounterDODataTable
-        Get
-            Return Me.tableS203TAD_CounterDO
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S203TAD_DisplayMode() As S203TAD_DisplayModeDataTable
-        Get
-            Return Me.tableS203TAD_DisplayMode
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S203TAD_OutputType() As S203TAD_OutputTypeDataTable
-        Get
-            Return Me.tableS203TAD_OutputType
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S203TAD_LogicDO() As S203TAD_LogicDODataTable
-        Get
-            Return Me.tableS203TAD_LogicDO
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S311_UscitaRitrasmessa() As S311_UscitaRitrasmessaDataTable
-        Get
-            Return Me.tableS311_UscitaRitrasmessa
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property TipoMisuraRTU_DI() As TipoMisuraRTU_DIDataTable
-        Get
-            Return Me.tableTipoMisuraRTU_DI
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property uRTU_AccensioneModem() As uRTU_AccensioneModemDataTable
-        Get
-            Return Me.tableuRTU_AccensioneModem
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property Z4RTD2_Filtro() As Z4RTD2_FiltroDataTable
-        Get
-            Return Me.tableZ4RTD2_Filtro
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property uRTU_FreqCamp() As uRTU_FreqCampDataTable
-        Get
-            Return Me.tableuRTU_FreqCamp
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property ZDAQPID_Mode() As ZDAQPID_ModeDataTable
-        Get
-            Return Me.tableZDAQPID_Mode
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property ZDAQPID_TipoUscita() As ZDAQPID_TipoUscitaDataTable
-        Get
-            Return Me.tableZDAQPID_TipoUscita
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property Z203_1_GrandezzaRitrasmessa() As Z203_1_GrandezzaRitrasmessaDataTable
-        Get
-            Return Me.tableZ203_1_GrandezzaRitrasmessa
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S203TAD_InputType() As S203TAD_InputTypeDataTable
-        Get
-            Return Me.tableS203TAD_InputType
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S203TAD_FaseRit() As S203TAD_FaseRitDataTable
-        Get
-            Return Me.tableS203TAD_FaseRit
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S311D_TipoIngresso() As S311D_TipoIngressoDataTable
-        Get
-            Return Me.tableS311D_TipoIngresso
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property ZSG_Mode() As ZSG_ModeDataTable
-        Get
-            Return Me.tableZSG_Mode
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property Z203_1_TipoUscita() As Z203_1_TipoUscitaDataTable
-        Get
-            Return Me.tableZ203_1_TipoUscita
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property Z204_InputScale() As Z204_InputScaleDataTable
-        Get
-            Return Me.tableZ204_InputScale
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property Z204_OutSet() As Z204_OutSetDataTable
-        Get
-            Return Me.tableZ204_OutSet
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property ZSG_CompOut() As ZSG_CompOutDataTable
-        Get
-            Return Me.tableZSG_CompOut
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S311_TipoIngresso() As S311_TipoIngressoDataTable
-        Get
-            Return Me.tableS311_TipoIngresso
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property ZDAQPID_TipoIngresso() As ZDAQPID_TipoIngressoDataTable
-        Get
-            Return Me.tableZDAQPID_TipoIngresso
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S203TAD_Ritrasmessa() As S203TAD_RitrasmessaDataTable
-        Get
-            Return Me.tableS203TAD_Ritrasmessa
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property Z203_1_Frequenza() As Z203_1_FrequenzaDataTable
-        Get
-            Return Me.tableZ203_1_Frequenza
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property Z203_GrandezzaRitrasmessa() As Z203_GrandezzaRitrasmessaDataTable
-        Get
-            Return Me.tableZ203_GrandezzaRitrasmessa
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property Z203_TipoSegnale() As Z203_TipoSegnaleDataTable
-        Get
-            Return Me.tableZ203_TipoSegnale
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
     Public ReadOnly Property Z8AI_CMFLT() As Z8AI_CMFLTDataTable
         Get
             Return Me.tableZ8AI_CMFLT
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property MaxChannels() As MaxChannelsDataTable
-        Get
-            Return Me.tableMaxChannels
         End Get
     End Property
 
@@ -345,65 +402,9 @@ Partial Public Class TabelleLinguaDS
     End Property
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S401_Cifre() As S401_CifreDataTable
+    Public ReadOnly Property Z8AI_Prec() As Z8AI_PrecDataTable
         Get
-            Return Me.tableS401_Cifre
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S401_Funzioni() As S401_FunzioniDataTable
-        Get
-            Return Me.tableS401_Funzioni
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property ZSG_FreqCamp() As ZSG_FreqCampDataTable
-        Get
-            Return Me.tableZSG_FreqCamp
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S203T_FaseRit() As S203T_FaseRitDataTable
-        Get
-            Return Me.tableS203T_FaseRit
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property ZSG_TipoIO() As ZSG_TipoIODataTable
-        Get
-            Return Me.tableZSG_TipoIO
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property S311_TipoAllarme() As S311_TipoAllarmeDataTable
-        Get
-            Return Me.tableS311_TipoAllarme
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property NTP_SyncFrequency() As NTP_SyncFrequencyDataTable
-        Get
-            Return Me.tableNTP_SyncFrequency
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property TelecontrolloDeleteAfter() As TelecontrolloDeleteAfterDataTable
-        Get
-            Return Me.tableTelecontrolloDeleteAfter
-        End Get
-    End Property
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-    Public ReadOnly Property Z4RTD2_Fault() As Z4RTD2_FaultDataTable
-        Get
-            Return Me.tableZ4RTD2_Fault
+            Return Me.tableZ8AI_Prec
         End Get
     End Property
 
@@ -422,188 +423,177 @@ Partial Public Class TabelleLinguaDS
     End Property
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property FormatiSMS() As FormatiSMSDataTable
+        Get
+            Return Me.tableFormatiSMS
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
     Private Sub InitClass()
         Me.DataSetName = "TabelleLinguaDS"
         Me.Prefix = ""
         Me.Locale = New Global.System.Globalization.CultureInfo("en-US")
         Me.EnforceConstraints = true
-        Me.tableS311_BurnOut = New S311_BurnOutDataTable()
-        MyBase.Tables.Add(Me.tableS311_BurnOut)
-        Me.tableS311_Cifre = New S311_CifreDataTable()
-        MyBase.Tables.Add(Me.tableS311_Cifre)
-        Me.tableZDIO_Mode = New ZDIO_ModeDataTable()
-        MyBase.Tables.Add(Me.tableZDIO_Mode)
-        Me.tableZDIO_RitardoAllarme = New ZDIO_RitardoAllarmeDataTable()
-        MyBase.Tables.Add(Me.tableZDIO_RitardoAllarme)
-        Me.tableTotalizzatori10DIN = New Totalizzatori10DINDataTable()
-        MyBase.Tables.Add(Me.tableTotalizzatori10DIN)
-        Me.tableModoLedZ10DOUT = New ModoLedZ10DOUTDataTable()
-        MyBase.Tables.Add(Me.tableModoLedZ10DOUT)
-        Me.tableS203T_TA = New S203T_TADataTable()
-        MyBase.Tables.Add(Me.tableS203T_TA)
-        Me.tableZ4TC2_TipoIngresso = New Z4TC2_TipoIngressoDataTable()
-        MyBase.Tables.Add(Me.tableZ4TC2_TipoIngresso)
-        Me.tableStratonModemAvailable = New StratonModemAvailableDataTable()
-        MyBase.Tables.Add(Me.tableStratonModemAvailable)
-        Me.tableScrittureModbus = New ScrittureModbusDataTable()
-        MyBase.Tables.Add(Me.tableScrittureModbus)
         Me.tableZ8AI_CM = New Z8AI_CMDataTable()
         MyBase.Tables.Add(Me.tableZ8AI_CM)
         Me.tableZ8AI_Mode = New Z8AI_ModeDataTable()
         MyBase.Tables.Add(Me.tableZ8AI_Mode)
         Me.tableSerialTask = New SerialTaskDataTable()
         MyBase.Tables.Add(Me.tableSerialTask)
-        Me.tableZSG2_AcqTara = New ZSG2_AcqTaraDataTable()
-        MyBase.Tables.Add(Me.tableZSG2_AcqTara)
-        Me.tableT201_Modo = New T201_ModoDataTable()
-        MyBase.Tables.Add(Me.tableT201_Modo)
-        Me.tableZ8AI_Prec = New Z8AI_PrecDataTable()
-        MyBase.Tables.Add(Me.tableZ8AI_Prec)
-        Me.tableZ4RTD2SI_Filtro = New Z4RTD2SI_FiltroDataTable()
-        MyBase.Tables.Add(Me.tableZ4RTD2SI_Filtro)
-        Me.tableZ4RTD2SI_Fault = New Z4RTD2SI_FaultDataTable()
-        MyBase.Tables.Add(Me.tableZ4RTD2SI_Fault)
-        Me.tableTelecontrolloPeriodo = New TelecontrolloPeriodoDataTable()
-        MyBase.Tables.Add(Me.tableTelecontrolloPeriodo)
-        Me.tableS203TAD_FaseRitDigitale = New S203TAD_FaseRitDigitaleDataTable()
-        MyBase.Tables.Add(Me.tableS203TAD_FaseRitDigitale)
-        Me.tableZSG2_Risoluzione = New ZSG2_RisoluzioneDataTable()
-        MyBase.Tables.Add(Me.tableZSG2_Risoluzione)
-        Me.tableZSG2_DigitalOutMode = New ZSG2_DigitalOutModeDataTable()
-        MyBase.Tables.Add(Me.tableZSG2_DigitalOutMode)
-        Me.tableZ8AI_Active = New Z8AI_ActiveDataTable()
-        MyBase.Tables.Add(Me.tableZ8AI_Active)
-        Me.tableZ8AI_Diff = New Z8AI_DiffDataTable()
-        MyBase.Tables.Add(Me.tableZ8AI_Diff)
-        Me.tableZSG2_Mode = New ZSG2_ModeDataTable()
-        MyBase.Tables.Add(Me.tableZSG2_Mode)
-        Me.tableZSG2_MeasureType = New ZSG2_MeasureTypeDataTable()
-        MyBase.Tables.Add(Me.tableZSG2_MeasureType)
-        Me.tableTipoMisuraRTU_AI = New TipoMisuraRTU_AIDataTable()
-        MyBase.Tables.Add(Me.tableTipoMisuraRTU_AI)
-        Me.tableTipoMisuraRTU_DO = New TipoMisuraRTU_DODataTable()
-        MyBase.Tables.Add(Me.tableTipoMisuraRTU_DO)
-        Me.tableDdnsTypes = New DdnsTypesDataTable()
-        MyBase.Tables.Add(Me.tableDdnsTypes)
-        Me.tableS203TAD_FunzioneDO = New S203TAD_FunzioneDODataTable()
-        MyBase.Tables.Add(Me.tableS203TAD_FunzioneDO)
-        Me.tableS203TAD_CounterDO = New S203TAD_CounterDODataTable()
-        MyBase.Tables.Add(Me.tableS203TAD_CounterDO)
-        Me.tableS203TAD_DisplayMode = New S203TAD_DisplayModeDataTable()
-        MyBase.Tables.Add(Me.tableS203TAD_DisplayMode)
-        Me.tableS203TAD_OutputType = New S203TAD_OutputTypeDataTable()
-        MyBase.Tables.Add(Me.tableS203TAD_OutputType)
-        Me.tableS203TAD_LogicDO = New S203TAD_LogicDODataTable()
-        MyBase.Tables.Add(Me.tableS203TAD_LogicDO)
-        Me.tableS311_UscitaRitrasmessa = New S311_UscitaRitrasmessaDataTable()
-        MyBase.Tables.Add(Me.tableS311_UscitaRitrasmessa)
-        Me.tableT201_AlarmType = New T201_AlarmTypeDataTable()
-        MyBase.Tables.Add(Me.tableT201_AlarmType)
-        Me.tableZSG_Polarity = New ZSG_PolarityDataTable()
-        MyBase.Tables.Add(Me.tableZSG_Polarity)
         Me.tableTipoMisuraRTU_DI = New TipoMisuraRTU_DIDataTable()
         MyBase.Tables.Add(Me.tableTipoMisuraRTU_DI)
-        Me.tableTipoMisura10DIN = New TipoMisura10DINDataTable()
-        MyBase.Tables.Add(Me.tableTipoMisura10DIN)
+        Me.tableTipoMisuraRTU_AI = New TipoMisuraRTU_AIDataTable()
+        MyBase.Tables.Add(Me.tableTipoMisuraRTU_AI)
+        Me.tableZDIO_Mode = New ZDIO_ModeDataTable()
+        MyBase.Tables.Add(Me.tableZDIO_Mode)
+        Me.tableZDIO_RitardoAllarme = New ZDIO_RitardoAllarmeDataTable()
+        MyBase.Tables.Add(Me.tableZDIO_RitardoAllarme)
+        Me.tableMaxChannels = New MaxChannelsDataTable()
+        MyBase.Tables.Add(Me.tableMaxChannels)
+        Me.tableuRTU_FreqCamp = New uRTU_FreqCampDataTable()
+        MyBase.Tables.Add(Me.tableuRTU_FreqCamp)
         Me.tableuRTU_AccensioneModem = New uRTU_AccensioneModemDataTable()
         MyBase.Tables.Add(Me.tableuRTU_AccensioneModem)
         Me.tableZ4RTD2_Filtro = New Z4RTD2_FiltroDataTable()
         MyBase.Tables.Add(Me.tableZ4RTD2_Filtro)
-        Me.tableuRTU_FreqCamp = New uRTU_FreqCampDataTable()
-        MyBase.Tables.Add(Me.tableuRTU_FreqCamp)
+        Me.tableZ4RTD2_Fault = New Z4RTD2_FaultDataTable()
+        MyBase.Tables.Add(Me.tableZ4RTD2_Fault)
+        Me.tableZ203_GrandezzaRitrasmessa = New Z203_GrandezzaRitrasmessaDataTable()
+        MyBase.Tables.Add(Me.tableZ203_GrandezzaRitrasmessa)
+        Me.tableZ203_TipoSegnale = New Z203_TipoSegnaleDataTable()
+        MyBase.Tables.Add(Me.tableZ203_TipoSegnale)
+        Me.tableZSG_FreqCamp = New ZSG_FreqCampDataTable()
+        MyBase.Tables.Add(Me.tableZSG_FreqCamp)
+        Me.tableTipoMisuraRTU_DO = New TipoMisuraRTU_DODataTable()
+        MyBase.Tables.Add(Me.tableTipoMisuraRTU_DO)
+        Me.tableZSG_TipoIO = New ZSG_TipoIODataTable()
+        MyBase.Tables.Add(Me.tableZSG_TipoIO)
+        Me.tableZSG_CompOut = New ZSG_CompOutDataTable()
+        MyBase.Tables.Add(Me.tableZSG_CompOut)
+        Me.tableS311_TipoIngresso = New S311_TipoIngressoDataTable()
+        MyBase.Tables.Add(Me.tableS311_TipoIngresso)
+        Me.tableS311_TipoAllarme = New S311_TipoAllarmeDataTable()
+        MyBase.Tables.Add(Me.tableS311_TipoAllarme)
+        Me.tableS311_UscitaRitrasmessa = New S311_UscitaRitrasmessaDataTable()
+        MyBase.Tables.Add(Me.tableS311_UscitaRitrasmessa)
+        Me.tableS311_BurnOut = New S311_BurnOutDataTable()
+        MyBase.Tables.Add(Me.tableS311_BurnOut)
+        Me.tableS311_Cifre = New S311_CifreDataTable()
+        MyBase.Tables.Add(Me.tableS311_Cifre)
+        Me.tableS401_Cifre = New S401_CifreDataTable()
+        MyBase.Tables.Add(Me.tableS401_Cifre)
+        Me.tableS401_Funzioni = New S401_FunzioniDataTable()
+        MyBase.Tables.Add(Me.tableS401_Funzioni)
+        Me.tableS203T_FaseRit = New S203T_FaseRitDataTable()
+        MyBase.Tables.Add(Me.tableS203T_FaseRit)
+        Me.tableS203T_TA = New S203T_TADataTable()
+        MyBase.Tables.Add(Me.tableS203T_TA)
+        Me.tableZ4TC2_TipoIngresso = New Z4TC2_TipoIngressoDataTable()
+        MyBase.Tables.Add(Me.tableZ4TC2_TipoIngresso)
+        Me.tableS311D_TipoIngresso = New S311D_TipoIngressoDataTable()
+        MyBase.Tables.Add(Me.tableS311D_TipoIngresso)
+        Me.tableZSG_Mode = New ZSG_ModeDataTable()
+        MyBase.Tables.Add(Me.tableZSG_Mode)
+        Me.tableZDAQPID_TipoIngresso = New ZDAQPID_TipoIngressoDataTable()
+        MyBase.Tables.Add(Me.tableZDAQPID_TipoIngresso)
+        Me.tableTipoMisura10DIN = New TipoMisura10DINDataTable()
+        MyBase.Tables.Add(Me.tableTipoMisura10DIN)
+        Me.tableTotalizzatori10DIN = New Totalizzatori10DINDataTable()
+        MyBase.Tables.Add(Me.tableTotalizzatori10DIN)
         Me.tableZDAQPID_Mode = New ZDAQPID_ModeDataTable()
         MyBase.Tables.Add(Me.tableZDAQPID_Mode)
         Me.tableZDAQPID_TipoUscita = New ZDAQPID_TipoUscitaDataTable()
         MyBase.Tables.Add(Me.tableZDAQPID_TipoUscita)
         Me.tableZ203_1_GrandezzaRitrasmessa = New Z203_1_GrandezzaRitrasmessaDataTable()
         MyBase.Tables.Add(Me.tableZ203_1_GrandezzaRitrasmessa)
-        Me.tableS203TAD_InputType = New S203TAD_InputTypeDataTable()
-        MyBase.Tables.Add(Me.tableS203TAD_InputType)
-        Me.tableS203TAD_FaseRit = New S203TAD_FaseRitDataTable()
-        MyBase.Tables.Add(Me.tableS203TAD_FaseRit)
-        Me.tableS311D_TipoIngresso = New S311D_TipoIngressoDataTable()
-        MyBase.Tables.Add(Me.tableS311D_TipoIngresso)
-        Me.tableZSG_Mode = New ZSG_ModeDataTable()
-        MyBase.Tables.Add(Me.tableZSG_Mode)
+        Me.tableZ203_1_Frequenza = New Z203_1_FrequenzaDataTable()
+        MyBase.Tables.Add(Me.tableZ203_1_Frequenza)
         Me.tableZ203_1_TipoUscita = New Z203_1_TipoUscitaDataTable()
         MyBase.Tables.Add(Me.tableZ203_1_TipoUscita)
         Me.tableZ204_InputScale = New Z204_InputScaleDataTable()
         MyBase.Tables.Add(Me.tableZ204_InputScale)
         Me.tableZ204_OutSet = New Z204_OutSetDataTable()
         MyBase.Tables.Add(Me.tableZ204_OutSet)
-        Me.tableUPSMode = New UPSModeDataTable()
-        MyBase.Tables.Add(Me.tableUPSMode)
-        Me.tableZSG_CompOut = New ZSG_CompOutDataTable()
-        MyBase.Tables.Add(Me.tableZSG_CompOut)
-        Me.tableS311_TipoIngresso = New S311_TipoIngressoDataTable()
-        MyBase.Tables.Add(Me.tableS311_TipoIngresso)
-        Me.tableZDAQPID_TipoIngresso = New ZDAQPID_TipoIngressoDataTable()
-        MyBase.Tables.Add(Me.tableZDAQPID_TipoIngresso)
+        Me.tableS203TAD_InputType = New S203TAD_InputTypeDataTable()
+        MyBase.Tables.Add(Me.tableS203TAD_InputType)
+        Me.tableS203TAD_FaseRit = New S203TAD_FaseRitDataTable()
+        MyBase.Tables.Add(Me.tableS203TAD_FaseRit)
         Me.tableS203TAD_Ritrasmessa = New S203TAD_RitrasmessaDataTable()
         MyBase.Tables.Add(Me.tableS203TAD_Ritrasmessa)
-        Me.tableStrParity = New StrParityDataTable()
-        MyBase.Tables.Add(Me.tableStrParity)
-        Me.tableZ203_1_Frequenza = New Z203_1_FrequenzaDataTable()
-        MyBase.Tables.Add(Me.tableZ203_1_Frequenza)
-        Me.tableZSG2_DigitalInputMode = New ZSG2_DigitalInputModeDataTable()
-        MyBase.Tables.Add(Me.tableZSG2_DigitalInputMode)
-        Me.tableZSG2_Udm = New ZSG2_UdmDataTable()
-        MyBase.Tables.Add(Me.tableZSG2_Udm)
-        Me.tableZ203_GrandezzaRitrasmessa = New Z203_GrandezzaRitrasmessaDataTable()
-        MyBase.Tables.Add(Me.tableZ203_GrandezzaRitrasmessa)
-        Me.tableZ203_TipoSegnale = New Z203_TipoSegnaleDataTable()
-        MyBase.Tables.Add(Me.tableZ203_TipoSegnale)
-        Me.tableZ8AI_CMFLT = New Z8AI_CMFLTDataTable()
-        MyBase.Tables.Add(Me.tableZ8AI_CMFLT)
-        Me.tableMaxChannels = New MaxChannelsDataTable()
-        MyBase.Tables.Add(Me.tableMaxChannels)
-        Me.tableZ8AI_CMFLTEN = New Z8AI_CMFLTENDataTable()
-        MyBase.Tables.Add(Me.tableZ8AI_CMFLTEN)
-        Me.tableS401_Cifre = New S401_CifreDataTable()
-        MyBase.Tables.Add(Me.tableS401_Cifre)
-        Me.tableS401_Funzioni = New S401_FunzioniDataTable()
-        MyBase.Tables.Add(Me.tableS401_Funzioni)
-        Me.tableZSG_FreqCamp = New ZSG_FreqCampDataTable()
-        MyBase.Tables.Add(Me.tableZSG_FreqCamp)
-        Me.tableS203T_FaseRit = New S203T_FaseRitDataTable()
-        MyBase.Tables.Add(Me.tableS203T_FaseRit)
-        Me.tableZSG_TipoIO = New ZSG_TipoIODataTable()
-        MyBase.Tables.Add(Me.tableZSG_TipoIO)
-        Me.tableS311_TipoAllarme = New S311_TipoAllarmeDataTable()
-        MyBase.Tables.Add(Me.tableS311_TipoAllarme)
+        Me.tableS203TAD_OutputType = New S203TAD_OutputTypeDataTable()
+        MyBase.Tables.Add(Me.tableS203TAD_OutputType)
+        Me.tableS203TAD_LogicDO = New S203TAD_LogicDODataTable()
+        MyBase.Tables.Add(Me.tableS203TAD_LogicDO)
+        Me.tableS203TAD_FunzioneDO = New S203TAD_FunzioneDODataTable()
+        MyBase.Tables.Add(Me.tableS203TAD_FunzioneDO)
+        Me.tableS203TAD_CounterDO = New S203TAD_CounterDODataTable()
+        MyBase.Tables.Add(Me.tableS203TAD_CounterDO)
+        Me.tableS203TAD_DisplayMode = New S203TAD_DisplayModeDataTable()
+        MyBase.Tables.Add(Me.tableS203TAD_DisplayMode)
+        Me.tableStratonModemAvailable = New StratonModemAvailableDataTable()
+        MyBase.Tables.Add(Me.tableStratonModemAvailable)
+        Me.tableModoLedZ10DOUT = New ModoLedZ10DOUTDataTable()
+        MyBase.Tables.Add(Me.tableModoLedZ10DOUT)
+        Me.tableScrittureModbus = New ScrittureModbusDataTable()
+        MyBase.Tables.Add(Me.tableScrittureModbus)
         Me.tableNTP_SyncFrequency = New NTP_SyncFrequencyDataTable()
         MyBase.Tables.Add(Me.tableNTP_SyncFrequency)
         Me.tableTelecontrolloDeleteAfter = New TelecontrolloDeleteAfterDataTable()
         MyBase.Tables.Add(Me.tableTelecontrolloDeleteAfter)
+        Me.tableTelecontrolloPeriodo = New TelecontrolloPeriodoDataTable()
+        MyBase.Tables.Add(Me.tableTelecontrolloPeriodo)
+        Me.tableS203TAD_FaseRitDigitale = New S203TAD_FaseRitDigitaleDataTable()
+        MyBase.Tables.Add(Me.tableS203TAD_FaseRitDigitale)
+        Me.tableDdnsTypes = New DdnsTypesDataTable()
+        MyBase.Tables.Add(Me.tableDdnsTypes)
+        Me.tableZSG2_Mode = New ZSG2_ModeDataTable()
+        MyBase.Tables.Add(Me.tableZSG2_Mode)
+        Me.tableZSG2_MeasureType = New ZSG2_MeasureTypeDataTable()
+        MyBase.Tables.Add(Me.tableZSG2_MeasureType)
+        Me.tableZSG2_Udm = New ZSG2_UdmDataTable()
+        MyBase.Tables.Add(Me.tableZSG2_Udm)
+        Me.tableZSG2_Risoluzione = New ZSG2_RisoluzioneDataTable()
+        MyBase.Tables.Add(Me.tableZSG2_Risoluzione)
+        Me.tableZSG2_DigitalOutMode = New ZSG2_DigitalOutModeDataTable()
+        MyBase.Tables.Add(Me.tableZSG2_DigitalOutMode)
+        Me.tableZSG2_DigitalInputMode = New ZSG2_DigitalInputModeDataTable()
+        MyBase.Tables.Add(Me.tableZSG2_DigitalInputMode)
         Me.tableZSG2_FpOrder = New ZSG2_FpOrderDataTable()
         MyBase.Tables.Add(Me.tableZSG2_FpOrder)
-        Me.tableZ4RTD2_Fault = New Z4RTD2_FaultDataTable()
-        MyBase.Tables.Add(Me.tableZ4RTD2_Fault)
+        Me.tableZSG2_AcqTara = New ZSG2_AcqTaraDataTable()
+        MyBase.Tables.Add(Me.tableZSG2_AcqTara)
+        Me.tableT201_Modo = New T201_ModoDataTable()
+        MyBase.Tables.Add(Me.tableT201_Modo)
+        Me.tableStrParity = New StrParityDataTable()
+        MyBase.Tables.Add(Me.tableStrParity)
+        Me.tableT201_AlarmType = New T201_AlarmTypeDataTable()
+        MyBase.Tables.Add(Me.tableT201_AlarmType)
+        Me.tableZSG_Polarity = New ZSG_PolarityDataTable()
+        MyBase.Tables.Add(Me.tableZSG_Polarity)
+        Me.tableUPSMode = New UPSModeDataTable()
+        MyBase.Tables.Add(Me.tableUPSMode)
+        Me.tableZ4RTD2SI_Filtro = New Z4RTD2SI_FiltroDataTable()
+        MyBase.Tables.Add(Me.tableZ4RTD2SI_Filtro)
+        Me.tableZ4RTD2SI_Fault = New Z4RTD2SI_FaultDataTable()
+        MyBase.Tables.Add(Me.tableZ4RTD2SI_Fault)
+        Me.tableZ8AI_Active = New Z8AI_ActiveDataTable()
+        MyBase.Tables.Add(Me.tableZ8AI_Active)
+        Me.tableZ8AI_Diff = New Z8AI_DiffDataTable()
+        MyBase.Tables.Add(Me.tableZ8AI_Diff)
+        Me.tableZ8AI_CMFLT = New Z8AI_CMFLTDataTable()
+        MyBase.Tables.Add(Me.tableZ8AI_CMFLT)
+        Me.tableZ8AI_CMFLTEN = New Z8AI_CMFLTENDataTable()
+        MyBase.Tables.Add(Me.tableZ8AI_CMFLTEN)
+        Me.tableZ8AI_Prec = New Z8AI_PrecDataTable()
+        MyBase.Tables.Add(Me.tableZ8AI_Prec)
         Me.tableS401_TriggerMode = New S401_TriggerModeDataTable()
         MyBase.Tables.Add(Me.tableS401_TriggerMode)
         Me.tableS401_Lingue = New S401_LingueDataTable()
         MyBase.Tables.Add(Me.tableS401_Lingue)
+        Me.tableFormatiSMS = New FormatiSMSDataTable()
+        MyBase.Tables.Add(Me.tableFormatiSMS)
     End Sub
-
-    Public Delegate Sub S311_BurnOutRowChangeEventHandler(ByVal sender As Object, ByVal e As S311_BurnOutRowChangeEvent)
-
-    Public Delegate Sub S311_CifreRowChangeEventHandler(ByVal sender As Object, ByVal e As S311_CifreRowChangeEvent)
-
-    Public Delegate Sub ZDIO_ModeRowChangeEventHandler(ByVal sender As Object, ByVal e As ZDIO_ModeRowChangeEvent)
-
-    Public Delegate Sub ZDIO_RitardoAllarmeRowChangeEventHandler(ByVal sender As Object, ByVal e As ZDIO_RitardoAllarmeRowChangeEvent)
-
-    Public Delegate Sub Totalizzatori10DINRowChangeEventHandler(ByVal sender As Object, ByVal e As Totalizzatori10DINRowChangeEvent)
-
-    Public Delegate Sub ModoLedZ10DOUTRowChangeEventHandler(ByVal sender As Object, ByVal e As ModoLedZ10DOUTRowChangeEvent)
-
-    Public Delegate Sub S203T_TARowChangeEventHandler(ByVal sender As Object, ByVal e As S203T_TARowChangeEvent)
-
-    Public Delegate Sub Z4TC2_TipoIngressoRowChangeEventHandler(ByVal sender As Object, ByVal e As Z4TC2_TipoIngressoRowChangeEvent)
-
-    Public Delegate Sub StratonModemAvailableRowChangeEventHandler(ByVal sender As Object, ByVal e As StratonModemAvailableRowChangeEvent)
-
-    Public Delegate Sub ScrittureModbusRowChangeEventHandler(ByVal sender As Object, ByVal e As ScrittureModbusRowChangeEvent)
 
     Public Delegate Sub Z8AI_CMRowChangeEventHandler(ByVal sender As Object, ByVal e As Z8AI_CMRowChangeEvent)
 
@@ -611,63 +601,65 @@ Partial Public Class TabelleLinguaDS
 
     Public Delegate Sub SerialTaskRowChangeEventHandler(ByVal sender As Object, ByVal e As SerialTaskRowChangeEvent)
 
-    Public Delegate Sub ZSG2_AcqTaraRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG2_AcqTaraRowChangeEvent)
-
-    Public Delegate Sub T201_ModoRowChangeEventHandler(ByVal sender As Object, ByVal e As T201_ModoRowChangeEvent)
-
-    Public Delegate Sub Z8AI_PrecRowChangeEventHandler(ByVal sender As Object, ByVal e As Z8AI_PrecRowChangeEvent)
-
-    Public Delegate Sub Z4RTD2SI_FiltroRowChangeEventHandler(ByVal sender As Object, ByVal e As Z4RTD2SI_FiltroRowChangeEvent)
-
-    Public Delegate Sub Z4RTD2SI_FaultRowChangeEventHandler(ByVal sender As Object, ByVal e As Z4RTD2SI_FaultRowChangeEvent)
-
-    Public Delegate Sub TelecontrolloPeriodoRowChangeEventHandler(ByVal sender As Object, ByVal e As TelecontrolloPeriodoRowChangeEvent)
-
-    Public Delegate Sub S203TAD_FaseRitDigitaleRowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_FaseRitDigitaleRowChangeEvent)
-
-    Public Delegate Sub ZSG2_RisoluzioneRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG2_RisoluzioneRowChangeEvent)
-
-    Public Delegate Sub ZSG2_DigitalOutModeRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG2_DigitalOutModeRowChangeEvent)
-
-    Public Delegate Sub Z8AI_ActiveRowChangeEventHandler(ByVal sender As Object, ByVal e As Z8AI_ActiveRowChangeEvent)
-
-    Public Delegate Sub Z8AI_DiffRowChangeEventHandler(ByVal sender As Object, ByVal e As Z8AI_DiffRowChangeEvent)
-
-    Public Delegate Sub ZSG2_ModeRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG2_ModeRowChangeEvent)
-
-    Public Delegate Sub ZSG2_MeasureTypeRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG2_MeasureTypeRowChangeEvent)
+    Public Delegate Sub TipoMisuraRTU_DIRowChangeEventHandler(ByVal sender As Object, ByVal e As TipoMisuraRTU_DIRowChangeEvent)
 
     Public Delegate Sub TipoMisuraRTU_AIRowChangeEventHandler(ByVal sender As Object, ByVal e As TipoMisuraRTU_AIRowChangeEvent)
 
-    Public Delegate Sub TipoMisuraRTU_DORowChangeEventHandler(ByVal sender As Object, ByVal e As TipoMisuraRTU_DORowChangeEvent)
+    Public Delegate Sub ZDIO_ModeRowChangeEventHandler(ByVal sender As Object, ByVal e As ZDIO_ModeRowChangeEvent)
 
-    Public Delegate Sub DdnsTypesRowChangeEventHandler(ByVal sender As Object, ByVal e As DdnsTypesRowChangeEvent)
+    Public Delegate Sub ZDIO_RitardoAllarmeRowChangeEventHandler(ByVal sender As Object, ByVal e As ZDIO_RitardoAllarmeRowChangeEvent)
 
-    Public Delegate Sub S203TAD_FunzioneDORowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_FunzioneDORowChangeEvent)
+    Public Delegate Sub MaxChannelsRowChangeEventHandler(ByVal sender As Object, ByVal e As MaxChannelsRowChangeEvent)
 
-    Public Delegate Sub S203TAD_CounterDORowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_CounterDORowChangeEvent)
-
-    Public Delegate Sub S203TAD_DisplayModeRowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_DisplayModeRowChangeEvent)
-
-    Public Delegate Sub S203TAD_OutputTypeRowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_OutputTypeRowChangeEvent)
-
-    Public Delegate Sub S203TAD_LogicDORowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_LogicDORowChangeEvent)
-
-    Public Delegate Sub S311_UscitaRitrasmessaRowChangeEventHandler(ByVal sender As Object, ByVal e As S311_UscitaRitrasmessaRowChangeEvent)
-
-    Public Delegate Sub T201_AlarmTypeRowChangeEventHandler(ByVal sender As Object, ByVal e As T201_AlarmTypeRowChangeEvent)
-
-    Public Delegate Sub ZSG_PolarityRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG_PolarityRowChangeEvent)
-
-    Public Delegate Sub TipoMisuraRTU_DIRowChangeEventHandler(ByVal sender As Object, ByVal e As TipoMisuraRTU_DIRowChangeEvent)
-
-    Public Delegate Sub TipoMisura10DINRowChangeEventHandler(ByVal sender As Object, ByVal e As TipoMisura10DINRowChangeEvent)
+    Public Delegate Sub uRTU_FreqCampRowChangeEventHandler(ByVal sender As Object, ByVal e As uRTU_FreqCampRowChangeEvent)
 
     Public Delegate Sub uRTU_AccensioneModemRowChangeEventHandler(ByVal sender As Object, ByVal e As uRTU_AccensioneModemRowChangeEvent)
 
     Public Delegate Sub Z4RTD2_FiltroRowChangeEventHandler(ByVal sender As Object, ByVal e As Z4RTD2_FiltroRowChangeEvent)
 
-    Public Delegate Sub uRTU_FreqCampRowChangeEventHandler(ByVal sender As Object, ByVal e As uRTU_FreqCampRowChangeEvent)
+    Public Delegate Sub Z4RTD2_FaultRowChangeEventHandler(ByVal sender As Object, ByVal e As Z4RTD2_FaultRowChangeEvent)
+
+    Public Delegate Sub Z203_GrandezzaRitrasmessaRowChangeEventHandler(ByVal sender As Object, ByVal e As Z203_GrandezzaRitrasmessaRowChangeEvent)
+
+    Public Delegate Sub Z203_TipoSegnaleRowChangeEventHandler(ByVal sender As Object, ByVal e As Z203_TipoSegnaleRowChangeEvent)
+
+    Public Delegate Sub ZSG_FreqCampRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG_FreqCampRowChangeEvent)
+
+    Public Delegate Sub TipoMisuraRTU_DORowChangeEventHandler(ByVal sender As Object, ByVal e As TipoMisuraRTU_DORowChangeEvent)
+
+    Public Delegate Sub ZSG_TipoIORowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG_TipoIORowChangeEvent)
+
+    Public Delegate Sub ZSG_CompOutRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG_CompOutRowChangeEvent)
+
+    Public Delegate Sub S311_TipoIngressoRowChangeEventHandler(ByVal sender As Object, ByVal e As S311_TipoIngressoRowChangeEvent)
+
+    Public Delegate Sub S311_TipoAllarmeRowChangeEventHandler(ByVal sender As Object, ByVal e As S311_TipoAllarmeRowChangeEvent)
+
+    Public Delegate Sub S311_UscitaRitrasmessaRowChangeEventHandler(ByVal sender As Object, ByVal e As S311_UscitaRitrasmessaRowChangeEvent)
+
+    Public Delegate Sub S311_BurnOutRowChangeEventHandler(ByVal sender As Object, ByVal e As S311_BurnOutRowChangeEvent)
+
+    Public Delegate Sub S311_CifreRowChangeEventHandler(ByVal sender As Object, ByVal e As S311_CifreRowChangeEvent)
+
+    Public Delegate Sub S401_CifreRowChangeEventHandler(ByVal sender As Object, ByVal e As S401_CifreRowChangeEvent)
+
+    Public Delegate Sub S401_FunzioniRowChangeEventHandler(ByVal sender As Object, ByVal e As S401_FunzioniRowChangeEvent)
+
+    Public Delegate Sub S203T_FaseRitRowChangeEventHandler(ByVal sender As Object, ByVal e As S203T_FaseRitRowChangeEvent)
+
+    Public Delegate Sub S203T_TARowChangeEventHandler(ByVal sender As Object, ByVal e As S203T_TARowChangeEvent)
+
+    Public Delegate Sub Z4TC2_TipoIngressoRowChangeEventHandler(ByVal sender As Object, ByVal e As Z4TC2_TipoIngressoRowChangeEvent)
+
+    Public Delegate Sub S311D_TipoIngressoRowChangeEventHandler(ByVal sender As Object, ByVal e As S311D_TipoIngressoRowChangeEvent)
+
+    Public Delegate Sub ZSG_ModeRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG_ModeRowChangeEvent)
+
+    Public Delegate Sub ZDAQPID_TipoIngressoRowChangeEventHandler(ByVal sender As Object, ByVal e As ZDAQPID_TipoIngressoRowChangeEvent)
+
+    Public Delegate Sub TipoMisura10DINRowChangeEventHandler(ByVal sender As Object, ByVal e As TipoMisura10DINRowChangeEvent)
+
+    Public Delegate Sub Totalizzatori10DINRowChangeEventHandler(ByVal sender As Object, ByVal e As Totalizzatori10DINRowChangeEvent)
 
     Public Delegate Sub ZDAQPID_ModeRowChangeEventHandler(ByVal sender As Object, ByVal e As ZDAQPID_ModeRowChangeEvent)
 
@@ -675,13 +667,7 @@ Partial Public Class TabelleLinguaDS
 
     Public Delegate Sub Z203_1_GrandezzaRitrasmessaRowChangeEventHandler(ByVal sender As Object, ByVal e As Z203_1_GrandezzaRitrasmessaRowChangeEvent)
 
-    Public Delegate Sub S203TAD_InputTypeRowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_InputTypeRowChangeEvent)
-
-    Public Delegate Sub S203TAD_FaseRitRowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_FaseRitRowChangeEvent)
-
-    Public Delegate Sub S311D_TipoIngressoRowChangeEventHandler(ByVal sender As Object, ByVal e As S311D_TipoIngressoRowChangeEvent)
-
-    Public Delegate Sub ZSG_ModeRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG_ModeRowChangeEvent)
+    Public Delegate Sub Z203_1_FrequenzaRowChangeEventHandler(ByVal sender As Object, ByVal e As Z203_1_FrequenzaRowChangeEvent)
 
     Public Delegate Sub Z203_1_TipoUscitaRowChangeEventHandler(ByVal sender As Object, ByVal e As Z203_1_TipoUscitaRowChangeEvent)
 
@@ -689,327 +675,83 @@ Partial Public Class TabelleLinguaDS
 
     Public Delegate Sub Z204_OutSetRowChangeEventHandler(ByVal sender As Object, ByVal e As Z204_OutSetRowChangeEvent)
 
-    Public Delegate Sub UPSModeRowChangeEventHandler(ByVal sender As Object, ByVal e As UPSModeRowChangeEvent)
+    Public Delegate Sub S203TAD_InputTypeRowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_InputTypeRowChangeEvent)
 
-    Public Delegate Sub ZSG_CompOutRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG_CompOutRowChangeEvent)
-
-    Public Delegate Sub S311_TipoIngressoRowChangeEventHandler(ByVal sender As Object, ByVal e As S311_TipoIngressoRowChangeEvent)
-
-    Public Delegate Sub ZDAQPID_TipoIngressoRowChangeEventHandler(ByVal sender As Object, ByVal e As ZDAQPID_TipoIngressoRowChangeEvent)
+    Public Delegate Sub S203TAD_FaseRitRowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_FaseRitRowChangeEvent)
 
     Public Delegate Sub S203TAD_RitrasmessaRowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_RitrasmessaRowChangeEvent)
 
-    Public Delegate Sub StrParityRowChangeEventHandler(ByVal sender As Object, ByVal e As StrParityRowChangeEvent)
+    Public Delegate Sub S203TAD_OutputTypeRowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_OutputTypeRowChangeEvent)
 
-    Public Delegate Sub Z203_1_FrequenzaRowChangeEventHandler(ByVal sender As Object, ByVal e As Z203_1_FrequenzaRowChangeEvent)
+    Public Delegate Sub S203TAD_LogicDORowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_LogicDORowChangeEvent)
 
-    Public Delegate Sub ZSG2_DigitalInputModeRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG2_DigitalInputModeRowChangeEvent)
+    Public Delegate Sub S203TAD_FunzioneDORowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_FunzioneDORowChangeEvent)
 
-    Public Delegate Sub ZSG2_UdmRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG2_UdmRowChangeEvent)
+    Public Delegate Sub S203TAD_CounterDORowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_CounterDORowChangeEvent)
 
-    Public Delegate Sub Z203_GrandezzaRitrasmessaRowChangeEventHandler(ByVal sender As Object, ByVal e As Z203_GrandezzaRitrasmessaRowChangeEvent)
+    Public Delegate Sub S203TAD_DisplayModeRowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_DisplayModeRowChangeEvent)
 
-    Public Delegate Sub Z203_TipoSegnaleRowChangeEventHandler(ByVal sender As Object, ByVal e As Z203_TipoSegnaleRowChangeEvent)
+    Public Delegate Sub StratonModemAvailableRowChangeEventHandler(ByVal sender As Object, ByVal e As StratonModemAvailableRowChangeEvent)
 
-    Public Delegate Sub Z8AI_CMFLTRowChangeEventHandler(ByVal sender As Object, ByVal e As Z8AI_CMFLTRowChangeEvent)
+    Public Delegate Sub ModoLedZ10DOUTRowChangeEventHandler(ByVal sender As Object, ByVal e As ModoLedZ10DOUTRowChangeEvent)
 
-    Public Delegate Sub MaxChannelsRowChangeEventHandler(ByVal sender As Object, ByVal e As MaxChannelsRowChangeEvent)
-
-    Public Delegate Sub Z8AI_CMFLTENRowChangeEventHandler(ByVal sender As Object, ByVal e As Z8AI_CMFLTENRowChangeEvent)
-
-    Public Delegate Sub S401_CifreRowChangeEventHandler(ByVal sender As Object, ByVal e As S401_CifreRowChangeEvent)
-
-    Public Delegate Sub S401_FunzioniRowChangeEventHandler(ByVal sender As Object, ByVal e As S401_FunzioniRowChangeEvent)
-
-    Public Delegate Sub ZSG_FreqCampRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG_FreqCampRowChangeEvent)
-
-    Public Delegate Sub S203T_FaseRitRowChangeEventHandler(ByVal sender As Object, ByVal e As S203T_FaseRitRowChangeEvent)
-
-    Public Delegate Sub ZSG_TipoIORowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG_TipoIORowChangeEvent)
-
-    Public Delegate Sub S311_TipoAllarmeRowChangeEventHandler(ByVal sender As Object, ByVal e As S311_TipoAllarmeRowChangeEvent)
+    Public Delegate Sub ScrittureModbusRowChangeEventHandler(ByVal sender As Object, ByVal e As ScrittureModbusRowChangeEvent)
 
     Public Delegate Sub NTP_SyncFrequencyRowChangeEventHandler(ByVal sender As Object, ByVal e As NTP_SyncFrequencyRowChangeEvent)
 
     Public Delegate Sub TelecontrolloDeleteAfterRowChangeEventHandler(ByVal sender As Object, ByVal e As TelecontrolloDeleteAfterRowChangeEvent)
 
+    Public Delegate Sub TelecontrolloPeriodoRowChangeEventHandler(ByVal sender As Object, ByVal e As TelecontrolloPeriodoRowChangeEvent)
+
+    Public Delegate Sub S203TAD_FaseRitDigitaleRowChangeEventHandler(ByVal sender As Object, ByVal e As S203TAD_FaseRitDigitaleRowChangeEvent)
+
+    Public Delegate Sub DdnsTypesRowChangeEventHandler(ByVal sender As Object, ByVal e As DdnsTypesRowChangeEvent)
+
+    Public Delegate Sub ZSG2_ModeRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG2_ModeRowChangeEvent)
+
+    Public Delegate Sub ZSG2_MeasureTypeRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG2_MeasureTypeRowChangeEvent)
+
+    Public Delegate Sub ZSG2_UdmRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG2_UdmRowChangeEvent)
+
+    Public Delegate Sub ZSG2_RisoluzioneRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG2_RisoluzioneRowChangeEvent)
+
+    Public Delegate Sub ZSG2_DigitalOutModeRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG2_DigitalOutModeRowChangeEvent)
+
+    Public Delegate Sub ZSG2_DigitalInputModeRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG2_DigitalInputModeRowChangeEvent)
+
     Public Delegate Sub ZSG2_FpOrderRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG2_FpOrderRowChangeEvent)
 
-    Public Delegate Sub Z4RTD2_FaultRowChangeEventHandler(ByVal sender As Object, ByVal e As Z4RTD2_FaultRowChangeEvent)
+    Public Delegate Sub ZSG2_AcqTaraRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG2_AcqTaraRowChangeEvent)
+
+    Public Delegate Sub T201_ModoRowChangeEventHandler(ByVal sender As Object, ByVal e As T201_ModoRowChangeEvent)
+
+    Public Delegate Sub StrParityRowChangeEventHandler(ByVal sender As Object, ByVal e As StrParityRowChangeEvent)
+
+    Public Delegate Sub T201_AlarmTypeRowChangeEventHandler(ByVal sender As Object, ByVal e As T201_AlarmTypeRowChangeEvent)
+
+    Public Delegate Sub ZSG_PolarityRowChangeEventHandler(ByVal sender As Object, ByVal e As ZSG_PolarityRowChangeEvent)
+
+    Public Delegate Sub UPSModeRowChangeEventHandler(ByVal sender As Object, ByVal e As UPSModeRowChangeEvent)
+
+    Public Delegate Sub Z4RTD2SI_FiltroRowChangeEventHandler(ByVal sender As Object, ByVal e As Z4RTD2SI_FiltroRowChangeEvent)
+
+    Public Delegate Sub Z4RTD2SI_FaultRowChangeEventHandler(ByVal sender As Object, ByVal e As Z4RTD2SI_FaultRowChangeEvent)
+
+    Public Delegate Sub Z8AI_ActiveRowChangeEventHandler(ByVal sender As Object, ByVal e As Z8AI_ActiveRowChangeEvent)
+
+    Public Delegate Sub Z8AI_DiffRowChangeEventHandler(ByVal sender As Object, ByVal e As Z8AI_DiffRowChangeEvent)
+
+    Public Delegate Sub Z8AI_CMFLTRowChangeEventHandler(ByVal sender As Object, ByVal e As Z8AI_CMFLTRowChangeEvent)
+
+    Public Delegate Sub Z8AI_CMFLTENRowChangeEventHandler(ByVal sender As Object, ByVal e As Z8AI_CMFLTENRowChangeEvent)
+
+    Public Delegate Sub Z8AI_PrecRowChangeEventHandler(ByVal sender As Object, ByVal e As Z8AI_PrecRowChangeEvent)
 
     Public Delegate Sub S401_TriggerModeRowChangeEventHandler(ByVal sender As Object, ByVal e As S401_TriggerModeRowChangeEvent)
 
     Public Delegate Sub S401_LingueRowChangeEventHandler(ByVal sender As Object, ByVal e As S401_LingueRowChangeEvent)
 
-    Partial Public Class S311_BurnOutDataTable
-
-    End Class
-
-    Partial Public Class S311_BurnOutRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS311_BurnOut.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS311_BurnOut.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS311_BurnOut.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS311_BurnOut.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S311_BurnOutRowChangeEvent
-    End Class
-
-    Partial Public Class S311_CifreDataTable
-
-    End Class
-
-    Partial Public Class S311_CifreRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS311_Cifre.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS311_Cifre.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS311_Cifre.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS311_Cifre.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S311_CifreRowChangeEvent
-    End Class
-
-    Partial Public Class ZDIO_ModeDataTable
-
-    End Class
-
-    Partial Public Class ZDIO_ModeRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZDIO_Mode.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZDIO_Mode.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZDIO_Mode.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZDIO_Mode.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZDIO_ModeRowChangeEvent
-    End Class
-
-    Partial Public Class ZDIO_RitardoAllarmeDataTable
-
-    End Class
-
-    Partial Public Class ZDIO_RitardoAllarmeRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZDIO_RitardoAllarme.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZDIO_RitardoAllarme.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZDIO_RitardoAllarme.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZDIO_RitardoAllarme.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZDIO_RitardoAllarmeRowChangeEvent
-    End Class
-
-    Partial Public Class Totalizzatori10DINDataTable
-
-    End Class
-
-    Partial Public Class Totalizzatori10DINRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableTotalizzatori10DIN.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableTotalizzatori10DIN.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableTotalizzatori10DIN.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableTotalizzatori10DIN.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class Totalizzatori10DINRowChangeEvent
-    End Class
-
-    Partial Public Class ModoLedZ10DOUTDataTable
-
-    End Class
-
-    Partial Public Class ModoLedZ10DOUTRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableModoLedZ10DOUT.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableModoLedZ10DOUT.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableModoLedZ10DOUT.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableModoLedZ10DOUT.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ModoLedZ10DOUTRowChangeEvent
-    End Class
-
-    Partial Public Class S203T_TADataTable
-
-    End Class
-
-    Partial Public Class S203T_TARow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS203T_TA.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS203T_TA.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS203T_TA.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS203T_TA.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S203T_TARowChangeEvent
-    End Class
-
-    Partial Public Class Z4TC2_TipoIngressoDataTable
-
-    End Class
-
-    Partial Public Class Z4TC2_TipoIngressoRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZ4TC2_TipoIngresso.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZ4TC2_TipoIngresso.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZ4TC2_TipoIngresso.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZ4TC2_TipoIngresso.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class Z4TC2_TipoIngressoRowChangeEvent
-    End Class
-
-    Partial Public Class StratonModemAvailableDataTable
-
-    End Class
-
-    Partial Public Class StratonModemAvailableRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableStratonModemAvailable.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableStratonModemAvailable.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableStratonModemAvailable.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableStratonModemAvailable.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class StratonModemAvailableRowChangeEvent
-    End Class
-
-    Partial Public Class ScrittureModbusDataTable
-
-    End Class
-
-    Partial Public Class ScrittureModbusRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableScrittureModbus.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableScrittureModbus.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableScrittureModbus.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableScrittureModbus.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ScrittureModbusRowChangeEvent
-    End Class
+    Public Delegate Sub FormatiSMSRowChangeEventHandler(ByVal sender As Object, ByVal e As FormatiSMSRowChangeEvent)
 
     Partial Public Class Z8AI_CMDataTable
 
@@ -1092,6 +834,1642 @@ Partial Public Class TabelleLinguaDS
     Partial Public Class SerialTaskRowChangeEvent
     End Class
 
+    Partial Public Class TipoMisuraRTU_DIDataTable
+
+    End Class
+
+    Partial Public Class TipoMisuraRTU_DIRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableTipoMisuraRTU_DI.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableTipoMisuraRTU_DI.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableTipoMisuraRTU_DI.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableTipoMisuraRTU_DI.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class TipoMisuraRTU_DIRowChangeEvent
+    End Class
+
+    Partial Public Class TipoMisuraRTU_AIDataTable
+
+    End Class
+
+    Partial Public Class TipoMisuraRTU_AIRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableTipoMisuraRTU_AI.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableTipoMisuraRTU_AI.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableTipoMisuraRTU_AI.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableTipoMisuraRTU_AI.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class TipoMisuraRTU_AIRowChangeEvent
+    End Class
+
+    Partial Public Class ZDIO_ModeDataTable
+
+    End Class
+
+    Partial Public Class ZDIO_ModeRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZDIO_Mode.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZDIO_Mode.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZDIO_Mode.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZDIO_Mode.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZDIO_ModeRowChangeEvent
+    End Class
+
+    Partial Public Class ZDIO_RitardoAllarmeDataTable
+
+    End Class
+
+    Partial Public Class ZDIO_RitardoAllarmeRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZDIO_RitardoAllarme.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZDIO_RitardoAllarme.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZDIO_RitardoAllarme.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZDIO_RitardoAllarme.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZDIO_RitardoAllarmeRowChangeEvent
+    End Class
+
+    Partial Public Class MaxChannelsDataTable
+
+    End Class
+
+    Partial Public Class MaxChannelsRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableMaxChannels.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableMaxChannels.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableMaxChannels.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableMaxChannels.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class MaxChannelsRowChangeEvent
+    End Class
+
+    Partial Public Class uRTU_FreqCampDataTable
+
+    End Class
+
+    Partial Public Class uRTU_FreqCampRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableuRTU_FreqCamp.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableuRTU_FreqCamp.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableuRTU_FreqCamp.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableuRTU_FreqCamp.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class uRTU_FreqCampRowChangeEvent
+    End Class
+
+    Partial Public Class uRTU_AccensioneModemDataTable
+
+    End Class
+
+    Partial Public Class uRTU_AccensioneModemRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableuRTU_AccensioneModem.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableuRTU_AccensioneModem.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableuRTU_AccensioneModem.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableuRTU_AccensioneModem.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class uRTU_AccensioneModemRowChangeEvent
+    End Class
+
+    Partial Public Class Z4RTD2_FiltroDataTable
+
+    End Class
+
+    Partial Public Class Z4RTD2_FiltroRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZ4RTD2_Filtro.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZ4RTD2_Filtro.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZ4RTD2_Filtro.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZ4RTD2_Filtro.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class Z4RTD2_FiltroRowChangeEvent
+    End Class
+
+    Partial Public Class Z4RTD2_FaultDataTable
+
+    End Class
+
+    Partial Public Class Z4RTD2_FaultRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZ4RTD2_Fault.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZ4RTD2_Fault.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZ4RTD2_Fault.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZ4RTD2_Fault.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class Z4RTD2_FaultRowChangeEvent
+    End Class
+
+    Partial Public Class Z203_GrandezzaRitrasmessaDataTable
+
+    End Class
+
+    Partial Public Class Z203_GrandezzaRitrasmessaRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZ203_GrandezzaRitrasmessa.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZ203_GrandezzaRitrasmessa.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZ203_GrandezzaRitrasmessa.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZ203_GrandezzaRitrasmessa.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class Z203_GrandezzaRitrasmessaRowChangeEvent
+    End Class
+
+    Partial Public Class Z203_TipoSegnaleDataTable
+
+    End Class
+
+    Partial Public Class Z203_TipoSegnaleRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZ203_TipoSegnale.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZ203_TipoSegnale.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZ203_TipoSegnale.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZ203_TipoSegnale.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class Z203_TipoSegnaleRowChangeEvent
+    End Class
+
+    Partial Public Class ZSG_FreqCampDataTable
+
+    End Class
+
+    Partial Public Class ZSG_FreqCampRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZSG_FreqCamp.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZSG_FreqCamp.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZSG_FreqCamp.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZSG_FreqCamp.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZSG_FreqCampRowChangeEvent
+    End Class
+
+    Partial Public Class TipoMisuraRTU_DODataTable
+
+    End Class
+
+    Partial Public Class TipoMisuraRTU_DORow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableTipoMisuraRTU_DO.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableTipoMisuraRTU_DO.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableTipoMisuraRTU_DO.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableTipoMisuraRTU_DO.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class TipoMisuraRTU_DORowChangeEvent
+    End Class
+
+    Partial Public Class ZSG_TipoIODataTable
+
+    End Class
+
+    Partial Public Class ZSG_TipoIORow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZSG_TipoIO.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZSG_TipoIO.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZSG_TipoIO.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZSG_TipoIO.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZSG_TipoIORowChangeEvent
+    End Class
+
+    Partial Public Class ZSG_CompOutDataTable
+
+    End Class
+
+    Partial Public Class ZSG_CompOutRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZSG_CompOut.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZSG_CompOut.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZSG_CompOut.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZSG_CompOut.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZSG_CompOutRowChangeEvent
+    End Class
+
+    Partial Public Class S311_TipoIngressoDataTable
+
+    End Class
+
+    Partial Public Class S311_TipoIngressoRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS311_TipoIngresso.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS311_TipoIngresso.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS311_TipoIngresso.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS311_TipoIngresso.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S311_TipoIngressoRowChangeEvent
+    End Class
+
+    Partial Public Class S311_TipoAllarmeDataTable
+
+    End Class
+
+    Partial Public Class S311_TipoAllarmeRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS311_TipoAllarme.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS311_TipoAllarme.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS311_TipoAllarme.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS311_TipoAllarme.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S311_TipoAllarmeRowChangeEvent
+    End Class
+
+    Partial Public Class S311_UscitaRitrasmessaDataTable
+
+    End Class
+
+    Partial Public Class S311_UscitaRitrasmessaRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS311_UscitaRitrasmessa.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS311_UscitaRitrasmessa.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS311_UscitaRitrasmessa.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS311_UscitaRitrasmessa.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S311_UscitaRitrasmessaRowChangeEvent
+    End Class
+
+    Partial Public Class S311_BurnOutDataTable
+
+    End Class
+
+    Partial Public Class S311_BurnOutRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS311_BurnOut.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS311_BurnOut.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS311_BurnOut.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS311_BurnOut.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S311_BurnOutRowChangeEvent
+    End Class
+
+    Partial Public Class S311_CifreDataTable
+
+    End Class
+
+    Partial Public Class S311_CifreRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS311_Cifre.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS311_Cifre.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS311_Cifre.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS311_Cifre.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S311_CifreRowChangeEvent
+    End Class
+
+    Partial Public Class S401_CifreDataTable
+
+    End Class
+
+    Partial Public Class S401_CifreRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS401_Cifre.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS401_Cifre.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS401_Cifre.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS401_Cifre.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S401_CifreRowChangeEvent
+    End Class
+
+    Partial Public Class S401_FunzioniDataTable
+
+    End Class
+
+    Partial Public Class S401_FunzioniRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS401_Funzioni.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS401_Funzioni.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS401_Funzioni.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS401_Funzioni.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S401_FunzioniRowChangeEvent
+    End Class
+
+    Partial Public Class S203T_FaseRitDataTable
+
+    End Class
+
+    Partial Public Class S203T_FaseRitRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS203T_FaseRit.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS203T_FaseRit.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS203T_FaseRit.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS203T_FaseRit.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S203T_FaseRitRowChangeEvent
+    End Class
+
+    Partial Public Class S203T_TADataTable
+
+    End Class
+
+    Partial Public Class S203T_TARow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS203T_TA.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS203T_TA.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS203T_TA.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS203T_TA.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S203T_TARowChangeEvent
+    End Class
+
+    Partial Public Class Z4TC2_TipoIngressoDataTable
+
+    End Class
+
+    Partial Public Class Z4TC2_TipoIngressoRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZ4TC2_TipoIngresso.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZ4TC2_TipoIngresso.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZ4TC2_TipoIngresso.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZ4TC2_TipoIngresso.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class Z4TC2_TipoIngressoRowChangeEvent
+    End Class
+
+    Partial Public Class S311D_TipoIngressoDataTable
+
+    End Class
+
+    Partial Public Class S311D_TipoIngressoRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS311D_TipoIngresso.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS311D_TipoIngresso.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS311D_TipoIngresso.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS311D_TipoIngresso.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S311D_TipoIngressoRowChangeEvent
+    End Class
+
+    Partial Public Class ZSG_ModeDataTable
+
+    End Class
+
+    Partial Public Class ZSG_ModeRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZSG_Mode.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZSG_Mode.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZSG_Mode.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZSG_Mode.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZSG_ModeRowChangeEvent
+    End Class
+
+    Partial Public Class ZDAQPID_TipoIngressoDataTable
+
+    End Class
+
+    Partial Public Class ZDAQPID_TipoIngressoRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZDAQPID_TipoIngresso.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZDAQPID_TipoIngresso.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZDAQPID_TipoIngresso.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZDAQPID_TipoIngresso.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsUdmNull() As Boolean
+            Return Me.IsNull(Me.tableZDAQPID_TipoIngresso.UdmColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetUdmNull()
+            Me(Me.tableZDAQPID_TipoIngresso.UdmColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZDAQPID_TipoIngressoRowChangeEvent
+    End Class
+
+    Partial Public Class TipoMisura10DINDataTable
+
+    End Class
+
+    Partial Public Class TipoMisura10DINRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableTipoMisura10DIN.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableTipoMisura10DIN.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableTipoMisura10DIN.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableTipoMisura10DIN.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class TipoMisura10DINRowChangeEvent
+    End Class
+
+    Partial Public Class Totalizzatori10DINDataTable
+
+    End Class
+
+    Partial Public Class Totalizzatori10DINRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableTotalizzatori10DIN.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableTotalizzatori10DIN.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableTotalizzatori10DIN.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableTotalizzatori10DIN.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class Totalizzatori10DINRowChangeEvent
+    End Class
+
+    Partial Public Class ZDAQPID_ModeDataTable
+
+    End Class
+
+    Partial Public Class ZDAQPID_ModeRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZDAQPID_Mode.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZDAQPID_Mode.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZDAQPID_Mode.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZDAQPID_Mode.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZDAQPID_ModeRowChangeEvent
+    End Class
+
+    Partial Public Class ZDAQPID_TipoUscitaDataTable
+
+    End Class
+
+    Partial Public Class ZDAQPID_TipoUscitaRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZDAQPID_TipoUscita.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZDAQPID_TipoUscita.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZDAQPID_TipoUscita.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZDAQPID_TipoUscita.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsUdmNull() As Boolean
+            Return Me.IsNull(Me.tableZDAQPID_TipoUscita.UdmColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetUdmNull()
+            Me(Me.tableZDAQPID_TipoUscita.UdmColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZDAQPID_TipoUscitaRowChangeEvent
+    End Class
+
+    Partial Public Class Z203_1_GrandezzaRitrasmessaDataTable
+
+    End Class
+
+    Partial Public Class Z203_1_GrandezzaRitrasmessaRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZ203_1_GrandezzaRitrasmessa.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZ203_1_GrandezzaRitrasmessa.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZ203_1_GrandezzaRitrasmessa.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZ203_1_GrandezzaRitrasmessa.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class Z203_1_GrandezzaRitrasmessaRowChangeEvent
+    End Class
+
+    Partial Public Class Z203_1_FrequenzaDataTable
+
+    End Class
+
+    Partial Public Class Z203_1_FrequenzaRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZ203_1_Frequenza.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZ203_1_Frequenza.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZ203_1_Frequenza.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZ203_1_Frequenza.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class Z203_1_FrequenzaRowChangeEvent
+    End Class
+
+    Partial Public Class Z203_1_TipoUscitaDataTable
+
+    End Class
+
+    Partial Public Class Z203_1_TipoUscitaRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZ203_1_TipoUscita.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZ203_1_TipoUscita.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZ203_1_TipoUscita.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZ203_1_TipoUscita.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class Z203_1_TipoUscitaRowChangeEvent
+    End Class
+
+    Partial Public Class Z204_InputScaleDataTable
+
+    End Class
+
+    Partial Public Class Z204_InputScaleRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZ204_InputScale.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZ204_InputScale.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZ204_InputScale.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZ204_InputScale.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class Z204_InputScaleRowChangeEvent
+    End Class
+
+    Partial Public Class Z204_OutSetDataTable
+
+    End Class
+
+    Partial Public Class Z204_OutSetRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZ204_OutSet.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZ204_OutSet.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZ204_OutSet.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZ204_OutSet.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class Z204_OutSetRowChangeEvent
+    End Class
+
+    Partial Public Class S203TAD_InputTypeDataTable
+
+    End Class
+
+    Partial Public Class S203TAD_InputTypeRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_InputType.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS203TAD_InputType.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_InputType.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS203TAD_InputType.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S203TAD_InputTypeRowChangeEvent
+    End Class
+
+    Partial Public Class S203TAD_FaseRitDataTable
+
+    End Class
+
+    Partial Public Class S203TAD_FaseRitRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_FaseRit.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS203TAD_FaseRit.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_FaseRit.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS203TAD_FaseRit.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S203TAD_FaseRitRowChangeEvent
+    End Class
+
+    Partial Public Class S203TAD_RitrasmessaDataTable
+
+    End Class
+
+    Partial Public Class S203TAD_RitrasmessaRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_Ritrasmessa.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS203TAD_Ritrasmessa.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_Ritrasmessa.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS203TAD_Ritrasmessa.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S203TAD_RitrasmessaRowChangeEvent
+    End Class
+
+    Partial Public Class S203TAD_OutputTypeDataTable
+
+    End Class
+
+    Partial Public Class S203TAD_OutputTypeRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_OutputType.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS203TAD_OutputType.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_OutputType.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS203TAD_OutputType.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S203TAD_OutputTypeRowChangeEvent
+    End Class
+
+    Partial Public Class S203TAD_LogicDODataTable
+
+    End Class
+
+    Partial Public Class S203TAD_LogicDORow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_LogicDO.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS203TAD_LogicDO.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_LogicDO.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS203TAD_LogicDO.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S203TAD_LogicDORowChangeEvent
+    End Class
+
+    Partial Public Class S203TAD_FunzioneDODataTable
+
+    End Class
+
+    Partial Public Class S203TAD_FunzioneDORow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_FunzioneDO.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS203TAD_FunzioneDO.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_FunzioneDO.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS203TAD_FunzioneDO.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S203TAD_FunzioneDORowChangeEvent
+    End Class
+
+    Partial Public Class S203TAD_CounterDODataTable
+
+    End Class
+
+    Partial Public Class S203TAD_CounterDORow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_CounterDO.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS203TAD_CounterDO.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_CounterDO.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS203TAD_CounterDO.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S203TAD_CounterDORowChangeEvent
+    End Class
+
+    Partial Public Class S203TAD_DisplayModeDataTable
+
+    End Class
+
+    Partial Public Class S203TAD_DisplayModeRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_DisplayMode.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS203TAD_DisplayMode.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_DisplayMode.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS203TAD_DisplayMode.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S203TAD_DisplayModeRowChangeEvent
+    End Class
+
+    Partial Public Class StratonModemAvailableDataTable
+
+    End Class
+
+    Partial Public Class StratonModemAvailableRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableStratonModemAvailable.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableStratonModemAvailable.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableStratonModemAvailable.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableStratonModemAvailable.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class StratonModemAvailableRowChangeEvent
+    End Class
+
+    Partial Public Class ModoLedZ10DOUTDataTable
+
+    End Class
+
+    Partial Public Class ModoLedZ10DOUTRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableModoLedZ10DOUT.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableModoLedZ10DOUT.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableModoLedZ10DOUT.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableModoLedZ10DOUT.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ModoLedZ10DOUTRowChangeEvent
+    End Class
+
+    Partial Public Class ScrittureModbusDataTable
+
+    End Class
+
+    Partial Public Class ScrittureModbusRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableScrittureModbus.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableScrittureModbus.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableScrittureModbus.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableScrittureModbus.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ScrittureModbusRowChangeEvent
+    End Class
+
+    Partial Public Class NTP_SyncFrequencyDataTable
+
+    End Class
+
+    Partial Public Class NTP_SyncFrequencyRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableNTP_SyncFrequency.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableNTP_SyncFrequency.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableNTP_SyncFrequency.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableNTP_SyncFrequency.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class NTP_SyncFrequencyRowChangeEvent
+    End Class
+
+    Partial Public Class TelecontrolloDeleteAfterDataTable
+
+    End Class
+
+    Partial Public Class TelecontrolloDeleteAfterRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableTelecontrolloDeleteAfter.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableTelecontrolloDeleteAfter.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableTelecontrolloDeleteAfter.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableTelecontrolloDeleteAfter.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class TelecontrolloDeleteAfterRowChangeEvent
+    End Class
+
+    Partial Public Class TelecontrolloPeriodoDataTable
+
+    End Class
+
+    Partial Public Class TelecontrolloPeriodoRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableTelecontrolloPeriodo.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableTelecontrolloPeriodo.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableTelecontrolloPeriodo.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableTelecontrolloPeriodo.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class TelecontrolloPeriodoRowChangeEvent
+    End Class
+
+    Partial Public Class S203TAD_FaseRitDigitaleDataTable
+
+    End Class
+
+    Partial Public Class S203TAD_FaseRitDigitaleRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_FaseRitDigitale.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableS203TAD_FaseRitDigitale.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableS203TAD_FaseRitDigitale.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableS203TAD_FaseRitDigitale.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class S203TAD_FaseRitDigitaleRowChangeEvent
+    End Class
+
+    Partial Public Class DdnsTypesDataTable
+
+    End Class
+
+    Partial Public Class DdnsTypesRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableDdnsTypes.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableDdnsTypes.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableDdnsTypes.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableDdnsTypes.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class DdnsTypesRowChangeEvent
+    End Class
+
+    Partial Public Class ZSG2_ModeDataTable
+
+    End Class
+
+    Partial Public Class ZSG2_ModeRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZSG2_Mode.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZSG2_Mode.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZSG2_Mode.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZSG2_Mode.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZSG2_ModeRowChangeEvent
+    End Class
+
+    Partial Public Class ZSG2_MeasureTypeDataTable
+
+    End Class
+
+    Partial Public Class ZSG2_MeasureTypeRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZSG2_MeasureType.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZSG2_MeasureType.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZSG2_MeasureType.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZSG2_MeasureType.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZSG2_MeasureTypeRowChangeEvent
+    End Class
+
+    Partial Public Class ZSG2_UdmDataTable
+
+    End Class
+
+    Partial Public Class ZSG2_UdmRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZSG2_Udm.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZSG2_Udm.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZSG2_Udm.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZSG2_Udm.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZSG2_UdmRowChangeEvent
+    End Class
+
+    Partial Public Class ZSG2_RisoluzioneDataTable
+
+    End Class
+
+    Partial Public Class ZSG2_RisoluzioneRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZSG2_Risoluzione.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZSG2_Risoluzione.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZSG2_Risoluzione.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZSG2_Risoluzione.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZSG2_RisoluzioneRowChangeEvent
+    End Class
+
+    Partial Public Class ZSG2_DigitalOutModeDataTable
+
+    End Class
+
+    Partial Public Class ZSG2_DigitalOutModeRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZSG2_DigitalOutMode.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZSG2_DigitalOutMode.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZSG2_DigitalOutMode.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZSG2_DigitalOutMode.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZSG2_DigitalOutModeRowChangeEvent
+    End Class
+
+    Partial Public Class ZSG2_DigitalInputModeDataTable
+
+    End Class
+
+    Partial Public Class ZSG2_DigitalInputModeRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZSG2_DigitalInputMode.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZSG2_DigitalInputMode.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZSG2_DigitalInputMode.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZSG2_DigitalInputMode.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZSG2_DigitalInputModeRowChangeEvent
+    End Class
+
+    Partial Public Class ZSG2_FpOrderDataTable
+
+    End Class
+
+    Partial Public Class ZSG2_FpOrderRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZSG2_FpOrder.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZSG2_FpOrder.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZSG2_FpOrder.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZSG2_FpOrder.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZSG2_FpOrderRowChangeEvent
+    End Class
+
     Partial Public Class ZSG2_AcqTaraDataTable
 
     End Class
@@ -1146,31 +2524,135 @@ Partial Public Class TabelleLinguaDS
     Partial Public Class T201_ModoRowChangeEvent
     End Class
 
-    Partial Public Class Z8AI_PrecDataTable
+    Partial Public Class StrParityDataTable
 
     End Class
 
-    Partial Public Class Z8AI_PrecRow
+    Partial Public Class StrParityRow
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
         Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZ8AI_Prec.IDColumn)
+            Return Me.IsNull(Me.tableStrParity.IDColumn)
         End Function
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
         Public Sub SetIDNull()
-            Me(Me.tableZ8AI_Prec.IDColumn) = Global.System.Convert.DBNull
+            Me(Me.tableStrParity.IDColumn) = Global.System.Convert.DBNull
         End Sub
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
         Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZ8AI_Prec.NomeColumn)
+            Return Me.IsNull(Me.tableStrParity.NomeColumn)
         End Function
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
         Public Sub SetNomeNull()
-            Me(Me.tableZ8AI_Prec.NomeColumn) = Global.System.Convert.DBNull
+            Me(Me.tableStrParity.NomeColumn) = Global.System.Convert.DBNull
         End Sub
     End Class
 
-    Partial Public Class Z8AI_PrecRowChangeEvent
+    Partial Public Class StrParityRowChangeEvent
+    End Class
+
+    Partial Public Class T201_AlarmTypeDataTable
+
+    End Class
+
+    Partial Public Class T201_AlarmTypeRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableT201_AlarmType.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableT201_AlarmType.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableT201_AlarmType.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableT201_AlarmType.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class T201_AlarmTypeRowChangeEvent
+    End Class
+
+    Partial Public Class ZSG_PolarityDataTable
+
+    End Class
+
+    Partial Public Class ZSG_PolarityRow
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableZSG_Polarity.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableZSG_Polarity.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableZSG_Polarity.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableZSG_Polarity.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class ZSG_PolarityRowChangeEvent
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub New(ByVal row As ZSG_PolarityRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property Row() As ZSG_PolarityRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+
+    Partial Public Class UPSModeDataTable
+
+    End Class
+
+    Partial Public Class UPSModeRow
+
+    End Class
+
+    Partial Public Class UPSModeRowChangeEvent
+        Inherits Global.System.EventArgs
+        Private eventRow As UPSModeRow
+        Private eventAction As Global.System.Data.DataRowAction
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub New(ByVal row As UPSModeRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property Row() As UPSModeRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
     End Class
 
     Partial Public Class Z4RTD2SI_FiltroDataTable
@@ -1269,114 +2751,6 @@ Partial Public Class TabelleLinguaDS
         End Property
     End Class
 
-    Partial Public Class TelecontrolloPeriodoDataTable
-
-    End Class
-
-    Partial Public Class TelecontrolloPeriodoRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableTelecontrolloPeriodo.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableTelecontrolloPeriodo.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableTelecontrolloPeriodo.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableTelecontrolloPeriodo.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class TelecontrolloPeriodoRowChangeEvent
-    End Class
-
-    Partial Public Class S203TAD_FaseRitDigitaleDataTable
-
-    End Class
-
-    Partial Public Class S203TAD_FaseRitDigitaleRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_FaseRitDigitale.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS203TAD_FaseRitDigitale.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_FaseRitDigitale.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS203TAD_FaseRitDigitale.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S203TAD_FaseRitDigitaleRowChangeEvent
-    End Class
-
-    Partial Public Class ZSG2_RisoluzioneDataTable
-
-    End Class
-
-    Partial Public Class ZSG2_RisoluzioneRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZSG2_Risoluzione.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZSG2_Risoluzione.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZSG2_Risoluzione.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZSG2_Risoluzione.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZSG2_RisoluzioneRowChangeEvent
-    End Class
-
-    Partial Public Class ZSG2_DigitalOutModeDataTable
-
-    End Class
-
-    Partial Public Class ZSG2_DigitalOutModeRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZSG2_DigitalOutMode.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZSG2_DigitalOutMode.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZSG2_DigitalOutMode.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZSG2_DigitalOutMode.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZSG2_DigitalOutModeRowChangeEvent
-    End Class
-
     Partial Public Class Z8AI_ActiveDataTable
 
     End Class
@@ -1431,1098 +2805,6 @@ Partial Public Class TabelleLinguaDS
     Partial Public Class Z8AI_DiffRowChangeEvent
     End Class
 
-    Partial Public Class ZSG2_ModeDataTable
-
-    End Class
-
-    Partial Public Class ZSG2_ModeRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZSG2_Mode.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZSG2_Mode.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZSG2_Mode.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZSG2_Mode.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZSG2_ModeRowChangeEvent
-    End Class
-
-    Partial Public Class ZSG2_MeasureTypeDataTable
-
-    End Class
-
-    Partial Public Class ZSG2_MeasureTypeRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZSG2_MeasureType.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZSG2_MeasureType.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZSG2_MeasureType.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZSG2_MeasureType.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZSG2_MeasureTypeRowChangeEvent
-    End Class
-
-    Partial Public Class TipoMisuraRTU_AIDataTable
-
-    End Class
-
-    Partial Public Class TipoMisuraRTU_AIRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableTipoMisuraRTU_AI.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableTipoMisuraRTU_AI.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableTipoMisuraRTU_AI.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableTipoMisuraRTU_AI.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class TipoMisuraRTU_AIRowChangeEvent
-    End Class
-
-    Partial Public Class TipoMisuraRTU_DODataTable
-
-    End Class
-
-    Partial Public Class TipoMisuraRTU_DORow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableTipoMisuraRTU_DO.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableTipoMisuraRTU_DO.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableTipoMisuraRTU_DO.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableTipoMisuraRTU_DO.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class TipoMisuraRTU_DORowChangeEvent
-    End Class
-
-    Partial Public Class DdnsTypesDataTable
-
-    End Class
-
-    Partial Public Class DdnsTypesRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableDdnsTypes.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableDdnsTypes.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableDdnsTypes.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableDdnsTypes.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class DdnsTypesRowChangeEvent
-    End Class
-
-    Partial Public Class S203TAD_FunzioneDODataTable
-
-    End Class
-
-    Partial Public Class S203TAD_FunzioneDORow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_FunzioneDO.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS203TAD_FunzioneDO.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_FunzioneDO.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS203TAD_FunzioneDO.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S203TAD_FunzioneDORowChangeEvent
-    End Class
-
-    Partial Public Class S203TAD_CounterDODataTable
-
-    End Class
-
-    Partial Public Class S203TAD_CounterDORow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_CounterDO.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS203TAD_CounterDO.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_CounterDO.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS203TAD_CounterDO.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S203TAD_CounterDORowChangeEvent
-    End Class
-
-    Partial Public Class S203TAD_DisplayModeDataTable
-
-    End Class
-
-    Partial Public Class S203TAD_DisplayModeRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_DisplayMode.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS203TAD_DisplayMode.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_DisplayMode.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS203TAD_DisplayMode.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S203TAD_DisplayModeRowChangeEvent
-    End Class
-
-    Partial Public Class S203TAD_OutputTypeDataTable
-
-    End Class
-
-    Partial Public Class S203TAD_OutputTypeRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_OutputType.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS203TAD_OutputType.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_OutputType.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS203TAD_OutputType.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S203TAD_OutputTypeRowChangeEvent
-    End Class
-
-    Partial Public Class S203TAD_LogicDODataTable
-
-    End Class
-
-    Partial Public Class S203TAD_LogicDORow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_LogicDO.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS203TAD_LogicDO.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_LogicDO.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS203TAD_LogicDO.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S203TAD_LogicDORowChangeEvent
-    End Class
-
-    Partial Public Class S311_UscitaRitrasmessaDataTable
-
-    End Class
-
-    Partial Public Class S311_UscitaRitrasmessaRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS311_UscitaRitrasmessa.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS311_UscitaRitrasmessa.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS311_UscitaRitrasmessa.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS311_UscitaRitrasmessa.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S311_UscitaRitrasmessaRowChangeEvent
-    End Class
-
-    Partial Public Class T201_AlarmTypeDataTable
-
-    End Class
-
-    Partial Public Class T201_AlarmTypeRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableT201_AlarmType.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableT201_AlarmType.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableT201_AlarmType.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableT201_AlarmType.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class T201_AlarmTypeRowChangeEvent
-    End Class
-
-    Partial Public Class ZSG_PolarityDataTable
-
-    End Class
-
-    Partial Public Class ZSG_PolarityRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZSG_Polarity.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZSG_Polarity.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZSG_Polarity.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZSG_Polarity.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZSG_PolarityRowChangeEvent
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub New(ByVal row As ZSG_PolarityRow, ByVal action As Global.System.Data.DataRowAction)
-            MyBase.New
-            Me.eventRow = row
-            Me.eventAction = action
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public ReadOnly Property Row() As ZSG_PolarityRow
-            Get
-                Return Me.eventRow
-            End Get
-        End Property
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
-            Get
-                Return Me.eventAction
-            End Get
-        End Property
-    End Class
-
-    Partial Public Class TipoMisuraRTU_DIDataTable
-
-    End Class
-
-    Partial Public Class TipoMisuraRTU_DIRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableTipoMisuraRTU_DI.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableTipoMisuraRTU_DI.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableTipoMisuraRTU_DI.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableTipoMisuraRTU_DI.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class TipoMisuraRTU_DIRowChangeEvent
-    End Class
-
-    Partial Public Class TipoMisura10DINDataTable
-
-    End Class
-
-    Partial Public Class TipoMisura10DINRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableTipoMisura10DIN.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableTipoMisura10DIN.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableTipoMisura10DIN.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableTipoMisura10DIN.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class TipoMisura10DINRowChangeEvent
-    End Class
-
-    Partial Public Class uRTU_AccensioneModemDataTable
-
-    End Class
-
-    Partial Public Class uRTU_AccensioneModemRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableuRTU_AccensioneModem.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableuRTU_AccensioneModem.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableuRTU_AccensioneModem.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableuRTU_AccensioneModem.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class uRTU_AccensioneModemRowChangeEvent
-    End Class
-
-    Partial Public Class Z4RTD2_FiltroDataTable
-
-    End Class
-
-    Partial Public Class Z4RTD2_FiltroRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZ4RTD2_Filtro.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZ4RTD2_Filtro.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZ4RTD2_Filtro.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZ4RTD2_Filtro.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class Z4RTD2_FiltroRowChangeEvent
-    End Class
-
-    Partial Public Class uRTU_FreqCampDataTable
-
-    End Class
-
-    Partial Public Class uRTU_FreqCampRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableuRTU_FreqCamp.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableuRTU_FreqCamp.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableuRTU_FreqCamp.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableuRTU_FreqCamp.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class uRTU_FreqCampRowChangeEvent
-    End Class
-
-    Partial Public Class ZDAQPID_ModeDataTable
-
-    End Class
-
-    Partial Public Class ZDAQPID_ModeRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZDAQPID_Mode.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZDAQPID_Mode.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZDAQPID_Mode.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZDAQPID_Mode.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZDAQPID_ModeRowChangeEvent
-    End Class
-
-    Partial Public Class ZDAQPID_TipoUscitaDataTable
-
-    End Class
-
-    Partial Public Class ZDAQPID_TipoUscitaRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZDAQPID_TipoUscita.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZDAQPID_TipoUscita.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZDAQPID_TipoUscita.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZDAQPID_TipoUscita.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsUdmNull() As Boolean
-            Return Me.IsNull(Me.tableZDAQPID_TipoUscita.UdmColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetUdmNull()
-            Me(Me.tableZDAQPID_TipoUscita.UdmColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZDAQPID_TipoUscitaRowChangeEvent
-    End Class
-
-    Partial Public Class Z203_1_GrandezzaRitrasmessaDataTable
-
-    End Class
-
-    Partial Public Class Z203_1_GrandezzaRitrasmessaRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZ203_1_GrandezzaRitrasmessa.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZ203_1_GrandezzaRitrasmessa.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZ203_1_GrandezzaRitrasmessa.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZ203_1_GrandezzaRitrasmessa.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class Z203_1_GrandezzaRitrasmessaRowChangeEvent
-    End Class
-
-    Partial Public Class S203TAD_InputTypeDataTable
-
-    End Class
-
-    Partial Public Class S203TAD_InputTypeRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_InputType.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS203TAD_InputType.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_InputType.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS203TAD_InputType.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S203TAD_InputTypeRowChangeEvent
-    End Class
-
-    Partial Public Class S203TAD_FaseRitDataTable
-
-    End Class
-
-    Partial Public Class S203TAD_FaseRitRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_FaseRit.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS203TAD_FaseRit.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_FaseRit.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS203TAD_FaseRit.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S203TAD_FaseRitRowChangeEvent
-    End Class
-
-    Partial Public Class S311D_TipoIngressoDataTable
-
-    End Class
-
-    Partial Public Class S311D_TipoIngressoRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS311D_TipoIngresso.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS311D_TipoIngresso.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS311D_TipoIngresso.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS311D_TipoIngresso.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S311D_TipoIngressoRowChangeEvent
-    End Class
-
-    Partial Public Class ZSG_ModeDataTable
-
-    End Class
-
-    Partial Public Class ZSG_ModeRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZSG_Mode.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZSG_Mode.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZSG_Mode.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZSG_Mode.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZSG_ModeRowChangeEvent
-    End Class
-
-    Partial Public Class Z203_1_TipoUscitaDataTable
-
-    End Class
-
-    Partial Public Class Z203_1_TipoUscitaRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZ203_1_TipoUscita.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZ203_1_TipoUscita.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZ203_1_TipoUscita.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZ203_1_TipoUscita.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class Z203_1_TipoUscitaRowChangeEvent
-    End Class
-
-    Partial Public Class Z204_InputScaleDataTable
-
-    End Class
-
-    Partial Public Class Z204_InputScaleRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZ204_InputScale.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZ204_InputScale.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZ204_InputScale.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZ204_InputScale.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class Z204_InputScaleRowChangeEvent
-    End Class
-
-    Partial Public Class Z204_OutSetDataTable
-
-    End Class
-
-    Partial Public Class Z204_OutSetRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZ204_OutSet.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZ204_OutSet.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZ204_OutSet.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZ204_OutSet.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class Z204_OutSetRowChangeEvent
-    End Class
-
-    Partial Public Class UPSModeDataTable
-
-    End Class
-
-    Partial Public Class UPSModeRow
-
-    End Class
-
-    Partial Public Class UPSModeRowChangeEvent
-        Inherits Global.System.EventArgs
-        Private eventRow As UPSModeRow
-        Private eventAction As Global.System.Data.DataRowAction
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub New(ByVal row As UPSModeRow, ByVal action As Global.System.Data.DataRowAction)
-            MyBase.New
-            Me.eventRow = row
-            Me.eventAction = action
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public ReadOnly Property Row() As UPSModeRow
-            Get
-                Return Me.eventRow
-            End Get
-        End Property
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
-            Get
-                Return Me.eventAction
-            End Get
-        End Property
-    End Class
-
-    Partial Public Class ZSG_CompOutDataTable
-
-    End Class
-
-    Partial Public Class ZSG_CompOutRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZSG_CompOut.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZSG_CompOut.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZSG_CompOut.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZSG_CompOut.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZSG_CompOutRowChangeEvent
-    End Class
-
-    Partial Public Class S311_TipoIngressoDataTable
-
-    End Class
-
-    Partial Public Class S311_TipoIngressoRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS311_TipoIngresso.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS311_TipoIngresso.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS311_TipoIngresso.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS311_TipoIngresso.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S311_TipoIngressoRowChangeEvent
-    End Class
-
-    Partial Public Class ZDAQPID_TipoIngressoDataTable
-
-    End Class
-
-    Partial Public Class ZDAQPID_TipoIngressoRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZDAQPID_TipoIngresso.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZDAQPID_TipoIngresso.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZDAQPID_TipoIngresso.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZDAQPID_TipoIngresso.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsUdmNull() As Boolean
-            Return Me.IsNull(Me.tableZDAQPID_TipoIngresso.UdmColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetUdmNull()
-            Me(Me.tableZDAQPID_TipoIngresso.UdmColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZDAQPID_TipoIngressoRowChangeEvent
-    End Class
-
-    Partial Public Class S203TAD_RitrasmessaDataTable
-
-    End Class
-
-    Partial Public Class S203TAD_RitrasmessaRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_Ritrasmessa.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS203TAD_Ritrasmessa.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS203TAD_Ritrasmessa.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS203TAD_Ritrasmessa.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S203TAD_RitrasmessaRowChangeEvent
-    End Class
-
-    Partial Public Class StrParityDataTable
-
-    End Class
-
-    Partial Public Class StrParityRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableStrParity.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableStrParity.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableStrParity.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableStrParity.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class StrParityRowChangeEvent
-    End Class
-
-    Partial Public Class Z203_1_FrequenzaDataTable
-
-    End Class
-
-    Partial Public Class Z203_1_FrequenzaRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZ203_1_Frequenza.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZ203_1_Frequenza.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZ203_1_Frequenza.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZ203_1_Frequenza.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class Z203_1_FrequenzaRowChangeEvent
-    End Class
-
-    Partial Public Class ZSG2_DigitalInputModeDataTable
-
-    End Class
-
-    Partial Public Class ZSG2_DigitalInputModeRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZSG2_DigitalInputMode.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZSG2_DigitalInputMode.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZSG2_DigitalInputMode.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZSG2_DigitalInputMode.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZSG2_DigitalInputModeRowChangeEvent
-    End Class
-
-    Partial Public Class ZSG2_UdmDataTable
-
-    End Class
-
-    Partial Public Class ZSG2_UdmRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZSG2_Udm.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZSG2_Udm.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZSG2_Udm.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZSG2_Udm.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZSG2_UdmRowChangeEvent
-    End Class
-
-    Partial Public Class Z203_GrandezzaRitrasmessaDataTable
-
-    End Class
-
-    Partial Public Class Z203_GrandezzaRitrasmessaRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZ203_GrandezzaRitrasmessa.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZ203_GrandezzaRitrasmessa.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZ203_GrandezzaRitrasmessa.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZ203_GrandezzaRitrasmessa.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class Z203_GrandezzaRitrasmessaRowChangeEvent
-    End Class
-
-    Partial Public Class Z203_TipoSegnaleDataTable
-
-    End Class
-
-    Partial Public Class Z203_TipoSegnaleRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZ203_TipoSegnale.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZ203_TipoSegnale.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZ203_TipoSegnale.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZ203_TipoSegnale.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class Z203_TipoSegnaleRowChangeEvent
-    End Class
-
     Partial Public Class Z8AI_CMFLTDataTable
 
     End Class
@@ -2548,33 +2830,6 @@ Partial Public Class TabelleLinguaDS
     End Class
 
     Partial Public Class Z8AI_CMFLTRowChangeEvent
-    End Class
-
-    Partial Public Class MaxChannelsDataTable
-
-    End Class
-
-    Partial Public Class MaxChannelsRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableMaxChannels.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableMaxChannels.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableMaxChannels.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableMaxChannels.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class MaxChannelsRowChangeEvent
     End Class
 
     Partial Public Class Z8AI_CMFLTENDataTable
@@ -2604,274 +2859,31 @@ Partial Public Class TabelleLinguaDS
     Partial Public Class Z8AI_CMFLTENRowChangeEvent
     End Class
 
-    Partial Public Class S401_CifreDataTable
+    Partial Public Class Z8AI_PrecDataTable
 
     End Class
 
-    Partial Public Class S401_CifreRow
+    Partial Public Class Z8AI_PrecRow
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
         Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS401_Cifre.IDColumn)
+            Return Me.IsNull(Me.tableZ8AI_Prec.IDColumn)
         End Function
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
         Public Sub SetIDNull()
-            Me(Me.tableS401_Cifre.IDColumn) = Global.System.Convert.DBNull
+            Me(Me.tableZ8AI_Prec.IDColumn) = Global.System.Convert.DBNull
         End Sub
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
         Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS401_Cifre.NomeColumn)
+            Return Me.IsNull(Me.tableZ8AI_Prec.NomeColumn)
         End Function
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
         Public Sub SetNomeNull()
-            Me(Me.tableS401_Cifre.NomeColumn) = Global.System.Convert.DBNull
+            Me(Me.tableZ8AI_Prec.NomeColumn) = Global.System.Convert.DBNull
         End Sub
     End Class
 
-    Partial Public Class S401_CifreRowChangeEvent
-    End Class
-
-    Partial Public Class S401_FunzioniDataTable
-
-    End Class
-
-    Partial Public Class S401_FunzioniRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS401_Funzioni.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS401_Funzioni.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS401_Funzioni.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS401_Funzioni.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S401_FunzioniRowChangeEvent
-    End Class
-
-    Partial Public Class ZSG_FreqCampDataTable
-
-    End Class
-
-    Partial Public Class ZSG_FreqCampRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZSG_FreqCamp.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZSG_FreqCamp.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZSG_FreqCamp.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZSG_FreqCamp.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZSG_FreqCampRowChangeEvent
-    End Class
-
-    Partial Public Class S203T_FaseRitDataTable
-
-    End Class
-
-    Partial Public Class S203T_FaseRitRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS203T_FaseRit.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS203T_FaseRit.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS203T_FaseRit.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS203T_FaseRit.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S203T_FaseRitRowChangeEvent
-    End Class
-
-    Partial Public Class ZSG_TipoIODataTable
-
-    End Class
-
-    Partial Public Class ZSG_TipoIORow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZSG_TipoIO.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZSG_TipoIO.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZSG_TipoIO.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZSG_TipoIO.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZSG_TipoIORowChangeEvent
-    End Class
-
-    Partial Public Class S311_TipoAllarmeDataTable
-
-    End Class
-
-    Partial Public Class S311_TipoAllarmeRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableS311_TipoAllarme.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableS311_TipoAllarme.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableS311_TipoAllarme.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableS311_TipoAllarme.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class S311_TipoAllarmeRowChangeEvent
-    End Class
-
-    Partial Public Class NTP_SyncFrequencyDataTable
-
-    End Class
-
-    Partial Public Class NTP_SyncFrequencyRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableNTP_SyncFrequency.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableNTP_SyncFrequency.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableNTP_SyncFrequency.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableNTP_SyncFrequency.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class NTP_SyncFrequencyRowChangeEvent
-    End Class
-
-    Partial Public Class TelecontrolloDeleteAfterDataTable
-
-    End Class
-
-    Partial Public Class TelecontrolloDeleteAfterRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableTelecontrolloDeleteAfter.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableTelecontrolloDeleteAfter.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableTelecontrolloDeleteAfter.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableTelecontrolloDeleteAfter.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class TelecontrolloDeleteAfterRowChangeEvent
-    End Class
-
-    Partial Public Class ZSG2_FpOrderDataTable
-
-    End Class
-
-    Partial Public Class ZSG2_FpOrderRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZSG2_FpOrder.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZSG2_FpOrder.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZSG2_FpOrder.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZSG2_FpOrder.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class ZSG2_FpOrderRowChangeEvent
-    End Class
-
-    Partial Public Class Z4RTD2_FaultDataTable
-
-    End Class
-
-    Partial Public Class Z4RTD2_FaultRow
-
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsIDNull() As Boolean
-            Return Me.IsNull(Me.tableZ4RTD2_Fault.IDColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetIDNull()
-            Me(Me.tableZ4RTD2_Fault.IDColumn) = Global.System.Convert.DBNull
-        End Sub
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Function IsNomeNull() As Boolean
-            Return Me.IsNull(Me.tableZ4RTD2_Fault.NomeColumn)
-        End Function
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Sub SetNomeNull()
-            Me(Me.tableZ4RTD2_Fault.NomeColumn) = Global.System.Convert.DBNull
-        End Sub
-    End Class
-
-    Partial Public Class Z4RTD2_FaultRowChangeEvent
+    Partial Public Class Z8AI_PrecRowChangeEvent
     End Class
 
     Partial Public Class S401_TriggerModeDataTable
@@ -2926,6 +2938,198 @@ Partial Public Class TabelleLinguaDS
     End Class
 
     Partial Public Class S401_LingueRowChangeEvent
+    End Class
+
+    Partial Public Class FormatiSMSDataTable
+
+        Private columnID As Global.System.Data.DataColumn
+        Private columnNome As Global.System.Data.DataColumn
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "FormatiSMS"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then Me.CaseSensitive = table.CaseSensitive
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then Me.Locale = table.Locale
+            If (table.Namespace <> table.DataSet.Namespace) Then Me.Namespace = table.Namespace
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnID
+            End Get
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property NomeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNome
+            End Get
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As FormatiSMSRow
+            Get
+                Return CType(Me.Rows(index),FormatiSMSRow)
+            End Get
+        End Property
+        Public Event FormatiSMSRowChanging As FormatiSMSRowChangeEventHandler
+        Public Event FormatiSMSRowChanged As FormatiSMSRowChangeEventHandler
+        Public Event FormatiSMSRowDeleting As FormatiSMSRowChangeEventHandler
+        Public Event FormatiSMSRowDeleted As FormatiSMSRowChangeEventHandler
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Overloads Sub AddFormatiSMSRow(ByVal row As FormatiSMSRow)
+            Me.Rows.Add(row)
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Overloads Function AddFormatiSMSRow(ByVal ID As Integer, ByVal Nome As String) As FormatiSMSRow
+            Dim rowFormatiSMSRow As FormatiSMSRow = CType(Me.NewRow,FormatiSMSRow)
+            Dim columnValuesArray() As Object = New Object() {ID, Nome}
+            rowFormatiSMSRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowFormatiSMSRow)
+            Return rowFormatiSMSRow
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As FormatiSMSDataTable = CType(MyBase.Clone,FormatiSMSDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New FormatiSMSDataTable()
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Friend Sub InitVars()
+            Me.columnID = MyBase.Columns("ID")
+            Me.columnNome = MyBase.Columns("Nome")
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function NewFormatiSMSRow() As FormatiSMSRow
+            Return CType(Me.NewRow,FormatiSMSRow)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New FormatiSMSRow(builder)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(FormatiSMSRow)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent FormatiSMSRowChanged(Me, New FormatiSMSRowChangeEvent(CType(e.Row,FormatiSMSRow), e.Action))
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent FormatiSMSRowChanging(Me, New FormatiSMSRowChangeEvent(CType(e.Row,FormatiSMSRow), e.Action))
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent FormatiSMSRowDeleted(Me, New FormatiSMSRowChangeEvent(CType(e.Row,FormatiSMSRow), e.Action))
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent FormatiSMSRowDeleting(Me, New FormatiSMSRowChangeEvent(CType(e.Row,FormatiSMSRow), e.Action))
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub RemoveFormatiSMSRow(ByVal row As FormatiSMSRow)
+            Me.Rows.Remove(row)
+        End Sub
+    End Class
+
+    Partial Public Class FormatiSMSRow
+        Inherits Global.System.Data.DataRow
+
+        Private tableFormatiSMS As FormatiSMSDataTable
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableFormatiSMS = CType(Me.Table,FormatiSMSDataTable)
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Property ID() As Integer
+            Get
+                Try
+                    Return CType(Me(Me.tableFormatiSMS.IDColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ID' in table 'FormatiSMS' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableFormatiSMS.IDColumn) = value
+            End Set
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDNull() As Boolean
+            Return Me.IsNull(Me.tableFormatiSMS.IDColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDNull()
+            Me(Me.tableFormatiSMS.IDColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Property Nome() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableFormatiSMS.NomeColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Nome' in table 'FormatiSMS' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableFormatiSMS.NomeColumn) = value
+            End Set
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsNomeNull() As Boolean
+            Return Me.IsNull(Me.tableFormatiSMS.NomeColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetNomeNull()
+            Me(Me.tableFormatiSMS.NomeColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    Partial Public Class FormatiSMSRowChangeEvent
+        Inherits Global.System.EventArgs
+        Private eventRow As FormatiSMSRow
+        Private eventAction As Global.System.Data.DataRowAction
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub New(ByVal row As FormatiSMSRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property Row() As FormatiSMSRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
     End Class
 
 End Class
