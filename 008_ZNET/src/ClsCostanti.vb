@@ -1,6 +1,6 @@
 Imports Landador.Configurazione
 
-Public Class ClsCostanti
+Partial Public Class ClsCostanti
     Inherits UserSettingsBase
 
     Sub New()
@@ -34,7 +34,7 @@ Public Class ClsCostanti
     Public LunghezzaDati() As Integer
     Public StopBit() As Integer
 
-    Public Class clsTws
+    Partial Public Class clsTws
         Enum ParametersTWS
             RequestTimeout
             RequestNtry

@@ -165,13 +165,13 @@ Public Class frmVarConf
     Private Sub IEC2Frm()
         With mPlcTWS.IEC870
             Select Case .Enable
-                Case IEC870.ProtocolEnable.Prot101
+                Case IEC870.ProtocolEnable.SerialLine
                     chkEnable101.Checked = True
                     chkEnable104.Checked = False
-                Case IEC870.ProtocolEnable.Prot104
+                Case IEC870.ProtocolEnable.TcpIP
                     chkEnable101.Checked = False
                     chkEnable104.Checked = True
-                Case IEC870.ProtocolEnable.NotSupplied
+                Case IEC870.ProtocolEnable.None
                     chkEnable101.Checked = False
                     chkEnable104.Checked = False
             End Select
@@ -194,11 +194,11 @@ Public Class frmVarConf
     Private Sub Frm2IEC()
         With mPlcTWS.IEC870
             If chkEnable101.Checked Then
-                .Enable = IEC870.ProtocolEnable.Prot101
+                .Enable = IEC870.ProtocolEnable.SerialLine
             ElseIf chkEnable104.Checked Then
-                .Enable = IEC870.ProtocolEnable.Prot104
+                .Enable = IEC870.ProtocolEnable.TcpIP
             Else
-                .Enable = IEC870.ProtocolEnable.NotSupplied
+                .Enable = IEC870.ProtocolEnable.None
             End If
 
             ' Relies on IEC2Frm having selected an item in each size combo.

@@ -43,8 +43,6 @@ Public Class ClsCostanti
         Public ProfilerFlags As Integer
 
         Public Delay As clsParametri
-        Public NumVarFlash As clsParametri
-        Public TimeUpdateFlash As clsParametri
 
         Public Parametro() As clsParametri
 

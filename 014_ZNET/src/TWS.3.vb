@@ -177,69 +177,6 @@ Partial Public Class TWS
 
     End Sub
 
-    Public Sub RicalcolaNA()
-        Dim VarBit As Variabili.VariableBit
-        Dim Var As Variabili.Variable
-        Dim modulo As Moduli.Modulo
-
-        ' The counters restart on every call, so addresses are renumbered from scratch rather than
-        ' appended.
-        MemoriaFlash.ResetIndexNA()
-
-        ' Addresses are handed out in this order: top-level variables, RTU1, RTU2, then modules.
-        ' Bits draw from the same PLC counter as public variables, so reordering these loops
-        ' changes every later address.
-        For Each Var In Me.Variables
-            If Var.Flash Then
-                Var.NetworkAddress = MemoriaFlash.GetIndexNA(TipoIndiceNA.Flash)
-            ElseIf Var.IsPublic Then
-                Var.NetworkAddress = MemoriaFlash.GetIndexNA(TipoIndiceNA.PLC)
-            Else
-                Var.NetworkAddress = 0
-            End If
-            ' NumRegistro mirrors the network address. The first pass of calcoloPLCINI measures
-            ' block spans with NumRegistro.
-            Var.NumRegistro = Var.NetworkAddress
-        Next
-
-        If Me.Target = TargetType.Z_RTU_FULL OrElse Me.Target = TargetType.Z_RTU_LIGHT Then
-
-            For Each Var In Me.ModuloRTU1.Variables
-                If Var.IsPlcINI AndAlso Var.IsPublic Then Var.NetworkAddress = MemoriaFlash.GetIndexNA(TipoIndiceNA.IO)
-            Next
-
-            For Each VarBit In Me.ModuloRTU1.Bits
-                If VarBit.Enabled AndAlso VarBit.IsPublic Then VarBit.NetworkAddress = MemoriaFlash.GetIndexNA(TipoIndiceNA.PLC)
-            Next
-
-            If Me.Target = TargetType.Z_RTU_FULL Then
-                For Each Var In Me.ModuloRTU2.Variables
-                    If Var.IsPlcINI AndAlso Var.IsPublic Then Var.NetworkAddress = MemoriaFlash.GetIndexNA(TipoIndiceNA.IO)
-                Next
-
-                For Each VarBit In Me.ModuloRTU2.Bits
-                    If VarBit.Enabled AndAlso VarBit.IsPublic Then VarBit.NetworkAddress = MemoriaFlash.GetIndexNA(TipoIndiceNA.PLC)
-                Next
-            End If
-
-        End If
-
-        ' Only top-level variables are reset to 0. Module variables that are not IsPlcINI or not
-        ' public keep their previous NetworkAddress.
-        For Each modulo In Me.Moduli
-
-            For Each Var In modulo.Variables
-                If Var.IsPlcINI AndAlso Var.IsPublic Then Var.NetworkAddress = MemoriaFlash.GetIndexNA(TipoIndiceNA.IO)
-            Next
-
-            For Each VarBit In modulo.Bits
-                If VarBit.Enabled AndAlso VarBit.IsPublic Then VarBit.NetworkAddress = MemoriaFlash.GetIndexNA(TipoIndiceNA.PLC)
-            Next
-
-        Next
-
-    End Sub
-
     ''' <summary>
     ''' Assumes both Allarmi and AllarmiAna are at least 8 by 16. Empty (Nothing) cells are skipped
     ''' by the check routines.

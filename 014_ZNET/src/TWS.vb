@@ -125,7 +125,6 @@ Partial Public Class TWS
     Private mTimeoutModbusTCP3 As Integer
 
     ' Database tables
-    Private mMemoriaFlash As GestioneFlash = New GestioneFlash
     Private mNumFileAllarmiStd As Integer
     Private mContatori As ContatoreCollection = New ContatoreCollection
     Private mContascatti As ContascattiCollection = New ContascattiCollection
@@ -486,15 +485,6 @@ Partial Public Class TWS
 
 #End Region ' -- from INI config file 
 #End Region ' Tunnel read/write 
-
-    Public Property MemoriaFlash() As TWS.GestioneFlash
-        Get
-            Return mMemoriaFlash
-        End Get
-        Set(ByVal value As TWS.GestioneFlash)
-            mMemoriaFlash = value
-        End Set
-    End Property
 
     ''' <summary>
     ''' Ritorna l'identificativo del baudrate seriale del tws 

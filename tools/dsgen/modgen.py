@@ -173,7 +173,12 @@ c = ['<?xml version="1.0" encoding="utf-8"?>',
 for nome, d, mn, mx in (('RequestTimeout', 500, 50, 10000), ('RequestNtry', 3, 1, 10), ('Delay', 10, 0, 1000)):
     c += ['      <clsParametri>', '        <Nome>%s</Nome>' % nome, '        <Default>%d</Default>' % d,
           '        <Min>%d</Min>' % mn, '        <Max>%d</Max>' % mx, '      </clsParametri>']
-c += ['    </Parametro>', '  </TWS>', '  <IngressiAnalogici>']
+c += ['    </Parametro>']
+# the flash words and their update interval in minutes, in the ranges frmVarConf's designer gives them
+for nome, d, mn, mx in (('NumVarFlash', 0, 0, 1024), ('TimeUpdateFlash', 10, 1, 60)):
+    c += ['    <%s>' % nome, '      <Nome>%s</Nome>' % nome, '      <Default>%d</Default>' % d,
+          '      <Min>%d</Min>' % mn, '      <Max>%d</Max>' % mx, '    </%s>' % nome]
+c += ['  </TWS>', '  <IngressiAnalogici>']
 for r in ing:
     c += ['    <IngAnalogici>', '      <Nome>%s</Nome>' % escape(r[0]), '      <Fisso>%s</Fisso>' % ('true' if r[1] else 'false'),
           '      <UdM>%s</UdM>' % r[2], '      <InizioScala>%d</InizioScala>' % r[3], '      <ISmin>%d</ISmin>' % r[4],
