@@ -14,6 +14,7 @@ Partial Public Class TWS
     Private mRotazionePompe As RotazionePompe = New RotazionePompe
     Private mIEC870 As IEC870 = New IEC870(Me)
     Private mModuloRTU2 As ZNET.Moduli.Modulo
+    Private mVariabili As EVLETIX.Variabili.Variabili = New EVLETIX.Variabili.Variabili()
     Private mMemoriaFlash As GestioneFlash = New GestioneFlash
 
     Public ReadOnly Property ComandiSMS() As CmdSMS
@@ -344,6 +345,12 @@ Partial Public Class TWS
         Next
 
     End Sub
+
+    Public ReadOnly Property Variabili() As EVLETIX.Variabili.Variabili
+        Get
+            Return mVariabili
+        End Get
+    End Property
 
     Partial Public Class OpzioniTWS
         Public Property MaxChannels() As Integer

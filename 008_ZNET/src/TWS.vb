@@ -116,7 +116,7 @@ Partial Public Class TWS
 
     Dim mModuloRTU1 As ZNET.Moduli.Modulo
 
-    Dim mVariables As Variabili.Variables = New Variabili.Variables(Variabili.VariableType.PLC, Me)
+    Dim mVariables As Variabili.Variables = New Variabili.Variables(ZNET.Variabili.VariableType.PLC, Me)
 
     Dim mParametriStraton As StratonProperties = New StratonProperties(Me)
 
@@ -1167,7 +1167,7 @@ Partial Public Class TWS
                     mD.DataType = ZNET.Modbus.DriverModbus.TipiDatoModbus.DISCRETE_INPUT
                     mD.Type = OPCServerData.enVarType._Bits
                     ' A bit goes to Input or Output by the TipoIO of the variable it belongs to.
-                    If b.Variabile.TipoIO = Variabili.TypeIO.In Then
+                    If b.Variabile.TipoIO = ZNET.Variabili.TypeIO.In Then
                         input.Variables.Add(mD)
                     Else
                         output.Variables.Add(mD)

@@ -554,21 +554,21 @@ Public Class frmVariabili
     End Sub
 
     Private Sub btnScegliRegistro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScegliRegistro.Click
-        Dim frm As New frmSceltaRegistro(mPlcTWS)
+        Dim frm As New Finestre.frmSceltaRegistro(mPlcTWS)
         Dim risultato As DialogResult = frm.ShowDialog
         If risultato = DialogResult.OK Then
             ' Setting Text selects the combo entry whose text equals the module address.
             Me.cmbIndirizzoModulo.Text = frm.ModuloSelezionato.Indirizzo.ToString
             Me.txtIndirizzo.Text = frm.RegistroSelezionato.Indirizzo.ToString
             Select Case frm.RegistroSelezionato.Tipo
-                Case Registro.Tipi.CoilStatus
+                Case Modbus.TipoVariabiliModbus.modbusOutputCoil
                     Me.cmbTipoRegistro.SelectedIndex = 0
-                Case Registro.Tipi.InputStatus
+                Case Modbus.TipoVariabiliModbus.modbusInputCoil
                     Me.cmbTipoRegistro.SelectedIndex = 1
-                Case Registro.Tipi.HoldingRegister
+                Case Modbus.TipoVariabiliModbus.modbusOutputRegister
                     Me.cmbTipoRegistro.SelectedIndex = 2
                 ' InputRegister is shown as "04 - Status Register" at index 3.
-                Case Registro.Tipi.InputRegister
+                Case Modbus.TipoVariabiliModbus.modbusInputRegister
                     Me.cmbTipoRegistro.SelectedIndex = 3
             End Select
         End If
@@ -585,13 +585,13 @@ Public Class frmVariabili
                 cmbIndirizzoModulo.SelectedIndex = .IndexModulo
                 Me.txtIndirizzo.Text = .Variabile.NumRegistro.ToString
                 Select Case .Variabile.TipoRegistro
-                    Case Registro.Tipi.CoilStatus
+                    Case Modbus.TipoVariabiliModbus.modbusOutputCoil
                         Me.cmbTipoRegistro.SelectedIndex = 0
-                    Case Registro.Tipi.InputStatus
+                    Case Modbus.TipoVariabiliModbus.modbusInputCoil
                         Me.cmbTipoRegistro.SelectedIndex = 1
-                    Case Registro.Tipi.HoldingRegister
+                    Case Modbus.TipoVariabiliModbus.modbusOutputRegister
                         Me.cmbTipoRegistro.SelectedIndex = 2
-                    Case Registro.Tipi.InputRegister
+                    Case Modbus.TipoVariabiliModbus.modbusInputRegister
                         Me.cmbTipoRegistro.SelectedIndex = 3
                 End Select
             End If
@@ -601,7 +601,7 @@ Public Class frmVariabili
 
 #Region " IChiusura "
 
-    Public ReadOnly Property DatiOK() As Boolean
+    Public ReadOnly Property DatiOK() As Boolean Implements IChiusura.DatiOK
         Get
             Return isOK()
         End Get

@@ -133,7 +133,6 @@ Partial Public Class TWS
     Private mModuli As ZNET.Moduli.Moduli = New ZNET.Moduli.Moduli(Me)
     Private mModuloRTU1 As ZNET.Moduli.Modulo
     Private mModuloMaster As ZNET.Moduli.Modulo
-    Private mVariabili As ZNET.Variabili.Variabili = New ZNET.Variabili.Variabili()
     Private mVariables As New ZNET.Variabili.Variables
     Private mAllarmiRTU As AllarmiRTU = New AllarmiRTU
     Private mGruppoVarLog(3) As VarLogGroup
@@ -193,12 +192,6 @@ Partial Public Class TWS
     Public ReadOnly Property AllarmiRTU() As AllarmiRTU
         Get
             Return mAllarmiRTU
-        End Get
-    End Property
-
-    Public ReadOnly Property Variabili() As ZNET.Variabili.Variabili
-        Get
-            Return mVariabili
         End Get
     End Property
 

@@ -17,7 +17,7 @@ Namespace Variabili
         Private mScritturaMultipla As Boolean
 
         '' Parent
-        Friend mParent As Variabili
+        Friend mParent As EVLETIX.Variabili.Variabili
 
         ''' <summary>
         ''' Field positions must match WriteToIni. Parsing stops silently at the first missing or
@@ -222,7 +222,7 @@ Namespace Variabili
             End Set
         End Property
 
-        Public ReadOnly Property Parent() As Variabili
+        Public ReadOnly Property Parent() As EVLETIX.Variabili.Variabili
             Get
                 Return mParent
             End Get

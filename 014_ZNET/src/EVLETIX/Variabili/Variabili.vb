@@ -1,4 +1,5 @@
 Imports ZNET
+Imports ZNET.Variabili
 Namespace Global.EVLETIX.Variabili
 ''' <summary>
 ''' Ordered list that points each added item's mParent at itself and clears it on removal.
