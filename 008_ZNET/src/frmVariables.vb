@@ -57,7 +57,7 @@ Public Class frmVariables
         mTWS = PlcTWS
     End Sub
 
-    Private Sub caricaTabella(ByVal tab As DS.DsVariabili.VarTableDataTable, ByVal vars As ZNET.Variabili.Variables, ByVal modulo As String, ByVal input As Boolean)
+    Private Sub caricaTabella(ByVal tab As DsVariabili.VarTableDataTable, ByVal vars As ZNET.Variabili.Variables, ByVal modulo As String, ByVal input As Boolean)
         Dim v As Variabili.Variable
         For Each v In vars
             With v
@@ -70,7 +70,7 @@ Public Class frmVariables
         Next
     End Sub
 
-    Private Sub caricaTabellaDig(ByVal tab As DS.DsVariabili.VarDigitalDataTable, ByVal bits As ZNET.Variabili.VariablesBit, ByVal modulo As String, ByVal input As Boolean)
+    Private Sub caricaTabellaDig(ByVal tab As DsVariabili.VarDigitalDataTable, ByVal bits As ZNET.Variabili.VariablesBit, ByVal modulo As String, ByVal input As Boolean)
         Dim b As Variabili.VariableBit
         For Each b In bits
             With b
@@ -178,9 +178,9 @@ Public Class frmVariables
     ''' same variable, so this loop must walk the same collections in the same order with the same
     ''' filter as the load. The counter is ByRef so it carries on from one module to the next.
     ''' </summary>
-    Private Sub aggiornaTabella(ByVal tab As DS.DsVariabili.VarTableDataTable, ByVal vars As ZNET.Variabili.Variables, ByVal input As Boolean, ByRef i As Integer)
+    Private Sub aggiornaTabella(ByVal tab As DsVariabili.VarTableDataTable, ByVal vars As ZNET.Variabili.Variables, ByVal input As Boolean, ByRef i As Integer)
         Dim v As Variabili.Variable
-        Dim r As DS.DsVariabili.VarTableRow
+        Dim r As DsVariabili.VarTableRow
         For Each v In vars
             If v.IsPlcINI AndAlso v.IsInputIsaGraf = input Then
                 ' Only rows in Modified state are copied. Rows the user never touched were reset
@@ -215,9 +215,9 @@ Public Class frmVariables
     ''' The digital twin of aggiornaTabella. The index stays in step only while this filter matches
     ''' the one in caricaTabellaDig exactly.
     ''' </summary>
-    Private Sub aggiornaTabellaDig(ByVal tab As DS.DsVariabili.VarDigitalDataTable, ByVal bits As ZNET.Variabili.VariablesBit, ByVal input As Boolean, ByRef i As Integer)
+    Private Sub aggiornaTabellaDig(ByVal tab As DsVariabili.VarDigitalDataTable, ByVal bits As ZNET.Variabili.VariablesBit, ByVal input As Boolean, ByRef i As Integer)
         Dim b As Variabili.VariableBit
-        Dim r As DS.DsVariabili.VarDigitalRow
+        Dim r As DsVariabili.VarDigitalRow
         For Each b In bits
             If b.Enabled AndAlso b.Variabile.IsInputIsaGraf = input Then
                 r = tab(i)

@@ -36,7 +36,7 @@ Partial Public Class frmVariablesPLC
     ''' TipoDato 0, which are shown as "Boolean". The argument order must match the columns of
     ''' VarTable.
     ''' </summary>
-    Private Sub caricaTabella(ByVal tabAna As DS.DsVariabili.VarTableDataTable, ByVal vars As ZNET.Variabili.Variables, ByVal ana As Boolean)
+    Private Sub caricaTabella(ByVal tabAna As DsVariabili.VarTableDataTable, ByVal vars As ZNET.Variabili.Variables, ByVal ana As Boolean)
         Dim v As ZNET.Variabili.Variable
         Dim c As String
         For Each v In vars
