@@ -1,0 +1,90 @@
+Imports System.IO
+Imports Xunit
+Imports ZNET
+
+''' <summary>
+''' The telecontrol and automation settings of a project (the older configurator's screens edit them), saved with
+''' the project and opened again.
+''' </summary>
+Public Class AutomazioneTests
+
+    <Fact>
+    Public Sub Rotazione_OttoPompe_SoglieDiOgniPompaSalvateERilette()
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(cartella)
+        Dim progetto As String = Path.Combine(cartella, "Pompe.znet")
+        Dim l As New Landador.McLog.Log("ZnetCore.Tests", Path.Combine(cartella, "test.log"), Nothing)
+        Try
+            Dim t As New TWS(l)
+            Assert.Equal(TWS.ReadResults.OK, t.Leggi(progetto, True, TWS.TargetType.Z_TWS4))
+            With t.RotazionePompe
+                .Abilitazione = True
+                .NumeroPompe = 8
+                .TipoAlgoritmo = RotazionePompe.EnumTipoAlgoritmo.Priorita
+                ' As frmRotazionePompe keeps them: pump n starts at ON(n) and stops at OFF(n - 1).
+                For n As Integer = 1 To 8
+                    .SoglieAnalogicheON(n) = "LIV_ON" & n
+                    .SoglieAnalogicheOFF(n - 1) = "LIV_OFF" & n
+                    .SoglieDigitaliON(n) = "DIG_ON" & n
+                Next
+            End With
+            t.Salva(progetto)
+
+            Dim letto As New TWS(l)
+            Assert.Equal(TWS.ReadResults.OK, letto.Leggi(progetto, False))
+            With letto.RotazionePompe
+                Assert.Equal(8, .NumeroPompe)
+                Assert.Equal(RotazionePompe.EnumTipoAlgoritmo.Priorita, .TipoAlgoritmo)
+                For n As Integer = 1 To 8
+                    Assert.Equal("LIV_ON" & n, .SoglieAnalogicheON(n))
+                    Assert.Equal("LIV_OFF" & n, .SoglieAnalogicheOFF(n - 1))
+                    Assert.Equal("DIG_ON" & n, .SoglieDigitaliON(n))
+                Next
+                Assert.NotNull(.GetPompa(7))
+            End With
+        Finally
+            Directory.Delete(cartella, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Telecontrollo_AllarmiSmsContatoriIecEFlashSalvatiERiletti()
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(cartella)
+        Dim progetto As String = Path.Combine(cartella, "Tele.znet")
+        Dim l As New Landador.McLog.Log("ZnetCore.Tests", Path.Combine(cartella, "test.log"), Nothing)
+        Try
+            Dim t As New TWS(l)
+            Assert.Equal(TWS.ReadResults.OK, t.Leggi(progetto, True, TWS.TargetType.Z_TWS4))
+            t.AllarmiRTU.NumeriSMS(7) = "+39333000111"
+            t.AllarmiRTU.SMS(7) = True
+            t.AllarmiRTU.TimeoutCSA = 120
+            t.ComandiSMS.AbilitazioneCmd = True
+            t.ComandiSMS.Comandi(15) = "POMPA"
+            t.ComandiSMS.Variabili(15) = "P1_CMD"
+            t.Contatori.Add(New Contatore With {.ContatoreRitentivo = "CNT1", .IngressoFisico = "DI3", .IsContatoreFisico = True})
+            t.IEC870.Enable = IEC870.ProtocolEnable.TcpIP
+            t.IEC870.Variabili.Add(New VariableIEC With {.Address = 100, .VariableName = "LIVELLO"})
+            t.MemoriaFlash.NumVarFlash = 32
+            t.Salva(progetto)
+
+            Dim letto As New TWS(l)
+            Assert.Equal(TWS.ReadResults.OK, letto.Leggi(progetto, False))
+            Assert.Equal("+39333000111", letto.AllarmiRTU.NumeriSMS(7))
+            Assert.True(letto.AllarmiRTU.SMS(7))
+            Assert.Equal(120, letto.AllarmiRTU.TimeoutCSA)
+            Assert.True(letto.ComandiSMS.AbilitazioneCmd)
+            Assert.Equal("POMPA", letto.ComandiSMS.Comandi(15))
+            Assert.Equal("P1_CMD", letto.ComandiSMS.Variabili(15))
+            Assert.Equal(1, letto.Contatori.Count)
+            Assert.Equal("DI3", letto.Contatori(0).IngressoFisico)
+            Assert.True(letto.Contatori(0).IsContatoreFisico)
+            Assert.Equal(IEC870.ProtocolEnable.TcpIP, letto.IEC870.Enable)
+            Assert.Equal("LIVELLO", letto.IEC870.Variabili(100).VariableName)
+            Assert.Equal(32, letto.MemoriaFlash.NumVarFlash)
+        Finally
+            Directory.Delete(cartella, True)
+        End Try
+    End Sub
+
+End Class
