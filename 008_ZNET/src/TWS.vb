@@ -5,7 +5,7 @@ Imports Landador.Extensions
 ''' <summary>
 ''' Classe che definisce un Target Z-Net
 ''' </summary>
-Public Class TWS
+Partial Public Class TWS
     ''' <summary>
     ''' Numero massimo di blocchi di comando
     ''' archiviati in zprog
@@ -116,7 +116,7 @@ Public Class TWS
 
     Dim mModuloRTU1 As ZNET.Moduli.Modulo
 
-    Dim mVariables As Variabili.Variables = New Variabili.Variables(Variabili.VariableType.PLC, Me)
+    Dim mVariables As Variabili.Variables = New Variabili.Variables(ZNET.Variabili.VariableType.PLC, Me)
 
     Dim mParametriStraton As StratonProperties = New StratonProperties(Me)
 
@@ -1167,7 +1167,7 @@ Public Class TWS
                     mD.DataType = ZNET.Modbus.DriverModbus.TipiDatoModbus.DISCRETE_INPUT
                     mD.Type = OPCServerData.enVarType._Bits
                     ' A bit goes to Input or Output by the TipoIO of the variable it belongs to.
-                    If b.Variabile.TipoIO = Variabili.TypeIO.In Then
+                    If b.Variabile.TipoIO = ZNET.Variabili.TypeIO.In Then
                         input.Variables.Add(mD)
                     Else
                         output.Variables.Add(mD)
@@ -1868,6 +1868,7 @@ Public Class TWS
                     myI.CancellaSezione(TWS.chModulo & j)
                 Next
 
+                AutomazioneWriteToIni(myI)
                 mTelecontrollo.WriteToIni(myI)
 
             Case Config.TipiProgetto.ZNETIO
@@ -2445,6 +2446,7 @@ Public Class TWS
                         End Try
                     Next
 
+                    AutomazioneReadFromIni(progetto)
                     mTelecontrollo.ReadFromIni(progetto)
 
                 Case Config.TipiProgetto.ZNETIO
@@ -2751,7 +2753,7 @@ Public Class TWS
     ''' <summary> 
     ''' Sezione [Generale] dei progetti MB.* e ZPROG.* e RTU.*
     ''' </summary>
-    Public Class OpzioniTWS
+    Partial Public Class OpzioniTWS
 
         Const chIsSysLog As String = "IsSysLog"
         Const chSyslogAddress As String = "SyslogAddress"

@@ -5,7 +5,7 @@ Public Class frmEditAllarmeAna
 
 #Region "MyMembers"
 
-    Private mAllarme As AllarmeAna
+    Private mAllarme As AllarmeAnalogico
     Private mTWS As TWS
     Private EP As New System.Windows.Forms.ErrorProvider(Me)
 
@@ -16,7 +16,7 @@ Public Class frmEditAllarmeAna
     ''' Usa il costruttore per assegnare l'oggetto alla form. Viene considerato un go puntatore all'oggetto che viene modificato
     ''' direttamente e non passa per il metodo set_Value della form.
     ''' </summary>
-    Public Sub New(ByVal all As AllarmeAna, ByVal plc As TWS)
+    Public Sub New(ByVal all As AllarmeAnalogico, ByVal plc As TWS)
         MyBase.New()
 
         'This call is required by the Windows Form Designer.
@@ -43,11 +43,11 @@ Public Class frmEditAllarmeAna
             txtNome.Text = .Nome
             txtDescrizione.Text = .Descrizione
             txtNomeVar.Text = .NomeVar
-            chkEnabledSMS.Checked = .EnabledSMS
-            chkEnabledMAIL.Checked = .EnabledMAIL
+            chkEnabledSMS.Checked = .InvioSMS
+            chkEnabledMAIL.Checked = .InvioEmail
             txtSogliaInf.Text = .SogliaInf.ToString
             txtSogliaSup.Text = .SogliaSup.ToString
-            SetNumericUpDownValue(txtDurataFiltro, .DurataFiltro)
+            Landador.Extensions.SetValue(txtDurataFiltro, .DurataFiltro)
             ' Called by hand after the checkboxes are loaded; the TextChanged calls fired earlier
             ' ran before the stored flags were applied, so a disabled box could otherwise stay
             ' checked.
@@ -61,8 +61,8 @@ Public Class frmEditAllarmeAna
 #Region "Salvataggio"
     Public Sub Save()
         With mAllarme
-            .EnabledSMS = chkEnabledSMS.Checked
-            .EnabledMAIL = chkEnabledMAIL.Checked
+            .InvioSMS = chkEnabledSMS.Checked
+            .InvioEmail = chkEnabledMAIL.Checked
             .Nome = txtNome.Text
             .Descrizione = txtDescrizione.Text
             .NomeVar = txtNomeVar.Text
@@ -125,7 +125,7 @@ Public Class frmEditAllarmeAna
 #Region "Bottoni variabili"
 
     Private Sub btnSceltaVariabile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSceltaVariabile.Click
-        Dim f As New frmSceltaVar(mTWS, True, False, True, True)
+        Dim f As New Finestre.frmSceltaVar(mTWS, True, False, True)
         If f.ShowDialog() = DialogResult.OK Then
             ' The name is filled before the variable so txtNome is no longer empty when setting
             ' txtNomeVar runs ControlloNome; SMS is then checked only if that call enabled it.

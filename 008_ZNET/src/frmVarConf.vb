@@ -51,8 +51,8 @@ Public Class frmVarConf
             .AddRange(New Object() {"1", "2"})
         End With
 
-        Config.SetNumericUpDownValue(txtNumeroWord, mPlcTWS.MemoriaFlash.NumVarFlash)
-        Config.SetNumericUpDownValue(txtUpdateFlash, mPlcTWS.MemoriaFlash.TimeUpdateFlash)
+        Landador.Extensions.SetValue(txtNumeroWord, mPlcTWS.MemoriaFlash.NumVarFlash)
+        Landador.Extensions.SetValue(txtUpdateFlash, mPlcTWS.MemoriaFlash.TimeUpdateFlash)
 
         ' Configurazione IEC870
         IEC2Frm()
@@ -165,13 +165,13 @@ Public Class frmVarConf
     Private Sub IEC2Frm()
         With mPlcTWS.IEC870
             Select Case .Enable
-                Case IEC870.ProtocolEnable.Prot101
+                Case IEC870.ProtocolEnable.SerialLine
                     chkEnable101.Checked = True
                     chkEnable104.Checked = False
-                Case IEC870.ProtocolEnable.Prot104
+                Case IEC870.ProtocolEnable.TcpIP
                     chkEnable101.Checked = False
                     chkEnable104.Checked = True
-                Case IEC870.ProtocolEnable.NotSupplied
+                Case IEC870.ProtocolEnable.None
                     chkEnable101.Checked = False
                     chkEnable104.Checked = False
             End Select
@@ -179,26 +179,26 @@ Public Class frmVarConf
             cmbAddressFieldLinkSize.SelectedItem = .AddressFieldLinkSize
             cmbInformationObjectAddressSize.SelectedItem = .InformationObjectAddressSize
 
-            Config.SetNumericUpDownValue(txtAddressFieldLink, .AddressFieldLink)
+            Landador.Extensions.SetValue(txtAddressFieldLink, .AddressFieldLink)
             ' The port items are "0" to "3" in order, so the index equals the port number and must
             ' be within 0 to 3.
             cmbPort.SelectedIndex = .Port
-            Config.SetNumericUpDownValue(txtOriginatorAddress, .OriginatorAddress)
-            Config.SetNumericUpDownValue(txtScanTime, .ScanTime)
+            Landador.Extensions.SetValue(txtOriginatorAddress, .OriginatorAddress)
+            Landador.Extensions.SetValue(txtScanTime, .ScanTime)
             ' Sizes are compared as strings because the combo items are strings.
             cmbCommonAddressASDUSize.SelectedItem = .CommonAddressASDUSize.ToString
-            Config.SetNumericUpDownValue(txtCommonAddressASDU, .CommonAddressASDU)
+            Landador.Extensions.SetValue(txtCommonAddressASDU, .CommonAddressASDU)
         End With
     End Sub
 
     Private Sub Frm2IEC()
         With mPlcTWS.IEC870
             If chkEnable101.Checked Then
-                .Enable = IEC870.ProtocolEnable.Prot101
+                .Enable = IEC870.ProtocolEnable.SerialLine
             ElseIf chkEnable104.Checked Then
-                .Enable = IEC870.ProtocolEnable.Prot104
+                .Enable = IEC870.ProtocolEnable.TcpIP
             Else
-                .Enable = IEC870.ProtocolEnable.NotSupplied
+                .Enable = IEC870.ProtocolEnable.None
             End If
 
             ' Relies on IEC2Frm having selected an item in each size combo.

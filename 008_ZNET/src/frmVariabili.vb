@@ -264,8 +264,8 @@ Public Class frmVariabili
         Me.txtIndirizzo.Text = var.NumRegistro.ToString
         cmbScritturaMultipla.SelectedIndex = Math.Abs(CInt(var.ScritturaMultipla))
 
-        Config.SetNumericUpDownValue(txtIndiceBit, var.BitIndex)
-        Config.SetNumericUpDownValue(txtElementiArray, var.ElementiArray)
+        Landador.Extensions.SetValue(txtIndiceBit, var.BitIndex)
+        Landador.Extensions.SetValue(txtElementiArray, var.ElementiArray)
         chkInvertito.Checked = var.Inverted
         chkIsTrend.Checked = var.IsTrend
         Me.cmbTipoDato.Text = var.TipoDato
@@ -554,28 +554,28 @@ Public Class frmVariabili
     End Sub
 
     Private Sub btnScegliRegistro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScegliRegistro.Click
-        Dim frm As New frmSceltaRegistro(mPlcTWS)
+        Dim frm As New Finestre.frmSceltaRegistro(mPlcTWS)
         Dim risultato As DialogResult = frm.ShowDialog
         If risultato = DialogResult.OK Then
             ' Setting Text selects the combo entry whose text equals the module address.
             Me.cmbIndirizzoModulo.Text = frm.ModuloSelezionato.Indirizzo.ToString
             Me.txtIndirizzo.Text = frm.RegistroSelezionato.Indirizzo.ToString
             Select Case frm.RegistroSelezionato.Tipo
-                Case Registro.Tipi.CoilStatus
+                Case Modbus.TipoVariabiliModbus.modbusOutputCoil
                     Me.cmbTipoRegistro.SelectedIndex = 0
-                Case Registro.Tipi.InputStatus
+                Case Modbus.TipoVariabiliModbus.modbusInputCoil
                     Me.cmbTipoRegistro.SelectedIndex = 1
-                Case Registro.Tipi.HoldingRegister
+                Case Modbus.TipoVariabiliModbus.modbusOutputRegister
                     Me.cmbTipoRegistro.SelectedIndex = 2
                 ' InputRegister is shown as "04 - Status Register" at index 3.
-                Case Registro.Tipi.InputRegister
+                Case Modbus.TipoVariabiliModbus.modbusInputRegister
                     Me.cmbTipoRegistro.SelectedIndex = 3
             End Select
         End If
     End Sub
 
     Private Sub btnScegliVariabile_Click(sender As Object, e As EventArgs) Handles btnScegliVariabile.Click
-        With New frmSceltaVar(mPlcTWS, True, False, False, False)
+        With New Finestre.frmSceltaVar(mPlcTWS, True, False, False)
             If .ShowDialog = DialogResult.OK Then
                 If String.IsNullOrEmpty(txtNome.Text) Then
                     txtNome.Text = .Variabile.Nome
@@ -585,13 +585,13 @@ Public Class frmVariabili
                 cmbIndirizzoModulo.SelectedIndex = .IndexModulo
                 Me.txtIndirizzo.Text = .Variabile.NumRegistro.ToString
                 Select Case .Variabile.TipoRegistro
-                    Case Registro.Tipi.CoilStatus
+                    Case Modbus.TipoVariabiliModbus.modbusOutputCoil
                         Me.cmbTipoRegistro.SelectedIndex = 0
-                    Case Registro.Tipi.InputStatus
+                    Case Modbus.TipoVariabiliModbus.modbusInputCoil
                         Me.cmbTipoRegistro.SelectedIndex = 1
-                    Case Registro.Tipi.HoldingRegister
+                    Case Modbus.TipoVariabiliModbus.modbusOutputRegister
                         Me.cmbTipoRegistro.SelectedIndex = 2
-                    Case Registro.Tipi.InputRegister
+                    Case Modbus.TipoVariabiliModbus.modbusInputRegister
                         Me.cmbTipoRegistro.SelectedIndex = 3
                 End Select
             End If
@@ -601,7 +601,7 @@ Public Class frmVariabili
 
 #Region " IChiusura "
 
-    Public ReadOnly Property DatiOK() As Boolean
+    Public ReadOnly Property DatiOK() As Boolean Implements IChiusura.DatiOK
         Get
             Return isOK()
         End Get

@@ -125,7 +125,6 @@ Partial Public Class TWS
     Private mTimeoutModbusTCP3 As Integer
 
     ' Database tables
-    Private mMemoriaFlash As GestioneFlash = New GestioneFlash
     Private mNumFileAllarmiStd As Integer
     Private mContatori As ContatoreCollection = New ContatoreCollection
     Private mContascatti As ContascattiCollection = New ContascattiCollection
@@ -133,9 +132,7 @@ Partial Public Class TWS
 
     Private mModuli As ZNET.Moduli.Moduli = New ZNET.Moduli.Moduli(Me)
     Private mModuloRTU1 As ZNET.Moduli.Modulo
-    Private mModuloRTU2 As ZNET.Moduli.Modulo
     Private mModuloMaster As ZNET.Moduli.Modulo
-    Private mVariabili As ZNET.Variabili.Variabili = New ZNET.Variabili.Variabili()
     Private mVariables As New ZNET.Variabili.Variables
     Private mAllarmiRTU As AllarmiRTU = New AllarmiRTU
     Private mGruppoVarLog(3) As VarLogGroup
@@ -198,12 +195,6 @@ Partial Public Class TWS
         End Get
     End Property
 
-    Public ReadOnly Property Variabili() As ZNET.Variabili.Variabili
-        Get
-            Return mVariabili
-        End Get
-    End Property
-
     Public ReadOnly Property Variables() As ZNET.Variabili.Variables
         Get
             Return mVariables
@@ -222,19 +213,6 @@ Partial Public Class TWS
                 AValue.AddVariableNames()
             End If
             mModuloRTU1 = AValue
-        End Set
-    End Property
-
-    Public Property ModuloRTU2() As ZNET.Moduli.Modulo
-        Get
-            Return mModuloRTU2
-        End Get
-        Set(ByVal AValue As ZNET.Moduli.Modulo)
-            If (AValue IsNot Nothing) Then
-                AValue.TWS = Me
-                AValue.AddVariableNames()
-            End If
-            mModuloRTU2 = AValue
         End Set
     End Property
 
@@ -500,15 +478,6 @@ Partial Public Class TWS
 
 #End Region ' -- from INI config file 
 #End Region ' Tunnel read/write 
-
-    Public Property MemoriaFlash() As TWS.GestioneFlash
-        Get
-            Return mMemoriaFlash
-        End Get
-        Set(ByVal value As TWS.GestioneFlash)
-            mMemoriaFlash = value
-        End Set
-    End Property
 
     ''' <summary>
     ''' Ritorna l'identificativo del baudrate seriale del tws 
