@@ -68,7 +68,8 @@ TABELLE = {
     'TargetTypeTWS4': [(6, 'Z-TWS4'), (14, 'Z-TWS4-2'), (17, 'Z-TWS4-RT'), (8, 'Z-PASS2S'), (13, 'Z-PASS2S-1'), (15, 'Z-PASS2S-2'),
                        (18, 'Z-PASS2S-RT'), (16, 'R-PASS-S'), (10, 'Z-MINIRTU'), (11, 'Z-TWS11'), (9, 'S6001')],
     'TargetTypeTWS5': [(7, 'Z-TWS5')],
-    'TimeZone': [('UTC%+d' % h if h else 'UTC', 'UTC%+d' % h if h else 'UTC') for h in range(-12, 15)],
+    # Straton targets store the zone as the text of its number (the default is "24"), as TimeZone2 numbers it
+    'TimeZone': [(str(i), 'UTC%+d' % h if h else 'UTC') for i, h in enumerate(range(-12, 15))],
     'TimeZone2': [(i, 'UTC%+d' % h if h else 'UTC') for i, h in enumerate(range(-12, 15))],
     'Modem': [(0, 'GSM'), (1, 'GPRS'), (2, 'UMTS'), (3, 'LTE')],
     'SampleSpeed': [(0, 'Normale'), (1, 'Veloce')],

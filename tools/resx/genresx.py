@@ -101,6 +101,11 @@ OVERRIDES = {
     ('008_ZNET', 'ZNET.Moduli.Controlli.ctlZ10DOUT.resources'): {
         k + '.TabIndex': ('int', str(40 + i)) for i, k in enumerate(
             ['Default1'] + ['CheckBox%d' % n for n in range(1, 10)] + ['Mask1'] + ['CheckBox%d' % n for n in range(10, 19)])},
+    # the code appends the program's name and " ..." to the About caption
+    ('010_ZNET', 'ZNET.Finestre.frmMain.resources'): {'miAiutoAbout.Text': 'About '},
+    # the address is read from cmbIndirizzo: its label stands beside it, txtIndirizzo stays hidden
+    ('010_ZNET', 'ZNET.Finestre.frmParametriConn4.resources'): {
+        'lblIndirizzoIP.Location': ('point', '8, 20'), 'txtIndirizzo.Visible': ('bool', 'False')},
     ('001_ZNET', 'ZNET.ctlGraph.resources'): {'g.PropBag': 'Series=8'},
     ('001_ZNET', 'ZNET.frmMain.resources'): {'bb.Dock': ('dock', 'Fill')},     # the nav bar fills its dock window
     ('001_ZNET', 'ZNET.ctlGenerale.resources'): {    # serial or TCP group on top, the code moves the folder group under it
@@ -1251,18 +1256,23 @@ def find_tables(path):
     for i, m in enumerate(starts):
         seg = t[m.start(): starts[i + 1].start() if i + 1 < len(starts) else len(t)]
         mb = re.search(r'ResourceManager\("([^"]+)"', seg)
-        if not mb:
-            continue
         entries = []
+        if not mb:
+            # a nested class (ResourceNames) closes before the last properties of its table
+            if out:
+                entries = out[-1][2]
+            else:
+                continue
+        else:
+            out.append((m.group(1), mb.group(1), entries, {}))
         for mp in re.finditer(r'Property\s+(\w+)\s*\(\)\s*As\s+([\w.]+)(.*?)End\s+Property', seg, re.S | re.I):
             mg = re.search(r'Get(String|Object|Stream)\("([^"]+)"', mp.group(3))
             if mg:
                 typ = mp.group(2).split('.')[-1]
                 entries.append((mg.group(2), 'str' if mg.group(1) == 'String' else typ))
-        fmts = {}
+        fmts = out[-1][3]
         for mf in re.finditer(r'Function\s+(\w+)Format\s*\(([^)]*)\)', seg):
             fmts[mf.group(1)] = len([a for a in mf.group(2).split(',') if a.strip()])
-        out.append((m.group(1), mb.group(1), entries, fmts))
     return out
 
 

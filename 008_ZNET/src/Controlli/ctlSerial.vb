@@ -46,6 +46,10 @@ Public Class ctlSerial
             ControlUtils.LoadComboBox(cmbTask, mTaskTable)
             ControlUtils.LoadComboBox(cmbBaudrate, Config.Tabelle.Baudrate)
 
+            ' A panel that shows the port again after a target change fills it once more.
+            cmbDataBit.Items.Clear()
+            cmbStopBit.Items.Clear()
+            cmbMode.Items.Clear()
             cmbDataBit.Items.Add(7)
             cmbDataBit.Items.Add(8)
 

@@ -152,7 +152,7 @@ Partial Public Class ctlTWS4
 
             End With
 
-            cmbTarget.SelectedValue = .Target
+            cmbTarget.SelectedValue = CInt(.Target)
             With .ParametriStraton
                 chkPPPEnable.Checked = .PPP
                 cmbModemAvailable.SelectedValue = .ModemAvailable

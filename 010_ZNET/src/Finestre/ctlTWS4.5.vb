@@ -303,7 +303,7 @@ Partial Public Class ctlTWS4
                         ' modules and tree.
                         MyBase.Dispose()
                     Else
-                        cmbTarget.SelectedValue = .Target
+                        cmbTarget.SelectedValue = CInt(.Target)
                     End If
                 Else
                     If newTarget = TWS.TargetType.Z_TWS4_2 OrElse newTarget = TWS.TargetType.Z_TWS4 OrElse newTarget = TWS.TargetType.Z_PASS2S_2 Then
@@ -343,6 +343,7 @@ Partial Public Class ctlTWS4
                     availableSerials = mTWS.AvailableSerials
                     For i = 0 To availableSerials - 1
                         mCtlSerial(i).Visible = True
+                        mCtlSerial(i).Init(.Serials(i))
                     Next
                     showOperator(newTarget)
                 End If

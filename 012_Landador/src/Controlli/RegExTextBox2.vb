@@ -182,6 +182,8 @@ Public Class RegExTextBox2
 
                     Case RegularExpressions.RegExp.Patterns.integer
                         If (mEspressioneValidazione.IsMatch(Me.Text)) Then
+                            ' The pattern takes an empty text only when ZeroOrOne allows it.
+                            If Me.Text.Length = 0 Then Return True
                             Try
                                 'Controllo MinValue
                                 Dim v As Integer = Integer.Parse(Me.Text)
