@@ -64,7 +64,8 @@ TABELLE = {
     'BaudrateCAN': [(i, b) for i, b in enumerate(['10k', '20k', '50k', '125k', '250k', '500k', '800k', '1M'])],
     'ModbusType': [(0, 'Coil (0x)'), (1, 'Input status (1x)'), (2, 'Input register (3x)'), (3, 'Holding register (4x)')],
     'TipoGradi': [(0, '°C'), (1, '°F')],
-    'SharedMemorySize': [(i, str(v)) for i, v in enumerate([1024, 2048, 4096, 8192, 16384])],
+    # the CPU panel selects and stores the size itself (StratonProperties.SharedMemorySize, 4096 by default)
+    'SharedMemorySize': [(v, str(v)) for v in [1024, 2048, 4096, 8192, 16384]],
     'TargetTypeTWS4': [(6, 'Z-TWS4'), (14, 'Z-TWS4-2'), (17, 'Z-TWS4-RT'), (8, 'Z-PASS2S'), (13, 'Z-PASS2S-1'), (15, 'Z-PASS2S-2'),
                        (18, 'Z-PASS2S-RT'), (16, 'R-PASS-S'), (10, 'Z-MINIRTU'), (11, 'Z-TWS11'), (9, 'S6001')],
     'TargetTypeTWS5': [(7, 'Z-TWS5')],

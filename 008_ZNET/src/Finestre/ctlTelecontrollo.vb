@@ -41,6 +41,11 @@ Namespace Finestre
             If Not mCaricamento Then OnTextChanged(EventArgs.Empty)
         End Sub
 
+        ''' <summary>A deleted row leaves the table, so its rows stay in step with the lists they show.</summary>
+        Private Sub grd_UserDeletedRow(ByVal sender As Object, ByVal e As DataGridViewRowEventArgs) Handles grd.UserDeletedRow
+            mTabella.AcceptChanges()
+        End Sub
+
         Private Sub grd_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs) Handles grd.DataError
             e.Cancel = True
         End Sub
@@ -284,6 +289,8 @@ Namespace Finestre
             mTabella.Columns.Add("Descrizione", GetType(String))
             mTabella.Columns.Add("UdM", GetType(String))
             grd.AllowUserToDeleteRows = True
+            ' a click selects the whole row, which the Delete key then removes
+            grd.SelectionMode = DataGridViewSelectionMode.FullRowSelect
             Dim pnl As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 36, .FlowDirection = FlowDirection.RightToLeft, .Name = "pnlPulsanti"}
             btnApplica = New Button With {.Name = "btnApplica", .Text = "Applica", .AutoSize = True, .Enabled = False}
             btnAggiungiDigitali = New Button With {.Name = "btnAggiungiDigitali", .Text = "Aggiungi digitali", .AutoSize = True}

@@ -544,7 +544,7 @@ Partial Public Class frmMain
                         ' The template in the application's Straton folder has every
                         ' "stratonproject" replaced (case-sensitive) by the project name. Because
                         ' of the delete above, FileW5L is always rebuilt here.
-                        FileUtils.WriteToFile(FileUtils.ReadFromFile(Configurazione.App.Directory & .StratonFolder & "stratonproject.w5l").Replace("stratonproject", PlcTWS.NomeProgetto), .FileW5L, True)
+                        FileUtils.WriteToFile(FileUtils.ReadFromFile(.StratonFolder & "stratonproject.w5l").Replace("stratonproject", PlcTWS.NomeProgetto), .FileW5L, True)
                     End If
                 End With
             End If
