@@ -103,9 +103,11 @@ OVERRIDES = {
             ['Default1'] + ['CheckBox%d' % n for n in range(1, 10)] + ['Mask1'] + ['CheckBox%d' % n for n in range(10, 19)])},
     # the code appends the program's name and " ..." to the About caption
     ('010_ZNET', 'ZNET.Finestre.frmMain.resources'): {'miAiutoAbout.Text': 'About '},
-    # the CPU panel's pages are taller than the panel: they scroll to the target and time zone groups
-    ('010_ZNET', 'ZNET.Finestre.ctlTWS4.resources'): {
-        tp + '.AutoScroll': ('bool', 'True') for tp in ('tpHardware', 'tpSerial', 'tpParam', 'tpRouter', 'tpIO', 'tpDDNS')},
+    # the CPU panel's pages are taller than the panel: they scroll to the target and time zone groups; the
+    # serial ports stay hidden until the code shows the ones the target has
+    ('010_ZNET', 'ZNET.Finestre.ctlTWS4.resources'): dict(
+        [(tp + '.AutoScroll', ('bool', 'True')) for tp in ('tpHardware', 'tpSerial', 'tpParam', 'tpRouter', 'tpIO', 'tpDDNS')] +
+        [('CtlSerial%d.Visible' % i, ('bool', 'False')) for i in range(4)]),
     # the variable chooser returns the text of the first column: the name, then the columns it captions
     ('008_ZNET', 'ZNET.Finestre.frmSceltaVar.resources'): {'grd.PropBag': '|'.join(
         ['DataField=%s' % f for f in ('Nome', 'Descrizione', 'UdM', 'TipoDato')] +
@@ -113,7 +115,7 @@ OVERRIDES = {
     # the S7 grids lay out their own columns: a header column, then the fields the code names (grdVariabili in
     # the order of grdVariabiliCols)
     ('008_ZNET', 'ZNET.Finestre.ctlVariablesS7.resources'): {
-        'grd%s.ColumnInfo' % g: 'Fixed=1|Width=22|' + '|'.join('Name=%s;DataField=%s' % ((f,) * 2 if isinstance(f, str) else f) for f in fs)
+        'grd%s.ColumnInfo' % g: 'Fixed=1|Width=22|' + '|'.join('Name=%s;DataField=%s;Caption=%s' % ((f,) * 3 if isinstance(f, str) else f + f[:1]) for f in fs)
         for g, fs in (('Conn', ('Name', 'IpAddress', 'Rack', 'Slot', 'ReadTimeout', 'WriteTimeout')),
                       ('DataArea', ('Name', 'Size', 'Type', 'DataBlockIndex', 'ScanFrequency')),
                       ('Variabili', ('Nome', 'TipoDato', 'NumeroByte', 'UdM', 'InitialValue', ('OPC', 'IsOPC'), 'Offset',

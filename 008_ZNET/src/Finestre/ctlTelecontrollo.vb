@@ -41,11 +41,6 @@ Namespace Finestre
             If Not mCaricamento Then OnTextChanged(EventArgs.Empty)
         End Sub
 
-        ''' <summary>A deleted row leaves the table, so its rows stay in step with the lists they show.</summary>
-        Private Sub grd_UserDeletedRow(ByVal sender As Object, ByVal e As DataGridViewRowEventArgs) Handles grd.UserDeletedRow
-            mTabella.AcceptChanges()
-        End Sub
-
         Private Sub grd_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs) Handles grd.DataError
             e.Cancel = True
         End Sub
@@ -291,6 +286,7 @@ Namespace Finestre
             grd.AllowUserToDeleteRows = True
             ' a click selects the whole row, which the Delete key then removes
             grd.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+            AddHandler mTabella.RowDeleting, AddressOf tabella_RowDeleting
             Dim pnl As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 36, .FlowDirection = FlowDirection.RightToLeft, .Name = "pnlPulsanti"}
             btnApplica = New Button With {.Name = "btnApplica", .Text = "Applica", .AutoSize = True, .Enabled = False}
             btnAggiungiDigitali = New Button With {.Name = "btnAggiungiDigitali", .Text = "Aggiungi digitali", .AutoSize = True}
@@ -342,11 +338,11 @@ Namespace Finestre
             Salva()
         End Sub
 
-        Private Sub grd_UserDeletingRow(ByVal sender As Object, ByVal e As DataGridViewRowCancelEventArgs) Handles grd.UserDeletingRow
-            If e.Row.Index >= 0 AndAlso e.Row.Index < mVariabili.Count Then
-                mVariabili.RemoveAt(e.Row.Index)
-                segnaModificato()
-            End If
+        ''' <summary>A row deleted from the grid (by the user or by the Delete key) takes its variable out.</summary>
+        Private Sub tabella_RowDeleting(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
+            Dim nome As String = testo(e.Row, "Nome")
+            mVariabili.RemoveAll(Function(v) v.Nome = nome)
+            segnaModificato()
         End Sub
 
         Private Sub ctl_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.TextChanged
@@ -378,10 +374,16 @@ Namespace Finestre
         ''' <summary>Writes the list and the edited descriptions/units into the project.</summary>
         Public Sub Salva() Implements IChiusura.Salva
             grd.EndEdit()
-            For i As Integer = 0 To Math.Min(mVariabili.Count, mTabella.Rows.Count) - 1
-                mVariabili(i).Descrizione = testo(mTabella.Rows(i), "Descrizione")
-                mVariabili(i).UdM = testo(mTabella.Rows(i), "UdM")
+            ' The rows left in the table (deleted ones aside) keep their variables, by name.
+            Dim restano As New List(Of Variable)
+            For Each r As DataRow In mTabella.Select()
+                Dim v As Variable = mVariabili.Find(Function(x) x.Nome = testo(r, "Nome"))
+                If v Is Nothing Then Continue For
+                v.Descrizione = testo(r, "Descrizione")
+                v.UdM = testo(r, "UdM")
+                restano.Add(v)
             Next
+            mVariabili = restano
             mTWS.Variables.Clear()
             mTWS.Variables.AddRange(mVariabili)
             mTWS.Modificato = True
