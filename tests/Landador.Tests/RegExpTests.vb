@@ -30,6 +30,11 @@ Public Class RegExpTests
             Assert.False(tb.IsValid)
             tb.Text = "1.5"
             Assert.False(tb.IsValid)
+            ' an empty field is valid only where the pattern allows it (a port left unset)
+            tb.Text = ""
+            Assert.False(tb.IsValid)
+            tb.ZeroOrOne = True
+            Assert.True(tb.IsValid)
         End Using
     End Sub
 

@@ -1,0 +1,72 @@
+Imports System.IO
+Imports Xunit
+Imports ZNET
+
+''' <summary>
+''' The CPU panel (Finestre.ctlTWS4) of a TWS4 project, as the main form opens it in its central
+''' panel: the combos show the project's values and only an applied change reaches the project.
+''' </summary>
+Public Class PannelloCPUTests
+
+    Private Shared Function nuovoProgetto(ByVal target As TWS.TargetType) As TWS
+        Ambiente.Prepara()
+        If Config.Costante Is Nothing Then Config.Init(True)
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetapp_" & System.Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(cartella)
+        Dim t As New TWS(New Landador.McLog.Log("ZnetApp.Tests", Path.Combine(cartella, "log.txt"), Nothing))
+        Assert.Equal(TWS.ReadResults.OK, t.Leggi(Path.Combine(cartella, "Cpu.znet"), True, target))
+        Return t
+    End Function
+
+    Private Shared Function apri(ByVal t As TWS, ByVal frm As Form) As Finestre.ctlTWS4
+        Dim ctl As New Finestre.ctlTWS4(t) With {.Dock = DockStyle.Fill}
+        frm.Controls.Add(ctl)
+        frm.Show()
+        Application.DoEvents()
+        Return ctl
+    End Function
+
+    ''' <summary>The baud rate a serial port control shows.</summary>
+    Private Shared Function baud(ByVal porta As Control) As Object
+        Return DirectCast(porta.Controls.Find("cmbBaudrate", True)(0), ComboBox).SelectedItem
+    End Function
+
+    Private Shared Function applica(ByVal ctl As Control) As Button
+        Return DirectCast(ctl.Controls.Find("btnApplica", True)(0), Button)
+    End Function
+
+    <Fact>
+    Public Sub NuovoProgetto_MostraTargetFusoEPorte_AnnullaNonCambiaNulla()
+        Dim t As TWS = nuovoProgetto(TWS.TargetType.Z_TWS4)
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim ctl As Finestre.ctlTWS4 = apri(t, frm)
+            Assert.Equal(CInt(TWS.TargetType.Z_TWS4), ctl.cmbTarget.SelectedValue)
+            Assert.Equal("24", ctl.cmbTimeZone.SelectedValue)
+            Assert.Equal(4096, ctl.cmbSharedMemorySize.SelectedValue)
+            Assert.Equal(t.Serials(0).BaudRate.ToString, baud(ctl.CtlSerial0))
+            Assert.False(applica(ctl).Enabled)
+
+            ctl.btnAnnulla.PerformClick()
+            Assert.Equal(TWS.TargetType.Z_TWS4, t.Target)
+            Assert.Equal("24", t.ParametriStraton.TimeZone)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A Z-PASS2S-1 has no serial ports, so the panel opens without filling them; moving to a
+    ''' Z-TWS4 shows three, filled from the project, which Applica then reads.
+    ''' </summary>
+    <Fact>
+    Public Sub CambioTarget_PorteMostrateSonoRiempite()
+        Dim t As TWS = nuovoProgetto(TWS.TargetType.Z_PASS2S_1)
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim ctl As Finestre.ctlTWS4 = apri(t, frm)
+            ctl.cmbTarget.SelectedValue = CInt(TWS.TargetType.Z_TWS4)
+            Application.DoEvents()
+            Assert.Equal(TWS.TargetType.Z_TWS4, t.Target)
+            Assert.Equal(t.Serials(2).BaudRate.ToString, baud(ctl.CtlSerial2))
+            Assert.True(applica(ctl).Enabled)
+        End Using
+    End Sub
+
+End Class

@@ -1,0 +1,79 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Resources
+Imports Xunit
+Imports ZNET
+Imports ZNET.Variabili
+
+''' <summary>
+''' The PLC variables panel and the variable chooser of the core, as the main form and the alarm
+''' and calculated-variable dialogs open them, and the texts their checks show.
+''' </summary>
+Public Class VariabiliTests
+
+    Private Shared Function progetto(ByVal ParamArray nomi() As String) As TWS
+        If Config.Costante Is Nothing Then Config.Init(True)
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(cartella)
+        Dim t As New TWS(New Landador.McLog.Log("ZnetCore.Tests", Path.Combine(cartella, "log.txt"), Nothing))
+        Assert.Equal(TWS.ReadResults.OK, t.Leggi(Path.Combine(cartella, "Var.znet"), True, TWS.TargetType.Z_TWS4))
+        For i As Integer = 0 To nomi.Length - 1
+            t.Variables.Add(New Variable With {.Nome = nomi(i), .TipoDato = TipiDatoVar.INT, .Offset = i, .Enabled = True})
+        Next
+        Return t
+    End Function
+
+    ''' <summary>
+    ''' The Delete key removes the selected row through the grid's data manager, which deletes the
+    ''' table row; Applica then writes the remaining variables only.
+    ''' </summary>
+    <Fact>
+    Public Sub VariabiliPLC_RigaCancellata_EsceDalProgettoAdApplica()
+        Dim t As TWS = progetto("Livello", "Pressione")
+        Using frm As New Form
+            Dim ctl As New Finestre.ctlVariablesPLC(t)
+            frm.Controls.Add(ctl)
+            frm.Show()
+            Application.DoEvents()
+            Dim grd As DataGridView = DirectCast(ctl.Controls.Find("grd", True)(0), DataGridView)
+            Assert.Equal(2, grd.Rows.Count)
+            grd.Rows(1).Selected = True
+            DirectCast(grd.BindingContext(grd.DataSource), CurrencyManager).RemoveAt(1)
+            Assert.True(ctl.Modificato)
+
+            ctl.Salva()
+            Assert.Equal(1, t.Variables.Count)
+            Assert.Equal("Livello", t.Variables(0).Nome)
+        End Using
+    End Sub
+
+    ''' <summary>"Scelta variabile" hands back the name of the chosen row.</summary>
+    <Fact>
+    Public Sub SceltaVariabile_RestituisceIlNome()
+        Dim t As TWS = progetto("Livello", "Pressione")
+        Using frm As New Finestre.frmSceltaVar(t, True, True, False)
+            frm.Show()
+            Application.DoEvents()
+            Dim grd As C1.Win.C1TrueDBGrid.C1TrueDBGrid = DirectCast(frm.Controls.Find("grd", True)(0), C1.Win.C1TrueDBGrid.C1TrueDBGrid)
+            grd.Row = 1
+            grd.SelectedRows.Add(1)
+            Assert.Equal("Pressione", frm.VariabileSelezionata)
+        End Using
+    End Sub
+
+    ''' <summary>Every text the core reads from its string tables is there (the checks format it).</summary>
+    <Fact>
+    Public Sub TabelleDiTesti_OgniTestoLettoEsiste()
+        Dim mancano As New List(Of String)
+        For Each tipo As Type In GetType(TWS).Assembly.GetTypes()
+            Dim rm As PropertyInfo = tipo.GetProperty("ResourceManager", BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
+            If rm Is Nothing OrElse rm.PropertyType IsNot GetType(ResourceManager) Then Continue For
+            For Each p As PropertyInfo In tipo.GetProperties(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
+                If p.PropertyType Is GetType(String) AndAlso p.GetValue(Nothing) Is Nothing Then mancano.Add(tipo.Name & "." & p.Name)
+            Next
+        Next
+        Assert.Empty(mancano)
+        Assert.Contains("{0}", TestiNs.TestiLoc.Allarme.NomeVariabileErrato)
+    End Sub
+
+End Class
