@@ -61,6 +61,44 @@ Public Class VariabiliTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' An existing alarm edited from the grid: a double click opens an editor on the cell and the
+    ''' edit dialog; the dialog's new description is what the grid shows and Applica stores.
+    ''' </summary>
+    <Fact>
+    Public Sub Allarme_ModificatoDallaGriglia_TieneLaNuovaDescrizione()
+        Dim t As TWS = progetto("Livello")
+        t.Telecontrollo.AllarmiDigitali.Add(New AllarmeDigitale With {.Nome = "All1", .NomeVar = "Livello", .Descrizione = "Vecchia"})
+        Using frm As New Form With {.Width = 1000, .Height = 600}
+            Dim ctl As New Finestre.ctlAllarmi(t) With {.Dock = DockStyle.Fill}
+            frm.Controls.Add(ctl)
+            frm.Show()
+            Application.DoEvents()
+            Dim grd As DataGridView = DirectCast(ctl.Controls.Find("grdDigitali", True)(0), DataGridView)
+            Dim cella As DataGridViewCell = grd.Rows(0).Cells("Descrizione")
+            grd.CurrentCell = cella
+            grd.BeginEdit(True)
+            ' the edit dialog, once open, gets the new text and OK
+            Dim tm As New Timer With {.Interval = 200}
+            AddHandler tm.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms
+                                        If TypeOf f Is frmEditAllarmeDigitale Then
+                                            tm.Stop()
+                                            f.Controls.Find("txtDescrizione", True)(0).Text = "Nuova"
+                                            DirectCast(f.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                                            Exit For
+                                        End If
+                                    Next
+                                End Sub
+            tm.Start()
+            Dim r As Rectangle = grd.GetCellDisplayRectangle(cella.ColumnIndex, 0, False)
+            GetType(Control).GetMethod("OnMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grd, New Object() {New MouseEventArgs(MouseButtons.Left, 2, r.X + 2, r.Y + 2, 0)})
+            tm.Dispose()
+            DirectCast(ctl.Controls.Find("btnApplica", True)(0), Button).PerformClick()
+            Assert.Equal("Nuova", t.Telecontrollo.AllarmiDigitali(0).Descrizione)
+        End Using
+    End Sub
+
     ''' <summary>Every text the core reads from its string tables is there (the checks format it).</summary>
     <Fact>
     Public Sub TabelleDiTesti_OgniTestoLettoEsiste()

@@ -142,7 +142,7 @@ Partial Public Class ctlTWS4_Mini : Implements IChiusura
 
 
             ' TARGET CPU
-            cmbTarget.SelectedValue = .Target
+            cmbTarget.SelectedValue = CInt(.Target)
 
             ' All four ports are hidden first, so ports beyond availableSerials stay hidden.
             ResetComVisibility()
@@ -477,7 +477,7 @@ Partial Public Class ctlTWS4_Mini : Implements IChiusura
             Else
                 ' Restoring the old selection raises this handler again, this time for the current
                 ' target.
-                cmbTarget.SelectedValue = t.Target
+                cmbTarget.SelectedValue = CInt(t.Target)
             End If
         Else
 

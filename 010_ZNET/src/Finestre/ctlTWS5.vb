@@ -50,7 +50,7 @@ Public Class ctlTWS5
         btnInviaConfig.Text = TestiLoc.frmModuli.InviaConfig
 
         With mTWS
-            cmbTarget.SelectedValue = .Target
+            cmbTarget.SelectedValue = CInt(.Target)
             lblProgSystem.Text = "Codesys"
 
             txtModbusSlaveTcpPort.SetValue(.ModbusSlaveTcpPort)
