@@ -153,6 +153,28 @@ OVERRIDES = {
     # the S401 master's window holds only the page its code docks in it (the tabs of reads, functions, writes, display)
     ('008_ZNET', 'ZNET.frmModuloMaster.resources'): {'$this.ClientSize': ('size', '760, 420')},
     ('008_ZNET', 'ZNET.ctlSMSCmd.resources'): ctlsmscmd_order(),
+    # the code appends the program's name and " ..." to the About caption
+    ('010_ZNET', 'ZNET.Finestre.frmMain.resources'): {'miAiutoAbout.Text': 'About '},
+    # the CPU panel's pages are taller than the panel: they scroll to the target and time zone groups; the
+    # serial ports stay hidden until the code shows the ones the target has
+    ('010_ZNET', 'ZNET.Finestre.ctlTWS4.resources'): dict(
+        [(tp + '.AutoScroll', ('bool', 'True')) for tp in ('tpHardware', 'tpSerial', 'tpParam', 'tpRouter', 'tpIO', 'tpDDNS')] +
+        [('CtlSerial%d.Visible' % i, ('bool', 'False')) for i in range(4)]),
+    # the variable chooser returns the text of the first column: the name, then the columns it captions
+    ('008_ZNET', 'ZNET.Finestre.frmSceltaVar.resources'): {'grd.PropBag': '|'.join(
+        ['DataField=%s' % f for f in ('Nome', 'Descrizione', 'UdM', 'TipoDato')] +
+        ['DataField=%s;Visible=False' % f for f in ('Enabled', 'Indirizzo', 'ID', 'Index')])},
+    # the S7 grids lay out their own columns: a header column, then the fields the code names (grdVariabili in
+    # the order of grdVariabiliCols)
+    ('008_ZNET', 'ZNET.Finestre.ctlVariablesS7.resources'): {
+        'grd%s.ColumnInfo' % g: 'Fixed=1|Width=22|' + '|'.join('Name=%s;DataField=%s;Caption=%s' % ((f,) * 3 if isinstance(f, str) else f + f[:1]) for f in fs)
+        for g, fs in (('Conn', ('Name', 'IpAddress', 'Rack', 'Slot', 'ReadTimeout', 'WriteTimeout')),
+                      ('DataArea', ('Name', 'Size', 'Type', 'DataBlockIndex', 'ScanFrequency')),
+                      ('Variabili', ('Nome', 'TipoDato', 'NumeroByte', 'UdM', 'InitialValue', ('OPC', 'IsOPC'), 'Offset',
+                                     'OffsetS7', 'Descrizione')))},
+    # the address is read from cmbIndirizzo: its label stands beside it, txtIndirizzo stays hidden
+    ('010_ZNET', 'ZNET.Finestre.frmParametriConn4.resources'): {
+        'lblIndirizzoIP.Location': ('point', '8, 20'), 'txtIndirizzo.Visible': ('bool', 'False')},
     ('001_ZNET', 'ZNET.ctlGraph.resources'): {'g.PropBag': 'Series=8'},
     ('001_ZNET', 'ZNET.frmMain.resources'): {'bb.Dock': ('dock', 'Fill')},     # the nav bar fills its dock window
     ('001_ZNET', 'ZNET.ctlGenerale.resources'): {    # serial or TCP group on top, the code moves the folder group under it
@@ -1327,18 +1349,23 @@ def find_tables(path):
     for i, m in enumerate(starts):
         seg = t[m.start(): starts[i + 1].start() if i + 1 < len(starts) else len(t)]
         mb = re.search(r'ResourceManager\("([^"]+)"', seg)
-        if not mb:
-            continue
         entries = []
+        if not mb:
+            # a nested class (ResourceNames) closes before the last properties of its table
+            if out:
+                entries = out[-1][2]
+            else:
+                continue
+        else:
+            out.append((m.group(1), mb.group(1), entries, {}))
         for mp in re.finditer(r'Property\s+(\w+)\s*\(\)\s*As\s+([\w.]+)(.*?)End\s+Property', seg, re.S | re.I):
             mg = re.search(r'Get(String|Object|Stream)\("([^"]+)"', mp.group(3))
             if mg:
                 typ = mp.group(2).split('.')[-1]
                 entries.append((mg.group(2), 'str' if mg.group(1) == 'String' else typ))
-        fmts = {}
+        fmts = out[-1][3]
         for mf in re.finditer(r'Function\s+(\w+)Format\s*\(([^)]*)\)', seg):
             fmts[mf.group(1)] = len([a for a in mf.group(2).split(',') if a.strip()])
-        out.append((m.group(1), mb.group(1), entries, fmts))
     return out
 
 
