@@ -387,6 +387,7 @@ Public Module Config
 
     Public Const FILE_OPCioINI As String = "OPC_IO.INI"
     Public Const FILE_MBCONF As String = "mb.conf"
+    Public Const FILE_MODEM_XML As String = "Modem.xml"
 
     Public Const USER_MODULE_EXT As String = ".cnfXML"
 
@@ -1138,5 +1139,20 @@ Public Module Config
         Dim nomeSpazio As String = GetType(Config).Namespace
         Return ass.GetManifestResourceStream(nomeSpazio & "." & nome)
     End Function
+
+#Region "Set controlli utility"
+
+    Public Sub SetNumericUpDownValue(ByVal nu As NumericUpDown, ByVal value As Integer)
+        ' The value is clamped because assigning NumericUpDown.Value outside Minimum..Maximum
+        ' throws. With range 0..100, 150 becomes 100 and -5 becomes 0.
+        If value < nu.Minimum Then
+            nu.Value = nu.Minimum
+        ElseIf value > nu.Maximum Then
+            nu.Value = nu.Maximum
+        Else
+            nu.Value = value
+        End If
+    End Sub
+#End Region
 
 End Module

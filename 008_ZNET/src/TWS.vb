@@ -3597,6 +3597,9 @@ Partial Public Class TWS
         TWS_T411viewCDS_EP = 27
         TWS_TMLIB = 28
         TWS_TMV2 = 29
+        ' Targets of the older version with the tunnel (IsTWS0x).
+        Z_TWS03 = 2
+        Z_TWS_64 = 5
     End Enum
 
 

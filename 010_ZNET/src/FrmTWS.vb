@@ -84,7 +84,7 @@ Partial Public Class frmTWS
     Friend WithEvents chkProfiler1 As System.Windows.Forms.CheckBox
 
     Private mModificato As Boolean
-    Private mTWS As LibTelelettura.TWS
+    Private mTWS As TWS
 
 
     Private mSecModificata As Boolean
@@ -95,9 +95,9 @@ Partial Public Class frmTWS
     ''' </summary>
     Private mLviSecCorrente As ListViewItem
     Private mNuovo As Boolean
-    Private mNuovoSec As LibTelelettura.TWS.SecretsPPP
+    Private mNuovoSec As TWS.SecretsPPP
     Private mPPPIndirizzoLibero As Boolean
-    Private mModem As dsModem
+    Private mModem As DS.dsModem
 
     Private mEP As ErrorProvider
 

@@ -38,7 +38,7 @@ Public Class ctlTWSNetwork
             Me.txtTimeoutTCP.Text = .TimeoutTCP.ToString
 
             'TUNNEL
-            If .IsTWS0x OrElse .IsRTU Then
+            If .IsTWS0x OrElse .IsRTU1 Then
                 txtTunnelName.Text = .TunnelName
                 txtTunnelAddress.Text = .TunnelAddress
                 SetNumericUpDownValue(txtTunnelPort, .TunnelPort)
@@ -77,7 +77,7 @@ Public Class ctlTWSNetwork
             .TimeoutTCP = Integer.Parse(txtTimeoutTCP.Text)
 
             'TUNNEL
-            If .IsTWS0x OrElse .IsRTU Then
+            If .IsTWS0x OrElse .IsRTU1 Then
 
                 .TunnelName = txtTunnelName.Text
                 .TunnelAddress = txtTunnelAddress.Text

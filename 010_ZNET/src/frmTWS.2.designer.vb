@@ -9,10 +9,10 @@ Partial Class frmTWS
     Friend WithEvents udSlaveAddress As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents GroupBox17 As System.Windows.Forms.GroupBox
-    Friend WithEvents CtlSerial3 As ctlSerial
-    Friend WithEvents CtlSerial2 As ctlSerial
-    Friend WithEvents CtlSerial1 As ctlSerial
-    Friend WithEvents CtlSerial0 As ctlSerial
+    Friend WithEvents CtlSerial3 As Controlli.ctlSerial
+    Friend WithEvents CtlSerial2 As Controlli.ctlSerial
+    Friend WithEvents CtlSerial1 As Controlli.ctlSerial
+    Friend WithEvents CtlSerial0 As Controlli.ctlSerial
     Friend WithEvents gbTarget As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox19 As System.Windows.Forms.GroupBox
     Friend WithEvents grpPortaSeriale As System.Windows.Forms.GroupBox

@@ -71,10 +71,10 @@ Partial Class frmTWS
         Me.tpParametriRete = New TD.SandDock.TabPage
         Me.ctlTWSNetwork = New ZNET.ctlTWSNetwork
         Me.tpSerial = New TD.SandDock.TabPage
-        Me.CtlSerial3 = New ZNET.ctlSerial
-        Me.CtlSerial2 = New ZNET.ctlSerial
-        Me.CtlSerial1 = New ZNET.ctlSerial
-        Me.CtlSerial0 = New ZNET.ctlSerial
+        Me.CtlSerial3 = New ZNET.Controlli.ctlSerial
+        Me.CtlSerial2 = New ZNET.Controlli.ctlSerial
+        Me.CtlSerial1 = New ZNET.Controlli.ctlSerial
+        Me.CtlSerial0 = New ZNET.Controlli.ctlSerial
         Me.tpConfig = New TD.SandDock.TabPage
         Me.GroupBox19 = New System.Windows.Forms.GroupBox
         Me.GroupBox11 = New System.Windows.Forms.GroupBox

@@ -175,15 +175,6 @@ Partial Public Class TWS
         End Get
     End Property
 
-    Public Property Sicurezza() As TWS.Security
-        Get
-            Return mSicurezza
-        End Get
-        Set(ByVal value As TWS.Security)
-            mSicurezza = value
-        End Set
-    End Property
-
 #Region " Oggetti per il data recorder "
 
     Public ReadOnly Property DR() As ZNET.DataRec.DataRecorder
@@ -290,115 +281,6 @@ Partial Public Class TWS
         End Get
         Set(ByVal value As Integer)
             mNumFileAllarmiStd = value
-        End Set
-    End Property
-
-    Private mTunnelEnabled As Boolean
-    Public Property TunnelEnabled() As Boolean
-        Get
-            Return mTunnelEnabled
-        End Get
-        Set(ByVal value As Boolean)
-            mTunnelEnabled = value
-        End Set
-    End Property
-
-    Private mTunnelName As String = String.Empty
-    Public Property TunnelName() As String
-        Get
-            Return mTunnelName
-        End Get
-        Set(ByVal value As String)
-            mTunnelName = value
-        End Set
-    End Property
-
-    Private mTunnelAddress As String = String.Empty
-    Public Property TunnelAddress() As String
-        Get
-            Return mTunnelAddress
-        End Get
-        Set(ByVal value As String)
-            mTunnelAddress = value
-        End Set
-    End Property
-
-    Private mTunnelPort As Integer = 3535
-    Public Property TunnelPort() As Integer
-        Get
-            Return mTunnelPort
-        End Get
-        Set(ByVal value As Integer)
-            mTunnelPort = value
-        End Set
-    End Property
-
-    Private mTunnelTimeoutWaitingPing As Integer = 300
-    Public Property TunnelTimeoutWaitingPing() As Integer
-        Get
-            Return mTunnelTimeoutWaitingPing
-        End Get
-        Set(ByVal value As Integer)
-            mTunnelTimeoutWaitingPing = value
-        End Set
-    End Property
-
-    ''' <summary>
-    ''' This is the fixed number of tunnel protocol slots kept in memory and in the INI file.
-    ''' </summary>
-    Public Const NUM_TUNNEL_PROTOCOLS As Integer = 10
-    Private mTunnelProtocols As List(Of TunnelProtocol)
-    Public ReadOnly Property TunnelProtocols() As List(Of TunnelProtocol)
-        Get
-            ' The list is built lazily and always holds exactly NUM_TUNNEL_PROTOCOLS entries. Only
-            ' the entries' fields are overwritten later, never the list length.
-            If mTunnelProtocols Is Nothing Then
-                mTunnelProtocols = New List(Of TunnelProtocol)
-                For index As Integer = 0 To NUM_TUNNEL_PROTOCOLS - 1
-                    mTunnelProtocols.Add(New TunnelProtocol)
-                Next
-            End If
-            Return mTunnelProtocols
-        End Get
-    End Property
-
-    Private mTunnelDNS1 As String = String.Empty
-    Public Property TunnelDNS1() As String
-        Get
-            Return mTunnelDNS1
-        End Get
-        Set(ByVal value As String)
-            mTunnelDNS1 = value
-        End Set
-    End Property
-
-    Private mTunnelDNS1Enabled As Boolean
-    Public Property TunnelDNS1Enabled() As Boolean
-        Get
-            Return mTunnelDNS1Enabled
-        End Get
-        Set(ByVal value As Boolean)
-            mTunnelDNS1Enabled = value
-        End Set
-    End Property
-
-    Private mTunnelDNS2 As String = String.Empty
-    Public Property TunnelDNS2() As String
-        Get
-            Return mTunnelDNS2
-        End Get
-        Set(ByVal value As String)
-            mTunnelDNS2 = value
-        End Set
-    End Property
-
-    Private mTunnelDNS2Enabled As Boolean
-    Public Property TunnelDNS2Enabled() As Boolean
-        Get
-            Return mTunnelDNS2Enabled
-        End Get
-        Set(ByVal value As Boolean)
-            mTunnelDNS2Enabled = value
         End Set
     End Property
 
@@ -557,11 +439,6 @@ Partial Public Class TWS
         End Get
     End Property
 
-    Public ReadOnly Property IsTWS0x() As Boolean
-        Get
-            Return mTarget = TWS.TargetType.Z_TWS03 OrElse mTarget = TWS.TargetType.Z_TWS_64
-        End Get
-    End Property
 
     Public ReadOnly Property IsBridge() As Boolean
         Get
@@ -575,14 +452,6 @@ Partial Public Class TWS
         End Get
     End Property
 
-    Public Property IICFreq() As Integer
-        Get
-            Return mIICFreq
-        End Get
-        Set(ByVal value As Integer)
-            mIICFreq = value
-        End Set
-    End Property
 
     Public Property SlaveAddressTCP() As Integer
         Get
@@ -590,96 +459,6 @@ Partial Public Class TWS
         End Get
         Set(ByVal value As Integer)
             mSlaveAddressTCP = value
-        End Set
-    End Property
-
-    Public Property SlaveAddress() As Integer
-        Get
-            Return mSlaveAddress
-        End Get
-        Set(ByVal value As Integer)
-            mSlaveAddress = value
-        End Set
-    End Property
-
-    Public Property ModbusTCPPort1() As Integer
-        Get
-            Return mModbusTCPPort1
-        End Get
-        Set(ByVal Value As Integer)
-            mModbusTCPPort1 = Value
-        End Set
-    End Property
-
-    Public Property ModbusTCPPort2() As Integer
-        Get
-            Return mModbusTCPPort2
-        End Get
-        Set(ByVal Value As Integer)
-            mModbusTCPPort2 = Value
-        End Set
-    End Property
-
-    Public Property ModbusTCPPort3() As Integer
-        Get
-            Return mModbusTCPPort3
-        End Get
-        Set(ByVal Value As Integer)
-            mModbusTCPPort3 = Value
-        End Set
-    End Property
-
-    Public Property EnableModbusTCP1() As Boolean
-        Get
-            Return mEnableModbusTCP1
-        End Get
-        Set(ByVal Value As Boolean)
-            mEnableModbusTCP1 = Value
-        End Set
-    End Property
-
-    Public Property EnableModbusTCP2() As Boolean
-        Get
-            Return mEnableModbusTCP2
-        End Get
-        Set(ByVal Value As Boolean)
-            mEnableModbusTCP2 = Value
-        End Set
-    End Property
-
-    Public Property EnableModbusTCP3() As Boolean
-        Get
-            Return mEnableModbusTCP3
-        End Get
-        Set(ByVal Value As Boolean)
-            mEnableModbusTCP3 = Value
-        End Set
-    End Property
-
-    Public Property TimeoutModbusTCP1() As Integer
-        Get
-            Return mTimeoutModbusTCP1
-        End Get
-        Set(ByVal Value As Integer)
-            mTimeoutModbusTCP1 = Value
-        End Set
-    End Property
-
-    Public Property TimeoutModbusTCP2() As Integer
-        Get
-            Return mTimeoutModbusTCP2
-        End Get
-        Set(ByVal Value As Integer)
-            mTimeoutModbusTCP2 = Value
-        End Set
-    End Property
-
-    Public Property TimeoutModbusTCP3() As Integer
-        Get
-            Return mTimeoutModbusTCP3
-        End Get
-        Set(ByVal Value As Integer)
-            mTimeoutModbusTCP3 = Value
         End Set
     End Property
 
@@ -780,12 +559,6 @@ Partial Public Class TWS
         End Get
     End Property
 
-    Public ReadOnly Property PPP() As OptionsPPP
-        Get
-            Return mPPP
-        End Get
-    End Property
-
     Public ReadOnly Property ComandiSMS() As CmdSMS
         Get
             Return mComandiSMS
@@ -831,8 +604,6 @@ Partial Public Class TWS
 
 
 #Region " Allarmi "
-
-    Public Secrets As New ArrayList
 
     'Stampa Allarmi nel database
     Public Allarmi(7, 15) As Allarme
@@ -960,42 +731,6 @@ Partial Public Class TWS
         End Set
     End Property
 
-    Public Property PortHTTP() As Integer
-        Get
-            Return mPortHTTP
-        End Get
-        Set(ByVal value As Integer)
-            mPortHTTP = value
-        End Set
-    End Property
-
-    Public Property PortFTP() As Integer
-        Get
-            Return mPortFTP
-        End Get
-        Set(ByVal value As Integer)
-            mPortFTP = value
-        End Set
-    End Property
-
-    Public Property PortIsaGraf() As Integer
-        Get
-            Return mPortIsaGraf
-        End Get
-        Set(ByVal value As Integer)
-            mPortIsaGraf = value
-        End Set
-    End Property
-
-    Public Property ProfilerFlags() As Integer
-        Get
-            Return mProfilerFlags
-        End Get
-        Set(ByVal value As Integer)
-            mProfilerFlags = value
-        End Set
-    End Property
-
     Public Property ScanRate() As Integer
         Get
             Return mScanRate
@@ -1011,15 +746,6 @@ Partial Public Class TWS
         End Get
         Set(ByVal value As Integer)
             mTimeoutTCP = value
-        End Set
-    End Property
-
-    Public Property VarTWS(ByVal var As EnumVarTWS) As Integer
-        Get
-            Return mVarTWS(var)
-        End Get
-        Set(ByVal Valore As Integer)
-            mVarTWS(var) = Valore
         End Set
     End Property
 
