@@ -48,7 +48,7 @@ Public Class frmApriDaZTWS
     ''' starts the logout, and Logout closes the status window and closes the dialog with OK only if
     ''' mIsOk was set.
     ''' </summary>
-    Private Sub ftp_CommandCompleted(ByVal sender As Object, ByVal e As CommandCompletedEventArgs) Handles mFtp.CommandCompleted
+    Private Sub ftp_CommandCompleted(ByVal sender As Object, ByVal e As Landador.FTP.CommandCompletedEventArgs) Handles mFtp.CommandCompleted
         Select Case e.Command
             Case ComandiFTP.CWD
 

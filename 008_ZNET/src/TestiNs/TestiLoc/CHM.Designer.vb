@@ -206,6 +206,10 @@ Namespace TestiNs.TestiLoc
             End Get
         End Property
 
+        Public Shared Function ConfigurazioneNonPresenteFormat(ByVal arg0 As Object) As String
+            Return String.Format(resourceCulture, ConfigurazioneNonPresente, arg0)
+        End Function
+
         Public Shared ReadOnly Property ConfInviata() As String
             Get
                 Return ResourceManager.GetString("ConfInviata", resourceCulture)
