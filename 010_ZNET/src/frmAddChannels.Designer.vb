@@ -22,13 +22,13 @@ Partial Public Class frmAddChannels
     Protected WithEvents btnAnnulla As System.Windows.Forms.Button
     Friend WithEvents lbModuli As System.Windows.Forms.ListBox
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
-    Friend WithEvents DsVar As DsVariabili
+    Friend WithEvents DsVar As DS.DsVariabili
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmAddChannels))
         Me.Panel3 = New System.Windows.Forms.Panel
         Me.btnOK = New System.Windows.Forms.Button
         Me.btnAnnulla = New System.Windows.Forms.Button
-        Me.DsVar = New DsVariabili
+        Me.DsVar = New DS.DsVariabili
         Me.lbModuli = New System.Windows.Forms.ListBox
         Me.Panel2 = New System.Windows.Forms.Panel
         Me.Panel3.SuspendLayout()

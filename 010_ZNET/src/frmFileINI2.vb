@@ -32,7 +32,7 @@ Public Class frmFileINI2
         End Set
     End Property
 
-    Public Sub Salva()
+    Public Sub Salva() Implements IChiusura.Salva
     End Sub
 
     Private Sub frm_load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

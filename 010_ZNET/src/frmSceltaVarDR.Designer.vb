@@ -18,7 +18,7 @@ Partial Class frmSceltaVarDR
     Friend WithEvents lbModuli As System.Windows.Forms.ListBox
     Protected WithEvents btnOK As System.Windows.Forms.Button
     Protected WithEvents btnAnnulla As System.Windows.Forms.Button
-    Friend WithEvents DsVar As ZNET.DsVariabili
+    Friend WithEvents DsVar As ZNET.DS.DsVariabili
     Friend WithEvents grd As C1.Win.C1TrueDBGrid.C1TrueDBGrid
 
     'Richiesto da Progettazione Windows Form
@@ -35,7 +35,7 @@ Partial Class frmSceltaVarDR
         Me.btnAnnulla = New System.Windows.Forms.Button
         Me.Panel2 = New System.Windows.Forms.Panel
         Me.grd = New C1.Win.C1TrueDBGrid.C1TrueDBGrid
-        Me.DsVar = New ZNET.DsVariabili
+        Me.DsVar = New ZNET.DS.DsVariabili
         Me.lbModuli = New System.Windows.Forms.ListBox
         Me.Panel3.SuspendLayout()
         Me.Panel2.SuspendLayout()

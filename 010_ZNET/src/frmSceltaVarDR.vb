@@ -92,7 +92,7 @@ Public Class frmSceltaVarDR
                 ' The grid row number is used directly as an index into the SceltaVar table, so
                 ' grid rows must stay in table order; sorting or filtering the grid would return
                 ' the wrong row.
-                Dim r As ZNET.DsVariabili.SceltaVarRow = DsVar.SceltaVar(grd.SelectedRows(0))
+                Dim r As ZNET.DS.DsVariabili.SceltaVarRow = DsVar.SceltaVar(grd.SelectedRows(0))
                 Return r.Index
             Else
                 Return -1
@@ -103,8 +103,8 @@ Public Class frmSceltaVarDR
     ReadOnly Property Bit() As Integer
         Get
             If grd.SelectedRows.Count > 0 Then
-                Dim r As ZNET.DsVariabili.SceltaVarRow = DsVar.SceltaVar(grd.SelectedRows(0))
-                If r.IsPlcIni Then
+                Dim r As ZNET.DS.DsVariabili.SceltaVarRow = DsVar.SceltaVar(grd.SelectedRows(0))
+                If r.Enabled Then
                     ' For bit rows, Index holds the position in Bits stored when the grid was
                     ' filled, so it indexes Bits directly.
                     Return mTWS.Moduli(lbModuli.SelectedIndex).Bits(r.Index).Bit
@@ -117,7 +117,7 @@ Public Class frmSceltaVarDR
     ReadOnly Property NomeVariabile() As String
         Get
             If grd.SelectedRows.Count > 0 Then
-                Dim r As ZNET.DsVariabili.SceltaVarRow = DsVar.SceltaVar(grd.SelectedRows(0))
+                Dim r As ZNET.DS.DsVariabili.SceltaVarRow = DsVar.SceltaVar(grd.SelectedRows(0))
                 Return r.Nome
             Else
                 Return String.Empty

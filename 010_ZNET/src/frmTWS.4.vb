@@ -443,6 +443,14 @@ Partial Public Class frmTWS
         Me.Close()
     End Sub
 
+    ''' <summary>
+    ''' Invia la configurazione al TWS come la finestra principale del programma (l'invio della
+    ''' finestra principale precedente, scarica, resta fuori dal build con essa).
+    ''' </summary>
+    Private Sub btnInviaConfig_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInviaConfig.Click
+        ZNET.modMain.FormMain.ConfigToTWS()
+    End Sub
+
     Private Sub btnHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnHelp.Click
         Config.HTMLHelp.VisualizzaTopic(TC.SelectedPage.Tag.ToString, Nothing)
     End Sub
