@@ -339,7 +339,7 @@ def read(path):
     return text.replace('\r', '')
 
 
-CLASS_RE = re.compile(r'^\s*(?:<[^>]*>\s*)?(?:(?:Partial|Public|Friend|Private|Protected|MustInherit|NotInheritable|'
+CLASS_RE = re.compile(r'^\s*(?:<[^>]*>\s*)*(?:(?:Partial|Public|Friend|Private|Protected|MustInherit|NotInheritable|'
                       r'Shadows)\s+)*Class\s+(\w+)', re.I)
 NS_RE = re.compile(r'^\s*Namespace\s+([\w.]+)', re.I)
 ENDNS_RE = re.compile(r'^\s*End\s+Namespace\b', re.I)
