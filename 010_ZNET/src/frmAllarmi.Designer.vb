@@ -1,3 +1,4 @@
+Imports ZNET.Finestre
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmAllarmi
     Inherits System.Windows.Forms.Form

@@ -24,8 +24,8 @@ Partial Public Class frmAllarmiStd
 
     Private Sub AggiornaLV()
         Dim I As Integer
-        Dim A As Allarme
-        Dim AA As AllarmeAna
+        Dim A As AllarmeDigitale
+        Dim AA As AllarmeAnalogico
         Dim Ele As ListViewItem
 
         ' Must be True while filling, otherwise the ItemCheck handlers would cancel the Checked
@@ -35,10 +35,10 @@ Partial Public Class frmAllarmiStd
         With lv.Items
             .Clear()
             For I = 0 To mTWS.AllarmiStd.Count - 1
-                A = CType(mTWS.AllarmiStd(I), Allarme)
+                A = mTWS.AllarmiStd(I)
                 Ele = New ListViewItem(A.Nome)
-                ' Any nonzero EnabledValue shows as checked.
-                Ele.Checked = Not (A.EnabledValue = 0)
+                ' The Enabled flag shows as the check mark.
+                Ele.Checked = A.Enabled
                 Ele.SubItems.Add(A.Descrizione)
                 Ele.SubItems.Add(A.NomeVar)
                 Ele.SubItems.Add(A.Bit.ToString)
@@ -51,9 +51,9 @@ Partial Public Class frmAllarmiStd
         With lvAna.Items
             .Clear()
             For I = 0 To mTWS.AllarmiAnaStd.Count - 1
-                AA = CType(mTWS.AllarmiAnaStd(I), AllarmeAna)
+                AA = mTWS.AllarmiAnaStd(I)
                 Ele = New ListViewItem(AA.Nome)
-                Ele.Checked = Not (AA.EnabledValue = 0)
+                Ele.Checked = AA.Enabled
                 Ele.SubItems.Add(AA.Descrizione)
                 Ele.SubItems.Add(AA.NomeVar)
                 Ele.SubItems.Add(AA.SogliaInf.ToString)
@@ -75,7 +75,7 @@ Partial Public Class frmAllarmiStd
         Dim i As Integer
         If lvAna.SelectedItems.Count > 0 Then
             it = lvAna.SelectedItems(0)
-            nEvento = New frmEditAllarmeAnaStd(CType(it.Tag, AllarmeAna))
+            nEvento = New frmEditAllarmeAnaStd(CType(it.Tag, AllarmeAnalogico))
             i = it.Index
             If nEvento.ShowDialog = Windows.Forms.DialogResult.OK Then
                 AggiornaLV()
@@ -88,7 +88,7 @@ Partial Public Class frmAllarmiStd
 
     Private Sub lv_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles lv.ItemCheck
         ' Any check change outside AggiornaLV is reverted, so the checkboxes only display
-        ' EnabledValue and cannot be toggled by the user.
+        ' Enabled and cannot be toggled by the user.
         If Not EnableCheck Then e.NewValue = e.CurrentValue
     End Sub
     Private Sub lvAna_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles lvAna.ItemCheck
@@ -104,10 +104,10 @@ Partial Public Class frmAllarmiStd
     End Sub
 
     Private Sub mnuCancella_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCancella.Click
-        Dim A As Allarme
+        Dim A As AllarmeDigitale
         If lv.SelectedItems.Count > 0 Then
             If MessageBox.Show(TestiNs.TestiLoc.Allarme.CancellareAllarmeSelezionato, Res.CommonRes.ZNET_Name, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
-                A = CType(lv.SelectedItems(0).Tag, Allarme)
+                A = CType(lv.SelectedItems(0).Tag, AllarmeDigitale)
 
                 ' Tag holds the same object stored in the collection, so removal by reference
                 ' finds it.
@@ -118,10 +118,10 @@ Partial Public Class frmAllarmiStd
         End If
     End Sub
     Private Sub mnuCancellaAna_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCancellaAna.Click
-        Dim AA As AllarmeAna
+        Dim AA As AllarmeAnalogico
         If lvAna.SelectedItems.Count > 0 Then
             If MessageBox.Show(TestiNs.TestiLoc.Allarme.CancellareAllarmeSelezionato, Res.CommonRes.ZNET_Name, MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
-                AA = CType(lvAna.SelectedItems(0).Tag, AllarmeAna)
+                AA = CType(lvAna.SelectedItems(0).Tag, AllarmeAnalogico)
 
                 mTWS.AllarmiAnaStd.Remove(AA)
 
@@ -154,7 +154,7 @@ Partial Public Class frmAllarmiStd
 
     Private Const MAX_ALARM As Integer = 32
     Public Sub NewAlarmAna()
-        Dim A As AllarmeAna
+        Dim A As AllarmeAnalogico
         Dim nFrm As frmEditAllarmeAnaStd
 
         ' At the limit of 32 the command silently does nothing.
@@ -162,7 +162,7 @@ Partial Public Class frmAllarmiStd
             Exit Sub
         End If
 
-        A = New AllarmeAna()
+        A = New AllarmeAnalogico()
         nFrm = New frmEditAllarmeAnaStd(A)
         ' The alarm enters the collection only on OK; a cancelled new alarm is discarded.
         If nFrm.ShowDialog() = DialogResult.OK Then
@@ -174,14 +174,14 @@ Partial Public Class frmAllarmiStd
         End If
     End Sub
     Public Sub NewAlarm()
-        Dim A As Allarme
+        Dim A As AllarmeDigitale
         Dim nFrm As frmEditAllarmeStd
 
         If mTWS.AllarmiStd.Count >= MAX_ALARM Then
             Exit Sub
         End If
 
-        A = New Allarme()
+        A = New AllarmeDigitale()
         nFrm = New frmEditAllarmeStd
         nFrm.AllarmeStd = A
         If nFrm.ShowDialog() = DialogResult.OK Then
@@ -197,7 +197,7 @@ Partial Public Class frmAllarmiStd
         If lv.SelectedItems.Count > 0 Then
             it = lv.SelectedItems(0)
             nEvento = New frmEditAllarmeStd
-            nEvento.AllarmeStd = CType(it.Tag, Allarme)
+            nEvento.AllarmeStd = CType(it.Tag, AllarmeDigitale)
             i = it.Index
             If nEvento.ShowDialog = Windows.Forms.DialogResult.OK Then
                 AggiornaLV()

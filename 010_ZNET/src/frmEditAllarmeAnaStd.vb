@@ -5,7 +5,7 @@ Public Class frmEditAllarmeAnaStd
 	''' <summary>
 	''' The alarm is changed only by Save on OK; cancelling leaves it untouched.
 	''' </summary>
-	Public Sub New(ByVal all As AllarmeAna)
+	Public Sub New(ByVal all As AllarmeAnalogico)
 		MyBase.New()
 
 		'Chiamata richiesta da Progettazione Windows Form.
@@ -19,7 +19,7 @@ Public Class frmEditAllarmeAnaStd
 
 #End Region
 
-	Private mAllarme As AllarmeAna
+	Private mAllarme As AllarmeAnalogico
 	Private EP As New ErrorProvider(Me)
 
 	Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -32,8 +32,7 @@ Public Class frmEditAllarmeAnaStd
 			txtNome.Text = .Nome
 			txtDescrizione.Text = .Descrizione
 			Me.txtNomeVar.Text = .NomeVar
-			' Any nonzero value counts as enabled.
-			chkEnabled.Checked = Not (.EnabledValue = 0)
+			chkEnabled.Checked = .Enabled
 			txtSogliaInf.Text = .SogliaInf.ToString
 			txtSogliaSup.Text = .SogliaSup.ToString
 		End With
@@ -41,7 +40,7 @@ Public Class frmEditAllarmeAnaStd
 
 	Sub Save()
 		With mAllarme
-			.EnabledSMS = chkEnabled.Checked
+			.Enabled = chkEnabled.Checked
 			.Nome = txtNome.Text
 			.Descrizione = txtDescrizione.Text
 			.NomeVar = Me.txtNomeVar.Text
@@ -73,7 +72,7 @@ Public Class frmEditAllarmeAnaStd
 		' Nothing and disables it.
 		If var IsNot Nothing AndAlso var.IsIsaGraf Then
 			Select Case var.TipoDato
-				Case Variabili.TipiDatoVar.Allarme, Variabili.TipiDatoVar.Analogica, Variabili.TipiDatoVar.Digitale, Variabili.TipiDatoVar.Intera
+				Case Variabili.TipiDatoVar.UINT, Variabili.TipiDatoVar.REAL, Variabili.TipiDatoVar.BOOL, Variabili.TipiDatoVar.INT
 					abilita = True
 				Case Else
 					abilita = False
@@ -96,7 +95,7 @@ Public Class frmEditAllarmeAnaStd
 	End Function
 
 	Private Sub btnSceltaVariabile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSceltaVariabile.Click
-		Dim sel As New frmSceltaVar(PlcTWS, True, False, True, True)
+		Dim sel As New Finestre.frmSceltaVar(PlcTWS, True, False, True)
 
 		If sel.ShowDialog = DialogResult.OK Then
 			txtNomeVar.Text = sel.VariabileSelezionata

@@ -8,18 +8,18 @@ Public Class frmEditAllarmeStd
 
 #Region " Variabili Private "
 
-    Private mAllarmeStd As Allarme
+    Private mAllarmeStd As AllarmeDigitale
     Private EP As New ErrorProvider(Me)
 
 #End Region
 
 #Region " Properties "
 
-    Public Property AllarmeStd() As Allarme
+    Public Property AllarmeStd() As AllarmeDigitale
         Get
             Return mAllarmeStd
         End Get
-        Set(ByVal Value As Allarme)
+        Set(ByVal Value As AllarmeDigitale)
             mAllarmeStd = Value
         End Set
     End Property
@@ -53,14 +53,14 @@ Public Class frmEditAllarmeStd
             Me.txtDescrizione.Text = .Descrizione
             Me.txtNomeVar.Text = .NomeVar
             Me.cmbBit.SelectedIndex = .Bit
-            Me.chkEnabled.Checked = (.EnabledValue <> 0)
+            Me.chkEnabled.Checked = .Enabled
             Me.chkNegato.Checked = .Negato
         End With
     End Sub
 
     Public Sub Save()
         With Me.mAllarmeStd
-            .EnabledSMS = Me.chkEnabled.Checked
+            .Enabled = Me.chkEnabled.Checked
             .Nome = Me.txtNome.Text
             .Descrizione = Me.txtDescrizione.Text
             .NomeVar = Me.txtNomeVar.Text
@@ -96,14 +96,14 @@ Public Class frmEditAllarmeStd
         If Not (variabile Is Nothing) AndAlso _
             variabile.IsIsaGraf AndAlso _
             (variabile.TipoDato = TipiDatoVar.INT OrElse _
-             variabile.TipoDato = TipiDatoVar.STRINGA OrElse _
-             variabile.TipoDato = TipiDatoVar.BIT OrElse _
-             variabile.TipoDato = TipiDatoVar.REALE _
+             variabile.TipoDato = TipiDatoVar.STRING OrElse _
+             variabile.TipoDato = TipiDatoVar.BOOL OrElse _
+             variabile.TipoDato = TipiDatoVar.REAL _
              ) _
         Then
             Me.chkEnabled.Enabled = True
             ' A single bit has no bit number to choose, so the combo is forced to 0 and locked.
-            If variabile.TipoDato = TipiDatoVar.BIT Then
+            If variabile.TipoDato = TipiDatoVar.BOOL Then
                 Me.cmbBit.SelectedIndex = 0
                 Me.cmbBit.Enabled = False
             Else
@@ -130,7 +130,7 @@ Public Class frmEditAllarmeStd
 #Region " Buttons "
 
     Private Sub btnSceltaVariabile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSceltaVariabile.Click
-        Dim mDialog As New frmSceltaVar(ZNET.modMain.PlcTWS, True, True, True, True)
+        Dim mDialog As New Finestre.frmSceltaVar(ZNET.modMain.PlcTWS, True, True, True)
         If mDialog.ShowDialog = DialogResult.OK Then
             Me.txtNomeVar.Text = mDialog.VariabileSelezionata
             ' Checked first, then ControlloNome runs again, so the box is cleared if the chosen

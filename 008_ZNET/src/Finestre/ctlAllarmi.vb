@@ -19,6 +19,31 @@ Public Class ctlAllarmi
         mTWS = tws
 
     End Sub
+    ''' <summary>
+    ''' The older alarm screen (frmAllarmi) places one page per send group in its designer and hands the TWS in
+    ''' through LoadData before the page loads.
+    ''' </summary>
+    Public Sub New()
+        Me.New(Nothing)
+    End Sub
+    Public Sub LoadData(ByVal tws As TWS)
+        mTWS = tws
+    End Sub
+    Private mGruppo As Integer
+    ''' <summary>
+    ''' The send group (1..8) whose alarms the page shows and edits; 0, the default, shows every alarm.
+    ''' </summary>
+    Public Property Gruppo() As Integer
+        Get
+            Return mGruppo
+        End Get
+        Set(ByVal Value As Integer)
+            mGruppo = Value
+        End Set
+    End Property
+    Private Function delGruppo(ByVal invioGruppo As Integer) As Boolean
+        Return mGruppo = 0 OrElse invioGruppo = mGruppo
+    End Function
     Private mEP As New ErrorProvider(Me)
     Private mModificato As Boolean
     Private mTWS As TWS
@@ -87,11 +112,11 @@ Public Class ctlAllarmi
         ' The grids edit clones, so changes stay local until Apply copies them back. Annulla just
         ' drops them.
         For Each a In mTWS.Telecontrollo.AllarmiDigitali
-            mAllarmiDigitali.Add(a.Clone())
+            If delGruppo(a.InvioGruppo) Then mAllarmiDigitali.Add(a.Clone())
         Next
 
         For Each a In mTWS.Telecontrollo.AllarmiAnalogici
-            mAllarmiAnalogici.Add(a.Clone())
+            If delGruppo(a.InvioGruppo) Then mAllarmiAnalogici.Add(a.Clone())
         Next
 
         toFrm()
@@ -125,14 +150,15 @@ Public Class ctlAllarmi
     End Sub
 
     ''' <summary>
-    ''' Replaces the model's alarm lists with the working lists and flags the whole TWS as modified.
+    ''' Replaces the model's alarms of the page's group (all of them when Gruppo is 0) with the working lists and
+    ''' flags the whole TWS as modified.
     ''' </summary>
     Private Sub fromFrm()
         With mTWS.Telecontrollo
-            .AllarmiDigitali.Clear()
+            .AllarmiDigitali.RemoveAll(Function(a) delGruppo(a.InvioGruppo))
             .AllarmiDigitali.AddRange(mAllarmiDigitali)
 
-            .AllarmiAnalogici.Clear()
+            .AllarmiAnalogici.RemoveAll(Function(a) delGruppo(a.InvioGruppo))
             .AllarmiAnalogici.AddRange(mAllarmiAnalogici)
         End With
         mTWS.Modificato = True
@@ -198,6 +224,7 @@ Public Class ctlAllarmi
     Private Sub btnNuovoAllarme_Click(sender As Object, e As EventArgs) Handles btnNuovoAllarme.Click
         If isTabDigitali() Then
             Dim al = New AllarmeDigitale
+            If mGruppo > 0 Then al.InvioGruppo = mGruppo
             Dim f = New frmEditAllarmeDigitale(al, mTWS)
             If f.ShowDialog = DialogResult.OK Then
                 mAllarmiDigitali.Add(al)
@@ -208,6 +235,7 @@ Public Class ctlAllarmi
             End If
         Else
             Dim al = New AllarmeAnalogico
+            If mGruppo > 0 Then al.InvioGruppo = mGruppo
             Dim f = New frmEditAllarmeAnalogico(al, mTWS)
             If f.ShowDialog = DialogResult.OK Then
                 mAllarmiAnalogici.Add(al)
