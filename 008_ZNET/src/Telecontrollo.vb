@@ -222,6 +222,7 @@ Public Class Telecontrollo
             Dim sep As String = VarLogGroup.SeparatoriCSV(gr.SeparatoreCSV).Trim("'"c)
             Dim riga As New StringBuilder("Data" & sep & "Ora")
             For Each v As VarLog In gr.Variabili
+                If Not v.Enabled Then Continue For
                 riga.Append(sep & v.Nome)
                 If Not String.IsNullOrEmpty(v.UdM) Then riga.Append(" [" & v.UdM & "]")
             Next
@@ -275,6 +276,7 @@ Public Class Telecontrollo
         sb.AppendLine("IF " & String.Join(" OR ", cond.ToArray) & " THEN")
         sb.AppendLine("    " & PREFISSO & "RigaGrp" & n & " := " & PREFISSO & "Data + " & sep & " + " & PREFISSO & "Ora;")
         For Each v As VarLog In gr.Variabili
+            If Not v.Enabled Then Continue For
             Dim valore As String = "ANY_TO_STRING(" & v.NomeVar & ")"
             If gr.SeparatoreDecimale = 0 Then valore = "REPLACE(" & valore & ", ',', 1, FIND(" & valore & ", '.'))"
             sb.AppendLine("    " & PREFISSO & "RigaGrp" & n & " := " & PREFISSO & "RigaGrp" & n & " + " & sep & " + " & valore & ";")

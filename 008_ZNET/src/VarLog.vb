@@ -5,7 +5,7 @@ Imports Landador.Configurazione
 ''' One logged variable. Its keys are stored under a prefix that the caller passes in, so "0_" gives
 ''' keys such as "0_Name".
 ''' </summary>
-Public Class VarLog
+Partial Public Class VarLog
   Private Const chNome As String = "Name"
   Private Const chDesc As String = "Desc"
   Private Const chNomeVar As String = "NameVar"
@@ -80,6 +80,7 @@ Public Class VarLog
     mUdM = ini.LeggiChiave(pre & chUdM, String.Empty)
     mIsValueOnError = ini.LeggiChiave(pre & chIsValueOnError, False)
     mValueOnError = ini.LeggiChiave(pre & chValueOnError, String.Empty)
+    mEnabled = ini.LeggiChiave(pre & chEnabled, True)
   End Sub
 
   Public Sub WriteToIni(ByVal ini As INI, ByVal pre As String)
@@ -92,6 +93,7 @@ Public Class VarLog
       ini.ScriviChiave(pre & chUdM, mUdM)
       ini.ScriviChiave(pre & chIsValueOnError, mIsValueOnError)
       ini.ScriviChiave(pre & chValueOnError, mValueOnError)
+      ini.ScriviChiave(pre & chEnabled, mEnabled)
     End If
   End Sub
 
@@ -105,6 +107,7 @@ Public Class VarLog
       .NomeVar = mNomeVar,
       .UdM = mUdM,
       .IsValueOnError = mIsValueOnError,
-      .ValueOnError = mValueOnError}
+      .ValueOnError = mValueOnError,
+      .Enabled = mEnabled}
   End Function
 End Class

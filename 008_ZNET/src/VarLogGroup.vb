@@ -6,7 +6,7 @@ Imports Landador.Configurazione
 ''' One group of logged variables, stored in its own INI section named "VarLogGroup_" plus its
 ''' index.
 ''' </summary>
-Public Class VarLogGroup
+Partial Public Class VarLogGroup
   Private Const sezVarLogGroup As String = "VarLogGroup_"
   Private Const chPeriodic As String = "Periodic"
   Private Const chTrigger As String = "Trigger"
@@ -150,6 +150,7 @@ Public Class VarLogGroup
       If (mSeparatoreCSV >= SeparatoriCSV.Length) Then
         mSeparatoreCSV = 1
       End If
+      leggiCampioni(ini)
       ' A missing count or a count of zero leaves the group with no variables.
       Dim n As Integer = ini.LeggiChiave(chNumeroVariabili, 0)
       ' The list is cleared first so that reading again replaces the entries rather than appending
@@ -185,6 +186,7 @@ Public Class VarLogGroup
       ini.ScriviChiave(chTriggerMaxSamples, mTriggerMaxSamples)
       ini.ScriviChiave(chSeparatoreDecimale, mSeparatoreDecimale)
       ini.ScriviChiave(chSeparatoreCSV, mSeparatoreCSV)
+      scriviCampioni(ini)
       ' The count and the "i_" prefixes match the loop in ReadFromIni, which reads entries 0 to
       ' n-1.
       ini.ScriviChiave(chNumeroVariabili, mVariabili.Count)

@@ -31,9 +31,10 @@ Public Class ctlGruppoVarLog
         mEnableCheck = True
         With lv.Items
             .Clear()
-            ' Expects Variabili to hold at least twenty slots.
+            ' The group's variables fill the first rows; the rest of the twenty rows are free slots, which
+            ' join the group when edited.
             For i = 0 To 19
-                vl = mVarLogGroup.Variabili(i)
+                vl = If(i < mVarLogGroup.Variabili.Count, mVarLogGroup.Variabili(i), New VarLog With {.Enabled = False})
                 li = New ListViewItem(vl.Nome)
                 li.Checked = vl.Enabled
                 li.SubItems.Add(vl.Descrizione)
@@ -54,6 +55,7 @@ Public Class ctlGruppoVarLog
         ' Index is saved before the dialog because aggiornaLV clears and rebuilds the items.
         Dim ind As Integer = li.Index
         If f.ShowDialog() = DialogResult.OK Then
+            If Not mVarLogGroup.Variabili.Contains(CType(li.Tag, VarLog)) Then mVarLogGroup.Variabili.Add(CType(li.Tag, VarLog))
             aggiornaLV()
         End If
         ' Restores the selection, which a rebuild would otherwise lose.
@@ -79,6 +81,8 @@ Public Class ctlGruppoVarLog
                 .Enabled = False
                 .UdM = String.Empty
             End With
+            ' A variable without a name leaves the group, as the group drops it when read back.
+            mVarLogGroup.Variabili.Remove(vl)
             aggiornaLV()
         End If
     End Sub

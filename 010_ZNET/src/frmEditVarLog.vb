@@ -60,9 +60,9 @@ Public Class frmEditVarLog
         ' Logging is allowed only for IsIsaGraf variables of Boolean, Word, Int or Real type.
         ' Otherwise, or when no variable is found, the box is disabled and unchecked and the unit
         ' is cleared.
-        If Not v Is Nothing AndAlso v.IsIsaGraf AndAlso (v.TipoDato = ZNET.Variabili.TipiDatoVar.TD_Boolean OrElse _
-        v.TipoDato = ZNET.Variabili.TipiDatoVar.TD_Word OrElse v.TipoDato = ZNET.Variabili.TipiDatoVar.TD_Int OrElse _
-        v.TipoDato = ZNET.Variabili.TipiDatoVar.TD_Real) Then
+        If Not v Is Nothing AndAlso v.IsIsaGraf AndAlso (v.TipoDato = ZNET.Variabili.TipiDatoVar.BOOL OrElse _
+        v.TipoDato = ZNET.Variabili.TipiDatoVar.UINT OrElse v.TipoDato = ZNET.Variabili.TipiDatoVar.INT OrElse _
+        v.TipoDato = ZNET.Variabili.TipiDatoVar.REAL) Then
             chkEnabled.Enabled = True
             txtUdM.Text = v.UdM
             Exit Sub
@@ -79,7 +79,7 @@ Public Class frmEditVarLog
     End Function
 
     Private Sub btnSceltaVariabile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSceltaVariabile.Click
-        Dim sel As New frmSceltaVar(PlcTWS, True, False, True, True)
+        Dim sel As New Finestre.frmSceltaVar(PlcTWS, True, False, True)
         If sel.ShowDialog = DialogResult.OK Then
             ' Checked is set before the name so that controlloNome, run by that name change, can
             ' still clear it for an unsupported type.

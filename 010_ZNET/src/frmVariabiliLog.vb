@@ -21,7 +21,7 @@ Public Class frmVariabiliLog
             ' Controls are found by name, so index i must match the designer suffix i + 1.
             ' Renaming any of these controls breaks the lookup.
             cBase = ControlUtils.ControlFromName(tpTrend, "GroupBox" & (i + 1))
-            Grp.Enabled = CType(ControlUtils.ControlFromName(cBase, "chkGruppo" & (i + 1)), CheckBox).Checked
+            Grp.Periodic = CType(ControlUtils.ControlFromName(cBase, "chkGruppo" & (i + 1)), CheckBox).Checked
             Grp.Trigger = CType(ControlUtils.ControlFromName(cBase, "chkTrigger" & (i + 1)), CheckBox).Checked
             ' Integer.Parse throws unless every box holds an integer, so OK() must be true first.
             ' A failure stops the loop with the earlier groups already written.
@@ -56,7 +56,7 @@ Public Class frmVariabiliLog
         For i = 0 To 3
             Grp = PlcTWS.GruppoVarLog(i)
             cBase = ControlUtils.ControlFromName(tpTrend, "GroupBox" & (i + 1))
-            CType(ControlUtils.ControlFromName(cBase, "chkGruppo" & (i + 1)), CheckBox).Checked = Grp.Enabled
+            CType(ControlUtils.ControlFromName(cBase, "chkGruppo" & (i + 1)), CheckBox).Checked = Grp.Periodic
             CType(ControlUtils.ControlFromName(cBase, "chkTrigger" & (i + 1)), CheckBox).Checked = Grp.Trigger
             CType(ControlUtils.ControlFromName(cBase, "txtNumCampioni" & (i + 1)), RegExTextBox2).Text = Grp.NumCampioni.ToString
             CType(ControlUtils.ControlFromName(cBase, "txtPeriodoCamp" & (i + 1)), RegExTextBox2).Text = Grp.PeriodoCamp.ToString
