@@ -1,0 +1,34 @@
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>
+''' The older alarm screen (frmAllarmi): one page of the program's alarm control per send group.
+''' </summary>
+Public Class AllarmiTests
+
+    <Fact>
+    Public Sub PaginaDelGruppo_MostraESalvaSoloIlSuoGruppo()
+        Ambiente.Prepara()
+        ZNET.Config.Init(False, Nothing)
+        Dim t As New ZNET.TWS(New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing))
+        ZNET.modMain.PlcTWS = t
+        t.Telecontrollo.AllarmiDigitali.Add(New ZNET.AllarmeDigitale With {.Nome = "Porta", .InvioGruppo = 3})
+        t.Telecontrollo.AllarmiDigitali.Add(New ZNET.AllarmeDigitale With {.Nome = "Pompa", .InvioGruppo = 5})
+        Using frm As New ZNET.frmAllarmi()
+            frm.Show()
+            frm.tc.SelectedIndex = 3
+            Application.DoEvents()
+            ' the program's main window, which shows the project as changed, isn't open here
+            ZNET.modMain.PlcTWS = Nothing
+            Dim f As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+            Dim pagina As ZNET.Finestre.ctlAllarmi = frm.CtlAllarmi3
+            Dim lista = DirectCast(GetType(ZNET.Finestre.ctlAllarmi).GetField("mAllarmiDigitali", f).GetValue(pagina), List(Of ZNET.AllarmeDigitale))
+            Assert.Equal({"Porta"}, lista.Select(Function(a) a.Nome).ToArray())
+
+            lista(0).Nome = "Cancello"
+            GetType(ZNET.Finestre.ctlAllarmi).GetMethod("fromFrm", f).Invoke(pagina, Nothing)
+        End Using
+        Assert.Equal({"Pompa", "Cancello"}, t.Telecontrollo.AllarmiDigitali.Select(Function(a) a.Nome).ToArray())
+    End Sub
+
+End Class
