@@ -125,7 +125,6 @@ Partial Public Class TWS
     Private mTimeoutModbusTCP3 As Integer
 
     ' Database tables
-    Private mMemoriaFlash As GestioneFlash = New GestioneFlash
     Private mNumFileAllarmiStd As Integer
     Private mContatori As ContatoreCollection = New ContatoreCollection
     Private mContascatti As ContascattiCollection = New ContascattiCollection
@@ -134,7 +133,6 @@ Partial Public Class TWS
     Private mModuli As ZNET.Moduli.Moduli = New ZNET.Moduli.Moduli(Me)
     Private mModuloRTU1 As ZNET.Moduli.Modulo
     Private mModuloMaster As ZNET.Moduli.Modulo
-    Private mVariabili As ZNET.Variabili.Variabili = New ZNET.Variabili.Variabili()
     Private mVariables As New ZNET.Variabili.Variables
     Private mAllarmiRTU As AllarmiRTU = New AllarmiRTU
     Private mGruppoVarLog(3) As VarLogGroup
@@ -185,12 +183,6 @@ Partial Public Class TWS
     Public ReadOnly Property AllarmiRTU() As AllarmiRTU
         Get
             Return mAllarmiRTU
-        End Get
-    End Property
-
-    Public ReadOnly Property Variabili() As ZNET.Variabili.Variabili
-        Get
-            Return mVariabili
         End Get
     End Property
 
@@ -368,15 +360,6 @@ Partial Public Class TWS
 
 #End Region ' -- from INI config file 
 #End Region ' Tunnel read/write 
-
-    Public Property MemoriaFlash() As TWS.GestioneFlash
-        Get
-            Return mMemoriaFlash
-        End Get
-        Set(ByVal value As TWS.GestioneFlash)
-            mMemoriaFlash = value
-        End Set
-    End Property
 
     ''' <summary>
     ''' Ritorna l'identificativo del baudrate seriale del tws 
