@@ -3602,6 +3602,9 @@ Partial Public Class TWS
         ' Targets of the older version with the tunnel (IsTWS0x).
         Z_TWS03 = 2
         Z_TWS_64 = 5
+        ' Targets of the older version that carry their own RTU modules (IsRTU).
+        Z_RTU_LIGHT = 3
+        Z_RTU_FULL = 4
     End Enum
 
 

@@ -400,13 +400,6 @@ Partial Public Class TWS
         End Set
     End Property
 
-    Public ReadOnly Property IsRTU() As Boolean
-        Get
-            ' This covers the same two targets that drv and cnx treat as carrying their own RTU
-            ' modules.
-            Return mTarget = TWS.TargetType.Z_RTU_FULL OrElse mTarget = TWS.TargetType.Z_RTU_LIGHT
-        End Get
-    End Property
 
 
     Public ReadOnly Property IsBridge() As Boolean
@@ -750,53 +743,3 @@ Partial Public Class TWS
             For Each mod_ As ZNET.Moduli.Modulo In Me.Moduli
                 str &= mod_.drv(pos)
             Next
-            'aggiunto qui per l'ordinamento delle variabili lettura
-            If str.Length > 0 Then
-                Return str & "@END" & vbCrLf
-            Else
-                Return str
-            End If
-
-
-        End Get
-    End Property
-
-    Public ReadOnly Property cnx() As String
-        Get
-            Dim Str As String = ""
-            Dim Pos As Integer = 0
-
-            ' The target test and module order match drv, so connection blocks appear in the same
-            ' order as the driver blocks.
-            If (Me.Target = TWS.TargetType.Z_RTU_FULL OrElse Me.Target = TWS.TargetType.Z_RTU_LIGHT) Then
-                Str &= Me.ModuloRTU1.cnx(Pos)
-                If (Me.Target = TWS.TargetType.Z_RTU_FULL) Then
-                    Str &= Me.ModuloRTU2.cnx(Pos)
-                End If
-            End If
-
-            For Each modulo As ZNET.Moduli.Modulo In Me.Moduli
-                Str &= modulo.cnx(Pos)
-            Next
-
-            ' The connection text is wrapped in one "@AGEC0" / "@ENDAGEC0" pair of lines only when
-            ' it is not empty. An empty result stays empty.
-            If Str.Length > 0 Then
-                Str = "@AGEC0" & vbCrLf & Str & "@ENDAGEC0" & vbCrLf
-            End If
-
-            Return Str
-        End Get
-    End Property
-
-#End Region ' Protocollo Modbus 
-
-#Region " Versioni file DAT "
-
-    ' Stato del download
-    Public StatoDownload As DownloadState
-    Public OldStatoDownload As DownloadState
-
-#End Region ' Versioni file DAT 
-
-End Class

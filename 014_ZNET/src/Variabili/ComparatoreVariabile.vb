@@ -33,59 +33,8 @@ Namespace Variabili
 	End Class
 
 
-	''' <summary>
-	''' Same order as ComparatoreVariabile without the IsInputIsaGraf step, so variables sharing a
-	''' register number are ordered by name alone.
-	''' </summary>
-	Public Class ComparatoreVariabilePLCINI
-		Implements IComparer
-
-		Private mAscendente As Boolean = True
-		Public Shared ReadOnly [Default] As New ComparatoreVariabilePLCINI()
-
-		Public Function Compare(ByVal First As Object, ByVal Second As Object) As Integer Implements IComparer.Compare
-			Dim ris As Integer
-			Dim Variabile1 As Variable = First
-			Dim Variabile2 As Variable = Second
-
-			ris = Variabile1.TipoRegistro.CompareTo(Variabile2.TipoRegistro)
-			If ris = 0 Then
-				ris = Variabile1.TipoDato.CompareTo(Variabile2.TipoDato)
-				If ris = 0 Then
-					ris = Variabile1.NumRegistro.CompareTo(Variabile2.NumRegistro)
-					If ris = 0 Then
-						ris = Variabile1.Nome.CompareTo(Variabile2.Nome)
-					End If
-				End If
-			End If
-			Compare = ris
-		End Function
-	End Class
 
 
-	Public Class ComparatoreVariabilePLCINI2
-		Implements IComparer
-
-		Private mAscendente As Boolean = True
-		Public Shared ReadOnly [Default] As New ComparatoreVariabilePLCINI2()
-
-		Public Function Compare(ByVal First As Object, ByVal Second As Object) As Integer Implements IComparer.Compare
-			Dim ris As Integer
-			Dim Variabile1 As Variable = First
-			Dim Variabile2 As Variable = Second
-
-			' Sorts by NetworkAddress first and ignores register type, so different register kinds
-			' at one address end up next to each other.
-			ris = Variabile1.NetworkAddress.CompareTo(Variabile2.NetworkAddress)
-			If ris = 0 Then
-				ris = Variabile1.TipoDato.CompareTo(Variabile2.TipoDato)
-				If ris = 0 Then
-					ris = Variabile1.Nome.CompareTo(Variabile2.Nome)
-				End If
-			End If
-			Compare = ris
-		End Function
-	End Class
 
 
 	Public Class ComparatoreVariabileStd

@@ -344,37 +344,6 @@ Namespace Variabili
 		End Property
 
 
-		Public ReadOnly Property dlo() As String
-			Get
-				If IsDLO Then
-					Dim out As String
-					out = "#B[1]%+X" 'MULTI BIT
-					' Hex padded to four digits: address 300 gives 12C, which becomes 012C.
-					out &= Hex(Me.NetworkAddress).PadLeft(4, "0"c)
-					out &= "%" & Me.Nome & "%%%" & Me.Descrizione & Res.CommonRes.ZNET_ID
-					Return out & vbNewLine
-				Else
-					Return String.Empty
-				End If
-			End Get
-		End Property
-
-		'ATTENZIONE La proprietà i viene automagicamente incrementata.
-		Public Function OPCINI(ByRef i As Integer) As String
-			Dim s As String = ""
-			If mIsOPC AndAlso mEnabled AndAlso mIsPublic Then
-				' The address is decimal padded to four digits here: 42 gives 0042.
-				s = "Variable" & i & "=Z0HREG4" & Me.mNetworkAddress.ToString.PadLeft(4, "0"c) & vbNewLine
-				s &= "NomeVar" & i & "=" & mNome & vbNewLine
-				s &= "DataLength" & i & "=4" & vbNewLine
-				s &= "Gruppo" & i & "=" & mGruppoOPC & vbNewLine
-				s &= "DataType" & i & "=Bit" & vbNewLine
-				s &= vbNewLine
-				'INCREMENTO CONTATORE POSIZIONE NEL FILE ESTERNO!!!
-				i += 1
-			End If
-			Return s
-		End Function
 
 		''' <summary>
 		''' Only Enabled is copied. Going through the property runs checkVar on the target.
@@ -441,27 +410,6 @@ Namespace Variabili
 
 	End Class
 
-	''' <summary>
-	''' Orders by NetworkAddress, then by name.
-	''' </summary>
-	Public Class ComparatoreBitPLCINI
-		Implements IComparer
-
-		Private mAscendente As Boolean = True
-		Public Shared ReadOnly [Default] As New ComparatoreBitPLCINI()
-
-		Public Function Compare(ByVal First As Object, ByVal Second As Object) As Integer Implements IComparer.Compare
-			Dim ris As Integer
-			Dim Variabile1 As VariableBit = First
-			Dim Variabile2 As VariableBit = Second
-
-			ris = Variabile1.NetworkAddress.CompareTo(Variabile2.NetworkAddress)
-			If ris = 0 Then
-				ris = Variabile1.Nome.CompareTo(Variabile2.Nome)
-			End If
-			Compare = ris
-		End Function
-	End Class
 
 	<Serializable()> _
 	Public Class VariablesBit

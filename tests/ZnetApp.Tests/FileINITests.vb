@@ -1,0 +1,25 @@
+Imports Xunit
+
+''' <summary>
+''' The older file viewers (frmFileINI, frmFileINI2) show the files the TWS writes for the device.
+''' </summary>
+Public Class FileINITests
+
+    <Fact>
+    Public Sub PLCINI_IlModemVaSullaPortaDelPPP_SulleRTUSullaTerza()
+        Ambiente.Prepara()
+        ZNET.Config.Init(False, Nothing)
+        Dim t As New ZNET.TWS(New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing))
+        ZNET.modMain.PlcTWS = t
+        t.PPP.Abilitazione = True
+        t.PPP.PortaSeriale = 2
+        Using frm As New ZNET.frmFileINI()
+            frm.Show()
+            Assert.Contains("ModemSerial=2" & vbCrLf, frm.txtPLC.Text)
+        End Using
+        t.Target = ZNET.TWS.TargetType.Z_RTU_LIGHT
+        t.ModuloRTU1 = ZNET.Config.ImpostazioniModuli.GetNewModulo(1001)
+        Assert.Contains("ModemSerial=3" & vbCrLf, t.PLCINI)
+    End Sub
+
+End Class
