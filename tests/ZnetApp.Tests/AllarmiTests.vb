@@ -31,4 +31,19 @@ Public Class AllarmiTests
         Assert.Equal({"Pompa", "Cancello"}, t.Telecontrollo.AllarmiDigitali.Select(Function(a) a.Nome).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub AllarmiPreimpostati_SenzaVariabileNonInvianoSMS()
+        Ambiente.Prepara()
+        ZNET.Config.Init(False, Nothing)
+        Dim t As New ZNET.TWS(New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing))
+        ZNET.modMain.PlcTWS = t
+        t.AllarmiStd.Add(New ZNET.AllarmeDigitale With {.Nome = "Porta", .NomeVar = "NonEsiste", .InvioSMS = True, .InvioEmail = True})
+        Using frm As New ZNET.frmAllarmiStd(t)
+            frm.Show()
+            Assert.Equal("Porta", frm.lv.Items(0).Text)
+        End Using
+        Assert.False(t.AllarmiStd(0).InvioSMS)
+        Assert.False(t.AllarmiStd(0).InvioEmail)
+    End Sub
+
 End Class
