@@ -3599,6 +3599,12 @@ Partial Public Class TWS
         TWS_T411viewCDS_EP = 27
         TWS_TMLIB = 28
         TWS_TMV2 = 29
+        ' Targets of the older version with the tunnel (IsTWS0x).
+        Z_TWS03 = 2
+        Z_TWS_64 = 5
+        ' Targets of the older version that carry their own RTU modules (IsRTU).
+        Z_RTU_LIGHT = 3
+        Z_RTU_FULL = 4
     End Enum
 
 
