@@ -21,10 +21,10 @@ Partial Class frmVariables
     Friend WithEvents tpAna As TD.SandDock.TabPage
     Friend WithEvents tpDig As TD.SandDock.TabPage
     Friend WithEvents grd As C1.Win.C1TrueDBGrid.C1TrueDBGrid
-    Friend WithEvents DsVar As ZNET.DsVariabili
+    Friend WithEvents DsVar As ZNET.DS.DsVariabili
     Friend WithEvents grdD As C1.Win.C1TrueDBGrid.C1TrueDBGrid
     Friend WithEvents grdO As C1.Win.C1TrueDBGrid.C1TrueDBGrid
-    Friend WithEvents DsVarOutput As ZNET.DsVariabili
+    Friend WithEvents DsVarOutput As ZNET.DS.DsVariabili
     Friend WithEvents sp As System.Windows.Forms.Splitter
     Friend WithEvents spD As System.Windows.Forms.Splitter
     Friend WithEvents grdDO As C1.Win.C1TrueDBGrid.C1TrueDBGrid
@@ -47,10 +47,10 @@ Partial Class frmVariables
         Me.tc = New TD.SandDock.TabControl
         Me.tpAna = New TD.SandDock.TabPage
         Me.grdO = New C1.Win.C1TrueDBGrid.C1TrueDBGrid
-        Me.DsVarOutput = New ZNET.DsVariabili
+        Me.DsVarOutput = New ZNET.DS.DsVariabili
         Me.sp = New System.Windows.Forms.Splitter
         Me.grd = New C1.Win.C1TrueDBGrid.C1TrueDBGrid
-        Me.DsVar = New ZNET.DsVariabili
+        Me.DsVar = New ZNET.DS.DsVariabili
         Me.tpDig = New TD.SandDock.TabPage
         Me.grdDO = New C1.Win.C1TrueDBGrid.C1TrueDBGrid
         Me.spD = New System.Windows.Forms.Splitter

@@ -2,6 +2,8 @@ Imports System.Data.OleDb
 Imports ZNET.GestioneNodi
 Imports ZNET.TestiNs
 Imports ZNET.TestiNs.TestiLoc
+Imports ZNET.DS
+Imports ZNET.Finestre
 
 Public Class frmVariables
     Inherits System.Windows.Forms.Form
@@ -94,7 +96,7 @@ Public Class frmVariables
             caricaTabellaDig(DsVar.VarDigital, mTWS.ModuloRTU1.Bits, "RTU1", True)
             caricaTabellaDig(DsVarOutput.VarDigital, mTWS.ModuloRTU1.Bits, "RTU1", False)
         End If
-        If mTWS.Target = TWS.TargetType.ADAM Then
+        If mTWS.Target = TWS.TargetType.Z_RTU_FULL Then
             caricaTabella(DsVar.VarTable, mTWS.ModuloRTU2.Variables, "RTU2", True)
             caricaTabella(DsVarOutput.VarTable, mTWS.ModuloRTU2.Variables, "RTU2", False)
             caricaTabellaDig(DsVar.VarDigital, mTWS.ModuloRTU2.Bits, "RTU2", True)
@@ -249,7 +251,7 @@ Public Class frmVariables
             iTbDig = 0
             iTbAnaOut = 0
             iTbDigOut = 0
-            ' Same sequence as caricaTabelle: RTU1, then RTU2 for ADAM targets, then the bus
+            ' Same sequence as caricaTabelle: RTU1, then RTU2 for Z_RTU_FULL targets, then the bus
             ' modules. One running index per table keeps each variable paired with its row.
             If mTWS.IsRTU Then
                 aggiornaTabella(DsVar.VarTable, mTWS.ModuloRTU1.Variables, True, iTbAna)
@@ -257,7 +259,7 @@ Public Class frmVariables
                 aggiornaTabellaDig(DsVar.VarDigital, mTWS.ModuloRTU1.Bits, True, iTbDig)
                 aggiornaTabellaDig(DsVarOutput.VarDigital, mTWS.ModuloRTU1.Bits, False, iTbDigOut)
             End If
-            If mTWS.Target = TWS.TargetType.ADAM Then
+            If mTWS.Target = TWS.TargetType.Z_RTU_FULL Then
                 aggiornaTabella(DsVar.VarTable, mTWS.ModuloRTU2.Variables, True, iTbAna)
                 aggiornaTabella(DsVarOutput.VarTable, mTWS.ModuloRTU2.Variables, False, iTbAnaOut)
                 aggiornaTabellaDig(DsVar.VarDigital, mTWS.ModuloRTU2.Bits, True, iTbDig)
@@ -347,7 +349,7 @@ Public Class frmVariables
                     If currCell.Columns(Colonne.OPC).Value Then
                         currCell.Columns(Colonne.IsPublic).Value = True
                         If CInt(currCell.Columns(Colonne.NA).Value) = 0 Then
-                            currCell.Columns(Colonne.NA).Value = mTWS.MemoriaFlash.GetIndexNA(TWS.TipoIndiceNA.Analogico)
+                            currCell.Columns(Colonne.NA).Value = mTWS.MemoriaFlash.GetIndexNA(TWS.TipoIndiceNA.IO)
                         End If
                     End If
                 Else
@@ -398,7 +400,7 @@ Public Class frmVariables
         ' Zero means no network address. A new analog index is taken from flash memory only when
         ' none is assigned yet.
         If c.Columns(Colonne.IsPublic).Value AndAlso CInt(c.Columns(Colonne.NA).Value) = 0 Then
-            c.Columns(Colonne.NA).Value = mTWS.MemoriaFlash.GetIndexNA(TWS.TipoIndiceNA.Analogico)
+            c.Columns(Colonne.NA).Value = mTWS.MemoriaFlash.GetIndexNA(TWS.TipoIndiceNA.IO)
         End If
         If Not CBool(c.Columns(Colonne.IsPublic).Value) AndAlso CInt(c.Columns(Colonne.NA).Value) > 0 Then
             c.Columns(Colonne.NA).Value = 0
@@ -424,7 +426,7 @@ Public Class frmVariables
         End Select
         ' Same NA rule as the analog grids, but the index is drawn from the digital pool.
         If c.Columns(ColonneDig.IsPublic).Value AndAlso CInt(c.Columns(ColonneDig.NA).Value) = 0 Then
-            c.Columns(ColonneDig.NA).Value = mTWS.MemoriaFlash.GetIndexNA(TWS.TipoIndiceNA.Digitale)
+            c.Columns(ColonneDig.NA).Value = mTWS.MemoriaFlash.GetIndexNA(TWS.TipoIndiceNA.PLC)
         End If
         If Not CBool(c.Columns(ColonneDig.IsPublic).Value) AndAlso CInt(c.Columns(ColonneDig.NA).Value) > 0 Then
             c.Columns(ColonneDig.NA).Value = 0

@@ -1,3 +1,5 @@
+Imports ZNET.DS
+
 Partial Public Class frmVariablesPLC
     Inherits System.Windows.Forms.Form
 

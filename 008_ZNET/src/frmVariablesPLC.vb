@@ -1,3 +1,6 @@
+Imports ZNET.DS
+Imports ZNET.Finestre
+
 Partial Public Class frmVariablesPLC
     Implements IChiusura
 
@@ -129,7 +132,7 @@ Partial Public Class frmVariablesPLC
                             v.Flash = .Flash
                             v.IsPublic = .IsPublic
                             v.UdM = .UdM
-                            v.TipoDato = ZNET.Variabili.TipiDatoVar.vtd_Byte
+                            v.TipoDato = ZNET.Variabili.TipiDatoVar.BOOL
                         Case DataRowState.Deleted
                             x.Add(v)
                     End Select
@@ -152,13 +155,8 @@ Partial Public Class frmVariablesPLC
                             v.Flash = .Flash
                             v.IsPublic = .IsPublic
                             v.UdM = .UdM
-                            ' Only the exact text "Long" gives vtd_SLong; any other type text is
-                            ' stored as vtd_Int.
-                            If .TipoDato = "Long" Then
-                                v.TipoDato = ZNET.Variabili.TipiDatoVar.vtd_SLong
-                            Else
-                                v.TipoDato = ZNET.Variabili.TipiDatoVar.vtd_Int
-                            End If
+                            ' The type text is the name caricaTabella wrote (TipiDatoVar.ToString).
+                            v.TipoDato = CType([Enum].Parse(GetType(ZNET.Variabili.TipiDatoVar), .TipoDato), ZNET.Variabili.TipiDatoVar)
                         Case DataRowState.Deleted
                             x.Add(v)
                     End Select
@@ -187,11 +185,7 @@ Partial Public Class frmVariablesPLC
                 varr.Flash = .Flash
                 varr.IsPublic = .IsPublic
                 varr.UdM = .UdM
-                If .TipoDato = "Long" Then
-                    varr.TipoDato = ZNET.Variabili.TipiDatoVar.vtd_SLong
-                Else
-                    varr.TipoDato = ZNET.Variabili.TipiDatoVar.vtd_Int
-                End If
+                varr.TipoDato = CType([Enum].Parse(GetType(ZNET.Variabili.TipiDatoVar), .TipoDato), ZNET.Variabili.TipiDatoVar)
                 Me.mPlcTWS.Variables.Add(varr)
             End With
         Next
@@ -212,7 +206,7 @@ Partial Public Class frmVariablesPLC
                 varr.Flash = .Flash
                 varr.IsPublic = .IsPublic
                 varr.UdM = .UdM
-                varr.TipoDato = ZNET.Variabili.TipiDatoVar.vtd_Byte
+                varr.TipoDato = ZNET.Variabili.TipiDatoVar.BOOL
                 Me.mPlcTWS.Variables.Add(varr)
             End With
         Next
@@ -271,7 +265,7 @@ Partial Public Class frmVariablesPLC
     End Sub
 
     ''' <summary>
-    ''' Flag rules for a row. Retain and Flash never stay on together. Flash takes an IN_FLASH
+    ''' Flag rules for a row. Retain and Flash never stay on together. Flash takes a Flash
     ''' index, and clearing Flash resets NA to 0. A public variable always ends up with a nonzero
     ''' NA, and OPC forces IsPublic. For example, turning Retain on for a public Flash variable
     ''' clears Flash and NA, and then a new index is taken from GetIndexNA(0).
@@ -287,7 +281,7 @@ Partial Public Class frmVariablesPLC
                 Case Colonne.Flash
                     If CBool(.Columns(Colonne.Flash).Value) Then
                         .Columns(Colonne.Retain).Value = False
-                        .Columns(Colonne.NA).Value = Me.mPlcTWS.MemoriaFlash.GetIndexNA(TWS.TipoIndiceNA.IN_FLASH)
+                        .Columns(Colonne.NA).Value = Me.mPlcTWS.MemoriaFlash.GetIndexNA(TWS.TipoIndiceNA.Flash)
                     Else
                         .Columns(Colonne.NA).Value = 0
                     End If

@@ -95,6 +95,23 @@ def ctlsmscmd_order():
     return o
 
 
+# The columns of DS.DsVariabili's VarTable and VarDigital: the program's, then the publishing columns of the older
+# variable screens (DsVariabili.Pubblicazione.vb), which the program's ctlVariables keeps hidden.
+VARTABLE = ('Modulo', 'Enabled', 'Indirizzo', 'ID', 'TipoDato', 'Nome', 'Descrizione', 'IsOPC', 'Offset', 'IsInput',
+            'Scaled', 'ISIng', 'FSIng', 'ISTec', 'FSTec', 'Retain', 'UdM', 'Lunghezza', 'InitialValue')
+VARTABLE_PUB = ('GruppoLetturaOPC', 'IsIsaGraf', 'NetworkAddress', 'IsMovicon', 'Flash', 'IsPublic')
+VARDIGITAL = ('Modulo', 'Enable', 'ID', 'Variabile', 'Indirizzo', 'Nome', 'Descrizione', 'Bit', 'IsOPC', 'Offset')
+VARDIGITAL_PUB = ('GruppoLetturaOPC', 'NetworkAddress', 'IsPublic', 'IsMovicon')
+OLDVAR_OPTS = {'Modulo': ';Locked=True', 'TipoDato': ';Locked=True', 'Variabile': ';Locked=True', 'Scaled': ';Button=True',
+               'IsOPC': ';Caption=OPC', 'IsIsaGraf': ';Caption=IsaGraf', 'IsMovicon': ';Caption=Movicon'}
+
+
+def propbag(fields, shown, opts=None):
+    """A C1TrueDBGrid layout: the shown fields in the order the code reads them by index, then the others hidden."""
+    return '|'.join(['DataField=%s%s' % (f, (opts or {}).get(f, '')) for f in shown] +
+                    ['DataField=%s;Visible=False' % f for f in fields if f not in shown])
+
+
 # Values a form or table needs that its designer/caller does not show: (part, manifest name) -> {key: text or
 # (TYPES key, text)}.
 # The ComponentOne stand-ins read these layout strings in their own plain formats (see stubs/ComponentOne).
@@ -164,6 +181,22 @@ OVERRIDES = {
     ('008_ZNET', 'ZNET.Finestre.frmSceltaVar.resources'): {'grd.PropBag': '|'.join(
         ['DataField=%s' % f for f in ('Nome', 'Descrizione', 'UdM', 'TipoDato')] +
         ['DataField=%s;Visible=False' % f for f in ('Enabled', 'Indirizzo', 'ID', 'Index')])},
+    # the older variable screens read their grids' cells by the positions of their Colonne enums; frmVariables
+    # gives the input grids the upper half of each page, the output grids the rest
+    ('008_ZNET', 'ZNET.frmVariables.resources'): dict(
+        [(k + '.Dock', ('dock', 'Top')) for k in ('grd', 'sp', 'grdD', 'spD')] +
+        [(g + '.PropBag', propbag(VARTABLE + VARTABLE_PUB, (
+            'Modulo', 'TipoDato', 'Nome', 'Descrizione', 'UdM', 'IsPublic', 'IsIsaGraf', 'NetworkAddress', 'IsOPC',
+            'GruppoLetturaOPC', 'IsMovicon', 'Scaled', 'ISIng', 'FSIng', 'ISTec', 'FSTec'), OLDVAR_OPTS)) for g in ('grd', 'grdO')] +
+        [(g + '.PropBag', propbag(VARDIGITAL + VARDIGITAL_PUB, (
+            'Modulo', 'Variabile', 'Nome', 'Descrizione', 'IsPublic', 'NetworkAddress', 'IsOPC', 'GruppoLetturaOPC',
+            'IsMovicon'), OLDVAR_OPTS)) for g in ('grdD', 'grdDO')]),
+    ('008_ZNET', 'ZNET.frmVariablesPLC.resources'): {g + '.PropBag': propbag(VARTABLE + VARTABLE_PUB, (
+        'TipoDato', 'Nome', 'Descrizione', 'UdM', 'Retain', 'IsPublic', 'Flash', 'IsOPC', 'GruppoLetturaOPC',
+        'NetworkAddress', 'IsMovicon'), OLDVAR_OPTS) for g in ('grd', 'grdD')},
+    ('008_ZNET', 'ZNET.Finestre.ctlVariables.resources'): dict(
+        [(g + '.PropBag', propbag(VARTABLE + VARTABLE_PUB, VARTABLE)) for g in ('grd', 'grdO')] +
+        [(g + '.PropBag', propbag(VARDIGITAL + VARDIGITAL_PUB, VARDIGITAL)) for g in ('grdD', 'grdDO')]),
     # the S7 grids lay out their own columns: a header column, then the fields the code names (grdVariabili in
     # the order of grdVariabiliCols)
     ('008_ZNET', 'ZNET.Finestre.ctlVariablesS7.resources'): {
@@ -1339,9 +1372,10 @@ def table_text(cls, key, nformat, callers):
 
 
 def find_tables(path):
-    """Strongly typed resource classes in a file: (class, namespaces, base name, [(key, kind)], {prop: nargs})."""
+    """Strongly typed resource classes in a file: (class, base name, [(key, kind)], {prop: nargs}); a partial
+    piece that only reads ResourceManager.GetString has the base name None (tables_of joins it to its class)."""
     t = read(path)
-    if 'ResourceManager("' not in t:
+    if 'ResourceManager("' not in t and 'ResourceManager.GetString(' not in t:
         return []
     out = []
     starts = [m for m in re.finditer(r'^\s*(?:<[^\n]*>\s*)?(?:(?:Partial|Public|Friend|Private|NotInheritable|Shadows)\s+)*'
@@ -1354,6 +1388,8 @@ def find_tables(path):
             # a nested class (ResourceNames) closes before the last properties of its table
             if out:
                 entries = out[-1][2]
+            elif re.search(r'\bPartial\b', m.group(0), re.I):
+                out.append((m.group(1), None, entries, {}))
             else:
                 continue
         else:
@@ -1373,36 +1409,42 @@ def tables_of(part, rootns, callers):
     """(manifest name, path, Layout-like entries) of every table class in a part."""
     if part in TABLE_SKIP:
         return []
-    res = []
+    res, found, pieces = [], [], {}
     for dirpath, dirs, names in os.walk(os.path.join(ROOT, part)):
         dirs[:] = [x for x in dirs if x not in ('bin', 'obj')]
         for n in sorted(names):
-            if not n.lower().endswith('.vb'):
-                continue
-            path = os.path.join(dirpath, n)
-            for cls, base, entries, fmts in find_tables(path):
-                if not entries:
-                    continue
-                lay = Layout.__new__(Layout)
-                lay.res, lay.order = {}, []
-                for key, kind_ in entries:
-                    if kind_ == 'str':
-                        if key == 'ReportDR':
-                            continue     # a report layout, not a text: left to the report stand-in
-                        lay.put(key, None, table_text(cls, key, fmts.get(key, 0), callers))
-                    elif kind_ in BLANK:
-                        typ, data = BLANK[kind_]
-                        lay.res[key] = ((typ, BYTES_MIME), data)
-                        lay.order.append(key)
-                if not lay.order:
-                    continue
-                if rootns and base.startswith(rootns + '.'):
-                    fname = base[len(rootns) + 1:]
-                elif not rootns:
-                    fname = base
-                else:
-                    fname = None
-                res.append((base + '.resources', path, fname, lay))
+            if n.lower().endswith('.vb'):
+                path = os.path.join(dirpath, n)
+                for cls, base, entries, fmts in find_tables(path):
+                    if base is None:
+                        pieces.setdefault(cls, []).append((entries, fmts))
+                    else:
+                        found.append((path, cls, base, entries, fmts))
+    for path, cls, base, entries, fmts in found:
+        for more, more_fmts in pieces.get(cls, []):
+            entries, fmts = entries + more, dict(fmts, **more_fmts)
+        if not entries:
+            continue
+        lay = Layout.__new__(Layout)
+        lay.res, lay.order = {}, []
+        for key, kind_ in entries:
+            if kind_ == 'str':
+                if key == 'ReportDR':
+                    continue     # a report layout, not a text: left to the report stand-in
+                lay.put(key, None, table_text(cls, key, fmts.get(key, 0), callers))
+            elif kind_ in BLANK:
+                typ, data = BLANK[kind_]
+                lay.res[key] = ((typ, BYTES_MIME), data)
+                lay.order.append(key)
+        if not lay.order:
+            continue
+        if rootns and base.startswith(rootns + '.'):
+            fname = base[len(rootns) + 1:]
+        elif not rootns:
+            fname = base
+        else:
+            fname = None
+        res.append((base + '.resources', path, fname, lay))
     return res
 
 # ----------------------------------------------------------------------------------------------

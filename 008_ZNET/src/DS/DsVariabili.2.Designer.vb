@@ -410,6 +410,7 @@ Partial Public Class DsVariabili
             MyBase.Columns.Add(Me.columnInitialValue)
             Me.columnLunghezza.DefaultValue = CType(0, Integer)
             Me.columnInitialValue.DefaultValue = ""
+            Me.InitClassPubblicazione()
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

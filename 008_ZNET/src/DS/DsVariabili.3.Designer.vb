@@ -315,6 +315,7 @@ Partial Public Class DsVariabili
             MyBase.Columns.Add(Me.columnIsOPC)
             Me.columnOffset = New Global.System.Data.DataColumn("Offset", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnOffset)
+            Me.InitClassPubblicazione()
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

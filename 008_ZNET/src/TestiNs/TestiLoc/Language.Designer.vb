@@ -382,7 +382,7 @@ Namespace TestiNs.TestiLoc
     '''</summary>
     <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "17.0.0.0"),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-    Public Class IntestazioniTabelle
+    Partial Public Class IntestazioniTabelle
         
         Private Shared resourceMan As Global.System.Resources.ResourceManager
         
