@@ -47,6 +47,26 @@ Public Class VariabiliTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The older PLC variables window (frmVariablesPLC) writes an edited row back with the type the row shows:
+    ''' a REAL variable whose description is edited stays REAL.
+    ''' </summary>
+    <Fact>
+    Public Sub VariabiliPLCPrecedente_RigaModificata_TieneIlTipoDato()
+        Dim t As TWS = progetto()
+        t.Variables.Add(New Variable With {.Nome = "Livello", .TipoDato = TipiDatoVar.REAL})
+        Using frm As New frmVariablesPLC(t)
+            frm.Show()
+            Application.DoEvents()
+            Dim grd As DataGridView = DirectCast(frm.Controls.Find("grd", True)(0), DataGridView)
+            DirectCast(grd.DataSource, DS.DsVariabili).VarTable(0).Descrizione = "Serbatoio"
+            frm.Modificato = True
+            frm.Salva()
+            Assert.Equal("Serbatoio", t.Variables(0).Descrizione)
+            Assert.Equal(TipiDatoVar.REAL, t.Variables(0).TipoDato)
+        End Using
+    End Sub
+
     ''' <summary>"Scelta variabile" hands back the name of the chosen row.</summary>
     <Fact>
     Public Sub SceltaVariabile_RestituisceIlNome()
