@@ -97,7 +97,7 @@ Public Class frmUSERpre
 
         'Var. di tipo bit in primis
         mNuovaVar = New Variable
-        mNuovaVar.TipoDato = TipiDatoVar.ADM_Byte
+        mNuovaVar.TipoDato = TipiDatoVar.USINT
         mNuovaVar.GruppoLetturaOPC = 1
 
         ' Loading the defaults fires the change handlers, which mark the variable as modified and
@@ -173,7 +173,7 @@ Public Class frmUSERpre
 
         With cmbTipoDato
             'Insert del tipo Boolean
-            If .Items.Count = 7 Then .Items.Insert(0, TipiDatoVar.BOOLEAN)
+            If .Items.Count = 7 Then .Items.Insert(0, TipiDatoVar.BOOL)
             .SelectedIndex = 0
             .Enabled = False
         End With
@@ -198,13 +198,13 @@ Public Class frmUSERpre
         cb = cmbTipoDato
         With cb
             .Items.Clear()
-            .Items.Add(TipiDatoVar.ADM_Byte)
-            .Items.Add(TipiDatoVar.ADM_Integer)
-            .Items.Add(TipiDatoVar.ADM_Single)
-            .Items.Add(TipiDatoVar.ADM_String)
-            .Items.Add(TipiDatoVar.Array_Byte)
-            .Items.Add(TipiDatoVar.Array_Integer)
-            .Items.Add(TipiDatoVar.Array_Single)
+            .Items.Add(TipiDatoVar.USINT)
+            .Items.Add(TipiDatoVar.INT)
+            .Items.Add(TipiDatoVar.REAL)
+            .Items.Add(TipiDatoVar.STRING)
+            .Items.Add(TipiDatoVar.ArrayByte)
+            .Items.Add(TipiDatoVar.ArrayInt)
+            .Items.Add(TipiDatoVar.ArrayFloat)
             .SelectedIndex = 0
             .Enabled = True
         End With
@@ -268,9 +268,9 @@ Public Class frmUSERpre
     Private Sub cmbTipoDato_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTipoDato.SelectedIndexChanged
         ' Array types cannot be exported to Movicon or IsaGraf, so those flags are cleared. Scalar
         ' types always have exactly one element.
-        If cmbTipoDato.SelectedItem.ToString = TipiDatoVar.Array_Byte.ToString Or _
-        cmbTipoDato.SelectedItem.ToString = TipiDatoVar.Array_Single.ToString Or _
-        cmbTipoDato.SelectedItem.ToString = TipiDatoVar.Array_Integer.ToString Then
+        If cmbTipoDato.SelectedItem.ToString = TipiDatoVar.ArrayByte.ToString Or _
+        cmbTipoDato.SelectedItem.ToString = TipiDatoVar.ArrayFloat.ToString Or _
+        cmbTipoDato.SelectedItem.ToString = TipiDatoVar.ArrayInt.ToString Then
             txtElementiArray.Enabled = True
             chkMovicon.Enabled = False
             chkMovicon.Checked = False

@@ -18,5 +18,10 @@ Namespace Variabili
         LREAL
         LINT
         ULINT
+
+        'Tipi array della versione precedente (frmUSERpre): ElementiArray elementi dello stesso tipo
+        ArrayInt
+        ArrayFloat
+        ArrayByte
     End Enum
 End Namespace

@@ -426,19 +426,6 @@ Namespace Variabili
         End Property
 
         ''' <summary>
-        ''' A count of zero or below gives an empty string.
-        ''' </summary>
-        Public ReadOnly Property ElementiArrayToString() As String
-            Get
-                If mElementiArray > 0 Then
-                    Return mElementiArray.ToString
-                Else
-                    Return ""
-                End If
-            End Get
-        End Property
-
-        ''' <summary>
         ''' Clearing OPC also clears Movicon, and setting it raises IsPlcINI, which keeps the chain
         ''' described on IsPlcINI.
         ''' </summary>
