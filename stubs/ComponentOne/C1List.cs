@@ -71,10 +71,13 @@ namespace C1.Win.C1List
             string membro = base.ValueMember.IndexOf('.') > 0 ? base.ValueMember : base.DisplayMember;
             string tabella = mSource is System.Data.DataTable ? ((System.Data.DataTable)mSource).TableName
                 : ds != null && mMember.Length == 0 && membro.IndexOf('.') > 0 ? membro.Substring(0, membro.IndexOf('.')) : null;
+            if (tabella == null && ds != null && mMember.Length > 0) tabella = mMember;
             if (tabella != null && base.ValueMember.StartsWith(tabella + ".")) base.ValueMember = base.ValueMember.Substring(tabella.Length + 1);
             if (tabella != null && base.DisplayMember.StartsWith(tabella + ".")) base.DisplayMember = base.DisplayMember.Substring(tabella.Length + 1);
             if (ds != null && mMember.Length == 0 && tabella != null && ds.Tables.Contains(tabella)) { base.DataSource = new BindingSource(mSource, tabella); return; }
-            base.DataSource = mMember.Length == 0 && mSource is System.Collections.IList ? mSource : new BindingSource(mSource, mMember);
+            // A member set before its data source (DataMember, then DataSource) waits for that source.
+            try { base.DataSource = mMember.Length == 0 && mSource is System.Collections.IList ? mSource : new BindingSource(mSource, mMember); }
+            catch (System.ArgumentException) { }
         }
         public new string ValueMember { get { return base.ValueMember; } set { base.ValueMember = value; if (mSource is System.Data.DataSet) Rebind(); } }
         public new string DisplayMember { get { return base.DisplayMember; } set { base.DisplayMember = value; if (mSource is System.Data.DataSet) Rebind(); } }

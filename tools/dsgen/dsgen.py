@@ -152,16 +152,16 @@ def main():
                     addcol(t, pm.group(1), pm.group(2))
         for m in re.finditer(r'Me\.table' + t + r'\.(\w+)Column', '\n'.join(rtxt)):
             addcol(t, m.group(1))
-    # types: also from DataSet-wide GetType of columns referenced in relations; default
-    for t in tables:
-        for c in cols[t]:
-            if (t, c) not in ctypes:
-                ctypes[(t, c)] = 'Integer' if c in ('ID',) or c.startswith('ID') else 'String'
     rels = []
     for m in REL_RE.finditer(alltext):
         rels.append((m.group(1), m.group(2), m.group(3), m.group(4), m.group(5)))
         addcol(m.group(2), m.group(3))
         addcol(m.group(4), m.group(5))
+    # types: also from DataSet-wide GetType of columns referenced in relations; default
+    for t in tables:
+        for c in cols[t]:
+            if (t, c) not in ctypes:
+                ctypes[(t, c)] = 'Integer' if c in ('ID',) or c.startswith('ID') else 'String'
     keys = {}
     for t in tables:
         txt = '\n'.join(nested.get(t + 'DataTable', Cls()).text)

@@ -98,8 +98,8 @@ Public Class frmSceltaVar
 
             For Each var As Variable In varLista
                 If var.IsOK Then
-                    If Me.mBool AndAlso var.TipoDato = TipiDatoVar.Bool Then Me.mDsVar.SceltaVar.AddSceltaVarRow(var.Enabled, var.Indirizzo, var.ID, var.TipoDato.ToString, var.Nome, var.Descrizione, var.UdM, 0)
-                    If Me.mAna AndAlso var.TipoDato <> TipiDatoVar.Bool Then Me.mDsVar.SceltaVar.AddSceltaVarRow(var.Enabled, var.Indirizzo, var.ID, var.TipoDato.ToString, var.Nome, var.Descrizione, var.UdM, 0)
+                    If Me.mBool AndAlso var.TipoDato = TipiDatoVar.Bool Then Me.mDsVar.SceltaVar.AddSceltaVarRow(var.Enabled, var.Indirizzo, var.ID, var.TipoDato.ToString, var.Nome, var.Descrizione, var.UdM, varLista.IndexOf(var))
+                    If Me.mAna AndAlso var.TipoDato <> TipiDatoVar.Bool Then Me.mDsVar.SceltaVar.AddSceltaVarRow(var.Enabled, var.Indirizzo, var.ID, var.TipoDato.ToString, var.Nome, var.Descrizione, var.UdM, varLista.IndexOf(var))
                 End If
             Next
 
@@ -108,7 +108,7 @@ Public Class frmSceltaVar
             If Me.mBool AndAlso varListaBit IsNot Nothing Then
                 For Each var As VariableBit In varListaBit
                     If var.IsOK Then
-                        Me.mDsVar.SceltaVar.AddSceltaVarRow(True, var.Indirizzo, var.ID, "Boolean", var.Nome, var.Descrizione, String.Empty, 0)
+                        Me.mDsVar.SceltaVar.AddSceltaVarRow(True, var.Indirizzo, var.ID, "Boolean", var.Nome, var.Descrizione, String.Empty, varListaBit.IndexOf(var))
 
                     End If
 

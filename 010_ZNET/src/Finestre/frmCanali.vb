@@ -204,11 +204,11 @@ Public Class frmCanali
 
         If grd.SelectedRows.Count > 0 Then
             aRow = grd.SelectedRows(0)
-            ' With no selection the editor gets -1, the same value used for a new channel.
-            lfrm = New frmEditCanale(Me.mTWS, aRow)
+            ' With no selection the editor gets no row, as for a new channel.
+            lfrm = New frmEditCanale(mTWS.DR.Tabelle, Me.mTWS, Nothing, mTWS.DR.Tabelle.Channels.FindByIDChannel(mTable(aRow).IDChannel))
         Else
             aRow = 0
-            lfrm = New frmEditCanale(Me.mTWS, -1)
+            lfrm = New frmEditCanale(mTWS.DR.Tabelle, Me.mTWS, Nothing, Nothing)
         End If
 
 
@@ -248,7 +248,7 @@ Public Class frmCanali
 
     Private Sub btnNewChannel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNewChannel.Click
 
-        Dim lfrm As frmEditCanale = New frmEditCanale(Me.mTWS, -1)
+        Dim lfrm As frmEditCanale = New frmEditCanale(mTWS.DR.Tabelle, Me.mTWS, Nothing, Nothing)
         Dim aRow As Integer = 0
         lfrm.ShowDialog()
 

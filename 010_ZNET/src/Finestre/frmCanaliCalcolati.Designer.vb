@@ -175,7 +175,7 @@ Partial Class frmCanaliCalcolati
         '
         'lblCanaliTotali
         '
-        Me.lblCanaliTotali.BackColor = System.Drawing.SystemColors.Window
+        CType(Me.lblCanaliTotali, System.Windows.Forms.Label).BackColor = System.Drawing.SystemColors.Window
         resources.ApplyResources(Me.lblCanaliTotali, "lblCanaliTotali")
         Me.lblCanaliTotali.Name = "lblCanaliTotali"
         Me.lblCanaliTotali.Style.Border3DType = Landador.Controlli.Border3DTypes.Sunken
@@ -187,7 +187,7 @@ Partial Class frmCanaliCalcolati
         '
         'lblCanaliCalcolati
         '
-        Me.lblCanaliCalcolati.BackColor = System.Drawing.SystemColors.Window
+        CType(Me.lblCanaliCalcolati, System.Windows.Forms.Label).BackColor = System.Drawing.SystemColors.Window
         resources.ApplyResources(Me.lblCanaliCalcolati, "lblCanaliCalcolati")
         Me.lblCanaliCalcolati.Name = "lblCanaliCalcolati"
         Me.lblCanaliCalcolati.Style.Border3DType = Landador.Controlli.Border3DTypes.Sunken
@@ -199,7 +199,7 @@ Partial Class frmCanaliCalcolati
         '
         'lblCanali
         '
-        Me.lblCanali.BackColor = System.Drawing.SystemColors.Window
+        CType(Me.lblCanali, System.Windows.Forms.Label).BackColor = System.Drawing.SystemColors.Window
         resources.ApplyResources(Me.lblCanali, "lblCanali")
         Me.lblCanali.Name = "lblCanali"
         Me.lblCanali.Style.Border3DType = Landador.Controlli.Border3DTypes.Sunken

@@ -162,11 +162,11 @@ Public Class frmCanaliCalcolati
 
         If Me.grd.SelectedRows.Count > 0 Then
             l = grd.SelectedRows(0)
-            frm = New frmEditCanaleCalcolato(mTWS, Me.grd.SelectedRows(0))
+            frm = New frmEditCanaleCalcolato(mTWS.DR.Tabelle, mTWS.DR.Tabelle.Channels.FindByIDChannel(mTable(Me.grd.SelectedRows(0)).IDChannel))
         Else
             l = 0
-            ' -1 opens the edit dialog for a new channel.
-            frm = New frmEditCanaleCalcolato(mTWS, -1)
+            ' No row opens the edit dialog for a new channel.
+            frm = New frmEditCanaleCalcolato(mTWS.DR.Tabelle, Nothing)
         End If
 
         frm.ShowDialog()
@@ -205,7 +205,7 @@ Public Class frmCanaliCalcolati
         Dim frm As frmEditCanaleCalcolato
         Dim l As Integer
         l = 0
-        frm = New frmEditCanaleCalcolato(mTWS, -1)
+        frm = New frmEditCanaleCalcolato(mTWS.DR.Tabelle, Nothing)
         frm.ShowDialog()
         mTWS.DR.Tabelle.AcceptChanges()
         mTable = mTWS.DR.GetChannelsView(True)

@@ -1,4 +1,4 @@
-Namespace EVLETIX.Finestre
+Namespace Global.ZNET.Finestre
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmEditCanaleCalcolato
     Inherits System.Windows.Forms.Form
@@ -47,7 +47,7 @@ Partial Class frmEditCanaleCalcolato
         Me.txtISTec = New C1.Win.C1Input.C1NumericEdit()
         Me.txtFSTec = New C1.Win.C1Input.C1NumericEdit()
         Me.gbScalamento = New System.Windows.Forms.GroupBox()
-        Me.mDS = New EVLETIX.DataRec.DataRecDS()
+        Me.mDS = New ZNET.DataRec.DataRecDS()
         Me.cmbUdM = New C1.Win.C1List.C1Combo()
         Me.bsUdM = New System.Windows.Forms.BindingSource(Me.components)
         Me.Label10 = New System.Windows.Forms.Label()
@@ -597,7 +597,7 @@ Partial Class frmEditCanaleCalcolato
     Friend WithEvents txtHigh As C1.Win.C1Input.C1NumericEdit
     Friend WithEvents txtISTec As C1.Win.C1Input.C1NumericEdit
     Friend WithEvents txtFSTec As C1.Win.C1Input.C1NumericEdit
-    Friend WithEvents mDS As EVLETIX.DataRec.DataRecDS
+    Friend WithEvents mDS As ZNET.DataRec.DataRecDS
     Friend WithEvents cmbUdM As C1.Win.C1List.C1Combo
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents pnlDigital As System.Windows.Forms.Panel

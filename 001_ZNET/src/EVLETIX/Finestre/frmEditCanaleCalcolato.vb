@@ -1,9 +1,9 @@
 Imports System.ComponentModel
-Imports EVLETIX.DataRec
+Imports ZNET.DataRec
 Imports Landador.Parser
 Imports Landador.Extensions
 
-Namespace EVLETIX.Finestre
+Namespace Global.ZNET.Finestre
 Public Class frmEditCanaleCalcolato
     Private mNuovo As Boolean = False
     Private mRow As DataRecDS.ChannelsRow
@@ -29,11 +29,10 @@ Public Class frmEditCanaleCalcolato
         Me.mDS = dataRecDS
         Me.mEval = New Evaluator(AddressOf getVariable)
         Me.mEval.AddFunctions(Landador.Parser.Functions.MathFunctions.Default)
-        Me.mEval.AddFunctions(EVLETIX.Parser.Functions.EvletixFunctions.Default)
+        Me.mEval.AddFunctions(ZNET.Parser.Functions.ZnetFunctions.Default)
         Me.mRow = row
 
-        ' A Nothing row means creating a channel, and form2Row then adds it to the table and to
-        ' Progetto.
+        ' A Nothing row means creating a channel, and form2Row then adds it to the table.
         Me.mNuovo = (row Is Nothing)
 
     End Sub
@@ -69,7 +68,7 @@ Public Class frmEditCanaleCalcolato
     Private Sub frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Icon = Res.CommonRes.IconEVLETIX
         checkValues()
-        Landador.Utils.ControlUtils.LoadComboBox(cmbTipoAllarme, EVLETIX.DataRec.Configuration.TipiAllarme)
+        Landador.Utils.ControlUtils.LoadComboBox(cmbTipoAllarme, ZNET.DataRec.Configuration.TipiAllarme)
         dw.Table = Me.mDS.Channels
         dw.RowFilter = "ISFormula = True"
         dwReali.Table = Me.mDS.Channels
@@ -204,13 +203,11 @@ Public Class frmEditCanaleCalcolato
             ' the row again.
             mNuovo = False
             mDS.Channels.AddChannelsRow(mRow)
-            Progetto.AddChannel(mRow)
         End If
     End Sub
     Private Function isOK() As Boolean
-        ' OK is allowed only with a name, a non-empty valid expression and the project
-        ' disconnected.
-        Return Me.txtNome.Text.Length > 0 AndAlso mEval.IsValid(Me.txtEspressione.Text) AndAlso Me.txtEspressione.Text.Length > 0 AndAlso Progetto.Stato = StatoEnum.Disconnesso
+        ' OK is allowed only with a name and a non-empty valid expression.
+        Return Me.txtNome.Text.Length > 0 AndAlso mEval.IsValid(Me.txtEspressione.Text) AndAlso Me.txtEspressione.Text.Length > 0
     End Function
     Private Sub frmEditCanale_Closing(ByVal sender As System.Object, ByVal e As CancelEventArgs) Handles Me.Closing
         ' Closing also fires after OK, when form2Row has already written the row. Reloading the
@@ -388,7 +385,7 @@ Public Class frmEditCanaleCalcolato
             Dim selStart As Integer = Me.txtEspressione.SelectionStart
             Me.txtEspressione.Text = Me.txtEspressione.Text.Insert(selStart, frm.Funzione)
             Select Case frm.Tipo
-                Case frmAddFunzione.TipoFunzione.digitale, frmAddFunzione.TipoFunzione.funzione
+                Case frmAddFunzione.TipoFunzione.digitale, frmAddFunzione.TipoFunzione.aritmetica
                     Me.txtEspressione.SelectionStart = selStart + frm.Funzione.Length
                 Case frmAddFunzione.TipoFunzione.analogica
                     ' For analog functions the cursor goes one character before the end of the

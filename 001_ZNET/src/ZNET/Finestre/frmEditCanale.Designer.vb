@@ -1,4 +1,4 @@
-Namespace ZNET.Finestre
+Namespace Global.ZNET.Finestre
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmEditCanale
     Inherits System.Windows.Forms.Form

@@ -7,7 +7,7 @@ Imports Landador.Utils.ControlUtils
 Imports ZNET.Modbus
 Imports ZNET.Variabili
 
-Namespace ZNET.Finestre
+Namespace Global.ZNET.Finestre
 ''' <summary>
 ''' Dialog that edits one ChannelsRow. Passing Nothing as the row makes it create a new channel on
 ''' load.
@@ -414,21 +414,18 @@ Public Class frmEditCanale
         If mNuovo Then
             mNuovo = False
             Me.mDS.Channels.AddChannelsRow(mRow)
-            Progetto.AddChannel(mRow)
         End If
     End Sub
 
     ''' <summary>
-    ''' Slave number and address come only from the row or a variable selection. OK also stays
-    ''' disabled while the project is not disconnected.
+    ''' Slave number and address come only from the row or a variable selection.
     ''' </summary>
     Private Function isOK() As Boolean
         Dim res As Boolean
 
         res = (txtNome.Text.Length > 0 AndAlso _
                lblNumeroSlave.Text.Length > 0 AndAlso _
-               lblIndirizzo.Text.Length > 0 AndAlso _
-               Progetto.Stato = StatoEnum.Disconnesso)
+               lblIndirizzo.Text.Length > 0)
         Return res
     End Function
 
@@ -503,7 +500,7 @@ Public Class frmEditCanale
     ''' </summary>
     Private Sub btnSelezionaVariabile_Click(sender As Object, e As EventArgs) Handles btnSelezionaVariabile.Click
         If mTWS.IsZNET Then
-            Dim frm As New frmSceltaVar(mTWS, True)
+            Dim frm As New frmSceltaVar(mTWS, True, True, False)
             If frm.ShowDialog() = DialogResult.OK Then
 
                 Dim modulo As Moduli.Modulo = Nothing
@@ -549,8 +546,8 @@ Public Class frmEditCanale
                     lblIndirizzo.Text = v.Offset.ToString()
 
                     ' Boolean variables map to output coils and the rest to output registers.
-                    ' Scaled variables use typeSingleCoeff whatever their own type.
-                    If v.TipoDato = TipiDatoVar.typeBool Then
+                    ' Scaled variables take the numeric (REAL) data type whatever their own type.
+                    If v.TipoDato = TipiDatoVar.BOOL Then
                         lblRegisterType.Text = mDS.RegisterType.FindByIDRegisterType(TipoVariabiliModbus.modbusOutputCoil).Name
                         lblRegisterType.Tag = TipoVariabiliModbus.modbusOutputCoil
                     Else
@@ -559,8 +556,8 @@ Public Class frmEditCanale
                     End If
 
                     If v.Scaled Then
-                        lblDataType.Text = mDS.DataType.FindByIDDataType(TipiDatoVar.typeSingleCoeff).Name
-                        lblDataType.Tag = TipiDatoVar.typeSingleCoeff
+                        lblDataType.Text = mDS.DataType.FindByIDDataType(DataRecDS.DataTypeEnum.numerico).Name
+                        lblDataType.Tag = DataRecDS.DataTypeEnum.numerico
                     Else
                         lblDataType.Text = mDS.DataType.FindByIDDataType(v.TipoDato).Name
                         lblDataType.Tag = v.TipoDato
@@ -591,8 +588,8 @@ Public Class frmEditCanale
 
                     lblRegisterType.Text = mDS.RegisterType.FindByIDRegisterType(TipoVariabiliModbus.modbusOutputCoil).Name
                     lblRegisterType.Tag = TipoVariabiliModbus.modbusOutputCoil
-                    lblDataType.Text = mDS.DataType.FindByIDDataType(TipiDatoVar.typeBool).Name
-                    lblDataType.Tag = TipiDatoVar.typeBool
+                    lblDataType.Text = mDS.DataType.FindByIDDataType(DataRecDS.DataTypeEnum.digitale).Name
+                    lblDataType.Tag = DataRecDS.DataTypeEnum.digitale
 
                 End If
                 abilitazioneControlli()
@@ -605,7 +602,7 @@ Public Class frmEditCanale
         Else    ' mTWS.IsZNET = False
             ' Here IndiceModulo indexes mTWS.Moduli directly. Slave, address and register type
             ' come from the variable.
-            Dim frm As New frmSceltaVar(mTWS, True)
+            Dim frm As New frmSceltaVar(mTWS, True, True, False)
             If frm.ShowDialog() = DialogResult.OK Then
                 lblModuleNumber.Text = mTWS.Moduli(frm.IndiceModulo).ToString
                 lblModuleNumber.Tag = frm.IndiceModulo
@@ -649,8 +646,8 @@ Public Class frmEditCanale
 
                     lblRegisterType.Text = mDS.RegisterType.FindByIDRegisterType(vb.Variabile.TipoRegistro).Name
                     lblRegisterType.Tag = vb.Variabile.TipoRegistro
-                    lblDataType.Text = mDS.DataType.FindByIDDataType(TipiDatoVar.typeBool).Name
-                    lblDataType.Tag = TipiDatoVar.typeBool
+                    lblDataType.Text = mDS.DataType.FindByIDDataType(DataRecDS.DataTypeEnum.digitale).Name
+                    lblDataType.Tag = DataRecDS.DataTypeEnum.digitale
 
                 End If
                 abilitazioneControlli()

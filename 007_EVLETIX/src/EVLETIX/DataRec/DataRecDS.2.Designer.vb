@@ -84,6 +84,8 @@ Partial Public Class DataRecDS
             MyBase.Columns.Add(Me.columnDataCalibrazione)
             Me.columnToDatabase = New Global.System.Data.DataColumn("ToDatabase", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnToDatabase)
+            Me.columnIDConnection = New Global.System.Data.DataColumn("IDConnection", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnIDConnection)
             Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnIDChannel}, true))
             Me.Constraints.Add(New Global.System.Data.UniqueConstraint("DataRecDSKey1", New Global.System.Data.DataColumn() {Me.columnName}, false))
             Me.columnIDChannel.AutoIncrement = true

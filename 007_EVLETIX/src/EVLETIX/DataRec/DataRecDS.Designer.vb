@@ -30,6 +30,8 @@ Partial Public Class DataRecDS
     
     Private tableChannelCalib As ChannelCalibDataTable
     
+    Private tableConnection As ConnectionDataTable
+    
     Private relationDataType_Channels As Global.System.Data.DataRelation
     
     Private relationChannelsRegisterType As Global.System.Data.DataRelation
@@ -43,6 +45,8 @@ Partial Public Class DataRecDS
     Private relationCalib_ChannelCalib As Global.System.Data.DataRelation
     
     Private relationChannels_ChannelCalib As Global.System.Data.DataRelation
+    
+    Private relationConnection_Channels As Global.System.Data.DataRelation
     
     Private _schemaSerializationMode As Global.System.Data.SchemaSerializationMode = Global.System.Data.SchemaSerializationMode.IncludeSchema
     
@@ -96,6 +100,9 @@ Partial Public Class DataRecDS
             End If
             If (Not (ds.Tables("ChannelCalib")) Is Nothing) Then
                 MyBase.Tables.Add(New ChannelCalibDataTable(ds.Tables("ChannelCalib")))
+            End If
+            If (Not (ds.Tables("Connection")) Is Nothing) Then
+                MyBase.Tables.Add(New ConnectionDataTable(ds.Tables("Connection")))
             End If
             Me.DataSetName = ds.DataSetName
             Me.Prefix = ds.Prefix
@@ -285,6 +292,9 @@ Partial Public Class DataRecDS
             If (Not (ds.Tables("ChannelCalib")) Is Nothing) Then
                 MyBase.Tables.Add(New ChannelCalibDataTable(ds.Tables("ChannelCalib")))
             End If
+            If (Not (ds.Tables("Connection")) Is Nothing) Then
+                MyBase.Tables.Add(New ConnectionDataTable(ds.Tables("Connection")))
+            End If
             Me.DataSetName = ds.DataSetName
             Me.Prefix = ds.Prefix
             Me.Namespace = ds.Namespace
@@ -365,6 +375,12 @@ Partial Public Class DataRecDS
                 Me.tableChannelCalib.InitVars
             End If
         End If
+        Me.tableConnection = CType(MyBase.Tables("Connection"),ConnectionDataTable)
+        If (initTable = true) Then
+            If (Not (Me.tableConnection) Is Nothing) Then
+                Me.tableConnection.InitVars
+            End If
+        End If
         Me.relationDataType_Channels = Me.Relations("DataType_Channels")
         Me.relationChannelsRegisterType = Me.Relations("ChannelsRegisterType")
         Me.relationUdM_Channels = Me.Relations("UdM_Channels")
@@ -372,6 +388,7 @@ Partial Public Class DataRecDS
         Me.relationChannelsChannelPage = Me.Relations("ChannelsChannelPage")
         Me.relationCalib_ChannelCalib = Me.Relations("Calib_ChannelCalib")
         Me.relationChannels_ChannelCalib = Me.Relations("Channels_ChannelCalib")
+        Me.relationConnection_Channels = Me.Relations("Connection_Channels")
     End Sub
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
@@ -399,6 +416,8 @@ Partial Public Class DataRecDS
         MyBase.Tables.Add(Me.tableCalib)
         Me.tableChannelCalib = New ChannelCalibDataTable()
         MyBase.Tables.Add(Me.tableChannelCalib)
+        Me.tableConnection = New ConnectionDataTable()
+        MyBase.Tables.Add(Me.tableConnection)
         Dim fkc As Global.System.Data.ForeignKeyConstraint
         fkc = New Global.System.Data.ForeignKeyConstraint("DataType_Channels", New Global.System.Data.DataColumn() {Me.tableDataType.IDDataTypeColumn}, New Global.System.Data.DataColumn() {Me.tableChannels.IDDataTypeColumn})
         Me.tableChannels.Constraints.Add(fkc)
@@ -439,6 +458,8 @@ Partial Public Class DataRecDS
         Me.Relations.Add(Me.relationCalib_ChannelCalib)
         Me.relationChannels_ChannelCalib = New Global.System.Data.DataRelation("Channels_ChannelCalib", New Global.System.Data.DataColumn() {Me.tableChannels.IDChannelColumn}, New Global.System.Data.DataColumn() {Me.tableChannelCalib.IDChannelColumn}, false)
         Me.Relations.Add(Me.relationChannels_ChannelCalib)
+        Me.relationConnection_Channels = New Global.System.Data.DataRelation("Connection_Channels", New Global.System.Data.DataColumn() {Me.tableConnection.IDConnectionColumn}, New Global.System.Data.DataColumn() {Me.tableChannels.IDConnectionColumn}, false)
+        Me.Relations.Add(Me.relationConnection_Channels)
     End Sub
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

@@ -8,8 +8,18 @@ Partial Public Class DataRecDS
     Inherits Global.System.Data.DataSet
 
 
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+    Public ReadOnly Property Connection() As ConnectionDataTable
+        Get
+            Return Me.tableConnection
+        End Get
+    End Property
+
+    Public Delegate Sub ConnectionRowChangeEventHandler(ByVal sender As Object, ByVal e As ConnectionRowChangeEvent)
+
     Partial Public Class ChannelsDataTable
 
+        Private columnIDConnection As Global.System.Data.DataColumn
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
         Public ReadOnly Property IDChannelColumn() As Global.System.Data.DataColumn
             Get
@@ -239,6 +249,12 @@ Partial Public Class DataRecDS
             End Get
         End Property
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property IDConnectionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnIDConnection
+            End Get
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
         Public ReadOnly Property Count() As Integer
             Get
                 Return Me.Rows.Count
@@ -255,9 +271,9 @@ Partial Public Class DataRecDS
             Me.Rows.Add(row)
         End Sub
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
-        Public Overloads Function AddChannelsRow(ByVal IDChannel As Integer, ByVal Name As String, ByVal Description As String, ByVal SlaveNumber As Short, ByVal Address As Short, ByVal Bit As Short, ByVal Enabled As Boolean, ByVal IDDataType As Integer, ByVal IDUdM As Integer, ByVal ISIng As Double, ByVal ISTec As Double, ByVal FSIng As Double, ByVal FSTec As Double, ByVal ISFormula As Boolean, ByVal Formula As String, ByVal IDRegisterType As Integer, ByVal ModuleNumber As Integer, ByVal VariableNumber As Integer, ByVal Decimals As Integer, ByVal Color As Integer, ByVal AlarmEnabled As Boolean, ByVal Inverted As Boolean, ByVal HighHigh As Double, ByVal High As Double, ByVal Low As Double, ByVal LowLow As Double, ByVal OutputChannel As String, ByVal OutputDelay As Integer, ByVal OutputRetain As Boolean, ByVal OutputEnable As Boolean, ByVal OutputAlarmType As Integer, ByVal SwapWord As Boolean, ByVal CalibM As Double, ByVal CalibQ As Double, ByVal BloccoMax As Integer, ByVal Tag As String, ByVal DataCalibrazione As Date, ByVal ToDatabase As Boolean) As ChannelsRow
+        Public Overloads Function AddChannelsRow(ByVal IDChannel As Integer, ByVal Name As String, ByVal Description As String, ByVal SlaveNumber As Short, ByVal Address As Short, ByVal Bit As Short, ByVal Enabled As Boolean, ByVal IDDataType As Integer, ByVal IDUdM As Integer, ByVal ISIng As Double, ByVal ISTec As Double, ByVal FSIng As Double, ByVal FSTec As Double, ByVal ISFormula As Boolean, ByVal Formula As String, ByVal IDRegisterType As Integer, ByVal ModuleNumber As Integer, ByVal VariableNumber As Integer, ByVal Decimals As Integer, ByVal Color As Integer, ByVal AlarmEnabled As Boolean, ByVal Inverted As Boolean, ByVal HighHigh As Double, ByVal High As Double, ByVal Low As Double, ByVal LowLow As Double, ByVal OutputChannel As String, ByVal OutputDelay As Integer, ByVal OutputRetain As Boolean, ByVal OutputEnable As Boolean, ByVal OutputAlarmType As Integer, ByVal SwapWord As Boolean, ByVal CalibM As Double, ByVal CalibQ As Double, ByVal BloccoMax As Integer, ByVal Tag As String, ByVal DataCalibrazione As Date, ByVal ToDatabase As Boolean, ByVal IDConnection As Integer) As ChannelsRow
             Dim rowChannelsRow As ChannelsRow = CType(Me.NewRow,ChannelsRow)
-            Dim columnValuesArray() As Object = New Object() {IDChannel, Name, Description, SlaveNumber, Address, Bit, Enabled, IDDataType, IDUdM, ISIng, ISTec, FSIng, FSTec, ISFormula, Formula, IDRegisterType, ModuleNumber, VariableNumber, Decimals, Color, AlarmEnabled, Inverted, HighHigh, High, Low, LowLow, OutputChannel, OutputDelay, OutputRetain, OutputEnable, OutputAlarmType, SwapWord, CalibM, CalibQ, BloccoMax, Tag, DataCalibrazione, ToDatabase}
+            Dim columnValuesArray() As Object = New Object() {IDChannel, Name, Description, SlaveNumber, Address, Bit, Enabled, IDDataType, IDUdM, ISIng, ISTec, FSIng, FSTec, ISFormula, Formula, IDRegisterType, ModuleNumber, VariableNumber, Decimals, Color, AlarmEnabled, Inverted, HighHigh, High, Low, LowLow, OutputChannel, OutputDelay, OutputRetain, OutputEnable, OutputAlarmType, SwapWord, CalibM, CalibQ, BloccoMax, Tag, DataCalibrazione, ToDatabase, IDConnection}
             rowChannelsRow.ItemArray = columnValuesArray
             Me.Rows.Add(rowChannelsRow)
             Return rowChannelsRow
@@ -316,6 +332,7 @@ Partial Public Class DataRecDS
             Me.columnTag = MyBase.Columns("Tag")
             Me.columnDataCalibrazione = MyBase.Columns("DataCalibrazione")
             Me.columnToDatabase = MyBase.Columns("ToDatabase")
+            Me.columnIDConnection = MyBase.Columns("IDConnection")
         End Sub
     End Class
 
@@ -808,6 +825,27 @@ Partial Public Class DataRecDS
             Me(Me.tableChannels.ToDatabaseColumn) = Global.System.Convert.DBNull
         End Sub
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Property IDConnection() As Integer
+            Get
+                Try
+                    Return CType(Me(Me.tableChannels.IDConnectionColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'IDConnection' in table 'Channels' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableChannels.IDConnectionColumn) = value
+            End Set
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDConnectionNull() As Boolean
+            Return Me.IsNull(Me.tableChannels.IDConnectionColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDConnectionNull()
+            Me(Me.tableChannels.IDConnectionColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
         Public Property DataTypeRow() As DataTypeRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("DataType_Channels")),DataTypeRow)
@@ -850,6 +888,15 @@ Partial Public Class DataRecDS
                 Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("Channels_ChannelCalib")),ChannelCalibRow())
             End If
         End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Property ConnectionRow() As ConnectionRow
+            Get
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("Connection_Channels")),ConnectionRow)
+            End Get
+            Set
+                Me.SetParentRow(value, Me.Table.ParentRelations("Connection_Channels"))
+            End Set
+        End Property
     End Class
 
     Partial Public Class ChannelsRowChangeEvent
@@ -1615,6 +1662,182 @@ Partial Public Class DataRecDS
     End Class
 
     Partial Public Class ChannelCalibRowChangeEvent
+    End Class
+
+    Partial Public Class ConnectionDataTable
+        Inherits Global.System.Data.TypedTableBase(Of ConnectionRow)
+
+        Private columnIDConnection As Global.System.Data.DataColumn
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "Connection"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then Me.CaseSensitive = table.CaseSensitive
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then Me.Locale = table.Locale
+            If (table.Namespace <> table.DataSet.Namespace) Then Me.Namespace = table.Namespace
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property IDConnectionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnIDConnection
+            End Get
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As ConnectionRow
+            Get
+                Return CType(Me.Rows(index),ConnectionRow)
+            End Get
+        End Property
+        Public Event ConnectionRowChanging As ConnectionRowChangeEventHandler
+        Public Event ConnectionRowChanged As ConnectionRowChangeEventHandler
+        Public Event ConnectionRowDeleting As ConnectionRowChangeEventHandler
+        Public Event ConnectionRowDeleted As ConnectionRowChangeEventHandler
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Overloads Sub AddConnectionRow(ByVal row As ConnectionRow)
+            Me.Rows.Add(row)
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function FindByIDConnection(ByVal IDConnection As Integer) As ConnectionRow
+            Return CType(Me.Rows.Find(New Object() {IDConnection}),ConnectionRow)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As ConnectionDataTable = CType(MyBase.Clone,ConnectionDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New ConnectionDataTable()
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Friend Sub InitVars()
+            Me.columnIDConnection = MyBase.Columns("IDConnection")
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Private Sub InitClass()
+            Me.columnIDConnection = New Global.System.Data.DataColumn("IDConnection", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnIDConnection)
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnIDConnection}, true))
+            Me.columnIDConnection.AllowDBNull = false
+            Me.columnIDConnection.Unique = true
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function NewConnectionRow() As ConnectionRow
+            Return CType(Me.NewRow,ConnectionRow)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New ConnectionRow(builder)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(ConnectionRow)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent ConnectionRowChanged(Me, New ConnectionRowChangeEvent(CType(e.Row,ConnectionRow), e.Action))
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent ConnectionRowChanging(Me, New ConnectionRowChangeEvent(CType(e.Row,ConnectionRow), e.Action))
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent ConnectionRowDeleted(Me, New ConnectionRowChangeEvent(CType(e.Row,ConnectionRow), e.Action))
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent ConnectionRowDeleting(Me, New ConnectionRowChangeEvent(CType(e.Row,ConnectionRow), e.Action))
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub RemoveConnectionRow(ByVal row As ConnectionRow)
+            Me.Rows.Remove(row)
+        End Sub
+    End Class
+
+    Partial Public Class ConnectionRow
+        Inherits Global.System.Data.DataRow
+
+        Private tableConnection As ConnectionDataTable
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableConnection = CType(Me.Table,ConnectionDataTable)
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Property IDConnection() As Integer
+            Get
+                Try
+                    Return CType(Me(Me.tableConnection.IDConnectionColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'IDConnection' in table 'Connection' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableConnection.IDConnectionColumn) = value
+            End Set
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function IsIDConnectionNull() As Boolean
+            Return Me.IsNull(Me.tableConnection.IDConnectionColumn)
+        End Function
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub SetIDConnectionNull()
+            Me(Me.tableConnection.IDConnectionColumn) = Global.System.Convert.DBNull
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Function GetChannelsRows() As ChannelsRow()
+            If (Me.Table.ChildRelations("Connection_Channels") Is Nothing) Then
+                Return New ChannelsRow(-1) {}
+            Else
+                Return CType(MyBase.GetChildRows(Me.Table.ChildRelations("Connection_Channels")),ChannelsRow())
+            End If
+        End Function
+    End Class
+
+    Partial Public Class ConnectionRowChangeEvent
+        Inherits Global.System.EventArgs
+        Private eventRow As ConnectionRow
+        Private eventAction As Global.System.Data.DataRowAction
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public Sub New(ByVal row As ConnectionRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property Row() As ConnectionRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")> _
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
     End Class
 
 End Class

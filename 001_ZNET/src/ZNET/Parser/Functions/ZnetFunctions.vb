@@ -6,7 +6,7 @@ Imports ZNET.DataRec
 Imports ZNET.Costanti
 Imports Landador.Extensions
 
-Namespace ZNET.Parser.Functions
+Namespace Global.ZNET.Parser.Functions
     Public Class ZnetFunctions
 
         Private Shared mDefault As New ZnetFunctions

@@ -1,0 +1,50 @@
+Imports System.Reflection
+Imports Xunit
+Imports ZNET.DataRec
+
+''' <summary>
+''' The data recorder's channel pages of the older main window (frmCanali, frmCanaliCalcolati) and the
+''' channel editors they open on the TWS's DataRecorder tables.
+''' </summary>
+Public Class CanaliDRTests
+
+    Private Shared Function membro(Of T)(ByVal frm As Object, ByVal nome As String) As T
+        Dim f As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim p As PropertyInfo = frm.GetType.GetProperty(nome, f)
+        If p IsNot Nothing Then Return DirectCast(p.GetValue(frm), T)
+        Return DirectCast(frm.GetType.GetField(nome, f).GetValue(frm), T)
+    End Function
+
+    <Fact>
+    Public Sub CanaleCalcolato_NuovaFormula_EntraNeiCanaliCalcolatiConIlTipoScelto()
+        Ambiente.Prepara()
+        Dim t As New ZNET.TWS(New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing))
+        Dim ds As DataRecDS = t.DR.Tabelle
+        Using frm As New ZNET.Finestre.frmEditCanaleCalcolato(ds, Nothing)
+            frm.Show()
+            Dim ok As Button = membro(Of Button)(frm, "btnOK")
+            membro(Of TextBox)(frm, "txtEspressione").Text = "2 * (3 + 1)"
+            Assert.False(ok.Enabled)
+            membro(Of Landador.Controlli.RegExTextBox2)(frm, "txtNome").Text = "Somma"
+            Assert.True(ok.Enabled)
+            ok.PerformClick()
+        End Using
+        Dim r As DataRecDS.ChannelsRow = ds.Channels(0)
+        Assert.True(r.ISFormula)
+        Assert.Equal("2 * (3 + 1)", r.Formula)
+        Assert.Equal("REAL", r.DataTypeRow.Name)
+        Assert.Equal(1, t.DR.GetChannelsView(True).Count)
+
+        Using frm As New ZNET.Finestre.frmEditCanaleCalcolato(ds, r)
+            frm.Show()
+            membro(Of TextBox)(frm, "txtEspressione").Text = "2 *"
+            Assert.False(membro(Of Button)(frm, "btnOK").Enabled)
+            membro(Of TextBox)(frm, "txtEspressione").Text = "1"
+            membro(Of RadioButton)(frm, "rbDigital").Checked = True
+            membro(Of Button)(frm, "btnOK").PerformClick()
+        End Using
+        Assert.Equal("DIGIT", r.DataTypeRow.Name)
+        Assert.Equal(1, ds.Channels.Count)
+    End Sub
+
+End Class
