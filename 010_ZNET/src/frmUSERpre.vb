@@ -461,8 +461,8 @@ Public Class frmUSERpre
                 End If
             Next
             ' The variables window is closed only when at least one TWS variable was moved to the
-            ' new address.
-            If cambiato Then FormMain.ChiudiFinestraVariabili()
+            ' new address. It is a child of the older main window that opens this form (MdiParent).
+            If cambiato Then CObj(MdiParent).ChiudiFinestraVariabili()
         End If
         ' OK ora posso cambiarlo
         mModulo.Indirizzo = Integer.Parse(txtIndirizzoModulo.Text)

@@ -806,7 +806,7 @@ class Layout:
                 else:
                     right += w + 4
             else:
-                h = min(max(h, 60), 220)
+                h = min(max(h, 60), 480)
                 self.set(c, 'Size', 'size', '%d, %d' % (max(w, 100), h))
                 if side == 'Top':
                     top += h + 4
