@@ -69,9 +69,10 @@ TABELLE = {
     'TargetTypeTWS4': [(6, 'Z-TWS4'), (14, 'Z-TWS4-2'), (17, 'Z-TWS4-RT'), (8, 'Z-PASS2S'), (13, 'Z-PASS2S-1'), (15, 'Z-PASS2S-2'),
                        (18, 'Z-PASS2S-RT'), (16, 'R-PASS-S'), (10, 'Z-MINIRTU'), (11, 'Z-TWS11'), (9, 'S6001')],
     'TargetTypeTWS5': [(7, 'Z-TWS5')],
-    # Straton targets store the zone as the text of its number (the default is "24"), as TimeZone2 numbers it
+    # Straton targets store the zone as the text of its number in this list (the default is "24")
     'TimeZone': [(str(i), 'UTC%+d' % h if h else 'UTC') for i, h in enumerate(range(-12, 15))],
-    'TimeZone2': [(i, 'UTC%+d' % h if h else 'UTC') for i, h in enumerate(range(-12, 15))],
+    # the Z-MINIRTU stores the GMT offset itself (StratonProperties: "#27 - Time Zone - GMT offset", default "1")
+    'TimeZone2': [(h, 'UTC%+d' % h if h else 'UTC') for h in range(-12, 15)],
     'Modem': [(0, 'GSM'), (1, 'GPRS'), (2, 'UMTS'), (3, 'LTE')],
     'SampleSpeed': [(0, 'Normale'), (1, 'Veloce')],
     'Z4AI_Tipo': [(0, '0..10 V', '0', '10000'), (1, '0..20 mA', '0', '20000'), (2, '4..20 mA', '4000', '20000')],
