@@ -426,24 +426,31 @@ Partial Public Class TrendControl : Inherits System.Windows.Forms.UserControl
     End Function
 
     ''' <summary>
-    ''' Builds SELECT [TimeStamp], &lt;pens&gt; FROM DataTable WHERE [TimeStamp] BETWEEN start AND
-    ''' end; BETWEEN includes both ends. Pen names are inserted as given.
+    ''' Builds SELECT T.[TimeStamp], &lt;pens&gt; FROM T WHERE T.[TimeStamp] BETWEEN start AND end, where T is
+    ''' the data table of the pens' channels (pens in several tables join theirs on the time); BETWEEN
+    ''' includes both ends. Pen names are inserted as given.
     ''' </summary>
     Private Function buildQuery(ByVal startIndex As Integer, ByVal endIndex As Integer) As String
 
         ' Crea la string della query
-        Dim query As String = "SELECT [TimeStamp], "
+        Dim query As String = ""
         Dim penna As String
+        Dim tabelle As New List(Of String)
         For i As Integer = startIndex To endIndex
             penna = mReportSettings.ListaPenne(i).ToString
             If Not penna Is Nothing Then
-                query = query & "" & penna & ", "
+                query = query & ", " & penna
+                Dim tabella As String = mChannels.Find(Function(c) c.ChannelName = penna).Table
+                If Not tabelle.Contains(tabella) Then tabelle.Add(tabella)
             End If
         Next
-        ' Drops the trailing ", " left by the loop. With no pen added this leaves SELECT
-        ' [TimeStamp].
-        query = query.Remove(query.Length - 2)
-        query = String.Concat(query, " FROM DataTable WHERE ([TimeStamp] BETWEEN ", Funzioni.MDBStrDate(mReportSettings.DataIniziale), " AND ", Funzioni.MDBStrDate(mReportSettings.DataFinale), ")")
+        ' With no pen added this leaves SELECT T.[TimeStamp] of the first data table.
+        If tabelle.Count = 0 Then tabelle.Add(mDataTableNames(0))
+        Dim sorgente As String = tabelle(0)
+        For t As Integer = 1 To tabelle.Count - 1
+            sorgente = "(" & sorgente & " INNER JOIN " & tabelle(t) & " ON " & tabelle(0) & ".[TimeStamp] = " & tabelle(t) & ".[TimeStamp])"
+        Next
+        query = String.Concat("SELECT ", tabelle(0), ".[TimeStamp]", query, " FROM ", sorgente, " WHERE (", tabelle(0), ".[TimeStamp] BETWEEN ", Funzioni.MDBStrDate(mReportSettings.DataIniziale), " AND ", Funzioni.MDBStrDate(mReportSettings.DataFinale), ")")
 
         Return query
 

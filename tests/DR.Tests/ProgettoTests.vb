@@ -148,4 +148,52 @@ Public Class ProgettoTests
         Assert.False(modMain.LicenzaOK())
     End Sub
 
+    ''' <summary>
+    ''' Play and Stop in demo mode: Livello reads a steady 95.0 (HighHigh band). The file the Project writes is read
+    ''' back by 016's trend (the chart image DR prints) and by its alarm view.
+    ''' </summary>
+    <Fact>
+    Public Sub Registrazione_TrendEAllarmiDi016RileggonoIlFile()
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "DR.Tests." & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(cartella)
+        modMain.Logger = New Landador.McLog.Log("Log - Debug", Path.Combine(cartella, "DR.log"), New ListView())
+        Dim p As Project = Progetto()
+        p.Canali("1").ChannelRow.Description = "=950"
+        With p.DR
+            .CartellaDownload = cartella : .SamplingTime = 1 : .SavingTime = 1 : .IsAutomaticReport = False
+        End With
+        p.Connetti()
+        p.StartRecording()
+        Threading.Thread.Sleep(4500)
+        p.StopRecording()
+        p.Disconnetti()
+        Dim file As String = Directory.GetFiles(cartella, "*.mdb").Single()
+
+        Using trend As New EVLETIX.TrendControl()
+            trend.File = file
+            Assert.True(trend.DateEnd > trend.DateStart)
+            Dim rs As New EVLETIX.ReportSettings With {.DataIniziale = trend.DateStart, .DataFinale = trend.DateEnd}
+            rs.ListaPenne.Add("Livello") : rs.ListaColorePenne.Add(Color.Red)
+            trend.SetReport = rs
+            trend.GetChartImage().Dispose()
+            Dim chart As C1.Win.C1Chart.C1Chart = CType(trend.Controls.Find("Chart", True)(0), C1.Win.C1Chart.C1Chart)
+            Dim valori() As Double = CType(chart.ChartGroups(0).ChartData.SeriesList(0).Y.CopyDataOut(GetType(Double)), Double())
+            Assert.Contains(95.0, valori)
+        End Using
+
+        Using f As New Form(), allarmi As New EVLETIX.AlarmControl()
+            f.Controls.Add(allarmi)
+            f.Show()
+            allarmi.File = file
+            Dim canali As ListBox = CType(allarmi.Controls.Find("ListaCanali", True)(0), ListBox)
+            Assert.Equal({"Livello", "Doppio"}, canali.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+            canali.SelectedIndex = 0
+            CType(allarmi.Controls.Find("btnAggiornaLista", True)(0), Button).PerformClick()
+            Dim eventi As DataTable = CType(CType(allarmi.Controls.Find("FlexGrid", True)(0), C1.Win.C1FlexGrid.C1FlexGrid).DataSource, DataTable)
+            Assert.Equal(1, eventi.Rows.Count)
+            Assert.Equal("Livello", eventi.Rows(0)("Channel"))
+            Assert.EndsWith("ON", CStr(eventi.Rows(0)("Event")))
+        End Using
+    End Sub
+
 End Class

@@ -102,7 +102,16 @@ OVERRIDES = {
         k + '.TabIndex': ('int', str(40 + i)) for i, k in enumerate(
             ['Default1'] + ['CheckBox%d' % n for n in range(1, 10)] + ['Mask1'] + ['CheckBox%d' % n for n in range(10, 19)])},
     ('001_ZNET', 'ZNET.ctlGraph.resources'): {'g.PropBag': 'Series=8'},
-    ('001_ZNET', 'ZNET.frmMain.resources'): {'bb.Dock': ('dock', 'Fill')},     # the nav bar fills its dock window
+    # the nav bar fills its dock window; the code appends the program's name to the About item
+    ('001_ZNET', 'ZNET.frmMain.resources'): {'bb.Dock': ('dock', 'Fill'), 'mnuHelpAbout.Text': 'Informazioni su '},
+    # the scheduler's pickers are Custom: they show the start times and the duration as hours and minutes
+    ('001_ZNET', 'ZNET.ctlSchedulatore.resources'): {
+        k + '.CustomFormat': 'HH:mm' for k in ['dtp%d' % n for n in range(8)] + ['dtpOra', 'dtpDurataRec']},
+    # the pages grid as ctlPagine indexes it: header column, Name, Type (the page-type map), the flags; IDPage hidden
+    ('001_ZNET', 'ZNET.ctlPagine.resources'): {'grdPagine.ColumnInfo': 'Fixed=1|Width=22|Name=Name;DataField=Name;Caption=Nome'
+        '|Name=Type;DataField=Type;Caption=Tipo|Name=Normalized;DataField=Normalized;Caption=Normalizzato'
+        '|Name=ReportGraph;DataField=ReportGraph;Caption=Grafico nel report'
+        '|Name=ReportTable;DataField=ReportTable;Caption=Tabella nel report|Name=IDPage;DataField=IDPage;Visible=False'},
     ('001_ZNET', 'ZNET.ctlGenerale.resources'): {    # serial or TCP group on top, the code moves the folder group under it
         'grbSerial.Location': ('point', '8, 36'), 'grbTCP.Location': ('point', '8, 36'),
         'grbCartellaDownload.Location': ('point', '8, 249'), 'GroupBox2.Location': ('point', '8, 384')},
@@ -110,6 +119,7 @@ OVERRIDES = {
         'cmbPagine.Location': ('point', '54, 8'), 'dispContainer.Size': ('size', '198, 130'),
         'dispContainer.Anchor': ('anchor', 'Top, Bottom, Left, Right')},
     ('001_ZNET', 'ZNET.Testi.resources'): {
+        'LicenzaDemo': 'Licenza demo - ',     # the status bar joins it with the reason (LicenzaNonTrovata...)
         'rptAlarmTitolo': 'Report allarmi', 'rptCanale': 'Canale', 'rptDateTime': 'Data e ora', 'rptEvento': 'Evento',
         # txtPage is a calculated field of the report stand-in: an expression of literals, Page and Pages
         'rptPage': '"Pagina " & Page & " di " & Pages'},

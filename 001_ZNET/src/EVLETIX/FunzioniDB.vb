@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 
 Namespace ZNET
 
-    Public Class FunzioniDB
+    Friend Class FunzioniDB
 
         ''' <summary>
         ''' The connection must be open. The "TABLE" filter leaves out views and system tables. A

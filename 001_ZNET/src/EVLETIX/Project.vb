@@ -1000,7 +1000,7 @@ Partial Public Class Project
         ElseIf dc.OrarioPeriodicoAbilitato Then
             ' gestione orario periodico
             Dim intervallo As Integer = dc.Periodo * 60
-            Dim n As Integer = 24 \ dc.Periodo * 3
+            Dim n As Integer = (24 \ dc.Periodo) * 3
             ' In 24 ore si eseguono (24 h / d.Periodo) cicli e per ogni ciclo ci
             ' sono 3 cicli, uno nella ora precedente, uno nella ora corrente,
             ' l'altro nell'ora successiva
