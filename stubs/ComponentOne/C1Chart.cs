@@ -465,8 +465,8 @@ namespace C1.Win.C1Chart
                 if (s.Display == SeriesDisplayEnum.Show || (forScale && s.Display != SeriesDisplayEnum.Exclude)) yield return s;
         }
 
-        /// <summary>Computes the automatic ends of every axis from the data.</summary>
-        internal void Rescale()
+        /// <summary>Computes the automatic ends of every axis from the data; a change outside painting repaints the chart.</summary>
+        internal void Rescale(bool repaint = true)
         {
             var ax = ChartArea.AxisX;
             double xmin = double.MaxValue, xmax = double.MinValue;
@@ -492,7 +492,7 @@ namespace C1.Win.C1Chart
             }
             if (anyDate) ax.IsDate = true;
             SetView(ax, xmin, xmax, false);
-            Invalidate();
+            if (repaint) Invalidate();
         }
 
         private static void SetView(Axis a, double dmin, double dmax, bool nice)
@@ -579,7 +579,7 @@ namespace C1.Win.C1Chart
         /// <summary>Draws the whole chart into bounds.</summary>
         internal void Draw(Graphics g, Rectangle bounds, bool raisePlotEvent)
         {
-            Rescale();
+            Rescale(false);
             g.SmoothingMode = SmoothingMode.AntiAlias;
             using (var bb = new SolidBrush(BackColor)) g.FillRectangle(bb, bounds);
             DrawBorder(g, Style.Border, new Rectangle(bounds.X, bounds.Y, bounds.Width - 1, bounds.Height - 1));

@@ -149,8 +149,8 @@ Public Class ProgettoTests
     End Sub
 
     ''' <summary>
-    ''' Play and Stop in demo mode: Livello reads a steady 95.0 (HighHigh band). The file the Project writes is read
-    ''' back by 016's trend (the chart image DR prints) and by its alarm view.
+    ''' Play and Stop in demo mode under it-IT: Livello reads a steady 95.5 (HighHigh band), which the Project writes
+    ''' as '95,5'. The file is read back by 016's trend (the chart image DR prints) and by its alarm view.
     ''' </summary>
     <Fact>
     Public Sub Registrazione_TrendEAllarmiDi016RileggonoIlFile()
@@ -158,15 +158,20 @@ Public Class ProgettoTests
         Directory.CreateDirectory(cartella)
         modMain.Logger = New Landador.McLog.Log("Log - Debug", Path.Combine(cartella, "DR.log"), New ListView())
         Dim p As Project = Progetto()
-        p.Canali("1").ChannelRow.Description = "=950"
+        p.Canali("1").ChannelRow.Description = "=955"
         With p.DR
             .CartellaDownload = cartella : .SamplingTime = 1 : .SavingTime = 1 : .IsAutomaticReport = False
         End With
-        p.Connetti()
-        p.StartRecording()
-        Threading.Thread.Sleep(4500)
-        p.StopRecording()
-        p.Disconnetti()
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("it-IT")
+        Try
+            p.Connetti()
+            p.StartRecording()
+            Threading.Thread.Sleep(4500)
+            p.StopRecording()
+            p.Disconnetti()
+        Finally
+            Globalization.CultureInfo.DefaultThreadCurrentCulture = Nothing
+        End Try
         Dim file As String = Directory.GetFiles(cartella, "*.mdb").Single()
 
         Using trend As New EVLETIX.TrendControl()
@@ -178,7 +183,7 @@ Public Class ProgettoTests
             trend.GetChartImage().Dispose()
             Dim chart As C1.Win.C1Chart.C1Chart = CType(trend.Controls.Find("Chart", True)(0), C1.Win.C1Chart.C1Chart)
             Dim valori() As Double = CType(chart.ChartGroups(0).ChartData.SeriesList(0).Y.CopyDataOut(GetType(Double)), Double())
-            Assert.Contains(95.0, valori)
+            Assert.Contains(95.5, valori)
         End Using
 
         Using f As New Form(), allarmi As New EVLETIX.AlarmControl()
@@ -194,6 +199,31 @@ Public Class ProgettoTests
             Assert.Equal("Livello", eventi.Rows(0)("Channel"))
             Assert.EndsWith("ON", CStr(eventi.Rows(0)("Event")))
         End Using
+        Directory.Delete(cartella, True)
+    End Sub
+
+    ''' <summary>
+    ''' Periodic schedule, 4 h period, started an hour ago: the window is open now, so the scheduler starts recording.
+    ''' </summary>
+    <Fact>
+    Public Sub Schedulatore_OrarioPeriodicoRegistraNellaFinestraInCorso()
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "DR.Tests." & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(cartella)
+        modMain.Logger = New Landador.McLog.Log("Log - Debug", Path.Combine(cartella, "DR.log"), New ListView())
+        Dim p As Project = Progetto()
+        With p.DR
+            .CartellaDownload = cartella : .IsAutomaticReport = False
+            .OrarioPeriodicoAbilitato = True : .Periodo = 4 : .Ora = Now.AddHours(-1)
+        End With
+        p.Connetti()
+        p.SchedulerStarted = True
+        Threading.Thread.Sleep(2500)
+        Dim registra As Boolean = p.Recording
+        p.SchedulerStarted = False
+        p.StopRecording()
+        p.Disconnetti()
+        Directory.Delete(cartella, True)
+        Assert.True(registra)
     End Sub
 
 End Class

@@ -123,7 +123,10 @@ OVERRIDES = {
         'rptAlarmTitolo': 'Report allarmi', 'rptCanale': 'Canale', 'rptDateTime': 'Data e ora', 'rptEvento': 'Evento',
         # txtPage is a calculated field of the report stand-in: an expression of literals, Page and Pages
         'rptPage': '"Pagina " & Page & " di " & Pages'},
-    ('016_EVLETIX', 'EVLETIX.AlarmControl.resources'): {'FlexGrid.ColumnInfo': 'Fixed=0'},
+    # the Custom pickers: the alarm list's day range, the trend's start and end times
+    ('016_EVLETIX', 'EVLETIX.AlarmControl.resources'): {'FlexGrid.ColumnInfo': 'Fixed=0',
+        'DateStart.CustomFormat': 'dd/MM/yyyy', 'DateEnd.CustomFormat': 'dd/MM/yyyy'},
+    ('016_EVLETIX', 'EVLETIX.ctlTimeSelect.resources'): {'TimeStart.CustomFormat': 'HH:mm:ss', 'TimeEnd.CustomFormat': 'HH:mm:ss'},
     # the console's grid: header column, DataRecorder file name, the "Apri" button column
     ('011_ZNET', 'ZNET.Finestre.frmMainConsole.resources'): {'grid.ColumnInfo': 'Fixed=1|Width=22|Name=File;Width=400|Name=Apri;Width=120'},
     ('015_ZNET', 'EVLETIX.HTML.frmHTMLMain.resources'): {    # the task pane fills the tools window, the blend panel the page area
