@@ -45,6 +45,16 @@ Public Class ProgettoTests
         Return r
     End Function
 
+    ''' <summary>
+    ''' A new download folder under the temporary folder, with the program's log in it.
+    ''' </summary>
+    Private Function CartellaProva() As String
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "DR.Tests." & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(cartella)
+        modMain.Logger = New Landador.McLog.Log("Log - Debug", Path.Combine(cartella, "DR.log"), New ListView())
+        Return cartella
+    End Function
+
     Private Sub Leggi(ByVal c As Channel, ByVal grezzo As Integer)
         c.Value = grezzo
         c.Valido = True
@@ -154,9 +164,7 @@ Public Class ProgettoTests
     ''' </summary>
     <Fact>
     Public Sub Registrazione_TrendEAllarmiDi016RileggonoIlFile()
-        Dim cartella As String = Path.Combine(Path.GetTempPath(), "DR.Tests." & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(cartella)
-        modMain.Logger = New Landador.McLog.Log("Log - Debug", Path.Combine(cartella, "DR.log"), New ListView())
+        Dim cartella As String = CartellaProva()
         Dim p As Project = Progetto()
         p.Canali("1").ChannelRow.Description = "=955"
         With p.DR
@@ -207,9 +215,7 @@ Public Class ProgettoTests
     ''' </summary>
     <Fact>
     Public Sub Schedulatore_OrarioPeriodicoRegistraNellaFinestraInCorso()
-        Dim cartella As String = Path.Combine(Path.GetTempPath(), "DR.Tests." & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(cartella)
-        modMain.Logger = New Landador.McLog.Log("Log - Debug", Path.Combine(cartella, "DR.log"), New ListView())
+        Dim cartella As String = CartellaProva()
         Dim p As Project = Progetto()
         With p.DR
             .CartellaDownload = cartella : .IsAutomaticReport = False
