@@ -124,8 +124,10 @@ OVERRIDES = {
         # txtPage is a calculated field of the report stand-in: an expression of literals, Page and Pages
         'rptPage': '"Pagina " & Page & " di " & Pages'},
     # the Custom pickers: the alarm list's day range, the trend's start and end times
+    # (Mono lays out no docked grid in a group box that never resizes: the alarm grid is placed inside its group)
     ('016_EVLETIX', 'EVLETIX.AlarmControl.resources'): {'FlexGrid.ColumnInfo': 'Fixed=0',
-        'DateStart.CustomFormat': 'dd/MM/yyyy', 'DateEnd.CustomFormat': 'dd/MM/yyyy'},
+        'DateStart.CustomFormat': 'dd/MM/yyyy', 'DateEnd.CustomFormat': 'dd/MM/yyyy', 'FlexGrid.Dock': ('dock', 'None'),
+        'FlexGrid.Location': ('point', '6, 19'), 'FlexGrid.Size': ('size', '508, 235')},
     ('016_EVLETIX', 'EVLETIX.ctlTimeSelect.resources'): {'TimeStart.CustomFormat': 'HH:mm:ss', 'TimeEnd.CustomFormat': 'HH:mm:ss'},
     # the console's grid: header column, DataRecorder file name, the "Apri" button column
     ('011_ZNET', 'ZNET.Finestre.frmMainConsole.resources'): {'grid.ColumnInfo': 'Fixed=1|Width=22|Name=File;Width=400|Name=Apri;Width=120'},
