@@ -232,4 +232,23 @@ Public Class ProgettoTests
         Assert.True(registra)
     End Sub
 
+    ''' <summary>
+    ''' The channel-groups view: the pages grid shows a page's name in column 1 and its type, by the page-type list, in
+    ''' column 2, as ctlPagine indexes them; IDPage is hidden.
+    ''' </summary>
+    <Fact>
+    Public Sub Pagine_LaGrigliaMostraNomeETipoDellaPagina()
+        Dim t As DataRecDS = New DataRecorder(Path.Combine(Path.GetTempPath(), "DR.Tests.zdr")).Tabelle
+        t.Pages.AddPagesRow("Impianto", 1, False, False, False)
+        Using f As New Form(), pagine As New ctlPagine()
+            f.Controls.Add(pagine)
+            f.Show()
+            pagine.Init(t)
+            Dim griglia As DataGridView = CType(pagine.Controls.Find("grdPagine", True)(0), DataGridView)
+            Assert.Equal("Impianto", griglia.Rows(0).Cells(1).FormattedValue)
+            Assert.Equal(Configuration.TipiPagina.Select("ID = 1")(0)("Nome"), griglia.Rows(0).Cells(2).FormattedValue)
+            Assert.False(griglia.Columns("IDPage").Visible)
+        End Using
+    End Sub
+
 End Class
