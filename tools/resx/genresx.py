@@ -109,9 +109,9 @@ OVERRIDES = {
         k + '.CustomFormat': 'HH:mm' for k in ['dtp%d' % n for n in range(8)] + ['dtpOra', 'dtpDurataRec']},
     # the pages grid as ctlPagine indexes it: header column, Name, Type (the page-type map), the flags; IDPage hidden
     ('001_ZNET', 'ZNET.ctlPagine.resources'): {'grdPagine.ColumnInfo': 'Fixed=1|Width=22|Name=Name;DataField=Name;Caption=Nome'
-        '|Name=Type;DataField=Type;Caption=Tipo|Name=Normalized;DataField=Normalized;Caption=Normalizzato'
-        '|Name=ReportGraph;DataField=ReportGraph;Caption=Grafico nel report'
-        '|Name=ReportTable;DataField=ReportTable;Caption=Tabella nel report|Name=IDPage;DataField=IDPage;Visible=False'},
+        '|Name=Type;DataField=Type;Caption=Tipo|Name=Normalized;DataField=Normalized;Caption=Normalizzato;DataType=Boolean'
+        '|Name=ReportGraph;DataField=ReportGraph;Caption=Grafico nel report;DataType=Boolean'
+        '|Name=ReportTable;DataField=ReportTable;Caption=Tabella nel report;DataType=Boolean|Name=IDPage;DataField=IDPage;Visible=False'},
     ('001_ZNET', 'ZNET.ctlGenerale.resources'): {    # serial or TCP group on top, the code moves the folder group under it
         'grbSerial.Location': ('point', '8, 36'), 'grbTCP.Location': ('point', '8, 36'),
         'grbCartellaDownload.Location': ('point', '8, 249'), 'GroupBox2.Location': ('point', '8, 384')},
