@@ -160,7 +160,8 @@ Public Class ProgettoTests
 
     ''' <summary>
     ''' Play and Stop in demo mode under it-IT: Livello reads a steady 95.5 (HighHigh band), which the Project writes
-    ''' as '95,5'. The file is read back by 016's trend (the chart image DR prints) and by its alarm view.
+    ''' as '95,5'. The file is read back by 016's trend (the chart image DR prints on Stop, drawn at 1500x1000 off
+    ''' screen: the chart fills it) and by its alarm view.
     ''' </summary>
     <Fact>
     Public Sub Registrazione_TrendEAllarmiDi016RileggonoIlFile()
@@ -183,12 +184,15 @@ Public Class ProgettoTests
         Dim file As String = Directory.GetFiles(cartella, "*.mdb").Single()
 
         Using trend As New EVLETIX.TrendControl()
+            trend.Width = 1500 : trend.Height = 1000
             trend.File = file
             Assert.True(trend.DateEnd > trend.DateStart)
             Dim rs As New EVLETIX.ReportSettings With {.DataIniziale = trend.DateStart, .DataFinale = trend.DateEnd}
             rs.ListaPenne.Add("Livello") : rs.ListaColorePenne.Add(Color.Red)
             trend.SetReport = rs
-            trend.GetChartImage().Dispose()
+            Using img As Image = trend.GetChartImage()
+                Assert.True(img.Width > 1000)
+            End Using
             Dim chart As C1.Win.C1Chart.C1Chart = CType(trend.Controls.Find("Chart", True)(0), C1.Win.C1Chart.C1Chart)
             Dim valori() As Double = CType(chart.ChartGroups(0).ChartData.SeriesList(0).Y.CopyDataOut(GetType(Double)), Double())
             Assert.Contains(95.5, valori)
