@@ -45,6 +45,16 @@ Public Class ProgettoTests
         Return r
     End Function
 
+    ''' <summary>
+    ''' A new download folder under the temporary folder, with the program's log in it.
+    ''' </summary>
+    Private Function CartellaProva() As String
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "DR.Tests." & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(cartella)
+        modMain.Logger = New Landador.McLog.Log("Log - Debug", Path.Combine(cartella, "DR.log"), New ListView())
+        Return cartella
+    End Function
+
     Private Sub Leggi(ByVal c As Channel, ByVal grezzo As Integer)
         c.Value = grezzo
         c.Valido = True
@@ -146,6 +156,103 @@ Public Class ProgettoTests
     <Fact>
     Public Sub Licenza_SenzaChiaveNonConcedeLAcquisizione()
         Assert.False(modMain.LicenzaOK())
+    End Sub
+
+    ''' <summary>
+    ''' Play and Stop in demo mode under it-IT: Livello reads a steady 95.5 (HighHigh band), which the Project writes
+    ''' as '95,5'. The file is read back by 016's trend (the chart image DR prints on Stop, drawn at 1500x1000 off
+    ''' screen: the chart fills it) and by its alarm view.
+    ''' </summary>
+    <Fact>
+    Public Sub Registrazione_TrendEAllarmiDi016RileggonoIlFile()
+        Dim cartella As String = CartellaProva()
+        Dim p As Project = Progetto()
+        p.Canali("1").ChannelRow.Description = "=955"
+        With p.DR
+            .CartellaDownload = cartella : .SamplingTime = 1 : .SavingTime = 1 : .IsAutomaticReport = False
+        End With
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("it-IT")
+        Try
+            p.Connetti()
+            p.StartRecording()
+            Threading.Thread.Sleep(4500)
+            p.StopRecording()
+            p.Disconnetti()
+        Finally
+            Globalization.CultureInfo.DefaultThreadCurrentCulture = Nothing
+        End Try
+        Dim file As String = Directory.GetFiles(cartella, "*.mdb").Single()
+
+        Using trend As New EVLETIX.TrendControl()
+            trend.Width = 1500 : trend.Height = 1000
+            trend.File = file
+            Assert.True(trend.DateEnd > trend.DateStart)
+            Dim rs As New EVLETIX.ReportSettings With {.DataIniziale = trend.DateStart, .DataFinale = trend.DateEnd}
+            rs.ListaPenne.Add("Livello") : rs.ListaColorePenne.Add(Color.Red)
+            trend.SetReport = rs
+            Using img As Image = trend.GetChartImage()
+                Assert.True(img.Width > 1000)
+            End Using
+            Dim chart As C1.Win.C1Chart.C1Chart = CType(trend.Controls.Find("Chart", True)(0), C1.Win.C1Chart.C1Chart)
+            Dim valori() As Double = CType(chart.ChartGroups(0).ChartData.SeriesList(0).Y.CopyDataOut(GetType(Double)), Double())
+            Assert.Contains(95.5, valori)
+        End Using
+
+        Using f As New Form(), allarmi As New EVLETIX.AlarmControl()
+            f.Controls.Add(allarmi)
+            f.Show()
+            allarmi.File = file
+            Dim canali As ListBox = CType(allarmi.Controls.Find("ListaCanali", True)(0), ListBox)
+            Assert.Equal({"Livello", "Doppio"}, canali.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+            canali.SelectedIndex = 0
+            CType(allarmi.Controls.Find("btnAggiornaLista", True)(0), Button).PerformClick()
+            Dim eventi As DataTable = CType(CType(allarmi.Controls.Find("FlexGrid", True)(0), C1.Win.C1FlexGrid.C1FlexGrid).DataSource, DataTable)
+            Assert.Equal(1, eventi.Rows.Count)
+            Assert.Equal("Livello", eventi.Rows(0)("Channel"))
+            Assert.EndsWith("ON", CStr(eventi.Rows(0)("Event")))
+        End Using
+        Directory.Delete(cartella, True)
+    End Sub
+
+    ''' <summary>
+    ''' Periodic schedule, 4 h period, started an hour ago: the window is open now, so the scheduler starts recording.
+    ''' </summary>
+    <Fact>
+    Public Sub Schedulatore_OrarioPeriodicoRegistraNellaFinestraInCorso()
+        Dim cartella As String = CartellaProva()
+        Dim p As Project = Progetto()
+        With p.DR
+            .CartellaDownload = cartella : .IsAutomaticReport = False
+            .OrarioPeriodicoAbilitato = True : .Periodo = 4 : .Ora = Now.AddHours(-1)
+        End With
+        p.Connetti()
+        p.SchedulerStarted = True
+        Threading.Thread.Sleep(2500)
+        Dim registra As Boolean = p.Recording
+        p.SchedulerStarted = False
+        p.StopRecording()
+        p.Disconnetti()
+        Directory.Delete(cartella, True)
+        Assert.True(registra)
+    End Sub
+
+    ''' <summary>
+    ''' The channel-groups view: the pages grid shows a page's name in column 1 and its type, by the page-type list, in
+    ''' column 2, as ctlPagine indexes them; IDPage is hidden.
+    ''' </summary>
+    <Fact>
+    Public Sub Pagine_LaGrigliaMostraNomeETipoDellaPagina()
+        Dim t As DataRecDS = New DataRecorder(Path.Combine(Path.GetTempPath(), "DR.Tests.zdr")).Tabelle
+        t.Pages.AddPagesRow("Impianto", 1, False, False, False)
+        Using f As New Form(), pagine As New ctlPagine()
+            f.Controls.Add(pagine)
+            f.Show()
+            pagine.Init(t)
+            Dim griglia As DataGridView = CType(pagine.Controls.Find("grdPagine", True)(0), DataGridView)
+            Assert.Equal("Impianto", griglia.Rows(0).Cells(1).FormattedValue)
+            Assert.Equal(Configuration.TipiPagina.Select("ID = 1")(0)("Nome"), griglia.Rows(0).Cells(2).FormattedValue)
+            Assert.False(griglia.Columns("IDPage").Visible)
+        End Using
     End Sub
 
 End Class

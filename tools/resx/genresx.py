@@ -209,7 +209,16 @@ OVERRIDES = {
     ('010_ZNET', 'ZNET.Finestre.frmParametriConn4.resources'): {
         'lblIndirizzoIP.Location': ('point', '8, 20'), 'txtIndirizzo.Visible': ('bool', 'False')},
     ('001_ZNET', 'ZNET.ctlGraph.resources'): {'g.PropBag': 'Series=8'},
-    ('001_ZNET', 'ZNET.frmMain.resources'): {'bb.Dock': ('dock', 'Fill')},     # the nav bar fills its dock window
+    # the nav bar fills its dock window; the code appends the program's name to the About item
+    ('001_ZNET', 'ZNET.frmMain.resources'): {'bb.Dock': ('dock', 'Fill'), 'mnuHelpAbout.Text': 'Informazioni su '},
+    # the scheduler's pickers are Custom: they show the start times and the duration as hours and minutes
+    ('001_ZNET', 'ZNET.ctlSchedulatore.resources'): {
+        k + '.CustomFormat': 'HH:mm' for k in ['dtp%d' % n for n in range(8)] + ['dtpOra', 'dtpDurataRec']},
+    # the pages grid as ctlPagine indexes it: header column, Name, Type (the page-type map), the flags; IDPage hidden
+    ('001_ZNET', 'ZNET.ctlPagine.resources'): {'grdPagine.ColumnInfo': 'Fixed=1|Width=22|Name=Name;DataField=Name;Caption=Nome'
+        '|Name=Type;DataField=Type;Caption=Tipo|Name=Normalized;DataField=Normalized;Caption=Normalizzato;DataType=Boolean'
+        '|Name=ReportGraph;DataField=ReportGraph;Caption=Grafico nel report;DataType=Boolean'
+        '|Name=ReportTable;DataField=ReportTable;Caption=Tabella nel report;DataType=Boolean|Name=IDPage;DataField=IDPage;Visible=False'},
     ('001_ZNET', 'ZNET.ctlGenerale.resources'): {    # serial or TCP group on top, the code moves the folder group under it
         'grbSerial.Location': ('point', '8, 36'), 'grbTCP.Location': ('point', '8, 36'),
         'grbCartellaDownload.Location': ('point', '8, 249'), 'GroupBox2.Location': ('point', '8, 384')},
@@ -217,10 +226,19 @@ OVERRIDES = {
         'cmbPagine.Location': ('point', '54, 8'), 'dispContainer.Size': ('size', '198, 130'),
         'dispContainer.Anchor': ('anchor', 'Top, Bottom, Left, Right')},
     ('001_ZNET', 'ZNET.Testi.resources'): {
+        'LicenzaDemo': 'Licenza demo - ',     # the status bar joins it with the reason (LicenzaNonTrovata...)
         'rptAlarmTitolo': 'Report allarmi', 'rptCanale': 'Canale', 'rptDateTime': 'Data e ora', 'rptEvento': 'Evento',
         # txtPage is a calculated field of the report stand-in: an expression of literals, Page and Pages
         'rptPage': '"Pagina " & Page & " di " & Pages'},
-    ('016_EVLETIX', 'EVLETIX.AlarmControl.resources'): {'FlexGrid.ColumnInfo': 'Fixed=0'},
+    # the Custom pickers: the alarm list's day range, the trend's start and end times
+    # (Mono lays out no docked grid in a group box that never resizes: the alarm grid is placed inside its group)
+    ('016_EVLETIX', 'EVLETIX.AlarmControl.resources'): {'FlexGrid.ColumnInfo': 'Fixed=0',
+        'DateStart.CustomFormat': 'dd/MM/yyyy', 'DateEnd.CustomFormat': 'dd/MM/yyyy', 'FlexGrid.Dock': ('dock', 'None'),
+        'FlexGrid.Location': ('point', '6, 19'), 'FlexGrid.Size': ('size', '508, 235')},
+    # the chart's panel grows with the trend view, as DR's report needs it drawn off screen at 1500x1000
+    ('016_EVLETIX', 'EVLETIX.TrendControl.resources'): {'pnlExt.Size': ('size', '496, 373'),
+        'pnlInt.Anchor': ('anchor', 'Top, Bottom, Left, Right')},
+    ('016_EVLETIX', 'EVLETIX.ctlTimeSelect.resources'): {'TimeStart.CustomFormat': 'HH:mm:ss', 'TimeEnd.CustomFormat': 'HH:mm:ss'},
     # the console's grid: header column, DataRecorder file name, the "Apri" button column
     ('011_ZNET', 'ZNET.Finestre.frmMainConsole.resources'): {'grid.ColumnInfo': 'Fixed=1|Width=22|Name=File;Width=400|Name=Apri;Width=120'},
     # the error list: frmErrori fills columns 0-3 by index and names them on Load
