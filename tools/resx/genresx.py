@@ -125,9 +125,14 @@ OVERRIDES = {
         # the name starts empty, which the name check refuses: the buttons it enables start disabled
         'btnProjectIO.Enabled': ('bool', 'False'), 'btnProjectCPU.Enabled': ('bool', 'False')},
     ('008_ZNET', 'ZNET.Finestre.frmSalvaConNome.resources'): {'btnOK.Enabled': ('bool', 'False')},
-    # the trees wait hidden in the module strip until addNavigationPane moves them into a pane and shows them
-    ('010_ZNET', 'ZNET.Finestre.frmMain.resources'): {
-        k + '.Visible': ('bool', 'False') for k in ('tvFile', 'tvVariabili', 'tvTelecontrollo')},
+    # the variable's fields fill the panel docked on top: it keeps their whole height
+    ('010_ZNET', 'ZNET.frmUSERpre.resources'): {'Panel1.Size': ('size', '374, 455'), '$this.ClientSize': ('size', '910, 760'),
+                                                '$this.AutoScroll': ('bool', 'True')},
+    # the trees wait hidden in the module strip until addNavigationPane moves them into a pane and shows them;
+    # the code appends the program's name and " ..." to the About caption
+    ('010_ZNET', 'ZNET.Finestre.frmMain.resources'): dict(
+        [(k + '.Visible', ('bool', 'False')) for k in ('tvFile', 'tvVariabili', 'tvTelecontrollo')] +
+        [('miAiutoAbout.Text', 'About ')]),
     # three panes side by side: wider than most of the screen, so it opens centred on it
     ('010_ZNET', 'ZNET.Finestre.frmDownloadAvanzato.resources'): {'$this.StartPosition': ('start', 'CenterScreen')},
     # the code hides the master port on CPU projects and lifts gb4 and the bottom edge by its height:
@@ -170,8 +175,6 @@ OVERRIDES = {
     # the S401 master's window holds only the page its code docks in it (the tabs of reads, functions, writes, display)
     ('008_ZNET', 'ZNET.frmModuloMaster.resources'): {'$this.ClientSize': ('size', '760, 420')},
     ('008_ZNET', 'ZNET.ctlSMSCmd.resources'): ctlsmscmd_order(),
-    # the code appends the program's name and " ..." to the About caption
-    ('010_ZNET', 'ZNET.Finestre.frmMain.resources'): {'miAiutoAbout.Text': 'About '},
     # the CPU panel's pages are taller than the panel: they scroll to the target and time zone groups; the
     # serial ports stay hidden until the code shows the ones the target has
     ('010_ZNET', 'ZNET.Finestre.ctlTWS4.resources'): dict(
@@ -857,7 +860,7 @@ class Layout:
                 else:
                     right += w + 4
             else:
-                h = min(max(h, 60), 480)
+                h = min(max(h, 60), 220)
                 self.set(c, 'Size', 'size', '%d, %d' % (max(w, 100), h))
                 if side == 'Top':
                     top += h + 4
