@@ -119,6 +119,27 @@ Public Class AllarmiRTU
         ini.Sezione = sez
     End Sub
 
+    ''' <summary>
+    ''' Label and value pairs of the alarm settings for the printed project report (the older main
+    ''' window's Stampa), under the names of their keys; then each group's SMS, numbers and description.
+    ''' </summary>
+    Public Function ParametriStampa() As ArrayList
+        Dim a As New ArrayList
+        a.Add(New EVLETIX.Parametro(chNomeImpianto, NomeImpianto))
+        a.Add(New EVLETIX.Parametro(chCentroServiziSMS, CentroServiziSMS))
+        a.Add(New EVLETIX.Parametro(chTimeoutSMS, TimeoutSMS.ToString))
+        a.Add(New EVLETIX.Parametro(chTimeoutSMSMax, TimeoutSMSMax.ToString))
+        a.Add(New EVLETIX.Parametro(chRetrySMS, RetrySMS.ToString))
+        a.Add(New EVLETIX.Parametro(chTimeSeparazione, TimeSeparazione.ToString))
+        a.Add(New EVLETIX.Parametro(chDebugON, DebugON.ToString))
+        a.Add(New EVLETIX.Parametro(chChiamataSuAllarme, ChiamataSuAllarme.ToString))
+        a.Add(New EVLETIX.Parametro(chNumTelServer, NumTelServer))
+        For i As Integer = 0 To NUM_GRUPPI - 1
+            a.Add(New EVLETIX.Parametro(chSMS & (i + 1), mSMS(i).ToString & " " & mNumeriSMS(i) & " " & mDescGruppo(i)))
+        Next
+        Return a
+    End Function
+
     ''' <summary>Reads the AllarmiRTU section; a missing key keeps its default.</summary>
     Public Sub ReadFromIni(ByVal ini As INI)
         If ini Is Nothing Then Exit Sub

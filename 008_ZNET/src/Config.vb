@@ -15,7 +15,7 @@ Imports Dratefen.Testi
 Imports Renci
 Imports System.Collections.Generic
 
-Public Module Config
+Partial Public Module Config
 
     ''' <summary>
     ''' The values are separate bits (1, 2, 4), so they can be combined.
@@ -590,6 +590,7 @@ Public Module Config
             inifile.ScriviChiave(chPathStraton, mPathStraton)
             inifile.ScriviChiave(chOpcServerToStart, CInt(mOpcServerToStart))
             inifile.ScriviChiave(chDrToStart, CInt(mDrToStart))
+            scriviProgrammi(inifile)
             mParametriPsSlave.WriteToIni(inifile, sezPSSlave)
             mParametriPsMaster.WriteToIni(inifile, sezPSMaster)
             mParametriPsJack.WriteToIni(inifile, sezPSJack)
@@ -745,6 +746,7 @@ Public Module Config
         End If
 
         mDrToStart = CType(FileIni.LeggiChiave(chDrToStart, CInt(DrType.Standard)), DrType)
+        If leggiProgrammi(FileIni) Then dirty = True
 
         mIsDebug = FileIni.LeggiChiave(chIsDebug, False)
 

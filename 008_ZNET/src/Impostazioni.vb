@@ -2,7 +2,7 @@ Imports System.IO
 Imports Landador.Configurazione
 Imports System.Reflection
 
-Public Class Impostazioni
+Partial Public Class Impostazioni
 Inherits UserSettingsBase
 
 	'Moduli personalizzati

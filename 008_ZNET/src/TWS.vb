@@ -2999,6 +2999,7 @@ Partial Public Class TWS
             Me.ComplexVarSeparateSegment = ini.LeggiChiave(chComplexVarSeparateSegment, False)
             Me.FTPRetryEnabled = ini.LeggiChiave(chFTPRetryEnabled, False)
             Me.ShowAllVar = ini.LeggiChiave(chShowAllVar, False)
+            mIsDataRecorder = ini.LeggiChiave(chIsDataRecorder, False)
 
             ' These values go to the global Config, not only to this project.
             Config.IsModbusTCP = ini.LeggiChiave(Config.chIsModbusTCP, Config.IsModbusTCP)
@@ -3060,6 +3061,7 @@ Partial Public Class TWS
             ini.ScriviChiave(chComplexVarSeparateSegment, Me.ComplexVarSeparateSegment)
             ini.ScriviChiave(chFTPRetryEnabled, Me.FTPRetryEnabled)
             ini.ScriviChiave(chShowAllVar, Me.ShowAllVar)
+            ini.ScriviChiave(chIsDataRecorder, mIsDataRecorder)
 
             ini.ScriviChiave(Config.chIsModbusTCP, Config.IsModbusTCP)
 

@@ -20,7 +20,6 @@ Imports Landador.Configurazione
     ''' </summary>
     Private mModuli As List(Of ImpostazioniModulo) = New List(Of ImpostazioniModulo)
     Private mModuliRTU As List(Of ImpostazioniModulo) = New List(Of ImpostazioniModulo)
-    Private mModuliMaster As List(Of ImpostazioniModulo) = New List(Of ImpostazioniModulo)
     Public ReadOnly Property Moduli() As List(Of ImpostazioniModulo)
         Get
             Return mModuli
@@ -30,12 +29,6 @@ Imports Landador.Configurazione
     Public ReadOnly Property ModuliRTU() As List(Of ImpostazioniModulo)
         Get
             Return mModuliRTU
-        End Get
-    End Property
-
-    Public ReadOnly Property ModuliMaster() As List(Of ImpostazioniModulo)
-        Get
-            Return mModuliMaster
         End Get
     End Property
 
@@ -101,20 +94,6 @@ Imports Landador.Configurazione
             If mod1.Tipo = tipo AndAlso mod1.Versione = versione Then Return mod1
         Next
         For Each mod1 As ImpostazioniModulo In ModuliRTU
-            If mod1.Tipo = tipo Then Return mod1
-        Next
-        Return Nothing
-    End Function
-
-    Public Function GetImpostazioniModuloMaster(ByVal nome As String) As ImpostazioniModulo
-        For Each mod1 As ImpostazioniModulo In ModuliMaster
-            If mod1.NomeTipo = nome Then Return mod1
-        Next
-        Return Nothing
-    End Function
-
-    Public Function GetImpostazioniModuloMaster(ByVal tipo As Integer) As ImpostazioniModulo
-        For Each mod1 As ImpostazioniModulo In ModuliMaster
             If mod1.Tipo = tipo Then Return mod1
         Next
         Return Nothing
@@ -189,31 +168,6 @@ Imports Landador.Configurazione
         Return mod1
     End Function
 
-    Public Function GetNewModuloMaster(ByVal tipo As Integer) As Moduli.Modulo
-        Dim iSet As ImpostazioniModulo = GetImpostazioniModuloMaster(tipo)
-        Dim mod1 As ZNET.Moduli.Modulo
-        ' Only tipo 37 is handled as a master, giving S401. GetNewModulo maps the same tipo 37
-        ' to S401s.
-        Select Case tipo
-            Case 37 : mod1 = New Moduli.S401
-            Case Else : Throw New Exception("Tipo modulo Master non ancora gestito!")
-        End Select
-        ' Versione is not copied here, unlike GetNewModulo.
-        mod1.Tipo = iSet.Tipo
-        mod1.NomeTipo = iSet.NomeTipo
-        mod1.BloccoMax = iSet.BloccoMax
-        mod1.Inverted = iSet.Inverted
-        mod1.Variables = iSet.Variables.DeepClone(Of ZNET.Variabili.Variables)()
-        mod1.Registri = iSet.Registri.DeepClone(Of ZNET.Registri)()
-        mod1.Bits = iSet.Bits.DeepClone(Of ZNET.Variabili.VariablesBit)()
-        For Each item As Variabili.Variable In mod1.Variables
-            item.Modulo = mod1
-        Next
-        For Each item As Variabili.VariableBit In mod1.Bits
-            item.Modulo = mod1
-        Next
-        Return mod1
-    End Function
 
 End Class
 

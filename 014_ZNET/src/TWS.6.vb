@@ -55,58 +55,6 @@ Partial Public Class TWS
         Next
     End Sub
 
-    ''' <summary>
-    ''' True only for ZNET projects that are neither Codesys nor Z_BRIDGE, which is the same result
-    ''' as IsAutomazioneImpianti.
-    ''' </summary>
-    Public ReadOnly Property IsTelecontrollo() As Boolean
-        Get
-            Dim ret As Boolean
-            Select Case TipoProgetto
-                Case Config.TipiProgetto.ZNET
-                    If IsCodesys Then
-                        ret = False
-                    ElseIf Target = TargetType.Z_BRIDGE Then
-                        ret = False
-                    Else
-                        ret = True
-                    End If
-                Case Else
-                    ret = False
-            End Select
-            Return ret
-        End Get
-    End Property
-
-    Public ReadOnly Property IsAutomazioneImpianti() As Boolean
-        Get
-            Dim ret As Boolean
-            Select Case TipoProgetto
-                Case Config.TipiProgetto.ZNET
-                    ret = Not (Target = TargetType.Z_BRIDGE OrElse IsCodesys)
-                Case Else
-                    ret = False
-            End Select
-            Return ret
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' IsVariabili, IsPPP and IsOPCServer share one rule: the project is ZNET and the target is not
-    ''' Z_BRIDGE. Codesys does not matter for these three.
-    ''' </summary>
-    Public ReadOnly Property IsVariabili() As Boolean
-        Get
-            Dim ret As Boolean
-            Select Case TipoProgetto
-                Case Config.TipiProgetto.ZNET
-                    ret = Not (Target = TargetType.Z_BRIDGE)
-                Case Else
-                    ret = False
-            End Select
-            Return ret
-        End Get
-    End Property
 
     Public ReadOnly Property IsPPP() As Boolean
         Get
@@ -115,19 +63,6 @@ Partial Public Class TWS
             Else
                 Return False
             End If
-        End Get
-    End Property
-
-    Public ReadOnly Property IsOPCServer() As Boolean
-        Get
-            Dim ret As Boolean
-            Select Case TipoProgetto
-                Case Config.TipiProgetto.ZNET
-                    ret = Not (Target = TargetType.Z_BRIDGE)
-                Case Else
-                    ret = False
-            End Select
-            Return ret
         End Get
     End Property
 
@@ -264,7 +199,6 @@ Partial Public Class TWS
 
         Private Const chIsSysLog As String = "IsSysLog"
         Private Const chSyslogAddress As String = "SyslogAddress"
-        Private Const chIsDataRecorder As String = "IsDataRecorder"
         Private Const chZprogIsEthernet As String = "ZprogIsEthernet"
         Private Const chBloccoBaudrate As String = "BloccoBaudrate"
         Private Const chFTPRetryEnabled As String = "FTPRetryEnabled"
@@ -275,7 +209,6 @@ Partial Public Class TWS
 
         Private mParent As TWS
 
-        Private mIsDataRecorder As Boolean
         Private mMaxChannels As Integer
         Private mZprogIsEthernet As Boolean = True
         Private mBloccoBaudrate As Boolean = True
@@ -290,14 +223,6 @@ Partial Public Class TWS
         Private mIsSyslog As Boolean
         Private mSyslogAddress As String
 
-        Public Property IsDataRecorder() As Boolean
-            Get
-                Return mIsDataRecorder
-            End Get
-            Set(ByVal value As Boolean)
-                mIsDataRecorder = value
-            End Set
-        End Property
         Public Property IsSyslog() As Boolean
             Get
                 Return mIsSyslog
@@ -448,7 +373,6 @@ Partial Public Class TWS
                 ini.Sezione = sezTWS
                 .mIsSyslog = ini.LeggiChiave(chIsSysLog, False)
                 .mSyslogAddress = ini.LeggiChiave(chSyslogAddress, "0.0.0.0")
-                .mIsDataRecorder = ini.LeggiChiave(chIsDataRecorder, False)
                 ' A missing key gives 16. A value of 0 means no limit in IsChannelAvailable.
                 .mMaxChannels = ini.LeggiChiave(chMaxChannels, 16)
                 ' CartellaProgetto is joined with no separator, so it must already end with one.
@@ -494,7 +418,6 @@ Partial Public Class TWS
                 .Sezione = sezTWS
                 .ScriviChiave(chIsSysLog, mIsSyslog)
                 .ScriviChiave(chSyslogAddress, mSyslogAddress)
-                .ScriviChiave(chIsDataRecorder, mIsDataRecorder)
                 .ScriviChiave(chMaxChannels, mMaxChannels)
                 Try
                     ' A failed notes write is only logged at Info level, and the remaining keys

@@ -132,11 +132,9 @@ Partial Public Class TWS
 
     Private mModuli As ZNET.Moduli.Moduli = New ZNET.Moduli.Moduli(Me)
     Private mModuloRTU1 As ZNET.Moduli.Modulo
-    Private mModuloMaster As ZNET.Moduli.Modulo
     Private mVariables As New ZNET.Variabili.Variables
     Private mAllarmiRTU As AllarmiRTU = New AllarmiRTU
     Private mGruppoVarLog(3) As VarLogGroup
-    Private mVarLogEmail As VarLogEmail = New VarLogEmail()
     Private mIEC870 As IEC870 = New IEC870(Me)
 #End Region ' Variabili 
 
@@ -207,19 +205,6 @@ Partial Public Class TWS
         End Set
     End Property
 
-    Public Property ModuloMaster() As ZNET.Moduli.Modulo
-        Get
-            Return mModuloMaster
-        End Get
-        Set(ByVal AValue As ZNET.Moduli.Modulo)
-            ' Unlike the RTU modules, the master module gets only the back-reference.
-            ' AddVariableNames is not called for it.
-            If (AValue IsNot Nothing) Then
-                AValue.TWS = Me
-            End If
-            mModuloMaster = AValue
-        End Set
-    End Property
 
 #End Region ' Oggetti per il data recorder 
 
@@ -477,21 +462,6 @@ Partial Public Class TWS
         End Get
     End Property
 
-    ''' <summary>
-    ''' Ritorna il nome completo del file progetto Codesys (ZNET844.PRO) presente 
-    ''' nella stessa cartella del file normale ZNET (ZNET844.db3)
-    ''' </summary>
-    Public ReadOnly Property FileProgettoCodesys() As String
-        Get
-            If String.IsNullOrEmpty(mFileProgetto) Then
-                Return String.Empty
-            Else
-                ' ChangeExtension replaces only the last extension, so "ZNET844.db3" becomes
-                ' "ZNET844.pro" in the same folder.
-                Return IO.Path.ChangeExtension(mFileProgetto, ".pro")
-            End If
-        End Get
-    End Property
 
     Public ReadOnly Property PLC_CONFIGURATION_File() As String
         Get
@@ -533,35 +503,6 @@ Partial Public Class TWS
         End Get
     End Property
 
-    Public ReadOnly Property VarLogEmail() As VarLogEmail
-        Get
-            Return mVarLogEmail
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' This is the default property, so an indexer on a TWS returns the enabled logging variables
-    ''' of that group. An index outside 0 to 3, or a disabled group, gives an empty list.
-    ''' </summary>
-    Default Public ReadOnly Property StampaVarLog(ByVal gruppo As Integer) As ArrayList
-        Get
-            Dim list As New ArrayList
-            If (gruppo < 0 OrElse gruppo >= 4) Then
-                Return list
-            End If
-            If (GruppoVarLog(gruppo).Enabled) Then
-                ' Each group is scanned over a fixed 20 variables, indexes 0 to 19, so every
-                ' group's Variabili must hold at least 20 entries.
-                For index As Integer = 0 To 19
-                    If (GruppoVarLog(gruppo).Variabili(index).Enabled) Then
-                        list.Add(GruppoVarLog(gruppo).Variabili(index))
-                    End If
-                Next
-            End If
-            Return list
-        End Get
-    End Property
-
 #End Region ' Properties 
 
 
@@ -573,39 +514,6 @@ Partial Public Class TWS
     Public AllarmiStd As New ArrayList
     Public AllarmiAnaStd As New ArrayList
 
-    Public ReadOnly Property StampaAllarmiDigitali(ByVal gruppo As Integer) As ArrayList
-        Get
-            Dim l As New ArrayList
-            If (gruppo < 0 OrElse gruppo >= 8) Then
-                Return l
-            End If
-
-            For allarme As Integer = 0 To 15
-                ' Any nonzero EnabledValue counts as enabled, not only 1.
-                If (Allarmi(gruppo, allarme).EnabledValue <> 0) Then
-                    l.Add(Allarmi(gruppo, allarme))
-                End If
-            Next
-            Return l
-        End Get
-    End Property
-
-    Public ReadOnly Property StampaAllarmiAnalogici(ByVal gruppo As Integer) As ArrayList
-        Get
-
-            Dim l As New ArrayList
-            If (gruppo < 0 OrElse gruppo >= 8) Then
-                Return l
-            End If
-
-            For allarme As Integer = 0 To 15
-                If (AllarmiAna(gruppo, allarme).EnabledValue <> 0) Then
-                    l.Add(AllarmiAna(gruppo, allarme))
-                End If
-            Next
-            Return l
-        End Get
-    End Property
 
     ''' <summary>
     ''' This counts the same alarms that StampaAllarmiDigitali lists, so for a valid group it equals

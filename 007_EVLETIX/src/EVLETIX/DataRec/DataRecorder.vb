@@ -26,6 +26,7 @@ Public Class DataRecorder
   Private mRetry As Integer = 3
   Private mTCPAddress As String = "192.168.90.0"
   Private mTCPPort As Integer = 502
+  Private mServerModbus As Integer = 1
   Private mCartellaDownload As String = String.Empty
   Private mNomeFileRec As String = "Recording"
   Private mDS As DataRecDS
@@ -149,6 +150,18 @@ Public Class DataRecorder
     End Get
     Set(ByVal Value As Integer)
       mTCPPort = Value
+    End Set
+  End Property
+
+  ''' <summary>
+  ''' Which of the TWS's three Modbus TCP servers (1 to 3) the recorder reads; TCPPort is its port.
+  ''' </summary>
+  Public Property ServerModbus() As Integer
+    Get
+      Return mServerModbus
+    End Get
+    Set(ByVal Value As Integer)
+      mServerModbus = Value
     End Set
   End Property
 
