@@ -201,6 +201,10 @@ Partial Public Class AsyncOp
                     ScriviRegistro(mModuloInterno, mModuloEsterno, mIndexReg, mCheck, True)
                 Case Operazione.ScriviRegistri
                     ScriviRegistri(mModuloInterno, mModuloEsterno, mIndexReg, mNumReg, mCheck, 0, True, True)
+                Case Operazione.FromCodesys
+                    FromCodesys()
+                Case Operazione.ScaricaIsagraf
+                    ScaricaIsagraf()
                 Case Operazione.TrovaModulo
                     trovaModulo(mIndirizzo)
 

@@ -50,6 +50,8 @@ Partial Public Class AsyncOp
     ZSG_AcqFS
     ToCodesys
     [LinuxVerFromTWS]
+    ScaricaIsagraf
+    FromCodesys
   End Enum
 
   Public Sub BeginToCodesys()

@@ -8,6 +8,7 @@ Imports SandDock
 Imports Landador.Controlli
 Imports ZNET.DataRec
 Imports ZNET.Moduli
+Imports EVLETIX
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
@@ -418,7 +419,7 @@ top:
     Private Sub mnuIncollaConfigurazione_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuIncollaConfigurazione.Activate
         ' The active control must be a ButtonModulo. DirectCast throws InvalidCastException for
         ' any other control.
-        Dim modulo As Moduli.Modulo = DirectCast(Me.ActiveControl, ButtonModulo).RefModulo
+        Dim modulo As Moduli.Modulo = DirectCast(Me.ActiveControl, Controlli.ButtonModulo).Modulo
         ' The configuration of the copied module is applied to the module under the context menu.
         modulo.CopiaConfigurazione(mModuloCopiato)
         If modulo.RefForm IsNot Nothing Then
@@ -429,7 +430,7 @@ top:
     Private Sub mnuCopiaConfigurazione_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCopiaConfigurazione.Activate
         ' Only a reference is kept, so the paste uses the copied module's configuration as it is
         ' at paste time.
-        mModuloCopiato = DirectCast(Me.ActiveControl, ButtonModulo).RefModulo
+        mModuloCopiato = DirectCast(Me.ActiveControl, Controlli.ButtonModulo).Modulo
     End Sub
 
     ''' <summary>
@@ -437,7 +438,7 @@ top:
     ''' the menu and the one copied.
     ''' </summary>
     Private Sub CMElimina_BeforePopup(ByVal sender As Object, ByVal e As TD.SandBar.MenuPopupEventArgs) Handles cmElimina.BeforePopup
-        Dim mod1 As Moduli.Modulo = DirectCast(Me.ActiveControl, ButtonModulo).RefModulo
+        Dim mod1 As Moduli.Modulo = DirectCast(Me.ActiveControl, Controlli.ButtonModulo).Modulo
         mModuloSelezionato = mod1
         ' Paste is disabled when nothing has been copied yet or when the target is the copied
         ' module itself.

@@ -58,6 +58,20 @@ Partial Public Class frmMain
         DR_RiepilogoAllarmi
         DR_UdM
         DR_Passa
+        ' Names the trees use for the icons above.
+        SO2 = Hardware
+        Modulo = IO
+        VarConf = VarsINI
+        VarsPlcINI = VariabiliPLC
+        VarsLog = LogDati
+        Allarmi = AllarmeLogo
+        AllarmiPreimpostati = AllarmiEventi
+        Funzioni = Automazione
+        CMD = CPU
+        Toro = DR_Canali
+        Calcio = DR_CanaliCalcolati
+        LupoBlu = DR_UdM
+        Maiale = DR_Passa
     End Enum
 
 
@@ -91,26 +105,26 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub pbOPCServer_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbOPCServer.Activate
-        avviaApplicazione(Res.CommonRes.OPCServerFileName, Config.PathProgrammi(Config.ApplicazioniEsterne.OPCServer), "", "")
+        avviaApplicazione(Res.CommonRes.OPCServerFileName, Config.PathProgrammi(Config.PathProg.OPCServer), "", "")
     End Sub
 
     Private Sub pbOPCServerIO_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbOPCServerIO.Activate
-        avviaApplicazione(Res.CommonRes.OPCServerIOFileName, Config.PathProgrammi(Config.ApplicazioniEsterne.OPCServerMOIO), "", "")
+        avviaApplicazione(Res.CommonRes.OPCServerIOFileName, Config.PathProgrammi(Config.PathProg.OPCServerIO), "", "")
     End Sub
 
     Private Sub pbTrendViewer_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbTrendViewer.Activate
         ' When no TrendViewer path is configured, nothing is launched.
-        If Not String.IsNullOrEmpty(Config.PathProgrammi(Config.ApplicazioniEsterne.uRTUTVav)) Then
-            avviaApplicazione("TrendViewer", Config.PathProgrammi(Config.ApplicazioniEsterne.uRTUTVav), "", "")
+        If Not String.IsNullOrEmpty(Config.PathProgrammi(Config.PathProg.TrendViewer)) Then
+            avviaApplicazione("TrendViewer", Config.PathProgrammi(Config.PathProg.TrendViewer), "", "")
         End If
     End Sub
 
     Private Sub pbIsaGraf_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbIsaGraf.Activate
-        avviaApplicazione("wspm1edt", Config.PathProgrammi(Config.ApplicazioniEsterne.wspm1edt), "", "")
+        avviaApplicazione("wspm1edt", Config.PathProgrammi(Config.PathProg.IsaGraf), "", "")
     End Sub
 
     Private Sub pbMovicon_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbMovicon.Activate
-        avviaApplicazione("MOVICON", Config.PathProgrammi(Config.ApplicazioniEsterne.MOVICON), "", "")
+        avviaApplicazione("MOVICON", Config.PathProgrammi(Config.PathProg.Movicon), "", "")
     End Sub
 
     Private Sub pbDataRecorder_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbDataRecorder.Activate
@@ -118,7 +132,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub pbCodesys_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbCodesys.Activate
-        avviaApplicazione("Codesys", Config.PathProgrammi(Config.ApplicazioniEsterne.Codesys), "", "")
+        avviaApplicazione("Codesys", Config.PathCodesys, "", "")
     End Sub
 
 #End Region
@@ -246,7 +260,7 @@ Partial Public Class frmMain
         Config.OperazioniAsincrone.BeginToCodesys()
 
         Dim pathName As String = IO.Path.GetDirectoryName(mFileProgetto)
-        avviaApplicazione("Codesys", Config.PathProgrammi(Config.ApplicazioniEsterne.Codesys), fileName, pathName)
+        avviaApplicazione("Codesys", Config.PathCodesys, fileName, pathName)
     End Sub
 
     Private Sub pbFromCodesys_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles pbFromCodesys.Activate
@@ -277,7 +291,7 @@ Partial Public Class frmMain
 
         Dim fileName As String = IO.Path.GetFileName(PlcTWS.FileProgettoCodesys)
         Dim pathName As String = IO.Path.GetDirectoryName(mFileProgetto)
-        avviaApplicazione("Codesys", Config.PathProgrammi(Config.ApplicazioniEsterne.Codesys), fileName, pathName)
+        avviaApplicazione("Codesys", Config.PathCodesys, fileName, pathName)
 
     End Sub
 

@@ -13,6 +13,7 @@ Imports Landador.Background
 Imports Landador.Configurazione
 Imports Landador.Utility
 Imports Landador.Utils
+Imports ZNET.Finestre
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
     Implements IAggiornaModuli
@@ -24,8 +25,8 @@ Partial Public Class frmMain
     Private EventHandlerFileRecenti As New EventHandler(AddressOf mnuFileRecentiClick)
 
 #Region " Variabili private "
-    Private mPulsanti As New List(Of ButtonModulo)
-    Private WithEvents mPulsanteTWS As ButtonModulo
+    Private mPulsanti As New List(Of Controlli.ButtonModulo)
+    Private WithEvents mPulsanteTWS As Controlli.ButtonModulo
     Private WithEvents mHttp As New Http(Me)
     Private WithEvents mStato As New Stato
     Private mIsProgettoAperto As Boolean = False
@@ -212,20 +213,18 @@ Partial Public Class frmMain
                 Me.mFileProgetto = fNuovo.FileName
                 MainLog.WriteInfo(TestiNs.TestiLoc.frmMain.ProgettoCreato)
                 With PlcTWS
-                    ' Set before the scan dialogs run.
-                    .IsTargetDratefen = fNuovo.IsTargetDratefen
+                    ' Set before the scan dialogs run. The program's wizard offers Dratefen targets only
+                    ' and no S401 master.
+                    .IsTargetDratefen = True
                     Select Case .TipoProgetto
                         Case Config.TipiProgetto.TWS
                             Select Case fNuovo.Scansione
-                                Case frmNuovoProgettoWiz.TipoScansione.NIENTE
+                                Case frmNuovoProgettoWiz.TipoScansione.Nessuna
                                     'nulla   
-                                Case frmNuovoProgettoWiz.TipoScansione.WIZMOD
-                                    Dim f As New frmWizardMod
-                                    f.ShowDialog()
-                                Case frmNuovoProgettoWiz.TipoScansione.SCANPORTS
+                                Case frmNuovoProgettoWiz.TipoScansione.InserimentoOffline
                                     Dim fStart As New frmStartWiz
                                     fStart.ShowDialog()
-                                Case frmNuovoProgettoWiz.TipoScansione.NUOVO2
+                                Case frmNuovoProgettoWiz.TipoScansione.ScansioneBus
                                     Dim f As New frmTrovaModuli
                                     f.ShowDialog(Me)
                             End Select
@@ -239,12 +238,12 @@ Partial Public Class frmMain
                                 .Secrets.Add(ppp)
                             End If
                         Case Config.TipiProgetto.uRTU
-                            If fNuovo.IsS401 Then
+                            If False Then
                                 Try
                                     Dim mm As Moduli.Modulo
                                     ' If creating the master module fails, the error is only
                                     ' logged and AggiornaModuli still runs.
-                                    mm = Config.ImpostazioniModuli.GetNewModuloMaster(moDriver.tDriverZTWS)
+                                    mm = Config.ImpostazioniModuli.GetNewModuloMaster(Config.TipoModulo.S401s)
                                     PlcTWS.ModuloMaster = mm
                                     Me.aggiungiModuloMaster(mm)
                                 Catch ex As Exception
@@ -366,7 +365,7 @@ Partial Public Class frmMain
     Private Sub mnuFileCompilaIsagraf_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFileCompilaIsagraf.Activate
         ' The whole path is lowercased first, so the replace matches whatever the case of the
         ' stored path; the resulting editor path is all lowercase.
-        Dim sPathEditor As String = Config.PathProgrammi(Config.TipoProgrammi.WsIsagrafEdt).ToLower.Replace("wspm1edt", "wsmk1edt")
+        Dim sPathEditor As String = Config.PathProgrammi(Config.PathProg.IsaGraf).ToLower.Replace("wspm1edt", "wsmk1edt")
         Dim sPathPrj As String = System.IO.Path.GetDirectoryName(Me.mFileProgetto)
         ' The -p argument is the last segment of the short form of the project folder. The
         ' editor's working directory is the folder itself.

@@ -17,6 +17,7 @@ Imports ZNET.Compila
 Imports Landador.Utils
 Imports Landador.Configurazione
 Imports Landador.Utility
+Imports ZNET.Finestre
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
@@ -27,9 +28,9 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Builds the Movicon project in cartella. Its realtime DB lists every variable flagged
     ''' IsMovicon that has a non-empty name. The order is module variables, then RTU1, then RTU2
-    ''' (only on UC_3 targets), then the TWS-level variables. Duplicate names are not filtered out.
+    ''' (only on Z_RTU_FULL targets), then the TWS-level variables. Duplicate names are not filtered out.
     ''' </summary>
-    Public Sub CreaFileMovicon(ByVal cartella As String, ByVal tws As TWS) Implements IAggiornaModuli.CreaFileMovicon
+    Public Sub CreaFileMovicon(ByVal cartella As String, ByVal tws As TWS)
         'Salva l'elenco di tutte le variabili che sono "movicnable" nel file
         'movicon.movrealtimedb
         Dim xmlDoc As XmlDataDocument = New XmlDataDocument
@@ -55,14 +56,14 @@ Partial Public Class frmMain
             Next
 
             ' RTU modules are separate from .Moduli and must be walked on their own. The second
-            ' RTU only exists on UC_3 targets.
+            ' RTU only exists on Z_RTU_FULL targets.
             If .IsRTU Then
                 For Each var As Variable In .ModuloRTU1.Variables
                     If var.IsMovicon AndAlso var.Nome <> String.Empty Then
                         xList.AppendChild(getXVar(xVar, var.Nome))
                     End If
                 Next
-                If .Target = TWS.TargetType.UC_3 Then
+                If .Target = TWS.TargetType.Z_RTU_FULL Then
                     For Each var As Variable In .ModuloRTU2.Variables
                         If var.IsMovicon AndAlso var.Nome <> String.Empty Then
                             xList.AppendChild(getXVar(xVar, var.Nome))
@@ -147,7 +148,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuFileReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileReport.Activate
-        Dim frm As New frmImpostaReport(Config.OpzioniStampa)
+        Dim frm As New EVLETIX.frmImpostaReport(Config.OpzioniStampa)
         frm.ShowDialog()
     End Sub
 #End Region
@@ -178,7 +179,7 @@ Partial Public Class frmMain
 
 
     Private Sub mnuProgettoWizard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProgettoWizard.Activate
-        Dim frm As New frmWizardMod
+        Dim frm As New frmWizardMod(PlcTWS, MainLog)
         frm.ShowDialog()
     End Sub
 
@@ -197,7 +198,7 @@ Partial Public Class frmMain
 
 #Region "MenuOnline"
     Private Sub mnuOnlineIndirizzo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOnlineIndirizzo.Activate
-        Dim frm As New frmCambioIndirizzo(PlcTWS, MainLog)
+        Dim frm As New frmCambioIndirizzo4(PlcTWS, MainLog)
         frm.ShowDialog()
     End Sub
     Private Sub mnuOnlineDataOra_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOnlineDataOra.Activate
@@ -215,7 +216,7 @@ Partial Public Class frmMain
     Private Sub mnuOnlineOpenIsagraf_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOnlineOpenIsagraf.Activate
         ' The path is lowercased before Replace because Replace is case-sensitive and the search
         ' text is lowercase. Lowercasing does not change which file a Windows path refers to.
-        Dim _path As String = Config.PathProgrammi(Enumerati.TipoProgramma.Isagraf).ToLower.Replace("wspm1edt", "Wsom1edt")
+        Dim _path As String = Config.PathProgrammi(Config.PathProg.IsaGraf).ToLower.Replace("wspm1edt", "Wsom1edt")
         Dim folder As String = Path.GetDirectoryName(mFileProgetto)
         ' The editor gets the short form of the project folder's last segment as "-p=<name>", and
         ' the project folder as working directory.
@@ -224,7 +225,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuOnlineDebugIsagraf_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOnlineDebugIsagraf.Activate
-        Dim _path As String = Config.PathProgrammi(Enumerati.TipoProgramma.Isagraf).ToLower.Replace("wspm1edt", "Wscm1eth")
+        Dim _path As String = Config.PathProgrammi(Config.PathProg.IsaGraf).ToLower.Replace("wspm1edt", "Wscm1eth")
         Dim folder As String = Path.GetDirectoryName(mFileProgetto)
         Dim param As String = "-p=" & Path.GetFileName(Utils.FileUtils.GetShortFileName(folder))
         avviaApplicazione("Wscm1eth", _path, param, folder)
@@ -389,11 +390,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuAiutoAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAiutoAbout.Activate
-        Dim frm As New Finestre.frmAbout
+        Dim frm As New Dratefen.Finestre.frmAbout
 
         With frm
             .BorderStyleImage = BorderStyle.None
-            .LogoImage = AppRes.LogoAbout
+            .LogoImage = Res.CommonRes.LogoAboutZNET
             .Web = Res.CommonRes.CompanyWEB
             .Email = Res.CommonRes.CompanyEmail
             .ApplicationName = Landador.Configurazione.App.Descrizione
@@ -408,8 +409,6 @@ Partial Public Class frmMain
 
             .Company = Landador.Configurazione.App.Azienda
             .Copyright = Landador.Configurazione.App.Copyright
-
-            .ByLandador = True
 
             .ShowDialog(Me)
         End With
@@ -441,7 +440,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuAiutoUpdate_Activate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAiutoUpdate.Activate
-        Dim frm As New frmUpdate
+        Dim frm As New Dratefen.Finestre.frmUpdate
         frm.ShowDialog()
     End Sub
 #End Region

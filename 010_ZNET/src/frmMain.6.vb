@@ -17,6 +17,7 @@ Imports ZNET.TestiNs
 Imports TD.SandDock
 
 Imports TD.Eyefinder
+Imports ZNET.Finestre
 
 
 #End Region
@@ -265,7 +266,7 @@ Partial Public Class frmMain
             ' whenever window settings are applied.
             If .TipoProgetto = Config.TipiProgetto.TALTALIN Then
                 .Opzioni.ZprogIsEthernet = False
-                .Target = TWS.TargetType.RTU
+                .Target = TWS.TargetType.Z_RTU_LIGHT
             End If
         End With
     End Sub
@@ -280,7 +281,7 @@ Partial Public Class frmMain
         ' second argument of Leggi tells Leggi that it comes from the wizard.
         If lFD Is Nothing Then
             If Not System.IO.File.Exists(file) Then
-                modMain.MainLog.WriteError(TestiLoc.FileNonTrovatoFormat(file))
+                modMain.MainLog.WriteError(TestiLoc.frmMain.FileNonTrovatoFormat(file))
                 Return
             End If
         End If
@@ -289,15 +290,15 @@ Partial Public Class frmMain
             MainLog.Cancella()
             modMain.PlcTWS = New TWS(MainLog)
             Select Case modMain.PlcTWS.Leggi(file, (Not lFD Is Nothing))
-                Case ZNET.LeggiResults.Ok
+                Case TWS.ReadResults.OK
                 ' In these cases the project object is dropped and nothing else is opened. Only
                 ' corrupt or to-be-converted projects bring the log into view.
-                Case ZNET.LeggiResults.ProgettoDaImportare
+                Case TWS.ReadResults.Cancel
                     'caso poco ortodosso aggiunto per ZUP2
                     'siamo nel caso in cui non ho trouvato il progetto, ma il nome è .con e quindi posso cercare di caricarlo
                     modMain.PlcTWS = Nothing
                     Return
-                Case LeggiResults.FileProgettoCorrotto, LeggiResults.ProgettoDaConvertire
+                Case TWS.ReadResults.Exception, TWS.ReadResults.Errors
                     modMain.PlcTWS = Nothing
                     showFinestraDiLog()
                     Return
@@ -305,7 +306,7 @@ Partial Public Class frmMain
 
             If Not lFD Is Nothing Then
                 With modMain.PlcTWS
-                    .IsCodesys = lFD.IsCodesys
+                    ' IsCodesys follows from the target.
                     .Target = lFD.Target
 
                     ' Integer.Parse throws on non-numeric text. The outer Catch then logs the
@@ -325,11 +326,11 @@ Partial Public Class frmMain
                     .Sicurezza.Password = lFD.txtPassword.Text
 
                     ' RTU modules 1001 and 1002 are added only if missing. The second is added
-                    ' only for the RTU_MASTER target.
+                    ' only for the Z_RTU_FULL target.
                     If .IsRTU AndAlso .ModuloRTU1 Is Nothing Then
-                        .ModuloRTU1 = .AggiungiModulo(1001)
-                        If .IsRTU AndAlso .Target = TWS.TargetType.RTU_MASTER AndAlso .ModuloRTU2 Is Nothing Then
-                            .ModuloRTU2 = .AggiungiModulo(1002)
+                        .ModuloRTU1 = .AggiungiModulo(1001, 0, 0)
+                        If .IsRTU AndAlso .Target = TWS.TargetType.Z_RTU_FULL AndAlso .ModuloRTU2 Is Nothing Then
+                            .ModuloRTU2 = .AggiungiModulo(1002, 0, 0)
                         End If
                     End If
                 End With
@@ -373,7 +374,7 @@ Partial Public Class frmMain
             ' options.
             abilitazioneMenu()
 
-            MainLog.WriteInfo(TestiLoc.ProgettoAperto)
+            MainLog.WriteInfo(TestiLoc.frmMain.ProgettoAperto)
         Catch ex As Exception
             MainLog.WriteError(ex.ToString)
             modMain.PlcTWS = Nothing

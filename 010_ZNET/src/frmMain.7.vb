@@ -23,7 +23,7 @@ Partial Public Class frmMain
     ''' Rebuilds every navigation tree from the current PlcTWS project. Panes whose feature is off
     ''' are removed, so this must run again after the project type or its options change.
     ''' </summary>
-    Public Sub AggiornaTV() Implements IAggiornaModuli.AggiornaTV
+    Public Sub AggiornaTV()
         abilitazioneMenu()
         With npHW
             .Text = TestiLoc.frmMain.ConfHW
@@ -59,7 +59,7 @@ Partial Public Class frmMain
                 ' -2 is ModuloRTU2, and 0 or more is a zero-based index into Moduli.
                 p0.Tag = -1
                 tvHW.Nodes.Add(p0)
-                If .Target = TWS.TargetType.RTU_020 AndAlso .ModuloRTU2 IsNot Nothing Then
+                If .Target = TWS.TargetType.Z_RTU_FULL AndAlso .ModuloRTU2 IsNot Nothing Then
                     p0 = New TreeNode(Testi.TestiComuni.Modulo & ": " & .ModuloRTU2.StrNomeIndirizzo, ListaIconeTV.Modulo, ListaIconeTV.Modulo)
                     p0.Tag = -2
                     tvHW.Nodes.Add(p0)
@@ -480,7 +480,7 @@ Partial Public Class frmMain
             Dim tipoMod As Integer = m.Tipo
 
             ' Modules of type Pre use their own editor. Every other type opens frmModulo.
-            If tipoMod = Config.ModelliModuli.Pre Then
+            If tipoMod = Config.TipoModulo.USER Then
                 ff = New frmUSERpre(PlcTWS, m)
             Else
                 ff = New frmModulo(PlcTWS, m, MainLog)
@@ -492,12 +492,12 @@ Partial Public Class frmMain
             ff.Bounds = GetBounds()
             ff.Show()
             FinCorrente = ff
-            ' The button index is shifted past the RTU buttons. In an RTU_020 project, a module
+            ' The button index is shifted past the RTU buttons. In a Z_RTU_FULL project, a module
             ' with Index 0 gives 0 + 1 + 1 + 1 = 3. ModuloRTU1 is always button 1.
             Dim index As Integer = m.Index + 1
             If PlcTWS.IsRTU Then
                 index += 1
-                If PlcTWS.Target = TWS.TargetType.RTU_020 Then index += 1
+                If PlcTWS.Target = TWS.TargetType.Z_RTU_FULL Then index += 1
             End If
             If m.Equals(PlcTWS.ModuloRTU1) Then index = 1
             aggiornaSelezionePulsanti(index)
@@ -519,9 +519,9 @@ Partial Public Class frmMain
         If m.RefForm Is Nothing Then
             Dim tipoMod As Integer = m.Tipo
 
-            ' Only IEC modules can be a master. Any other type throws here, after the current
+            ' Only IEC modules (the S401 master) can be a master. Any other type throws here, after the current
             ' window has already been closed.
-            If tipoMod = Config.ModelliModuli.IEC Then
+            If tipoMod = Config.TipoModulo.S401s Then
                 ff = New frmModuloMaster(PlcTWS, m, MainLog)
             Else
                 Throw New Exception("Errore apertura Modulo Master!!")
@@ -536,7 +536,7 @@ Partial Public Class frmMain
             Dim index As Integer = m.Index + 1
             If PlcTWS.IsRTU Then
                 index += 1
-                If PlcTWS.Target = TWS.TargetType.RTU_020 Then index += 1
+                If PlcTWS.Target = TWS.TargetType.Z_RTU_FULL Then index += 1
             End If
             If m.Equals(PlcTWS.ModuloRTU1) Then index = 1
             aggiornaSelezionePulsanti(index)

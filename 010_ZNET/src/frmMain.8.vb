@@ -14,6 +14,7 @@ Imports System.Collections.Generic
 Imports Landador.Utility.Text
 Imports System.Drawing.Printing
 Imports TD.SandBar
+Imports ZNET.Finestre
 
 #End Region
 
@@ -36,9 +37,9 @@ Partial Public Class frmMain
         Dim fineTrovata As Form
         Dim Y As System.Type = Nothing
         Select Case fin
-            Case ElencoFinestre.ListaVariabili
+            Case ElencoFinestre.Variables
                 Y = GetType(frmVariables)
-            Case ElencoFinestre.VariabiliIndiretto
+            Case ElencoFinestre.Variabili
                 Y = GetType(frmVariabili)
             Case ElencoFinestre.VariabiliIEC
                 Y = GetType(frmVariabiliIEC)
@@ -48,30 +49,30 @@ Partial Public Class frmMain
                 Y = GetType(frmVariabiliLog)
             Case ElencoFinestre.AllarmiStd
                 Y = GetType(frmAllarmiStd)
-            Case ElencoFinestre.VariabiliConf
+            Case ElencoFinestre.VarConf
                 Y = GetType(frmVarConf)
-            Case ElencoFinestre.VariablePLC
+            Case ElencoFinestre.VariabiliPLC
                 Y = GetType(frmVariablesPLC)
             Case ElencoFinestre.FunzioniAutomazione
                 Y = GetType(frmFunzioniAutomazione)
             Case ElencoFinestre.RotazionePompe
                 Y = GetType(frmRotazionePompe)
-            Case ElencoFinestre.SMSCmd
+            Case ElencoFinestre.ComandiSMS
                 Y = GetType(frmSMSCmd)
-            Case ElencoFinestre.SMSStati
+            Case ElencoFinestre.StatiSMS
                 Y = GetType(frmSMSStati)
             Case ElencoFinestre.TWS
                 Y = GetType(frmTWS)
-            Case ElencoFinestre.AllarmiStoricoAlm
-                Y = GetType(frmViewAllarmi)
-            Case ElencoFinestre.UnitaDiMisura
+            Case ElencoFinestre.Allarmi
+                Y = GetType(frmAllarmi)
+            Case ElencoFinestre.UdM
                 Y = GetType(frmUdM)
             Case ElencoFinestre.Canali
                 Y = GetType(frmCanali)
             Case ElencoFinestre.CanaliCalcolati
                 Y = GetType(frmCanaliCalcolati)
-            Case ElencoFinestre.AllarmiStoricoAlmDEC
-                Y = GetType(frmViewAllarmi)
+            Case ElencoFinestre.DRAllarmi
+                Y = GetType(frmPannello)
             Case Else
                 Y = Nothing
         End Select
@@ -87,9 +88,9 @@ Partial Public Class frmMain
         If ChiudiFinCorrente() = True Then Exit Sub ' Spazio per chiudere finestra corrente
         fineTrovata = Nothing
         Select Case fin
-            Case ElencoFinestre.ListaVariabili
+            Case ElencoFinestre.Variables
                 fineTrovata = New frmVariables(PlcTWS)
-            Case ElencoFinestre.VariabiliIndiretto
+            Case ElencoFinestre.Variabili
                 fineTrovata = New frmVariabili(PlcTWS)
             Case ElencoFinestre.VariabiliIEC
                 fineTrovata = New frmVariabiliIEC(PlcTWS)
@@ -97,32 +98,32 @@ Partial Public Class frmMain
                 fineTrovata = New frmTelecontrollo(PlcTWS)
             Case ElencoFinestre.VariabiliLog
                 fineTrovata = New frmVariabiliLog
-            Case ElencoFinestre.AllarmiStoricoAlm
+            Case ElencoFinestre.Allarmi
                 fineTrovata = New frmAllarmi
             Case ElencoFinestre.AllarmiStd
                 fineTrovata = New frmAllarmiStd(PlcTWS)
-            Case ElencoFinestre.VariabiliConf
+            Case ElencoFinestre.VarConf
                 fineTrovata = New frmVarConf(PlcTWS)
-            Case ElencoFinestre.VariablePLC
+            Case ElencoFinestre.VariabiliPLC
                 fineTrovata = New frmVariablesPLC(PlcTWS)
             Case ElencoFinestre.FunzioniAutomazione
                 fineTrovata = New frmFunzioniAutomazione(PlcTWS)
             Case ElencoFinestre.RotazionePompe
                 fineTrovata = New frmRotazionePompe(PlcTWS)
-            Case ElencoFinestre.SMSCmd
+            Case ElencoFinestre.ComandiSMS
                 fineTrovata = New frmSMSCmd(PlcTWS)
-            Case ElencoFinestre.SMSStati
+            Case ElencoFinestre.StatiSMS
                 fineTrovata = New frmSMSStati(PlcTWS)
             Case ElencoFinestre.TWS
                 fineTrovata = New frmTWS(PlcTWS)
-            Case ElencoFinestre.UnitaDiMisura
+            Case ElencoFinestre.UdM
                 fineTrovata = New frmUdM(PlcTWS)
             Case ElencoFinestre.Canali
                 fineTrovata = New frmCanali(PlcTWS)
             Case ElencoFinestre.CanaliCalcolati
                 fineTrovata = New frmCanaliCalcolati(PlcTWS)
-            Case ElencoFinestre.AllarmiStoricoAlmDEC
-                fineTrovata = New frmViewAllarmi(PlcTWS)
+            Case ElencoFinestre.DRAllarmi
+                fineTrovata = New frmPannello(New frmViewAllarmi(PlcTWS))
         End Select
         fineTrovata.MdiParent = Me
         fineTrovata.Show()
@@ -208,7 +209,7 @@ Partial Public Class frmMain
             mConn.SetTimeout(5000)
             ' The combo items are port numbers, so Integer.Parse gets a number. Settings are fixed
             ' at 115200 baud, 8 data bits, one stop bit, no parity.
-            mConn.Connect(String.Empty, ConnectionType.COMPort, Integer.Parse(cmbSeriali.Text), 115200, 8, StopBitEnum.One, ParityEnum.None)
+            mConn.Connect(String.Empty, ConnectionType.COMPort, Integer.Parse(cmbSeriali.Text), 115200, 8, StopBitEnum.One, Modbus.ParityEnum.None)
         Else
             chiudiDebug()
         End If
@@ -291,14 +292,13 @@ Partial Public Class frmMain
                 File.Delete(FileConfig)
             End If
 
-            Config.OperazioniAsincrone.BeginDownloadConfig( _
-                     user, pwd, _
-                     All)
+            ' The program's send (BeginConfigToTWS) writes every file, so All sends what a plain send does.
+            Config.OperazioniAsincrone.BeginConfigFromTWS(user, pwd)
             ' On error or cancel nothing is downloaded to the device.
             If Config.OperazioniAsincrone.ErrorOrCancel Then Exit Sub
 
             Select Case Config.OperazioniAsincrone.DownloadConfigResult
-                Case AsyncOp.DownloadConfigEnum.ConfigDownload
+                Case AsyncOp.DownloadConfigEnum.OK
                     ConfTrovataSenzaPassword = True
                     If File.Exists(FileConfig) Then
                         Try
@@ -316,17 +316,17 @@ Partial Public Class frmMain
                         PlcTWS.OldStatoDownload = New DownloadState
                     End If
                     File.Delete(FileConfig)
-                Case AsyncOp.DownloadConfigEnum.ConfigMissing
+                Case AsyncOp.DownloadConfigEnum.ConfigNonPresente
                     ConfTrovata = True
                     PlcTWS.OldStatoDownload = New DownloadState()
-                Case AsyncOp.DownloadConfigEnum.MissingPwdFtp
+                Case AsyncOp.DownloadConfigEnum.ErrPassword
                     MancaUtente = True
             End Select
             If MancaUtente Then
                 Dim Cambiopwd As New frmUtentePassword
                 Cambiopwd.SetForm(user, pwd, "Utente o Password FTP non corretti!!")
                 If Cambiopwd.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    user = Cambiopwd.FTPUser : pwd = Cambiopwd.FTPPassword
+                    user = Cambiopwd.User : pwd = Cambiopwd.Password
                 Else
                     Exit Sub
                 End If
@@ -350,7 +350,7 @@ Partial Public Class frmMain
             End If
         End If
         If Scaricareconfig Then
-            Config.OperazioniAsincrone.BeginScaricaConfig()
+            Config.OperazioniAsincrone.BeginConfigToTWS(user, pwd)
             If Config.OperazioniAsincrone.ErrorOrCancel Then Exit Sub
             ' The restart handler is called with Nothing for sender and e, so it must not use
             ' them.
@@ -399,8 +399,8 @@ Partial Public Class frmMain
     Private Sub posizionaPulsanti()
         '       Pulsanti
         If mPulsanti.Count > 1 Then
-            Dim Prec As ButtonModulo
-            Dim Attuale As ButtonModulo
+            Dim Prec As Controlli.ButtonModulo
+            Dim Attuale As Controlli.ButtonModulo
             Dim PulsanteTanti As Integer
             pnlAlto.SuspendLayout()
             ' Each button goes right after the previous one with no gap and wraps to a new row
@@ -494,7 +494,7 @@ Partial Public Class frmMain
             Dim utenti As New MenuButtonItem(TestiNs.TestiLoc.frmMain.ModuliUtente)
             mnuAggiungiModulo.Items.Add(utenti)
             utenti.Items.Add(TestiNs.TestiLoc.frmMain.Generico, AddressOf mnuAggiungiModuloGenericoClick)
-            For i As Integer = 0 To Config.NomiModuliUser.Length - 1
+            For i As Integer = 0 To Config.NomiModuliUser.Count - 1
                 utenti.Items.Add(Config.NomiModuliUser(i), AddressOf mnuAggiungiModuloUserClick)
             Next
             ' The context menu gets a clone taken after the user-module submenu is added, so the
@@ -503,7 +503,7 @@ Partial Public Class frmMain
             cmElimina.Items.Add(TestiNs.TestiLoc.frmMain.EliminaModulo, AddressOf mnuEliminaModulo1_Click)
             ' A button with no module is the TWS button: a double click on it opens the TWS
             ' window. As item 0 of mPulsanti at 5,5 it anchors the layout in posizionaPulsanti.
-            mPulsanteTWS = New ButtonModulo(Nothing)
+            mPulsanteTWS = New Controlli.ButtonModulo(Nothing)
             mPulsanteTWS.Text = "0"
             mPulsanti.Add(mPulsanteTWS)
             mPulsanteTWS.Left = 5
@@ -520,8 +520,8 @@ Partial Public Class frmMain
             'pulsante cancellazione master NON rimosso
             If .IsRTU Then
                 EliminaModuloRTU()
-                ' A TWS180_RTU target has its RTU module removed twice.
-                If .Target = TWS.TargetType.TWS180_RTU Then EliminaModuloRTU()
+                ' A Z_RTU_FULL target has its RTU module removed twice.
+                If .Target = TWS.TargetType.Z_RTU_FULL Then EliminaModuloRTU()
             End If
             ' The count is read once. Each pass removes the current last module and its button, so
             ' the remaining indices stay valid.
@@ -594,10 +594,10 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub pulsanteTWS_Click(ByVal sender As Object) Handles mPulsanteTWS.DoppioClick
-        If mPulsanteTWS.RefModulo Is Nothing Then
+        If mPulsanteTWS.Modulo Is Nothing Then
             apriFinestra(ElencoFinestre.TWS)
         Else
-            apriFinestraModuloMaster(mPulsanteTWS.RefModulo)
+            apriFinestraModuloMaster(mPulsanteTWS.Modulo)
         End If
     End Sub
 
@@ -629,7 +629,7 @@ Partial Public Class frmMain
 
     Private Sub mnuSpostaAvanti_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuSpostaAvanti.Activate
         ' The active control must be a ButtonModulo that holds a module.
-        Dim mod1 As Moduli.Modulo = CType(Me.ActiveControl, ButtonModulo).RefModulo
+        Dim mod1 As Moduli.Modulo = CType(Me.ActiveControl, Controlli.ButtonModulo).Modulo
         ' Swaps the module with the next one and swaps the channel numbers to match. A module at 2
         ' gives index 3: rows of 3 become 2 and rows of 2 become 3.
         Dim index As Integer = mod1.Index + 1
@@ -648,7 +648,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuSpostaIndietro_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuSpostaIndietro.Activate
-        Dim mod1 As Moduli.Modulo = CType(Me.ActiveControl, ButtonModulo).RefModulo
+        Dim mod1 As Moduli.Modulo = CType(Me.ActiveControl, Controlli.ButtonModulo).Modulo
         ' Mirror of mnuSpostaAvanti: a module at 2 gives index 1; rows of 1 become 2 and rows of 2
         ' become 1.
         Dim index As Integer = mod1.Index - 1
@@ -667,7 +667,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub moduliDoppioClick(ByVal sender As Object)
-        apriFinestraModulo(CType(sender, ButtonModulo).RefModulo)
+        apriFinestraModulo(CType(sender, Controlli.ButtonModulo).Modulo)
     End Sub
 
 #End Region
@@ -677,13 +677,13 @@ Partial Public Class frmMain
 #Region " Drag Drop "
 
     Private Sub moduliDragDrop(ByVal sender As Object, ByVal e As DragEventArgs)
-        Dim DroppedButton As ButtonModulo = CType(sender, ButtonModulo)
+        Dim DroppedButton As Controlli.ButtonModulo = CType(sender, Controlli.ButtonModulo)
         ' The data is read back under the full type name of the button, the format DoDragDrop
         ' stores an object under in ModuliStartDrag, so both ends must keep using ButtonModulo.
-        Dim DraggedButton As ButtonModulo = CType(e.Data.GetData(sender.GetType.ToString), ButtonModulo)
-        Dim drg As Moduli.Modulo = DraggedButton.RefModulo
+        Dim DraggedButton As Controlli.ButtonModulo = CType(e.Data.GetData(sender.GetType.ToString), Controlli.ButtonModulo)
+        Dim drg As Moduli.Modulo = DraggedButton.Modulo
         Dim OldIndex As Integer = drg.Index
-        Dim NewIndex As Integer = DroppedButton.RefModulo.Index
+        Dim NewIndex As Integer = DroppedButton.Modulo.Index
         If NewIndex = OldIndex Then Exit Sub
         PlcTWS.Moduli.Remove(CType(drg, Moduli.Modulo))
         PlcTWS.Moduli.Insert(NewIndex, CType(drg, Moduli.Modulo))
@@ -721,7 +721,7 @@ Partial Public Class frmMain
         AggiornaModuli()
     End Sub
 
-    Private Sub ModuliStartDrag(ByVal puls As ButtonModulo)
+    Private Sub ModuliStartDrag(ByVal puls As Controlli.ButtonModulo)
         puls.DoDragDrop(puls, DragDropEffects.Move)
     End Sub
 

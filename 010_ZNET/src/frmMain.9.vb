@@ -26,8 +26,8 @@ Partial Public Class frmMain
 
 #Region "Implementazione interfacce"
 #Region "IAggiornaModuli"
-    Public Sub AggiungiModuloRTU(ByVal m As Modulo) Implements IAggiornaModuli.AggiungiModuloRTU
-        Dim p As New ButtonModulo(m)
+    Public Sub AggiungiModuloRTU(ByVal m As Modulo)
+        Dim p As New Controlli.ButtonModulo(m)
         ' Insert at index 1 needs at least one button already in the list and keeps index 0 first,
         ' so RTU buttons sit before the module buttons.
         mPulsanti.Insert(1, p)
@@ -36,15 +36,15 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub aggiungiModuloMaster(ByVal m As Modulo)
-        mPulsanteTWS.RefModulo = m
+        mPulsanteTWS.Modulo = m
         mPulsanteTWS.Left = 5
         mPulsanteTWS.Visible = True
         mnuEliminaMaster.Enabled = True
         mnuAggiungiMaster.Enabled = False
     End Sub
 
-    Public Sub EliminaModuloMaster() Implements IAggiornaModuli.EliminaModuloMaster
-        mPulsanteTWS.RefModulo = Nothing
+    Public Sub EliminaModuloMaster()
+        mPulsanteTWS.Modulo = Nothing
         ' This places the hidden button wholly left of x = 5. With Width 60, Left is -55.
         mPulsanteTWS.Left = 5 - mPulsanteTWS.Width
         mPulsanteTWS.Visible = False
@@ -52,8 +52,8 @@ Partial Public Class frmMain
         mnuAggiungiMaster.Enabled = True
     End Sub
 
-    Public Sub AggiungiModulo(ByVal m As Modulo) Implements IAggiornaModuli.AggiungiModulo
-        Dim p As New ButtonModulo(m)
+    Public Sub AggiungiModulo(ByVal m As Modulo)
+        Dim p As New Controlli.ButtonModulo(m)
         mb.SetSandBarMenu(p, cmElimina)
         mPulsanti.Add(p)
         pnlAlto.Controls.Add(p)
@@ -65,8 +65,8 @@ Partial Public Class frmMain
         AddHandler p.DragDrop, AddressOf moduliDragDrop
     End Sub
 
-    Public Sub EliminaModuloRTU() Implements IAggiornaModuli.EliminaModuloRTU
-        Dim p As ButtonModulo
+    Public Sub EliminaModuloRTU()
+        Dim p As Controlli.ButtonModulo
         ' Only the button at index 1 is removed. With two RTU buttons the one at index 2 stays.
         p = mPulsanti.Item(1)
         ' RTU buttons get only the DoppioClick handler, with no drag handlers or context menu, so
@@ -76,11 +76,11 @@ Partial Public Class frmMain
         mPulsanti.RemoveAt(1)
     End Sub
 
-    Public Sub EliminaModulo() Implements IAggiornaModuli.EliminaModulo
+    Public Sub EliminaModulo()
         ' The last button and the last menu entry are removed whatever module went away. The
         ' remaining ones keep their old module and text until AggiornaModuli rebinds them by
         ' position.
-        Dim p As ButtonModulo = mPulsanti.Item(mPulsanti.Count - 1)
+        Dim p As Controlli.ButtonModulo = mPulsanti.Item(mPulsanti.Count - 1)
         RemoveHandler p.DoppioClick, AddressOf moduliDoppioClick
         RemoveHandler p.StartDrag, AddressOf ModuliStartDrag
         RemoveHandler p.DragOver, AddressOf ModuliDragOver
@@ -99,12 +99,12 @@ Partial Public Class frmMain
 
         Dim m As Modulo
         Dim itemMenu As MenuItemBase
-        Dim p As ButtonModulo
+        Dim p As Controlli.ButtonModulo
         Dim offset As Integer
 
 
         If (PlcTWS.TipoProgetto = Config.TipiProgetto.AUTONOMO) Then
-            mPulsanteTWS.RefModulo = Nothing
+            mPulsanteTWS.Modulo = Nothing
             mPulsanteTWS.TWS = PlcTWS
         End If
 
@@ -113,16 +113,16 @@ Partial Public Class frmMain
             offset += 1
             m = PlcTWS.ModuloRTU1
             p = mPulsanti.Item(1)
-            p.RefModulo = m
+            p.Modulo = m
             p.Text = "Base"
             If Not m.RefForm Is Nothing Then
                 m.RefForm.Text = m.ToString()
             End If
-            If PlcTWS.Target = TWS.TargetType.RTU232 Then
+            If PlcTWS.Target = TWS.TargetType.Z_RTU_FULL Then
                 offset += 1
                 m = PlcTWS.ModuloRTU2
                 p = mPulsanti.Item(2)
-                p.RefModulo = m
+                p.Modulo = m
                 p.Text = "Esp"
                 If Not m.RefForm Is Nothing Then
                     m.RefForm.Text = m.ToString()
@@ -131,10 +131,10 @@ Partial Public Class frmMain
         End If
 
         For Each m In PlcTWS.Moduli
-            ' Module buttons come after index 0 and the RTU buttons. With an RTU232 target offset
+            ' Module buttons come after index 0 and the RTU buttons. With a Z_RTU_FULL target offset
             ' is 2, so the first module (i = 1) uses index 3.
             p = mPulsanti.Item(i + offset)
-            p.RefModulo = m
+            p.Modulo = m
             p.Text = m.Indirizzo.ToString()
             ' Menu entries match the modules one to one and in the same order, so module i uses
             ' entry i - 1.
@@ -158,7 +158,7 @@ Partial Public Class frmMain
                 Case Config.TipiProgetto.AUTONOMO
                     With mPulsanteTWS
                         .TWS = PlcTWS
-                        .RefModulo = Nothing
+                        .Modulo = Nothing
                         .Left = 5
                         .Visible = True
                     End With
@@ -166,7 +166,7 @@ Partial Public Class frmMain
 
                     If .IsRTU Then
                         AggiungiModuloRTU(.ModuloRTU1)
-                        If .Target = TWS.TargetType.RTU232 Then
+                        If .Target = TWS.TargetType.Z_RTU_FULL Then
                             AggiungiModuloRTU(.ModuloRTU2)
                         End If
                     End If
@@ -175,7 +175,7 @@ Partial Public Class frmMain
                     If .ModuloMaster Is Nothing Then
                         With mPulsanteTWS
                             .TWS = Nothing
-                            .RefModulo = Nothing
+                            .Modulo = Nothing
                             .Left = 5 - .Width
                             .Visible = False
                         End With
@@ -184,7 +184,7 @@ Partial Public Class frmMain
                     Else
                         mPulsanteTWS.Left = 5
                         mPulsanteTWS.Visible = True
-                        mPulsanteTWS.RefModulo = .ModuloMaster
+                        mPulsanteTWS.Modulo = .ModuloMaster
                         mnuEliminaMaster.Enabled = True
                         mnuAggiungiMaster.Enabled = False
                     End If

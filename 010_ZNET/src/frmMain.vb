@@ -200,7 +200,7 @@ Partial Public Class frmMain
 
 #Region " Variabili "
   'Web server
-  Public WithEvents frmHTML As frmHTMLMain
+  Public WithEvents frmHTML As EVLETIX.HTML.frmHTMLMain
 
   'Dichiarazioni di thread
   Dim WithEvents mAsyncTemp As AsyncOp

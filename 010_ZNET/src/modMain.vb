@@ -93,4 +93,29 @@ Public Module modMain
 
 #End Region
 
+#Region "Finestra principale precedente"
+
+    ''' <summary>
+    ''' Writes the project's ISaGRAF files (Appli.cnx, Appli.dco, Appli.dlo) into its folder, where
+    ''' the ISaGRAF compiler of the older main window reads them.
+    ''' </summary>
+    Friend Sub SalvaFileIsagraf()
+        With PlcTWS
+            File.WriteAllText(.CartellaProgetto & "Appli.cnx", .cnx)
+            File.WriteAllText(.CartellaProgetto & "Appli.dco", .dco)
+            File.WriteAllText(.CartellaProgetto & "Appli.dlo", .dlo)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Saves the web pages of the project when the web editor is open, with the project itself.
+    ''' </summary>
+    Friend Sub SaveHtmlEditor()
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is EVLETIX.HTML.frmHTMLMain Then DirectCast(f, EVLETIX.HTML.frmHTMLMain).Salva()
+        Next
+    End Sub
+
+#End Region
+
 End Module

@@ -680,50 +680,6 @@ Partial Public Class AsyncOp
 
 #End Region
 
-#Region "Scarica Isagraf"
-
-    Public Sub BeginScaricaIsagraf()
-
-        mOperazione = Operazione.ScaricaIsagraf
-        Me.Start()
-
-        mStato.Percent = 0
-        mProgressString = "Download File Isagraf"
-        mStato.Show(mProgressString, WindowOptions.Modal)
-
-    End Sub
-
-    ''' <summary>
-    ''' Uploads ISA11 from the project folder into the remote ISAGRAF directory, closes FTP,
-    ''' then restarts the PLC over HTTP and logs the status it reports.
-    ''' </summary>
-    Public Sub ScaricaIsagraf()
-        ' Inizializza FTP
-        initFTP()
-        ' The remote ISAGRAF directory must already exist, because it is not created here.
-        mFtp.ChangeDirectory("ISAGRAF")
-
-        Dim filepath As String = Path.GetDirectoryName(mTWS.FileProgetto)
-
-        mFtp.UploadFile(filepath & "\ISA11")
-
-        mFtp.Logout()
-
-        Threading.Thread.Sleep(200)
-        OnLog(ZNET.TestiNs.TestiLoc.frmMain.FileIsagrafUploaded)
-
-        OnProgress(ZNET.TestiNs.TestiLoc.frmMain.RestartPLC)
-
-        initHTTP()
-
-        mHttp.PLCcontrol(Http.ComandiPLC.Restart)
-
-        OnLog(mHttp.readPLCstatus)
-
-    End Sub
-
-#End Region
-
 #Region "Scarica ZIP"
 
     Public Sub BeginScaricaZIP()

@@ -30,7 +30,6 @@ Partial Public Class AsyncOp
         TrovaModulo
         DownloadConfig
         ScaricaConfig
-        ScaricaIsagraf
         ScaricaZIP
         ScaricaConfigModuli
         CheckTipoModulo
@@ -38,7 +37,6 @@ Partial Public Class AsyncOp
         ZSG_AcqTara
         ZSG_AcqFS
         ToCodesys
-        FromCodesys
     End Enum
 
 #End Region
@@ -149,34 +147,6 @@ Partial Public Class AsyncOp
 
     End Sub
 
-    Public Sub BeginFromCodesys()
-        mOperazione = Operazione.FromCodesys
-        mTrovaModuloResult = Config.TipoModulo.NONE
-        Start()
-        mStato.Percent = 0
-        mStato.Show(TestiNs.TestiLoc.Common.CodesysImport, Landador.Background.WindowOptions.Window)
-    End Sub
-    ''' <summary>
-    ''' Runs the same export as ToCodesys, but the parsed modules are only handed to
-    ''' mTWS.ImportConfiguration. Nothing is written back to the project.
-    ''' </summary>
-    Private Sub FromCodesys()
-        Codesys.modCodesys.CheckCodesysProject(mTWS)
-        Codesys.modCodesys.ExportConfiguration(mTWS)
-        If (IO.File.Exists(mTWS.PLC_CONFIGURATION_File)) Then
-            Dim txt As String = FileUtils.ReadFromFile(mTWS.PLC_CONFIGURATION_File)
-            Dim plcconf As New Codesys.PLC_CONFIGURATION(txt)
-            If plcconf.IsDuplicateAddress Then
-                plcconf.DeleteDuplicateAddress()
-            End If
-            Dim l As List(Of Moduli.Modulo) = plcconf.GetModules
-            Dim oldmodulescount As Integer = mTWS.Moduli.Count
-            mTWS.ImportConfiguration(l)
-        Else
-            Throw New Exception(TestiNs.TestiLoc.frmMain.FileNonEsisteFormat(mTWS.PLC_CONFIGURATION_File))
-
-        End If
-    End Sub
 
     Public ReadOnly Property InBufferCount() As Integer
         Get

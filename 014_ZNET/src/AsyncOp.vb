@@ -74,25 +74,6 @@ Partial Public Class AsyncOp
 
 #Region "Eventi"
 
-    Public Event ModemDisconnected As EventHandler
-    Protected Sub OnModemDisconnected()
-        If Me.Target Is Nothing Then
-            RaiseEvent ModemDisconnected(Me, EventArgs.Empty)
-        Else
-            ' With a synchronizing target, the event is posted asynchronously to the target's
-            ' thread instead of being raised on the worker thread.
-            Me.Target.BeginInvoke(ModemDisconnectedEvent, New Object() {Me, EventArgs.Empty})
-        End If
-    End Sub
-
-    Public Event ModemConnected As EventHandler
-    Protected Sub OnModemConnected()
-        If Me.Target Is Nothing Then
-            RaiseEvent ModemConnected(Me, EventArgs.Empty)
-        Else
-            Me.Target.BeginInvoke(ModemConnectedEvent, New Object() {Me, EventArgs.Empty})
-        End If
-    End Sub
 
 #End Region
 
@@ -218,8 +199,6 @@ Partial Public Class AsyncOp
                 Case Operazione.ToCodesys
                     ToCodesys()
 
-                Case Operazione.FromCodesys
-                    FromCodesys()
 
                 Case Operazione.S203T_Tara
                     ZSG_Tara(mModuloInterno)
@@ -277,9 +256,6 @@ Partial Public Class AsyncOp
                 Case Operazione.ScaricaConfig
                     ScaricaConfig()
 
-                Case Operazione.ScaricaIsagraf
-                    ScaricaIsagraf()
-
                 Case Operazione.ScaricaZip
                     ScaricaZIP()
 
@@ -325,24 +301,6 @@ Partial Public Class AsyncOp
             .Password = mTWS.Sicurezza.Password
             .Timeout = mTWS.TimeoutTCP
         End With
-    End Sub
-
-    Private Sub initFTP()
-        'Logout prima di cambiare utente
-        mFtp.Logout()
-
-        With mFtp
-            ' Clears an earlier cancel and starts from the root path with the current TWS
-            ' credentials.
-            .ResetCancel()
-            .RemoteHost = mTWS.IndirizzoTCP
-            .RemotePort = mTWS.PortFTP
-            .RemoteUser = mTWS.Sicurezza.User
-            .RemotePassword = mTWS.Sicurezza.Password
-            .RemotePath = "/"
-            .EnableRetry = mTWS.Opzioni.FTPRetryEnabled
-        End With
-
     End Sub
 
     ''' <summary>

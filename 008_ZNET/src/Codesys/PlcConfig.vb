@@ -1,7 +1,7 @@
 Imports Landador.Utils
 
 Namespace Codesys
-Public Class PLC_CONFIGURATION
+Partial Public Class PLC_CONFIGURATION
     Friend Const CodesysComment As String = "(******************************************************)" & vbCrLf
 
     Private m_GLOBAL As _GLOBAL

@@ -20,6 +20,47 @@ Public Class frmProprietaProgetti
     End Sub
 
     ''' <summary>
+    ''' Procedure di inizializzazione: the device's project data from its download-state file (the
+    ''' older main window's send).
+    ''' </summary>
+    Public Sub Init(ByVal plc As TWS, ByVal ds As DownloadState)
+        ' One culture formats every date, so both columns use the same long "F" pattern.
+        Dim aCulture As Globalization.CultureInfo = Config.GetCultureInfo
+        'plc corrente
+        mTWS = plc
+
+        With Me
+            .lblNome.Text = mTWS.Opzioni.NomeProgetto
+            .lblNomeZ.Text = ds.NomeProgetto
+
+            .lblAutore.Text = mTWS.Opzioni.AutoreProgetto
+            .lblAutoreZ.Text = ds.AutoreProgetto
+
+            .lblDataCreazione.Text = mTWS.Opzioni.DataCreazione.ToString("F", aCulture)
+            ' A failure formatting the device's date shows "???" instead of stopping the dialog.
+            Try
+                .lblDataCreazioneZ.Text = ds.DataCreazione.ToString("F", aCulture)
+            Catch ex As Exception
+                .lblDataCreazioneZ.Text = "???"
+            End Try
+
+            .lblDataUltimaModifica.Text = mTWS.Opzioni.DataUltimaModifica.ToString("F", aCulture)
+            Try
+                .lblDataUltimaModificaZ.Text = ds.DataUltimaModifica.ToString("F", aCulture)
+            Catch ex As Exception
+                .lblDataUltimaModificaZ.Text = "???"
+            End Try
+
+            ' The left column shows the running application's version, not a value read from the
+            ' project.
+            .lblVersione.Text = Landador.Configurazione.App.Versione
+            .lblVersioneZ.Text = ds.Versione
+
+        End With
+
+    End Sub
+
+    ''' <summary>
     ''' Call before showing the form, because Load only sets the icon.
     ''' </summary>
     Public Sub Init(ByVal plc As TWS, ByVal file As String)

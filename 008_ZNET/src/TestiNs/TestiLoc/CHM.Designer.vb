@@ -56,6 +56,12 @@ Namespace TestiNs.TestiLoc
             End Get
         End Property
 
+        Public Shared ReadOnly Property AllarmiStd() As String
+            Get
+                Return ResourceManager.GetString("AllarmiStd", resourceCulture)
+            End Get
+        End Property
+
         Public Shared ReadOnly Property ApriProgetto() As String
             Get
                 Return ResourceManager.GetString("ApriProgetto", resourceCulture)
@@ -109,6 +115,10 @@ Namespace TestiNs.TestiLoc
                 Return ResourceManager.GetString("CmdResetTWS", resourceCulture)
             End Get
         End Property
+
+        Public Shared Function CmdResetTWSFormat(ByVal arg0 As Object) As String
+            Return String.Format(resourceCulture, CmdResetTWS, arg0)
+        End Function
 
         Public Shared ReadOnly Property CnfRete_Filter() As String
             Get
@@ -342,11 +352,19 @@ Namespace TestiNs.TestiLoc
             End Get
         End Property
 
+        Public Shared Function FileNonEsisteFormat(ByVal arg0 As Object) As String
+            Return String.Format(resourceCulture, FileNonEsiste, arg0)
+        End Function
+
         Public Shared ReadOnly Property FileNonTrovato() As String
             Get
                 Return ResourceManager.GetString("FileNonTrovato", resourceCulture)
             End Get
         End Property
+
+        Public Shared Function FileNonTrovatoFormat(ByVal arg0 As Object) As String
+            Return String.Format(resourceCulture, FileNonTrovato, arg0)
+        End Function
 
         Public Shared ReadOnly Property FilePrelevato() As String
             Get
@@ -401,6 +419,10 @@ Namespace TestiNs.TestiLoc
                 Return ResourceManager.GetString("ImpostazioniTWS", resourceCulture)
             End Get
         End Property
+
+        Public Shared Function ImpostazioniTWSFormat(ByVal arg0 As Object) As String
+            Return String.Format(resourceCulture, ImpostazioniTWS, arg0)
+        End Function
 
         Public Shared ReadOnly Property Ind() As String
             Get
@@ -564,6 +586,10 @@ Namespace TestiNs.TestiLoc
             End Get
         End Property
 
+        Public Shared Function RestartTWSFormat(ByVal arg0 As Object) As String
+            Return String.Format(resourceCulture, RestartTWS, arg0)
+        End Function
+
         Public Shared ReadOnly Property RotazionePompe() As String
             Get
                 Return ResourceManager.GetString("RotazionePompe", resourceCulture)
@@ -593,6 +619,10 @@ Namespace TestiNs.TestiLoc
                 Return ResourceManager.GetString("StartTWS", resourceCulture)
             End Get
         End Property
+
+        Public Shared Function StartTWSFormat(ByVal arg0 As Object) As String
+            Return String.Format(resourceCulture, StartTWS, arg0)
+        End Function
 
         Public Shared ReadOnly Property StatiSMS() As String
             Get
@@ -635,6 +665,10 @@ Namespace TestiNs.TestiLoc
                 Return ResourceManager.GetString("StopTWS", resourceCulture)
             End Get
         End Property
+
+        Public Shared Function StopTWSFormat(ByVal arg0 As Object) As String
+            Return String.Format(resourceCulture, StopTWS, arg0)
+        End Function
 
         Public Shared ReadOnly Property StratonProjectClosed() As String
             Get

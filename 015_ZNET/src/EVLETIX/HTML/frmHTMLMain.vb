@@ -283,6 +283,13 @@ Public Class frmHTMLMain
         Call Me.fileSalva(True)
     End Sub
 
+    ''' <summary>
+    ''' Saves the whole web project, as File > Salva does; the configurator calls it when it saves.
+    ''' </summary>
+    Public Sub Salva()
+        fileSalva(True)
+    End Sub
+
     Private Sub mnuFileSalvaPagina_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFileSalvaPagina.Activate
         fileSalva(False)
         If Not sdm.ActiveTabbedDocument Is Nothing AndAlso Not sdm.ActiveTabbedDocument.Tag Is Nothing Then
