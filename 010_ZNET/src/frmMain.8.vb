@@ -72,13 +72,14 @@ Partial Public Class frmMain
             Case ElencoFinestre.CanaliCalcolati
                 Y = GetType(frmCanaliCalcolati)
             Case ElencoFinestre.DRAllarmi
-                Y = GetType(frmPannello)
+                Y = GetType(frmViewAllarmi)
             Case Else
                 Y = Nothing
         End Select
         ' An existing window of the same type is brought forward instead of opening a second one.
         For a As Integer = 0 To MdiChildren.Length - 1
-            If MdiChildren(a).GetType Is Y Then
+            ' The program's panels (frmCanali, frmViewAllarmi...) stand in a frmPannello.
+            If MdiChildren(a).GetType Is Y OrElse TypeOf MdiChildren(a) Is frmPannello AndAlso MdiChildren(a).Controls(0).GetType Is Y Then
                 MdiChildren(a).Activate()
                 Exit Sub
             End If
@@ -119,9 +120,9 @@ Partial Public Class frmMain
             Case ElencoFinestre.UdM
                 fineTrovata = New frmUdM(PlcTWS)
             Case ElencoFinestre.Canali
-                fineTrovata = New frmCanali(PlcTWS)
+                fineTrovata = New frmPannello(New frmCanali(PlcTWS))
             Case ElencoFinestre.CanaliCalcolati
-                fineTrovata = New frmCanaliCalcolati(PlcTWS)
+                fineTrovata = New frmPannello(New frmCanaliCalcolati(PlcTWS))
             Case ElencoFinestre.DRAllarmi
                 fineTrovata = New frmPannello(New frmViewAllarmi(PlcTWS))
         End Select

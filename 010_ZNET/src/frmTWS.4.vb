@@ -444,11 +444,11 @@ Partial Public Class frmTWS
     End Sub
 
     ''' <summary>
-    ''' Invia la configurazione al TWS come la finestra principale del programma (l'invio della
-    ''' finestra principale precedente, scarica, resta fuori dal build con essa).
+    ''' Invia la configurazione al TWS come la finestra principale precedente, che la apre come
+    ''' finestra figlia: il suo scarica.
     ''' </summary>
     Private Sub btnInviaConfig_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInviaConfig.Click
-        ZNET.modMain.FormMain.ConfigToTWS()
+        DirectCast(Me.MdiParent, frmMain).scarica(False)
     End Sub
 
     Private Sub btnHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnHelp.Click
