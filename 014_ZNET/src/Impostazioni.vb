@@ -20,7 +20,6 @@ Imports Landador.Configurazione
     ''' </summary>
     Private mModuli As List(Of ImpostazioniModulo) = New List(Of ImpostazioniModulo)
     Private mModuliRTU As List(Of ImpostazioniModulo) = New List(Of ImpostazioniModulo)
-    Private mModuliMaster As List(Of ImpostazioniModulo) = New List(Of ImpostazioniModulo)
     Public ReadOnly Property Moduli() As List(Of ImpostazioniModulo)
         Get
             Return mModuli
@@ -30,12 +29,6 @@ Imports Landador.Configurazione
     Public ReadOnly Property ModuliRTU() As List(Of ImpostazioniModulo)
         Get
             Return mModuliRTU
-        End Get
-    End Property
-
-    Public ReadOnly Property ModuliMaster() As List(Of ImpostazioniModulo)
-        Get
-            Return mModuliMaster
         End Get
     End Property
 
@@ -101,20 +94,6 @@ Imports Landador.Configurazione
             If mod1.Tipo = tipo AndAlso mod1.Versione = versione Then Return mod1
         Next
         For Each mod1 As ImpostazioniModulo In ModuliRTU
-            If mod1.Tipo = tipo Then Return mod1
-        Next
-        Return Nothing
-    End Function
-
-    Public Function GetImpostazioniModuloMaster(ByVal nome As String) As ImpostazioniModulo
-        For Each mod1 As ImpostazioniModulo In ModuliMaster
-            If mod1.NomeTipo = nome Then Return mod1
-        Next
-        Return Nothing
-    End Function
-
-    Public Function GetImpostazioniModuloMaster(ByVal tipo As Integer) As ImpostazioniModulo
-        For Each mod1 As ImpostazioniModulo In ModuliMaster
             If mod1.Tipo = tipo Then Return mod1
         Next
         Return Nothing
@@ -189,31 +168,6 @@ Imports Landador.Configurazione
         Return mod1
     End Function
 
-    Public Function GetNewModuloMaster(ByVal tipo As Integer) As Moduli.Modulo
-        Dim iSet As ImpostazioniModulo = GetImpostazioniModuloMaster(tipo)
-        Dim mod1 As ZNET.Moduli.Modulo
-        ' Only tipo 37 is handled as a master, giving S401. GetNewModulo maps the same tipo 37
-        ' to S401s.
-        Select Case tipo
-            Case 37 : mod1 = New Moduli.S401
-            Case Else : Throw New Exception("Tipo modulo Master non ancora gestito!")
-        End Select
-        ' Versione is not copied here, unlike GetNewModulo.
-        mod1.Tipo = iSet.Tipo
-        mod1.NomeTipo = iSet.NomeTipo
-        mod1.BloccoMax = iSet.BloccoMax
-        mod1.Inverted = iSet.Inverted
-        mod1.Variables = iSet.Variables.DeepClone(Of ZNET.Variabili.Variables)()
-        mod1.Registri = iSet.Registri.DeepClone(Of ZNET.Registri)()
-        mod1.Bits = iSet.Bits.DeepClone(Of ZNET.Variabili.VariablesBit)()
-        For Each item As Variabili.Variable In mod1.Variables
-            item.Modulo = mod1
-        Next
-        For Each item As Variabili.VariableBit In mod1.Bits
-            item.Modulo = mod1
-        Next
-        Return mod1
-    End Function
 
 End Class
 
@@ -398,209 +352,3 @@ End Class
 
 End Class
 
-Public Class DownloadState
-    Inherits UserSettingsBase
-    Private mStatoFiles As FileStateCollection
-    Private mNomeProgetto As String = String.Empty
-    Private mAutoreProgetto As String = String.Empty
-    Private mDataCreazione As DateTime
-    Private mDataUltimaModifica As DateTime
-    Private mVersione As String = String.Empty
-
-    Public Property NomeProgetto() As String
-        Get
-            Return mNomeProgetto
-        End Get
-        Set(ByVal value As String)
-            mNomeProgetto = value
-        End Set
-    End Property
-    Public Property AutoreProgetto() As String
-        Get
-            Return mAutoreProgetto
-        End Get
-        Set(ByVal value As String)
-            mAutoreProgetto = value
-        End Set
-    End Property
-    Public Property DataCreazione() As DateTime
-        Get
-            Return mDataCreazione
-        End Get
-        Set(ByVal value As DateTime)
-            mDataCreazione = value
-        End Set
-    End Property
-    Public Property DataUltimaModifica() As DateTime
-        Get
-            Return mDataUltimaModifica
-        End Get
-        Set(ByVal value As DateTime)
-            mDataUltimaModifica = value
-        End Set
-    End Property
-    Public Property Versione() As String
-        Get
-            Return mVersione
-        End Get
-        Set(ByVal value As String)
-            mVersione = value
-        End Set
-    End Property
-
-
-    Public ReadOnly Property StatoFiles() As FileStateCollection
-        Get
-            Return mStatoFiles
-        End Get
-    End Property
-
-    Public Sub New()
-        Init()
-    End Sub
-
-    Public Sub New(ByVal file As String)
-        MyBase.New(file)
-        Init()
-    End Sub
-
-    ''' <summary>
-    ''' Both constructors call Init, so StatoFiles is never Nothing after construction.
-    ''' </summary>
-    Private Sub Init()
-        mStatoFiles = New FileStateCollection
-    End Sub
-
-End Class
-
-Public Class FileState
-    Private mNomeFile As String
-    Private mCode As Integer
-    Private mData As DateTime
-
-    Public Property NomeFile() As String
-        Get
-            Return mNomeFile
-        End Get
-        Set(ByVal value As String)
-            mNomeFile = value
-        End Set
-    End Property
-    Public Property Code() As Integer
-        Get
-            Return mCode
-        End Get
-        Set(ByVal value As Integer)
-            mCode = value
-        End Set
-    End Property
-    Public Property Data() As DateTime
-        Get
-            Return mData
-        End Get
-        Set(ByVal value As DateTime)
-            mData = value
-        End Set
-    End Property
-
-    Public Sub New()
-    End Sub
-
-    Public Sub New(ByVal nomeFile As String, ByVal code As Integer, ByVal data As Date)
-        Me.NomeFile = nomeFile
-        Me.Code = code
-        Me.Data = data
-    End Sub
-
-    ''' <summary>
-    ''' The hash of the given string is compared with the stored Code. When they are equal,
-    ''' nothing changes and Data keeps the time of the last change. When they differ, the new
-    ''' hash is stored and Data becomes Now. file must not be Nothing.
-    ''' </summary>
-    Public Sub Update(ByVal file As String)
-        If file.GetHashCode = Me.Code Then Return
-        Me.Code = file.GetHashCode
-        Me.Data = Now
-    End Sub
-
-End Class
-
-Public Class FileStateCollection
-    Implements System.Collections.ICollection
-    Public coll As Collection = New Collection
-
-    ''' <summary>
-    ''' The VB Collection is 1-based. Removing item 1 once for each entry counted at the start
-    ''' empties it.
-    ''' </summary>
-    Public Sub Clear()
-        For i As Integer = 0 To Me.coll.Count - 1
-            Me.coll.Remove(1)
-        Next
-    End Sub
-
-    Public Sub Add(ByVal value As FileState)
-        ' NomeFile is the Collection key. Collection keys are compared without regard to case,
-        ' and adding a name already present raises ArgumentException.
-        Me.coll.Add(value, value.NomeFile)
-    End Sub
-
-    Public Sub Remove(ByVal key As String)
-        Me.coll.Remove(key)
-    End Sub
-
-    Public Sub Remove(ByVal index As Integer)
-        ' Callers use 0-based indexes, and the +1 maps them onto the 1-based Collection.
-        Me.coll.Remove(index + 1)
-    End Sub
-
-    ''' <summary>
-    ''' Reading a missing key is not an error. It creates a FileState with Code -1, stamped Now,
-    ''' and adds it to the collection. A lookup therefore changes Count. Any exception from the
-    ''' inner Collection lands here.
-    ''' </summary>
-    Default Public ReadOnly Property Item(ByVal key As String) As FileState
-        Get
-            Try
-                Return DirectCast(coll(key), FileState)
-            Catch ex As Exception
-                ' Code -1 makes the first Update with any other hash count as a change.
-                Dim fs As New FileState(key, -1, Now)
-                Me.Add(fs)
-                Return fs
-            End Try
-        End Get
-    End Property
-
-    Default Public ReadOnly Property Item(ByVal index As Integer) As FileState
-        Get
-            Return DirectCast(coll(index + 1), FileState)
-        End Get
-    End Property
-
-    Public Sub CopyTo(ByVal array As System.Array, ByVal index As Integer) Implements System.Collections.ICollection.CopyTo
-    End Sub
-
-    Public ReadOnly Property Count() As Integer Implements System.Collections.ICollection.Count
-        Get
-            Return Me.coll.Count
-        End Get
-    End Property
-
-    Public ReadOnly Property IsSynchronized() As Boolean Implements System.Collections.ICollection.IsSynchronized
-        Get
-            Return False
-        End Get
-    End Property
-
-    Public ReadOnly Property SyncRoot() As Object Implements System.Collections.ICollection.SyncRoot
-        Get
-            Return Nothing
-        End Get
-    End Property
-
-    Public Function GetEnumerator() As System.Collections.IEnumerator Implements System.Collections.IEnumerable.GetEnumerator
-        Return coll.GetEnumerator()
-    End Function
-
-End Class

@@ -55,58 +55,6 @@ Partial Public Class TWS
         Next
     End Sub
 
-    ''' <summary>
-    ''' True only for ZNET projects that are neither Codesys nor Z_BRIDGE, which is the same result
-    ''' as IsAutomazioneImpianti.
-    ''' </summary>
-    Public ReadOnly Property IsTelecontrollo() As Boolean
-        Get
-            Dim ret As Boolean
-            Select Case TipoProgetto
-                Case Config.TipiProgetto.ZNET
-                    If IsCodesys Then
-                        ret = False
-                    ElseIf Target = TargetType.Z_BRIDGE Then
-                        ret = False
-                    Else
-                        ret = True
-                    End If
-                Case Else
-                    ret = False
-            End Select
-            Return ret
-        End Get
-    End Property
-
-    Public ReadOnly Property IsAutomazioneImpianti() As Boolean
-        Get
-            Dim ret As Boolean
-            Select Case TipoProgetto
-                Case Config.TipiProgetto.ZNET
-                    ret = Not (Target = TargetType.Z_BRIDGE OrElse IsCodesys)
-                Case Else
-                    ret = False
-            End Select
-            Return ret
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' IsVariabili, IsPPP and IsOPCServer share one rule: the project is ZNET and the target is not
-    ''' Z_BRIDGE. Codesys does not matter for these three.
-    ''' </summary>
-    Public ReadOnly Property IsVariabili() As Boolean
-        Get
-            Dim ret As Boolean
-            Select Case TipoProgetto
-                Case Config.TipiProgetto.ZNET
-                    ret = Not (Target = TargetType.Z_BRIDGE)
-                Case Else
-                    ret = False
-            End Select
-            Return ret
-        End Get
-    End Property
 
     Public ReadOnly Property IsPPP() As Boolean
         Get
@@ -117,71 +65,6 @@ Partial Public Class TWS
             End If
         End Get
     End Property
-
-    Public ReadOnly Property IsOPCServer() As Boolean
-        Get
-            Dim ret As Boolean
-            Select Case TipoProgetto
-                Case Config.TipiProgetto.ZNET
-                    ret = Not (Target = TargetType.Z_BRIDGE)
-                Case Else
-                    ret = False
-            End Select
-            Return ret
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' Replaces the module list with one entry per imported module, in import order. An empty
-    ''' import leaves mModuli empty.
-    ''' </summary>
-    Public Sub ImportConfiguration(ByVal moduliImportati As List(Of ZNET.Moduli.Modulo))
-        Dim i As Integer
-        Dim nuoviModuli As List(Of ZNET.Moduli.Modulo)
-        Dim indiciNuovi As List(Of Integer)
-        Dim indirizzo As Integer
-        Dim modImp As ZNET.Moduli.Modulo
-        Dim ultimo As Integer
-
-        ' Backwards, so removing an entry does not skip the next one. An existing module stays
-        ' only if some import has the same Indirizzo, Tipo and Versione.
-        For i = mModuli.Count - 1 To 0 Step -1
-            Dim trovato As Boolean = False
-            Dim modEsistente As ZNET.Moduli.Modulo = mModuli(i)
-            For Each modImp In moduliImportati
-                If modImp.Indirizzo = modEsistente.Indirizzo AndAlso modImp.Tipo = modEsistente.Tipo AndAlso modImp.Versione = modEsistente.Versione Then
-                    trovato = True
-                End If
-            Next
-            modEsistente = Nothing
-            If Not trovato Then
-                mModuli.Remove(i)
-            End If
-        Next
-
-        nuoviModuli = New List(Of ZNET.Moduli.Modulo)
-        indiciNuovi = New List(Of Integer)
-        ultimo = moduliImportati.Count - 1
-        For i = 0 To ultimo
-            indirizzo = moduliImportati(i).Indirizzo
-            ' Checked against the list already pruned above. If a module still sits at this
-            ' address, the entry comes from AddressToModulo and not from the imported object.
-            If IsIndirizzoPresente(indirizzo) Then
-                nuoviModuli.Add(AddressToModulo(indirizzo))
-            Else
-                nuoviModuli.Add(moduliImportati(i))
-                indiciNuovi.Add(i)
-            End If
-        Next
-
-        mModuli.Clear()
-        For Each modImp In nuoviModuli
-            mModuli.Add(modImp)
-        Next
-
-        nuoviModuli.Clear()
-        indiciNuovi.Clear()
-    End Sub
 
     ''' <summary>
     ''' Clears the caller's list, then adds a Codesys module for each module that has one. Node IDs
@@ -264,7 +147,6 @@ Partial Public Class TWS
 
         Private Const chIsSysLog As String = "IsSysLog"
         Private Const chSyslogAddress As String = "SyslogAddress"
-        Private Const chIsDataRecorder As String = "IsDataRecorder"
         Private Const chZprogIsEthernet As String = "ZprogIsEthernet"
         Private Const chBloccoBaudrate As String = "BloccoBaudrate"
         Private Const chFTPRetryEnabled As String = "FTPRetryEnabled"
@@ -275,7 +157,6 @@ Partial Public Class TWS
 
         Private mParent As TWS
 
-        Private mIsDataRecorder As Boolean
         Private mMaxChannels As Integer
         Private mZprogIsEthernet As Boolean = True
         Private mBloccoBaudrate As Boolean = True
@@ -290,14 +171,6 @@ Partial Public Class TWS
         Private mIsSyslog As Boolean
         Private mSyslogAddress As String
 
-        Public Property IsDataRecorder() As Boolean
-            Get
-                Return mIsDataRecorder
-            End Get
-            Set(ByVal value As Boolean)
-                mIsDataRecorder = value
-            End Set
-        End Property
         Public Property IsSyslog() As Boolean
             Get
                 Return mIsSyslog
@@ -448,7 +321,6 @@ Partial Public Class TWS
                 ini.Sezione = sezTWS
                 .mIsSyslog = ini.LeggiChiave(chIsSysLog, False)
                 .mSyslogAddress = ini.LeggiChiave(chSyslogAddress, "0.0.0.0")
-                .mIsDataRecorder = ini.LeggiChiave(chIsDataRecorder, False)
                 ' A missing key gives 16. A value of 0 means no limit in IsChannelAvailable.
                 .mMaxChannels = ini.LeggiChiave(chMaxChannels, 16)
                 ' CartellaProgetto is joined with no separator, so it must already end with one.
@@ -494,7 +366,6 @@ Partial Public Class TWS
                 .Sezione = sezTWS
                 .ScriviChiave(chIsSysLog, mIsSyslog)
                 .ScriviChiave(chSyslogAddress, mSyslogAddress)
-                .ScriviChiave(chIsDataRecorder, mIsDataRecorder)
                 .ScriviChiave(chMaxChannels, mMaxChannels)
                 Try
                     ' A failed notes write is only logged at Info level, and the remaining keys
