@@ -462,7 +462,7 @@ Public Class frmUSERpre
             Next
             ' The variables window is closed only when at least one TWS variable was moved to the
             ' new address. It is a child of the older main window that opens this form (MdiParent).
-            If cambiato Then CObj(MdiParent).ChiudiFinestraVariabili()
+            If cambiato Then DirectCast(MdiParent, frmMain).ChiudiFinestraVariabili()
         End If
         ' OK ora posso cambiarlo
         mModulo.Indirizzo = Integer.Parse(txtIndirizzoModulo.Text)
