@@ -123,7 +123,7 @@ Public Class frmAddChannels
                                 ' position here instead.
                                 Channel.Bit = -1
                                 Channel.Enabled = True
-                                Channel.IDDataType = .TipoDato
+                                If .TipoDatoOld < 0 Then Channel.SetIDDataTypeNull() Else Channel.IDDataType = .TipoDatoOld
                                 Channel.IDRegisterType = .TipoRegistro
                                 Channel.ISFormula = False
                                 Channel.VariableNumber = .Index
@@ -155,7 +155,7 @@ Public Class frmAddChannels
                                 Channel.Address = CShort(.NumRegistro)
                                 Channel.Bit = -1
                                 Channel.Enabled = True
-                                Channel.IDDataType = .TipoDato
+                                If .TipoDatoOld < 0 Then Channel.SetIDDataTypeNull() Else Channel.IDDataType = .TipoDatoOld
                                 Channel.IDRegisterType = .TipoRegistro
                                 Channel.ISFormula = False
                                 Channel.VariableNumber = .Index

@@ -47,4 +47,22 @@ Public Class CanaliDRTests
         Assert.Equal(1, ds.Channels.Count)
     End Sub
 
+    <Fact>
+    Public Sub AggiungiCanali_VariabiliINTUINTREAL_PrendonoIlTipoDelRegistratore()
+        Ambiente.Prepara()
+        Dim t As New ZNET.TWS(New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing))
+        Dim m As New ZNET.Moduli.USER("Generico", Nothing)
+        For Each tipo As ZNET.Variabili.TipiDatoVar In {ZNET.Variabili.TipiDatoVar.INT, ZNET.Variabili.TipiDatoVar.UINT, ZNET.Variabili.TipiDatoVar.REAL}
+            m.Variables.Add(New ZNET.Variabili.Variable With {.Nome = tipo.ToString, .TipoDato = tipo, .IsPlcINI = True})
+        Next
+        t.Moduli.Add(m)
+        Using frm As New ZNET.frmAddChannels(t)
+            frm.Show()
+            membro(Of Button)(frm, "btnOK").PerformClick()
+        End Using
+        For Each nome As String In {"INT", "UINT", "REAL"}
+            Assert.Equal(nome, t.DR.FindChannelByName(nome).DataTypeRow.Name)
+        Next
+    End Sub
+
 End Class

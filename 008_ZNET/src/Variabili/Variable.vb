@@ -50,6 +50,22 @@ Namespace Variabili
         End Sub
 
         ''' <summary>
+        ''' The old code of the variable's type, the inverse of ConvertDataType: the data recorder keys
+        ''' its DataType table by these codes (0 DIGIT, 1 UINT, 2 INT, 3 DINT, 4 REAL). -1 for a type
+        ''' with no old code.
+        ''' </summary>
+        Public Function TipoDatoOld() As Integer
+            Select Case mTipoDato
+                Case TipiDatoVar.BOOL : Return TipiDatoVarOld.Bit
+                Case TipiDatoVar.UINT : Return TipiDatoVarOld.Unsigned
+                Case TipiDatoVar.INT : Return TipiDatoVarOld.Signed
+                Case TipiDatoVar.DINT : Return TipiDatoVarOld.Long
+                Case TipiDatoVar.REAL : Return TipiDatoVarOld.Float
+                Case Else : Return -1
+            End Select
+        End Function
+
+        ''' <summary>
         ''' Sets mEnabled back to False after its field initializer set it to True, so a new
         ''' variable starts disabled. It also starts as a DINT holding register number 1 with
         ''' scaling 0..10000 on both ranges.

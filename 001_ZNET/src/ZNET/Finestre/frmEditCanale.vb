@@ -559,8 +559,7 @@ Public Class frmEditCanale
                         lblDataType.Text = mDS.DataType.FindByIDDataType(DataRecDS.DataTypeEnum.numerico).Name
                         lblDataType.Tag = DataRecDS.DataTypeEnum.numerico
                     Else
-                        lblDataType.Text = mDS.DataType.FindByIDDataType(v.TipoDato).Name
-                        lblDataType.Tag = v.TipoDato
+                        mostraTipoDato(v)
                     End If
 
                 Else
@@ -624,9 +623,8 @@ Public Class frmEditCanale
                         lblIndirizzo.Text = .NumRegistro.ToString
                         lblRegisterType.Text = mDS.RegisterType.FindByIDRegisterType(.TipoRegistro).Name
                         lblRegisterType.Tag = .TipoRegistro
-                        lblDataType.Text = mDS.DataType.FindByIDDataType(.TipoDato).Name
-                        lblDataType.Tag = .TipoDato
                     End With
+                    mostraTipoDato(mTWS.Moduli(frm.IndiceModulo).Variables(frm.RigheSelezionate(0).Index))
                 Else
                     lblBit.Text = frm(0).ToString
                     lblBit.Tag = frm(0)
@@ -657,6 +655,17 @@ Public Class frmEditCanale
                 txtNome.Focus()
             End If
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Shows the recorder's data type of the variable, whose codes are the variable's old ones
+    ''' (Variable.TipoDatoOld). A type the recorder lacks leaves the channel with no type, as a row
+    ''' without one.
+    ''' </summary>
+    Private Sub mostraTipoDato(ByVal v As Variable)
+        Dim tipo As DataRecDS.DataTypeRow = mDS.DataType.FindByIDDataType(v.TipoDatoOld)
+        lblDataType.Text = If(tipo Is Nothing, String.Empty, tipo.Name)
+        lblDataType.Tag = If(tipo Is Nothing, Nothing, CObj(tipo.IDDataType))
     End Sub
 
     ''' <summary>
