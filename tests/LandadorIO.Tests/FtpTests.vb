@@ -125,5 +125,7 @@ Public Class FtpTests
         ftp.BeginLogout()
         attendi()
         Assert.Equal(ComandiFTP.EseguiLogout, comandi.Last())
+        ' Download avanzato closes its status window on the logout under this name.
+        Assert.Equal(ComandiFTP.Delete, comandi.Last())
     End Sub
 End Class

@@ -11,10 +11,9 @@ Namespace SFTP
         DownloadFile
         ParentDirectory
         ''' <summary>
-        ''' Deletion of a whole selection, handled by the file windows. ClientSFTP itself reports
-        ''' DeleteFile or RemoveDirectory for each item and never raises this value.
+        ''' Logout finished, under the name Download avanzato closes its status window on.
         ''' </summary>
-        Delete
+        Delete = Logout
     End Enum
 
     ''' <summary>

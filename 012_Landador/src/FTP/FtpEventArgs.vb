@@ -17,9 +17,9 @@ Namespace FTP
         UploadFile
         GetList
         ''' <summary>
-        ''' Cancellazione di una selezione intera: ClientFTP non la segnala.
+        ''' Logout concluso, col nome su cui Download avanzato chiude la finestra di stato.
         ''' </summary>
-        Delete
+        Delete = Logout
         EseguiLogout = Logout
         CWD = ChangeDirectory
         CambiaCartella = ChangeDirectory
