@@ -31,8 +31,8 @@ namespace CSharpParts.Tests
                     Form dialog = null;
                     foreach (Form f in Application.OpenForms)
                         if (f != form) dialog = f;
-                    if (dialog == null) return;
-                    timer.Stop();
+                    // a button clicks only once its dialog shows; until the dialog closes, each tick answers again
+                    if (dialog == null || !dialog.Visible) return;
                     if (answer == null)
                     {
                         ((Button)dialog.CancelButton).PerformClick();

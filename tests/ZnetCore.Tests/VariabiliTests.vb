@@ -98,11 +98,11 @@ Public Class VariabiliTests
             Dim cella As DataGridViewCell = grd.Rows(0).Cells("Descrizione")
             grd.CurrentCell = cella
             grd.BeginEdit(True)
-            ' the edit dialog, once open, gets the new text and OK
+            ' the edit dialog, once it shows, gets the new text and OK
             Dim tm As New Timer With {.Interval = 200}
             AddHandler tm.Tick, Sub()
                                     For Each f As Form In Application.OpenForms
-                                        If TypeOf f Is frmEditAllarmeDigitale Then
+                                        If TypeOf f Is frmEditAllarmeDigitale AndAlso f.Visible Then
                                             tm.Stop()
                                             f.Controls.Find("txtDescrizione", True)(0).Text = "Nuova"
                                             DirectCast(f.Controls.Find("btnOK", True)(0), Button).PerformClick()
