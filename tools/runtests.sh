@@ -8,6 +8,10 @@ dotnet build ZNET.sln -c Debug -nologo -v q -clp:ErrorsOnly || exit 1
 runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 # one Xvfb display of our own for all the test assemblies
 out=$(mktemp -d)
+# a home of the run's own: Mono keeps the file dialog's last folder there, and a folder gone since
+# hangs the dialog
+export HOME=$out/home
+mkdir -p "$HOME"
 Xvfb -displayfd 3 -screen 0 1280x1024x24 -nolisten tcp 3>"$out/display" >/dev/null 2>&1 &
 xpid=$!
 trap 'kill $xpid 2>/dev/null' EXIT
