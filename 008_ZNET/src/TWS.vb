@@ -152,9 +152,9 @@ Partial Public Class TWS
         End If
 
 
-        ' Serial ports are created once for the starting target, Z_TWS4 (three ports); no target
-        ' uses more, and the list is not rebuilt when the target changes.
-        For i As Integer = 0 To Me.AvailableSerials - 1
+        ' Serial ports are created once, four, the most a target has (Z_TWS5); the list is not
+        ' rebuilt when the target changes, and Exist tells which are on the TWS4 family.
+        For i As Integer = 0 To 3
             mSerials.Add(New SerialTWS(Me, i))
         Next
 
@@ -545,7 +545,7 @@ Partial Public Class TWS
 
 
     ''' <summary>
-    ''' R_PASS_S has two ports and the rest of the TWS4 family three; Z_TWS5, Z_PASS2S_1 and
+    ''' Z_TWS5 has four ports, R_PASS_S two and the rest of the TWS4 family three; Z_PASS2S_1 and
     ''' non-Z-NET projects have none.
     ''' </summary>
     Public ReadOnly Property AvailableSerials As Integer
@@ -561,6 +561,8 @@ Partial Public Class TWS
                     Return 3
                 Case TargetType.R_PASS_S
                     Return 2
+                Case TargetType.Z_TWS5
+                    Return 4
                 Case Else
                     Return 0
             End Select
@@ -2333,7 +2335,7 @@ Partial Public Class TWS
 
 
                     ' Reads only the ports this target has; the list built in the constructor
-                    ' always holds three entries, enough for every target.
+                    ' always holds four entries, enough for every target.
                     For i As Integer = 0 To AvailableSerials - 1
                         mSerials(i).ReadFromIni(progetto, i)
                     Next
