@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports Xunit
 Imports ZNET
 
@@ -35,6 +36,20 @@ Public Class PannelloCPUTests
         Return DirectCast(ctl.Controls.Find("btnApplica", True)(0), Button)
     End Function
 
+    ''' <summary>
+    ''' Saves the project and opens its file in the main form as File > Apri does (the main form
+    ''' that Applica refreshes); returns the project the main form then holds.
+    ''' </summary>
+    Private Shared Function apriInMain(ByVal t As TWS) As TWS
+        t.Salva(t.FileProgetto)
+        If modMain.FormMain Is Nothing OrElse modMain.PlcTWS Is Nothing Then
+            modMain.Init()
+            GetType(Finestre.frmMain).GetMethod("caricaIconeTV", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(modMain.FormMain, Nothing)
+        End If
+        GetType(Finestre.frmMain).GetMethod("apriProgetto", BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {GetType(String)}, Nothing).Invoke(modMain.FormMain, {t.FileProgetto})
+        Return modMain.PlcTWS
+    End Function
+
     <Fact>
     Public Sub NuovoProgetto_MostraTargetFusoEPorte_AnnullaNonCambiaNulla()
         Dim t As TWS = nuovoProgetto(TWS.TargetType.Z_TWS4)
@@ -67,6 +82,51 @@ Public Class PannelloCPUTests
             Assert.Equal(t.Serials(2).BaudRate.ToString, baud(ctl.CtlSerial2))
             Assert.True(applica(ctl).Enabled)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' The Z-MINIRTU panel (Finestre.ctlTWS4_Mini, as the main form opens it for that target) shows
+    ''' the stored GMT offset; a changed zone is applied, saved and shown again on reopening.
+    ''' </summary>
+    <Fact>
+    Public Sub MiniRTU_FusoOrarioMostratoApplicatoERiletto()
+        Dim t As TWS = apriInMain(nuovoProgetto(TWS.TargetType.Z_MINIRTU))
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim ctl As New Finestre.ctlTWS4_Mini(t) With {.Dock = DockStyle.Fill}
+            frm.Controls.Add(ctl)
+            frm.Show()
+            Application.DoEvents()
+            Assert.Equal(Of Object)(1, ctl.cmbTimeZone.SelectedValue)
+            ctl.cmbTimeZone.SelectedValue = 3
+            applica(ctl).PerformClick()
+            Dim letto As TWS = apriInMain(t)
+            Assert.Equal("3", letto.ParametriStraton.TimeZone)
+            Dim riaperto As New Finestre.ctlTWS4_Mini(letto)
+            frm.Controls.Add(riaperto)
+            Application.DoEvents()
+            Assert.Equal(Of Object)(3, riaperto.cmbTimeZone.SelectedValue)
+        End Using
+        modMain.PlcTWS = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' A Z-TWS4 keeps its PPP serial port (3 by default) through an Applica of another change, the
+    ''' save and the reopening.
+    ''' </summary>
+    <Fact>
+    Public Sub TWS4_PortaPPPNonToccataSopravviveApplica()
+        Dim t As TWS = nuovoProgetto(TWS.TargetType.Z_TWS4)
+        ' An address on the default gateway's network, so that Applica can be pressed.
+        t.ParametriStraton.IpAddress = "192.168.90.100"
+        t = apriInMain(t)
+        Assert.Equal(3, t.ParametriStraton.ModemAvailable)
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim ctl As Finestre.ctlTWS4 = apri(t, frm)
+            ctl.cmbTimeZone.SelectedValue = "25"
+            applica(ctl).PerformClick()
+            Assert.Equal(3, apriInMain(t).ParametriStraton.ModemAvailable)
+        End Using
+        modMain.PlcTWS = Nothing
     End Sub
 
 End Class

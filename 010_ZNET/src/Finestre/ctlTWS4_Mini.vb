@@ -113,10 +113,10 @@ Partial Public Class ctlTWS4_Mini : Implements IChiusura
                 txtGateway.Text = .Gateway
                 txtDNS.Text = .Dns
                 txtWebServerPort.SetValue(.WebServerPort)
-                cmbTimeZone.SelectedValue = .TimeZone
-                ' A stored time zone that is not in the list falls back to "0".
+                cmbTimeZone.SelectedValue = CInt(.TimeZone)
+                ' A stored time zone that is not in the list falls back to 0.
                 If cmbTimeZone.SelectedIndex = -1 Then
-                    cmbTimeZone.SelectedValue = "0"
+                    cmbTimeZone.SelectedValue = 0
                 End If
                 chkOraLegale.Checked = .OraLegale
                 chkNTPEnable.Checked = .NTP
