@@ -37,15 +37,13 @@ Public Class PannelloCPUTests
     End Function
 
     ''' <summary>
-    ''' Saves the project and opens its file in the main form as File > Apri does (the main form
-    ''' that Applica refreshes); returns the project the main form then holds.
+    ''' Saves the project and opens its file in a new main form as ZNET.exe does with a .znet on its
+    ''' command line (the main form that Applica refreshes); returns the project it then holds.
     ''' </summary>
     Private Shared Function apriInMain(ByVal t As TWS) As TWS
         t.Salva(t.FileProgetto)
-        If modMain.FormMain Is Nothing OrElse modMain.PlcTWS Is Nothing Then
-            modMain.Init()
-            GetType(Finestre.frmMain).GetMethod("caricaIconeTV", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(modMain.FormMain, Nothing)
-        End If
+        modMain.Init()
+        GetType(Finestre.frmMain).GetMethod("caricaIconeTV", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(modMain.FormMain, Nothing)
         GetType(Finestre.frmMain).GetMethod("apriProgetto", BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {GetType(String)}, Nothing).Invoke(modMain.FormMain, {t.FileProgetto})
         Return modMain.PlcTWS
     End Function
