@@ -105,9 +105,9 @@ LINGUA = {
                         ['PID conversion, analog output', 'Conversion, analog output', 'PID conversion, digital output',
                          'Conversion, digital output', 'Manual analog output', 'Manual digital output']),
     'NTP_SyncFrequency': [(1, '1 ora', '1 hour'), (6, '6 ore', '6 hours'), (12, '12 ore', '12 hours'), (24, '24 ore', '24 hours')],
-    # PPPSerialPort (StratonProperties.ModemAvailable) is stored as 2 or 3 (a value below 2 reads as 2); the CPU
-    # panel puts a Z-TWS4, whose default is 3, on the first row
-    'StratonModemAvailable': [(3, 'COM3', 'COM3'), (2, 'COM2', 'COM2')],
+    # PPPSerialPort (StratonProperties.ModemAvailable) is written to setup.txt row #19 as "2: Yes, 3: No"; the CPU
+    # panel's first row enables PPP, and the RT models take the second (Z-TWS4-RT, default 3) or the first (2)
+    'StratonModemAvailable': [(2, 'Sì', 'Yes'), (3, 'No', 'No')],
     'UPSMode': bil(['Disabilitato', 'Abilitato'], ['Disabled', 'Enabled']),
     'DdnsTypes': bil(['Nessuno', 'DynDNS', 'No-IP'], ['None', 'DynDNS', 'No-IP']),
     # Indexes from ctlS203TAD.ModuloToCtl/CtlToModulo: 0, 1, 4 voltage (OUTPUT_TYPE 0), 2, 3, 5 current.

@@ -306,7 +306,7 @@ Partial Public Class ctlTWS4
                         cmbTarget.SelectedValue = CInt(.Target)
                     End If
                 Else
-                    If newTarget = TWS.TargetType.Z_TWS4_2 OrElse newTarget = TWS.TargetType.Z_TWS4 OrElse newTarget = TWS.TargetType.Z_PASS2S_2 Then
+                    If newTarget = TWS.TargetType.Z_TWS4_2 OrElse newTarget = TWS.TargetType.S6001 OrElse newTarget = TWS.TargetType.Z_PASS2S_2 Then
                         cmbModoEthernet.Enabled = True
                     ElseIf newTarget = TWS.TargetType.R_PASS_S Then
                         gbUpsMode.Visible = True
@@ -368,11 +368,11 @@ Partial Public Class ctlTWS4
         Dim targetEnum As TWS.TargetType = CType(cmbTarget.SelectedValue, TWS.TargetType)
         ' These models are forced to modem index 0. The RT models are locked too, keeping the
         ' index set for them in cmbTarget_SelectedIndexChanged.
-        If targetEnum = TWS.TargetType.Z_PASS2S OrElse targetEnum = TWS.TargetType.Z_TWS4 OrElse targetEnum = TWS.TargetType.Z_PASS2S_2 Then
+        If targetEnum = TWS.TargetType.Z_PASS2S OrElse targetEnum = TWS.TargetType.S6001 OrElse targetEnum = TWS.TargetType.Z_PASS2S_2 Then
             cmbModemAvailable.SelectedIndex = 0
         End If
 
-        cmbModemAvailable.Enabled = targetEnum <> TWS.TargetType.Z_PASS2S AndAlso targetEnum <> TWS.TargetType.Z_TWS4 AndAlso targetEnum <> TWS.TargetType.Z_PASS2S_2 AndAlso
+        cmbModemAvailable.Enabled = targetEnum <> TWS.TargetType.Z_PASS2S AndAlso targetEnum <> TWS.TargetType.S6001 AndAlso targetEnum <> TWS.TargetType.Z_PASS2S_2 AndAlso
             targetEnum <> TWS.TargetType.Z_TWS4_RT AndAlso targetEnum <> TWS.TargetType.Z_PASS2S_RT
 
         ' Index 0 enables PPP. Any other index clears and locks PPP and network redundancy, so
