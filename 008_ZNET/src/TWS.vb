@@ -1823,6 +1823,21 @@ Partial Public Class TWS
                 myI.ScriviChiave("ScanRate", mScanRate.ToString())
 
                 myI.ScriviChiave(chSlaveAddressTCP, mSlaveAddressTCP)
+                myI.ScriviChiave(chIICFreq, Me.mIICFreq)
+                myI.ScriviChiave(chPortHTTP, Me.mPortHTTP)
+                myI.ScriviChiave(chPortFTP, Me.mPortFTP)
+                myI.ScriviChiave(chPortIsaGraf, Me.mPortIsaGraf)
+                myI.ScriviChiave(chProfilerFlags, Me.mProfilerFlags.ToString)
+                myI.ScriviChiave(chEnableModbusTCP1, Me.mEnableModbusTCP1)
+                myI.ScriviChiave(chEnableModbusTCP2, Me.mEnableModbusTCP2)
+                myI.ScriviChiave(chEnableModbusTCP3, Me.mEnableModbusTCP3)
+                myI.ScriviChiave(chModbusTCPPort1, Me.mModbusTCPPort1)
+                myI.ScriviChiave(chModbusTCPPort2, Me.mModbusTCPPort2)
+                myI.ScriviChiave(chModbusTCPPort3, Me.mModbusTCPPort3)
+                myI.ScriviChiave(chTimeoutModbusTCP1, Me.mTimeoutModbusTCP1)
+                myI.ScriviChiave(chTimeoutModbusTCP2, Me.mTimeoutModbusTCP2)
+                myI.ScriviChiave(chTimeoutModbusTCP3, Me.mTimeoutModbusTCP3)
+                myI.ScriviChiave(chSlaveAddress, Me.mSlaveAddress)
 
 
 
@@ -1870,6 +1885,18 @@ Partial Public Class TWS
 
                 AutomazioneWriteToIni(myI)
                 mTelecontrollo.WriteToIni(myI)
+                Me.Sicurezza.WriteToIni(myI)
+                Me.PPP.WriteToIni(myI)
+                myI.Sezione = sezUtentiPPP
+                myI.ScriviChiave(chNumero, Secrets.Count.ToString)
+                ' PPP user keys are numbered from 0 (Utente0, password0, Indirizzo0), unlike
+                ' the Var keys.
+                For i = 0 To Secrets.Count - 1
+                    myI.ScriviChiave(chUtente & i, DirectCast(Secrets(i), SecretsPPP).Utente)
+                    myI.ScriviChiave(chPassword & i, DirectCast(Secrets(i), SecretsPPP).Password)
+                    myI.ScriviChiave("Indirizzo" & i, DirectCast(Secrets(i), SecretsPPP).Indirizzo)
+                Next
+                Me.tunnelWriteToIni(myI)
 
             Case Config.TipiProgetto.ZNETIO
 
@@ -2282,6 +2309,21 @@ Partial Public Class TWS
                     mIndirizzoTCP = progetto.LeggiChiave(chIndirizzoTCP, Config.Costante.TWS.IndirizzoTCP)
 
                     Me.mSlaveAddressTCP = progetto.LeggiChiave(chSlaveAddressTCP, 1)
+                    mIICFreq = progetto.LeggiChiave(chIICFreq, TWS.NUM_TUNNEL_PROTOCOLS)
+                    mPortHTTP = progetto.LeggiChiave(chPortHTTP, 80)
+                    mPortFTP = progetto.LeggiChiave(chPortFTP, 21)
+                    mPortIsaGraf = progetto.LeggiChiave(chPortIsaGraf, 1100)
+                    mProfilerFlags = progetto.LeggiChiave(chProfilerFlags, Config.Costante.TWS.ProfilerFlags)
+                    mEnableModbusTCP1 = progetto.LeggiChiave(chEnableModbusTCP1, True)
+                    mEnableModbusTCP2 = progetto.LeggiChiave(chEnableModbusTCP2, False)
+                    mEnableModbusTCP3 = progetto.LeggiChiave(chEnableModbusTCP3, False)
+                    mModbusTCPPort1 = progetto.LeggiChiave(chModbusTCPPort1, 502)
+                    mModbusTCPPort2 = progetto.LeggiChiave(chModbusTCPPort2, 503)
+                    mModbusTCPPort3 = progetto.LeggiChiave(chModbusTCPPort3, 504)
+                    mTimeoutModbusTCP1 = progetto.LeggiChiave(chTimeoutModbusTCP1, 0)
+                    mTimeoutModbusTCP2 = progetto.LeggiChiave(chTimeoutModbusTCP2, 0)
+                    mTimeoutModbusTCP3 = progetto.LeggiChiave(chTimeoutModbusTCP3, 0)
+                    mSlaveAddress = progetto.LeggiChiave(chSlaveAddress, 1)
 
                     '
                     ' INDIRIZZO CONNESSIONE
@@ -2448,6 +2490,25 @@ Partial Public Class TWS
 
                     AutomazioneReadFromIni(progetto)
                     mTelecontrollo.ReadFromIni(progetto)
+                    Sicurezza.ReadFromIni(progetto)
+
+                    'Dati PPP 
+                    PPP.ReadFromIni(progetto)
+
+                    'utenti PPP
+                    progetto.Sezione = sezUtentiPPP
+                    ' Missing keys fall back to placeholders built from the name and index, for
+                    ' example "Password0" for entry 0.
+                    For i As Integer = 0 To progetto.LeggiChiave(chNumero, 0) - 1
+                        Dim secretPPP As New SecretsPPP
+                        secretPPP.Utente = progetto.LeggiChiave(chUtente & i, chUtente & i)
+                        secretPPP.Password = progetto.LeggiChiave(chPassword & i, "Password" & i)
+                        secretPPP.Indirizzo = progetto.LeggiChiave("Indirizzo" & i, "Indirizzo" & i)
+                        Secrets.Add(secretPPP)
+                    Next
+
+                    'tunnel 
+                    tunnelReadFromIni(progetto)
 
                 Case Config.TipiProgetto.ZNETIO
 

@@ -73,4 +73,53 @@ Public Class FrmTWSTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Quanto Applica scrive nel TWS di un progetto TWS4 (utenti, profiler, Modbus TCP, PPP con un
+    ''' secret, tunnel) si salva con il progetto e torna quando lo si riapre.
+    ''' </summary>
+    <Fact>
+    Public Sub Applica_SalvaERiapri_IValoriTornano()
+        Ambiente.Prepara()
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "ZnetApp.Tests." & Guid.NewGuid.ToString("N"), "Tws.znet")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(file))
+        Dim log As New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing)
+        Dim t As New ZNET.TWS(log)
+        Assert.Equal(ZNET.TWS.ReadResults.OK, t.Leggi(file, True, ZNET.TWS.TargetType.Z_TWS4_2))
+        Using frm As New ZNET.frmTWS(t)
+            frm.Show()
+            frm.txtUser.Text = "operatore"
+            frm.txtPasswordSys.Text = "pw4"
+            frm.chkProfiler2.Checked = True
+            frm.chkEnableModbusTCP2.Checked = True
+            frm.udPortaModbusTCP2.Value = 1503
+            frm.chkAbilitazionePPP.Checked = True
+            frm.txtPPPNome.Text = "tws4"
+            frm.TC.SelectedTab = frm.tpPPP
+            membro(Of Button)(frm, "btnNuovoSec").PerformClick()
+            frm.txtPPPUtente.Text = "remoto"
+            frm.txtPPPPassword.Text = "segreto"
+            frm.txtPPPInd.Text = "10.0.0.20"
+            membro(Of Button)(frm, "btnAggiornaSec").PerformClick()
+            frm.ctlTWSNetwork.txtTunnelName.Text = "tun1"
+            frm.ctlTWSNetwork.txtTunnelAddress.Text = "127.0.0.1"
+            frm.ctlTWSNetwork.chkTunnelEnable.Checked = True
+            membro(Of Button)(frm, "btnApplica").PerformClick()
+        End Using
+        t.Salva(file)
+
+        Dim l As New ZNET.TWS(log)
+        Assert.Equal(ZNET.TWS.ReadResults.OK, l.Leggi(file, False))
+        Assert.Equal("operatore", l.Sicurezza.User)
+        Assert.Equal("pw4", l.Sicurezza.PasswordSys)
+        Assert.Equal(2, l.ProfilerFlags)
+        Assert.True(l.EnableModbusTCP2)
+        Assert.Equal(1503, l.ModbusTCPPort2)
+        Assert.True(l.PPP.Abilitazione)
+        Assert.Equal("tws4", l.PPP.Nome)
+        Dim s As ZNET.TWS.SecretsPPP = Assert.Single(l.Secrets.Cast(Of ZNET.TWS.SecretsPPP)())
+        Assert.Equal("remoto segreto 10.0.0.20", s.Utente & " " & s.Password & " " & s.Indirizzo)
+        Assert.True(l.TunnelEnabled)
+        Assert.Equal("tun1", l.TunnelName)
+    End Sub
+
 End Class
