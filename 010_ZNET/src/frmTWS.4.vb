@@ -245,8 +245,9 @@ Partial Public Class frmTWS
         Return valore
     End Function
 
+    ''' <summary>L'errore segue la regola di datiValidi: l'indirizzo syslog conta solo con il syslog attivo.</summary>
     Private Sub segnalaErrore(ByVal tb As RegExTextBox2)
-        If tb.IsValid OrElse Not tb.Enabled Then
+        If tb.IsValid OrElse Not tb.Enabled OrElse (tb Is txtSyslogAddress AndAlso Not chkIsSyslog.Checked) Then
             mEP.SetError(tb, String.Empty)
         Else
             mEP.SetError(tb, tb.GetErrorMessage)
@@ -303,6 +304,7 @@ Partial Public Class frmTWS
 
         If setting Then Exit Sub
         If TypeOf sender Is RegExTextBox2 Then segnalaErrore(DirectCast(sender, RegExTextBox2))
+        If sender Is chkIsSyslog Then segnalaErrore(txtSyslogAddress)
         modifica()
     End Sub
 

@@ -70,6 +70,12 @@ Public Class FrmTWSTests
             frm.txtSyslogAddress.Text = "127.0.0.1"
             Assert.Equal(String.Empty, ep.GetError(frm.txtSyslogAddress))
             Assert.True(frm.btnOK.Enabled)
+
+            ' Con il syslog spento l'indirizzo non conta, né per OK né per l'errore.
+            frm.txtSyslogAddress.Text = "300.1.1.1"
+            frm.chkIsSyslog.Checked = False
+            Assert.Equal(String.Empty, ep.GetError(frm.txtSyslogAddress))
+            Assert.True(frm.btnOK.Enabled)
         End Using
     End Sub
 
