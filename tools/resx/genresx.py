@@ -133,6 +133,10 @@ OVERRIDES = {
     ('010_ZNET', 'ZNET.Finestre.frmMain.resources'): dict(
         [(k + '.Visible', ('bool', 'False')) for k in ('tvFile', 'tvVariabili', 'tvTelecontrollo')] +
         [('miAiutoAbout.Text', 'About ')]),
+    # the code hides the version and points rows and shrinks the form by their band (lblVersioneMax down to
+    # lblLicenceType): the rows from lblLicenceType down keep to the bottom edge, as OK and Help do
+    ('010_ZNET', 'ZNET.frmRegistrazione.resources'): {k + '.Anchor': ('anchor', 'Bottom, Left') for k in (
+        'lblLicenceType', 'lblLOption1', 'lblOption1', 'Label5', 'txtNomeUtente', 'Label6', 'btnAppuntiFrom')},
     # three panes side by side: wider than most of the screen, so it opens centred on it
     ('010_ZNET', 'ZNET.Finestre.frmDownloadAvanzato.resources'): {'$this.StartPosition': ('start', 'CenterScreen')},
     # the code hides the master port on CPU projects and lifts gb4 and the bottom edge by its height:
@@ -721,6 +725,8 @@ class Layout:
                 sz = (300, 80)
         elif k == 'label':
             sz = (max(40, text_width(self.text_of(c))), 20)
+        elif k == 'value' and re.match(r'Dat[ae](?!Type)', stem(c.name)):
+            sz = (280, 20)      # a date the code writes in full ("F": weekday, day, month, year and time)
         elif k == 'value':
             sz = (140, 20) if t != 'Led' else (max(60, text_width(caption(c.name)) + 22), 16)
         elif k == 'check':
@@ -908,41 +914,55 @@ class Layout:
             e = by_stem.get(s)
             if e is not None and e.name not in pair:
                 pair[l.name], pair[e.name] = e, l
-        # runs of caption-less labels (Label1, Label2...) next to a run of editors: zip them in order
-        runs, cur = [], None
-        for c in items:
-            if c.name in pair:
-                tag = 'X'
-            elif kind(c) == 'label' and not self.text_of(c):
-                tag = 'L'
-            elif c in editors:
-                tag = 'E'
-            else:
-                tag = 'X'
-            if cur is None or cur[0] != tag:
-                cur = [tag, []]
-                runs.append(cur)
-            cur[1].append(c)
         label_first = self.label_first
-        if label_first is None:
-            tags = [r[0] for r in runs if r[0] in 'LE']
-            label_first = not tags or tags[0] == 'L'
-        for i, (tag, run) in enumerate(runs):
-            if tag != 'L':
-                continue
-            for j in ((i + 1, i - 1) if label_first else (i - 1, i + 1)):
-                if 0 <= j < len(runs) and runs[j][0] == 'E' and any(e.name not in pair for e in runs[j][1]):
-                    free_e = [e for e in runs[j][1] if e.name not in pair]
-                    for l, e in zip(run, free_e):
-                        pair[l.name], pair[e.name] = e, l
-                    break
-        for i, c in enumerate(items):
-            if kind(c) != 'label' or c.name in pair:
-                continue
-            for j in ((i + 1, i - 1) if label_first else (i - 1, i + 1)):
-                if 0 <= j < len(items) and items[j] in editors and items[j].name not in pair:
-                    pair[c.name], pair[items[j].name] = items[j], c
-                    break
+
+        def zip_captionless(pair, cands):
+            """Runs of caption-less labels (Label1, Label2...) next to a run of editors: zipped in order."""
+            nonlocal label_first
+            runs, cur = [], None
+            for c in items:
+                if c.name in pair:
+                    tag = 'X'
+                elif kind(c) == 'label' and not self.text_of(c):
+                    tag = 'L'
+                elif c in cands:
+                    tag = 'E'
+                else:
+                    tag = 'X'
+                if cur is None or cur[0] != tag:
+                    cur = [tag, []]
+                    runs.append(cur)
+                cur[1].append(c)
+            if label_first is None:
+                tags = [r[0] for r in runs if r[0] in 'LE']
+                label_first = not tags or tags[0] == 'L'
+            for i, (tag, run) in enumerate(runs):
+                if tag != 'L':
+                    continue
+                for j in ((i + 1, i - 1) if label_first else (i - 1, i + 1)):
+                    if 0 <= j < len(runs) and runs[j][0] == 'E' and any(e.name not in pair for e in runs[j][1]):
+                        free_e = [e for e in runs[j][1] if e.name not in pair]
+                        for l, e in zip(run, free_e):
+                            pair[l.name], pair[e.name] = e, l
+                        break
+            for i, c in enumerate(items):
+                if kind(c) != 'label' or c.name in pair:
+                    continue
+                for j in ((i + 1, i - 1) if label_first else (i - 1, i + 1)):
+                    if 0 <= j < len(items) and items[j] in cands and items[j].name not in pair:
+                        pair[c.name], pair[items[j].name] = items[j], c
+                        break
+            return pair
+        by_name = dict(pair)
+        pair = zip_captionless(dict(by_name), editors)
+        boxes = [e for e in editors if kind(e) == 'value' and e.short != 'Led']
+        if any(e.name not in pair for e in boxes) and any(e.short == 'Led' and e.name not in by_name for e in pair.values()):
+            # a Led shows its own caption, a value box only what the code writes in it: when Leds took the
+            # caption-less labels that the boxes need, the labels go to the boxes (the ones left over in order)
+            pair = zip_captionless(dict(by_name), [e for e in editors if e.short != 'Led'])
+            for l, e in zip([c for c in labels if c.name not in pair and not self.text_of(c)],
+                            [e for e in boxes if e.name not in pair]):
+                pair[l.name], pair[e.name] = e, l
         for c in labels:
             if not self.text_of(c) and c.name in pair:
                 e = pair[c.name]
@@ -1169,8 +1189,8 @@ class Layout:
         scroll = False
         if w > 1180 or h > 760:
             w, h, scroll = min(w, 1180), min(h, 760), True
-        if re.match(r'ctl\w+_Test$', d.cls) and not is_form:
-            # a module's test page fills the Test tab of ctlModulo, shorter than its column of readings
+        if (re.match(r'ctl\w+_Test$', d.cls) or '.'.join(d.ns).endswith('Moduli.Controlli')) and not is_form:
+            # a module's page fills the Prog or Test tab of ctlModulo, shorter than its settings or readings
             scroll = True
         if this.applied:
             if is_form:
