@@ -229,11 +229,30 @@ namespace TD.Eyefinder
                 {
                     if (kv.Key == mSelectedPane) g.FillRectangle(SystemBrushes.ControlLight, kv.Value);
                     Image img = kv.Key.SmallImage ?? kv.Key.LargeImage;
-                    if (img != null) g.DrawImage(img, new Rectangle(kv.Value.X + 6, kv.Value.Y + 6, 16, 16));
-                    else TextRenderer.DrawText(g, (kv.Key.Text ?? "").Length > 0 ? kv.Key.Text.Substring(0, 1) : "?", PaneFont,
+                    if (img != null && !Vuota(img)) g.DrawImage(img, new Rectangle(kv.Value.X + 6, kv.Value.Y + 6, 16, 16));
+                    else TextRenderer.DrawText(g, Iniziali(kv.Key.Text), PaneFont,
                         kv.Value, SystemColors.ControlText, TextFormatFlags.VerticalCenter | TextFormatFlags.HorizontalCenter);
                 }
             }
+        }
+
+        /// <summary>True for a picture with no visible pixel (a blank placeholder): its pane shows its initials instead.</summary>
+        private static bool Vuota(Image img)
+        {
+            var bmp = img as Bitmap;
+            if (bmp == null) return false;
+            for (int y = 0; y < bmp.Height; y++)
+                for (int x = 0; x < bmp.Width; x++)
+                    if (bmp.GetPixel(x, y).A != 0) return false;
+            return true;
+        }
+
+        /// <summary>The initials of a pane's first two words ("Funzioni telecontrollo": "FT"), "?" for none.</summary>
+        private static string Iniziali(string testo)
+        {
+            string s = string.Concat((testo ?? "").Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries).Take(2)
+                .Select(p => char.ToUpper(p[0])));
+            return s.Length > 0 ? s : "?";
         }
         #endregion
 
