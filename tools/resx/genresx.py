@@ -252,9 +252,15 @@ OVERRIDES = {
     # the variable picker (ctlSelVar: name, address, colour rows) needs 284x82; the dialogs grow around it
     ('015_ZNET', 'ZNET.HTML.frmVar1.resources'): {
         'SelVar.Size': ('size', '284, 82'), 'btnOK.Location': ('point', '212, 98'), '$this.ClientSize': ('size', '300, 131')},
-    ('015_ZNET', 'ZNET.HTML.frmVarN.resources'): {
-        'selVar.Size': ('size', '284, 82'), 'btnApplica.Location': ('point', '277, 240'), 'gb.Size': ('size', '365, 275'),
-        'btnOK.Location': ('point', '291, 293'), '$this.ClientSize': ('size', '379, 326')},
+    # frmVarN: the list on the left ends above Aggiungi/Rimuovi (its Resize sets the list's height from there), the
+    # picker and its Applica/Cancella on the right; these two start off, as an empty list leaves them (under Mono it
+    # raises no SelectedIndexChanged, which turns them off)
+    ('015_ZNET', 'ZNET.HTML.frmVarN.resources'): dict([(k + '.Enabled', ('bool', 'False')) for k in ('btnApplica', 'btnCancella')] + [
+        (k, ('point', v)) for k, v in {
+        'lbVariabili.Location': '8, 20', 'btnAggiungi.Location': '8, 222', 'btnRimuovi.Location': '94, 222',
+        'Label1.Location': '180, 20', 'selVar.Location': '180, 44', 'btnCancella.Location': '298, 132',
+        'btnApplica.Location': '384, 132', 'btnOK.Location': '400, 273'}.items()] + [(k, ('size', v)) for k, v in {
+        'lbVariabili.Size': '166, 190', 'selVar.Size': '284, 82', 'gb.Size': '472, 257', '$this.ClientSize': '488, 306'}.items()]),
     ('015_ZNET', 'ZNET.HTML.frmEditOggettiComplessi.resources'): {
         'pnlEdit.Size': ('size', '400, 220'), 'selVar.Location': ('point', '8, 236'), 'selVar.Size': ('size', '284, 82'),
         'btnAnnulla.Location': ('point', '240, 326'), 'btnOk.Location': ('point', '326, 326'), '$this.ClientSize': ('size', '414, 359')},

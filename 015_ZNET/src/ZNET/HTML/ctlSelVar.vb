@@ -2,7 +2,8 @@ Namespace ZNET.HTML
 ''' <summary>
 ''' Picks one variable of the Z-NET project for an element: name, address (TWS), pen colour and a
 ''' button that opens frmSelVar on the variables that suit the element type (Tipo). A new choice
-''' raises TextChanged unless flag is set (flag is set by the callers while they load a variable).
+''' raises TextChanged unless flag is set (flag is set by the callers while they load a variable);
+''' the same variable set again (the designer's Nothing) raises none.
 ''' </summary>
 Friend Class ctlSelVar
     Inherits System.Windows.Forms.UserControl
@@ -62,6 +63,7 @@ Friend Class ctlSelVar
             Return mVariabile
         End Get
         Set(ByVal value As Variabile)
+            Dim nuova As Boolean = value IsNot mVariabile
             mVariabile = value
             If value Is Nothing Then
                 ClearLabel()
@@ -70,7 +72,7 @@ Friend Class ctlSelVar
                 lblTWS.Text = value.VarLabel
                 lblColore.BackColor = value.PenColor
             End If
-            If Not flag Then OnTextChanged(EventArgs.Empty)
+            If nuova AndAlso Not flag Then OnTextChanged(EventArgs.Empty)
         End Set
     End Property
 #End Region
