@@ -279,6 +279,64 @@ Public Class EditorWebTests
     End Sub
 
     <Fact>
+    Public Sub GraficoTrend_VariabiliScelteNelDialogo_SalvateERiaperteNellHTML()
+        SuSta(Sub()
+                  Dim p As New Page(TipoPagina.Vuota)
+                  p.Nome = "Impianto"
+                  p.IsHome = True
+                  p.Oggetti.Add(New jTrendGraph())
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = Apri(cartella)
+                  Dim errore As Exception = Nothing
+                  ' picks two variables in frmVarN as the user does: Aggiungi, a variable chosen (as the picker's button sets it), Applica; then OK
+                  Dim dialogo As New Windows.Forms.Timer With {.Interval = 100}
+                  AddHandler dialogo.Tick, Sub()
+                                               For Each d As frmVarN In Application.OpenForms.OfType(Of frmVarN)().Where(Function(x) x.Visible).ToList()
+                                                   dialogo.Stop()
+                                                   Try
+                                                       For Each v As String() In {New String() {"Pressione", "40001"}, New String() {"Livello", "40002"}}
+                                                           d.btnAggiungi.PerformClick()
+                                                           d.selVar.Variabile = New Variabile() With {.VarName = v(0), .VarLabel = v(1)}
+                                                           d.btnApplica.PerformClick()
+                                                       Next
+                                                       d.btnOK.PerformClick()
+                                                   Catch ex As Exception
+                                                       errore = ex
+                                                       d.DialogResult = DialogResult.Cancel
+                                                   End Try
+                                               Next
+                                           End Sub
+                  Try
+                      modMain.Progetto.Pagine.Add(p)
+                      modMain.Progetto.HomePage = p.Nome
+                      Dim nodo As New TreeNode(p.Nome) With {.Tag = p}
+                      f.tv.Nodes(0).Nodes.Add(nodo)
+                      f.tv.SelectedNode = nodo
+                      Dim pag As ctlPagina = f.apriPagina(p)
+                      dialogo.Start()
+                      CType(pag.Controls(0), ctlBase).SelezioneVariabili()
+                      Assert.Null(errore)
+                      Clicca(f, "Salva")
+                      f.Dispose()
+
+                      f = Startup.GetHTLMForm(cartella)
+                      modMain.mVarZNET = DatiImpianto()
+                      Dim g As jTrendGraph = CType(modMain.Progetto.Pagine(0).Oggetti(0), jTrendGraph)
+                      Assert.Equal({"Pressione", "Livello"}, g.Variabili.Cast(Of Variabile).Select(Function(v) v.VarName).ToArray())
+                      Assert.True(modMain.Progetto.GeneraHTML())
+                      Dim index As String = File.ReadAllText(Path.Combine(cartella, "ProgettoHTML", "HTML", "index.html"))
+                      Assert.Contains("<PARAM NAME=""N_TRENDVARS0"" VALUE=""2"">", index)
+                      Assert.Contains("<PARAM NAME=""TRENDVAR0"" VALUE=""Pressione"">", index)
+                      Assert.Contains("<PARAM NAME=""TRENDVAR1"" VALUE=""Livello"">", index)
+                  Finally
+                      dialogo.Dispose()
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CopiaIncollaElimina_SullaPaginaAggiornanoGliElementi()
         SuSta(Sub()
                   Dim p As New Page(TipoPagina.Vuota)
