@@ -254,7 +254,12 @@ OVERRIDES = {
     ('015_ZNET', 'ZNET.HTML.frmErrori.resources'): {
         'fg.ColumnInfo': 'Fixed=0|Name=Errore;Width=200|Name=Oggetto;Width=100|Name=Pagina;Width=100|Name=Posizione;Width=80'},
     ('015_ZNET', 'EVLETIX.HTML.frmHTMLMain.resources'): {    # the task pane fills the tools window, the blend panel the page area
-        'tpStrumenti.Dock': ('dock', 'Fill'), 'bp.Dock': ('dock', 'Fill'), 'bb.Dock': ('dock', 'Bottom')},
+        'tpStrumenti.Dock': ('dock', 'Fill'), 'bp.Dock': ('dock', 'Fill'), 'bb.Dock': ('dock', 'Bottom'),
+        'tfOggAvanzati.Size': ('size', '180, 140')},
+    # the advanced objects' buttons in two columns, so that all seven fit the tools window's 220 px
+    ('015_ZNET', 'ZNET.HTML.ZToolBarAvanzato.resources'): dict([(b + '.Location', ('point', '%d, %d' % (8 + 86 * (i % 2), 8 + 31 * (i // 2))))
+        for i, b in enumerate(('btnVarPanel', 'btnLblPanel', 'btnBar', 'btnGraphTrend', 'btnLed', 'btnToggle', 'btnMultiImage'))] +
+        [(b + '.Size', ('size', '80, 25')) for b in ('btnVarPanel', 'btnGraphTrend', 'btnMultiImage')] + [('$this.Size', ('size', '180, 132'))]),
     # the variable picker (ctlSelVar: name, address, colour rows) needs 284x82; the dialogs grow around it
     ('015_ZNET', 'ZNET.HTML.frmVar1.resources'): {
         'SelVar.Size': ('size', '284, 82'), 'btnOK.Location': ('point', '212, 98'), '$this.ClientSize': ('size', '300, 131')},
