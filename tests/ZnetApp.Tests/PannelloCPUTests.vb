@@ -108,21 +108,26 @@ Public Class PannelloCPUTests
     End Sub
 
     ''' <summary>
-    ''' A Z-TWS4 keeps its PPP serial port (3 by default) through an Applica of another change, the
-    ''' save and the reopening.
+    ''' A Z-TWS4 keeps its PPP serial port (3 by default, its modem free to choose) and a Z-PASS2S
+    ''' its 2 (locked to the first row, with its DDNS type shown) through an Applica of another
+    ''' change, the save and the reopening.
     ''' </summary>
-    <Fact>
-    Public Sub TWS4_PortaPPPNonToccataSopravviveApplica()
-        Dim t As TWS = nuovoProgetto(TWS.TargetType.Z_TWS4)
+    <Theory>
+    <InlineData(TWS.TargetType.Z_TWS4, 3)>
+    <InlineData(TWS.TargetType.Z_PASS2S, 2)>
+    Public Sub PortaPPPNonToccataSopravviveApplica(ByVal target As TWS.TargetType, ByVal porta As Integer)
+        Dim t As TWS = nuovoProgetto(target)
         ' An address on the default gateway's network, so that Applica can be pressed.
         t.ParametriStraton.IpAddress = "192.168.90.100"
         t = apriInMain(t)
-        Assert.Equal(3, t.ParametriStraton.ModemAvailable)
+        Assert.Equal(porta, t.ParametriStraton.ModemAvailable)
         Using frm As New Form With {.Width = 1200, .Height = 900}
             Dim ctl As Finestre.ctlTWS4 = apri(t, frm)
             ctl.cmbTimeZone.SelectedValue = "25"
             applica(ctl).PerformClick()
-            Assert.Equal(3, apriInMain(t).ParametriStraton.ModemAvailable)
+            Dim letto As TWS = apriInMain(t)
+            Assert.Equal("25", letto.ParametriStraton.TimeZone)
+            Assert.Equal(porta, letto.ParametriStraton.ModemAvailable)
         End Using
         modMain.PlcTWS = Nothing
     End Sub

@@ -19,7 +19,7 @@ Public Class ctlTWS4_DDNS
 
   Public Sub ToCtl()
     Dim p As StratonProperties = mTWS.ParametriStraton
-    cmbDDNS_Type.SelectedValue = p.DDNS_Type
+    cmbDDNS_Type.SelectedValue = CInt(p.DDNS_Type)
     txtDDNS_Hostname.Text = p.DDNS_Hostname
     txtDDNS_User.Text = p.DDNS_User
     txtDDNS_Password.Text = p.DDNS_Password
