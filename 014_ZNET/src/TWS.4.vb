@@ -157,26 +157,11 @@ Partial Public Class TWS
                 ini.Sezione = sezTWS
                 ini.ScriviChiave(chTarget, CInt(Me.mTarget))
                 ini.ScriviChiave(chIsCodesys, Me.mIsCodesys)
-                ini.ScriviChiave(chIICFreq, Me.mIICFreq)
 #Region "Conf3"
                 ini.ScriviChiave(chIndirizzoTCP, Me.mIndirizzoTCP)
-                ini.ScriviChiave(chPortHTTP, Me.mPortHTTP)
-                ini.ScriviChiave(chPortFTP, Me.mPortFTP)
-                ini.ScriviChiave(chPortIsaGraf, Me.mPortIsaGraf)
                 ini.ScriviChiave(chTimeoutTCP, Me.mTimeoutTCP.ToString)
-                ini.ScriviChiave(chProfilerFlags, Me.mProfilerFlags.ToString)
                 ini.ScriviChiave("ScanRate", Me.mScanRate.ToString)
 
-                ini.ScriviChiave(chEnableModbusTCP1, Me.mEnableModbusTCP1)
-                ini.ScriviChiave(chEnableModbusTCP2, Me.mEnableModbusTCP2)
-                ini.ScriviChiave(chEnableModbusTCP3, Me.mEnableModbusTCP3)
-                ini.ScriviChiave(chModbusTCPPort1, Me.mModbusTCPPort1)
-                ini.ScriviChiave(chModbusTCPPort2, Me.mModbusTCPPort2)
-                ini.ScriviChiave(chModbusTCPPort3, Me.mModbusTCPPort3)
-                ini.ScriviChiave(chTimeoutModbusTCP1, Me.mTimeoutModbusTCP1)
-                ini.ScriviChiave(chTimeoutModbusTCP2, Me.mTimeoutModbusTCP2)
-                ini.ScriviChiave(chTimeoutModbusTCP3, Me.mTimeoutModbusTCP3)
-                ini.ScriviChiave(chSlaveAddress, Me.mSlaveAddress)
                 ini.ScriviChiave(chSlaveAddressTCP, Me.mSlaveAddressTCP)
 #End Region
                 Dim i As Integer
@@ -267,23 +252,11 @@ Partial Public Class TWS
                     Next
                     v = Nothing
                 Next
-                Me.Sicurezza.WriteToIni(ini)
-                Me.PPP.WriteToIni(ini)
-                ini.Sezione = sezUtentiPPP
-                ini.ScriviChiave(chNumero, Secrets.Count.ToString)
-                ' PPP user keys are numbered from 0 (Utente0, password0, Indirizzo0), unlike
-                ' the Var keys.
-                For i = 0 To Secrets.Count - 1
-                    ini.ScriviChiave(chUtente & i, DirectCast(Secrets(i), SecretsPPP).Utente)
-                    ini.ScriviChiave(chPassword & i, DirectCast(Secrets(i), SecretsPPP).Password)
-                    ini.ScriviChiave("Indirizzo" & i, DirectCast(Secrets(i), SecretsPPP).Indirizzo)
-                Next
                 Me.ComandiSMS.WriteToIni(ini)
                 Me.Contatori.WriteToIni(ini)
                 Me.Contascatti.WriteToIni(ini)
                 Me.RotazionePompe.WriteToIni(ini)
                 Me.mIEC870.WriteToIni(ini)
-                Me.tunnelWriteToIni(ini)
                 ' UpdateSlaveNumber and UpdateDR run before DR.Save, and the same order is
                 ' kept in the MODBUS_MASTER branch.
                 If Me.Opzioni.IsDataRecorder Then

@@ -192,27 +192,12 @@ Partial Public Class TWS
                         mIsCodesys = iIsCodesys
                     End If
 
-                    mIICFreq = iFile.LeggiChiave(chIICFreq, TWS.NUM_TUNNEL_PROTOCOLS)
 
                     ' Missing keys take the defaults shown: ports 80, 21 and 1100, Modbus TCP
                     ' ports 502 to 504 with only server 1 enabled, and slave address 1.
                     mIndirizzoTCP = iFile.LeggiChiave(chIndirizzoTCP, Config.Costante.TWS.IndirizzoTCP)
-                    mPortHTTP = iFile.LeggiChiave(chPortHTTP, 80)
-                    mPortFTP = iFile.LeggiChiave(chPortFTP, 21)
-                    mPortIsaGraf = iFile.LeggiChiave(chPortIsaGraf, 1100)
                     mTimeoutTCP = iFile.LeggiChiave(chTimeoutTCP, Config.Costante.TWS.TimeoutTCP)
-                    mProfilerFlags = iFile.LeggiChiave(chProfilerFlags, Config.Costante.TWS.ProfilerFlags)
                     mScanRate = iFile.LeggiChiave("ScanRate", Config.Costante.TWS.ScanRate)
-                    mEnableModbusTCP1 = iFile.LeggiChiave(chEnableModbusTCP1, True)
-                    mEnableModbusTCP2 = iFile.LeggiChiave(chEnableModbusTCP2, False)
-                    mEnableModbusTCP3 = iFile.LeggiChiave(chEnableModbusTCP3, False)
-                    mModbusTCPPort1 = iFile.LeggiChiave(chModbusTCPPort1, 502)
-                    mModbusTCPPort2 = iFile.LeggiChiave(chModbusTCPPort2, 503)
-                    mModbusTCPPort3 = iFile.LeggiChiave(chModbusTCPPort3, 504)
-                    mTimeoutModbusTCP1 = iFile.LeggiChiave(chTimeoutModbusTCP1, 0)
-                    mTimeoutModbusTCP2 = iFile.LeggiChiave(chTimeoutModbusTCP2, 0)
-                    mTimeoutModbusTCP3 = iFile.LeggiChiave(chTimeoutModbusTCP3, 0)
-                    mSlaveAddress = iFile.LeggiChiave(chSlaveAddress, 1)
                     mSlaveAddressTCP = iFile.LeggiChiave(chSlaveAddressTCP, 1)
 
                     'Varie TWS
@@ -442,23 +427,6 @@ Partial Public Class TWS
                         ' GruppoVarLog.
                         ivarlog = Nothing
                     Next
-                    Sicurezza.ReadFromIni(iFile)
-
-                    'Dati PPP 
-                    PPP.ReadFromIni(iFile)
-
-                    'utenti PPP
-                    iFile.Sezione = sezUtentiPPP
-                    ' Missing keys fall back to placeholders built from the name and index, for
-                    ' example "Password0" for entry 0.
-                    For i As Integer = 0 To iFile.LeggiChiave(chNumero, 0) - 1
-                        Dim secretPPP As New SecretsPPP
-                        secretPPP.Utente = iFile.LeggiChiave(chUtente & i, chUtente & i)
-                        secretPPP.Password = iFile.LeggiChiave(chPassword & i, "Password" & i)
-                        secretPPP.Indirizzo = iFile.LeggiChiave("Indirizzo" & i, "Indirizzo" & i)
-                        Secrets.Add(secretPPP)
-                    Next
-
                     'comandi SMS
                     ComandiSMS.ReadFromIni(iFile)
 
@@ -474,8 +442,6 @@ Partial Public Class TWS
                     'iec870
                     mIEC870.ReadFromIni(iFile)
 
-                    'tunnel 
-                    tunnelReadFromIni(iFile)
                     ' Data-recorder errors are swallowed, so a bad recorder file does not stop the
                     ' project from loading.
                     If Opzioni.IsDataRecorder Then

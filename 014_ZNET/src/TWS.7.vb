@@ -15,30 +15,6 @@ Partial Public Class TWS
 
 #Region "Metodi"
 
-        Public Sub ReadFromIni(ByVal ini As INI)
-            If ini Is Nothing Then Exit Sub
-            ' The caller's current section is saved and restored, so the shared INI object keeps
-            ' pointing where the caller left it.
-            With Me
-                Dim s As String = ini.Sezione
-                ini.Sezione = sezPPP
-                ' Defaults used when a key is absent: PPP disabled, logging and debug on, port 2,
-                ' Baud_Rate value 3.
-                .Abilitazione = ini.LeggiChiave(chAbilitazione, False)
-                .IndirizzoLibero = ini.LeggiChiave(chIndirizzoLibero, False)
-                .Nome = ini.LeggiChiave(chNome, Res.CommonRes.PLCName)
-                .Indirizzo = ini.LeggiChiave(chIndirizzo, "10.0.0.10")
-                .Netmask = ini.LeggiChiave(chNetmask, "255.255.255.0")
-                .Disconnect = ini.LeggiChiave(chDisconnect, Config.Costante.StrPPPDisconnect)
-                .Init = ini.LeggiChiave(chInit, Config.Costante.StrPPPInit)
-                .Log = ini.LeggiChiave(chLog, True)
-                .Debug = ini.LeggiChiave(chDebug, True)
-                .PortaSeriale = ini.LeggiChiave(chPorta, 2)
-                .Baudrate = ini.LeggiChiave(chBaud_Rate, 3)
-                ini.Sezione = s
-            End With
-        End Sub
-
 #End Region
     End Class
 #End Region

@@ -19,7 +19,6 @@ Partial Public Class TWS
     ' ini.Sezione
     Private Const sezTWS As String = "TWS"
     Private Const sezVariabili As String = "Variabili"
-    Private Const sezUtentiPPP As String = "UtentiPPP"
     Private Const sezAllarmi As String = "Allarmi"
     Private Const sezAllarmiAna As String = "AllarmiAna"
     Private Const sezVarLog As String = "VarLog"
@@ -35,27 +34,14 @@ Partial Public Class TWS
     Private Const chIndirizzoTCP As String = "IndirizzoTCP"
     Private Const chPortHTTP As String = "PortHTTP"
     Private Const chPortFTP As String = "PortFTP"
-    Private Const chPortIsaGraf As String = "PortIsaGraf"
     Private Const chNumero As String = "Numero"
     Private Const chTimeoutTCP As String = "TimeoutTCP"
 
-    Private Const chProfilerFlags As String = "ProfilerFlags"
     Private Const chHardware As String = "Hardware"
     Private Const chTypeCPU As String = "TypeCPU"
     Private Const chTypeRTU As String = "TypeRTU"
-    Private Const chIICFreq As String = "IICFreq"
     Private Const chTarget As String = "Target"
     Private Const chIsCodesys As String = "IsCodesys"
-    Private Const chEnableModbusTCP1 As String = "EnableModbusTCP1"
-    Private Const chEnableModbusTCP2 As String = "EnableModbusTCP2"
-    Private Const chEnableModbusTCP3 As String = "EnableModbusTCP3"
-    Private Const chModbusTCPPort1 As String = "ModbusTCPPort1"
-    Private Const chModbusTCPPort2 As String = "ModbusTCPPort2"
-    Private Const chModbusTCPPort3 As String = "ModbusTCPPort3"
-    Private Const chTimeoutModbusTCP1 As String = "TimeoutModbusTCP1"
-    Private Const chTimeoutModbusTCP2 As String = "TimeoutModbusTCP2"
-    Private Const chTimeoutModbusTCP3 As String = "TimeoutModbusTCP3"
-    Private Const chSlaveAddress As String = "SlaveAddress"
     Private Const chSlaveAddressTCP As String = "SlaveAddressTCP"
 
     Private Const chNumeroModuli As String = "NumeroModuli"
@@ -247,104 +233,6 @@ Partial Public Class TWS
         End Set
     End Property
 
-#Region " Tunnel read/write "
-#Region " -- from INI config file "
-    Private Const sezTunnel As String = "Tunnel"
-    Private Const chTunnelEnabled As String = "Enabled"
-    Private Const chTunnelName As String = "Name"
-    Private Const chTunnelAddress As String = "Address"
-    Private Const chTunnelPort As String = "Port"
-    Private Const chTunnelProtEnabled As String = "ProtocolEnabled"
-    Private Const chTunnelProtName As String = "ProtocolName"
-    Private Const chTunnelProtAddress As String = "ProtocolAddress"
-    Private Const chTunnelProtPort As String = "ProtocolPort"
-    Private Const chTunnelTimeoutWaitingPing As String = "TimeoutWaitingPing"
-    Private Const chTunnelDNS1 As String = "DNS1"
-    Private Const chTunnelDNS1Enabled As String = "DNS1Enabled"
-    Private Const chTunnelDNS2 As String = "DNS2"
-    Private Const chTunnelDNS2Enabled As String = "DNS2Enabled"
-
-    ' legge i parametri TUNNEL di configurazione da INI
-    ' (vedi DEFAULT_PPP_CFG in config.inc)
-    '
-    Private Sub tunnelReadFromIni(ByVal ini As Landador.Configurazione.INI)
-        If ini IsNot Nothing Then
-            Dim oldSect As String
-            Dim prot As TunnelProtocol
-            With ini
-                ' The caller's current section is saved here and restored at the end, so code that
-                ' reads other keys after this call keeps reading from the section it had selected.
-                oldSect = .Sezione
-                .Sezione = sezTunnel
-                ' The key read here is chEnabled, whose text is "Enabled" just like
-                ' chTunnelEnabled, so it reads the Enabled key of the Tunnel section.
-                ' tunnelWriteToIni uses the same constant, which keeps reading and writing on one
-                ' key.
-                mTunnelEnabled = .LeggiChiave(chEnabled, False)
-                mTunnelName = .LeggiChiave(chTunnelName, String.Empty)
-                mTunnelAddress = .LeggiChiave(chTunnelAddress, String.Empty)
-                ' The defaults 3535 and 300 match the field initializers, so a missing key leaves
-                ' the same values a freshly built TWS has.
-                mTunnelPort = .LeggiChiave(chTunnelPort, 3535)
-                mTunnelTimeoutWaitingPing = .LeggiChiave(chTunnelTimeoutWaitingPing, 300)
-                ' Each protocol slot uses its index as a key suffix, for example ProtocolEnabled0
-                ' to ProtocolEnabled9. Changing NUM_TUNNEL_PROTOCOLS changes which keys are read
-                ' and written. Slots beyond the new count are then neither loaded nor saved.
-                For i As Integer = 0 To NUM_TUNNEL_PROTOCOLS - 1
-                    ' TunnelProtocols is used rather than the field because the getter creates the
-                    ' list of NUM_TUNNEL_PROTOCOLS entries on first use, so index i always exists
-                    ' here.
-                    prot = TunnelProtocols(i)
-                    prot.Enabled = .LeggiChiave(chTunnelProtEnabled & i, False)
-                    prot.Name = .LeggiChiave(chTunnelProtName & i, String.Empty)
-                    prot.Address = .LeggiChiave(chTunnelProtAddress & i, String.Empty)
-                    prot.Port = .LeggiChiave(chTunnelProtPort & i, 0)
-                Next
-                mTunnelDNS1Enabled = .LeggiChiave(chTunnelDNS1Enabled, False)
-                mTunnelDNS1 = .LeggiChiave(chTunnelDNS1, String.Empty)
-                mTunnelDNS2Enabled = .LeggiChiave(chTunnelDNS2Enabled, False)
-                mTunnelDNS2 = .LeggiChiave(chTunnelDNS2, String.Empty)
-                .Sezione = oldSect
-            End With
-        End If
-    End Sub
-
-
-    ' scrive i parametri TUNNEL di configurazione su INI
-    ' (vedi DEFAULT_PPP_CFG in config.inc)
-    '
-    Private Sub tunnelWriteToIni(ByVal ini As Landador.Configurazione.INI)
-        If ini IsNot Nothing Then
-            Dim oldSect As String
-            Dim prot As TunnelProtocol
-            With ini
-                oldSect = .Sezione
-                .Sezione = sezTunnel
-                .ScriviChiave(chEnabled, TunnelEnabled)
-                .ScriviChiave(chTunnelName, mTunnelName)
-                .ScriviChiave(chTunnelAddress, mTunnelAddress)
-                .ScriviChiave(chTunnelPort, mTunnelPort)
-                .ScriviChiave(chTunnelTimeoutWaitingPing, mTunnelTimeoutWaitingPing)
-                For i As Integer = 0 To NUM_TUNNEL_PROTOCOLS - 1
-                    prot = TunnelProtocols(i)
-                    .ScriviChiave(chTunnelProtEnabled & i, prot.Enabled)
-                    .ScriviChiave(chTunnelProtName & i, prot.Name)
-                    .ScriviChiave(chTunnelProtAddress & i, prot.Address)
-                    ' The port is written as an Integer so that it reads back through LeggiChiave
-                    ' with the Integer default 0.
-                    .ScriviChiave(chTunnelProtPort & i, CInt(prot.Port))
-                Next
-                .ScriviChiave(chTunnelDNS1Enabled, TunnelDNS1Enabled)
-                .ScriviChiave(chTunnelDNS1, mTunnelDNS1)
-                .ScriviChiave(chTunnelDNS2Enabled, TunnelDNS2Enabled)
-                .ScriviChiave(chTunnelDNS2, mTunnelDNS2)
-                .Sezione = oldSect
-            End With
-        End If
-    End Sub
-
-#End Region ' -- from INI config file 
-#End Region ' Tunnel read/write 
 
     ''' <summary>
     ''' Ritorna l'identificativo del baudrate seriale del tws 
