@@ -261,7 +261,7 @@ Namespace McLog
             Finally
                 mLista.EndUpdate()
             End Try
-            If mAutoscroll Then item.EnsureVisible()
+            If mAutoscroll AndAlso mLista.Visible Then item.EnsureVisible()
         End Sub
 #End Region
 
