@@ -132,4 +132,63 @@ Public Class PannelloCPUTests
         modMain.PlcTWS = Nothing
     End Sub
 
+    ''' <summary>
+    ''' File > Nuovo for a Z-MINIRTU: the wizard shows it pgSetting4, and the user, password, address,
+    ''' timeouts and baud rate typed there reach the saved project, whose CPU panel can then apply.
+    ''' </summary>
+    <Fact>
+    Public Sub MiniRTU_ValoriDelWizardNelProgetto()
+        Ambiente.Prepara()
+        modMain.Init()
+        GetType(Finestre.frmMain).GetMethod("caricaIconeTV", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(modMain.FormMain, Nothing)
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetapp_" & System.Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(cartella)
+        Dim pagina As Control = Nothing
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                Dim wiz = Application.OpenForms.OfType(Of Finestre.frmNuovoProgettoWiz).FirstOrDefault
+                If wiz Is Nothing OrElse Not wiz.Visible Then Return
+                timer.Stop()
+                Dim avanti As Button = DirectCast(wiz.wizard.Controls.Find("btnNext", True)(0), Button)
+                wiz.txtNomeProgetto.Text = "Mini"
+                wiz.lblCartellaProgetti.Text = cartella
+                wiz.btnProjectCPU.PerformClick()
+                wiz.btnStraton.PerformClick()
+                wiz.cmbTarget.SelectedValue = CInt(TWS.TargetType.Z_MINIRTU)
+                avanti.PerformClick()
+                pagina = wiz.wizard.CurrentPage
+                wiz.txtIndirizzoTCP4.Text = "127.0.0.5"
+                wiz.txtTimeoutTCP4.Text = "4000"
+                wiz.txtUser4.Text = "utente"
+                wiz.txtPassword4.Text = "segreta"
+                wiz.cmbBaudRate4.SelectedItem = "19200"
+                wiz.txtTimeout4.Text = "700"
+                avanti.PerformClick()
+                wiz.btnProgettoVuoto.PerformClick()
+            End Sub
+        timer.Start()
+        modMain.FormMain.miFileNuovo.PerformClick()
+        Assert.Equal("pgSetting4", pagina.Name)
+
+        Dim t As TWS = apriInMain(modMain.PlcTWS)
+        Assert.Equal(TWS.TargetType.Z_MINIRTU, t.Target)
+        Assert.Equal("utente", t.ConnUser)
+        Assert.Equal("segreta", t.ConnPassword)
+        Assert.Equal("utente", t.ParametriStraton.WebRootUser)
+        Assert.Equal("127.0.0.5", t.IndirizzoTCP)
+        Assert.Equal(4000, t.TimeoutTCP)
+        Assert.Equal(19200, t.Serials(1).BaudRate)
+        Assert.Equal(700, t.Serials(1).RequestTimeout)
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim ctl As New Finestre.ctlTWS4_Mini(t) With {.Dock = DockStyle.Fill}
+            frm.Controls.Add(ctl)
+            frm.Show()
+            Application.DoEvents()
+            ctl.cmbTimeZone.SelectedValue = 3
+            Assert.True(applica(ctl).Enabled)
+        End Using
+        modMain.PlcTWS = Nothing
+    End Sub
+
 End Class

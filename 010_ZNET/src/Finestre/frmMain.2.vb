@@ -271,20 +271,20 @@ Partial Public Class frmMain
 
                 With modMain.PlcTWS
                     .Target = nuovo.Target
-                    ' There are three layouts. MiniRTU reads the wizard's base fields and uses
-                    ' serial transfer. Other TWS4 targets read the "4" fields and use FTP/HTTP.
+                    ' There are three layouts. TWS4 targets read the "4" fields of pgSetting4, the
+                    ' page the wizard shows them: MiniRTU uses serial transfer, the others FTP/HTTP.
                     ' Everything else fills ParametriTws5.
                     If .IsTWS4_Family Then
                         If .IsMiniRTU Then
-                            .IndirizzoTCP = CType(nuovo.txtIndirizzoTCP, TextBox).Text
+                            .IndirizzoTCP = CType(nuovo.txtIndirizzoTCP4, TextBox).Text
                             .ConnIndirizzoTCP = .IndirizzoTCP
                             ' Integer.Parse throws FormatException on empty or non-numeric text,
                             ' so every timeout box in the wizard must hold a whole number.
-                            .TimeoutTCP = Integer.Parse(CType(nuovo.txtTimeoutTCP, TextBox).Text)
+                            .TimeoutTCP = Integer.Parse(CType(nuovo.txtTimeoutTCP4, TextBox).Text)
 
                             .ParametriStraton.FileTransferProtocol = StratonProperties.FileTransferProtocolType.FTPSerial
-                            .ParametriStraton.WebRootUser = CType(nuovo.txtUser, TextBox).Text
-                            .ParametriStraton.WebRootPassword = CType(nuovo.txtPassword, TextBox).Text
+                            .ParametriStraton.WebRootUser = CType(nuovo.txtUser4, TextBox).Text
+                            .ParametriStraton.WebRootPassword = CType(nuovo.txtPassword4, TextBox).Text
                             .ParametriStraton.WebServerProtocol = StratonProperties.WebServerProtocolType.Serial
 
                             .ConnUser = .ParametriStraton.WebRootUser
@@ -293,8 +293,8 @@ Partial Public Class frmMain
 
                             ' CInt accepts a number or a numeric string. With no selection,
                             ' CInt(Nothing) yields 0.
-                            .Serials(1).BaudRate = CInt(nuovo.cmbBaudRate.SelectedItem)
-                            .Serials(1).RequestTimeout = Integer.Parse(CType(nuovo.txtTimeout, TextBox).Text)
+                            .Serials(1).BaudRate = CInt(nuovo.cmbBaudRate4.SelectedItem)
+                            .Serials(1).RequestTimeout = Integer.Parse(CType(nuovo.txtTimeout4, TextBox).Text)
                         Else
                             .IndirizzoTCP = CType(nuovo.txtIndirizzoTCP4, TextBox).Text
                             .ConnIndirizzoTCP = .IndirizzoTCP
