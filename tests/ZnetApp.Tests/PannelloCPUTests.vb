@@ -191,4 +191,25 @@ Public Class PannelloCPUTests
         modMain.PlcTWS = Nothing
     End Sub
 
+    ''' <summary>
+    ''' A new project's serial ports hold no retry (RequestNtry 0); a baud rate changed on the first and
+    ''' applied leaves the retries of every port at 0 through the save and the reopening.
+    ''' </summary>
+    <Fact>
+    Public Sub RitentativiNonToccatiSopravvivonoApplica()
+        Dim t As TWS = nuovoProgetto(TWS.TargetType.Z_TWS4)
+        ' An address on the default gateway's network, so that Applica can be pressed.
+        t.ParametriStraton.IpAddress = "192.168.90.100"
+        t = apriInMain(t)
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim ctl As Finestre.ctlTWS4 = apri(t, frm)
+            DirectCast(ctl.CtlSerial0.Controls.Find("cmbBaudrate", True)(0), ComboBox).SelectedItem = "19200"
+            applica(ctl).PerformClick()
+            Dim letto As TWS = apriInMain(t)
+            Assert.Equal(19200, letto.Serials(0).BaudRate)
+            Assert.All(letto.Serials, Sub(s) Assert.Equal(0, s.RequestNtry))
+        End Using
+        modMain.PlcTWS = Nothing
+    End Sub
+
 End Class

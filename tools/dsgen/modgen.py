@@ -176,7 +176,8 @@ c = ['<?xml version="1.0" encoding="utf-8"?>',
      '    <string>LOG_G3.CSV</string>', '    <string>LOG_G4.CSV</string>', '  </FileLogDati>',
      '  <TWS>', '    <ScanRate>1000</ScanRate>', '    <ScanRateOnError>5000</ScanRateOnError>',
      '    <IndirizzoTCP>127.0.0.1</IndirizzoTCP>', '    <TimeoutTCP>3000</TimeoutTCP>', '    <Parametro>']
-for nome, d, mn, mx in (('RequestTimeout', 500, 50, 10000), ('RequestNtry', 3, 1, 10), ('Delay', 10, 0, 1000)):
+# the serial ports' timeout, retries and delay; a new port holds RequestNtry 0 (TWS.SerialTWS), which the range admits
+for nome, d, mn, mx in (('RequestTimeout', 500, 50, 10000), ('RequestNtry', 3, 0, 10), ('Delay', 10, 0, 1000)):
     c += ['      <clsParametri>', '        <Nome>%s</Nome>' % nome, '        <Default>%d</Default>' % d,
           '        <Min>%d</Min>' % mn, '        <Max>%d</Max>' % mx, '      </clsParametri>']
 c += ['    </Parametro>']
