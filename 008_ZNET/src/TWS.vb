@@ -1840,6 +1840,10 @@ Partial Public Class TWS
                 myI.ScriviChiave(chTimeoutModbusTCP2, Me.mTimeoutModbusTCP2)
                 myI.ScriviChiave(chTimeoutModbusTCP3, Me.mTimeoutModbusTCP3)
                 myI.ScriviChiave(chSlaveAddress, Me.mSlaveAddress)
+                ' Keys go into the current section as TWS0, TWS1 and so on, one per VarTWS value.
+                For i = 0 To mVarTWS.Length - 1
+                    myI.ScriviChiave(sezTWS & i, Me.mVarTWS(i).ToString)
+                Next
 
 
 
@@ -2326,6 +2330,12 @@ Partial Public Class TWS
                     mTimeoutModbusTCP2 = progetto.LeggiChiave(chTimeoutModbusTCP2, 0)
                     mTimeoutModbusTCP3 = progetto.LeggiChiave(chTimeoutModbusTCP3, 0)
                     mSlaveAddress = progetto.LeggiChiave(chSlaveAddress, 1)
+
+                    'Varie TWS
+                    ' Keys are sezTWS followed by the index, for example sezTWS & 0; a missing key reads 0.
+                    For i As Integer = 0 To mVarTWS.Length - 1
+                        mVarTWS(i) = progetto.LeggiChiave(sezTWS & i, 0)
+                    Next
 
                     '
                     ' INDIRIZZO CONNESSIONE

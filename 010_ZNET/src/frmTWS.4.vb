@@ -49,7 +49,12 @@ Partial Public Class frmTWS
 
         mModem = New DS.dsModem
         Dim fileModem As String = Config.CartellaImpostazioni & Config.FILE_MODEM_XML
-        If File.Exists(fileModem) Then mModem.ReadXml(fileModem)
+        If File.Exists(fileModem) Then
+            mModem.ReadXml(fileModem)
+        Else
+            ' Senza un elenco proprio nella cartella delle impostazioni vale quello fornito con il programma.
+            mModem.ReadXml(GetType(Config).Assembly.GetManifestResourceStream("ZNET." & Config.FILE_MODEM_XML))
+        End If
         For Each r As DS.dsModem.ModemRow In mModem.Modem
             cmbModem.Items.Add(r.Nome)
         Next

@@ -165,11 +165,6 @@ Partial Public Class TWS
                 ini.ScriviChiave(chSlaveAddressTCP, Me.mSlaveAddressTCP)
 #End Region
                 Dim i As Integer
-                ' Keys go into the current section as TWS0, TWS1 and so on. mVarTWS must have
-                ' at least Parametro.Length elements.
-                For i = 0 To Config.Costante.TWS.Parametro.Length - 1
-                    ini.ScriviChiave(sezTWS & i, Me.mVarTWS(i).ToString)
-                Next
                 Me.MemoriaFlash.WriteToIni(ini)
 
                 ' mSerials must hold at least four entries, saved as sections Serial0 to

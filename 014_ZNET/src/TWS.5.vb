@@ -200,14 +200,6 @@ Partial Public Class TWS
                     mScanRate = iFile.LeggiChiave("ScanRate", Config.Costante.TWS.ScanRate)
                     mSlaveAddressTCP = iFile.LeggiChiave(chSlaveAddressTCP, 1)
 
-                    'Varie TWS
-                    For i As Integer = 0 To Config.Costante.TWS.Parametro.Length() - 1
-                        ' Keys are sezTWS followed by the index, for example sezTWS & 0. The count
-                        ' comes from the Parametro table, so mVarTWS must be at least as long as
-                        ' that table.
-                        mVarTWS(i) = iFile.LeggiChiave(sezTWS & i, Config.Costante.TWS.Parametro(i).Default)
-                    Next
-
                     'Memoria flash
                     MemoriaFlash.ReadFromIni(iFile)
 

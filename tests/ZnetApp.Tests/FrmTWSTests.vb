@@ -128,4 +128,86 @@ Public Class FrmTWSTests
         Assert.Equal("tun1", l.TunnelName)
     End Sub
 
+    ''' <summary>Un progetto Z-TWS4 nuovo, salvato come lo crea il programma.</summary>
+    Private Shared Function progettoTWS4(ByVal log As Landador.McLog.Log) As String
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "ZnetApp.Tests." & Guid.NewGuid.ToString("N"), "Tws.znet")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(file))
+        Dim t As New ZNET.TWS(log)
+        Assert.Equal(ZNET.TWS.ReadResults.OK, t.Leggi(file, True, ZNET.TWS.TargetType.Z_TWS4))
+        t.Salva(file)
+        Return file
+    End Function
+
+    ''' <summary>
+    ''' I valori della scheda Hardware (dimensioni dei log, campionamento, buffer e file, intervallo
+    ''' di salvataggio, flag dei log FTP e WEB) si salvano con il progetto e la finestra li mostra
+    ''' di nuovo quando lo si riapre.
+    ''' </summary>
+    <Fact>
+    Public Sub Hardware_SalvaERiapri_IValoriTornano()
+        Ambiente.Prepara()
+        Dim log As New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing)
+        Dim file As String = progettoTWS4(log)
+        Dim t As New ZNET.TWS(log)
+        Assert.Equal(ZNET.TWS.ReadResults.OK, t.Leggi(file, False))
+        Using frm As New ZNET.frmTWS(t)
+            frm.Show()
+            Dim caselle() As TextBox = {frm.txtFileLog, frm.txtFileLogFTP, frm.txtFileLogWEB, frm.txtSampleTime, frm.txtBufferSize, frm.txtFileSize, frm.txtIntervalloSalvataggio}
+            Dim valori() As String = {"1111", "2222", "3333", "44", "555", "666", "77"}
+            For i As Integer = 0 To caselle.Length - 1
+                caselle(i).Text = valori(i)
+            Next
+            For Each c As CheckBox In {frm.chkFTPFlag1, frm.chkFTPFlag2, frm.chkFTPFlag4, frm.chkWEBFlag1, frm.chkWEBFlag2, frm.chkWEBFlag4}
+                c.Checked = True
+            Next
+            frm.btnOK.PerformClick()
+        End Using
+        t.Salva(file)
+
+        Dim l As New ZNET.TWS(log)
+        Assert.Equal(ZNET.TWS.ReadResults.OK, l.Leggi(file, False))
+        Using frm As New ZNET.frmTWS(l)
+            frm.Show()
+            Assert.Equal("1111 2222 3333 44 555 666 77", String.Join(" ", frm.txtFileLog.Text, frm.txtFileLogFTP.Text, frm.txtFileLogWEB.Text, _
+                frm.txtSampleTime.Text, frm.txtBufferSize.Text, frm.txtFileSize.Text, frm.txtIntervalloSalvataggio.Text))
+            Assert.All({frm.chkFTPFlag1, frm.chkFTPFlag2, frm.chkFTPFlag4, frm.chkWEBFlag1, frm.chkWEBFlag2, frm.chkWEBFlag4}, Sub(c) Assert.True(c.Checked, c.Name))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Il modem scelto nella scheda PPP, dall'elenco fornito con il programma, dà le stringhe di
+    ''' inizializzazione e di disconnessione, che si salvano con il progetto e tornano riaprendolo.
+    ''' </summary>
+    <Fact>
+    Public Sub Modem_Scelto_DaLeStringhePPP_CheTornano()
+        Ambiente.Prepara()
+        Dim log As New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing)
+        Dim file As String = progettoTWS4(log)
+        Dim t As New ZNET.TWS(log)
+        Assert.Equal(ZNET.TWS.ReadResults.OK, t.Leggi(file, False))
+        Dim init, disconnect As String
+        Using frm As New ZNET.frmTWS(t)
+            frm.Show()
+            frm.TC.SelectedTab = frm.tpPPP
+            frm.chkAbilitazionePPP.Checked = True
+            frm.txtPPPNome.Text = "tws4"
+            Assert.True(frm.cmbModem.Items.Count > 1, "l'elenco dei modem è vuoto")
+            frm.cmbModem.SelectedIndex = 1
+            init = frm.txtPPInit.Text
+            disconnect = frm.txtPPPDisconnect.Text
+            Assert.StartsWith("AT", init)
+            Assert.NotEqual(String.Empty, disconnect)
+            frm.btnOK.PerformClick()
+        End Using
+        t.Salva(file)
+
+        Dim l As New ZNET.TWS(log)
+        Assert.Equal(ZNET.TWS.ReadResults.OK, l.Leggi(file, False))
+        Using frm As New ZNET.frmTWS(l)
+            frm.Show()
+            Assert.Equal(init, frm.txtPPInit.Text)
+            Assert.Equal(disconnect, frm.txtPPPDisconnect.Text)
+        End Using
+    End Sub
+
 End Class
