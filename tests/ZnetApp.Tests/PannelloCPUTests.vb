@@ -9,7 +9,7 @@ Imports ZNET
 ''' </summary>
 Public Class PannelloCPUTests
 
-    Private Shared Function nuovoProgetto(ByVal target As TWS.TargetType) As TWS
+    Friend Shared Function nuovoProgetto(ByVal target As TWS.TargetType) As TWS
         Ambiente.Prepara()
         If Config.Costante Is Nothing Then Config.Init(True)
         Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetapp_" & System.Guid.NewGuid.ToString("N"))
@@ -19,7 +19,7 @@ Public Class PannelloCPUTests
         Return t
     End Function
 
-    Private Shared Function apri(ByVal t As TWS, ByVal frm As Form) As Finestre.ctlTWS4
+    Friend Shared Function apri(ByVal t As TWS, ByVal frm As Form) As Finestre.ctlTWS4
         Dim ctl As New Finestre.ctlTWS4(t) With {.Dock = DockStyle.Fill}
         frm.Controls.Add(ctl)
         frm.Show()
@@ -32,7 +32,7 @@ Public Class PannelloCPUTests
         Return DirectCast(porta.Controls.Find("cmbBaudrate", True)(0), ComboBox).SelectedItem
     End Function
 
-    Private Shared Function applica(ByVal ctl As Control) As Button
+    Friend Shared Function applica(ByVal ctl As Control) As Button
         Return DirectCast(ctl.Controls.Find("btnApplica", True)(0), Button)
     End Function
 
@@ -40,7 +40,7 @@ Public Class PannelloCPUTests
     ''' Saves the project and opens its file in a new main form as ZNET.exe does with a .znet on its
     ''' command line (the main form that Applica refreshes); returns the project it then holds.
     ''' </summary>
-    Private Shared Function apriInMain(ByVal t As TWS) As TWS
+    Friend Shared Function apriInMain(ByVal t As TWS) As TWS
         t.Salva(t.FileProgetto)
         modMain.Init()
         GetType(Finestre.frmMain).GetMethod("caricaIconeTV", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(modMain.FormMain, Nothing)

@@ -125,6 +125,8 @@ OVERRIDES = {
         # the name starts empty, which the name check refuses: the buttons it enables start disabled
         'btnProjectIO.Enabled': ('bool', 'False'), 'btnProjectCPU.Enabled': ('bool', 'False')},
     ('008_ZNET', 'ZNET.Finestre.frmSalvaConNome.resources'): {'btnOK.Enabled': ('bool', 'False')},
+    # the name starts empty for a standard module, which the name check refuses: OK waits for a valid name
+    ('010_ZNET', 'ZNET.Finestre.frmNomeTipoModulo.resources'): {'btnOK.Enabled': ('bool', 'False')},
     # the variable's fields fill the panel docked on top: it keeps their whole height
     ('010_ZNET', 'ZNET.frmUSERpre.resources'): {'Panel1.Size': ('size', '374, 455'), '$this.ClientSize': ('size', '910, 760'),
                                                 '$this.AutoScroll': ('bool', 'True')},

@@ -18,6 +18,27 @@ Namespace RegularExpressions
             ''' <summary>Lunghezza massima (MaxLength del campo).</summary>
             maxlenght
 
+            ' Numeri con decimali
+            money
+            Real
+
+            ' Parole (\w): 4, il valore che i designer dei nomi danno a RegExType
+            Word
+
+            ' Nomi di file
+            File
+            FileSystemName
+            NomeFile255
+            NomeFileTWS
+            NomeProgetto
+            NOME_PROGETTO
+
+            ' Nomi di host o indirizzi IP: 11, il valore che i designer dei nomi di host danno a RegExType
+            HostOrIPAddress
+            HostName
+            Dominio
+            DomainName
+
             ' Numeri interi con segno
             [Integer]
             Interi
@@ -42,10 +63,6 @@ Namespace RegularExpressions
             OnlyNumbers
             INTERO_POSITIVO
 
-            ' Numeri con decimali
-            money
-            Real
-
             ' Indirizzi IPv4
             IPAddress
             IP
@@ -58,12 +75,6 @@ Namespace RegularExpressions
             IndirizzoIP
             RE_IP
             IPv4WithZero
-
-            ' Nomi di host o indirizzi IP
-            HostOrIPAddress
-            HostName
-            Dominio
-            DomainName
 
             ' Identificatori (nomi di variabile)
             nome_variabile
@@ -80,17 +91,10 @@ Namespace RegularExpressions
             ''' <summary>Nome di variabile che può contenere spazi.</summary>
             TagNameWithBlanks
 
-            ' Nomi di file
-            File
-            FileSystemName
-            NomeFile255
-            NomeFileTWS
-            NomeProgetto
-            NOME_PROGETTO
+            ' Percorsi di file
             Nome_file_completa_di_percorso
 
-            ' Parole
-            Word
+            ' Parole di lettere e numeri
             Alfanumerico
 
             ' Testo libero
@@ -188,8 +192,9 @@ Namespace RegularExpressions
                 Case RE_PERCORSO : Return "Inserire un percorso di file valido."
                 Case ".+" : Return "Il campo non può essere vuoto."
                 Case ".*" : Return "Valore non valido."
+                Case "\w+" : Return "Inserire solo lettere, numeri e _."
                 Case Else
-                    If p = Patterns.Word OrElse p = Patterns.Alfanumerico Then Return "Inserire solo lettere e numeri."
+                    If p = Patterns.Alfanumerico Then Return "Inserire solo lettere e numeri."
                     Return "Inserire un nome che inizi con una lettera e contenga solo lettere, numeri e _."
             End Select
         End Function
