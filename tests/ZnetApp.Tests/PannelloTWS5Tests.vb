@@ -5,7 +5,8 @@ Imports ZNET
 
 ''' <summary>
 ''' The CPU panel (Finestre.ctlTWS5) of a Z-TWS5 project, as the main form opens it: its four serial
-''' ports show the project's, and an applied edit of one survives the save and the reopening.
+''' ports show the project's, and an applied edit of one survives the save and the reopening, with the
+''' untouched time zone (13 by default) kept.
 ''' </summary>
 Public Class PannelloTWS5Tests
 
@@ -36,6 +37,7 @@ Public Class PannelloTWS5Tests
         Assert.Equal(TWS.ReadResults.OK, letto.Leggi(file, False))
         Assert.Equal(TWS.TargetType.Z_TWS5, letto.Target)
         Assert.Equal(9600, letto.Serials(3).BaudRate)
+        Assert.Equal(13, letto.ParametriTws5.TimeZone)
     End Sub
 
 End Class

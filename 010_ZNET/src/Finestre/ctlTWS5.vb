@@ -81,7 +81,7 @@ Public Class ctlTWS5
                 txtVPNServer.Text = .VpnServer
                 txtVPNPort.SetValue(.VpnPort)
 
-                cmbTimeZone.SelectedValue = .TimeZone
+                cmbTimeZone.SelectedValue = CStr(.TimeZone)
 
                 chkNTPEnable.Checked = .NTP
                 txtNTPPrimaryServer.Text = .PrimaryNTPServer
