@@ -184,8 +184,10 @@ OVERRIDES = {
     ('010_ZNET', 'ZNET.Finestre.ctlTWS4.resources'): dict(
         [(tp + '.AutoScroll', ('bool', 'True')) for tp in ('tpHardware', 'tpSerial', 'tpParam', 'tpRouter', 'tpIO', 'tpDDNS')] +
         [('CtlSerial%d.Visible' % i, ('bool', 'False')) for i in range(4)]),
-    # the Z-TWS5 panel's four serial ports, at their full height, are taller than the page: it scrolls to them
-    ('010_ZNET', 'ZNET.Finestre.ctlTWS5.resources'): {'tpSerial.AutoScroll': ('bool', 'True')},
+    # the Z-TWS5 panel's pages scroll, as the Z-TWS4's do: at the program's start size the Hardware groups and
+    # Invia config are taller and wider than the page, the four serial ports at their full height taller
+    ('010_ZNET', 'ZNET.Finestre.ctlTWS5.resources'): {
+        tp + '.AutoScroll': ('bool', 'True') for tp in ('tpHardware', 'tpSerial', 'tpParam')},
     # the variable chooser returns the text of the first column: the name, then the columns it captions
     ('008_ZNET', 'ZNET.Finestre.frmSceltaVar.resources'): {'grd.PropBag': '|'.join(
         ['DataField=%s' % f for f in ('Nome', 'Descrizione', 'UdM', 'TipoDato')] +
