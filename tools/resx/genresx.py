@@ -128,6 +128,8 @@ OVERRIDES = {
     # the variable's fields fill the panel docked on top: it keeps their whole height
     ('010_ZNET', 'ZNET.frmUSERpre.resources'): {'Panel1.Size': ('size', '374, 455'), '$this.ClientSize': ('size', '910, 760'),
                                                 '$this.AutoScroll': ('bool', 'True')},
+    # frmTWS's four serial ports, at their full height, are taller than its serial page: the page scrolls to them
+    ('010_ZNET', 'ZNET.frmTWS.resources'): {'tpSerial.AutoScroll': ('bool', 'True')},
     # the trees wait hidden in the module strip until addNavigationPane moves them into a pane and shows them;
     # the code appends the program's name and " ..." to the About caption
     ('010_ZNET', 'ZNET.Finestre.frmMain.resources'): dict(
