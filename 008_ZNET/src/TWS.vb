@@ -1753,6 +1753,37 @@ Partial Public Class TWS
     End Function
 
     ''' <summary>
+    ''' Il modulo integrato RTU1 del target (IsRTU1): Leggi lo aggiunge leggendo il progetto, frmTWS
+    ''' quando si sceglie un altro target.
+    ''' </summary>
+    Public Function AggiungiModuloRTU1() As ZNET.Moduli.Modulo
+        Dim tipoM As Config.TipoModulo
+
+        Select Case mTarget
+            Case TargetType.S6001
+                tipoM = Config.TipoModulo.S6001
+            Case TargetType.Z_MINIRTU
+                tipoM = Config.TipoModulo.MiniRTU
+            Case TargetType.Z_TWS11
+                tipoM = Config.TipoModulo.TWS11
+            Case TargetType.Z_PASS2S_2
+                tipoM = Config.TipoModulo.Z_PASS2S_IO
+            Case TargetType.Z_TWS4_2
+                tipoM = Config.TipoModulo.TWS4_IO
+            Case TargetType.R_PASS_S
+                tipoM = Config.TipoModulo.R_PASS_S
+            Case TargetType.Z_TWS4_RT
+                tipoM = Config.TipoModulo.Z_TWS4_RT
+            Case TargetType.Z_PASS2S_RT
+                tipoM = Config.TipoModulo.Z_PASS2S_RT
+            Case Else
+                Throw New Exception("Modulo con RTU1 sconosciuto!")
+        End Select
+
+        Return Me.AggiungiModulo(tipoM, 0, 0)
+    End Function
+
+    ''' <summary>
     ''' Other offsets are not moved; they change only when RicalcolaOffset runs.
     ''' </summary>
     Public Sub EliminaModulo(ByVal m As ZNET.Moduli.Modulo)
@@ -2396,33 +2427,10 @@ Partial Public Class TWS
                     '
                     ' Caricamento del modulo integrato RTU1
                     If Me.IsRTU1 Then
-                        Dim tipoM As Config.TipoModulo
-
-                        Select Case mTarget
-                            Case TargetType.S6001
-                                tipoM = Config.TipoModulo.S6001
-                            Case TargetType.Z_MINIRTU
-                                tipoM = Config.TipoModulo.MiniRTU
-                            Case TargetType.Z_TWS11
-                                tipoM = Config.TipoModulo.TWS11
-                            Case TargetType.Z_PASS2S_2
-                                tipoM = Config.TipoModulo.Z_PASS2S_IO
-                            Case TargetType.Z_TWS4_2
-                                tipoM = Config.TipoModulo.TWS4_IO
-                            Case TargetType.R_PASS_S
-                                tipoM = Config.TipoModulo.R_PASS_S
-                            Case TargetType.Z_TWS4_RT
-                                tipoM = Config.TipoModulo.Z_TWS4_RT
-                            Case TargetType.Z_PASS2S_RT
-                                tipoM = Config.TipoModulo.Z_PASS2S_RT
-                            Case Else
-                                Throw New Exception("Modulo con RTU1 sconosciuto!")
-                        End Select
-
                         ' AggiungiModulo does not add RTU types to Moduli, so the module lives
                         ' only in ModuloRTU1; the setter links it to this TWS before Carica reads
                         ' its settings.
-                        Me.ModuloRTU1 = Me.AggiungiModulo(tipoM, 0, 0)
+                        Me.ModuloRTU1 = Me.AggiungiModuloRTU1()
                         Me.ModuloRTU1.Carica(progetto, sezRTU1)
 
                         ' A new project is marked modified; an existing one is reset to unmodified

@@ -38,7 +38,8 @@ Public Class ctlTWSNetwork
             Me.txtTimeoutTCP.Text = .TimeoutTCP.ToString
 
             'TUNNEL
-            If .IsTWS0x OrElse .IsRTU1 Then
+            mIsTunnel = .IsTWS0x OrElse .IsRTU1
+            If mIsTunnel Then
                 txtTunnelName.Text = .TunnelName
                 txtTunnelAddress.Text = .TunnelAddress
                 SetNumericUpDownValue(txtTunnelPort, .TunnelPort)
@@ -55,7 +56,7 @@ Public Class ctlTWSNetwork
                 chkDNS2.Checked = .TunnelDNS2Enabled
             Else
                 ' For other device types, CtlToTws leaves the tunnel and DNS values of the TWS
-                ' untouched.
+                ' untouched, also after the TWS took a target that has them.
                 gbTunnel.Visible = False
                 gbDNS.Visible = False
             End If
@@ -77,7 +78,7 @@ Public Class ctlTWSNetwork
             .TimeoutTCP = Integer.Parse(txtTimeoutTCP.Text)
 
             'TUNNEL
-            If .IsTWS0x OrElse .IsRTU1 Then
+            If mIsTunnel Then
 
                 .TunnelName = txtTunnelName.Text
                 .TunnelAddress = txtTunnelAddress.Text
@@ -108,6 +109,8 @@ Public Class ctlTWSNetwork
     End Property
 
     Private mCtlProtocol As List(Of ctlTunnelProtocol)
+    ''' <summary>TwsToCtl filled the tunnel and DNS rows: CtlToTws writes them back only then.</summary>
+    Private mIsTunnel As Boolean
     Private mTunnelEnabled As Boolean
 
     Private Sub modificato(ByVal sender As Object, ByVal e As System.EventArgs) Handles _

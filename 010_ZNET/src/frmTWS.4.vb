@@ -149,7 +149,11 @@ Partial Public Class frmTWS
     ''' <summary>Riscrive nel TWS i valori dei controlli; si chiama solo con dati validi.</summary>
     Private Sub fromFrm()
         With mTWS
-            If cmbTarget.SelectedValue IsNot Nothing Then .Target = CType(CInt(cmbTarget.SelectedValue), TWS.TargetType)
+            If cmbTarget.SelectedValue IsNot Nothing AndAlso CInt(cmbTarget.SelectedValue) <> .Target Then
+                .Target = CType(CInt(cmbTarget.SelectedValue), TWS.TargetType)
+                ' Il nuovo target ha il suo modulo integrato, come lo aggiungono Leggi e il pannello CPU.
+                .ModuloRTU1 = If(.IsRTU1, .AggiungiModuloRTU1(), Nothing)
+            End If
             .VarTWS(TWS.EnumVarTWS.LogFileSize) = CInt(txtFileLog.Text)
             .VarTWS(TWS.EnumVarTWS.FtpLogFileSize) = CInt(txtFileLogFTP.Text)
             .VarTWS(TWS.EnumVarTWS.WebLogFileSize) = CInt(txtFileLogWEB.Text)

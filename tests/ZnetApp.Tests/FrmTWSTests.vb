@@ -128,4 +128,29 @@ Public Class FrmTWSTests
         Assert.Equal("tun1", l.TunnelName)
     End Sub
 
+    ''' <summary>
+    ''' Il target scelto in cmbTarget di un progetto Z-TWS4 si applica con OK, e il progetto si salva e
+    ''' si riapre con esso.
+    ''' </summary>
+    <Fact>
+    Public Sub CambioTarget_OKSalvaERiapri_IlTargetTorna()
+        Ambiente.Prepara()
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "ZnetApp.Tests." & Guid.NewGuid.ToString("N"), "Tws.znet")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(file))
+        Dim log As New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing)
+        Dim t As New ZNET.TWS(log)
+        Assert.Equal(ZNET.TWS.ReadResults.OK, t.Leggi(file, True, ZNET.TWS.TargetType.Z_TWS4))
+        t.Salva(file)
+        Using frm As New ZNET.frmTWS(t)
+            frm.Show()
+            frm.cmbTarget.SelectedValue = CInt(ZNET.TWS.TargetType.Z_TWS4_2)
+            frm.btnOK.PerformClick()
+        End Using
+        t.Salva(file)
+
+        Dim l As New ZNET.TWS(log)
+        Assert.Equal(ZNET.TWS.ReadResults.OK, l.Leggi(file, False))
+        Assert.Equal(ZNET.TWS.TargetType.Z_TWS4_2, l.Target)
+    End Sub
+
 End Class
