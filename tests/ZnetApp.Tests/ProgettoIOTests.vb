@@ -87,4 +87,34 @@ Public Class ProgettoIOTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The Test page of a Z10DIN, as the module's panel holds it: each reading (Valore, Tot, Misura) has at
+    ''' its left, on its row, a label that names it, since the first reading overwrites what the box itself
+    ''' showed; a label for several boxes reads "Valore 1 / 2", in the order of its boxes.
+    ''' </summary>
+    <Fact>
+    Public Sub Z10DIN_PaginaTest_OgniLetturaHaLaSuaDidascalia()
+        Ambiente.Prepara()
+        modMain.Init()      ' the page's test runs through the program's AsyncOp
+        Dim log As Landador.McLog.Log = modMain.MainLog
+        Dim progetto As String = Path.Combine(Path.GetTempPath(), "ZnetApp.Tests." & System.Guid.NewGuid.ToString("N") & ".znetio")
+        Dim t As New TWS(log)
+        Assert.Equal(TWS.ReadResults.OK, t.Leggi(progetto, True, TWS.TargetType.TWS_NONE))
+        Using pannello As New Finestre.ctlModulo(t, t.AggiungiModulo(Config.TipoModulo.Z10DIN, 3, 0), log)
+            File.Delete(progetto)
+            Dim etichette = pannello.Controls.Find("gbIngressi", True)(0).Controls.OfType(Of Label).ToList()
+            For Each nome In Enumerable.Range(1, 10).Select(Function(i) "Valore " & i).Concat(
+                    Enumerable.Range(1, 10).Select(Function(i) "Tot " & i)).Concat({"Misura 1", "Misura 2"})
+                Dim box As Label = etichette.Single(Function(l) l.Name = "lbl" & nome.Replace(" ", ""))
+                Dim riga = etichette.Where(Function(l) Math.Abs(l.Top - box.Top) <= 6).OrderBy(Function(l) l.Left).ToList()
+                Dim didascalia As Label = riga.LastOrDefault(Function(l) l.BorderStyle = BorderStyle.None AndAlso l.Right <= box.Left)
+                Assert.True(didascalia IsNot Nothing, nome & ": no label on its row")
+                Dim k As Integer = riga.Where(Function(l) l.BorderStyle <> BorderStyle.None AndAlso l.Left > didascalia.Left).ToList().IndexOf(box)
+                Dim parti() As String = didascalia.Text.Split({" / "}, StringSplitOptions.None)
+                Assert.Equal(nome, If(k = 0, parti(0), If(k < parti.Length, parti(0).Split(" "c)(0) & " " & parti(k), didascalia.Text)))
+            Next
+        End Using
+        modMain.FormMain.Dispose()
+    End Sub
+
 End Class

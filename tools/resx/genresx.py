@@ -386,6 +386,8 @@ GENERIC_RE = re.compile(r'^(Label|LabelEx|Button|CheckBox|RadioButton|GroupBox|G
                         r'ToolStripButton|LinkLabel|Led|CheckBoxONOFF|NumericUpDownEx|RegExTextBox2|ListBox|'
                         r'ToolStripStatusLabel|ProgressBar|ButtonItem|MenuButtonItem|WizardPage|Splitter|ListView|'
                         r'TreeView|DateTimePicker|BlendPanel|DataGridTextBoxColumn|ExpListColumn)_?\d*$')
+UNIT_RE = re.compile(r'Ud[mM]|Ums')     # a unit of measure's label (lblUdm1, LbFrequencyUms1): the code writes the unit
+INDEX_RE = re.compile(r'^(.*?)(\d+|(?<=[a-z])[A-Z]|(?<=[A-Z])[a-z])$')    # a series' member: Valore10, EnergiaPosA, MisVa
 
 
 def stem(name):
@@ -966,6 +968,14 @@ class Layout:
                         pair[c.name], pair[items[j].name] = items[j], c
                         break
             return pair
+        if re.match(r'ctl\w+_Test$', self.d.cls):
+            # a module's test page: a label named by a number alone (lbl1...lbl8, which the code captions "Canale 1"...)
+            # goes beside the reading of that number
+            for l in [l for l in labels if stem(l.name).isdigit() and l.name not in pair]:
+                es = [e for e in editors if kind(e) == 'value' and e.short != 'Led' and e.name not in pair and
+                      (INDEX_RE.match(stem(e.name)) or [''] * 3)[2] == stem(l.name)]
+                if len(es) == 1:
+                    pair[l.name], pair[es[0].name] = es[0], l
         by_name = dict(pair)
         pair = zip_captionless(dict(by_name), editors)
         boxes = [e for e in editors if kind(e) == 'value' and e.short != 'Led']
@@ -976,6 +986,51 @@ class Layout:
             for l, e in zip([c for c in labels if c.name not in pair and not self.text_of(c)],
                             [e for e in boxes if e.name not in pair]):
                 pair[l.name], pair[e.name] = e, l
+        # a module's test page: a reading box shows only what the code writes in it; those left without a label, or
+        # with one whose own words (a unit's, a heading's) don't name them, take the labels that caption nothing else,
+        # each label showing its box's caption; when the labels run short, the container's readings share the rows
+        # of their series (Valore1, Valore2...; MisVa, MisVb...), as few to a row as the labels allow, the label
+        # naming them in order ("Valore 1 / 2 / 3")
+        rest, taken = {}, []        # the boxes after a row's first; the labels the readings took, in order
+        readings = [e for e in boxes if e.name not in by_name and (e.name not in pair or (
+            self.can(pair[e.name], 'Text') and stem(e.name).lower() not in pair[e.name].name.lower()))]
+        broken = [e for e in readings if e.name not in pair or self.text_of(pair[e.name])]
+        if re.match(r'ctl\w+_Test$', self.d.cls) and broken:
+            def unpair(es):
+                for e in es:
+                    if e.name in pair:
+                        del pair[pair.pop(e.name).name]
+                return sorted([l for l in labels if l.name not in pair and self.can(l, 'Text') and
+                               not UNIT_RE.search(l.name)], key=lambda l: bool(self.text_of(l)))  # caption-less first
+            spare = unpair(broken)
+            if len(spare) < len(broken):
+                spare, broken = unpair(readings), readings
+            shared = [[e] for e in broken]
+            if len(spare) < len(broken):
+                series = {}
+                for e in broken:
+                    m = INDEX_RE.match(stem(e.name))
+                    series.setdefault(m.group(1) if m else e.name, []).append((m.group(2) if m else '', e))
+                runs = [[e for _, e in sorted(r, key=lambda x: (0, int(x[0]), '') if x[0].isdigit() else
+                                              (1, 0, x[0].lower()))] for r in series.values()]
+                for n in range(2, max(len(r) for r in runs) + 1):
+                    shared = [r[i:i + n] for r in runs for i in range(0, len(r), n)]
+                    if len(shared) <= len(spare):
+                        break
+            for l, run in zip(spare, shared):
+                first = caption(run[0].name).split()
+                t = [' '.join(first)]
+                for e in run[1:]:
+                    w = caption(e.name).split()
+                    k = next((i for i, (a, b) in enumerate(zip(first, w)) if a != b), min(len(first), len(w)))
+                    t.append(' '.join(w[k:]))
+                self.texts[l.name] = ' / '.join(t)
+                self.sizes.pop(l.name, None)
+                for e in run:
+                    pair[e.name] = l
+                pair[l.name] = run[0]
+                rest[run[0].name] = run[1:]
+                taken.append(l)
         for c in labels:
             if not self.text_of(c) and c.name in pair:
                 e = pair[c.name]
@@ -991,14 +1046,11 @@ class Layout:
             if c.name in done or c in dialog:
                 continue
             k = kind(c)
-            if k == 'label' and c.name in pair:
-                e = pair[c.name]
-                rows.append(['pair', c, e])
-                done.update((c.name, e.name))
-            elif k in ('editor', 'value', 'other') and c.name in pair:
-                l = pair[c.name]
-                rows.append(['pair', l, c])
-                done.update((c.name, l.name))
+            if k in ('label', 'editor', 'value', 'other') and c.name in pair:
+                l = c if k == 'label' else pair[c.name]
+                for l in (taken if l in taken else [l]):     # the readings' rows together, in their series' order
+                    rows.append(['pair', l, pair[l.name]] + rest.get(pair[l.name].name, []))
+                    done.update(x.name for x in rows[-1][1:])
             elif k == 'button' and rows and rows[-1][0] == 'pair' and len(rows[-1]) == 3:
                 rows[-1].append(c)
                 done.add(c.name)
