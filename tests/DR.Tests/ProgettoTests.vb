@@ -160,12 +160,9 @@ Public Class ProgettoTests
 
     ''' <summary>
     ''' Play and Stop in demo mode under it-IT: Livello reads a steady 95.5 (HighHigh band), which the Project writes
-    ''' as '95,5'. The file is read back by 016's trend (the chart image DR prints on Stop, drawn at 1500x1000 off
-    ''' screen: the chart fills it) and by its alarm view.
+    ''' as '95,5', and Doppio 192. Returns the recording written in the folder.
     ''' </summary>
-    <Fact>
-    Public Sub Registrazione_TrendEAllarmiDi016RileggonoIlFile()
-        Dim cartella As String = CartellaProva()
+    Private Function Registra(ByVal cartella As String) As String
         Dim p As Project = Progetto()
         p.Canali("1").ChannelRow.Description = "=955"
         With p.DR
@@ -181,7 +178,17 @@ Public Class ProgettoTests
         Finally
             Globalization.CultureInfo.DefaultThreadCurrentCulture = Nothing
         End Try
-        Dim file As String = Directory.GetFiles(cartella, "*.mdb").Single()
+        Return Directory.GetFiles(cartella, "*.mdb").Single()
+    End Function
+
+    ''' <summary>
+    ''' The recording is read back by 016's trend (the chart image DR prints on Stop, drawn at 1500x1000 off screen:
+    ''' the chart fills it) and by its alarm view.
+    ''' </summary>
+    <Fact>
+    Public Sub Registrazione_TrendEAllarmiDi016RileggonoIlFile()
+        Dim cartella As String = CartellaProva()
+        Dim file As String = Registra(cartella)
 
         Using trend As New EVLETIX.TrendControl()
             trend.Width = 1500 : trend.Height = 1000
@@ -210,6 +217,78 @@ Public Class ProgettoTests
             Assert.Equal(1, eventi.Rows.Count)
             Assert.Equal("Livello", eventi.Rows(0)("Channel"))
             Assert.EndsWith("ON", CStr(eventi.Rows(0)("Event")))
+        End Using
+        Directory.Delete(cartella, True)
+    End Sub
+
+    ''' <summary>
+    ''' True when the control, scrolled to by every scrolling panel that holds it (as its scroll bars would), lies
+    ''' whole inside the client area of each of its parents.
+    ''' </summary>
+    Private Function Raggiungibile(ByVal c As Control) As Boolean
+        Dim p As Control = c.Parent
+        Do While p IsNot Nothing
+            Dim s As ScrollableControl = TryCast(p, ScrollableControl)
+            If s IsNot Nothing AndAlso s.AutoScroll Then
+                Dim r As Rectangle = s.RectangleToClient(c.Parent.RectangleToScreen(c.Bounds))
+                Dim dx As Integer = If(r.Right > s.ClientSize.Width, r.Right - s.ClientSize.Width, Math.Min(r.Left, 0))
+                Dim dy As Integer = If(r.Bottom > s.ClientSize.Height, r.Bottom - s.ClientSize.Height, Math.Min(r.Top, 0))
+                s.AutoScrollPosition = New Point(dx - s.AutoScrollPosition.X, dy - s.AutoScrollPosition.Y)
+            End If
+            p = p.Parent
+        Loop
+        Dim schermo As Rectangle = c.Parent.RectangleToScreen(c.Bounds)
+        p = c.Parent
+        Do While p IsNot Nothing
+            If Not p.RectangleToScreen(p.ClientRectangle).Contains(schermo) Then Return False
+            p = p.Parent
+        Loop
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The trend view on a 1280x1000 form: the controls of every pen and every group of the legend, and those of the
+    ''' Tempo tab, can be reached without moving the splitters; pen 8 set to Doppio and made visible draws it,
+    ''' also after Ripristina.
+    ''' </summary>
+    <Fact>
+    Public Sub Trend_LegendaETempoRaggiungibiliSulForm()
+        Dim cartella As String = CartellaProva()
+        Dim file As String = Registra(cartella)
+        Using f As New Form() With {.Size = New Size(1280, 1000)}, trend As New EVLETIX.TrendControl() With {.Dock = DockStyle.Fill}
+            f.Controls.Add(trend)
+            f.Show()
+            trend.File = file
+            Application.DoEvents()
+            Dim legenda As Control = trend.Controls.Find("pnlLegenda", True)(0)
+            Dim tempo As Control = trend.Controls.Find("tpTempo", True)(0)
+            Dim nonRaggiunti As New List(Of String)
+            For Each radice As Control In {legenda, tempo}
+                Dim daVedere As New Stack(Of Control)(radice.Controls.Cast(Of Control))
+                Do While daVedere.Count > 0
+                    Dim c As Control = daVedere.Pop()
+                    If Not c.Visible Then Continue Do
+                    If c.Controls.Count = 0 AndAlso Not Raggiungibile(c) Then nonRaggiunti.Add(c.Parent.Name & "." & c.Name)
+                    For Each figlio As Control In c.Controls
+                        daVedere.Push(figlio)
+                    Next
+                Loop
+            Next
+            Assert.Empty(nonRaggiunti)
+
+            Dim penna8 As Control = trend.Controls.Find("CtlPenna7", True)(0)
+            Dim canale As ComboBox = CType(penna8.Controls.Find("cmbPenna", True)(0), ComboBox)
+            Dim visibile As CheckBox = CType(penna8.Controls.Find("cbVisible", True)(0), CheckBox)
+            Dim ripristina As Button = CType(trend.Controls.Find("btnRipristina", True)(0), Button)
+            Assert.True(Raggiungibile(canale) AndAlso Raggiungibile(visibile) AndAlso Raggiungibile(ripristina))
+            canale.SelectedIndex = 1
+            visibile.Checked = True
+            Dim inizio As Date = trend.DateStart
+            ripristina.PerformClick()
+            Assert.Equal(inizio, trend.DateStart)
+            Dim serie As C1.Win.C1Chart.ChartDataSeries = CType(trend.Controls.Find("Chart", True)(0), C1.Win.C1Chart.C1Chart).ChartGroups(0).ChartData.SeriesList(7)
+            Assert.Equal(C1.Win.C1Chart.SeriesDisplayEnum.Show, serie.Display)
+            Assert.Contains(192.0, CType(serie.Y.CopyDataOut(GetType(Double)), Double()))
         End Using
         Directory.Delete(cartella, True)
     End Sub

@@ -250,9 +250,11 @@ OVERRIDES = {
     ('016_EVLETIX', 'EVLETIX.AlarmControl.resources'): {'FlexGrid.ColumnInfo': 'Fixed=0',
         'DateStart.CustomFormat': 'dd/MM/yyyy', 'DateEnd.CustomFormat': 'dd/MM/yyyy', 'FlexGrid.Dock': ('dock', 'None'),
         'FlexGrid.Location': ('point', '6, 19'), 'FlexGrid.Size': ('size', '508, 235')},
-    # the chart's panel grows with the trend view, as DR's report needs it drawn off screen at 1500x1000
+    # the chart's panel grows with the trend view, as DR's report needs it drawn off screen at 1500x1000; the legend
+    # (eight pens and the mode groups, ~900 px wide) and the Tempo tab (time selection 311 px high) scroll
     ('016_EVLETIX', 'EVLETIX.TrendControl.resources'): {'pnlExt.Size': ('size', '496, 373'),
-        'pnlInt.Anchor': ('anchor', 'Top, Bottom, Left, Right')},
+        'pnlInt.Anchor': ('anchor', 'Top, Bottom, Left, Right'),
+        'pnlLegenda.AutoScroll': ('bool', 'True'), 'tpTempo.AutoScroll': ('bool', 'True')},
     ('016_EVLETIX', 'EVLETIX.ctlTimeSelect.resources'): {'TimeStart.CustomFormat': 'HH:mm:ss', 'TimeEnd.CustomFormat': 'HH:mm:ss'},
     # the console's grid: header column, DataRecorder file name, the "Apri" button column
     ('011_ZNET', 'ZNET.Finestre.frmMainConsole.resources'): {'grid.ColumnInfo': 'Fixed=1|Width=22|Name=File;Width=400|Name=Apri;Width=120'},
