@@ -29,7 +29,7 @@ Public Class NomiTests
     End Sub
 
     ''' <summary>
-    ''' A Z-PASS2S's DDNS host name (type DynDNS) is accepted, applied, saved and shown on reopening.
+    ''' A Z-PASS2S's DDNS host name (type dyndns.it) is accepted, applied, saved and shown on reopening.
     ''' </summary>
     <Fact>
     Public Sub DDNS_NomeHostApplicatoERiletto()

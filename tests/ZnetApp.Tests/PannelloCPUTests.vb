@@ -133,6 +133,31 @@ Public Class PannelloCPUTests
     End Sub
 
     ''' <summary>
+    ''' A Z-PASS2S's DDNS type no-ip.com, chosen by its name, is applied and saved as the number of the
+    ''' device's list (DDNS_Type and row #1 of ddns_conf.txt: 3), and shown again on reopening.
+    ''' </summary>
+    <Fact>
+    Public Sub DDNS_TipoNoIpScrittoComeTreERiletto()
+        Dim t As TWS = nuovoProgetto(TWS.TargetType.Z_PASS2S)
+        ' An address on the default gateway's network, so that Applica can be pressed.
+        t.ParametriStraton.IpAddress = "192.168.90.100"
+        t = apriInMain(t)
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim ctl As Finestre.ctlTWS4 = apri(t, frm)
+            Dim tipo As ComboBox = DirectCast(ctl.ctlDDNS.Controls.Find("cmbDDNS_Type", True)(0), ComboBox)
+            tipo.SelectedIndex = tipo.FindStringExact("no-ip.com")
+            ctl.ctlDDNS.Controls.Find("txtDDNS_Hostname", True)(0).Text = "impianto.no-ip.com"
+            applica(ctl).PerformClick()
+            Dim letto As TWS = apriInMain(t)
+            Assert.Contains("DDNS_Type=3", File.ReadAllLines(t.FileProgetto))
+            Assert.StartsWith("3 ", File.ReadAllLines(Path.Combine(t.CartellaProgetto, "ddns_conf.txt"))(1))
+            Dim riaperto As ComboBox = DirectCast(apri(letto, frm).ctlDDNS.Controls.Find("cmbDDNS_Type", True)(0), ComboBox)
+            Assert.Equal("no-ip.com", riaperto.Text)
+        End Using
+        modMain.PlcTWS = Nothing
+    End Sub
+
+    ''' <summary>
     ''' File > Nuovo for a Z-MINIRTU: the wizard shows it pgSetting4, and the user, password, address,
     ''' timeouts and baud rate typed there reach the saved project, whose CPU panel can then apply.
     ''' </summary>

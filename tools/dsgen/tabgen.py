@@ -109,7 +109,8 @@ LINGUA = {
     # panel's first row enables PPP, and the RT models take the second (Z-TWS4-RT, default 3) or the first (2)
     'StratonModemAvailable': [(2, 'Sì', 'Yes'), (3, 'No', 'No')],
     'UPSMode': bil(['Disabilitato', 'Abilitato'], ['Disabled', 'Enabled']),
-    'DdnsTypes': bil(['Nessuno', 'DynDNS', 'No-IP'], ['None', 'DynDNS', 'No-IP']),
+    # StratonProperties.DdnsType, written as is to ddns_conf.txt row #1 "(0:None, 1:dyndns.it, 2:dyndns.org, 3:no-ip.com)"
+    'DdnsTypes': bil(['Nessuno', 'dyndns.it', 'dyndns.org', 'no-ip.com'], ['None', 'dyndns.it', 'dyndns.org', 'no-ip.com']),
     # Indexes from ctlS203TAD.ModuloToCtl/CtlToModulo: 0, 1, 4 voltage (OUTPUT_TYPE 0), 2, 3, 5 current.
     'S203TAD_OutputType': bil(['0..10 V', '0..5 V', '0..20 mA', '4..20 mA', 'Tensione (scala libera)', 'Corrente (scala libera)'],
                               ['0..10 V', '0..5 V', '0..20 mA', '4..20 mA', 'Voltage (custom scale)', 'Current (custom scale)']),
