@@ -237,6 +237,41 @@ Public Class ProgettoTests
     End Sub
 
     ''' <summary>
+    ''' The Display page as frmMain opens it, on a page with Livello at 95 (above its HighHigh 90): the channel's box
+    ''' (the display, fixed at 244x80) holds its value and its alarm lamps, and the tick lights HH.
+    ''' </summary>
+    <Fact>
+    Public Sub Display_IlValoreELeSpieDelCanaleStannoNelSuoRiquadro()
+        Dim p As Project = Progetto()
+        Dim pagina As DataRecDS.PagesRow = p.DR.Tabelle.Pages.AddPagesRow("Impianto", PageTypes.Analog, False, False, False)
+        p.DR.Tabelle.ChannelPage.AddChannelPageRow(pagina.IDPage, 1, 1)
+        p.SelectedPage = pagina.IDPage
+        Leggi(p.Canali("1"), 950)
+        Assert.True(p.Canali("1").AlarmWrite)
+        modMain.Progetto = p                 ' as frmMain's open sets it: the displays take their channels there
+        Using f As New Form(), display As New ctlDisplay()
+            f.Size = New Size(800, 600)
+            display.Dock = DockStyle.Fill
+            f.Controls.Add(display)
+            display.Init(p)
+            f.Show()
+            Dim fine As Date = Now.AddSeconds(1.5)
+            While Now < fine
+                Application.DoEvents()
+            End While
+            Dim disp As Control = display.Controls.Find("disp0", True)(0)
+            Dim hh As Control = disp.Controls.Find("lblHighHigh", True)(0)
+            Dim riquadro As Rectangle = disp.ClientRectangle
+            Assert.Equal(New Size(244, 80), riquadro.Size)
+            Dim valore As Control = disp.Controls.Find("lblValore", True)(0)
+            Assert.True(riquadro.Contains(valore.Bounds), valore.Bounds.ToString())
+            Assert.True(riquadro.Contains(hh.Parent.Bounds), hh.Parent.Bounds.ToString())
+            Assert.True(hh.Visible)
+            Assert.Equal(Color.Red, hh.BackColor)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' The channel-groups view: the pages grid shows a page's name in column 1 and its type, by the page-type list, in
     ''' column 2, as ctlPagine indexes them; IDPage is hidden.
     ''' </summary>
