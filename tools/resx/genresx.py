@@ -286,6 +286,11 @@ OVERRIDES = {
         'SelVar.Size': ('size', '284, 82'), 'btnChiudi.Location': ('point', '880, 640'), '$this.ClientSize': ('size', '968, 673')},
 }
 
+# a module's test page: the buttons that send a box whose number their own doesn't give stand after it, as the
+# code pairs them (ctlZ4DI2AI2DO_Test.btnSend_Click: 0-3 send the totals 1-4, 4-7 the counters 1-4)
+TEST_BESIDE = {'ctlZ4DI2AI2DO_Test': {'btnSend%d' % i: ('txtTotalizzatore%d' % (i + 1) if i < 4 else 'txtContatore%d' % (i - 3))
+                                      for i in range(8)}}
+
 CULTURES = {'it', 'en', 'de', 'fr', 'es', 'pt', 'ru', 'zh', 'ja', 'nl', 'pl', 'cs', 'ro', 'hu', 'tr', 'sv', 'da', 'fi'}
 
 TYPES = {
@@ -919,6 +924,12 @@ class Layout:
     def flow(self, free, pctl):
         """Rows: label | editor | extra; checks and blocks on their own row; dialog buttons at the bottom."""
         items = sorted(free, key=lambda c: (c.order, -c.index))
+        test_page = re.match(r'ctl\w+_Test$', self.d.cls)
+        numbered = {}     # a module's test page: (name's stem, kind) -> {number: control}, as the code indexes them
+        for c in items if test_page else []:
+            m = re.match(r'^(.*?)(\d+)$', c.name)
+            if m and not (kind(c) == 'label' and GENERIC_RE.match(c.name)):
+                numbered.setdefault((m.group(1), kind(c)), {})[int(m.group(2))] = c
         pad_top = 20 if pctl is not None and pctl.short in ('GroupBox', 'GroupBoxEx') else 8
         pstem = stem(pctl.name) if pctl else ''
         # pair labels and editors
@@ -982,9 +993,41 @@ class Layout:
                       (INDEX_RE.match(stem(e.name)) or [''] * 3)[2] == stem(l.name)]
                 if len(es) == 1:
                     pair[l.name], pair[es[0].name] = es[0], l
+        rest, beside = {}, {}   # the boxes after a row's first; the controls that stand after a box on its row
+        for (p, k), s in numbered.items():
+            # a series of labels the code indexes (lblCont0...) captions the members of the other series with the
+            # same numbers (lblTot0, Overflow0...), as the code pairs them by index: one row each
+            others = sorted([s2 for (p2, k2), s2 in numbered.items() if k2 in ('value', 'check', 'editor', 'button') and
+                             len(s2) > 1 and set(s2) <= set(s) and not any(c.name in pair for c in s2.values())],
+                            key=lambda s2: (s2[min(s2)].short == 'Led', kind(s2[min(s2)]) != 'value'))
+            if k != 'label' or len(s) < 2 or not others or any(c.name in pair for c in s.values()) or not re.search(
+                    r'GetControlList\b.*\b%s\d+\b|"%s"\s*&' % (re.escape(p), re.escape(p)), self.page_code()):
+                continue
+            for n, l in s.items():
+                row = [o[n] for o in others if n in o]
+                if row:
+                    pair[l.name], rest[row[0].name] = row[0], row[1:]
+                    for e in row:
+                        pair[e.name] = l
+                        if kind(e) == 'check':
+                            self.texts[e.name] = re.sub(r'\s*\d+$', '', caption(e.name))
+        for (p, k), s in numbered.items():
+            # a button series beside the boxes of its numbers (btnSend0 sends txtNewValueTot0)
+            bs = [s2 for (p2, k2), s2 in numbered.items() if k2 == 'button' and set(s2) == set(s)]
+            if k == 'editor' and bs and not any(c.name in pair for c in s.values()):
+                for n, e in s.items():
+                    beside[e.name] = [b[n] for b in bs]     # the button's number names the box
+        boxed = set()       # the boxes whose buttons don't name them: they take a label
+        for b, e in TEST_BESIDE.get(self.d.cls, {}).items():
+            if b in self.d.ctls and self.d.ctls[b] in items and self.d.ctls.get(e) in items:
+                beside.setdefault(e, []).append(self.d.ctls[b])
+                boxed.add(e)
+                self.texts[b] = re.sub(r'\s*\d+$', '', caption(b))     # its box's label names the number
         by_name = dict(pair)
         pair = zip_captionless(dict(by_name), editors)
-        boxes = [e for e in editors if kind(e) == 'value' and e.short != 'Led']
+        boxes = [e for e in editors if (kind(e) == 'value' and e.short != 'Led') or (
+            test_page and kind(e) == 'editor' and e.name not in by_name and e.name not in beside.keys() - boxed and
+            any(e in s.values() for s in numbered.values()))]
         if any(e.name not in pair for e in boxes) and any(e.short == 'Led' and e.name not in by_name for e in pair.values()):
             # a Led shows its own caption, a value box only what the code writes in it: when Leds took the
             # caption-less labels that the boxes need, the labels go to the boxes (the ones left over in order)
@@ -997,7 +1040,7 @@ class Layout:
         # each label showing its box's caption; when the labels run short, the container's readings share the rows
         # of their series (Valore1, Valore2...; MisVa, MisVb...), as few to a row as the labels allow, the label
         # naming them in order ("Valore 1 / 2 / 3")
-        rest, taken = {}, []        # the boxes after a row's first; the labels the readings took, in order
+        taken = []                  # the labels the readings took, in order
         readings = [e for e in boxes if e.name not in by_name and (e.name not in pair or (
             self.can(pair[e.name], 'Text') and stem(e.name).lower() not in pair[e.name].name.lower()))]
         broken = [e for e in readings if e.name not in pair or self.text_of(pair[e.name])]
@@ -1045,17 +1088,24 @@ class Layout:
                     self.texts[c.name] = t
                     self.sizes.pop(c.name, None)
         self.paired.update(pair)
+        for s in numbered.values():
+            # a series' members stand in the order of their numbers, in the places the series holds
+            at = sorted(items.index(c) for c in s.values())
+            for i, n in zip(at, sorted(s)):
+                items[i] = s[n]
         dialog = [c for c in items if kind(c) == 'button' and stem(c.name).lower() in DIALOG_BUTTONS]
         rows = []
         done = set()
+        later = {b.name for bs in beside.values() for b in bs}     # placed with their box
         for c in items:
-            if c.name in done or c in dialog:
+            if c.name in done or c in dialog or c.name in later:
                 continue
             k = kind(c)
             if k in ('label', 'editor', 'value', 'other') and c.name in pair:
                 l = c if k == 'label' else pair[c.name]
                 for l in (taken if l in taken else [l]):     # the readings' rows together, in their series' order
-                    rows.append(['pair', l, pair[l.name]] + rest.get(pair[l.name].name, []))
+                    rows.append(['pair', l] + [y for x in [pair[l.name]] + rest.get(pair[l.name].name, [])
+                                               for y in [x] + beside.get(x.name, [])])
                     done.update(x.name for x in rows[-1][1:])
             elif k == 'button' and rows and rows[-1][0] == 'pair' and len(rows[-1]) == 3:
                 rows[-1].append(c)
@@ -1067,11 +1117,17 @@ class Layout:
                 rows.append(['buttons', c])
                 done.add(c.name)
             elif k in ('editor', 'value', 'other') and self.natural(c)[0] <= 200:
-                rows.append(['pair', None, c])
-                done.add(c.name)
+                rows.append(['pair', None, c] + beside.get(c.name, []))
+                done.update(x.name for x in rows[-1][2:])
             else:
                 rows.append(['single', c])
                 done.add(c.name)
+        for (p, k), s in sorted(numbered.items(), key=lambda x: x[0][1] == 'button'):
+            # the rows of a series' boxes (and last of its buttons) in the order of their numbers, in the places they hold
+            at = [i for i, r in enumerate(rows) if r[0] == 'pair' and any(c in s.values() for c in r[2:])]
+            srt = sorted((rows[i] for i in at), key=lambda r: min(n for n, c in s.items() if c in r[2:]))
+            for i, r in zip(at, srt):
+                rows[i] = r
         # column groups (wrap long forms into several columns)
         # wrap into columns of at most MAXH; a taller limit when the columns would get too wide
         for MAXH in (520, 700, 900, 1400):
@@ -1175,7 +1231,11 @@ class Layout:
         k = kind(c)
         t = c.short
         if k == 'value':
-            self.set(c, 'Testo' if t == 'Led' else 'Text', None, '' if c.name in self.paired else caption(c.name))
+            txt = '' if c.name in self.paired else caption(c.name)
+            if t == 'Led' and not txt and not self.text_of(self.paired.get(c.name, c)) and re.match(r'ctl\w+_Test$', self.d.cls) and \
+                    re.match(r'Led\d+$', c.name) and not re.search(r'\.Testo\s*=', self.page_code()):
+                txt = re.search(r'\d+$', c.name).group(0)     # a test page's Led1... with no label: its number, unless the code names them
+            self.set(c, 'Testo' if t == 'Led' else 'Text', None, txt)
             return
         if k in ('label', 'check', 'button', 'item') or t in ('GroupBox', 'GroupBoxEx', 'TabPage', 'C1DockingTabPage',
                                                               'WizardPage', 'DockableWindow', 'NavigationPane'):
@@ -1208,6 +1268,11 @@ class Layout:
                         c.code_line.get('DisplayStyle', 10 ** 6) < c.applied_line:
                     self.put(c.applied + '.DisplayStyle',
                              'System.Windows.Forms.ToolStripItemDisplayStyle, System.Windows.Forms', 'Text')
+
+    def page_code(self):
+        """The text of the class's code file beside its designer file."""
+        f = re.sub(r'\.Designer(\.vb)$', r'\1', self.d.path, flags=re.I)
+        return read(f) if f != self.d.path and os.path.exists(f) else ''
 
     def texts_for(self, c, parent_stem=''):
         """Captions of menu/tool items under a strip or menu (recursively)."""
