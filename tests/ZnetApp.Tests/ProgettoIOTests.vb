@@ -88,33 +88,117 @@ Public Class ProgettoIOTests
     End Sub
 
     ''' <summary>
-    ''' The Test page of a Z10DIN, as the module's panel holds it: each reading (Valore, Tot, Misura) has at
-    ''' its left, on its row, a label that names it, since the first reading overwrites what the box itself
-    ''' showed; a label for several boxes reads "Valore 1 / 2", in the order of its boxes.
+    ''' Every module's Test page, as the module's panel shows it once the page's own code has set its texts: each
+    ''' numbered reading, LED, check box and new-value box stands on the row of the caption with its own number (its
+    ''' own text, the Send button after it, or the label at its left, "Valore 1 / 2" naming its boxes in order), the
+    ''' same number or the next for the whole series, as the code counts them, and in the order of the numbers; a
+    ''' Send button sends the box it stands after.
     ''' </summary>
     <Fact>
-    Public Sub Z10DIN_PaginaTest_OgniLetturaHaLaSuaDidascalia()
+    Public Sub PagineTest_OgniLetturaStaSullaRigaDelSuoNumero()
         Ambiente.Prepara()
-        modMain.Init()      ' the page's test runs through the program's AsyncOp
+        modMain.Init()      ' the pages' tests run through the program's AsyncOp
         Dim log As Landador.McLog.Log = modMain.MainLog
         Dim progetto As String = Path.Combine(Path.GetTempPath(), "ZnetApp.Tests." & System.Guid.NewGuid.ToString("N") & ".znetio")
         Dim t As New TWS(log)
         Assert.Equal(TWS.ReadResults.OK, t.Leggi(progetto, True, TWS.TargetType.TWS_NONE))
-        Using pannello As New Finestre.ctlModulo(t, t.AggiungiModulo(Config.TipoModulo.Z10DIN, 3, 0), log)
-            File.Delete(progetto)
-            Dim etichette = pannello.Controls.Find("gbIngressi", True)(0).Controls.OfType(Of Label).ToList()
-            For Each nome In Enumerable.Range(1, 10).Select(Function(i) "Valore " & i).Concat(
-                    Enumerable.Range(1, 10).Select(Function(i) "Tot " & i)).Concat({"Misura 1", "Misura 2"})
-                Dim box As Label = etichette.Single(Function(l) l.Name = "lbl" & nome.Replace(" ", ""))
-                Dim riga = etichette.Where(Function(l) Math.Abs(l.Top - box.Top) <= 6).OrderBy(Function(l) l.Left).ToList()
-                Dim didascalia As Label = riga.LastOrDefault(Function(l) l.BorderStyle = BorderStyle.None AndAlso l.Right <= box.Left)
-                Assert.True(didascalia IsNot Nothing, nome & ": no label on its row")
-                Dim k As Integer = riga.Where(Function(l) l.BorderStyle <> BorderStyle.None AndAlso l.Left > didascalia.Left).ToList().IndexOf(box)
-                Dim parti() As String = didascalia.Text.Split({" / "}, StringSplitOptions.None)
-                Assert.Equal(nome, If(k = 0, parti(0), If(k < parti.Length, parti(0).Split(" "c)(0) & " " & parti(k), didascalia.Text)))
-            Next
-        End Using
+        File.Delete(progetto)
+        Dim errori As New List(Of String), pagine As Integer
+        ' the S6001's page throws in its constructor (its catalogue entry has no variables): left out
+        For Each imp In Config.ImpostazioniModuli.Moduli.Concat(Config.ImpostazioniModuli.ModuliRTU).Where(Function(i) i.Tipo <> Config.TipoModulo.S6001).ToList()
+            Dim m As Moduli.Modulo = t.AggiungiModulo(imp.Tipo, 0, imp.Versione)
+            Using f As New Form With {.ClientSize = New Size(1200, 900)}, pannello As New Finestre.ctlModulo(t, m, log) With {.Dock = DockStyle.Fill}
+                f.Controls.Add(pannello)
+                f.Show()
+                Dim tp As TabPage = pannello.TC.TabPages("tpTest")
+                If tp Is Nothing OrElse tp.Controls.Count = 0 Then Continue For
+                pannello.TC.SelectedTab = tp
+                Application.DoEvents()
+                Dim pagina As Control = tp.Controls(0)
+                pagina.Visible = True
+                pagine += 1
+                ControllaPagina(pagina, m, errori)
+            End Using
+        Next
         modMain.FormMain.Dispose()
+        Assert.True(pagine >= 38, pagine & " pages")
+        Assert.True(errori.Count = 0, String.Join(vbLf, errori))
+    End Sub
+
+    Private Shared Function Numero(testo As String) As Integer?
+        Dim m = System.Text.RegularExpressions.Regex.Match(If(testo, ""), "(\d+)\D*$")
+        Return If(m.Success, CType(Integer.Parse(m.Groups(1).Value), Integer?), Nothing)
+    End Function
+
+    Private Shared Sub ControllaPagina(pagina As Control, m As Moduli.Modulo, errori As List(Of String))
+        Dim tutti As New List(Of Control)
+        Dim raccogli As Action(Of Control) = Sub(p)
+                                                  For Each c As Control In p.Controls
+                                                      tutti.Add(c)
+                                                      If Not (TypeOf c Is Controlli.Led OrElse TypeOf c Is NumericUpDown OrElse TypeOf c Is UserControl) Then raccogli(c)
+                                                  Next
+                                              End Sub
+        raccogli(pagina)
+        Dim r = Function(c As Control) New Rectangle(pagina.PointToClient(c.PointToScreen(Point.Empty)), c.Size)
+        Dim testo = Function(c As Control) If(TypeOf c Is Controlli.Led, DirectCast(c, Controlli.Led).Testo, c.Text)
+        Dim lettura = Function(c As Control) TypeOf c Is Controlli.Led OrElse TypeOf c Is CheckBox OrElse TypeOf c Is NumericUpDown OrElse
+                          TypeOf c Is TextBox OrElse (TypeOf c Is Label AndAlso DirectCast(c, Label).BorderStyle <> BorderStyle.None)
+        Dim riga = Function(c As Control) tutti.Where(Function(x) x.Parent Is c.Parent AndAlso x IsNot c AndAlso
+                                                          Math.Abs(r(x).Top + r(x).Height / 2 - r(c).Top - r(c).Height / 2) <= 8).ToList()
+        Dim nome = pagina.GetType().Name & "."
+        Dim serie = tutti.Where(Function(c) (lettura(c) OrElse TypeOf c Is Button) AndAlso c.Name <> "" AndAlso Char.IsDigit(c.Name.Last())).
+            GroupBy(Function(c) (c.Parent, c.Name.TrimEnd("0123456789".ToCharArray()))).Where(Function(g) g.Count() > 1)
+        For Each s In serie
+            Dim scarti As New List(Of Integer)
+            Dim membri = s.OrderBy(Function(c) Integer.Parse(c.Name.Substring(s.Key.Item2.Length))).ToList()
+            For Each c In membri
+                Dim n As Integer = Integer.Parse(c.Name.Substring(s.Key.Item2.Length))
+                Dim num As Integer? = If(TypeOf c Is Button OrElse TypeOf c Is Controlli.Led OrElse TypeOf c Is CheckBox, Numero(testo(c)), Nothing)
+                If TypeOf c Is Button AndAlso num Is Nothing Then Continue For     ' a plain Send: the round trip below checks it
+                If num Is Nothing AndAlso (TypeOf c Is NumericUpDown OrElse TypeOf c Is TextBox) Then
+                    Dim invia = riga(c).Where(Function(b) TypeOf b Is Button AndAlso r(b).Left >= r(c).Right - 2).OrderBy(Function(b) r(b).Left).FirstOrDefault()
+                    If invia IsNot Nothing Then num = Numero(invia.Text)
+                End If
+                If num Is Nothing Then
+                    Dim l = riga(c).Where(Function(x) TypeOf x Is Label AndAlso DirectCast(x, Label).BorderStyle = BorderStyle.None AndAlso
+                                              Numero(x.Text).HasValue AndAlso r(x).Right <= r(c).Left + 2).OrderBy(Function(x) r(x).Left).LastOrDefault()
+                    If l IsNot Nothing Then
+                        Dim parti() As String = l.Text.Split({" / "}, StringSplitOptions.None)
+                        Dim k As Integer = riga(c).Concat({c}).Where(Function(x) x.GetType() Is c.GetType() AndAlso lettura(x) AndAlso r(x).Left > r(l).Left).
+                            OrderBy(Function(x) r(x).Left).ToList().IndexOf(c)
+                        num = Numero(If(k < parti.Length, parti(k), l.Text))
+                    End If
+                End If
+                If num Is Nothing Then
+                    errori.Add(nome & c.Name & ": no caption with a number on its row")
+                Else
+                    scarti.Add(num.Value - n)
+                End If
+            Next
+            If scarti.Distinct().Count() > 1 OrElse scarti.Any(Function(x) x <> 0 AndAlso x <> 1) Then
+                errori.Add(nome & s.Key.Item2 & "*: captions' numbers less the names' " & String.Join(",", scarti))
+            End If
+            For Each colonna In membri.GroupBy(Function(c) r(c).Left)
+                If Not colonna.Select(Function(c) r(c).Top).SequenceEqual(colonna.Select(Function(c) r(c).Top).OrderBy(Function(y) y)) Then
+                    errori.Add(nome & s.Key.Item2 & "*: not in the order of their numbers")
+                End If
+            Next
+        Next
+        ' each box a button stands after holds a value of its own; the click sends that one
+        Dim boxes = tutti.OfType(Of NumericUpDown).ToList()
+        For i As Integer = 0 To boxes.Count - 1
+            boxes(i).Value = Math.Min(boxes(i).Maximum, 301 + i)
+        Next
+        For Each b In tutti.OfType(Of Button)()
+            Dim box = riga(b).Where(Function(x) r(x).Right <= r(b).Left + 2).OrderBy(Function(x) r(x).Left).LastOrDefault()
+            If Not TypeOf box Is NumericUpDown Then Continue For
+            Dim prima = m.Registri.Cast(Of Registro)().Select(Function(x) x.ValoreUnsigned).ToList()
+            GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(b, {EventArgs.Empty})
+            Dim dopo = m.Registri.Cast(Of Registro)().Select(Function(x) x.ValoreUnsigned).ToList()
+            If Not Enumerable.Range(0, dopo.Count).Any(Function(i) dopo(i) <> prima(i) AndAlso dopo(i) = DirectCast(box, NumericUpDown).Value) Then
+                errori.Add(nome & b.Name & " does not send " & box.Name & ", the box it stands after")
+            End If
+        Next
     End Sub
 
 End Class
