@@ -190,8 +190,24 @@ OVERRIDES = {
         [('CtlSerial%d.Visible' % i, ('bool', 'False')) for i in range(4)]),
     # the Z-TWS5 panel's pages scroll, as the Z-TWS4's do: at the program's start size the Hardware groups and
     # Invia config are taller and wider than the page, the four serial ports at their full height taller
-    ('010_ZNET', 'ZNET.Finestre.ctlTWS5.resources'): {
-        tp + '.AutoScroll': ('bool', 'True') for tp in ('tpHardware', 'tpSerial', 'tpParam')},
+    # the VPN group's file buttons stand on their own file's row (the layout hung each on the row above), the
+    # note on a row of its own across the group
+    ('010_ZNET', 'ZNET.Finestre.ctlTWS5.resources'): dict(
+        [(tp + '.AutoScroll', ('bool', 'True')) for tp in ('tpHardware', 'tpSerial', 'tpParam')] +
+        [('lblVPN_Nota.Location', ('point', '8, 20')), ('lblVPN_Nota.Size', ('size', '436, 20'))] +
+        [kv for i, f in enumerate(('ChiaveClient', 'CertificatoClient', 'CertificatoCA')) for kv in (
+            ('lbl%sLbl.Location' % f, ('point', '8, %d' % (48 + 31 * i))),
+            ('lbl%s.Location' % f, ('point', '150, %d' % (46 + 31 * i))),
+            ('btn%s.Location' % f, ('point', '296, %d' % (46 + 31 * i))))]),
+    # the Z-MINIRTU panel's pages scroll as the other two panels' do, to its serial ports at their full height
+    # and the Hardware groups
+    ('010_ZNET', 'ZNET.Finestre.ctlTWS4_Mini.resources'): {
+        tp + '.AutoScroll': ('bool', 'True') for tp in ('tpHardware', 'tpSerial', 'tpParam', 'tpIO')},
+    # the serial port's timeout, task and last slave boxes, which the pairing of caption-less labels left
+    # without one, take the three labels it left over (Label11, Label13, Label1), on their rows
+    ('008_ZNET', 'ZNET.Controlli.ctlSerial.resources'): dict(kv for l, t, y in (
+        ('Label11', 'Timeout', 98), ('Label13', 'Task', 124), ('Label1', 'Last slave', 151)) for kv in (
+        (l + '.Location', ('point', '8, %d' % y)), (l + '.Size', ('size', '101, 20')), (l + '.Text', t))),
     # the variable chooser returns the text of the first column: the name, then the columns it captions
     ('008_ZNET', 'ZNET.Finestre.frmSceltaVar.resources'): {'grd.PropBag': '|'.join(
         ['DataField=%s' % f for f in ('Nome', 'Descrizione', 'UdM', 'TipoDato')] +
