@@ -108,6 +108,55 @@ Public Class PannelloCPUTests
     End Sub
 
     ''' <summary>
+    ''' The Z-MINIRTU panel's pages scroll, as the other CPU panels' do, and a serial port stands at its full
+    ''' size, its baud rate inside its frame; a baud rate and retries set there are applied, saved and shown
+    ''' again on reopening.
+    ''' </summary>
+    <Fact>
+    Public Sub MiniRTU_PortaSerialeIntera_BaudERitentativiTornano()
+        Dim t As TWS = apriInMain(nuovoProgetto(TWS.TargetType.Z_MINIRTU))
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim ctl As New Finestre.ctlTWS4_Mini(t) With {.Dock = DockStyle.Fill}
+            frm.Controls.Add(ctl)
+            frm.Show()
+            Application.DoEvents()
+            Assert.All(ctl.TC.TabPages.Cast(Of TabPage), Sub(p) Assert.True(p.AutoScroll, p.Name))
+            ctl.TC.SelectedTab = ctl.TC.TabPages("tpSerial")
+            Application.DoEvents()
+            Dim baudrate = DirectCast(ctl.CtlSerial1.Controls.Find("cmbBaudrate", True)(0), ComboBox)
+            Assert.InRange(baudrate.Bottom, 0, baudrate.Parent.ClientSize.Height)
+            DirectCast(ctl.CtlSerial1.Controls.Find("cmbTask", True)(0), ComboBox).SelectedIndex = 1
+            baudrate.SelectedItem = "9600"
+            DirectCast(ctl.CtlSerial1.Controls.Find("udRetry", True)(0), NumericUpDown).Value = 3
+            applica(ctl).PerformClick()
+            Dim riaperto As New Finestre.ctlTWS4_Mini(apriInMain(t))
+            frm.Controls.Add(riaperto)
+            Application.DoEvents()
+            Assert.Equal("9600", baud(riaperto.CtlSerial1))
+            Assert.Equal(3D, DirectCast(riaperto.CtlSerial1.Controls.Find("udRetry", True)(0), NumericUpDown).Value)
+        End Using
+        modMain.PlcTWS = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' A serial port of the CPU panel, filled by its code: the timeout, task and last slave boxes each have
+    ''' at their left, on their row, a label that names them.
+    ''' </summary>
+    <Fact>
+    Public Sub PortaSeriale_TimeoutTaskUltimoSlave_HannoLaDidascalia()
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim porta As Control = apri(nuovoProgetto(TWS.TargetType.Z_TWS4), frm).CtlSerial0
+            Dim caselle() As String = {"txtTimeout", "cmbTask", "udLastSlave"}
+            Dim nomi() As String = {"Timeout", "Task", "Last slave"}
+            For i As Integer = 0 To caselle.Length - 1
+                Dim box As Control = porta.Controls.Find(caselle(i), True)(0)
+                Dim riga = box.Parent.Controls.OfType(Of Label)().Where(Function(l) Math.Abs(l.Top - box.Top) <= 6 AndAlso l.Right <= box.Left)
+                Assert.Equal(nomi(i), Assert.Single(riga).Text)
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' A Z-TWS4 keeps its PPP serial port (3 by default, its modem free to choose) and a Z-PASS2S
     ''' its 2 (locked to the first row, with its DDNS type shown) through an Applica of another
     ''' change, the save and the reopening.

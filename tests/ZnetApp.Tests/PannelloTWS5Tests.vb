@@ -40,4 +40,23 @@ Public Class PannelloTWS5Tests
         Assert.Equal(13, letto.ParametriTws5.TimeZone)
     End Sub
 
+    ''' <summary>
+    ''' The VPN group: each file's button stands on the row of the file's caption and of the box that shows
+    ''' its name.
+    ''' </summary>
+    <Fact>
+    Public Sub VPN_OgniPulsanteSullaRigaDelSuoFile()
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim ctl As New Finestre.ctlTWS5(PannelloCPUTests.nuovoProgetto(TWS.TargetType.Z_TWS5)) With {.Dock = DockStyle.Fill}
+            frm.Controls.Add(ctl)
+            frm.Show()
+            Application.DoEvents()
+            For Each f As String In {"ChiaveClient", "CertificatoClient", "CertificatoCA"}
+                Dim riga As Integer = ctl.Controls.Find("lbl" & f, True)(0).Top
+                Assert.InRange(ctl.Controls.Find("btn" & f, True)(0).Top, riga - 6, riga + 6)
+                Assert.InRange(ctl.Controls.Find("lbl" & f & "Lbl", True)(0).Top, riga - 6, riga + 6)
+            Next
+        End Using
+    End Sub
+
 End Class
