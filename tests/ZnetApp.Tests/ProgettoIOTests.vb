@@ -104,8 +104,7 @@ Public Class ProgettoIOTests
         Assert.Equal(TWS.ReadResults.OK, t.Leggi(progetto, True, TWS.TargetType.TWS_NONE))
         File.Delete(progetto)
         Dim errori As New List(Of String), pagine As Integer
-        ' the S6001's page throws in its constructor (its catalogue entry has no variables): left out
-        For Each imp In Config.ImpostazioniModuli.Moduli.Concat(Config.ImpostazioniModuli.ModuliRTU).Where(Function(i) i.Tipo <> Config.TipoModulo.S6001).ToList()
+        For Each imp In Config.ImpostazioniModuli.Moduli.Concat(Config.ImpostazioniModuli.ModuliRTU).ToList()
             Dim m As Moduli.Modulo = t.AggiungiModulo(imp.Tipo, 0, imp.Versione)
             Using f As New Form With {.ClientSize = New Size(1200, 900)}, pannello As New Finestre.ctlModulo(t, m, log) With {.Dock = DockStyle.Fill}
                 f.Controls.Add(pannello)

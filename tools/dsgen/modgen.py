@@ -137,7 +137,23 @@ def modulo_xml(cls, tipo, versione, rtu):
               '          <Valore>0</Valore>',
               '          <TipoIndirizzo>4%s</TipoIndirizzo>' % str(i + 1).rjust(4, '0'),
               '        </Registro>']
-    o += ['      </Registri>', '      <Variables />', '      <Bits />', '    </ImpostazioniModulo>']
+    o += ['      </Registri>']
+    if cls == 'S6001':
+        # one variable per register, in NReg order, as its Test page and AsyncOp's scriviUsciteModuloS6001
+        # take Variables(i) for register i; its ID is the register's name (S6001.GetProfileType/Index);
+        # DI, DO and V12_EN read as Boolean, the registers its properties set are outputs
+        o += ['      <Variables>']
+        for i, nome, ee in registri(cls, rtu):
+            o += ['        <Variable>', '          <ID>%s</ID>' % nome, '          <DescrizioneFissa>%s</DescrizioneFissa>' % nome,
+                  '          <DescrizioneFissaEN>%s</DescrizioneFissaEN>' % nome,
+                  '          <TipoIndirizzo>4%s</TipoIndirizzo>' % str(i + 1).rjust(5, '0'),
+                  '          <TipoDato>%s</TipoDato>' % ('BOOL' if re.match(r'D[IO]_|V12_EN', nome) else 'UINT' if nome == 'ADC_CRC_ERR_CNT' else 'INT'),
+                  '          <Enabled>true</Enabled>',
+                  '          <TipoIO>%s</TipoIO>' % ('Out' if re.match(r'DO_|V12_EN|AO_', nome) else 'In'), '        </Variable>']
+        o += ['      </Variables>']
+    else:
+        o += ['      <Variables />']
+    o += ['      <Bits />', '    </ImpostazioniModulo>']
     return o
 
 

@@ -944,9 +944,15 @@ class Layout:
         items = sorted(free, key=lambda c: (c.order, -c.index))
         test_page = re.match(r'ctl\w+_Test$', self.d.cls)
         numbered = {}     # a module's test page: (name's stem, kind) -> {number: control}, as the code indexes them
-        for c in items if test_page else []:
+        # on other pages, the series the code lists where it numbers the captions of a listed series itself
+        # (mLblCH(i).Text = testoCH & CStr(i + 1))
+        listed = re.findall(r'GetControlList\b.*?,\s*(\w+?)\d+\)', self.page_code())
+        if not any(re.search(r'\b%s\(\w+\)\.Text\s*=\s*\w+\s*&' % v, self.page_code()) for v in
+                   re.findall(r'(\w+)\s*=\s*[\w.]*GetControlList\(Of Label\)', self.page_code())):
+            listed = []
+        for c in items:
             m = re.match(r'^(.*?)(\d+)$', c.name)
-            if m and not (kind(c) == 'label' and GENERIC_RE.match(c.name)):
+            if m and (test_page or m.group(1) in listed) and not (kind(c) == 'label' and GENERIC_RE.match(c.name)):
                 numbered.setdefault((m.group(1), kind(c)), {})[int(m.group(2))] = c
         pad_top = 20 if pctl is not None and pctl.short in ('GroupBox', 'GroupBoxEx') else 8
         pstem = stem(pctl.name) if pctl else ''
@@ -1308,6 +1314,12 @@ class Layout:
         self.sizes = {}
         self.texts = {}
         self.paired = {}
+        # a caption the code takes as its series' words and adds the numbers to (txt = lblDI0.Text,
+        # mLblDI(x).Text = txt & (x + 1)): its words alone
+        code = self.page_code()
+        for v, l in re.findall(r'\b(\w+)(?:\s+As\s+String)?\s*=\s*(\w+)\.Text\b', code):
+            if l in self.d.ctls and re.search(r'\.Text\s*=\s*%s\s*&' % re.escape(v), code):
+                self.texts[l] = re.sub(r'\s*\d+$', '', caption(l)) + ' '
         # the author's habit in this file: is a label created before its editor (lblX then txtX)?
         first = later = 0
         ed = {stem(c.name).lower(): c for c in self.d.ctls.values()
