@@ -124,6 +124,37 @@ Public Class ProgettoIOTests
         Assert.True(errori.Count = 0, String.Join(vbLf, errori))
     End Sub
 
+    ''' <summary>
+    ''' The ZC24DI's and ZC16DI8DO's Prog page, after its own code has numbered the CH captions:
+    ''' the preset typed in the box on the row of "CH n" is the one sent for counter n.
+    ''' </summary>
+    <Theory>
+    <InlineData(Config.TipoModulo.ZC24DI)>
+    <InlineData(Config.TipoModulo.ZC16DI8DO)>
+    Public Sub PaginaProg_IlPresetSullaRigaDiCHnVaAlContatoreN(tipo As Config.TipoModulo)
+        Ambiente.Prepara()
+        modMain.Init()      ' closing the panel cancels its test through the program's AsyncOp
+        Dim log As Landador.McLog.Log = modMain.MainLog
+        Dim t As New TWS(log)
+        Dim m As Moduli.Modulo = t.AggiungiModulo(tipo, 0, 0)
+        Using f As New Form With {.ClientSize = New Size(1200, 900)}, pannello As New Finestre.ctlModulo(t, m, log) With {.Dock = DockStyle.Fill}
+            f.Controls.Add(pannello)
+            f.Show()
+            Dim pagina As Control = pannello.TC.TabPages("tpProg").Controls(0)
+            Dim gb As Control = pagina.Controls.Find("gbIngressi", True)(0)
+            Dim caselle = gb.Controls.OfType(Of NumericUpDown)().ToList()
+            For n As Integer = 1 To 8
+                Dim l As Control = gb.Controls.OfType(Of Label)().Single(Function(x) x.Text = "CH " & n)
+                caselle.Single(Function(c) Math.Abs(c.Top - l.Top) <= 8).Value = 100 + n
+            Next
+            DirectCast(pagina, IctlModulo).CtlToModulo(m)
+        End Using
+        modMain.FormMain.Dispose()
+        For n As Integer = 1 To 8
+            Assert.Equal(CUInt(100 + n), CallByName(m, "PresetCounter", CallType.Get, n - 1))
+        Next
+    End Sub
+
     Private Shared Function Numero(testo As String) As Integer?
         Dim m = System.Text.RegularExpressions.Regex.Match(If(testo, ""), "(\d+)\D*$")
         Return If(m.Success, CType(Integer.Parse(m.Groups(1).Value), Integer?), Nothing)
