@@ -33,10 +33,7 @@ Public Class NomiTests
     ''' </summary>
     <Fact>
     Public Sub DDNS_NomeHostApplicatoERiletto()
-        Dim t As TWS = PannelloCPUTests.nuovoProgetto(TWS.TargetType.Z_PASS2S)
-        ' An address on the default gateway's network, so that Applica can be pressed.
-        t.ParametriStraton.IpAddress = "192.168.90.100"
-        t = PannelloCPUTests.apriInMain(t)
+        Dim t As TWS = PannelloCPUTests.progettoApplicabile(TWS.TargetType.Z_PASS2S)
         Using frm As New Form With {.Width = 1200, .Height = 900}
             Dim ctl As Finestre.ctlTWS4 = PannelloCPUTests.apri(t, frm)
             DirectCast(ctl.ctlDDNS.Controls.Find("cmbDDNS_Type", True)(0), ComboBox).SelectedValue = 1

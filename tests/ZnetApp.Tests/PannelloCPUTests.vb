@@ -19,8 +19,28 @@ Public Class PannelloCPUTests
         Return t
     End Function
 
+    ''' <summary>
+    ''' A new project of the target, saved and reopened as the main form does, whose address stands on the default
+    ''' gateway's network, so that Applica can be pressed.
+    ''' </summary>
+    Friend Shared Function progettoApplicabile(ByVal target As TWS.TargetType) As TWS
+        Dim t As TWS = nuovoProgetto(target)
+        t.ParametriStraton.IpAddress = "192.168.90.100"
+        Return apriInMain(t)
+    End Function
+
     Friend Shared Function apri(ByVal t As TWS, ByVal frm As Form) As Finestre.ctlTWS4
-        Dim ctl As New Finestre.ctlTWS4(t) With {.Dock = DockStyle.Fill}
+        Return mostra(New Finestre.ctlTWS4(t), frm)
+    End Function
+
+    ''' <summary>The Z-MINIRTU panel on a project, shown in a form, as the main form opens it for that target.</summary>
+    Friend Shared Function apriMini(ByVal t As TWS, ByVal frm As Form) As Finestre.ctlTWS4_Mini
+        Return mostra(New Finestre.ctlTWS4_Mini(t), frm)
+    End Function
+
+    ''' <summary>A panel docked in a form that is shown.</summary>
+    Private Shared Function mostra(Of C As Control)(ByVal ctl As C, ByVal frm As Form) As C
+        ctl.Dock = DockStyle.Fill
         frm.Controls.Add(ctl)
         frm.Show()
         Application.DoEvents()
@@ -90,10 +110,7 @@ Public Class PannelloCPUTests
     Public Sub MiniRTU_FusoOrarioMostratoApplicatoERiletto()
         Dim t As TWS = apriInMain(nuovoProgetto(TWS.TargetType.Z_MINIRTU))
         Using frm As New Form With {.Width = 1200, .Height = 900}
-            Dim ctl As New Finestre.ctlTWS4_Mini(t) With {.Dock = DockStyle.Fill}
-            frm.Controls.Add(ctl)
-            frm.Show()
-            Application.DoEvents()
+            Dim ctl As Finestre.ctlTWS4_Mini = apriMini(t, frm)
             Assert.Equal(Of Object)(1, ctl.cmbTimeZone.SelectedValue)
             ctl.cmbTimeZone.SelectedValue = 3
             applica(ctl).PerformClick()
@@ -116,10 +133,7 @@ Public Class PannelloCPUTests
     Public Sub MiniRTU_PortaSerialeIntera_BaudERitentativiTornano()
         Dim t As TWS = apriInMain(nuovoProgetto(TWS.TargetType.Z_MINIRTU))
         Using frm As New Form With {.Width = 1200, .Height = 900}
-            Dim ctl As New Finestre.ctlTWS4_Mini(t) With {.Dock = DockStyle.Fill}
-            frm.Controls.Add(ctl)
-            frm.Show()
-            Application.DoEvents()
+            Dim ctl As Finestre.ctlTWS4_Mini = apriMini(t, frm)
             Assert.All(ctl.TC.TabPages.Cast(Of TabPage), Sub(p) Assert.True(p.AutoScroll, p.Name))
             ctl.TC.SelectedTab = ctl.TC.TabPages("tpSerial")
             Application.DoEvents()
@@ -165,10 +179,7 @@ Public Class PannelloCPUTests
     <InlineData(TWS.TargetType.Z_TWS4, 3)>
     <InlineData(TWS.TargetType.Z_PASS2S, 2)>
     Public Sub PortaPPPNonToccataSopravviveApplica(ByVal target As TWS.TargetType, ByVal porta As Integer)
-        Dim t As TWS = nuovoProgetto(target)
-        ' An address on the default gateway's network, so that Applica can be pressed.
-        t.ParametriStraton.IpAddress = "192.168.90.100"
-        t = apriInMain(t)
+        Dim t As TWS = progettoApplicabile(target)
         Assert.Equal(porta, t.ParametriStraton.ModemAvailable)
         Using frm As New Form With {.Width = 1200, .Height = 900}
             Dim ctl As Finestre.ctlTWS4 = apri(t, frm)
@@ -187,10 +198,7 @@ Public Class PannelloCPUTests
     ''' </summary>
     <Fact>
     Public Sub DDNS_TipoNoIpScrittoComeTreERiletto()
-        Dim t As TWS = nuovoProgetto(TWS.TargetType.Z_PASS2S)
-        ' An address on the default gateway's network, so that Applica can be pressed.
-        t.ParametriStraton.IpAddress = "192.168.90.100"
-        t = apriInMain(t)
+        Dim t As TWS = progettoApplicabile(TWS.TargetType.Z_PASS2S)
         Using frm As New Form With {.Width = 1200, .Height = 900}
             Dim ctl As Finestre.ctlTWS4 = apri(t, frm)
             Dim tipo As ComboBox = DirectCast(ctl.ctlDDNS.Controls.Find("cmbDDNS_Type", True)(0), ComboBox)
@@ -255,10 +263,7 @@ Public Class PannelloCPUTests
         Assert.Equal(19200, t.Serials(1).BaudRate)
         Assert.Equal(700, t.Serials(1).RequestTimeout)
         Using frm As New Form With {.Width = 1200, .Height = 900}
-            Dim ctl As New Finestre.ctlTWS4_Mini(t) With {.Dock = DockStyle.Fill}
-            frm.Controls.Add(ctl)
-            frm.Show()
-            Application.DoEvents()
+            Dim ctl As Finestre.ctlTWS4_Mini = apriMini(t, frm)
             ctl.cmbTimeZone.SelectedValue = 3
             Assert.True(applica(ctl).Enabled)
         End Using
@@ -271,10 +276,7 @@ Public Class PannelloCPUTests
     ''' </summary>
     <Fact>
     Public Sub RitentativiNonToccatiSopravvivonoApplica()
-        Dim t As TWS = nuovoProgetto(TWS.TargetType.Z_TWS4)
-        ' An address on the default gateway's network, so that Applica can be pressed.
-        t.ParametriStraton.IpAddress = "192.168.90.100"
-        t = apriInMain(t)
+        Dim t As TWS = progettoApplicabile(TWS.TargetType.Z_TWS4)
         Using frm As New Form With {.Width = 1200, .Height = 900}
             Dim ctl As Finestre.ctlTWS4 = apri(t, frm)
             DirectCast(ctl.CtlSerial0.Controls.Find("cmbBaudrate", True)(0), ComboBox).SelectedItem = "19200"
