@@ -1,0 +1,1 @@
+"""Configuration files of the CPU stand-in (tws_device.py): what a restart makes of a configuration sent."""
