@@ -159,18 +159,22 @@ Public Class ProgettoTests
     End Sub
 
     ''' <summary>
-    ''' Play and Stop in demo mode under it-IT: Livello reads a steady 95.5 (HighHigh band), which the Project writes
-    ''' as '95,5', and Doppio 192. Returns the recording written in the folder.
+    ''' Play and Stop under it-IT, once Livello holds its first value: by default in demo mode, where Livello reads a
+    ''' steady 95.5 (HighHigh band), which the Project writes as '95,5', and Doppio 192. Returns the recording written
+    ''' in the folder.
     ''' </summary>
-    Private Function Registra(ByVal cartella As String) As String
-        Dim p As Project = Progetto()
-        p.Canali("1").ChannelRow.Description = "=955"
+    Private Function Registra(ByVal cartella As String, Optional ByVal p As Project = Nothing) As String
+        If p Is Nothing Then
+            p = Progetto()
+            p.Canali("1").ChannelRow.Description = "=955"
+        End If
         With p.DR
             .CartellaDownload = cartella : .SamplingTime = 1 : .SavingTime = 1 : .IsAutomaticReport = False
         End With
         Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("it-IT")
         Try
             p.Connetti()
+            Assert.True(Threading.SpinWait.SpinUntil(Function() p.Canali("1").Valido, 5000))
             p.StartRecording()
             Threading.Thread.Sleep(4500)
             p.StopRecording()
@@ -219,6 +223,43 @@ Public Class ProgettoTests
             Assert.EndsWith("ON", CStr(eventi.Rows(0)("Event")))
         End Using
         Directory.Delete(cartella, True)
+    End Sub
+
+    ''' <summary>
+    ''' Play on the Modbus stand-in with Livello already at 95 (above its HighHigh 90): polled every 3 s, its next reply
+    ''' comes after the once-a-second timer has run, and the recording's Alarm table holds its ON row, as well as that
+    ''' of the formula channel Doppio, which the timer writes.
+    ''' </summary>
+    <Fact>
+    Public Sub Registrazione_UnCanaleGiaInAllarmeAlPlayScriveIlSuoOn()
+        Dim cartella As String = CartellaProva()
+        Dim seme As String = Path.Combine(cartella, "seme.json")
+        File.WriteAllText(seme, "{""moduli"": [{""indirizzo"": 1, ""registri"": {""0"": 950}}]}")
+        Dim porta As Integer
+        Dim slave As Process = StandInModbus.Avvia(seme, porta)
+        Dim mdb As String
+        Try
+            Dim p As Project = Progetto()
+            With p.DR
+                .DemoMode = False : .Protocollo = ConnectionType.TCP : .TCPAddress = "127.0.0.1" : .TCPPort = porta
+            End With
+            p.RefreshTime = 3000
+            mdb = Registra(cartella, p)
+        Finally
+            If Not slave.HasExited Then slave.Kill()
+            slave.Dispose()
+        End Try
+        Dim eventi As New List(Of String)
+        Using conn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & mdb), cmd As New Mono.Data.Sqlite.SqliteCommand("SELECT Channel, Event FROM Alarm ORDER BY Channel", conn)
+            conn.Open()
+            Using r = cmd.ExecuteReader()
+                While r.Read()
+                    eventi.Add(r.GetString(0) & " " & r.GetString(1))
+                End While
+            End Using
+        End Using
+        Directory.Delete(cartella, True)
+        Assert.Equal({"Doppio Altissimo ON", "Livello Altissimo ON"}, eventi)
     End Sub
 
     ''' <summary>

@@ -14,16 +14,6 @@ Imports ZNET.Moduli
 ''' </summary>
 Public Class ModuloDeviceTests
 
-    Private Shared Function percorsoStub(ByVal nome As String) As String
-        Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Do While d IsNot Nothing
-            Dim p As String = Path.Combine(d.FullName, "stubs", "modbus-device", nome)
-            If File.Exists(p) Then Return p
-            d = d.Parent
-        Loop
-        Throw New FileNotFoundException(nome)
-    End Function
-
     ''' <summary>Runs the Begin call as the module page does and pumps messages until the job ends.</summary>
     Private Shared Sub attendi(ByVal op As AsyncOp, ByVal avvia As Action)
         avvia()
@@ -42,20 +32,16 @@ Public Class ModuloDeviceTests
     Public Sub Z4AI_LeggiScriviConfigurazioneELetturaDatiSuModbusTcp()
         ' The program's start loads the settings first; the line settings are changed after it.
         If Config.Costante Is Nothing Then Config.Init(True)
-        Dim psi As New ProcessStartInfo("/usr/bin/python3", """" & percorsoStub("modbus_device.py") & """ 0 """ & percorsoStub("z4ai.json") & """ --durata 60")
-        psi.UseShellExecute = False
-        psi.RedirectStandardOutput = True
-        Dim slave As Process = Process.Start(psi)
+        Dim porta As Integer
+        Dim slave As Process = StandInModbus.Avvia(StandInModbus.PercorsoStub("z4ai.json"), porta)
         Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
         Dim eraTcp As Boolean = Config.IsModbusTCP
         Dim tcp As ParametriTCP = Config.ParametriTcp
         Dim prima() As Object = {tcp.Address, tcp.Port, tcp.Timeout}
         Try
-            Dim riga = slave.StandardOutput.ReadLineAsync()
-            Assert.True(riga.Wait(10000), "the Modbus stand-in did not start")
             Config.IsModbusTCP = True
             tcp.Address = "127.0.0.1"
-            tcp.Port = Integer.Parse(riga.Result.Substring(riga.Result.LastIndexOf(":"c) + 1))
+            tcp.Port = porta
             tcp.Timeout = 2000
 
             Directory.CreateDirectory(cartella)

@@ -271,7 +271,7 @@ Partial Public Class Project
                 Dim c As Channel = mCanali.Item(i)
                 ' Outside demo mode only formula channels write alarms here; polled channels write
                 ' theirs in mConn_DataReceived.
-                If Recording AndAlso c.AlarmWrite AndAlso c.ISFormula Then
+                If Recording AndAlso c.ISFormula AndAlso c.AlarmWrite Then
                     Try
                         FunzioniDB.EseguiComando(mDBConn, c.AlarmQuery)
                         mAlmenoUnAllarme = True
