@@ -13,7 +13,7 @@ file system (ROOT), what ZNET's clients ask of it (014 Http.vb, Landador's Clien
 State (statuses, clock, address settings, banks) lives in the process; files live in ROOT.
 
     /usr/bin/python3 stubs/tws-device/tws_device.py ROOT [--http 80] [--ftp 21] [--utente user:123456 ...]
-        [--ftp-utente user:123456 ...] [--seme SEED.json] [--durata SECONDS]
+        [--ftp-utente user:123456 ...] [--seme SEED.json] [--modello Z-TWS5] [--durata SECONDS]
 
 --http/--ftp 0 take a free port. Once it listens it prints "http 127.0.0.1:PORT" and "ftp 127.0.0.1:PORT".
 It stops by itself after --durata seconds (default: never), or when killed.
@@ -54,6 +54,7 @@ class Dispositivo:
         self.banchi = modbus_device.banchi
         self.lock = threading.RLock()
         self.al_riavvio = []  # f(dispositivo) called when the device restarts
+        self.modello = 'Z-TWS4'  # the CPU it stands for (--modello), where its replies differ
 
 
 import stato  # noqa: E402,F401  TWS/PLC status, clock, address settings
@@ -130,12 +131,14 @@ def main():
     a.add_argument('--utente', action='append', default=[])
     a.add_argument('--ftp-utente', action='append', default=[])
     a.add_argument('--seme')
+    a.add_argument('--modello', default='Z-TWS4')
     a.add_argument('--durata', type=float)
     o = a.parse_args()
     os.makedirs(o.radice, exist_ok=True)
     if o.seme:
         modbus_device.carica(o.seme)
     d = Dispositivo(o.radice, coppie(o.utente or ['user:123456']), coppie(o.ftp_utente or ['user:123456']))
+    d.modello = o.modello
     Gestore.dispositivo = d
     http = ThreadingHTTPServer(('127.0.0.1', o.http), Gestore)
     http.daemon_threads = True
