@@ -36,6 +36,8 @@ Public Class Http
     Private Const HTTP_TWS_DISK_NOT_FORMATTED As String = "TWS status is DISK_NOT_FORMATTED"
     Private Const HTTP_TWS_ACQUISITION_STOPPED As String = "TWS status is ACQUISITION_STOPPED"
     Private Const HTTP_TWS_FTP_SESSION As String = "TWS status is FTP_SESSION"
+    Private Const HTTP_TWS5_OPERATING As String = "TWS status is OPERATING"
+    Private Const HTTP_TWS5_CONFIGURATION As String = "TWS status is CONFIGURATION"
 
     Private Const HTTP_PLC_INIT As String = "PLC status is INIT"
     Private Const HTTP_PLC_RUN As String = "PLC status is RUN"
@@ -298,6 +300,10 @@ Public Class Http
             Return HTTP_TWS_ACQUISITION_STOPPED
         ElseIf (InStr(str, HTTP_TWS_FTP_SESSION, CompareMethod.Text) > 0) Then
             Return HTTP_TWS_FTP_SESSION
+        ElseIf (InStr(str, HTTP_TWS5_OPERATING, CompareMethod.Text) > 0) Then
+            Return HTTP_TWS5_OPERATING
+        ElseIf (InStr(str, HTTP_TWS5_CONFIGURATION, CompareMethod.Text) > 0) Then
+            Return HTTP_TWS5_CONFIGURATION
         Else
             Throw New Exception(TestiLoc.Http.RispostaErrata)
         End If
@@ -452,9 +458,11 @@ Public Class Http
         Catch ex As Exception
             Throw New Exception(ex.Message)
         End Try
-        ' Requires the "IP address =" marker and exactly five dotted quads, each part 0 to 255.
-        ' They are returned in the order they appear, and any other count gives ErrSconosciuto.
+        ' Requires the "IP address =" marker. A Z-TWS4 (frmCambioIndirizzo4) takes its "name = value"
+        ' lines as they are, in the order of its ValoriGetIP; the others exactly five dotted quads, each
+        ' part 0 to 255, in the order they appear, and any other count gives ErrSconosciuto.
         If InStr(str, HTTP_IP_ADDRESS, CompareMethod.Text) > 0 Then
+            If mTWS IsNot Nothing AndAlso mTWS.IsLinux Then Return str.Split(New Char() {ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
             Dim pattern As String = "((25[0-5]|2[0-4][0-9]|1[0-9][0-9]|[1-9][0-9]|[0-9])\.){3}(25[0-5]|2[0-4][0-9]|1[0-9][0-9]|[1-9][0-9]|[0-9])"
             Dim r As New Regex(pattern, RegexOptions.IgnoreCase)
             Dim matches As MatchCollection = r.Matches(str)
