@@ -236,6 +236,16 @@ OVERRIDES = {
                       ('DataArea', ('Name', 'Size', 'Type', 'DataBlockIndex', 'ScanFrequency')),
                       ('Variabili', ('Nome', 'TipoDato', 'NumeroByte', 'UdM', 'InitialValue', ('OPC', 'IsOPC'), 'Offset',
                                      'OffsetS7', 'Descrizione')))},
+    # the TWS and PLC statuses as the device words them ("TWS status is ACQUISITION_STOPPED"), each box beside its
+    # caption over its own buttons; Refresh reads both, the activity bar and its text under them
+    ('010_ZNET', 'ZNET.Finestre.frmStatoTWS.resources'): dict([(k, ('point', v)) for k, v in {
+        'lblTWS.Location': '8, 10', 'lblTwsStatus.Location': '66, 8', 'btnTwsStart.Location': '8, 34',
+        'btnTwsStop.Location': '99, 34', 'btnTwsRestart.Location': '185, 34', 'btnTwsReset.Location': '290, 34',
+        'lblPLC.Location': '8, 70', 'lblPlcStatus.Location': '66, 68', 'btnPlcRestart.Location': '8, 94',
+        'btnPlcStop.Location': '113, 94', 'btnPlcStart.Location': '199, 94', 'btnRefresh.Location': '295, 94',
+        'lblStatus.Location': '8, 130', 'ActBar.Location': '66, 129', 'lblAct.Location': '192, 129',
+        'btnAnnulla.Location': '295, 160'}.items()] + [(k, ('size', v)) for k, v in {
+        'lblTwsStatus.Size': '309, 20', 'lblPlcStatus.Size': '309, 20', '$this.ClientSize': '381, 193'}.items()]),
     # the address is read from cmbIndirizzo: its label stands beside it, txtIndirizzo stays hidden
     ('010_ZNET', 'ZNET.Finestre.frmParametriConn4.resources'): {
         'lblIndirizzoIP.Location': ('point', '8, 20'), 'txtIndirizzo.Visible': ('bool', 'False')},
