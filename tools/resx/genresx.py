@@ -246,6 +246,21 @@ OVERRIDES = {
         'lblStatus.Location': '8, 130', 'ActBar.Location': '66, 129', 'lblAct.Location': '192, 129',
         'btnAnnulla.Location': '295, 160'}.items()] + [(k, ('size', v)) for k, v in {
         'lblTwsStatus.Size': '309, 20', 'lblPlcStatus.Size': '309, 20', '$this.ClientSize': '381, 193'}.items()]),
+    # the Set group's captions stand beside the boxes they name (the layout left the gateway box without one)
+    ('010_ZNET', 'ZNET.Finestre.frmCambioIndirizzoMini.resources'): {
+        'lblGateway2.Location': ('point', '8, 46'), 'lblNetmask2.Location': ('point', '8, 72'),
+        'lblIndirizzoIP2.Location': ('point', '8, 98'), 'txtIndirizzo.Location': ('point', '122, 98')},
+    # each caption beside the box or reading it names, in the order getIP gives them (address, netmask, broadcast,
+    # gateway, server)
+    ('010_ZNET', 'ZNET.Finestre.frmCambioIndirizzo5.resources'): dict(
+        [kv for i, f in enumerate(('IndirizzoIP', 'Netmask', 'Broadcast', 'Gateway', 'Server')) for kv in (
+            ('lbl%s2.Location' % f, ('point', '8, %d' % (20 + 26 * i))),
+            ('txt%s.Location' % ('Indirizzo' if f == 'IndirizzoIP' else f), ('point', '122, %d' % (20 + 26 * i))),
+            ('lbl%s1.Location' % f, ('point', '8, %d' % (20 + 26 * i))),
+            ('lbl%s.Location' % f, ('point', '101, %d' % (20 + 26 * i))))] +
+        [(k, ('point', v)) for k, v in {'btnSetIP.Location': '8, 192', 'gbGet.Location': '8, 223',
+                                        'btnGetIP.Location': '8, 381', 'btnAnnulla.Location': '208, 412'}.items()] +
+        [(k, ('size', v)) for k, v in {'gbSet.Size': '248, 152', 'gbGet.Size': '247, 152', '$this.ClientSize': '296, 445'}.items()]),
     # the address is read from cmbIndirizzo: its label stands beside it, txtIndirizzo stays hidden
     ('010_ZNET', 'ZNET.Finestre.frmParametriConn4.resources'): {
         'lblIndirizzoIP.Location': ('point', '8, 20'), 'txtIndirizzo.Visible': ('bool', 'False')},
