@@ -236,6 +236,8 @@ OVERRIDES = {
                       ('DataArea', ('Name', 'Size', 'Type', 'DataBlockIndex', 'ScanFrequency')),
                       ('Variabili', ('Nome', 'TipoDato', 'NumeroByte', 'UdM', 'InitialValue', ('OPC', 'IsOPC'), 'Offset',
                                      'OffsetS7', 'Descrizione')))},
+    # frmDataOra logs this text with the date and time set written after it
+    ('014_ZNET', 'ZNET.Common.resources'): {'EseguitoAggiornamento': 'Eseguito aggiornamento: '},
     # the TWS and PLC statuses as the device words them ("TWS status is ACQUISITION_STOPPED"), each box beside its
     # caption over its own buttons; Refresh reads both, the activity bar and its text under them
     ('010_ZNET', 'ZNET.Finestre.frmStatoTWS.resources'): dict([(k, ('point', v)) for k, v in {
