@@ -19,10 +19,10 @@ Public Class TWSStatoTests
 
     ''' <summary>The stand-in on the given options, tried again while another test holds a fixed port.</summary>
     Private Shared Function avvia(ByVal opzioni As String) As DispositivoTWS
-        For i As Integer = 1 To 10
+        For i As Integer = 1 To 30
             Try
                 Return New DispositivoTWS(opzioni & " --utente user:123456")
-            Catch ex As Exception When i < 10
+            Catch ex As Exception When i < 30
                 Threading.Thread.Sleep(1000)
             End Try
         Next
