@@ -43,10 +43,10 @@ Public Class TWSStatoTests
         Return frm.Controls.Find(nome, True)(0)
     End Function
 
-    ''' <summary>Clicks the button and lets its request and the reading after it complete.</summary>
-    Private Shared Sub premi(ByVal frm As Form, ByVal nome As String, ByVal etichetta As String)
-        DirectCast(trova(frm, nome), Button).PerformClick()
-        attendi(Function() trova(frm, etichetta).Text <> String.Empty AndAlso trova(frm, "btnRefresh").Enabled)
+    ''' <summary>Clicks the button (Nothing: shows the form) and lets its requests run until the condition holds.</summary>
+    Private Shared Sub premi(ByVal frm As Form, ByVal nome As String, ByVal pronto As Func(Of Boolean))
+        If nome Is Nothing Then frm.Show() Else DirectCast(trova(frm, nome), Button).PerformClick()
+        attendi(pronto)
     End Sub
 
     <Fact>
@@ -54,19 +54,19 @@ Public Class TWSStatoTests
         Using d As DispositivoTWS = avvia("--http 80 --ftp 0 --modello Z-TWS5")
             Dim t As TWS = progetto(TWS.TargetType.Z_TWS5, d)
             Using frm As New Finestre.frmStatoTWS(t, t.Log)
-                frm.Show()
-                attendi(Function() frm.lblPlcStatus.Text <> String.Empty AndAlso trova(frm, "btnRefresh").Enabled)
+                Dim letti As Func(Of Boolean) = Function() frm.lblPlcStatus.Text <> String.Empty AndAlso trova(frm, "btnRefresh").Enabled
+                premi(frm, Nothing, letti)
                 Assert.Contains("OPERATING", frm.lblTwsStatus.Text)
                 Assert.Contains("RUN", frm.lblPlcStatus.Text)
                 Assert.False(trova(frm, "btnTwsStart").Enabled)
                 Assert.True(trova(frm, "btnTwsStop").Enabled)
 
-                premi(frm, "btnTwsStop", "lblPlcStatus")
+                premi(frm, "btnTwsStop", letti)
                 Assert.Contains("CONFIGURATION", frm.lblTwsStatus.Text)
                 Assert.True(trova(frm, "btnTwsStart").Enabled)
                 Assert.False(trova(frm, "btnTwsStop").Enabled)
 
-                premi(frm, "btnPlcStop", "lblPlcStatus")
+                premi(frm, "btnPlcStop", letti)
                 Assert.Contains("STOP", frm.lblPlcStatus.Text)
                 Assert.True(trova(frm, "btnPlcStart").Enabled)
             End Using
@@ -80,15 +80,12 @@ Public Class TWSStatoTests
             Using frm As New Finestre.frmDataOra(t, t.Log)
                 Dim letta As Control = trova(frm, "lblDataOraLette")
                 Dim formato As String = "dddd, dd MMMM yyyy HH:mm"
-                frm.Show()
-                attendi(Function() frm.Enabled AndAlso letta.Text.StartsWith(Now.ToString("dddd, dd MMMM yyyy", Config.GetCultureInfo())))
+                premi(frm, Nothing, Function() frm.Enabled AndAlso letta.Text.StartsWith(Now.ToString("dddd, dd MMMM yyyy", Config.GetCultureInfo())))
 
                 DirectCast(trova(frm, "dtData"), DateTimePicker).Value = #2/3/2025#
                 DirectCast(trova(frm, "dtOra"), DateTimePicker).Value = #2/3/2025 9:05:07 AM#
-                DirectCast(trova(frm, "btnSetClock"), Button).PerformClick()
-                attendi(Function() frm.Enabled)
-                DirectCast(trova(frm, "btnGetClock"), Button).PerformClick()
-                attendi(Function() frm.Enabled AndAlso letta.Text.Contains("2025"))
+                premi(frm, "btnSetClock", Function() frm.Enabled)
+                premi(frm, "btnGetClock", Function() frm.Enabled AndAlso letta.Text.Contains("2025"))
                 Assert.StartsWith(#2/3/2025 9:05:07 AM#.ToString(formato, Config.GetCultureInfo()), letta.Text)
             End Using
         End Using
@@ -99,8 +96,7 @@ Public Class TWSStatoTests
         Using d As DispositivoTWS = avvia("--http 0 --ftp 0")
             Dim t4 As TWS = progetto(TWS.TargetType.Z_TWS4, d)
             Using frm As New Finestre.frmCambioIndirizzo4(t4, t4.Log)
-                frm.Show()
-                attendi(Function() frm.lblVPN.Text = "10.8.0.2")
+                premi(frm, Nothing, Function() frm.lblVPN.Text = "10.8.0.2")
                 Assert.Equal({"127.0.0.1", "255.0.0.0", "127.0.1.1", "127.0.0.254", "127.0.0.53", "", "OFF", "ON", "10.64.64.64"},
                              {frm.lblIndirizzoIP.Text, frm.lblNetmask.Text, frm.lblIndirizzoIP2.Text, frm.lblGateway.Text,
                               frm.lblDNS1.Text, frm.lblDNS2.Text, frm.lblDhcpLan.Text, frm.lblDhcpWan.Text, frm.lblMobile.Text})
@@ -111,15 +107,12 @@ Public Class TWSStatoTests
             ' the question whether to restart the device is answered No
             AddHandler tm.Tick, Sub() Array.ForEach(Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToArray(), Sub(f) f.DialogResult = DialogResult.No)
             Using frm As New Finestre.frmCambioIndirizzoMini(t, t.Log)
-                frm.Show()
-                attendi(Function() frm.lblNetmask.Text = "255.0.0.0")
+                premi(frm, Nothing, Function() frm.lblNetmask.Text = "255.0.0.0")
                 frm.txtIndirizzo.Text = "127.0.0.9" : frm.txtNetmask.Text = "255.255.0.0"
                 tm.Start()
-                DirectCast(trova(frm, "btnSetIP"), Button).PerformClick()
-                attendi(Function() frm.lblNetmask.Text = "255.255.0.0")
+                premi(frm, "btnSetIP", Function() frm.lblNetmask.Text = "255.255.0.0")
                 frm.lblIndirizzoIP.Text = String.Empty
-                DirectCast(trova(frm, "btnGetIP"), Button).PerformClick()
-                attendi(Function() frm.lblIndirizzoIP.Text = "127.0.0.9")
+                premi(frm, "btnGetIP", Function() frm.lblIndirizzoIP.Text = "127.0.0.9")
                 Assert.Equal("255.255.0.0", frm.lblNetmask.Text)
             End Using
         End Using
