@@ -117,6 +117,49 @@ def registri(cls, rtu=False):
     return out
 
 
+# a register's variable: BOOL for a register that holds one digital point (DI_01, DO_01, V12_EN),
+# UINT for a count or a half of a 32-bit value, INT otherwise; Out for the outputs
+UNO_DIGITALE = r'D[IO]_\d|V12_EN$'
+SENZA_SEGNO = r'.*(_(M|L|H|MSW|LSW)$|\d[HL]$|TOTAL|COUNTER|CNT|OVERFLOW|PERIOD|FREQUENCY\d|MIS_DI)'
+USCITE = r'DO_|AO_|V12_EN|OUTPUTS?(_?\d+_\d+)?$|OUTCH\d|VAL_DO|VAL_PWM'
+
+# registers that hold several digital points, with the bits the module's code and pages read
+DIGITALI = {
+    'ZDOUT': {'OUTPUT': range(5)},  # ctlZDOUT_Test: Uscita1..5
+    'Z10DIN': {'INPUT': range(10)}, 'Z10DIN_HW2': {'INPUTS': range(10)}, 'Z10DOUT': {'OUTPUTS': range(10)},
+    'ZDIO': {'INPUTS': range(10, 16), 'OUTPUTS': range(3)},  # ZDIO.Input1..6 bits 15..10, Output1/2, LED bits 0..2
+    'ZC24DI': {'INPUT1_8': range(8), 'INPUT9_16': range(8), 'INPUT17_24': range(8)},  # ZC24DI.GetInput: low bytes
+    'ZC24DO': {'OUTPUT1_8': range(8), 'OUTPUT9_16': range(8), 'OUTPUT17_24': range(8)},
+    'ZC16DI8DO': {'INPUT1_8': range(8), 'INPUT9_16': range(8), 'OUTPUT1_8': range(8)},  # ZC16DI8DO: Bit(i Mod 8)
+    'Z4DI2AI2DO': {'INPUTS': range(4), 'OUTPUTS': range(2)}, 'Z4DI2AI2DO_1': {'INPUTS': range(4), 'OUTPUTS': range(2)},
+    'Z5DI2DO': {'INPUTS_OUTPUT_FAIL': range(5), 'OUTPUTS': range(2)},  # bit 7 of the inputs is the output fail
+    'RTU1': {'STATUS': range(8), 'VAL_DO': range(4)}, 'RTU2': {'STATUS': range(8), 'VAL_DO': range(4)},  # StatoDI, ValoreDO
+}
+
+
+def nvar(cls):
+    m = re.search(r'Enum\s+NVar\b[^\n]*\n(.*?)End\s+Enum', classes[cls], re.S)
+    return [re.match(r'\w+', l.split("'")[0].strip()).group(0) for l in m.group(1).split('\n') if re.match(r'\w', l.split("'")[0].strip())] if m else None
+
+
+def variabili(cls, rtu):
+    """(register index, ID, data type) of each variable of the module."""
+    regs = registri(cls, rtu)
+    nomi = nvar(cls)
+    if nomi is None:
+        return [(i, nome, 'BOOL' if re.match(UNO_DIGITALE, nome) else 'UINT' if re.match(SENZA_SEGNO, nome) or nome in DIGITALI.get(cls, {}) else 'INT')
+                for i, nome, ee in regs]
+    out = []
+    for v in nomi:
+        # the register an NVar names, or the first of its pair (AI_FLOAT_01 -> AI_FLOAT_1_M, VBAT -> VBAT_M)
+        chiave = re.sub(r'_0(\d)', r'_\1', v)
+        i, nome = next((i, n) for i, n, ee in regs if re.sub(r'_0(\d)', r'_\1', n) in (chiave, chiave + '_M'))
+        coppia = nome.endswith('_M')
+        tipo = ('REAL' if 'FLOAT' in v or v == 'VBAT' else 'UDINT') if coppia else 'BOOL' if re.match(UNO_DIGITALE, v) else 'INT'
+        out.append((i, v, tipo))
+    return out
+
+
 def modulo_xml(cls, tipo, versione, rtu):
     o = ['    <ImpostazioniModulo>',
          '      <NomeTipo>%s</NomeTipo>' % escape(cls),
@@ -138,22 +181,31 @@ def modulo_xml(cls, tipo, versione, rtu):
               '          <TipoIndirizzo>4%s</TipoIndirizzo>' % str(i + 1).rjust(4, '0'),
               '        </Registro>']
     o += ['      </Registri>']
-    if cls == 'S6001':
-        # one variable per register, in NReg order, as its Test page and AsyncOp's scriviUsciteModuloS6001
-        # take Variables(i) for register i; its ID is the register's name (S6001.GetProfileType/Index);
-        # DI, DO and V12_EN read as Boolean, the registers its properties set are outputs
-        o += ['      <Variables>']
-        for i, nome, ee in registri(cls, rtu):
-            o += ['        <Variable>', '          <ID>%s</ID>' % nome, '          <DescrizioneFissa>%s</DescrizioneFissa>' % nome,
-                  '          <DescrizioneFissaEN>%s</DescrizioneFissaEN>' % nome,
-                  '          <TipoIndirizzo>4%s</TipoIndirizzo>' % str(i + 1).rjust(5, '0'),
-                  '          <TipoDato>%s</TipoDato>' % ('BOOL' if re.match(r'D[IO]_|V12_EN', nome) else 'UINT' if nome == 'ADC_CRC_ERR_CNT' else 'INT'),
-                  '          <Enabled>true</Enabled>',
-                  '          <TipoIO>%s</TipoIO>' % ('Out' if re.match(r'DO_|V12_EN|AO_', nome) else 'In'), '        </Variable>']
-        o += ['      </Variables>']
+    # one variable per register, in register order, as the callers index them (ctlModulo's VARS
+    # tab against the catalogue, AsyncOp's output writers send Variables(k).Nome with
+    # Registri(k).Valore, the S6001's Test page); its ID is the register's name (the CPU I/O
+    # modules' GetProfileType/Index); miniRTU and Tws11 look their variables up by NVar instead
+    o += ['      <Variables>']
+    for i, nome, tipo in variabili(cls, rtu):
+        o += ['        <Variable>', '          <ID>%s</ID>' % nome, '          <DescrizioneFissa>%s</DescrizioneFissa>' % nome,
+              '          <DescrizioneFissaEN>%s</DescrizioneFissaEN>' % nome,
+              '          <TipoIndirizzo>4%s</TipoIndirizzo>' % str(i + 1).rjust(5, '0'),
+              '          <TipoDato>%s</TipoDato>' % tipo,
+              # only the S6001's start enabled; the others start off, and ticking one names it
+              '          <Enabled>%s</Enabled>' % ('true' if cls == 'S6001' else 'false'),
+              '          <TipoIO>%s</TipoIO>' % ('Out' if re.match(USCITE, nome) else 'In'), '        </Variable>']
+    o += ['      </Variables>']
+    bits = [(nome, i, b) for i, nome, ee in registri(cls, rtu) for b in DIGITALI.get(cls, {}).get(nome, [])]
+    if bits:
+        # one bit variable per digital point, pointing at its register's variable (NumVar) and bit
+        o += ['      <Bits>']
+        for nome, i, b in bits:
+            o += ['        <VariableBit>', '          <NumVar>%d</NumVar>' % i, '          <Bit>%d</Bit>' % b,
+                  '          <ID>%s_BIT%d</ID>' % (nome, b), '          <Enabled>false</Enabled>', '        </VariableBit>']
+        o += ['      </Bits>']
     else:
-        o += ['      <Variables />']
-    o += ['      <Bits />', '    </ImpostazioniModulo>']
+        o += ['      <Bits />']
+    o += ['    </ImpostazioniModulo>']
     return o
 
 
