@@ -59,6 +59,7 @@ Namespace Finestre
         Inherits ctlTabellaTelecontrollo
 
         Private mIndex As Integer
+        Private WithEvents btnSceltaVariabili As Button
 
         Public Sub New()
             MyBase.New()
@@ -70,6 +71,21 @@ Namespace Finestre
             mTabella.Columns.Add("ValueOnError", GetType(String))
             grd.AllowUserToAddRows = True
             grd.AllowUserToDeleteRows = True
+            btnSceltaVariabili = New Button With {.Name = "btnSceltaVariabili", .Text = "Scelta variabili", .Dock = DockStyle.Bottom}
+            Me.Controls.Add(btnSceltaVariabili)
+        End Sub
+
+        ''' <summary>
+        ''' The data log's variable choice (frmSceltaVarLog) on the group as the grid holds it, which
+        ''' it edits in place; the grid then shows the group it leaves.
+        ''' </summary>
+        Private Sub btnSceltaVariabili_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSceltaVariabili.Click
+            fromFrm()
+            Using frm As New frmSceltaVarLog(mTWS, True, True, mTWS.Telecontrollo.GruppoVarLog(mIndex))
+                frm.ShowDialog(Me)
+            End Using
+            Init(mTWS, mIndex)
+            OnTextChanged(EventArgs.Empty)
         End Sub
 
         Public Sub Init(ByVal tws As TWS, ByVal index As Integer)

@@ -1,0 +1,232 @@
+Imports System.IO
+Imports System.Net
+Imports System.Reflection
+Imports Xunit
+Imports ZNET
+
+''' <summary>
+''' The variables of the modules a CPU project takes from the catalogue: shown and named in the module's
+''' VARS tab, picked for an alarm and for the data log, exported to the PLC project, and the names the
+''' CPU I/O module's outputs are sent under.
+''' </summary>
+Public Class VariabiliModuloTests
+
+    ''' <summary>
+    ''' A new Z-TWS4 project (Straton) with a Z4AI and a Z203 added from the catalogue, offline; with abilitate
+    ''' the Z4AI's NCH1 and the Z203's VRMS_INT enabled and named.
+    ''' </summary>
+    Private Shared Function progettoConModuli(Optional ByVal abilitate As Boolean = True) As TWS
+        Dim t As TWS = PannelloCPUTests.nuovoProgetto(TWS.TargetType.Z_TWS4)
+        abilita(t.AggiungiModulo(Config.TipoModulo.Z4AI, 0, 0), "NCH1", abilitate)
+        abilita(t.AggiungiModulo(Config.TipoModulo.Z203, 0, 0), "VRMS_INT", abilitate)
+        Return t
+    End Function
+
+    ''' <summary>The variable of the register named id, enabled and named as ticking it in the VARS tab does.</summary>
+    Private Shared Function abilita(ByVal m As Moduli.Modulo, ByVal id As String, Optional ByVal abilitata As Boolean = True) As Variabili.Variable
+        Dim v As Variabili.Variable = m.Variables.Single(Function(x) x.ID = id)
+        If abilitata Then
+            v.Enabled = True
+            v.Nome = m.GetVariableName(id)
+        End If
+        Return v
+    End Function
+
+    ''' <summary>Answers the first modal dialog of type F that shows, from the loop of the dialog that opens it.</summary>
+    Private Shared Function rispondi(Of F As Form)(ByVal azione As Action(Of F)) As Timer
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                For Each frm As Form In Application.OpenForms
+                                    If TypeOf frm Is F AndAlso frm.Visible Then
+                                        tm.Stop()
+                                        azione(DirectCast(frm, F))
+                                        Exit For
+                                    End If
+                                Next
+                            End Sub
+        tm.Start()
+        Return tm
+    End Function
+
+    Private Shared Function trova(Of C As Control)(ByVal padre As Control, ByVal nome As String) As C
+        Return DirectCast(padre.Controls.Find(nome, True)(0), C)
+    End Function
+
+    ''' <summary>A panel docked in a form that is shown, on the page pagina of its tab control tc.</summary>
+    Private Shared Function mostra(Of C As Control)(ByVal f As Form, ByVal ctl As C, ByVal tc As String, ByVal pagina As String) As C
+        ctl.Dock = DockStyle.Fill
+        f.Controls.Add(ctl)
+        f.Show()
+        trova(Of TabControl)(ctl, tc).SelectedTab = trova(Of TabPage)(ctl, pagina)
+        Application.DoEvents()
+        Return ctl
+    End Function
+
+    Private Shared Sub premi(ByVal c As Control, ByVal nome As String)
+        trova(Of Button)(c, nome).PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' The Z4AI's VARS tab with "Show all var" lists one variable per register; ticking NCH1 names it, a
+    ''' description typed is kept, Applica writes both to the module, and both come back when the saved
+    ''' project is opened again, where the tab shows the enabled variable.
+    ''' </summary>
+    <Fact>
+    Public Sub SchedaVARS_VariabileSpuntataENominata_TornaDopoSalvaERiapertura()
+        Dim t As TWS = progettoConModuli(False)
+        modMain.Init()      ' closing the panel cancels its test through the program's AsyncOp
+        Dim z4ai As Moduli.Modulo = t.Moduli(0)
+        Using f As New Form With {.ClientSize = New Size(1200, 900)}, pannello = mostra(f, New Finestre.ctlModulo(t, z4ai, t.Log), "TC", "tpVARS")
+            trova(Of CheckBox)(pannello, "chkShowAllVar").Checked = True
+            Dim grd = trova(Of DataGridView)(pannello, "dgVar")
+            Assert.Equal(z4ai.Registri.Cast(Of Registro).Select(Function(r) r.Nome), grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ID").Value)))
+            Dim riga As Integer = grd.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ID").Value) = "NCH1").Index
+
+            grd.CurrentCell = grd.Rows(riga).Cells("Enabled")
+            grd.BeginEdit(True)
+            DirectCast(grd.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+            grd.EndEdit()
+            Assert.Equal("M1_NCH1", grd.Rows(riga).Cells("Nome").Value)
+            grd.CurrentCell = grd.Rows(riga).Cells("Descrizione")
+            grd.BeginEdit(True)
+            grd.EditingControl.Text = "Livello vasca"
+            grd.EndEdit()
+            premi(pannello, "btnApplica")
+        End Using
+        Dim v As Variabili.Variable = PannelloCPUTests.apriInMain(t).Moduli(0).Variables.Single(Function(x) x.ID = "NCH1")
+        Assert.True(v.Enabled)
+        Assert.Equal("M1_NCH1", v.Nome)
+        Assert.Equal("Livello vasca", v.Descrizione)
+        Using f As New Form With {.ClientSize = New Size(1200, 900)}, pannello = mostra(f, New Finestre.ctlModulo(modMain.PlcTWS, v.Modulo, t.Log), "TC", "tpVARS")
+            trova(Of CheckBox)(pannello, "chkShowAllVar").Checked = False
+            Dim grd = trova(Of DataGridView)(pannello, "dgVar")
+            Assert.Equal({"M1_NCH1|Livello vasca"}, grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Nome").Value & "|" & r.Cells("Descrizione").Value))
+        End Using
+        modMain.FormMain.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' FT > Allarmi, Nuovo allarme on the analog page, Scelta variabile: the Z4AI's entry lists its enabled
+    ''' variable only; picked, it names the alarm, which Applica keeps and the reopened project still holds
+    ''' on the module's variable.
+    ''' </summary>
+    <Fact>
+    Public Sub Allarme_SuVariabileDelModulo_SceltaSalvataERiaperta()
+        Dim t As TWS = progettoConModuli()
+        Dim elenco As String() = Nothing
+        Using f As New Form With {.ClientSize = New Size(1000, 600)}, ctl = mostra(f, New Finestre.ctlAllarmi(t), "tc", "tpAllarmiAnalogici")
+            Dim scelta As Timer = Nothing
+            Using tm = rispondi(Of frmEditAllarmeAnalogico)(
+                Sub(dlg)
+                    scelta = rispondi(Of Finestre.frmSceltaVar)(
+                        Sub(sv)
+                            Dim lb = trova(Of ListBox)(sv, "lbModuli"), grd = trova(Of DataGridView)(sv, "grd")
+                            lb.SelectedIndex = lb.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString.EndsWith("Z4AI"))
+                            elenco = grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Nome").Value)).ToArray()
+                            grd.CurrentCell = grd.Rows(0).Cells("Nome")
+                            GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grd, {New KeyEventArgs(Keys.Down)})
+                            premi(sv, "btnOK")
+                        End Sub)
+                    premi(dlg, "btnSceltaVariabile")
+                    premi(dlg, "btnOK")
+                End Sub)
+                premi(ctl, "btnNuovoAllarme")
+            End Using
+            scelta?.Dispose()
+            premi(ctl, "btnApplica")
+        End Using
+        Assert.Equal({"M1_NCH1"}, elenco)
+        Dim t2 As TWS = PannelloCPUTests.apriInMain(t)
+        modMain.FormMain.Dispose()
+        Dim al As AllarmeAnalogico = t2.Telecontrollo.AllarmiAnalogici.Single()
+        Assert.Equal("M1_NCH1", al.NomeVar)
+        Assert.Same(t2.Moduli(0).Variables.Single(Function(x) x.ID = "NCH1"), t2.GetVariabileFromName(al.NomeVar))
+    End Sub
+
+    ''' <summary>
+    ''' The data log's first group, Scelta variabili: the choice offers the enabled variables of both
+    ''' modules; the one moved into the group is what Applica writes to the group.
+    ''' </summary>
+    <Fact>
+    Public Sub LogDati_SceltaVariabili_OffreQuelleDeiModuli()
+        Dim t As TWS = progettoConModuli()
+        Dim offerte As String() = Nothing
+        Using f As New Form With {.ClientSize = New Size(1200, 800)}, ctl = mostra(f, New Finestre.ctlLogDati(t), "tc", "tpGruppo0")
+            Dim gruppo As Control = trova(Of Control)(ctl, "ctlImpVarLog1")
+            Using tm = rispondi(Of Finestre.frmSceltaVarLog)(
+                Sub(dlg)
+                    Dim grd = trova(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(dlg, "grdVar")
+                    offerte = grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Nome").Value)).ToArray()
+                    grd.SelectedRows.Add(Array.IndexOf(offerte, "M2_VRMS_INT"))
+                    premi(dlg, "btnDX")
+                    premi(dlg, "btnOK")
+                End Sub)
+                premi(gruppo, "btnSceltaVariabili")
+            End Using
+            premi(ctl, "btnApplica")
+        End Using
+        Assert.Equal({"M1_NCH1", "M2_VRMS_INT"}, offerte.OrderBy(Function(x) x).ToArray())
+        Assert.Equal({"M2_VRMS_INT"}, t.Telecontrollo.GruppoVarLog(0).Variabili.Select(Function(v) v.NomeVar).ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' The PLC project's export (Znet2Xml on the Straton.xml the workbench exports) declares the enabled
+    ''' module variables with their type and maps them in shm.csv; the others stay out.
+    ''' </summary>
+    <Fact>
+    Public Sub EsportazionePLC_PortaLeVariabiliAbilitateDeiModuli()
+        Dim t As TWS = progettoConModuli()
+        t.ParametriStraton.SharedMemoryEnabled = True
+        Config.PathStraton = t.CartellaProgetto     ' where the workbench would stand
+        Dim xml As String = Path.Combine(t.CartellaProgetto, "Straton.xml")
+        File.WriteAllText(xml, "<K5project><variables><group name=""(Global)""/><group name=""(Retain)""/></variables><fieldbus/><networks/><programs/><definitions/></K5project>")
+        Assert.True(t.ParametriStraton.Znet2Xml())
+        Dim doc As New Xml.XmlDocument()
+        doc.Load(xml)
+        Dim vars = doc.SelectNodes("K5project/variables/group[1]/var").Cast(Of Xml.XmlElement).
+            ToDictionary(Function(v) v.GetAttribute("name"), Function(v) v.GetAttribute("type"))
+        Assert.Equal("INT", vars("M1_NCH1"))
+        Assert.Equal("INT", vars("M2_VRMS_INT"))
+        Assert.DoesNotContain(vars.Keys, Function(n) n.Contains("NCH2"))
+        Dim shm As String() = File.ReadAllLines(Path.Combine(t.CartellaProgetto, "shm.csv"))
+        Assert.Contains(shm, Function(l) l.StartsWith("""M1_NCH1"";"))
+        Assert.Contains(shm, Function(l) l.StartsWith("""M2_VRMS_INT"";"))
+    End Sub
+
+    ''' <summary>
+    ''' A Z-TWS4's I/O module: an output switched on its Test page is sent to the device under the name of
+    ''' the variable of that output's register, the one the VARS tab gave it and the PLC export declares.
+    ''' </summary>
+    <Fact>
+    Public Sub UsciteCPU_InviateColNomeDellaVariabileDellUscita()
+        Dim t As TWS = PannelloCPUTests.nuovoProgetto(TWS.TargetType.Z_TWS4_2)
+        Dim io As Moduli.TWS4_IO = DirectCast(t.ModuloRTU1, Moduli.TWS4_IO)
+        Dim v As Variabili.Variable = abilita(io, "DO_02")
+        Dim porta As Integer
+        Dim s As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        s.Start()
+        porta = DirectCast(s.LocalEndpoint, IPEndPoint).Port
+        s.Stop()
+        Dim richiesta As String = Nothing
+        Using l As New HttpListener()
+            l.Prefixes.Add("http://127.0.0.1:" & porta & "/")
+            l.Start()
+            Dim risposta = l.GetContextAsync().ContinueWith(
+                Sub(c)
+                    richiesta = c.Result.Request.Url.Query
+                    Dim b As Byte() = Text.Encoding.ASCII.GetBytes("OK" & vbLf & "#" & v.Nome & vbTab & "0" & vbLf)
+                    c.Result.Response.OutputStream.Write(b, 0, b.Length)
+                    c.Result.Response.Close()
+                End Sub)
+            t.ConnIndirizzoTCP = "127.0.0.1"
+            t.ConnHttpPort = porta
+            io.DO(1) = True         ' as the Test page's DO2 box does
+            io.ToWrite(1) = True
+            Dim op As New AsyncOp(Nothing, t.Log) With {.TWS = t}
+            op.ScriviUsciteModulo(io, io)
+            risposta.Wait(5000)
+        End Using
+        Assert.Equal("?novars=1&var1=M0_DO_02&value1=1", richiesta)
+    End Sub
+
+End Class
