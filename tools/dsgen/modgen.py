@@ -143,12 +143,14 @@ def nvar(cls):
 
 
 def variabili(cls, rtu):
-    """(register index, ID, data type) of each variable of the module."""
+    """(register index, ID, data type, enabled) of each variable of the module; the variables of
+    the readings and outputs start enabled (Moduli.Add names them), those of the configuration and
+    identification registers start off."""
     regs = registri(cls, rtu)
     nomi = nvar(cls)
     if nomi is None:
-        return [(i, nome, 'BOOL' if re.match(UNO_DIGITALE, nome) else 'UINT' if re.match(SENZA_SEGNO, nome) or nome in DIGITALI.get(cls, {}) else 'INT')
-                for i, nome, ee in regs]
+        return [(i, nome, 'BOOL' if re.match(UNO_DIGITALE, nome) else 'UINT' if re.match(SENZA_SEGNO, nome) or nome in DIGITALI.get(cls, {}) else 'INT',
+                 not ee and nome.upper() not in NON_CONFIG) for i, nome, ee in regs]
     out = []
     for v in nomi:
         # the register an NVar names, or the first of its pair (AI_FLOAT_01 -> AI_FLOAT_1_M, VBAT -> VBAT_M)
@@ -156,7 +158,7 @@ def variabili(cls, rtu):
         i, nome = next((i, n) for i, n, ee in regs if re.sub(r'_0(\d)', r'_\1', n) in (chiave, chiave + '_M'))
         coppia = nome.endswith('_M')
         tipo = ('REAL' if 'FLOAT' in v or v == 'VBAT' else 'UDINT') if coppia else 'BOOL' if re.match(UNO_DIGITALE, v) else 'INT'
-        out.append((i, v, tipo))
+        out.append((i, v, tipo, True))
     return out
 
 
@@ -186,13 +188,12 @@ def modulo_xml(cls, tipo, versione, rtu):
     # Registri(k).Valore, the S6001's Test page); its ID is the register's name (the CPU I/O
     # modules' GetProfileType/Index); miniRTU and Tws11 look their variables up by NVar instead
     o += ['      <Variables>']
-    for i, nome, tipo in variabili(cls, rtu):
+    for i, nome, tipo, attiva in variabili(cls, rtu):
         o += ['        <Variable>', '          <ID>%s</ID>' % nome, '          <DescrizioneFissa>%s</DescrizioneFissa>' % nome,
               '          <DescrizioneFissaEN>%s</DescrizioneFissaEN>' % nome,
               '          <TipoIndirizzo>4%s</TipoIndirizzo>' % str(i + 1).rjust(5, '0'),
               '          <TipoDato>%s</TipoDato>' % tipo,
-              # only the S6001's start enabled; the others start off, and ticking one names it
-              '          <Enabled>%s</Enabled>' % ('true' if cls == 'S6001' else 'false'),
+              '          <Enabled>%s</Enabled>' % ('true' if attiva else 'false'),
               '          <TipoIO>%s</TipoIO>' % ('Out' if re.match(USCITE, nome) else 'In'), '        </Variable>']
     o += ['      </Variables>']
     bits = [(nome, i, b) for i, nome, ee in registri(cls, rtu) for b in DIGITALI.get(cls, {}).get(nome, [])]
