@@ -11,25 +11,12 @@ Imports ZNET
 ''' </summary>
 Public Class VariabiliModuloTests
 
-    ''' <summary>
-    ''' A new Z-TWS4 project (Straton) with a Z4AI and a Z203 added from the catalogue, offline; with abilitate
-    ''' the Z4AI's NCH1 and the Z203's VRMS_INT enabled and named.
-    ''' </summary>
-    Private Shared Function progettoConModuli(Optional ByVal abilitate As Boolean = True) As TWS
+    ''' <summary>A new Z-TWS4 project (Straton) with a Z4AI and a Z203 added from the catalogue, offline.</summary>
+    Private Shared Function progettoConModuli() As TWS
         Dim t As TWS = PannelloCPUTests.nuovoProgetto(TWS.TargetType.Z_TWS4)
-        abilita(t.AggiungiModulo(Config.TipoModulo.Z4AI, 0, 0), "NCH1", abilitate)
-        abilita(t.AggiungiModulo(Config.TipoModulo.Z203, 0, 0), "VRMS_INT", abilitate)
+        t.AggiungiModulo(Config.TipoModulo.Z4AI, 0, 0)
+        t.AggiungiModulo(Config.TipoModulo.Z203, 0, 0)
         Return t
-    End Function
-
-    ''' <summary>The variable of the register named id, enabled and named as ticking it in the VARS tab does.</summary>
-    Private Shared Function abilita(ByVal m As Moduli.Modulo, ByVal id As String, Optional ByVal abilitata As Boolean = True) As Variabili.Variable
-        Dim v As Variabili.Variable = m.Variables.Single(Function(x) x.ID = id)
-        If abilitata Then
-            v.Enabled = True
-            v.Nome = m.GetVariableName(id)
-        End If
-        Return v
     End Function
 
     ''' <summary>Answers the first modal dialog of type F that shows, from the loop of the dialog that opens it.</summary>
@@ -67,47 +54,49 @@ Public Class VariabiliModuloTests
     End Sub
 
     ''' <summary>
-    ''' The Z4AI's VARS tab with "Show all var" lists one variable per register; ticking NCH1 names it, a
-    ''' description typed is kept, Applica writes both to the module, and both come back when the saved
-    ''' project is opened again, where the tab shows the enabled variable.
+    ''' The Z4AI's VARS tab lists the variables of its readings, enabled and named as the module was added, and
+    ''' with "Show all var" one per register; ticking INFILT1 names it, a description typed on NCH1 is kept,
+    ''' and both come back when the saved project is opened again.
     ''' </summary>
     <Fact>
     Public Sub SchedaVARS_VariabileSpuntataENominata_TornaDopoSalvaERiapertura()
-        Dim t As TWS = progettoConModuli(False)
+        Dim t As TWS = progettoConModuli()
         modMain.Init()      ' closing the panel cancels its test through the program's AsyncOp
-        Dim z4ai As Moduli.Modulo = t.Moduli(0)
-        Using f As New Form With {.ClientSize = New Size(1200, 900)}, pannello = mostra(f, New Finestre.ctlModulo(t, z4ai, t.Log), "TC", "tpVARS")
-            trova(Of CheckBox)(pannello, "chkShowAllVar").Checked = True
+        Dim letture As String() = {"STATUS", "NCH1", "NCH2", "NCH3", "NCH4", "UCH1", "UCH2", "UCH3", "UCH4"}
+        Dim righe = Function(g As DataGridView) g.Rows.Cast(Of DataGridViewRow).ToDictionary(Function(r) CStr(r.Cells("ID").Value))
+        Using f As New Form With {.ClientSize = New Size(1200, 900)}, pannello = mostra(f, New Finestre.ctlModulo(t, t.Moduli(0), t.Log), "TC", "tpVARS")
             Dim grd = trova(Of DataGridView)(pannello, "dgVar")
-            Assert.Equal(z4ai.Registri.Cast(Of Registro).Select(Function(r) r.Nome), grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ID").Value)))
-            Dim riga As Integer = grd.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ID").Value) = "NCH1").Index
+            Assert.Equal(letture, righe(grd).Keys)
+            Assert.Equal("M1_NCH1", righe(grd)("NCH1").Cells("Nome").Value)
+            trova(Of CheckBox)(pannello, "chkShowAllVar").Checked = True
+            Assert.Equal(t.Moduli(0).Registri.Cast(Of Registro).Select(Function(r) r.Nome), righe(grd).Keys)
 
-            grd.CurrentCell = grd.Rows(riga).Cells("Enabled")
+            grd.CurrentCell = righe(grd)("INFILT1").Cells("Enabled")
             grd.BeginEdit(True)
             DirectCast(grd.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
             grd.EndEdit()
-            Assert.Equal("M1_NCH1", grd.Rows(riga).Cells("Nome").Value)
-            grd.CurrentCell = grd.Rows(riga).Cells("Descrizione")
+            Assert.Equal("M1_INFILT1", righe(grd)("INFILT1").Cells("Nome").Value)
+            grd.CurrentCell = righe(grd)("NCH1").Cells("Descrizione")
             grd.BeginEdit(True)
             grd.EditingControl.Text = "Livello vasca"
             grd.EndEdit()
             premi(pannello, "btnApplica")
         End Using
-        Dim v As Variabili.Variable = PannelloCPUTests.apriInMain(t).Moduli(0).Variables.Single(Function(x) x.ID = "NCH1")
-        Assert.True(v.Enabled)
-        Assert.Equal("M1_NCH1", v.Nome)
-        Assert.Equal("Livello vasca", v.Descrizione)
-        Using f As New Form With {.ClientSize = New Size(1200, 900)}, pannello = mostra(f, New Finestre.ctlModulo(modMain.PlcTWS, v.Modulo, t.Log), "TC", "tpVARS")
+        Dim m As Moduli.Modulo = PannelloCPUTests.apriInMain(t).Moduli(0)
+        Using f As New Form With {.ClientSize = New Size(1200, 900)}, pannello = mostra(f, New Finestre.ctlModulo(modMain.PlcTWS, m, t.Log), "TC", "tpVARS")
             trova(Of CheckBox)(pannello, "chkShowAllVar").Checked = False
-            Dim grd = trova(Of DataGridView)(pannello, "dgVar")
-            Assert.Equal({"M1_NCH1|Livello vasca"}, grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Nome").Value & "|" & r.Cells("Descrizione").Value))
+            Dim grd = righe(trova(Of DataGridView)(pannello, "dgVar"))
+            Assert.Equal(letture.Concat({"INFILT1"}).OrderBy(Function(x) x), grd.Keys.OrderBy(Function(x) x))
+            Assert.Equal("M1_INFILT1", grd("INFILT1").Cells("Nome").Value)
+            Assert.Equal("Livello vasca", grd("NCH1").Cells("Descrizione").Value)
         End Using
         modMain.FormMain.Dispose()
+        Assert.True(m.Variables.Single(Function(v) v.ID = "INFILT1").IsOK)
     End Sub
 
     ''' <summary>
     ''' FT > Allarmi, Nuovo allarme on the analog page, Scelta variabile: the Z4AI's entry lists its enabled
-    ''' variable only; picked, it names the alarm, which Applica keeps and the reopened project still holds
+    ''' variables; NCH1 picked names the alarm, which Applica keeps and the reopened project still holds
     ''' on the module's variable.
     ''' </summary>
     <Fact>
@@ -123,7 +112,7 @@ Public Class VariabiliModuloTests
                             Dim lb = trova(Of ListBox)(sv, "lbModuli"), grd = trova(Of DataGridView)(sv, "grd")
                             lb.SelectedIndex = lb.Items.Cast(Of Object).ToList().FindIndex(Function(x) x.ToString.EndsWith("Z4AI"))
                             elenco = grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Nome").Value)).ToArray()
-                            grd.CurrentCell = grd.Rows(0).Cells("Nome")
+                            grd.CurrentCell = grd.Rows(Array.IndexOf(elenco, "M1_NCH1")).Cells("Nome")
                             GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grd, {New KeyEventArgs(Keys.Down)})
                             premi(sv, "btnOK")
                         End Sub)
@@ -135,7 +124,8 @@ Public Class VariabiliModuloTests
             scelta?.Dispose()
             premi(ctl, "btnApplica")
         End Using
-        Assert.Equal({"M1_NCH1"}, elenco)
+        Assert.Equal(t.Moduli(0).Variables.Where(Function(v) v.IsOK).Select(Function(v) v.Nome), elenco)
+        Assert.Contains("M1_NCH1", elenco)
         Dim t2 As TWS = PannelloCPUTests.apriInMain(t)
         modMain.FormMain.Dispose()
         Dim al As AllarmeAnalogico = t2.Telecontrollo.AllarmiAnalogici.Single()
@@ -165,13 +155,15 @@ Public Class VariabiliModuloTests
             End Using
             premi(ctl, "btnApplica")
         End Using
-        Assert.Equal({"M1_NCH1", "M2_VRMS_INT"}, offerte.OrderBy(Function(x) x).ToArray())
+        Dim abilitate = t.Moduli.Cast(Of Moduli.Modulo).SelectMany(Function(m) m.Variables).Where(Function(v) v.IsOK).Select(Function(v) v.Nome)
+        Assert.Equal(abilitate.OrderBy(Function(x) x), offerte.OrderBy(Function(x) x))
+        Assert.Contains("M1_NCH1", offerte)
         Assert.Equal({"M2_VRMS_INT"}, t.Telecontrollo.GruppoVarLog(0).Variabili.Select(Function(v) v.NomeVar).ToArray())
     End Sub
 
     ''' <summary>
     ''' The PLC project's export (Znet2Xml on the Straton.xml the workbench exports) declares the enabled
-    ''' module variables with their type and maps them in shm.csv; the others stay out.
+    ''' module variables with their type and maps them in shm.csv; the disabled ones stay out.
     ''' </summary>
     <Fact>
     Public Sub EsportazionePLC_PortaLeVariabiliAbilitateDeiModuli()
@@ -187,7 +179,7 @@ Public Class VariabiliModuloTests
             ToDictionary(Function(v) v.GetAttribute("name"), Function(v) v.GetAttribute("type"))
         Assert.Equal("INT", vars("M1_NCH1"))
         Assert.Equal("INT", vars("M2_VRMS_INT"))
-        Assert.DoesNotContain(vars.Keys, Function(n) n.Contains("NCH2"))
+        Assert.DoesNotContain(vars.Keys, Function(n) n.Contains("INFILT1"))
         Dim shm As String() = File.ReadAllLines(Path.Combine(t.CartellaProgetto, "shm.csv"))
         Assert.Contains(shm, Function(l) l.StartsWith("""M1_NCH1"";"))
         Assert.Contains(shm, Function(l) l.StartsWith("""M2_VRMS_INT"";"))
@@ -201,7 +193,7 @@ Public Class VariabiliModuloTests
     Public Sub UsciteCPU_InviateColNomeDellaVariabileDellUscita()
         Dim t As TWS = PannelloCPUTests.nuovoProgetto(TWS.TargetType.Z_TWS4_2)
         Dim io As Moduli.TWS4_IO = DirectCast(t.ModuloRTU1, Moduli.TWS4_IO)
-        Dim v As Variabili.Variable = abilita(io, "DO_02")
+        Dim v As Variabili.Variable = io.Variables.Single(Function(x) x.ID = "DO_02")      ' enabled and named as the project took its module
         Dim porta As Integer
         Dim s As New Sockets.TcpListener(IPAddress.Loopback, 0)
         s.Start()

@@ -5,14 +5,15 @@ Imports ZNET.Moduli
 
 ''' <summary>
 ''' Modules of the older generation (014's RTU1, S203T and the S401 master): RTU1 and S203T built as the
-''' program builds them, from the module catalogue through Impostazioni.GetNewModulo; their register
+''' program builds them, from the module catalogue into a project (TWS.AggiungiModulo); their register
 ''' maps and the configuration they keep in the project file or edit through a DataSet.
 ''' </summary>
 Public Class ModuliPrecedentiTests
 
-    Private Shared Function nuovo(ByVal tipo As Integer) As Modulo
+    ''' <summary>A module of the catalogue added to a new project, as the program adds it.</summary>
+    Friend Shared Function nuovo(ByVal tipo As Integer) As Modulo
         If Config.Costante Is Nothing Then Config.Init(True)
-        Return Config.ImpostazioniModuli.GetNewModulo(tipo)
+        Return New TWS(New Landador.McLog.Log("ZnetCore.Tests", Path.Combine(Path.GetTempPath(), "znetcore_tests.log"), Nothing)).AggiungiModulo(tipo, 0, 0)
     End Function
 
     <Fact>

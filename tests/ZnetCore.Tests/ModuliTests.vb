@@ -5,20 +5,12 @@ Imports ZNET.Moduli
 
 ''' <summary>
 ''' Register maps, EEPROM flags and INI persistence of the modules, built as the program builds
-''' them: from the module catalogue through Impostazioni.GetNewModulo.
+''' them: from the module catalogue through Impostazioni.GetNewModulo, into a project.
 ''' </summary>
 Public Class ModuliTests
 
-    Private Shared ReadOnly Property mCatalogo As Impostazioni
-        Get
-            ' The program's start: Config.Init loads the constants and the module catalogue.
-            If Config.Costante Is Nothing Then Config.Init(True)
-            Return Config.ImpostazioniModuli
-        End Get
-    End Property
-
     Private Shared Function nuovoZ4AI() As Z4AI
-        Return DirectCast(mCatalogo.GetNewModulo(Config.TipoModulo.Z4AI), Z4AI)
+        Return DirectCast(ModuliPrecedentiTests.nuovo(Config.TipoModulo.Z4AI), Z4AI)
     End Function
 
     <Fact>
