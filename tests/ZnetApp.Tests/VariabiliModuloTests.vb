@@ -135,7 +135,7 @@ Public Class VariabiliModuloTests
 
     ''' <summary>
     ''' The data log's first group, Scelta variabili: the choice offers the enabled variables of both
-    ''' modules; the one moved into the group is what Applica writes to the group.
+    ''' modules; the one moved into the group is what the group's page shows and Applica writes to the group.
     ''' </summary>
     <Fact>
     Public Sub LogDati_SceltaVariabili_OffreQuelleDeiModuli()
@@ -153,6 +153,8 @@ Public Class VariabiliModuloTests
                 End Sub)
                 premi(gruppo, "btnSceltaVariabili")
             End Using
+            Dim grdGruppo = trova(Of DataGridView)(gruppo, "grd")
+            Assert.Equal({"M2_VRMS_INT"}, grdGruppo.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells("NomeVar").Value))
             premi(ctl, "btnApplica")
         End Using
         Dim abilitate = t.Moduli.Cast(Of Moduli.Modulo).SelectMany(Function(m) m.Variables).Where(Function(v) v.IsOK).Select(Function(v) v.Nome)

@@ -77,13 +77,15 @@ Namespace Finestre
 
         ''' <summary>
         ''' The data log's variable choice (frmSceltaVarLog) on the group as the grid holds it, which
-        ''' it edits in place; the grid then shows the group it leaves.
+        ''' it edits in place; the grid, bound again (Mono's grid drops rows refilled in a bound table),
+        ''' then shows the group it leaves.
         ''' </summary>
         Private Sub btnSceltaVariabili_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSceltaVariabili.Click
             fromFrm()
             Using frm As New frmSceltaVarLog(mTWS, True, True, mTWS.Telecontrollo.GruppoVarLog(mIndex))
                 frm.ShowDialog(Me)
             End Using
+            grd.DataSource = Nothing
             Init(mTWS, mIndex)
             OnTextChanged(EventArgs.Empty)
         End Sub
