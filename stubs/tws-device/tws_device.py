@@ -13,7 +13,7 @@ file system (ROOT), what ZNET's clients ask of it (014 Http.vb, Landador's Clien
 State (statuses, clock, address settings, banks) lives in the process; files live in ROOT.
 
     /usr/bin/python3 stubs/tws-device/tws_device.py ROOT [--http 80] [--ftp 21] [--utente user:123456 ...]
-        [--ftp-utente user:123456 ...] [--seme SEED.json] [--durata SECONDS]
+        [--ftp-utente user:123456 ...] [--seme SEED.json ...] [--io KIND] [--durata SECONDS]
 
 --http/--ftp 0 take a free port. Once it listens it prints "http 127.0.0.1:PORT" and "ftp 127.0.0.1:PORT".
 It stops by itself after --durata seconds (default: never), or when killed.
@@ -129,13 +129,15 @@ def main():
     a.add_argument('--ftp', type=int, default=21)
     a.add_argument('--utente', action='append', default=[])
     a.add_argument('--ftp-utente', action='append', default=[])
-    a.add_argument('--seme')
+    a.add_argument('--seme', action='append', default=[])
+    a.add_argument('--io', help="kind of the CPU's own I/O, as the catalogue names it (bus.py)")
     a.add_argument('--durata', type=float)
     o = a.parse_args()
     os.makedirs(o.radice, exist_ok=True)
-    if o.seme:
-        modbus_device.carica(o.seme)
+    for seme in o.seme:
+        modbus_device.carica(seme)
     d = Dispositivo(o.radice, coppie(o.utente or ['user:123456']), coppie(o.ftp_utente or ['user:123456']))
+    d.io = o.io
     Gestore.dispositivo = d
     http = ThreadingHTTPServer(('127.0.0.1', o.http), Gestore)
     http.daemon_threads = True
