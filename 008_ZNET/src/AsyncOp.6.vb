@@ -252,6 +252,10 @@ Partial Public Class AsyncOp
                 scriviUsciteModuloR_PASS_S(moduloEsterno, moduloInterno)
             Case Moduli.TWS4_IO.CostTipoVersione
                 scriviUsciteModuloTWS4_IO(moduloEsterno, moduloInterno)
+            Case Config.TipoModulo.Z_TWS4_RT
+                scriviUsciteModuloZ_TWS4_RT(moduloEsterno, moduloInterno)
+            Case Config.TipoModulo.Z_PASS2S_RT
+                scriviUsciteModuloZ_PASS2S_RT(moduloEsterno, moduloInterno)
             Case Moduli.ZDIN_1.CostTipoVersione
                 Dim m As Moduli.ZDIN_1 = moduloInterno
                 Dim I As Integer
