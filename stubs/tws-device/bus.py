@@ -8,14 +8,14 @@ of modbus_device (one per module address; address 0 is the CPU's own I/O) by the
   nnnn counts from 1 as Modbus does (register 1 is the bank's word 0); holding and input registers
   share the bank's words, coils and inputs its bits; values are read as 0..65535;
 - M0_<ID>, the name ZNET gives the variable <ID> of the CPU's I/O (Modulo.AddVariableNames): the register
-  of that name in the catalogue entry (008 Dati/Moduli.xml) of the CPU's I/O (--io).
+  of that name in the catalogue entry (008 Dati/Moduli.xml) of the CPU's I/O.
 A register written goes through modbus_device.scritto, so a configuration written at + 64 takes effect
 when the reset reaches the module's status register. An address with no module answers
 "Operation timeout", as the device does when nothing answers on the bus. Each variable's reply is a line
 "var<i>#<TAB><code><TAB><text>": code 0 and the value, or 1 and the error (014 Http.ReadVariable).
 readIOstatus (blank-separated) and readDigIO (one field a line) give the CPU's own I/O, bank 0, in the
-layout of its kind (--io: the catalogue's name, e.g. S6001, miniRTU, Tws11, TWS4_IO, Z_TWS4_RT), as
-AsyncOp.5/AsyncOp.6 parse them.
+layout of the I/O of its model (--modello S6001, Z-MINIRTU, Z-TWS11, Z-TWS4-2, Z-PASS2S-2, R-PASS-S, Z-TWS4-RT,
+Z-PASS2S-RT: the module TWS.AggiungiModuloRTU1 gives each), as AsyncOp.5/AsyncOp.6 parse them.
 """
 import os
 import re
@@ -28,6 +28,8 @@ from tws_device import comando
 CATALOGO = os.path.join(os.path.dirname(os.path.abspath(__file__)), '..', '..', '008_ZNET', 'src', 'Dati', 'Moduli.xml')
 NOME = re.compile(r'^(?:Z(\d+)(HREG4|IREG3|INP1|OUTP|REG)(\d+)|z:(\d+)\?(HREG|IREG|INP|OUTP)\?\d(\d+)\?\w+)$')
 
+IO = {'S6001': 'S6001', 'Z-MINIRTU': 'miniRTU', 'Z-TWS11': 'Tws11', 'Z-PASS2S-2': 'Z_PASS2S_IO', 'Z-TWS4-2': 'TWS4_IO',
+      'R-PASS-S': 'R_PASS_S', 'Z-TWS4-RT': 'Z_TWS4_RT', 'Z-PASS2S-RT': 'Z_PASS2S_RT'}
 # Field by field: s<n> register n signed, u<n> unsigned, f<n> the float of n (high word) and n+1,
 # U<n> the 32-bit unsigned of n and n+1, - a field the parser skips.
 S6001 = ['s%d' % r for r in range(10, 34)] + ['s%d' % r for r in range(9)] + ['u9']
@@ -38,12 +40,17 @@ DIG_IO = {'TWS4_IO': '- s2 - s3 s4 s5'.split(), 'Z_PASS2S_IO': 's0 s4 s1 s5 s6 s
           'R_PASS_S': 's0 s4 s1 s5 s2 s6 s3 s7 s8 s9 s10 s11'.split(), 'Z_TWS4_RT': RT, 'Z_PASS2S_RT': RT}
 
 
+def io_cpu(d):
+    """The catalogue's name of the module that is the CPU's own I/O."""
+    return IO.get(d.modello.upper().replace('_', '-'))
+
+
 def registri_io(d):
     """The CPU's I/O variables by ID: their word in bank 0, from the catalogue entry of the CPU's kind."""
     if not hasattr(d, 'registri_io'):
         d.registri_io = {}
         for m in ET.parse(CATALOGO).getroot().iter('ImpostazioniModulo'):
-            if m.findtext('NomeTipo') == d.io:
+            if m.findtext('NomeTipo') == io_cpu(d):
                 d.registri_io = {r.findtext('Nome'): int(r.findtext('TipoIndirizzo')[1:]) - 1 for r in m.iter('Registro')}
     return d.registri_io
 
@@ -116,7 +123,7 @@ def banco(d, ind):
 
 def io(d, layout):
     reg = banco(d, 0)['reg']
-    return [campo(reg, v) for v in layout.get(d.io, [])]
+    return [campo(reg, v) for v in layout.get(io_cpu(d), [])]
 
 
 @comando('readIOstatus')
