@@ -442,11 +442,12 @@ Partial Public Class AsyncOp
         Dim m As Moduli.Z_TWS4_RT = moduloInterno
         Dim i, j As Integer
 
-        For j = 0 To 11
+        For j = 0 To 5
+            ' Flag j is output j (the Test page's DO j), variable and register 6 + j.
             If m.ToWrite(j) Then
                 m.ToWrite(j) = False
-                names.Add(m.Variables(0 + j).Nome)
-                vals.Add(m.Registri(0 + j).Valore.ToString)
+                names.Add(m.Variables(6 + j).Nome)
+                vals.Add(m.Registri(6 + j).Valore.ToString)
             End If
         Next
         mHttp.WriteVariable(names.ToArray, vals.ToArray)
@@ -458,11 +459,12 @@ Partial Public Class AsyncOp
         Dim m As Moduli.Z_PASS2S_RT = moduloInterno
         Dim i, j As Integer
 
-        For j = 0 To 11
+        For j = 0 To 5
+            ' Flag j is output j (the Test page's DO j), variable and register 6 + j.
             If m.ToWrite(j) Then
                 m.ToWrite(j) = False
-                names.Add(m.Variables(0 + j).Nome)
-                vals.Add(m.Registri(0 + j).Valore.ToString)
+                names.Add(m.Variables(6 + j).Nome)
+                vals.Add(m.Registri(6 + j).Valore.ToString)
             End If
         Next
         mHttp.WriteVariable(names.ToArray, vals.ToArray)

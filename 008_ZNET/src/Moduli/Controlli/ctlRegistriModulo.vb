@@ -222,6 +222,8 @@ Namespace Moduli.Controlli
                     ' Edited values go to the module instead of the next read.
                     For Each kv As KeyValuePair(Of Integer, Integer) In mScrittura
                         mModulo.Registri(kv.Key).Valore = CShort(Math.Max(Short.MinValue, Math.Min(Short.MaxValue, kv.Value)))
+                        ' A Z-MINIRTU's writer sends the registers whose flag is set, a 32-bit pair (10-25) by its first flag.
+                        If TypeOf mModulo Is miniRTU AndAlso kv.Key < 38 Then CType(mModulo, miniRTU).ToWrite(If(kv.Key >= 10 AndAlso kv.Key < 26, kv.Key And Not 1, kv.Key)) = True
                     Next
                     mScrittura.Clear()
                     OpAsincrona.BeginScriviUsciteModulo2(mModulo, mModulo)
