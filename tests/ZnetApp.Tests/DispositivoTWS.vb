@@ -28,7 +28,7 @@ Friend Class DispositivoTWS
         Next
     End Sub
 
-    Private Shared Function percorsoStub() As String
+    Friend Shared Function percorsoStub() As String
         Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
         Do While d IsNot Nothing
             Dim p As String = Path.Combine(d.FullName, "stubs", "tws-device", "tws_device.py")

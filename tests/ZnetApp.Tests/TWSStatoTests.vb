@@ -8,7 +8,7 @@ Imports ZNET
 Public Class TWSStatoTests
 
     ''' <summary>A new project of the target pointed at the stand-in (127.0.0.1, its HTTP port, user/123456).</summary>
-    Private Shared Function progetto(ByVal target As TWS.TargetType, ByVal d As DispositivoTWS) As TWS
+    Friend Shared Function progetto(ByVal target As TWS.TargetType, ByVal d As DispositivoTWS) As TWS
         Dim t As TWS = PannelloCPUTests.nuovoProgetto(target)
         t.ConnIndirizzoTCP = "127.0.0.1"
         t.ConnHttpPort = d.PortaHttp
@@ -30,7 +30,7 @@ Public Class TWSStatoTests
     End Function
 
     ''' <summary>Lets the form's requests run until the condition holds.</summary>
-    Private Shared Sub attendi(ByVal condizione As Func(Of Boolean))
+    Friend Shared Sub attendi(ByVal condizione As Func(Of Boolean))
         Dim sw As Stopwatch = Stopwatch.StartNew()
         Do Until condizione() OrElse sw.ElapsedMilliseconds > 20000
             Application.DoEvents()
