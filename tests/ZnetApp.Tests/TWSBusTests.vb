@@ -105,4 +105,32 @@ Public Class TWSBusTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The Z-MINIRTU's Test page (its register table): with the test running, DO_02 set to 1 in the table is written
+    ''' to the device.
+    ''' </summary>
+    <Fact>
+    Public Sub MiniRTU_PaginaTest_UscitaDellaTabellaScrittaSulDispositivo()
+        suDispositivo(TWS.TargetType.Z_MINIRTU, "Z-MINIRTU",
+            Sub(t, op)
+                modMain.Init()      ' the page runs its test on the program's AsyncOp, on the main form
+                Dim hm As IntPtr = modMain.FormMain.Handle
+                Config.OperazioniAsincrone.TWS = t
+                Dim h As New Http(t.ConnIndirizzoTCP, t.ConnHttpPort, t.ConnUser, t.ConnPassword)
+                Using f As New Form, pagina As New Moduli.Controlli.ctlMiniRTU_Test(t, t.ModuloRTU1, t.Log)
+                    f.Controls.Add(pagina)
+                    f.Show()
+                    Dim grd As DataGridView = DirectCast(pagina.Controls.Find("grd", True)(0), DataGridView)
+                    Dim prova As CheckBox = DirectCast(pagina.Controls.Find("chkAggiorna", True)(0), CheckBox)
+                    prova.Checked = True
+                    TWSStatoTests.attendi(Function() CStr(grd.Rows(0).Cells("Valore").Value) = "812")
+                    grd.Rows(35).Cells("Valore").Value = 1
+                    TWSStatoTests.attendi(Function() h.ReadVariable({"Z0REG36"})(0).Valore = "1")
+                    prova.Checked = False
+                    TWSStatoTests.attendi(Function() Not Config.OperazioniAsincrone.IsRunning)
+                End Using
+                modMain.FormMain.Dispose()
+            End Sub)
+    End Sub
+
 End Class
