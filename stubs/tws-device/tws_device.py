@@ -33,6 +33,10 @@ import modbus_device  # noqa: E402  banks of the modules on the bus
 import tws_ftp  # noqa: E402  the device's FTP replies
 
 COMANDI = {}
+# the device's folders, as ZNET reaches them by FTP: /log (the root of Download avanzato) with /log/conf (the
+# configuration sent, CONFIG.zip of Upload zip to target and File > Apri ZTWS), /data (the root of RT and
+# cyber-security units), /home/config, /workspace/ZnetProject (the Z-TWS5's project), /config, /WEB (web pages)
+CARTELLE = ('log/conf', 'data', 'home/config', 'workspace/ZnetProject', 'config', 'WEB')
 sys.modules.setdefault('tws_device', sys.modules[__name__])  # the command modules import this one
 
 
@@ -132,7 +136,8 @@ def main():
     a.add_argument('--seme')
     a.add_argument('--durata', type=float)
     o = a.parse_args()
-    os.makedirs(o.radice, exist_ok=True)
+    for cartella in CARTELLE:
+        os.makedirs(os.path.join(o.radice, cartella), exist_ok=True)
     if o.seme:
         modbus_device.carica(o.seme)
     d = Dispositivo(o.radice, coppie(o.utente or ['user:123456']), coppie(o.ftp_utente or ['user:123456']))

@@ -65,6 +65,7 @@ Public Class PannelloCPUTests
         modMain.Init()
         GetType(Finestre.frmMain).GetMethod("caricaIconeTV", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(modMain.FormMain, Nothing)
         GetType(Finestre.frmMain).GetMethod("apriProgetto", BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {GetType(String)}, Nothing).Invoke(modMain.FormMain, {t.FileProgetto})
+        GetType(Finestre.frmMain).GetField("mFileProgetto", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(modMain.FormMain, t.FileProgetto)
         Return modMain.PlcTWS
     End Function
 
