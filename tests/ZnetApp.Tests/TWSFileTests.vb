@@ -102,17 +102,22 @@ Public Class TWSFileTests
 
     ''' <summary>
     ''' File > Apri ZTWS, given the device's address, FTP port, user and password, takes /log/conf/CONFIG.zip and
-    ''' opens the project it holds, in a folder of its name in the projects folder chosen.
+    ''' opens the project it holds, in a folder of its name in the projects folder chosen; where the device holds
+    ''' none (its "550 ..."), the log says that the configuration is not there and nothing opens.
     ''' </summary>
-    <Fact>
-    Public Sub ApriZTWS_ConfigZipApertoComeProgetto()
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub ApriZTWS_ConfigZipApertoComeProgetto(ByVal sulDispositivo As Boolean)
         Dim progetti As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "progetti_" & System.Guid.NewGuid.ToString("N"))).FullName
         Using d As New DispositivoTWS("--http 0 --ftp 0")
             Dim t As TWS = PannelloCPUTests.nuovoProgetto(TWS.TargetType.Z_TWS4)
             t.Salva(t.FileProgetto)
-            Dim zip As New C1.C1Zip.C1ZipFile(Path.Combine(d.Radice, "log", "conf", "CONFIG.zip"), True)
-            zip.Entries.AddFolder(t.CartellaProgetto, "*.*", True)
-            zip.Close()
+            If sulDispositivo Then
+                Dim zip As New C1.C1Zip.C1ZipFile(Path.Combine(d.Radice, "log", "conf", "CONFIG.zip"), True)
+                zip.Entries.AddFolder(t.CartellaProgetto, "*.*", True)
+                zip.Close()
+            End If
             modMain.Init()
             GetType(Finestre.frmMain).GetMethod("caricaIconeTV", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(modMain.FormMain, Nothing)
             quando(Of Finestre.frmApriDaTarget)(
@@ -130,6 +135,11 @@ Public Class TWSFileTests
         End Using
         Dim aperto As TWS = modMain.PlcTWS
         modMain.PlcTWS = Nothing
+        If Not sulDispositivo Then
+            Assert.Null(aperto)
+            Assert.EndsWith(vbTab & "Configurazione non presente", File.ReadAllLines(Config.FileLog).Last())
+            Return
+        End If
         Assert.Equal(TWS.TargetType.Z_TWS4, aperto.Target)
         Assert.Equal(Path.Combine(progetti, "Cpu", "Cpu.znet"), aperto.FileProgetto)
     End Sub

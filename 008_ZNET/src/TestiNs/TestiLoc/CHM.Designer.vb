@@ -217,7 +217,7 @@ Namespace TestiNs.TestiLoc
         End Property
 
         Public Shared Function ConfigurazioneNonPresenteFormat(ByVal arg0 As Object) As String
-            Return String.Format(resourceCulture, ConfigurazioneNonPresente, arg0)
+            Return String.Format(resourceCulture, "{0}: {1}", ConfigurazioneNonPresente, arg0)
         End Function
 
         Public Shared ReadOnly Property ConfInviata() As String
