@@ -33,6 +33,10 @@ import modbus_device  # noqa: E402  banks of the modules on the bus
 import tws_ftp  # noqa: E402  the device's FTP replies
 
 COMANDI = {}
+# the device's folders, as ZNET reaches them by FTP: /log (the root of Download avanzato) with /log/conf (the
+# configuration sent, CONFIG.zip of Upload zip to target and File > Apri ZTWS), /data (the root of RT and
+# cyber-security units), /home/config, /workspace/ZnetProject (the Z-TWS5's project), /config, /WEB (web pages)
+CARTELLE = ('log/conf', 'data', 'home/config', 'workspace/ZnetProject', 'config', 'WEB')
 sys.modules.setdefault('tws_device', sys.modules[__name__])  # the command modules import this one
 
 
@@ -81,7 +85,7 @@ class Gestore(BaseHTTPRequestHandler):
         a = self.headers.get('Authorization', '')
         if a.startswith('Basic '):
             utente, _, password = base64.b64decode(a[6:]).decode('latin-1').partition(':')
-            if self.dispositivo.utenti_http.get(utente) == password:
+            if (utente, password) in self.dispositivo.utenti_http:
                 return True
         self.rispondi(401, 'Unauthorized', b'Unauthorized')
         return False
@@ -120,7 +124,7 @@ class Gestore(BaseHTTPRequestHandler):
 
 
 def coppie(valori):
-    return dict(v.split(':', 1) for v in valori)
+    return (tuple(v.split(':', 1)) for v in valori)
 
 
 def main():
@@ -134,10 +138,11 @@ def main():
     a.add_argument('--modello', default='Z-TWS4')
     a.add_argument('--durata', type=float)
     o = a.parse_args()
-    os.makedirs(o.radice, exist_ok=True)
+    for cartella in CARTELLE:
+        os.makedirs(os.path.join(o.radice, cartella), exist_ok=True)
     for seme in o.seme:
         modbus_device.carica(seme)
-    d = Dispositivo(o.radice, coppie(o.utente or ['user:123456']), coppie(o.ftp_utente or ['user:123456']))
+    d = Dispositivo(o.radice, set(coppie(o.utente or ['user:123456'])), dict(coppie(o.ftp_utente or ['user:123456'])))
     d.modello = o.modello
     Gestore.dispositivo = d
     http = ThreadingHTTPServer(('127.0.0.1', o.http), Gestore)
