@@ -54,6 +54,7 @@ class Dispositivo:
         self.banchi = modbus_device.banchi
         self.lock = threading.RLock()
         self.al_riavvio = []  # f(dispositivo) called when the device restarts
+        file.avvia(self)  # the device's folders; what a restart makes of a configuration sent
 
 
 import stato  # noqa: E402,F401  TWS/PLC status, clock, address settings
