@@ -11,7 +11,7 @@ Imports ZNET.Variabili
 Public Class CompilaProgettoTests
 
     ''' <summary>The folder of the K5B.exe stand-in, named as the workbench's install folder.</summary>
-    Private Shared Function cartellaStraton() As String
+    Friend Shared Function cartellaStraton() As String
         Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
         Do While d IsNot Nothing
             Dim p As String = Path.Combine(d.FullName, "stubs", "Straton", "bin", "Debug", "STRATON 12.0")
@@ -42,7 +42,7 @@ Public Class CompilaProgettoTests
     End Sub
 
     ''' <summary>A path of the settings file (PathStraton, PathCodesys), which the main form reads as it starts.</summary>
-    Private Shared Sub imposta(ByVal chiave As String, ByVal percorso As String)
+    Friend Shared Sub imposta(ByVal chiave As String, ByVal percorso As String)
         Dim ini As New Landador.Configurazione.INI(Config.FileImpostazioni)
         ini.LoadFile()
         ini.Sezione = Config.sezImpostazioni
@@ -51,7 +51,7 @@ Public Class CompilaProgettoTests
     End Sub
 
     ''' <summary>The project opened in the main form, as from its command line, whose compile menu the settings enable.</summary>
-    Private Shared Function apri(ByVal t As TWS) As TWS
+    Friend Shared Function apri(ByVal t As TWS) As TWS
         t = PannelloCPUTests.apriInMain(t)
         GetType(Finestre.frmMain).GetField("mFileProgetto", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(modMain.FormMain, t.FileProgetto)
         Return t

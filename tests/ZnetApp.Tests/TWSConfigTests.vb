@@ -1,0 +1,120 @@
+Imports System.IO
+Imports Xunit
+Imports ZNET
+
+''' <summary>
+''' Online > Config to TWS and the CPU page's Leggi config, from the main form on the CPU stand-in
+''' (stubs/tws-device) that each test starts: the files reach the device, a restart makes them its
+''' configuration, and a wrong password brings up the user/password dialog.
+''' </summary>
+Public Class TWSConfigTests
+
+    ''' <summary>
+    ''' Runs prova on a new project of the target, pointed at the stand-in (127.0.0.1, its ports, its
+    ''' user with the password given) and opened in the main form, with the Straton path that enables
+    ''' the menu set to the K5B.exe stand-in.
+    ''' </summary>
+    Private Shared Sub suProgetto(ByVal target As TWS.TargetType, ByVal d As DispositivoTWS, ByVal password As String, ByVal prova As Action(Of TWS))
+        Dim t As TWS = PannelloCPUTests.nuovoProgetto(target)
+        t.ParametriStraton.IpAddress = "192.168.90.100"
+        t.ConnIndirizzoTCP = "127.0.0.1"
+        t.ConnFtpPort = d.PortaFtp
+        t.ConnHttpPort = d.PortaHttp
+        t.ParametriStraton.WebServerPort = d.PortaHttp
+        t.ConnUser = "user"
+        t.ConnPassword = password
+        CompilaProgettoTests.imposta("PathStraton", CompilaProgettoTests.cartellaStraton())
+        Try
+            t = CompilaProgettoTests.apri(t)
+            ' the progress windows report to the main form's thread, as once it is shown
+            Dim h As IntPtr = modMain.FormMain.Handle
+            prova(t)
+        Finally
+            CompilaProgettoTests.imposta("PathStraton", String.Empty)
+            modMain.PlcTWS = Nothing
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs azione while a timer answers the dialogs it opens: Yes to a message box and to the
+    ''' device's project properties, the user and password given to the user/password dialog.
+    ''' Returns the names of the dialogs answered, in order.
+    ''' </summary>
+    Private Shared Function rispondendo(ByVal azione As Action, Optional ByVal utente As String = Nothing, Optional ByVal password As String = Nothing) As List(Of String)
+        Dim aperte As New List(Of String)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If Not f.Visible OrElse f.Tag Is timer Then Continue For
+                    Dim up = TryCast(f, Finestre.frmUtentePassword)
+                    If up IsNot Nothing Then
+                        up.Controls.Find("txtNomeUtente", True)(0).Text = utente
+                        up.Controls.Find("txtPassword", True)(0).Text = password
+                    End If
+                    If up IsNot Nothing OrElse TypeOf f Is Finestre.frmProprietaProgetti Then
+                        f.Tag = timer
+                        aperte.Add(f.GetType().Name)
+                        Dim ok As Button = DirectCast(f.Controls.Find("btnOK", True)(0), Button)
+                        f.BeginInvoke(Sub() ok.PerformClick())
+                    ElseIf f.GetType().Name = "MessageBoxForm" Then
+                        f.Tag = timer
+                        aperte.Add(f.GetType().Name)
+                        f.BeginInvoke(Sub() f.DialogResult = DialogResult.Yes)
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        Try
+            azione()
+        Finally
+            timer.Dispose()
+        End Try
+        Return aperte
+    End Function
+
+    ''' <summary>
+    ''' Z-TWS4: Config to TWS sends the project's files to /log/conf/ and restarts the device, which
+    ''' takes them as its configuration; Leggi config on the CPU page then shows the address sent,
+    ''' and a second send shows the device's project properties for confirmation.
+    ''' </summary>
+    <Fact>
+    Public Sub ConfigToTWS_Riavvio_LeggiConfigMostraQuelloInviato()
+        ' the users of a new Z-TWS4 project: HTTP user/user, FTP user/123456
+        Using d As New DispositivoTWS("--http 0 --ftp 0 --utente user:user --ftp-utente user:123456")
+            suProgetto(TWS.TargetType.Z_TWS4, d, "123456",
+                Sub(t)
+                    Assert.Equal({"MessageBoxForm"}, rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick()))
+                    Dim conf As String = Path.Combine(d.Radice, "log", "conf")
+                    Assert.True(File.Exists(Path.Combine(conf, "CONFIG.znet")))
+                    Assert.False(File.Exists(Path.Combine(conf, "reconf_pending")))
+                    Assert.Equal(File.ReadAllText(Path.Combine(t.CartellaProgetto, "setup.txt")), File.ReadAllText(Path.Combine(d.Radice, "home", "config", "setup.txt")))
+                    Using frm As New Form With {.Width = 1200, .Height = 900}
+                        Dim ctl As Finestre.ctlTWS4 = PannelloCPUTests.apri(t, frm)
+                        ctl.txtAddress.Text = "10.1.2.3"
+                        rispondendo(Sub() DirectCast(ctl.Controls.Find("btnLeggiConfig", True)(0), Button).PerformClick())
+                        Assert.Equal("192.168.90.100", ctl.txtAddress.Text)
+                    End Using
+                    Assert.Equal({"frmProprietaProgetti"}, rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick()))
+                End Sub)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Z-MINIRTU: with a wrong password the device refuses the reading of its configuration and the
+    ''' user/password dialog comes up; with the right one typed there, the files are sent over HTTP.
+    ''' </summary>
+    <Fact>
+    Public Sub ConfigToTWS_PasswordErrata_ChiedeUtenteEPassword()
+        Using d As New DispositivoTWS("--http 0 --ftp 0 --utente admin:admin")
+            suProgetto(TWS.TargetType.Z_MINIRTU, d, "sbagliata",
+                Sub(t)
+                    Dim aperte = rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick(), "admin", "admin")
+                    Assert.Equal({"frmUtentePassword", "MessageBoxForm"}, aperte)
+                    Assert.Equal(File.ReadAllBytes(Path.Combine(t.CartellaProgetto, "setup.txt")), File.ReadAllBytes(Path.Combine(d.Radice, "setup.txt")))
+                    Assert.True(File.Exists(Path.Combine(d.Radice, "CONFIG.znet")))
+                End Sub)
+        End Using
+    End Sub
+
+End Class
