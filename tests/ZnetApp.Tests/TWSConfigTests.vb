@@ -21,16 +21,20 @@ Public Class TWSConfigTests
         t.ConnFtpPort = d.PortaFtp
         t.ConnHttpPort = d.PortaHttp
         t.ParametriStraton.WebServerPort = d.PortaHttp
-        t.ConnUser = "user"
         t.ConnPassword = password
         CompilaProgettoTests.imposta("PathStraton", CompilaProgettoTests.cartellaStraton())
         Try
             t = CompilaProgettoTests.apri(t)
-            ' the progress windows report to the main form's thread, as once it is shown
-            Dim h As IntPtr = modMain.FormMain.Handle
-            prova(t)
+            ' shown, as the program is: its Load opens the file its command line names, here the test
+            ' runner's, so the project is opened again
+            modMain.FormMain.Show()
+            Dim apriProgetto = GetType(Finestre.frmMain).GetMethod("apriProgetto", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {GetType(String)}, Nothing)
+            apriProgetto.Invoke(modMain.FormMain, {t.FileProgetto})
+            GetType(Finestre.frmMain).GetField("mFileProgetto", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(modMain.FormMain, t.FileProgetto)
+            prova(modMain.PlcTWS)
         Finally
             CompilaProgettoTests.imposta("PathStraton", String.Empty)
+            modMain.FormMain.Close()
             modMain.PlcTWS = Nothing
         End Try
     End Sub
@@ -114,6 +118,32 @@ Public Class TWSConfigTests
                     Assert.Equal(File.ReadAllBytes(Path.Combine(t.CartellaProgetto, "setup.txt")), File.ReadAllBytes(Path.Combine(d.Radice, "setup.txt")))
                     Assert.True(File.Exists(Path.Combine(d.Radice, "CONFIG.znet")))
                 End Sub)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Z-TWS5: the first Config to TWS finds no ZNET project on the device and puts the one beside
+    ''' ZNET.exe in /workspace/ZnetProject, which system.xml then names, with the configuration files
+    ''' and the dial-up options; a second send shows the device's project properties.
+    ''' </summary>
+    <Fact>
+    Public Sub ConfigToTWS_TWS5_ProgettoEFileSulDispositivo()
+        Using d As DispositivoTWS = TWSStatoTests.avvia("--http 80 --ftp 0 --modello Z-TWS5 --utente admin:admin --ftp-utente admin:admin")
+            CompilaProgettoTests.imposta("PathCodesys", "/bin/true")
+            Try
+                suProgetto(TWS.TargetType.Z_TWS5, d, "admin",
+                    Sub(t)
+                        Assert.Empty(rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick()))
+                        Dim progetto As String = Path.Combine(d.Radice, "workspace", "ZnetProject")
+                        Assert.True(File.Exists(Path.Combine(progetto, "ZnetProject.jpr")))
+                        Assert.True(File.Exists(Path.Combine(progetto, "config", "zGateway.cfg")))
+                        Assert.True(File.Exists(Path.Combine(d.Radice, "config", "dialupoptions.xml")))
+                        Assert.Contains("workspace\ZnetProject", File.ReadAllText(Path.Combine(d.Radice, "config", "system.xml")))
+                        Assert.Equal({"frmProprietaProgetti"}, rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick()))
+                    End Sub)
+            Finally
+                CompilaProgettoTests.imposta("PathCodesys", String.Empty)
+            End Try
         End Using
     End Sub
 

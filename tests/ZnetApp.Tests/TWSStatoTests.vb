@@ -18,7 +18,7 @@ Public Class TWSStatoTests
     End Function
 
     ''' <summary>The stand-in on the given options, tried again while another test holds a fixed port.</summary>
-    Private Shared Function avvia(ByVal opzioni As String) As DispositivoTWS
+    Friend Shared Function avvia(ByVal opzioni As String) As DispositivoTWS
         For i As Integer = 1 To 10
             Try
                 Return New DispositivoTWS(opzioni & " --utente user:123456")
