@@ -106,7 +106,8 @@ Public Class TWSConfigTests
 
     ''' <summary>
     ''' Z-MINIRTU: with a wrong password the device refuses the reading of its configuration and the
-    ''' user/password dialog comes up; with the right one typed there, the files are sent over HTTP.
+    ''' user/password dialog comes up; with the right one typed there, the files are sent over HTTP,
+    ''' the shared memory's from the compile that comes first.
     ''' </summary>
     <Fact>
     Public Sub ConfigToTWS_PasswordErrata_ChiedeUtenteEPassword()
@@ -117,6 +118,7 @@ Public Class TWSConfigTests
                     Assert.Equal({"frmUtentePassword", "MessageBoxForm"}, aperte)
                     Assert.Equal(File.ReadAllBytes(Path.Combine(t.CartellaProgetto, "setup.txt")), File.ReadAllBytes(Path.Combine(d.Radice, "setup.txt")))
                     Assert.True(File.Exists(Path.Combine(d.Radice, "CONFIG.znet")))
+                    Assert.True(File.Exists(Path.Combine(d.Radice, "shm.csv")))
                 End Sub)
         End Using
     End Sub
