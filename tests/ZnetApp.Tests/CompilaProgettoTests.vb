@@ -53,8 +53,12 @@ Public Class CompilaProgettoTests
     ''' <summary>The project opened in the main form, as from its command line, whose compile menu the settings enable.</summary>
     Friend Shared Function apri(ByVal t As TWS) As TWS
         t = PannelloCPUTests.apriInMain(t)
+        ' shown, as the program is (a Z-TWS5's compile shows it): its Load opens the file its command line
+        ' names, here the test runner's, so the project is opened again
+        modMain.FormMain.Show()
+        GetType(Finestre.frmMain).GetMethod("apriProgetto", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {GetType(String)}, Nothing).Invoke(modMain.FormMain, {t.FileProgetto})
         GetType(Finestre.frmMain).GetField("mFileProgetto", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(modMain.FormMain, t.FileProgetto)
-        Return t
+        Return modMain.PlcTWS
     End Function
 
     Private Shared Function livello() As Variable

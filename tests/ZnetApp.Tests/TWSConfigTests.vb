@@ -24,14 +24,7 @@ Public Class TWSConfigTests
         t.ConnPassword = password
         CompilaProgettoTests.imposta("PathStraton", CompilaProgettoTests.cartellaStraton())
         Try
-            t = CompilaProgettoTests.apri(t)
-            ' shown, as the program is: its Load opens the file its command line names, here the test
-            ' runner's, so the project is opened again
-            modMain.FormMain.Show()
-            Dim apriProgetto = GetType(Finestre.frmMain).GetMethod("apriProgetto", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {GetType(String)}, Nothing)
-            apriProgetto.Invoke(modMain.FormMain, {t.FileProgetto})
-            GetType(Finestre.frmMain).GetField("mFileProgetto", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(modMain.FormMain, t.FileProgetto)
-            prova(modMain.PlcTWS)
+            prova(CompilaProgettoTests.apri(t))
         Finally
             CompilaProgettoTests.imposta("PathStraton", String.Empty)
             modMain.FormMain.Close()
