@@ -54,7 +54,8 @@ Public Class CompilaProgettoTests
     Friend Shared Function apri(ByVal t As TWS) As TWS
         t = PannelloCPUTests.apriInMain(t)
         ' shown, as the program is (a Z-TWS5's compile shows it): its Load opens the file its command line
-        ' names, here the test runner's, so the project is opened again
+        ' names, here the test runner's, so the project is opened again; its Shown checks for no update
+        Config.CheckUpdate = False
         modMain.FormMain.Show()
         GetType(Finestre.frmMain).GetMethod("apriProgetto", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {GetType(String)}, Nothing).Invoke(modMain.FormMain, {t.FileProgetto})
         GetType(Finestre.frmMain).GetField("mFileProgetto", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(modMain.FormMain, t.FileProgetto)
