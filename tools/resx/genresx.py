@@ -125,6 +125,9 @@ OVERRIDES = {
         # the name starts empty, which the name check refuses: the buttons it enables start disabled
         'btnProjectIO.Enabled': ('bool', 'False'), 'btnProjectCPU.Enabled': ('bool', 'False')},
     ('008_ZNET', 'ZNET.Finestre.frmSalvaConNome.resources'): {'btnOK.Enabled': ('bool', 'False')},
+    # the project's properties beside the device's: Label1, left on a row of its own, captions the name
+    ('008_ZNET', 'ZNET.Finestre.frmProprietaProgetti.resources'): {'Label1.Location': ('point', '8, 124'),
+                                                                     'Label1.Text': 'Nome'},
     # the name starts empty for a standard module, which the name check refuses: OK waits for a valid name
     ('010_ZNET', 'ZNET.Finestre.frmNomeTipoModulo.resources'): {'btnOK.Enabled': ('bool', 'False')},
     # the variable's fields fill the panel docked on top: it keeps their whole height
