@@ -1,9 +1,9 @@
 """Configuration files of the CPU stand-in (tws_device.py): what a restart makes of a configuration sent.
 
 Written from what ZNET's Config to TWS, Leggi config and Apri ZTWS ask of the device (008 AsyncOp.7/8/9.vb):
-- the device's folders under ROOT: /log/conf/ (where a configuration is sent over FTP, with reconf_pending last),
-  /home/config (the configuration in use, which Leggi config reads), /data, /workspace (a Z-TWS5's project goes to
-  /workspace/ZnetProject/) and /config with the Z-TWS5's system.xml, made when the device starts;
+- the Z-TWS5's /config/system.xml, made when the device starts (the frame makes the device's folders: /log/conf/,
+  where a configuration is sent over FTP with reconf_pending last, /home/config, the configuration in use, which
+  Leggi config reads, /workspace, where a Z-TWS5's first send puts /workspace/ZnetProject/);
 - a restart (TWScontrol RESTART/RESET, stato.py) takes a configuration sent with reconf_pending into /home/config and
   drops reconf_pending; what was sent stays in /log/conf/;
 - readConf?stat=START|STOP: a cyber-secured CPU lets its configuration be read in /data/znet_conf from START to STOP.
@@ -14,7 +14,6 @@ import shutil
 
 from tws_device import comando
 
-CARTELLE = ('log/conf', 'home/config', 'data', 'workspace', 'config')
 # a Z-TWS5's system settings, with no project of ZNET's yet: the nodes ZNET reads and writes (AsyncOp.isSystemXmlOK,
 # updateSystemXml, updateSystemXml2)
 SYSTEM_XML = '''<?xml version="1.0" encoding="utf-8"?>
@@ -37,9 +36,7 @@ def percorso(d, *parti):
 
 
 def avvia(d):
-    """The device's folders and settings, and what it does of a configuration at its restarts."""
-    for c in CARTELLE:
-        os.makedirs(percorso(d, c), exist_ok=True)
+    """The device's settings, and what it does of a configuration at its restarts."""
     if not os.path.exists(percorso(d, 'config', 'system.xml')):
         with open(percorso(d, 'config', 'system.xml'), 'w') as f:
             f.write(SYSTEM_XML)
