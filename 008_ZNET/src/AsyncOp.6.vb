@@ -252,6 +252,10 @@ Partial Public Class AsyncOp
                 scriviUsciteModuloR_PASS_S(moduloEsterno, moduloInterno)
             Case Moduli.TWS4_IO.CostTipoVersione
                 scriviUsciteModuloTWS4_IO(moduloEsterno, moduloInterno)
+            Case Config.TipoModulo.Z_TWS4_RT
+                scriviUsciteModuloZ_TWS4_RT(moduloEsterno, moduloInterno)
+            Case Config.TipoModulo.Z_PASS2S_RT
+                scriviUsciteModuloZ_PASS2S_RT(moduloEsterno, moduloInterno)
             Case Moduli.ZDIN_1.CostTipoVersione
                 Dim m As Moduli.ZDIN_1 = moduloInterno
                 Dim I As Integer
@@ -438,11 +442,12 @@ Partial Public Class AsyncOp
         Dim m As Moduli.Z_TWS4_RT = moduloInterno
         Dim i, j As Integer
 
-        For j = 0 To 11
+        For j = 0 To 5
+            ' Flag j is output j (the Test page's DO j), variable and register 6 + j.
             If m.ToWrite(j) Then
                 m.ToWrite(j) = False
-                names.Add(m.Variables(0 + j).Nome)
-                vals.Add(m.Registri(0 + j).Valore.ToString)
+                names.Add(m.Variables(6 + j).Nome)
+                vals.Add(m.Registri(6 + j).Valore.ToString)
             End If
         Next
         mHttp.WriteVariable(names.ToArray, vals.ToArray)
@@ -454,11 +459,12 @@ Partial Public Class AsyncOp
         Dim m As Moduli.Z_PASS2S_RT = moduloInterno
         Dim i, j As Integer
 
-        For j = 0 To 11
+        For j = 0 To 5
+            ' Flag j is output j (the Test page's DO j), variable and register 6 + j.
             If m.ToWrite(j) Then
                 m.ToWrite(j) = False
-                names.Add(m.Variables(0 + j).Nome)
-                vals.Add(m.Registri(0 + j).Valore.ToString)
+                names.Add(m.Variables(6 + j).Nome)
+                vals.Add(m.Registri(6 + j).Valore.ToString)
             End If
         Next
         mHttp.WriteVariable(names.ToArray, vals.ToArray)
