@@ -35,8 +35,9 @@ import tws_ftp  # noqa: E402  the device's FTP replies
 COMANDI = {}
 # the device's folders, as ZNET reaches them by FTP: /log (the root of Download avanzato) with /log/conf (the
 # configuration sent, CONFIG.zip of Upload zip to target and File > Apri ZTWS), /data (the root of RT and
-# cyber-security units), /home/config, /workspace/ZnetProject (the Z-TWS5's project), /config, /WEB (web pages)
-CARTELLE = ('log/conf', 'data', 'home/config', 'workspace/ZnetProject', 'config', 'WEB')
+# cyber-security units), /home/config, /workspace (where a Z-TWS5's first Config to TWS puts its ZnetProject), /config,
+# /WEB (web pages)
+CARTELLE = ('log/conf', 'data', 'home/config', 'workspace', 'config', 'WEB')
 sys.modules.setdefault('tws_device', sys.modules[__name__])  # the command modules import this one
 
 
@@ -59,6 +60,7 @@ class Dispositivo:
         self.lock = threading.RLock()
         self.al_riavvio = []  # f(dispositivo) called when the device restarts
         self.modello = 'Z-TWS4'  # the CPU it stands for (--modello), where its replies differ
+        file.avvia(self)  # the device's folders; what a restart makes of a configuration sent
 
 
 import stato  # noqa: E402,F401  TWS/PLC status, clock, address settings
