@@ -40,8 +40,6 @@ Public Class AvvioTests
             Assert.Same(ZNET.modMain.MainLog, frm.ctlLog.Log)
             Assert.NotNull(ZNET.Config.OperazioniAsincrone)
 
-            ' The check runs once a process: a main form another test showed may have made it.
-            GetType(ZNET.Finestre.frmMain).GetField("mUpdateVerificato", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, False)
             GetType(Form).GetMethod("OnShown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, New Object() {EventArgs.Empty})
             SyncLock richieste
                 Assert.Contains("/znet4_ver.xml", richieste)
