@@ -65,21 +65,36 @@ Public Class TWSFileTests
                 Sub(frm)
                     Dim lv = DirectCast(frm.Controls.Find("lvFTP", True)(0), ListView)
                     Dim bottone = Function(n As String) DirectCast(frm.Controls.Find(n, True)(0), Button)
+                    ' each step waits for the client's work, and what its end starts (the list read again), to be done;
+                    ' the steps start once the form's Load (whose status window waits for the first list) has returned
+                    Dim cliente = DirectCast(GetType(Finestre.frmDownloadAvanzato).GetField("_mClientFtp", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm), Landador.FTP.ClientFTP)
+                    Dim attendi = Sub()
+                                      Dim fermo As Integer = 0
+                                      Do While fermo < 10
+                                          Application.DoEvents() : Threading.Thread.Sleep(20)
+                                          fermo = If(cliente.IsRunning, 0, fermo + 1)
+                                      Loop
+                                  End Sub
                     lista = String.Join(",", lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & ":" & i.SubItems(1).Text))
                     voce(lv, "conf").Selected = True
                     GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lv, {EventArgs.Empty})
+                    attendi()
                     cartella = frm.Controls.Find("lblPWD", True)(0).Text
                     voce(lv, "leggimi.txt").Selected = True
                     bottone("btnDownload").PerformClick()
+                    attendi()
                     Dim exp = DirectCast(frm.Controls.Find("expBrowser", True)(0), Landador.Controlli.ExpBrowser)
                     exp.ExpListItems.Cast(Of ListViewItem).First(Function(i) i.Text.StartsWith("locale")).Selected = True
                     bottone("btnUpload").PerformClick()
+                    attendi()
                     conferma("nuova")
                     bottone("btnCreaCartellaFTP").PerformClick()
+                    attendi()
                     Assert.True(Directory.Exists(Path.Combine(d.Radice, "log", "conf", "nuova")))
                     voce(lv, "nuova").Selected = True
                     conferma()
                     bottone("btnEliminaFTP").PerformClick()
+                    attendi()
                     lv.SelectedItems.Clear()
                     voce(lv, "leggimi.txt").Selected = True
                     quando(Of Finestre.frmEditFile)(Sub(ed)
@@ -87,8 +102,10 @@ Public Class TWSFileTests
                                                         DirectCast(ed.Controls.Find("btnOK", True)(0), Button).PerformClick()
                                                     End Sub)
                     bottone("btnModificaFTP").PerformClick()
+                    attendi()
                     frm.Close()
-                End Sub, Function(frm) frm.Controls.Find("lblPWD", True)(0).Text.StartsWith("/"))
+                End Sub, Function(frm) frm.Controls.Find("lblPWD", True)(0).Text.StartsWith("/") AndAlso
+                             Not New StackTrace().GetFrames().Any(Function(x) x.GetMethod().Name = "OnLoad"))
             modMain.FormMain.miOnlineDownloadAvanzato.PerformClick()
             Assert.Equal("..:DIR,conf:DIR", lista)
             Assert.Equal("/log/conf", cartella)
