@@ -179,9 +179,8 @@ Public Class Telecontrollo
     End Function
 
     Private Shared Function varElement(ByVal doc As XmlDocument, ByVal nome As String, ByVal tipo As String, Optional ByVal len As Integer = 0) As XmlElement
-        Dim el As XmlElement = doc.CreateElement("var")
-        el.SetAttribute("name", nome)
-        el.SetAttribute("type", tipo)
+        ' Made as the program makes its generated variables, with the "_ZNET_" mark the next export removes them by.
+        Dim el As XmlElement = StratonProperties.GetVarNode(doc, nome, tipo, String.Empty)
         If len > 0 Then el.SetAttribute("len", len.ToString)
         Return el
     End Function

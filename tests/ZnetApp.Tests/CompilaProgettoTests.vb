@@ -106,6 +106,24 @@ Public Class CompilaProgettoTests
     End Sub
 
     ''' <summary>
+    ''' With telecontrol on (Progetto > Telecontrollo, which compiles at once), the next compile replaces the locals the
+    ''' first one added to the workspace's main program, so main declares its cycle counter once and the build passes.
+    ''' </summary>
+    <Fact>
+    Public Sub CompilaProgettoTelecontrollo_DueVolte_LocaliDiMainUnaVolta()
+        suProgetto(
+            Sub(t)
+                modMain.FormMain.miProgettoTelecontrollo.PerformClick()
+                Dim xti As String = Path.Combine(t.CartellaProgetto, t.NomeProgetto, "Appli.xti")
+                Assert.True(File.Exists(xti))
+                File.Delete(xti)
+                Dim doc As XmlDocument = compila(t)
+                Assert.Single(nomi(doc, "K5project/programs/pou[@name='main']/*/var[@name='_ZNET_Ciclo']/@name"))
+                Assert.True(File.Exists(xti))
+            End Sub)
+    End Sub
+
+    ''' <summary>
     ''' A module variable enabled under the PLC variable's name stops the compile before its first step, with the
     ''' program's own message that names both: nothing is exported.
     ''' </summary>
