@@ -1,6 +1,6 @@
 #!/usr/bin/python3
 """Stand-in for the Z-NET4 CPUs (Z-TWS4 family, Z-MINIRTU, Z-TWS5, S6001, Z-PASS2S ...): their HTTP commands
-and their FTP side.
+and their FTP and SFTP sides.
 
 The CPUs are devices that cannot be had here. This serves on 127.0.0.1, over one folder that is the device's
 file system (ROOT), what ZNET's clients ask of it (014 Http.vb, Landador's ClientFTP):
@@ -8,14 +8,16 @@ file system (ROOT), what ZNET's clients ask of it (014 Http.vb, Landador's Clien
   @comando), and GET/PUT of the files of the web root; every request needs one of the HTTP users (Basic
   authentication, asked with a 401 as the device's web server does);
 - FTP (Debian's pyftpdlib, with the device's replies of stubs/tws-ftp) over ROOT, for the FTP users;
+- SFTP (Debian's paramiko, sftp.py beside this file) over ROOT, for the same users (the RT and cyber-security CPUs);
 - the modules on the CPU's bus: one register bank per module address, seeded from the JSON of the Modbus
   stand-in (stubs/modbus-device, whose banks and rules are used as they are); address 0 is the CPU's own I/O.
 State (statuses, clock, address settings, banks) lives in the process; files live in ROOT.
 
-    /usr/bin/python3 stubs/tws-device/tws_device.py ROOT [--http 80] [--ftp 21] [--utente user:123456 ...]
+    /usr/bin/python3 stubs/tws-device/tws_device.py ROOT [--http 80] [--ftp 21] [--sftp PORT] [--utente user:123456 ...]
         [--ftp-utente user:123456 ...] [--seme SEED.json ...] [--modello Z-TWS5] [--durata SECONDS]
 
---http/--ftp 0 take a free port. Once it listens it prints "http 127.0.0.1:PORT" and "ftp 127.0.0.1:PORT".
+--http/--ftp/--sftp 0 take a free port. Once it listens it prints "http 127.0.0.1:PORT" and "ftp 127.0.0.1:PORT"
+(and "sftp 127.0.0.1:PORT" when --sftp is given).
 It stops by itself after --durata seconds (default: never), or when killed.
 """
 import argparse
@@ -134,6 +136,7 @@ def main():
     a.add_argument('radice')
     a.add_argument('--http', type=int, default=80)
     a.add_argument('--ftp', type=int, default=21)
+    a.add_argument('--sftp', type=int)
     a.add_argument('--utente', action='append', default=[])
     a.add_argument('--ftp-utente', action='append', default=[])
     a.add_argument('--seme', action='append', default=[])
@@ -156,6 +159,9 @@ def main():
     ftp = tws_ftp.FTPServer(('127.0.0.1', o.ftp), tws_ftp.Dispositivo)
     print('http 127.0.0.1:%d' % http.server_address[1], flush=True)
     print('ftp 127.0.0.1:%d' % ftp.socket.getsockname()[1], flush=True)
+    if o.sftp is not None:
+        import sftp
+        print('sftp 127.0.0.1:%d' % sftp.avvia(d, o.sftp), flush=True)
     threading.Thread(target=http.serve_forever, daemon=True).start()
     if o.durata:
         threading.Timer(o.durata, lambda: os._exit(0)).start()
