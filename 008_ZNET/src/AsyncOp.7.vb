@@ -680,7 +680,7 @@ Partial Public Class AsyncOp
                         .Login()
                     Catch ex As Exception
                         If ex.Message.ToLower.StartsWith("permission denied") Then
-                            res = DownloadConfigEnum.ErrPassword
+                            Return DownloadConfigEnum.ErrPassword
                         Else
                             Throw ex
                         End If

@@ -12,19 +12,20 @@ Friend Class DispositivoTWS
     Public ReadOnly Radice As String = Path.Combine(Path.GetTempPath(), "tws_" & Guid.NewGuid.ToString("N"))
     Public ReadOnly PortaHttp As Integer
     Public ReadOnly PortaFtp As Integer
+    Public ReadOnly PortaSftp As Integer
 
-    ''' <param name="opzioni">the stand-in's options, e.g. "--http 0 --ftp 0 --utente user:123456".</param>
+    ''' <param name="opzioni">the stand-in's options, e.g. "--http 0 --ftp 0 --utente user:123456" (with "--sftp 0", its SFTP side too).</param>
     Public Sub New(ByVal opzioni As String)
         Directory.CreateDirectory(Radice)
         Dim psi As New ProcessStartInfo("/usr/bin/python3", """" & percorsoStub() & """ """ & Radice & """ " & opzioni & " --durata 300")
         psi.UseShellExecute = False
         psi.RedirectStandardOutput = True
         mProcesso = Process.Start(psi)
-        For Each r As String In {"http", "ftp"}
+        For Each r As String In If(opzioni.Contains("--sftp"), {"http", "ftp", "sftp"}, {"http", "ftp"})
             Dim riga = mProcesso.StandardOutput.ReadLineAsync()
             If Not riga.Wait(10000) OrElse riga.Result Is Nothing Then Throw New Exception("the CPU stand-in did not start")
             Dim porta As Integer = Integer.Parse(riga.Result.Substring(riga.Result.LastIndexOf(":"c) + 1))
-            If r = "http" Then PortaHttp = porta Else PortaFtp = porta
+            If r = "http" Then PortaHttp = porta Else If r = "ftp" Then PortaFtp = porta Else PortaSftp = porta
         Next
     End Sub
 

@@ -142,4 +142,76 @@ Public Class TWSConfigTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Progetto > Parametri di connessione, answered by a timer: address 127.0.0.1, the stand-in's SFTP port, the
+    ''' user and password given, then OK.
+    ''' </summary>
+    Private Shared Sub parametriSftp(ByVal d As DispositivoTWS, ByVal utente As String, ByVal password As String)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                Dim f = Application.OpenForms.OfType(Of Finestre.frmParametriConn4).FirstOrDefault()
+                If f Is Nothing OrElse Not f.Visible Then Return
+                timer.Stop()
+                f.Controls.Find("cmbIndirizzo", True)(0).Text = "127.0.0.1"
+                DirectCast(f.Controls.Find("txtFtpPort", True)(0), NumericUpDown).Value = d.PortaSftp
+                f.Controls.Find("txtUser", True)(0).Text = utente
+                f.Controls.Find("txtPassword", True)(0).Text = password
+                Dim ok As Button = DirectCast(f.Controls.Find("btnOK", True)(0), Button)
+                f.BeginInvoke(Sub() ok.PerformClick())
+            End Sub
+        timer.Start()
+        Try
+            modMain.FormMain.miProgettoParametriDiConnessione.PerformClick()
+        Finally
+            timer.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Z-TWS4-RT, over SFTP (the target's protocol) set in Progetto > Parametri di connessione: Config to TWS sends the
+    ''' project's files to /log/conf/ and the restart makes them the device's configuration in /home/config; Leggi
+    ''' config, which has the cyber-secured device open it, shows the address sent, and a second send shows the device's
+    ''' project properties. The device takes the connection's user over HTTP too, and the web user for the restart.
+    ''' </summary>
+    <Fact>
+    Public Sub ConfigToTWS_Sftp_FileInConfEDopoIlRiavvioInHomeConfig()
+        Using d As New DispositivoTWS("--http 0 --ftp 0 --sftp 0 --modello Z-TWS4-RT --utente user:user --utente user:123456 --ftp-utente user:123456")
+            suProgetto(TWS.TargetType.Z_TWS4_RT, d, "123456",
+                Sub(t)
+                    parametriSftp(d, "user", "123456")
+                    Assert.Equal(TWS.FtpProtocol.Sftp, t.ConnFtpProtocol)
+                    Assert.Equal(d.PortaSftp, t.ConnFtpPort)
+                    Assert.Equal({"MessageBoxForm"}, rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick()))
+                    Dim conf As String = Path.Combine(d.Radice, "log", "conf")
+                    Assert.True(File.Exists(Path.Combine(conf, "CONFIG.znet")))
+                    Assert.False(File.Exists(Path.Combine(conf, "reconf_pending")))
+                    Assert.Equal(File.ReadAllText(Path.Combine(t.CartellaProgetto, "setup.txt")), File.ReadAllText(Path.Combine(d.Radice, "home", "config", "setup.txt")))
+                    Using frm As New Form With {.Width = 1200, .Height = 900}
+                        Dim ctl As Finestre.ctlTWS4 = PannelloCPUTests.apri(t, frm)
+                        ctl.txtAddress.Text = "10.1.2.3"
+                        rispondendo(Sub() DirectCast(ctl.Controls.Find("btnLeggiConfig", True)(0), Button).PerformClick())
+                        Assert.Equal("192.168.90.100", ctl.txtAddress.Text)
+                    End Using
+                    Assert.Equal({"frmProprietaProgetti"}, rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick()))
+                End Sub)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Z-TWS4-RT over SFTP: with a wrong password the device refuses the login that reads its configuration and the
+    ''' user/password dialog comes up; with the right one typed there, the files are sent.
+    ''' </summary>
+    <Fact>
+    Public Sub ConfigToTWS_Sftp_PasswordErrata_ChiedeUtenteEPassword()
+        Using d As New DispositivoTWS("--http 0 --ftp 0 --sftp 0 --modello Z-TWS4-RT --utente user:user --utente user:123456 --ftp-utente user:123456")
+            suProgetto(TWS.TargetType.Z_TWS4_RT, d, "123456",
+                Sub(t)
+                    parametriSftp(d, "user", "sbagliata")
+                    Assert.Equal({"frmUtentePassword", "MessageBoxForm"}, rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick(), "user", "123456"))
+                    Assert.True(File.Exists(Path.Combine(d.Radice, "home", "config", "setup.txt")))
+                End Sub)
+        End Using
+    End Sub
+
 End Class
