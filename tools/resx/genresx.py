@@ -239,6 +239,9 @@ OVERRIDES = {
                       ('DataArea', ('Name', 'Size', 'Type', 'DataBlockIndex', 'ScanFrequency')),
                       ('Variabili', ('Nome', 'TipoDato', 'NumeroByte', 'UdM', 'InitialValue', ('OPC', 'IsOPC'), 'Offset',
                                      'OffsetS7', 'Descrizione')))},
+    # the date picker shows the long format: wide enough for its longest date ("domenica 10 settembre 2000", 172 px in
+    # the form's font under Mono) beside the drop-down button
+    ('008_ZNET', 'ZNET.Finestre.frmDataOra.resources'): {'dtData.Size': ('size', '220, 20')},
     # frmDataOra logs this text with the date and time set written after it
     ('014_ZNET', 'ZNET.Common.resources'): {'EseguitoAggiornamento': 'Eseguito aggiornamento: '},
     # the TWS and PLC statuses as the device words them ("TWS status is ACQUISITION_STOPPED"), each box beside its
@@ -266,9 +269,21 @@ OVERRIDES = {
         [(k, ('point', v)) for k, v in {'btnSetIP.Location': '8, 192', 'gbGet.Location': '8, 223',
                                         'btnGetIP.Location': '8, 381', 'btnAnnulla.Location': '208, 412'}.items()] +
         [(k, ('size', v)) for k, v in {'gbSet.Size': '248, 152', 'gbGet.Size': '247, 152', '$this.ClientSize': '296, 445'}.items()]),
-    # the address is read from cmbIndirizzo: its label stands beside it, txtIndirizzo stays hidden
+    # the address is read from cmbIndirizzo: its label stands beside it, txtIndirizzo stays hidden (the Z-TWS4's
+    # form and the Z-MINIRTU's and Z-TWS5's)
     ('010_ZNET', 'ZNET.Finestre.frmParametriConn4.resources'): {
         'lblIndirizzoIP.Location': ('point', '8, 20'), 'txtIndirizzo.Visible': ('bool', 'False')},
+    ('010_ZNET', 'ZNET.Finestre.frmParametriConn.resources'): {
+        'lblIndirizzoIP.Location': ('point', '8, 20'), 'txtIndirizzo.Visible': ('bool', 'False')},
+    # the address box first, the timeout under it, each beside its caption; OK is enabled by validazione only
+    # while the four boxes are valid, so it starts disabled (the empty timeout does not parse)
+    ('010_ZNET', 'ZNET.Finestre.frmApriDaTarget.resources'): {
+        'lblAddress.Location': ('point', '8, 20'), 'txtIndirizzoTCP.Location': ('point', '73, 20'),
+        'txtTimeoutTCP.Location': ('point', '73, 46'), 'btnOK.Enabled': ('bool', 'False')},
+    # the code shows "Meno" and its box only while Multiple is ticked; Label39 captions the description box
+    ('008_ZNET', 'ZNET.Finestre.frmAddVarPLC.resources'): {
+        'lblMeno.Visible': ('bool', 'False'), 'txtNomeSuff.Visible': ('bool', 'False'),
+        'Label39.Location': ('point', '8, 204'), 'Label39.Size': ('size', '101, 20'), 'Label39.Text': 'Descrizione'},
     ('001_ZNET', 'ZNET.ctlGraph.resources'): {'g.PropBag': 'Series=8'},
     # the nav bar fills its dock window; the code appends the program's name to the About item
     ('001_ZNET', 'ZNET.frmMain.resources'): {'bb.Dock': ('dock', 'Fill'), 'mnuHelpAbout.Text': 'Informazioni su '},
@@ -1489,6 +1504,8 @@ ABBR = {'err': 'Errore', 'msg': 'Messaggio', 'num': 'Numero', 'desc': 'Descrizio
         'conf': 'Configurazione', 'param': 'Parametro', 'avv': 'Avviso', 'cmd': 'Comando', 'imp': 'Impostazioni',
         'agg': 'Aggiornamento', 'lett': 'Lettura', 'scritt': 'Scrittura', 'tot': 'Totale', 'var': 'Variabile',
         'vars': 'Variabili', 'dom': 'Domanda', 'ana': 'Analogico', 'dig': 'Digitale'}
+# the acronyms the keys write before a lower-case word: with WORDS' longer ones, kept whole there (table_text)
+ACRONYMS = {'xml', 'mdb'} | {w for w in WORDS if len(w) > 2}
 # texts that 015's frmErrori splits on ";" into error; object; position "x,y"; page (Project.controllaVariabili)
 ERROR_FIELDS = {('Testi', 'NoVariabile'): ';{0};{1},{2};{3}', ('Testi', 'NoVariabili'): ';{0};{1},{2};{3}',
                 ('Testi', 'VarNonTrovata'): ': {0};{1};{2},{3};{4}'}
@@ -1585,7 +1602,10 @@ class Callers:
 
 def table_text(cls, key, nformat, callers):
     """Text of a table entry read from its key (Italian like the code), with the {0}.. its callers fill."""
-    ws = re.findall(r'[A-Z]+(?=[A-Z][a-zà-ù])|[A-Z]?[a-zà-ù]+|[A-Z]+|\d+', key.replace('_', ' ')) or [key]
+    # a run of capitals that names an acronym keeps its last capital before a lower-case word (StratonXMLupdated,
+    # NoCOMlibere, FTPterminata); other runs give it to the word that follows (CSVErrore, FSIng)
+    k = re.sub(r'[A-Z]{2,}(?=[a-zà-ù])', lambda m: m.group(0) + ' ' if m.group(0).lower() in ACRONYMS else m.group(0), key)
+    ws = re.findall(r'[A-Z]+(?=[A-Z][a-zà-ù])|[A-Z]?[a-zà-ù]+|[A-Z]+|\d+', k.replace('_', ' ')) or [key]
     out = []
     for i, w in enumerate(ws):
         lw = w.lower()
@@ -1593,8 +1613,8 @@ def table_text(cls, key, nformat, callers):
             w = ABBR[lw].lower()
         elif lw in WORDS and len(lw) > 2:
             w = WORDS[lw]
-        elif not (w.isupper() and len(w) > 1):
-            w = lw
+        elif not (w.isupper() and (len(w) > 1 or (out and out[-1].isupper()))):
+            w = lw     # a lone capital stays one after a word of capitals (R_PASS_S_RComm: "R PASS S R comm")
         out.append(w)
     text = ' '.join(out)
     text = text[0].upper() + text[1:]
