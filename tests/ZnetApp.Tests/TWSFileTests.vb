@@ -23,7 +23,7 @@ Public Class TWSFileTests
     ''' Once a visible form of type F is open (and pronto), acts on it (a dialog the code shows and waits for); one
     ''' that is not pronto in 30 s is closed, so that a job that stops there fails rather than waits.
     ''' </summary>
-    Private Shared Sub quando(Of F As Form)(ByVal azione As Action(Of F), Optional ByVal pronto As Func(Of F, Boolean) = Nothing)
+    Friend Shared Sub quando(Of F As Form)(ByVal azione As Action(Of F), Optional ByVal pronto As Func(Of F, Boolean) = Nothing)
         Dim tm As New Timer With {.Interval = 100}
         Dim n As Integer = 0
         AddHandler tm.Tick, Sub()
@@ -36,6 +36,16 @@ Public Class TWSFileTests
                             End Sub
         tm.Start()
     End Sub
+
+    ''' <summary>The visible box on the row of a form's caption, right of it, where a user types what the caption names; Nothing if none.</summary>
+    Friend Shared Function accanto(ByVal frm As Form, ByVal didascalia As String) As Control
+        Dim tutti As Func(Of Control, IEnumerable(Of Control)) = Nothing
+        tutti = Function(c) c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(tutti(x)))
+        Dim l As Control = tutti(frm).FirstOrDefault(Function(c) TypeOf c Is Label AndAlso c.Visible AndAlso c.Text = didascalia)
+        If l Is Nothing Then Return Nothing
+        Return l.Parent.Controls.Cast(Of Control).Where(Function(c) c.Visible AndAlso Not TypeOf c Is Label AndAlso
+                                                            Math.Abs(c.Top - l.Top) <= 4 AndAlso c.Left >= l.Right).OrderBy(Function(c) c.Left).FirstOrDefault()
+    End Function
 
     ''' <summary>The Yes/OK of the next message box or input box (the latter with its text), the last form opened.</summary>
     Private Shared Sub conferma(Optional ByVal testo As String = Nothing)
@@ -118,15 +128,17 @@ Public Class TWSFileTests
     End Sub
 
     ''' <summary>
-    ''' File > Apri ZTWS, given the device's address, FTP port, user and password, takes /log/conf/CONFIG.zip and
-    ''' opens the project it holds, in a folder of its name in the projects folder chosen; where the device holds
-    ''' none (its "550 ..."), the log says that the configuration is not there and nothing opens.
+    ''' File > Apri ZTWS, its OK grey until the boxes are filled, given the device's address, timeout, FTP port, user
+    ''' and password in the boxes their captions name, takes /log/conf/CONFIG.zip and opens the project it holds, in a
+    ''' folder of its name in the projects folder chosen; where the device holds none (its "550 ..."), the log says
+    ''' that the configuration is not there and nothing opens.
     ''' </summary>
     <Theory>
     <InlineData(True)>
     <InlineData(False)>
     Public Sub ApriZTWS_ConfigZipApertoComeProgetto(ByVal sulDispositivo As Boolean)
         Dim progetti As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "progetti_" & System.Guid.NewGuid.ToString("N"))).FullName
+        Dim okAllInizio As Boolean = True
         Using d As New DispositivoTWS("--http 0 --ftp 0")
             Dim t As TWS = PannelloCPUTests.nuovoProgetto(TWS.TargetType.Z_TWS4)
             t.Salva(t.FileProgetto)
@@ -139,19 +151,22 @@ Public Class TWSFileTests
             GetType(Finestre.frmMain).GetMethod("caricaIconeTV", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(modMain.FormMain, Nothing)
             quando(Of Finestre.frmApriDaTarget)(
                 Sub(frm)
+                    Dim ok = DirectCast(frm.Controls.Find("btnOK", True)(0), Button)
+                    okAllInizio = ok.Enabled
                     frm.Controls.Find("lblCartellaProgetti", True)(0).Text = progetti
-                    frm.Controls.Find("txtIndirizzoTCP", True)(0).Text = "127.0.0.1"
-                    frm.Controls.Find("txtTimeoutTCP", True)(0).Text = "5000"
+                    For Each v In {({"Address", "127.0.0.1"}), ({"Timeout", "5000"}), ({"User", "user"}), ({"Password", "123456"})}
+                        Dim box As Control = accanto(frm, v(0))
+                        If box IsNot Nothing Then box.Text = v(1)
+                    Next
                     DirectCast(frm.Controls.Find("txtFtpPort", True)(0), NumericUpDown).Value = d.PortaFtp
-                    frm.Controls.Find("txtUser", True)(0).Text = "user"
-                    frm.Controls.Find("txtPassword", True)(0).Text = "123456"
-                    DirectCast(frm.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                    If ok.Enabled Then ok.PerformClick()
                     If frm.DialogResult = DialogResult.None Then frm.Close()
                 End Sub)
             modMain.FormMain.miFileApriZTWS.PerformClick()
         End Using
         Dim aperto As TWS = modMain.PlcTWS
         modMain.PlcTWS = Nothing
+        Assert.False(okAllInizio)
         If Not sulDispositivo Then
             Assert.Null(aperto)
             Assert.EndsWith(vbTab & "Configurazione non presente", File.ReadAllLines(Config.FileLog).Last())
