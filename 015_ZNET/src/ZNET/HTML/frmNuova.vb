@@ -58,7 +58,7 @@ Friend Class frmNuova
         End Set
     End Property
 
-    Private Sub txtNomePagina_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtNomePagina_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNomePagina.TextChanged
         btnOK.Enabled = (Me.txtNomePagina.Text.Length > 0)
     End Sub
 
