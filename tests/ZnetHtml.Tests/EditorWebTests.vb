@@ -126,6 +126,35 @@ Public Class EditorWebTests
     End Sub
 
     <Fact>
+    Public Sub RimuoviPag_ToglieIlNodoELaPaginaSalvata()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = Apri(cartella)
+                  Try
+                      DuePagine()
+                      Clicca(f, "Salva")
+                      f.Dispose()
+                      f = Startup.GetHTLMForm(cartella)
+                      ' Rimuovi pag from the tree's context menu, on the node of Pompe
+                      f.tv.SelectedNode = f.tv.Nodes(0).Nodes(1)
+                      Dim menu As ContextMenuStrip = f.tv.ContextMenuStrip
+                      menu.Show(f.tv, New Point(10, 10))
+                      menu.Items.Cast(Of ToolStripItem)().First(Function(v) v.Text = "Rimuovi pag").PerformClick()
+                      menu.Close()
+
+                      Assert.Equal({"Impianto"}, f.tv.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
+                      Clicca(f, "Salva")
+                      f.Dispose()
+                      f = Startup.GetHTLMForm(cartella)
+                      Assert.Equal({"Impianto"}, modMain.Progetto.Pagine.Cast(Of Page).Select(Function(p) p.Nome).ToArray())
+                  Finally
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Scarica_SulDispositivoSenzaFileDiVersione_CaricaLePagineEPoiLaVersione()
         SuSta(Sub()
                   Dim cartella As String = NuovaCartella()

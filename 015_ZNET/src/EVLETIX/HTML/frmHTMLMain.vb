@@ -1110,7 +1110,7 @@ Public Class frmHTMLMain
     Private Sub RimuoviPagina(ByVal p As Page)
         If Not modMain.Progetto Is Nothing Then
             modMain.Progetto.Pagine.Remove(p)
-            Me.tv.Nodes.Remove(tv.SelectedNode)
+            Me.tv.SelectedNode.Remove()
             Dim od As TabbedDocument
             For Each od In sdm.Documents
                 ' The modified flag and the move of IsHome to the first remaining page happen only
