@@ -71,9 +71,27 @@ Public Class TWSConfigTests
     End Function
 
     ''' <summary>
-    ''' Z-TWS4: Config to TWS sends the project's files to /log/conf/ and restarts the device, which
-    ''' takes them as its configuration; Leggi config on the CPU page then shows the address sent,
-    ''' and a second send shows the device's project properties for confirmation.
+    ''' Config to TWS sends the project's files to /log/conf/ and restarts the device, which takes them as its
+    ''' configuration; Leggi config on the CPU page then shows the address sent, and a second send shows the
+    ''' device's project properties for confirmation.
+    ''' </summary>
+    Private Shared Sub inviaELeggi(ByVal d As DispositivoTWS, ByVal t As TWS)
+        Assert.Equal({"MessageBoxForm"}, rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick()))
+        Dim conf As String = Path.Combine(d.Radice, "log", "conf")
+        Assert.True(File.Exists(Path.Combine(conf, "CONFIG.znet")))
+        Assert.False(File.Exists(Path.Combine(conf, "reconf_pending")))
+        Assert.Equal(File.ReadAllText(Path.Combine(t.CartellaProgetto, "setup.txt")), File.ReadAllText(Path.Combine(d.Radice, "home", "config", "setup.txt")))
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim ctl As Finestre.ctlTWS4 = PannelloCPUTests.apri(t, frm)
+            ctl.txtAddress.Text = "10.1.2.3"
+            rispondendo(Sub() DirectCast(ctl.Controls.Find("btnLeggiConfig", True)(0), Button).PerformClick())
+            Assert.Equal("192.168.90.100", ctl.txtAddress.Text)
+        End Using
+        Assert.Equal({"frmProprietaProgetti"}, rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick()))
+    End Sub
+
+    ''' <summary>
+    ''' Z-TWS4 over FTP: Config to TWS, Leggi config and a second send (inviaELeggi).
     ''' </summary>
     <Fact>
     Public Sub ConfigToTWS_Riavvio_LeggiConfigMostraQuelloInviato()
@@ -81,18 +99,7 @@ Public Class TWSConfigTests
         Using d As New DispositivoTWS("--http 0 --ftp 0 --utente user:user --ftp-utente user:123456")
             suProgetto(TWS.TargetType.Z_TWS4, d, "123456",
                 Sub(t)
-                    Assert.Equal({"MessageBoxForm"}, rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick()))
-                    Dim conf As String = Path.Combine(d.Radice, "log", "conf")
-                    Assert.True(File.Exists(Path.Combine(conf, "CONFIG.znet")))
-                    Assert.False(File.Exists(Path.Combine(conf, "reconf_pending")))
-                    Assert.Equal(File.ReadAllText(Path.Combine(t.CartellaProgetto, "setup.txt")), File.ReadAllText(Path.Combine(d.Radice, "home", "config", "setup.txt")))
-                    Using frm As New Form With {.Width = 1200, .Height = 900}
-                        Dim ctl As Finestre.ctlTWS4 = PannelloCPUTests.apri(t, frm)
-                        ctl.txtAddress.Text = "10.1.2.3"
-                        rispondendo(Sub() DirectCast(ctl.Controls.Find("btnLeggiConfig", True)(0), Button).PerformClick())
-                        Assert.Equal("192.168.90.100", ctl.txtAddress.Text)
-                    End Using
-                    Assert.Equal({"frmProprietaProgetti"}, rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick()))
+                    inviaELeggi(d, t)
                 End Sub)
         End Using
     End Sub
@@ -182,18 +189,7 @@ Public Class TWSConfigTests
                     parametriSftp(d, "user", "123456")
                     Assert.Equal(TWS.FtpProtocol.Sftp, t.ConnFtpProtocol)
                     Assert.Equal(d.PortaSftp, t.ConnFtpPort)
-                    Assert.Equal({"MessageBoxForm"}, rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick()))
-                    Dim conf As String = Path.Combine(d.Radice, "log", "conf")
-                    Assert.True(File.Exists(Path.Combine(conf, "CONFIG.znet")))
-                    Assert.False(File.Exists(Path.Combine(conf, "reconf_pending")))
-                    Assert.Equal(File.ReadAllText(Path.Combine(t.CartellaProgetto, "setup.txt")), File.ReadAllText(Path.Combine(d.Radice, "home", "config", "setup.txt")))
-                    Using frm As New Form With {.Width = 1200, .Height = 900}
-                        Dim ctl As Finestre.ctlTWS4 = PannelloCPUTests.apri(t, frm)
-                        ctl.txtAddress.Text = "10.1.2.3"
-                        rispondendo(Sub() DirectCast(ctl.Controls.Find("btnLeggiConfig", True)(0), Button).PerformClick())
-                        Assert.Equal("192.168.90.100", ctl.txtAddress.Text)
-                    End Using
-                    Assert.Equal({"frmProprietaProgetti"}, rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick()))
+                    inviaELeggi(d, t)
                 End Sub)
         End Using
     End Sub
