@@ -97,17 +97,21 @@ Public Class EditorWebTests
         Next
     End Sub
 
+    ''' <summary>The two pages saved with Salva, then the editor started again on the folder.</summary>
+    Private Shared Function DuePagineRiaperte(ByVal cartella As String) As frmHTMLMain
+        Dim f As frmHTMLMain = Apri(cartella)
+        DuePagine()
+        Clicca(f, "Salva")
+        f.Dispose()
+        Return Startup.GetHTLMForm(cartella)
+    End Function
+
     <Fact>
     Public Sub ProgettoSalvato_SiRiapreConLePagineEGliOggettiLegati()
         SuSta(Sub()
                   Dim cartella As String = NuovaCartella()
-                  Dim f As frmHTMLMain = Apri(cartella)
+                  Dim f As frmHTMLMain = DuePagineRiaperte(cartella)
                   Try
-                      DuePagine()
-                      Clicca(f, "Salva")
-                      f.Dispose()
-
-                      f = Startup.GetHTLMForm(cartella)
                       Dim pagine As PageCollection = modMain.Progetto.Pagine
                       Assert.Equal(2, pagine.Count)
                       Assert.Equal("Impianto", modMain.Progetto.HomePage)
@@ -129,12 +133,8 @@ Public Class EditorWebTests
     Public Sub RimuoviPag_ToglieIlNodoELaPaginaSalvata()
         SuSta(Sub()
                   Dim cartella As String = NuovaCartella()
-                  Dim f As frmHTMLMain = Apri(cartella)
+                  Dim f As frmHTMLMain = DuePagineRiaperte(cartella)
                   Try
-                      DuePagine()
-                      Clicca(f, "Salva")
-                      f.Dispose()
-                      f = Startup.GetHTLMForm(cartella)
                       ' Rimuovi pag from the tree's context menu, on the node of Pompe
                       f.tv.SelectedNode = f.tv.Nodes(0).Nodes(1)
                       Dim menu As ContextMenuStrip = f.tv.ContextMenuStrip
