@@ -269,12 +269,13 @@ OVERRIDES = {
         [(k, ('point', v)) for k, v in {'btnSetIP.Location': '8, 192', 'gbGet.Location': '8, 223',
                                         'btnGetIP.Location': '8, 381', 'btnAnnulla.Location': '208, 412'}.items()] +
         [(k, ('size', v)) for k, v in {'gbSet.Size': '248, 152', 'gbGet.Size': '247, 152', '$this.ClientSize': '296, 445'}.items()]),
-    # the address is read from cmbIndirizzo: its label stands beside it, txtIndirizzo stays hidden (the Z-TWS4's
-    # form and the Z-MINIRTU's and Z-TWS5's)
-    ('010_ZNET', 'ZNET.Finestre.frmParametriConn4.resources'): {
-        'lblIndirizzoIP.Location': ('point', '8, 20'), 'txtIndirizzo.Visible': ('bool', 'False')},
-    ('010_ZNET', 'ZNET.Finestre.frmParametriConn.resources'): {
-        'lblIndirizzoIP.Location': ('point', '8, 20'), 'txtIndirizzo.Visible': ('bool', 'False')},
+    # the address is read from cmbIndirizzo: its label stands beside it; txtIndirizzo, which checks it, stays hidden
+    # where it stands, so its error icon stands beside the address (the combo narrower, so the icon fits in the
+    # group) (the Z-TWS4's form and the Z-MINIRTU's and Z-TWS5's)
+    **{('010_ZNET', 'ZNET.Finestre.frmParametriConn%s.resources' % n): {
+        'lblIndirizzoIP.Location': ('point', '8, 20'), 'cmbIndirizzo.Size': ('size', '140, 21'),
+        'txtIndirizzo.Location': ('point', '108, 20'), 'txtIndirizzo.Size': ('size', '140, 21'),
+        'txtIndirizzo.Visible': ('bool', 'False')} for n in ('4', '')},
     # the address box first, the timeout under it, each beside its caption; OK is enabled by validazione only
     # while the four boxes are valid, so it starts disabled (the empty timeout does not parse)
     ('010_ZNET', 'ZNET.Finestre.frmApriDaTarget.resources'): {

@@ -109,6 +109,7 @@ Namespace RegularExpressions
             PRIVATE_PATTERN
             Parametri_utente
             Nome
+            ''' <summary>Indirizzo IPv4 (l'indirizzo di connessione di frmParametriConn).</summary>
             Indirizzo
             ''' <summary>Qualsiasi testo non vuoto.</summary>
             NotNull
@@ -135,7 +136,7 @@ Namespace RegularExpressions
                     Return RE_NATURALE
                 Case Patterns.money, Patterns.Real
                     Return RE_REALE
-                Case Patterns.IPAddress To Patterns.IPv4WithZero
+                Case Patterns.IPAddress To Patterns.IPv4WithZero, Patterns.Indirizzo
                     Return RE_IPV4
                 Case Patterns.HostOrIPAddress To Patterns.DomainName
                     Return RE_HOST
