@@ -25,11 +25,12 @@ Public Class VariabiliTests
 
     ''' <summary>
     ''' The Delete key removes the selected row through the grid's data manager, which deletes the
-    ''' table row; Applica then writes the remaining variables only.
+    ''' table row; Applica then writes the remaining variables only. Each row keeps its own variable, also
+    ''' when two share a name: Applica writes each row's description to its own, Delete takes out only its own.
     ''' </summary>
     <Fact>
     Public Sub VariabiliPLC_RigaCancellata_EsceDalProgettoAdApplica()
-        Dim t As TWS = progetto("Livello", "Pressione")
+        Dim t As TWS = progetto("LivelloSerbatoio", "LivelloSerbatoio")
         Using frm As New Form
             Dim ctl As New Finestre.ctlVariablesPLC(t)
             frm.Controls.Add(ctl)
@@ -37,13 +38,18 @@ Public Class VariabiliTests
             Application.DoEvents()
             Dim grd As DataGridView = DirectCast(ctl.Controls.Find("grd", True)(0), DataGridView)
             Assert.Equal(2, grd.Rows.Count)
+            grd.Rows(0).Cells("Descrizione").Value = "Livello serbatoio acqua"
+            grd.Rows(1).Cells("Descrizione").Value = "Portata pompa ingresso"
+            ctl.Salva()
+            Assert.Equal({"Livello serbatoio acqua", "Portata pompa ingresso"}, t.Variables.Select(Function(v) v.Descrizione))
+
             grd.Rows(1).Selected = True
             DirectCast(grd.BindingContext(grd.DataSource), CurrencyManager).RemoveAt(1)
             Assert.True(ctl.Modificato)
 
             ctl.Salva()
             Assert.Equal(1, t.Variables.Count)
-            Assert.Equal("Livello", t.Variables(0).Nome)
+            Assert.Equal("Livello serbatoio acqua", t.Variables(0).Descrizione)
         End Using
     End Sub
 

@@ -301,6 +301,8 @@ Namespace Finestre
             mTabella.Columns.Add("Offset", GetType(Integer))
             mTabella.Columns.Add("Descrizione", GetType(String))
             mTabella.Columns.Add("UdM", GetType(String))
+            ' each row holds its own variable, unseen (names may repeat until the compile refuses them)
+            mTabella.Columns.Add("Variabile", GetType(Variable)).ColumnMapping = MappingType.Hidden
             grd.AllowUserToDeleteRows = True
             ' a click selects the whole row, which the Delete key then removes
             grd.SelectionMode = DataGridViewSelectionMode.FullRowSelect
@@ -320,7 +322,7 @@ Namespace Finestre
         Private Sub mostra()
             carica(Sub()
                        For Each v As Variable In mVariabili
-                           mTabella.Rows.Add(v.Nome, v.TipoDato.ToString, v.Offset, v.Descrizione, v.UdM)
+                           mTabella.Rows.Add(v.Nome, v.TipoDato.ToString, v.Offset, v.Descrizione, v.UdM, v)
                        Next
                    End Sub)
             For Each c As DataGridViewColumn In grd.Columns
@@ -358,8 +360,7 @@ Namespace Finestre
 
         ''' <summary>A row deleted from the grid (by the user or by the Delete key) takes its variable out.</summary>
         Private Sub tabella_RowDeleting(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
-            Dim nome As String = testo(e.Row, "Nome")
-            mVariabili.RemoveAll(Function(v) v.Nome = nome)
+            mVariabili.Remove(DirectCast(e.Row("Variabile"), Variable))
             segnaModificato()
         End Sub
 
@@ -392,11 +393,10 @@ Namespace Finestre
         ''' <summary>Writes the list and the edited descriptions/units into the project.</summary>
         Public Sub Salva() Implements IChiusura.Salva
             grd.EndEdit()
-            ' The rows left in the table (deleted ones aside) keep their variables, by name.
+            ' The rows left in the table (deleted ones aside) keep their own variables.
             Dim restano As New List(Of Variable)
             For Each r As DataRow In mTabella.Select()
-                Dim v As Variable = mVariabili.Find(Function(x) x.Nome = testo(r, "Nome"))
-                If v Is Nothing Then Continue For
+                Dim v As Variable = DirectCast(r("Variabile"), Variable)
                 v.Descrizione = testo(r, "Descrizione")
                 v.UdM = testo(r, "UdM")
                 restano.Add(v)
