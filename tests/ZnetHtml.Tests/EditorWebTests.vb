@@ -97,6 +97,15 @@ Public Class EditorWebTests
         Next
     End Sub
 
+    ''' <summary>Clicks the item with the given text of the tree's context menu, on the given node.</summary>
+    Private Shared Sub MenuAlbero(ByVal f As frmHTMLMain, ByVal nodo As TreeNode, ByVal voce As String)
+        f.tv.SelectedNode = nodo
+        Dim menu As ContextMenuStrip = f.tv.ContextMenuStrip
+        menu.Show(f.tv, New Point(10, 10))
+        menu.Items.Cast(Of ToolStripItem)().First(Function(v) v.Text = voce).PerformClick()
+        menu.Close()
+    End Sub
+
     ''' <summary>The two pages saved with Salva, then the editor started again on the folder.</summary>
     Private Shared Function DuePagineRiaperte(ByVal cartella As String) As frmHTMLMain
         Dim f As frmHTMLMain = Apri(cartella)
@@ -135,18 +144,38 @@ Public Class EditorWebTests
                   Dim cartella As String = NuovaCartella()
                   Dim f As frmHTMLMain = DuePagineRiaperte(cartella)
                   Try
-                      ' Rimuovi pag from the tree's context menu, on the node of Pompe
-                      f.tv.SelectedNode = f.tv.Nodes(0).Nodes(1)
-                      Dim menu As ContextMenuStrip = f.tv.ContextMenuStrip
-                      menu.Show(f.tv, New Point(10, 10))
-                      menu.Items.Cast(Of ToolStripItem)().First(Function(v) v.Text = "Rimuovi pag").PerformClick()
-                      menu.Close()
+                      ' Rimuovi pag on the node of Pompe
+                      MenuAlbero(f, f.tv.Nodes(0).Nodes(1), "Rimuovi pag")
 
                       Assert.Equal({"Impianto"}, f.tv.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
                       Clicca(f, "Salva")
                       f.Dispose()
                       f = Startup.GetHTLMForm(cartella)
                       Assert.Equal({"Impianto"}, modMain.Progetto.Pagine.Cast(Of Page).Select(Function(p) p.Nome).ToArray())
+                  Finally
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RimuoviPag_SullaPrimaSchedaAperta_MostraLaPaginaRimasta()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = DuePagineRiaperte(cartella)
+                  Try
+                      f.Show()
+                      ' both pages opened, then the first tab (Impianto) brought to the front again
+                      Dim nodi As TreeNodeCollection = f.tv.Nodes(0).Nodes
+                      MenuAlbero(f, nodi(0), "Apri page")
+                      MenuAlbero(f, nodi(1), "Apri page")
+                      Dim pompe As Control = CType(f.sdm.ActiveTabbedDocument.Tag, Control)
+                      MenuAlbero(f, nodi(0), "Apri page")
+
+                      MenuAlbero(f, nodi(0), "Rimuovi pag")
+
+                      Assert.True(pompe.Visible, "the page left open is not shown")
                   Finally
                       f.Dispose()
                       Directory.Delete(cartella, True)

@@ -611,6 +611,11 @@ namespace TD.SandDock
             d.TextChanged -= Documento_TextChanged;
             if (d.Parent is System.Windows.Forms.TabPage p)
             {
+                // Mono's TabControl does not show the page it selects when the selected one goes:
+                // the neighbour that takes its place is selected first.
+                int i = mSchede.TabPages.IndexOf(p);
+                if (mSchede.SelectedIndex == i && mSchede.TabPages.Count > 1)
+                    mSchede.SelectedIndex = i + 1 < mSchede.TabPages.Count ? i + 1 : i - 1;
                 p.Controls.Remove(d);
                 mSchede.TabPages.Remove(p);
                 p.Dispose();
