@@ -151,10 +151,10 @@ OVERRIDES = {
     ('008_ZNET', 'ZNET.Finestre.frmSetCOM.resources'): {
         'chkIsModbusTCP.Location': ('point', '8, 8'), 'gbConnessioneTCP.Location': ('point', '8, 36'),
         'ctlPsSlave.Location': ('point', '270, 8'), 'ctlPsJackFrontale.Location': ('point', '532, 8'),
-        'ctlPsMaster.Location': ('point', '8, 304'), 'gb4.Location': ('point', '8, 600'),
-        'btnAnnulla.Location': ('point', '447, 656'), 'btnOK.Location': ('point', '533, 656'),
-        'btnHelp.Location': ('point', '619, 656'), 'btnApplica.Location': ('point', '705, 656'),
-        '$this.ClientSize': ('size', '793, 689')},
+        'ctlPsMaster.Location': ('point', '8, 278'), 'gb4.Location': ('point', '8, 548'),
+        'btnAnnulla.Location': ('point', '447, 604'), 'btnOK.Location': ('point', '533, 604'),
+        'btnHelp.Location': ('point', '619, 604'), 'btnApplica.Location': ('point', '705, 604'),
+        '$this.ClientSize': ('size', '793, 637')},
     # the code walks Default1 and Mask1 with GetNextControl and casts the next nine to CheckBox: each is followed by
     # nine of the unnamed checkboxes (CheckBox1-9 after Default1, CheckBox10-18 after Mask1), past the labels
     ('008_ZNET', 'ZNET.Moduli.Controlli.ctlZ10DOUT.resources'): {
@@ -280,10 +280,10 @@ OVERRIDES = {
     ('010_ZNET', 'ZNET.Finestre.frmApriDaTarget.resources'): {
         'lblAddress.Location': ('point', '8, 20'), 'txtIndirizzoTCP.Location': ('point', '73, 20'),
         'txtTimeoutTCP.Location': ('point', '73, 46'), 'btnOK.Enabled': ('bool', 'False')},
-    # the code shows "Meno" and its box only while Multiple is ticked; Label39 captions the description box
-    ('008_ZNET', 'ZNET.Finestre.frmAddVarPLC.resources'): {
-        'lblMeno.Visible': ('bool', 'False'), 'txtNomeSuff.Visible': ('bool', 'False'),
-        'Label39.Location': ('point', '8, 204'), 'Label39.Size': ('size', '101, 20'), 'Label39.Text': 'Descrizione'},
+    # the code shows "Meno" and its box, and enables Da, A and the digits, only while Multiple is ticked
+    ('008_ZNET', 'ZNET.Finestre.frmAddVarPLC.resources'): dict(
+        [(k + '.Visible', ('bool', 'False')) for k in ('lblMeno', 'txtNomeSuff')] +
+        [(k + '.Enabled', ('bool', 'False')) for k in ('nudDa', 'nudA', 'nudCifre')]),
     ('001_ZNET', 'ZNET.ctlGraph.resources'): {'g.PropBag': 'Series=8'},
     # the nav bar fills its dock window; the code appends the program's name to the About item
     ('001_ZNET', 'ZNET.frmMain.resources'): {'bb.Dock': ('dock', 'Fill'), 'mnuHelpAbout.Text': 'Informazioni su '},
@@ -353,6 +353,13 @@ OVERRIDES = {
 # code pairs them (ctlZ4DI2AI2DO_Test.btnSend_Click: 0-3 send the totals 1-4, 4-7 the counters 1-4)
 TEST_BESIDE = {'ctlZ4DI2AI2DO_Test': {'btnSend%d' % i: ('txtTotalizzatore%d' % (i + 1) if i < 4 else 'txtContatore%d' % (i - 3))
                                       for i in range(8)}}
+
+# windows whose caption-less labels the pairing leaves over, as many as the boxes it leaves without one: each label
+# stands beside its box, in order, with the box's caption (frmStartWiz's txtIndirizzo, frmAddVarPLC's nudCifre,
+# ctlPortaSeriale's txtTimeout, ctlTWSNetwork's txtIndirizzoTCP)
+SPARE_LABELS = {'frmStartWiz', 'frmAddVarPLC', 'ctlPortaSeriale', 'ctlTWSNetwork'}
+# windows whose check boxes stand beside a label of their own name: the label captions the box on its row
+CHECK_LABELS = {'frmEditAllarmeDigitale', 'frmEditAllarmeAnalogico'}
 
 CULTURES = {'it', 'en', 'de', 'fr', 'es', 'pt', 'ru', 'zh', 'ja', 'nl', 'pl', 'cs', 'ro', 'hu', 'tr', 'sv', 'da', 'fi'}
 
@@ -508,6 +515,11 @@ def caption(name, parent_stem=''):
     if parent_stem and s.lower().startswith(parent_stem.lower()) and len(s) > len(parent_stem):
         s = s[len(parent_stem):]
     return words(s)
+
+
+def one_letter_short(a, b):
+    """Whether a is b with one letter left out inside it (InvioSuRietro of InvioSuRientro)."""
+    return len(b) == len(a) + 1 and any(b[i].isalpha() and b[:i] + b[i + 1:] == a for i in range(len(b) - 1))
 
 
 def text_width(t):
@@ -1015,6 +1027,15 @@ class Layout:
             e = by_stem.get(s)
             if e is not None and e.name not in pair:
                 pair[l.name], pair[e.name] = e, l
+        # a check box beside a label of its own name (chkNegato, lblNegato; chkInvioSuRietro, lblInvioSuRientro, a
+        # letter short): the label captions it on its row, the box shows no text of its own
+        checks = [c for c in items if kind(c) == 'check' and stem(c.name) and self.can(c, 'Text')]
+        for l in labels if self.d.cls in CHECK_LABELS else []:
+            s = stem(l.name).lower()
+            e = next((c for c in checks if s == stem(c.name).lower() or one_letter_short(stem(c.name).lower(), s)), None)
+            if e is not None and l.name not in pair and e.name not in pair:
+                pair[l.name], pair[e.name] = e, l
+                self.texts[e.name] = ''
         label_first = self.label_first
 
         def zip_captionless(pair, cands):
@@ -1149,6 +1170,13 @@ class Layout:
                 pair[l.name] = run[0]
                 rest[run[0].name] = run[1:]
                 taken.append(l)
+        # the caption-less labels the pairing left over and the boxes it left without a label, as many of each:
+        # each label beside its box in order, with the box's caption (txtIndirizzo, nudCifre, txtTimeout)
+        spare = [l for l in labels if l.name not in pair and not self.text_of(l) and self.can(l, 'Text')]
+        bare = [e for e in editors if kind(e) == 'editor' and e.name not in pair and caption(e.name)]
+        if spare and len(spare) == len(bare) and self.d.cls in SPARE_LABELS:
+            for l, e in zip(spare, bare):
+                pair[l.name], pair[e.name] = e, l
         for c in labels:
             if not self.text_of(c) and c.name in pair:
                 e = pair[c.name]
@@ -1170,7 +1198,7 @@ class Layout:
             if c.name in done or c in dialog or c.name in later:
                 continue
             k = kind(c)
-            if k in ('label', 'editor', 'value', 'other') and c.name in pair:
+            if (k in ('label', 'editor', 'value', 'other') or k == 'check' and self.texts.get(c.name) == '') and c.name in pair:
                 l = c if k == 'label' else pair[c.name]
                 for l in (taken if l in taken else [l]):     # the readings' rows together, in their series' order
                     rows.append(['pair', l] + [y for x in [pair[l.name]] + rest.get(pair[l.name].name, [])
@@ -1306,6 +1334,8 @@ class Layout:
                 txt = re.search(r'\d+$', c.name).group(0)     # a test page's Led1... with no label: its number, unless the code names them
             self.set(c, 'Testo' if t == 'Led' else 'Text', None, txt)
             return
+        if k == 'check' and self.texts.get(c.name) == '':
+            return      # its label captions it (flow)
         if k in ('label', 'check', 'button', 'item') or t in ('GroupBox', 'GroupBoxEx', 'TabPage', 'C1DockingTabPage',
                                                               'WizardPage', 'DockableWindow', 'NavigationPane'):
             txt = self.texts.get(c.name) or caption(c.name, parent_stem)
