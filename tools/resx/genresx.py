@@ -75,7 +75,8 @@ DIALOG_BUTTONS = {'ok', 'annulla', 'cancel', 'chiudi', 'applica', 'help', 'guida
 WORDS = {'ok': 'OK', 'ip': 'IP', 'com': 'COM', 'id': 'ID', 'ftp': 'FTP', 'sftp': 'SFTP', 'tcp': 'TCP', 'usb': 'USB',
          'gsm': 'GSM', 'sms': 'SMS', 'plc': 'PLC', 'tws': 'TWS', 'pid': 'PID', 'ntc': 'NTC', 'rtu': 'RTU', 'dns': 'DNS',
          'mac': 'MAC', 'url': 'URL', 'udp': 'UDP', 'gprs': 'GPRS', 'pin': 'PIN', 'apn': 'APN', 'html': 'HTML',
-         'ch': 'CH', 'ai': 'AI', 'ao': 'AO', 'di': 'DI', 'do': 'DO', 'io': 'I/O', 'dhcp': 'DHCP', 'smtp': 'SMTP'}
+         'ch': 'CH', 'ai': 'AI', 'ao': 'AO', 'di': 'DI', 'do': 'DO', 'io': 'I/O', 'dhcp': 'DHCP', 'smtp': 'SMTP',
+         'udm': 'UdM'}
 
 def ctlsmscmd_order():
     """ctlSMSCmd walks its boxes with GetNextControl: the five phone numbers from txtNumTel0, then 16 rows of
@@ -452,7 +453,7 @@ def imagelist_blob(count, cx, cy):
 # Captions
 # ----------------------------------------------------------------------------------------------
 PREFIX_RE = re.compile(r'^(lbl|lab|label|txt|tb|cmb|cbo|cb|cmd|num|nud|ud|chk|ck|chb|rb|rdb|rbt|opt|btn|bt|but|grp|gb|'
-                       r'gbx|pnl|pn|tab|tc|tp|dtp|lst|lb|lv|tv|pb|pic|led|lnk|ll|mnu|mi|tsmi|tsb|tsl|tss|tsm|ts|cm|cms|'
+                       r'gbx|pnl|pn|tab|tc|tp|dtp|dt|lst|lb|lv|tv|pb|pic|led|lnk|ll|mnu|mi|tsmi|tsb|tsl|tss|tsm|ts|cm|cms|'
                        r'ctl|ctrl|c1|dg|dgv|grd|grid|prg|pbar|tbar|trk|nb|np|ps|sb|sbi|bi|mbi|col|ch|wp|wiz|dw|lbx|'
                        r'rtb|msk|nd|ne|ddl|tlp|flp|spl|sl|ssl|tssl|tb|frm|pg|uc)(?=[A-Z0-9_])')
 GENERIC_RE = re.compile(r'^(Label|LabelEx|Button|CheckBox|RadioButton|GroupBox|GroupBoxEx|Panel|PanelEx|TabPage|'
@@ -472,8 +473,8 @@ def stem(name):
     m = PREFIX_RE.match(n)
     if m and len(n) > len(m.group(0)):
         n = n[len(m.group(0)):]
-    if len(n) > 3 and n[0].isupper() and n[:3].lower() in ('ctl', 'lbl', 'btn', 'txt', 'chk', 'frm') and \
-            (n[3].isupper() or n[3] in '_0123456789'):
+    if len(n) > 3 and n[0].isupper() and n[:3].lower() in ('ctl', 'lbl', 'btn', 'txt', 'chk', 'frm', 'led') and \
+            (n[3].isupper() or (n[3] in '_0123456789' and n[:3].lower() != 'led')):
         n = n[3:]
     mt = re.match(r'(TabPage|GroupBox|Label|Button|CheckBox|RadioButton|Panel|ComboBox|TextBox|ListView|TreeView)'
                   r'(?=[A-Z0-9_])', n)
@@ -484,14 +485,22 @@ def stem(name):
     return n2 if n2 else n
 
 
+# one word each, as written: a model's name (ZPASS2S2, S7, AIN2 before its unit), a unit or a name after a lower-case
+# prefix (mV, uA, uRTU), UdM
+NAME_RE = (r'[A-Z]+\d+(?:[A-Z]\d+|[A-Z]+)(?![a-z])|(?<=[a-z])[A-Z]\d+|[A-Z]+\d+(?=[a-z][A-Z])|'
+           r'(?<![A-Za-z])[a-z][A-Z]+(?![a-z])|Ud[mM](?![a-z])|')
+
+
 def words(s):
     s = s.replace('_', ' ')
-    parts = re.findall(r'[A-Z]+(?=[A-Z][a-zà-ù])|[A-Z]?[a-zà-ù]+|[A-Z]+|\d+', s)
+    parts = re.findall(NAME_RE + r'[A-Z]+(?=[A-Z][a-zà-ù])|[A-Z]?[a-zà-ù]+|[A-Z]+|\d+', s)
     out = []
     for i, w in enumerate(parts):
         lw = w.lower()
-        if lw in WORDS and not (i == 0 and lw in ('di', 'do', 'io') and len(parts) > 1):
-            out.append(WORDS[lw])
+        if re.match(r'[a-z][A-Z]', w):
+            out.append(w)
+        elif lw in WORDS and not (lw in ('di', 'do', 'io') and (not w.isupper() or (i == 0 and len(parts) > 1))):
+            out.append(WORDS[lw])     # the Italian "di" (TempoDiRisposta) stays a word, DI is a digital input
         elif w.isupper() and len(w) > 1:
             out.append(w)
         elif i == 0:
@@ -813,7 +822,7 @@ class Layout:
             if t in ('TextBox', 'RegExTextBox2') and 'Multiline' in c.code:
                 sz = (300, 80)
         elif k == 'label':
-            sz = (max(40, text_width(self.text_of(c))), 20)
+            sz = (max([40, text_width(self.text_of(c))] + [text_width(t) for t in self.code_texts(c)]), 20)
         elif k == 'value' and re.match(r'Dat[ae](?!Type)', stem(c.name)):
             sz = (280, 20)      # a date the code writes in full ("F": weekday, day, month, year and time)
         elif k == 'value':
@@ -869,6 +878,10 @@ class Layout:
                 self.caption(c)
                 if ptype != 'TabControl' and c.short not in ('TabPage',):
                     self.set(c, 'Dock', 'dock', 'Fill')
+                if ptype == 'Wizard' and any('Right' in self.res.get('%s.Anchor' % self.d.ctls[n].applied, ('', ''))[1]
+                                             for n in self.d.children_of(c.name)):
+                    # its size as laid out, which the controls anchored to its right edge keep their distance from
+                    self.set(c, 'Size', 'size', '%d, %d' % (cw, ch))
             if ptype == 'Wizard':
                 # Landador's wizard shows its pages between a 130 high header and an 86 high button panel
                 return max(w + 10, 456), h + 130 + 86
@@ -1086,6 +1099,14 @@ class Layout:
             if k == 'editor' and bs and not any(c.name in pair for c in s.values()):
                 for n, e in s.items():
                     beside[e.name] = [b[n] for b in bs]     # the button's number names the box
+        for (p, k), s in numbered.items():
+            # a Led series (Overflow1...) beside the readings of its numbers, the first series of them (lblValUCH1)
+            vs = [s2 for (p2, k2), s2 in numbered.items() if k2 == 'value' and set(s2) == set(s) and
+                  not any(e.short == 'Led' for e in s2.values())]
+            if k == 'value' and vs and all(e.short == 'Led' and e.name not in pair for e in s.values()):
+                for n, e in vs[0].items():
+                    beside.setdefault(e.name, []).append(s[n])
+        editors = [e for e in editors if e.name not in {b.name for bs in beside.values() for b in bs}]
         boxed = set()       # the boxes whose buttons don't name them: they take a label
         for b, e in TEST_BESIDE.get(self.d.cls, {}).items():
             if b in self.d.ctls and self.d.ctls[b] in items and self.d.ctls.get(e) in items:
@@ -1185,7 +1206,9 @@ class Layout:
             elif k == 'button':
                 rows.append(['buttons', c])
                 done.add(c.name)
-            elif k in ('editor', 'value', 'other') and self.natural(c)[0] <= 200:
+            elif k in ('editor', 'value', 'other') and (self.natural(c)[0] <= 200 or (test_page and c.short == 'Led')):
+                # a test page's Led alone on its row stands in the readings' column, also one wider than the column
+                # (which leaves it out of its width)
                 rows.append(['pair', None, c] + beside.get(c.name, []))
                 done.update(x.name for x in rows[-1][2:])
             else:
@@ -1209,7 +1232,7 @@ class Layout:
         for g in groups:
             lw = max([self.natural(r[1])[0] for r in g if r[0] == 'pair' and r[1] is not None] + [0])
             lw = min(lw, 240)
-            ew = max([self.natural(r[2])[0] for r in g if r[0] == 'pair'] + [0])
+            ew = max([self.natural(r[2])[0] for r in g if r[0] == 'pair' and (r[1] or self.natural(r[2])[0] <= 200)] + [0])
             y = pad_top
             gw = 0
             for r in g:
@@ -1221,7 +1244,7 @@ class Layout:
                     ex = x0 + (lw + 6 if lw else 0)
                     w, h = self.natural(r[2])
                     self.place(r[2], ex, y, w, h)
-                    xx = ex + ew + 6
+                    xx = ex + max(ew, w) + 6
                     for b in r[3:]:
                         bw, bh = self.natural(b)
                         self.place(b, xx, y, bw, bh)
@@ -1274,11 +1297,11 @@ class Layout:
 
     def group_width(self, g):
         lw = min(max([self.natural(r[1])[0] for r in g if r[0] == 'pair' and r[1] is not None] + [0]), 240)
-        ew = max([self.natural(r[2])[0] for r in g if r[0] == 'pair'] + [0])
+        ew = max([self.natural(r[2])[0] for r in g if r[0] == 'pair' and (r[1] or self.natural(r[2])[0] <= 200)] + [0])
         w = 0
         for r in g:
             if r[0] == 'pair':
-                w = max(w, (lw + 6 if lw else 0) + ew + sum(self.natural(b)[0] + 6 for b in r[3:]))
+                w = max(w, (lw + 6 if lw else 0) + max(ew, self.natural(r[2])[0]) + sum(self.natural(b)[0] + 6 for b in r[3:]))
             elif r[0] == 'buttons':
                 w = max(w, sum(self.natural(b)[0] + 6 for b in r[1:]))
             else:
@@ -1324,6 +1347,10 @@ class Layout:
             if txt or k in ('label',):
                 prop = 'HeaderText' if t.startswith('DataGrid') and 'Column' in t else 'Text'
                 self.set(c, prop, None, txt)
+            if t == 'ExpListColumn':
+                # Landador's ExpList captions it by its type: as wide as its own columns of that type
+                self.set(c, 'Width', 'int', str({'Name': 180, 'Size': 80, 'Type': 100}.get(
+                    c.code.get('ColumnType', '').split('.')[-1], 130)))
             if t == 'ColumnHeader':
                 if not txt:
                     m = re.search(r'(\d+)$', c.name)
@@ -1342,6 +1369,14 @@ class Layout:
         """The text of the class's code file beside its designer file."""
         f = re.sub(r'\.Designer(\.vb)$', r'\1', self.d.path, flags=re.I)
         return read(f) if f != self.d.path and os.path.exists(f) else ''
+
+    def code_texts(self, c):
+        """The table texts the class's code files (ctlTWS4.vb, ctlTWS4.5.vb...) set into a label."""
+        if not hasattr(self.d, 'code_all'):
+            f = os.path.join(os.path.dirname(self.d.path), os.path.basename(self.d.path).split('.')[0])
+            self.d.code_all = ''.join(read(g) for g in [f + '.vb'] + sorted(glob.glob(f + '.*.vb')) if os.path.exists(g))
+        return [table_text(t, k, 0) for t, k in re.findall(
+            r'\b%s\.Text\s*=\s*(?:TestiNs\.)?TestiLoc\.(\w+)\.(\w+)\s*$' % re.escape(c.name), self.d.code_all, re.M)]
 
     def texts_for(self, c, parent_stem=''):
         """Captions of menu/tool items under a strip or menu (recursively)."""
@@ -1600,16 +1635,18 @@ class Callers:
         self.nargs[(cls, key)] = max(n, self.nargs.get((cls, key), 0))
 
 
-def table_text(cls, key, nformat, callers):
+def table_text(cls, key, nformat, callers=None):
     """Text of a table entry read from its key (Italian like the code), with the {0}.. its callers fill."""
     # a run of capitals that names an acronym keeps its last capital before a lower-case word (StratonXMLupdated,
     # NoCOMlibere, FTPterminata); other runs give it to the word that follows (CSVErrore, FSIng)
     k = re.sub(r'[A-Z]{2,}(?=[a-zà-ù])', lambda m: m.group(0) + ' ' if m.group(0).lower() in ACRONYMS else m.group(0), key)
-    ws = re.findall(r'[A-Z]+(?=[A-Z][a-zà-ù])|[A-Z]?[a-zà-ù]+|[A-Z]+|\d+', k.replace('_', ' ')) or [key]
+    ws = re.findall(NAME_RE + r'[A-Z]+(?=[A-Z][a-zà-ù])|[A-Z]?[a-zà-ù]+|[A-Z]+|\d+', k.replace('_', ' ')) or [key]
     out = []
     for i, w in enumerate(ws):
         lw = w.lower()
-        if lw in ABBR:
+        if re.match(r'[a-z][A-Z]', w):
+            pass       # a unit or a name after its lower-case prefix (mV, uRTU), as written
+        elif lw in ABBR:
             w = ABBR[lw].lower()
         elif lw in WORDS and len(lw) > 2:
             w = WORDS[lw]
@@ -1617,13 +1654,14 @@ def table_text(cls, key, nformat, callers):
             w = lw     # a lone capital stays one after a word of capitals (R_PASS_S_RComm: "R PASS S R comm")
         out.append(w)
     text = ' '.join(out)
-    text = text[0].upper() + text[1:]
-    n = max(nformat, callers.nargs.get((cls, key), 0))
+    if not re.match(r'[a-z][A-Z]', text):
+        text = text[0].upper() + text[1:]
+    n = max(nformat, callers.nargs.get((cls, key), 0) if callers else 0)
     if (cls, key) in ERROR_FIELDS:
         return text + ERROR_FIELDS[(cls, key)]
     if n:
         text += ': ' + ', '.join('{%d}' % i for i in range(n))
-    if (cls, key) in callers.filters or re.search(r'(Filter|Filtro)$', key):
+    if (callers and (cls, key) in callers.filters) or re.search(r'(Filter|Filtro)$', key):
         text = '%s (*.*)|*.*' % text
     return text
 
