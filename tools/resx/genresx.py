@@ -1063,7 +1063,8 @@ class Layout:
                 if kind(c) != 'label' or c.name in pair:
                     continue
                 for j in ((i + 1, i - 1) if label_first else (i - 1, i + 1)):
-                    if 0 <= j < len(items) and items[j] in cands and items[j].name not in pair:
+                    if 0 <= j < len(items) and items[j] in cands and items[j].name not in pair and not (
+                            items[j].short == 'Led' and self.text_of(c)):     # a Led shows its own caption
                         pair[c.name], pair[items[j].name] = items[j], c
                         break
             return pair
