@@ -289,4 +289,29 @@ Public Class PannelloCPUTests
         modMain.PlcTWS = Nothing
     End Sub
 
+    ''' <summary>
+    ''' An R-PASS-S takes its WAN address from DHCP: a static DNS mode applied there is shown again on reopening, its
+    ''' DNS box open, and another edit applied there keeps it in the project.
+    ''' </summary>
+    <Fact>
+    Public Sub DnsStaticoConDhcpSulWan_Riletto()
+        Dim t As TWS = progettoApplicabile(TWS.TargetType.R_PASS_S)
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim ctl As Finestre.ctlTWS4 = apri(t, frm)
+            ctl.cmbDnsMode.SelectedIndex = 0
+            ctl.txtDNS.Text = "1.1.1.1"
+            applica(ctl).PerformClick()
+            Dim letto As TWS = apriInMain(t)
+            Assert.Contains("DnsMode=0", File.ReadAllLines(t.FileProgetto))
+            Dim riaperto As Finestre.ctlTWS4 = apri(letto, frm)
+            Assert.Equal(0, riaperto.cmbDnsMode.SelectedIndex)
+            Assert.True(riaperto.txtDNS.Enabled)
+            riaperto.txtAddress.Text = "192.168.90.101"
+            applica(riaperto).PerformClick()
+            Assert.Equal("192.168.90.101", letto.ParametriStraton.IpAddress)
+            Assert.Equal(StratonProperties.DnsModeType.Static, letto.ParametriStraton.DnsMode)
+        End Using
+        modMain.PlcTWS = Nothing
+    End Sub
+
 End Class

@@ -28,8 +28,6 @@ Partial Public Class ctlTWS4
                 txtAddress.Text = .IpAddress
                 txtNetmask.Text = .IpMask
                 txtGateway.Text = .Gateway
-                cmbDnsMode.SelectedIndex = .DnsMode
-                txtDns.Text = .Dns
                 txtStratonPort.SetValue(.StratonPort)
                 cmbTimeZone.SelectedValue = .TimeZone
                 chkRedundancyEnable.Checked = .Redundancy
@@ -172,6 +170,8 @@ Partial Public Class ctlTWS4
 
             End With
             cmbModoEthernet.SelectedIndex = .ParametriStraton.EthernetMode
+            cmbDnsMode.SelectedIndex = .ParametriStraton.DnsMode
+            txtDns.Text = .ParametriStraton.Dns
             chkDiscovery.Checked = .ParametriStraton.ModificaDaDiscovery
             ' Only the first availableSerials controls are made visible. The rest keep their
             ' current state.
