@@ -356,13 +356,6 @@ OVERRIDES = {
 TEST_BESIDE = {'ctlZ4DI2AI2DO_Test': {'btnSend%d' % i: ('txtTotalizzatore%d' % (i + 1) if i < 4 else 'txtContatore%d' % (i - 3))
                                       for i in range(8)}}
 
-# windows whose caption-less labels the pairing leaves over, as many as the boxes it leaves without one: each label
-# stands beside its box, in order, with the box's caption (frmStartWiz's txtIndirizzo, frmAddVarPLC's nudCifre,
-# ctlPortaSeriale's txtTimeout, ctlTWSNetwork's txtIndirizzoTCP)
-SPARE_LABELS = {'frmStartWiz', 'frmAddVarPLC', 'ctlPortaSeriale', 'ctlTWSNetwork'}
-# windows whose check boxes stand beside a label of their own name: the label captions the box on its row
-CHECK_LABELS = {'frmEditAllarmeDigitale', 'frmEditAllarmeAnalogico'}
-
 CULTURES = {'it', 'en', 'de', 'fr', 'es', 'pt', 'ru', 'zh', 'ja', 'nl', 'pl', 'cs', 'ro', 'hu', 'tr', 'sv', 'da', 'fi'}
 
 TYPES = {
@@ -1044,7 +1037,7 @@ class Layout:
         # a check box beside a label of its own name (chkNegato, lblNegato; chkInvioSuRietro, lblInvioSuRientro, a
         # letter short): the label captions it on its row, the box shows no text of its own
         checks = [c for c in items if kind(c) == 'check' and stem(c.name) and self.can(c, 'Text')]
-        for l in labels if self.d.cls in CHECK_LABELS else []:
+        for l in [l for l in labels if not self.code_set(l)]:
             s = stem(l.name).lower()
             e = next((c for c in checks if s == stem(c.name).lower() or one_letter_short(stem(c.name).lower(), s)), None)
             if e is not None and l.name not in pair and e.name not in pair:
@@ -1195,9 +1188,10 @@ class Layout:
                 taken.append(l)
         # the caption-less labels the pairing left over and the boxes it left without a label, as many of each:
         # each label beside its box in order, with the box's caption (txtIndirizzo, nudCifre, txtTimeout)
-        spare = [l for l in labels if l.name not in pair and not self.text_of(l) and self.can(l, 'Text')]
+        spare = [l for l in labels if l.name not in pair and not self.text_of(l) and self.can(l, 'Text') and
+                 not self.code_set(l)]
         bare = [e for e in editors if kind(e) == 'editor' and e.name not in pair and caption(e.name)]
-        if spare and len(spare) == len(bare) and self.d.cls in SPARE_LABELS:
+        if spare and len(spare) == len(bare):
             for l, e in zip(spare, bare):
                 pair[l.name], pair[e.name] = e, l
         for c in labels:
@@ -1227,7 +1221,8 @@ class Layout:
                     rows.append(['pair', l] + [y for x in [pair[l.name]] + rest.get(pair[l.name].name, [])
                                                for y in [x] + beside.get(x.name, [])])
                     done.update(x.name for x in rows[-1][1:])
-            elif k == 'button' and rows and rows[-1][0] == 'pair' and len(rows[-1]) == 3:
+            elif k == 'button' and rows and rows[-1][0] == 'pair' and len(rows[-1]) == 3 and \
+                    self.texts.get(rows[-1][2].name) != '':     # not after a check box its label captions
                 rows[-1].append(c)
                 done.add(c.name)
             elif k == 'button' and rows and rows[-1][0] == 'buttons' and len(rows[-1]) < 5:
@@ -1402,13 +1397,23 @@ class Layout:
         f = re.sub(r'\.Designer(\.vb)$', r'\1', self.d.path, flags=re.I)
         return read(f) if f != self.d.path and os.path.exists(f) else ''
 
-    def code_texts(self, c):
-        """The table texts the class's code files (ctlTWS4.vb, ctlTWS4.5.vb...) set into a label."""
+    def code_all(self):
+        """The text of the class's code files (ctlTWS4.vb, ctlTWS4.5.vb...)."""
         if not hasattr(self.d, 'code_all'):
             f = os.path.join(os.path.dirname(self.d.path), os.path.basename(self.d.path).split('.')[0])
             self.d.code_all = ''.join(read(g) for g in [f + '.vb'] + sorted(glob.glob(f + '.*.vb')) if os.path.exists(g))
+        return self.d.code_all
+
+    def code_texts(self, c):
+        """The table texts the class's code files set into a label."""
         return [table_text(t, k, 0) for t, k in re.findall(
-            r'\b%s\.Text\s*=\s*(?:TestiNs\.)?TestiLoc\.(\w+)\.(\w+)\s*$' % re.escape(c.name), self.d.code_all, re.M)]
+            r'\b%s\.Text\s*=\s*(?:TestiNs\.)?TestiLoc\.(\w+)\.(\w+)\s*$' % re.escape(c.name), self.code_all(), re.M)]
+
+    def code_set(self, c):
+        """Whether the class's code files write into the label a text other than a table's (a reading, a status): it
+        captions nothing."""
+        return bool(re.search(r'\b%s\.Text\s*&?=(?!\s*(?:TestiNs\.)?TestiLoc\.\w+\.\w+\s*$)' % re.escape(c.name),
+                              self.code_all(), re.M))
 
     def texts_for(self, c, parent_stem=''):
         """Captions of menu/tool items under a strip or menu (recursively)."""
