@@ -1035,11 +1035,13 @@ class Layout:
             if e is not None and e.name not in pair:
                 pair[l.name], pair[e.name] = e, l
         # a check box beside a label of its own name (chkNegato, lblNegato; chkInvioSuRietro, lblInvioSuRientro, a
-        # letter short): the label captions it on its row, the box shows no text of its own
+        # letter short; chkWatchdog, lblWatchdogEnabled, an Enable(d) more or less): the label captions it on its row,
+        # the box shows no text of its own
         checks = [c for c in items if kind(c) == 'check' and stem(c.name) and self.can(c, 'Text')]
         for l in [l for l in labels if not self.code_set(l)]:
             s = stem(l.name).lower()
-            e = next((c for c in checks if s == stem(c.name).lower() or one_letter_short(stem(c.name).lower(), s)), None)
+            e = next((c for c in checks if s == stem(c.name).lower() or one_letter_short(stem(c.name).lower(), s) or
+                      re.sub('^enable|enabled?$', '', s) == re.sub('^enable|enabled?$', '', stem(c.name).lower()) != ''), None)
             if e is not None and l.name not in pair and e.name not in pair:
                 pair[l.name], pair[e.name] = e, l
                 self.texts[e.name] = ''
