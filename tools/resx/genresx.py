@@ -1696,7 +1696,7 @@ def table_text(cls, key, nformat, callers=None):
     if not re.match(r'[a-z][A-Z]', text):
         text = text[0].upper() + text[1:]
     n = max(nformat, callers.nargs.get((cls, key), 0) if callers else 0)
-    if (cls, key) in ERROR_FIELDS:
+    if (cls, key) in ERROR_FIELDS and n:     # 015's Testi formats them; 001's Testi.NoVariabile is plain
         return text + ERROR_FIELDS[(cls, key)]
     if n:
         text += ': ' + ', '.join('{%d}' % i for i in range(n))
@@ -1909,7 +1909,12 @@ def main(argv):
         if mname in tables.get('008_ZNET', {}):
             del tables['014_ZNET'][mname]
     total = 0
-    for part, rootns, d in plan:
+    for i, (part, rootns, d) in enumerate(plan):
+        if i == 0 or plan[i - 1][0] != part:
+            # a class that stands in two parts (013's and 016's ctlPenna, 014's and 008's ctlPompa) is placed at the
+            # size its host's part gives it
+            for d2 in [x[2] for x in plan if x[0] == part]:
+                Layout(d2).run()
         lay = Layout(d).run()
         if not lay.order and not d.getobj:
             continue
