@@ -1893,6 +1893,9 @@ def main(argv):
         rootns = root_namespace(part)
         for d in collect(part):
             plan.append((part, rootns, d))
+    # the parts that hold other versions of classes built elsewhere first, so that the sizes of the built copies are
+    # the ones known where another part places them
+    plan.sort(key=lambda x: x[0] not in ('006_ZNET', '013_ZNET', '014_ZNET'))
     # user controls first, so that their natural size is known where they are placed
     for _ in range(2):
         for part, rootns, d in plan:
