@@ -1734,8 +1734,10 @@ def find_tables(path):
                 typ = mp.group(2).split('.')[-1]
                 entries.append((mg.group(2), 'str' if mg.group(1) == 'String' else typ))
         fmts = out[-1][3]
-        for mf in re.finditer(r'Function\s+(\w+)Format\s*\(([^)]*)\)', seg):
-            fmts[mf.group(1)] = len([a for a in mf.group(2).split(',') if a.strip()])
+        for mf in re.finditer(r'Function\s+(\w+)Format\s*\(([^)]*)\)(.*?)End\s+Function', seg, re.S):
+            # only where the entry is the format (ConfigurazioneNonPresenteFormat writes its value after the text)
+            if re.search(r'Format\([^,]*,\s*%s\s*,' % mf.group(1), mf.group(3)):
+                fmts[mf.group(1)] = len([a for a in mf.group(2).split(',') if a.strip()])
     return out
 
 
