@@ -453,13 +453,15 @@ def imagelist_blob(count, cx, cy):
 # ----------------------------------------------------------------------------------------------
 # Captions
 # ----------------------------------------------------------------------------------------------
-PREFIX_RE = re.compile(r'^(lbl|lab|label|txt|tb|cmb|cbo|cb|cmd|num|nud|ud|chk|ck|chb|rb|rdb|rbt|opt|btn|bt|but|grp|gb|'
-                       r'gbx|pnl|pn|tab|tc|tp|dtp|dt|lst|lb|lv|tv|pb|pic|led|lnk|ll|mnu|mi|tsmi|tsb|tsl|tss|tsm|ts|cm|cms|'
-                       r'ctl|ctrl|c1|dg|dgv|grd|grid|prg|pbar|tbar|trk|nb|np|ps|sb|sbi|bi|mbi|col|ch|wp|wiz|dw|lbx|'
-                       r'rtb|msk|nd|ne|ddl|tlp|flp|spl|sl|ssl|tssl|tb|frm|pg|uc)(?=[A-Z0-9_])')
+PREFIXES = (r'(lbl|lab|label|txt|tb|cmb|cbo|cb|cmd|num|nud|ud|chk|ck|chb|rb|rdb|rbt|opt|btn|bt|but|grp|gb|'
+            r'gbx|pnl|pn|tab|tc|tp|dtp|dt|lst|lb|lv|tv|pb|pic|led|lnk|ll|mnu|mi|tsmi|tsb|tsl|tss|tsm|ts|cm|cms|'
+            r'ctl|ctrl|c1|dg|dgv|grd|grid|prg|pbar|tbar|trk|nb|np|ps|sb|sbi|bi|mbi|col|ch|wp|wiz|dw|lbx|'
+            r'rtb|msk|nd|ne|ddl|tlp|flp|spl|sl|ssl|tssl|tb|frm|pg|uc|grb|page)')
+PREFIX_RE = re.compile('^' + PREFIXES + r'(?=[A-Z0-9_])')
+BARE_RE = re.compile('^' + PREFIXES + r'\d*$')      # a prefix alone, or with a number (gb, page2): no words of its own
 GENERIC_RE = re.compile(r'^(Label|LabelEx|Button|CheckBox|RadioButton|GroupBox|GroupBoxEx|Panel|PanelEx|TabPage|'
                         r'TextBox|ComboBox|NumericUpDown|PictureBox|ColumnHeader|MenuItem|ToolStripMenuItem|'
-                        r'ToolStripButton|LinkLabel|Led|CheckBoxONOFF|NumericUpDownEx|RegExTextBox2|ListBox|'
+                        r'ToolStripButton|LinkLabel|Led|CheckBoxONOFF|NumericUpDownEx|RegExTextBox|ListBox|'
                         r'ToolStripStatusLabel|ProgressBar|ButtonItem|MenuButtonItem|WizardPage|Splitter|ListView|'
                         r'TreeView|DateTimePicker|BlendPanel|DataGridTextBoxColumn|ExpListColumn)_?\d*$')
 UNIT_RE = re.compile(r'Ud[mM]|Ums')     # a unit of measure's label (lblUdm1, LbFrequencyUms1): the code writes the unit
@@ -468,8 +470,8 @@ INDEX_RE = re.compile(r'^(.*?)(\d+|(?<=[a-z])[A-Z]|(?<=[A-Z])[a-z])$')    # a se
 
 def stem(name):
     n = re.sub(r'(ToolStripMenuItem|ToolStripButton|MenuItem|ToolStripLabel|ToolStripStatusLabel)\d*$', '', name)
-    if GENERIC_RE.match(n):
-        return ''
+    if GENERIC_RE.match(n) or re.match('^' + PREFIXES + '$', n):
+        return ''       # a designer's name (RegExTextBox4) or a prefix alone (gb): no words of its own
     n = re.sub(r'^(lbl|txt|btn)(?=lbl|txt|btn)', '', n)     # lbllblX
     m = PREFIX_RE.match(n)
     if m and len(n) > len(m.group(0)):
@@ -502,8 +504,8 @@ def words(s):
             out.append(w)
         elif lw in WORDS and not (lw in ('di', 'do', 'io') and (not w.isupper() or (i == 0 and len(parts) > 1))):
             out.append(WORDS[lw])     # the Italian "di" (TempoDiRisposta) stays a word, DI is a digital input
-        elif w.isupper() and len(w) > 1:
-            out.append(w)
+        elif w.isupper() and (len(w) > 1 or i == len(parts) - 1 > 0):
+            out.append(w)       # a lone capital at the end stays one (IngressiS, CosFiA: "Ingressi S", "Cos fi A")
         elif i == 0:
             out.append(w[0].upper() + w[1:])
         else:
@@ -738,6 +740,7 @@ def find_designers(path, text):
 # Layout
 # ----------------------------------------------------------------------------------------------
 NATURAL = {}     # class short name -> natural size of a project user control (from its own layout)
+RELAY = set()    # project controls whose Text property sets a title inside them (ctlPortaSeriale: gb.Text = value)
 
 
 def kind(c):
@@ -1199,7 +1202,7 @@ class Layout:
         for c in labels:
             if not self.text_of(c) and c.name in pair:
                 e = pair[c.name]
-                t = caption(e.name)
+                t = self.box_caption(e)
                 if t:
                     self.texts[c.name] = t
                     self.sizes.pop(c.name, None)
@@ -1349,6 +1352,15 @@ class Layout:
     def caption(self, c, parent_stem=''):
         k = kind(c)
         t = c.short
+        if t in RELAY:
+            # a project control whose code passes its Text on to a title of its own (ctlPortaSeriale's gb): the
+            # instance's name without the control's name or its initials (ctlPsSlave: "Slave")
+            s = stem(c.name)
+            for pre in (stem(t), ''.join(re.findall('[A-Z]', stem(t)))):
+                if pre and s.lower().startswith(pre.lower()) and len(s) > len(pre) and not s[len(pre):].isdigit():
+                    self.set(c, 'Text', None, words(s[len(pre):]))
+                    break
+            return
         if k == 'value':
             txt = '' if c.name in self.paired else caption(c.name)
             if t == 'Led' and not txt and not self.text_of(self.paired.get(c.name, c)) and re.match(r'ctl\w+_Test$', self.d.cls) and \
@@ -1363,9 +1375,14 @@ class Layout:
             txt = self.texts.get(c.name) or caption(c.name, parent_stem)
             if t in ('GroupBox', 'GroupBoxEx') and not txt:
                 caps = [self.texts.get(n) or caption(n) for n in self.d.children_of(c.name)]
+                series = {re.sub(r'\s*\d+$', '', x) for x in caps if x} if all(
+                    re.search(r'\d$', x) for x in caps if x) else ()
                 caps = [x.split()[0] for x in caps if x]
                 if len(caps) > 1 and len(set(caps)) == 1:
-                    txt = caps[0]
+                    # the word its captions begin with, or the words of the one series they make (Num tel 0...)
+                    txt = series.pop() if len(series) == 1 else caps[0]
+            if not txt and BARE_RE.match(c.name) and t in ('GroupBox', 'GroupBoxEx', 'TabPage', 'WizardPage'):
+                txt = self.bare_title(c)
             if t == 'TabPage' and not txt:
                 kids = self.d.children_of(c.name)
                 if len(kids) == 1:
@@ -1393,6 +1410,37 @@ class Layout:
                         c.code_line.get('DisplayStyle', 10 ** 6) < c.applied_line:
                     self.put(c.applied + '.DisplayStyle',
                              'System.Windows.Forms.ToolStripItemDisplayStyle, System.Windows.Forms', 'Text')
+
+    def bare_title(self, c):
+        """The title of a group or page named by a prefix alone (gb, page2): the words most of its controls' captions
+        share (Separatore data, Formato data: "Data"), or the list it holds (frmVarN's lbVariabili), else the title of
+        the page or group it stands in, else the window's own name (ctlPortaSeriale's gb: "Porta seriale")."""
+        kids = self.d.children_of(c.name)
+        caps = [x for x in [(self.texts.get(n) or caption(n)).lower().split() for n in kids] if x]
+        common = [w for w in (max(caps, key=len) if len(caps) > 1 else []) if len(w) > 1 and not w.isdigit() and
+                  2 * sum(w in x for x in caps) > len(caps)]
+        if common:
+            return words(' '.join(common))
+        lists = [n for n in kids if self.d.ctls[n].short in ('ListBox', 'CheckedListBox', 'ListView') and caption(n)]
+        if len(lists) == 1:
+            return caption(lists[0])
+        p = c.parent
+        while p in self.d.ctls:
+            if self.d.ctls[p].short in ('GroupBox', 'GroupBoxEx', 'TabPage', 'WizardPage'):
+                return self.texts.get(p) or caption(p) or self.bare_title(self.d.ctls[p])
+            p = self.d.ctls[p].parent
+        return words(stem(self.d.cls) or self.d.cls)
+
+    def box_caption(self, e):
+        """A box's caption from its name; a box with a designer's name (RegExTextBox4) among the named boxes of one
+        series (txtNumTel0) takes the series' words and its own number ("Num tel 4")."""
+        t = caption(e.name)
+        m = re.search(r'\d+$', e.name)
+        if t or not GENERIC_RE.match(e.name) or not m or kind(e) != 'editor':
+            return t
+        series = {re.sub(r'\s*\d+$', '', caption(n)) for n in self.d.children_of(e.parent)
+                  if kind(self.d.ctls[n]) == 'editor' and caption(n)}
+        return '%s %s' % (series.pop(), m.group(0)) if len(series) == 1 else ''
 
     def page_code(self):
         """The text of the class's code file beside its designer file."""
@@ -1497,6 +1545,9 @@ class Layout:
             for i, c in enumerate(sibs):
                 self.set(c, 'TabIndex', TYPES['int'], str(i))
         NATURAL[d.cls] = (w, h)
+        m = re.search(r'Overrides\s+Property\s+Text\b(.*?)End\s+Property', self.code_all(), re.S | re.I)
+        if m and re.search(r'\b\w+\.Text\s*=\s*value\b', m.group(1), re.I):
+            RELAY.add(d.cls)
         self.get_calls(is_form, (w, h))
         return self
 
