@@ -527,6 +527,12 @@ def one_letter_short(a, b):
     return len(b) == len(a) + 1 and any(b[i].isalpha() and b[:i] + b[i + 1:] == a for i in range(len(b) - 1))
 
 
+def one_word_short(a, b):
+    """Whether the name a is the name b with one word left out after its first (PasswordGuest of PasswordWebGuest)."""
+    a, b = caption(a).lower().split(), caption(b).lower().split()
+    return len(b) == len(a) + 1 > 2 and any(b[:i] + b[i + 1:] == a for i in range(1, len(b)))
+
+
 def text_width(t):
     return 7 * len(t) + 10
 
@@ -1037,6 +1043,12 @@ class Layout:
             e = by_stem.get(s)
             if e is not None and e.name not in pair:
                 pair[l.name], pair[e.name] = e, l
+        for l in [l for l in labels if l.name not in pair]:
+            # a label whose box's name holds one word more (lblPasswordGuest, txtPasswordWebGuest): the one such box
+            es = [e for e in editors if kind(e) == 'editor' and e.name not in pair and
+                  one_word_short(l.name, e.name)]
+            if len(es) == 1:
+                pair[l.name], pair[es[0].name] = es[0], l
         # a check box beside a label of its own name (chkNegato, lblNegato; chkInvioSuRietro, lblInvioSuRientro, a
         # letter short; chkWatchdog, lblWatchdogEnabled, an Enable(d) more or less): the label captions it on its row,
         # the box shows no text of its own
