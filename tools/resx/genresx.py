@@ -1499,6 +1499,11 @@ class Layout:
         for v, l in re.findall(r'\b(\w+)(?:\s+As\s+String)?\s*=\s*(\w+)\.Text\b', code):
             if l in self.d.ctls and re.search(r'\.Text\s*=\s*%s\s*&' % re.escape(v), code):
                 self.texts[l] = re.sub(r'\s*\d+$', '', caption(l)) + ' '
+        # a caption or title the code appends to (lblGruppoIndex.Text &= CStr(mIndex + 1), gbSicurezza.Text &= "Admin"):
+        # its words and a space, without the word that stands for the number ("Gruppo 1", "Sicurezza Admin")
+        for l in re.findall(r'\b(\w+)\.Text\s*&=[ \t]*(?!ControlChars|vbCrLf|vbNewLine)', code):
+            if l in self.d.ctls and kind(self.d.ctls[l]) in ('label', 'container'):
+                self.texts[l] = re.sub(r'\s*(index|\d+)$', '', caption(l), flags=re.I) + ' '
         # the author's habit in this file: is a label created before its editor (lblX then txtX)?
         first = later = 0
         ed = {stem(c.name).lower(): c for c in self.d.ctls.values()
