@@ -72,7 +72,8 @@ Public Class TWSConfigTests
 
     ''' <summary>
     ''' Config to TWS sends the project's files to /log/conf/ and restarts the device, which takes them as its
-    ''' configuration; Leggi config on the CPU page then shows the address sent, and a second send shows the
+    ''' configuration, there set to LAN/WAN with DHCP on the WAN and the DNS from DHCP; Leggi config on the CPU page
+    ''' then shows the address sent, and Applica and Salva keep its time zone (24) and these; a second send shows the
     ''' device's project properties for confirmation.
     ''' </summary>
     Private Shared Sub inviaELeggi(ByVal d As DispositivoTWS, ByVal t As TWS)
@@ -80,12 +81,18 @@ Public Class TWSConfigTests
         Dim conf As String = Path.Combine(d.Radice, "log", "conf")
         Assert.True(File.Exists(Path.Combine(conf, "CONFIG.znet")))
         Assert.False(File.Exists(Path.Combine(conf, "reconf_pending")))
-        Assert.Equal(File.ReadAllText(Path.Combine(t.CartellaProgetto, "setup.txt")), File.ReadAllText(Path.Combine(d.Radice, "home", "config", "setup.txt")))
+        Dim setup As String = Path.Combine(d.Radice, "home", "config", "setup.txt")
+        Assert.Equal(File.ReadAllText(Path.Combine(t.CartellaProgetto, "setup.txt")), File.ReadAllText(setup))
+        File.WriteAllText(setup, Text.RegularExpressions.Regex.Replace(File.ReadAllText(setup), "^\d+(?= *#4[689] -)", "1", Text.RegularExpressions.RegexOptions.Multiline))
         Using frm As New Form With {.Width = 1200, .Height = 900}
             Dim ctl As Finestre.ctlTWS4 = PannelloCPUTests.apri(t, frm)
             ctl.txtAddress.Text = "10.1.2.3"
             rispondendo(Sub() DirectCast(ctl.Controls.Find("btnLeggiConfig", True)(0), Button).PerformClick())
             Assert.Equal("192.168.90.100", ctl.txtAddress.Text)
+            PannelloCPUTests.applica(ctl).PerformClick()
+            modMain.FormMain.miFileSalva.PerformClick()
+            Dim attesi() As String = {"TimeZone=24", "EthernetMode=1", "DHCP2=True", "DnsMode=1"}
+            Assert.Equal(attesi, attesi.Intersect(File.ReadAllLines(t.FileProgetto)))
         End Using
         Assert.Equal({"frmProprietaProgetti"}, rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick()))
     End Sub

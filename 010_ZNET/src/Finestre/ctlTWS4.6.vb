@@ -227,6 +227,14 @@ Partial Public Class ctlTWS4
                 End If
             End If
         End If
+        ' Modalità ethernet: its handler sets DHCP 2 from the project, so it comes before line 46.
+        If (righeSetup.Count > 48) AndAlso Integer.TryParse(righeSetup(48), valore) Then
+            Try
+                cmbModoEthernet.SelectedIndex = valore
+            Catch ex As Exception
+                cmbModoEthernet.SelectedIndex = 0
+            End Try
+        End If
         For campo = 0 To righeSetup.Count - 1
             riga = righeSetup(campo)
             Select Case campo
@@ -264,13 +272,7 @@ Partial Public Class ctlTWS4
                 Case 14
                     txtNTPSecondaryServer.Text = riga
                 Case 15
-                    ' SelectedValue has to match the type of the combo's values. A numeric line is
-                    ' therefore passed as Integer and anything else as the text itself.
-                    If Integer.TryParse(riga, valore) Then
-                        cmbTimeZone.SelectedValue = CInt(valore)
-                    Else
-                        cmbTimeZone.SelectedValue = riga.ToString()
-                    End If
+                    cmbTimeZone.SelectedValue = riga
                 Case 16
                     txtUserFTP.Text = riga
                 Case 17
@@ -295,7 +297,8 @@ Partial Public Class ctlTWS4
                     End If
                 Case 26
                     If (getBoolean(riga, flag)) Then
-                        chk2AddressEnable.Checked = flag
+                        ' In LAN/WAN the second address stays on, as the mode's handler set it.
+                        chk2AddressEnable.Checked = flag OrElse cmbModoEthernet.SelectedIndex <> 0
                     End If
                 Case 27
                     txtAddress2.Text = riga
@@ -364,14 +367,6 @@ Partial Public Class ctlTWS4
                 Case 47 'Discovery
                     If (getBoolean(riga, flag)) Then
                         chkDiscovery.Checked = flag
-                    End If
-                Case 48 'Modalità ethernet
-                    If (Integer.TryParse(riga, valore)) Then
-                        Try
-                            cmbModoEthernet.SelectedIndex = valore
-                        Catch ex As Exception
-                            cmbModoEthernet.SelectedIndex = 0
-                        End Try
                     End If
                 Case 49 'Modalità Dns
                     If (Integer.TryParse(riga, valore)) Then
@@ -605,8 +600,6 @@ Partial Public Class ctlTWS4
                 Case 14
                     pStratonProperty.SecondaryNTPServer = riga
                 Case 15
-                    ' TimeZone is stored as the raw text, while configToFrm converts a numeric
-                    ' line to Integer before selecting it.
                     pStratonProperty.TimeZone = riga
                 Case 16
                     pStratonProperty.FtpUser = riga
