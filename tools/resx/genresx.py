@@ -281,6 +281,7 @@ OVERRIDES = {
     # while the four boxes are valid, so it starts disabled (the empty timeout does not parse)
     ('010_ZNET', 'ZNET.Finestre.frmApriDaTarget.resources'): {
         'lblAddress.Location': ('point', '8, 20'), 'txtIndirizzoTCP.Location': ('point', '73, 20'),
+        'lblTimeout.Location': ('point', '8, 46'),
         'txtTimeoutTCP.Location': ('point', '73, 46'), 'btnOK.Enabled': ('bool', 'False')},
     # the code shows "Meno" and its box, and enables Da, A and the digits, only while Multiple is ticked
     ('008_ZNET', 'ZNET.Finestre.frmAddVarPLC.resources'): dict(
@@ -462,6 +463,9 @@ GENERIC_RE = re.compile(r'^(Label|LabelEx|Button|CheckBox|RadioButton|GroupBox|G
                         r'ToolStripButton|LinkLabel|Led|CheckBoxONOFF|NumericUpDownEx|RegExTextBox2|ListBox|'
                         r'ToolStripStatusLabel|ProgressBar|ButtonItem|MenuButtonItem|WizardPage|Splitter|ListView|'
                         r'TreeView|DateTimePicker|BlendPanel|DataGridTextBoxColumn|ExpListColumn)_?\d*$')
+# words of two names that say the same (an Italian caption of an English name: lblUtenteFTP, txtUserFTP)
+SAME = {'utente': 'user', 'alto': 'high', 'basso': 'low', 'valore': 'value', 'iniziale': 'initial', 'tipo': 'type',
+        'porta': 'port', 'indirizzo': 'address', 'nome': 'name'}
 UNIT_RE = re.compile(r'Ud[mM]|Ums')     # a unit of measure's label (lblUdm1, LbFrequencyUms1): the code writes the unit
 INDEX_RE = re.compile(r'^(.*?)(\d+|(?<=[a-z])[A-Z]|(?<=[A-Z])[a-z])$')    # a series' member: Valore10, EnergiaPosA, MisVa
 
@@ -1045,6 +1049,8 @@ class Layout:
             if e is not None and l.name not in pair and e.name not in pair:
                 pair[l.name], pair[e.name] = e, l
                 self.texts[e.name] = ''
+        if not test_page:
+            self.pair_named(items, labels, editors + checks, pair)
         label_first = self.label_first
 
         def zip_captionless(pair, cands):
@@ -1188,14 +1194,12 @@ class Layout:
                 pair[l.name] = run[0]
                 rest[run[0].name] = run[1:]
                 taken.append(l)
-        # the caption-less labels the pairing left over and the boxes it left without a label, as many of each:
-        # each label beside its box in order, with the box's caption (txtIndirizzo, nudCifre, txtTimeout)
+        # the caption-less labels the pairing left over and the boxes it left without a label: each label beside its
+        # box with the box's caption (txtIndirizzo, nudCifre, txtTimeout), also when they are not as many
         spare = [l for l in labels if l.name not in pair and not self.text_of(l) and self.can(l, 'Text') and
                  not self.code_set(l)]
         bare = [e for e in editors if kind(e) == 'editor' and e.name not in pair and caption(e.name)]
-        if spare and len(spare) == len(bare):
-            for l, e in zip(spare, bare):
-                pair[l.name], pair[e.name] = e, l
+        self.pair_nearest(items, spare, bare, pair)
         for c in labels:
             if not self.text_of(c) and c.name in pair:
                 e = pair[c.name]
@@ -1308,6 +1312,58 @@ class Layout:
                 xx += bw + 6
             total_w, total_h = width, y + 25 + 8
         return max(total_w, 60), max(total_h, 30)
+
+    def in_series(self, c):
+        """A member of a numbered series (txtFS0..3, cmbTipoDI2..8): a sibling of its kind has its name with another
+        number. The series lay out as tables of their own."""
+        m = re.match(r'^(.*?\D)(\d+)$', c.name)
+        return bool(m) and any(o is not c and o.parent == c.parent and kind(o) == kind(c) and
+                               re.match(re.escape(m.group(1)) + r'\d+$', o.name) for o in self.d.ctls.values())
+
+    def pair_named(self, items, labels, boxes, pair):
+        """A label with its own caption goes to the box left bare that its name names in part, where the words say so
+        (lblBlocco, txtBloccoMassimo; lblGiornoFineEstate2, nudGiornoFineEstate; lblUtenteFTP, txtUserFTP): each word
+        of the label's name is one of the box's, the same, its translation (SAME) or one with its first five letters;
+        the box with fewest other words first, then the nearest. A unit's label, one the code writes into, a series'
+        member and a test page's readings take no part."""
+        def ws(c):
+            return [w for w in re.findall(r'[A-Z]+(?=[A-Z][a-z])|[A-Z]?[a-z]+|[A-Z]+', stem(c.name)) if w]
+
+        def same(a, b):
+            a, b = a.lower(), b.lower()
+            return a == b or SAME.get(a) == b or SAME.get(b) == a or (len(a) >= 5 and len(b) >= 5 and a[:5] == b[:5])
+
+        pos = {c.name: i for i, c in enumerate(items)}
+        cands = []
+        for l in labels:
+            if l.name in pair or not self.text_of(l) or self.code_set(l) or UNIT_RE.search(l.name) or self.in_series(l):
+                continue
+            lw = ws(l)
+            for e in boxes:
+                ew = ws(e)
+                if e.name not in pair and not self.in_series(e) and kind(e) in ('editor', 'check') and lw and \
+                        all(any(same(x, y) for y in ew) for x in lw):
+                    cands.append((abs(len(ew) - len(lw)), abs(pos[l.name] - pos[e.name]), l, e))
+        for _, _, l, e in sorted(cands, key=lambda x: x[:2]):
+            if l.name not in pair and e.name not in pair:
+                pair[l.name], pair[e.name] = e, l
+                if kind(e) == 'check':
+                    self.texts[e.name] = ''     # the label captions it on its row
+
+    def pair_nearest(self, items, spare, bare, pair):
+        """Labels and boxes paired in order when they are as many, else nearest first in the order the layout takes
+        them, a series' members left to their table."""
+        if len(spare) == len(bare):
+            for l, e in zip(spare, bare):
+                pair[l.name], pair[e.name] = e, l
+            return
+        shown = {self.text_of(l) or caption(pair[l.name].name) for l in items if kind(l) == 'label' and l.name in pair}
+        bare = [e for e in bare if not self.in_series(e) and caption(e.name) not in shown]     # no caption twice
+        pos = {c.name: i for i, c in enumerate(items)}
+        for _, _, l, e in sorted(((abs(pos[l.name] - pos[e.name]), pos[e.name], l, e) for l in spare for e in bare),
+                                 key=lambda x: x[:2]):
+            if l.name not in pair and e.name not in pair:
+                pair[l.name], pair[e.name] = e, l
 
     def split_rows(self, rows, maxh):
         groups, cur, hsum = [], [], 0
