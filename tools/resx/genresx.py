@@ -1137,6 +1137,8 @@ class Layout:
                 beside.setdefault(e, []).append(self.d.ctls[b])
                 boxed.add(e)
                 self.texts[b] = re.sub(r'\s*\d+$', '', caption(b))     # its box's label names the number
+        if not test_page:
+            self.buttons_named(items, beside)
         by_name = dict(pair)
         pair = zip_captionless(dict(by_name), editors)
         boxes = [e for e in editors if (kind(e) == 'value' and e.short != 'Led') or (
@@ -1339,16 +1341,32 @@ class Layout:
             if l.name in pair or not self.text_of(l) or self.code_set(l) or UNIT_RE.search(l.name) or self.in_series(l):
                 continue
             lw = ws(l)
+            # a check box also by its own words all among the label's, when no other control's are (chkInverted,
+            # lblWordInvertite; not chkCSA, lblTimeoutCSA2 beside txtTimeoutCSA)
+            inner = [c for c in self.d.ctls.values() if kind(c) not in ('label', 'none') and ws(c) and
+                     all(any(same(x, y) for y in lw) for x in ws(c))]
             for e in boxes:
                 ew = ws(e)
-                if e.name not in pair and not self.in_series(e) and kind(e) in ('editor', 'check') and lw and \
-                        all(any(same(x, y) for y in ew) for x in lw):
+                if e.name not in pair and not self.in_series(e) and kind(e) in ('editor', 'check') and lw and (
+                        all(any(same(x, y) for y in ew) for x in lw) or kind(e) == 'check' and inner == [e]):
                     cands.append((abs(len(ew) - len(lw)), abs(pos[l.name] - pos[e.name]), l, e))
         for _, _, l, e in sorted(cands, key=lambda x: x[:2]):
             if l.name not in pair and e.name not in pair:
                 pair[l.name], pair[e.name] = e, l
                 if kind(e) == 'check':
                     self.texts[e.name] = ''     # the label captions it on its row
+
+    def buttons_named(self, items, beside):
+        """A button of a box's name (btnVarCMD, txtVarCMD: it picks the box's variable) stands after the box on its
+        row."""
+        taken = {b.name for bs in beside.values() for b in bs}
+        boxes = {stem(e.name).lower(): e for e in items if kind(e) == 'editor' and stem(e.name) and
+                 e.name not in beside and self.natural(e)[0] <= 200}
+        for b in items:
+            e = boxes.get(stem(b.name).lower()) if kind(b) == 'button' and b.name not in taken else None
+            if e is not None and stem(b.name).lower() not in DIALOG_BUTTONS:
+                beside[e.name] = [b]
+                del boxes[stem(b.name).lower()]
 
     def pair_nearest(self, items, spare, bare, pair):
         """Labels and boxes paired in order when they are as many, else nearest first in the order the layout takes
