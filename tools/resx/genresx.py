@@ -162,27 +162,30 @@ OVERRIDES = {
         k + '.TabIndex': ('int', str(40 + i)) for i, k in enumerate(
             ['Default1'] + ['CheckBox%d' % n for n in range(1, 10)] + ['Mask1'] + ['CheckBox%d' % n for n in range(10, 19)])},
     # the code sizes the dialog itself: 179 high in the simple mode (name, unit and the variable choice in a
-    # 58-high group) and 333 in the advanced one (the group 111 high, scale and digits groups under it)
+    # 58-high group) and 333 in the advanced one (the group 111 high, scale and digits groups under it); each caption
+    # stands left of its box on the box's row
     ('008_ZNET', 'ZNET.frmS401Letture.resources'): dict([(k, ('point', v)) for k, v in {
         'txtNome.Location': '54, 8', 'txtUdm.Location': '54, 34', 'btnSpecialChar.Location': '180, 32',
         'RecordSelector.Location': '300, 12', 'chkS401_Avanzato.Location': '631, 8', 'gbVariabile.Location': '8, 60',
         'btnSelezionaVariabile.Location': '8, 20', 'lbllblModuleNumber.Location': '170, 24',
         'lblModuleNumber.Location': '282, 24', 'lbllblVariableNumber.Location': '350, 24',
-        'lblVariableNumber.Location': '462, 24', 'chkLettInterna.Location': '8, 58', 'cmbRegisterType.Location': '125, 58',
-        'txtIndirizzo.Location': '292, 58', 'lblRegAddress4XXXX.Location': '378, 60', 'txtIndirizzoSlave.Location': '125, 84',
-        'cmbDataType.Location': '212, 84', 'lblDataTypeBoolean.Location': '212, 84', 'gbOrdinamento.Location': '600, 58',
-        'rbMSW.Location': '8, 16', 'rbLSW.Location': '70, 16', 'LabelEx3.Location': '8, 84', 'LabelEx4.Location': '50, 84',
-        'LabelEx8.Location': '380, 84', 'LabelEx9.Location': '420, 84', 'gbScalamento.Location': '8, 177',
+        'lblVariableNumber.Location': '462, 24', 'chkLettInterna.Location': '8, 58', 'cmbRegisterType.Location': '214, 58',
+        'txtIndirizzo.Location': '440, 58', 'lblRegAddress4XXXX.Location': '526, 60', 'txtIndirizzoSlave.Location': '214, 84',
+        'cmbDataType.Location': '376, 84', 'lblDataTypeBoolean.Location': '376, 84', 'gbOrdinamento.Location': '600, 58',
+        'rbMSW.Location': '8, 16', 'rbLSW.Location': '70, 16', 'LabelEx3.Location': '124, 60', 'LabelEx4.Location': '380, 60',
+        'LabelEx8.Location': '124, 86', 'LabelEx9.Location': '300, 86', 'gbScalamento.Location': '8, 177',
         'pnlOffset.Location': '8, 16', 'rbIsOffsetTypeInt32.Location': '2, 0', 'rbIsOffsetTypeFloat.Location': '2, 22',
-        'txtOffset.Location': '8, 62', 'LabelEx7.Location': '110, 62', 'Panel1.Location': '240, 16',
-        'rbIsScaleTypeInt32.Location': '2, 0', 'rbIsScaleTypeFloat.Location': '2, 22', 'txtScale.Location': '240, 62',
-        'LabelEx6.Location': '340, 62', 'gbCifre.Location': '486, 177', 'chkAverageEnabled.Location': '8, 16',
+        'txtOffset.Location': '60, 62', 'LabelEx7.Location': '8, 64', 'Panel1.Location': '240, 16',
+        'rbIsScaleTypeInt32.Location': '2, 0', 'rbIsScaleTypeFloat.Location': '2, 22', 'txtScale.Location': '292, 62',
+        'LabelEx6.Location': '240, 64', 'gbCifre.Location': '486, 177', 'chkAverageEnabled.Location': '8, 16',
         'chkViewEnabled.Location': '150, 16', 'LabelEx5.Location': '8, 44', 'cmbCifreDecimali.Location': '110, 42',
         'btnOK.Location': '593, 121', 'btnAnnulla.Location': '679, 121'}.items()] + [(k, ('size', v)) for k, v in {
         'RecordSelector.Size': '320, 36', 'gbVariabile.Size': '751, 58', 'gbOrdinamento.Size': '140, 44',
         'gbScalamento.Size': '470, 90', 'pnlOffset.Size': '180, 46', 'Panel1.Size': '180, 46', 'gbCifre.Size': '273, 90',
         'cmbCifreDecimali.Size': '150, 21', 'LabelEx5.Size': '100, 20', 'lbllblModuleNumber.Size': '110, 20',
         'lblModuleNumber.Size': '60, 20', 'lbllblVariableNumber.Size': '110, 20', 'chkLettInterna.Size': '110, 22',
+        'LabelEx3.Size': '88, 20', 'LabelEx4.Size': '58, 20', 'LabelEx8.Size': '88, 20', 'LabelEx9.Size': '74, 20',
+        'lblRegAddress4XXXX.Size': '68, 20', 'LabelEx7.Size': '50, 20', 'LabelEx6.Size': '50, 20',
         '$this.ClientSize': '767, 150'}.items()]),
     # the S401 master's window holds only the page its code docks in it (the tabs of reads, functions, writes, display)
     ('008_ZNET', 'ZNET.frmModuloMaster.resources'): {'$this.ClientSize': ('size', '760, 420')},
