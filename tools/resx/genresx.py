@@ -258,10 +258,6 @@ OVERRIDES = {
         'lblStatus.Location': '8, 130', 'ActBar.Location': '66, 129', 'lblAct.Location': '192, 129',
         'btnAnnulla.Location': '295, 160'}.items()] + [(k, ('size', v)) for k, v in {
         'lblTwsStatus.Size': '309, 20', 'lblPlcStatus.Size': '309, 20', '$this.ClientSize': '381, 193'}.items()]),
-    # the Set group's captions stand beside the boxes they name (the layout left the gateway box without one)
-    ('010_ZNET', 'ZNET.Finestre.frmCambioIndirizzoMini.resources'): {
-        'lblGateway2.Location': ('point', '8, 46'), 'lblNetmask2.Location': ('point', '8, 72'),
-        'lblIndirizzoIP2.Location': ('point', '8, 98'), 'txtIndirizzo.Location': ('point', '122, 98')},
     # each caption beside the box or reading it names, in the order getIP gives them (address, netmask, broadcast,
     # gateway, server)
     ('010_ZNET', 'ZNET.Finestre.frmCambioIndirizzo5.resources'): dict(
