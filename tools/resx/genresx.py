@@ -464,7 +464,8 @@ GENERIC_RE = re.compile(r'^(Label|LabelEx|Button|CheckBox|RadioButton|GroupBox|G
                         r'TreeView|DateTimePicker|BlendPanel|DataGridTextBoxColumn|ExpListColumn)_?\d*$')
 # words of two names that say the same (an Italian caption of an English name: lblUtenteFTP, txtUserFTP)
 SAME = {'utente': 'user', 'alto': 'high', 'basso': 'low', 'valore': 'value', 'iniziale': 'initial', 'tipo': 'type',
-        'porta': 'port', 'indirizzo': 'address', 'nome': 'name'}
+        'porta': 'port', 'indirizzo': 'address', 'nome': 'name', 'canale': 'channel', 'uscita': 'output',
+        'allarme': 'alarm', 'abilitata': 'enabled'}
 UNIT_RE = re.compile(r'Ud[mM]|Ums')     # a unit of measure's label (lblUdm1, LbFrequencyUms1): the code writes the unit
 INDEX_RE = re.compile(r'^(.*?)(\d+|(?<=[a-z])[A-Z]|(?<=[A-Z])[a-z])$')    # a series' member: Valore10, EnergiaPosA, MisVa
 
@@ -1328,26 +1329,31 @@ class Layout:
         the box with fewest other words first, then the nearest. A unit's label, one the code writes into, a series'
         member and a test page's readings take no part."""
         def ws(c):
-            return [w for w in re.findall(r'[A-Z]+(?=[A-Z][a-z])|[A-Z]?[a-z]+|[A-Z]+', stem(c.name)) if w]
+            return re.findall(r'[A-Z]+(?=[A-Z][a-z])|[A-Z]?[a-z]+|[A-Z]+', stem(c if isinstance(c, str) else c.name))
 
         def same(a, b):
             a, b = a.lower(), b.lower()
             return a == b or SAME.get(a) == b or SAME.get(b) == a or (len(a) >= 5 and len(b) >= 5 and a[:5] == b[:5])
 
+        def among(a, b):
+            return all(any(same(x, y) for y in b) for x in a)
         pos = {c.name: i for i, c in enumerate(items)}
+        context = ws(self.d.cls) + (ws(items[0].parent) if items[0].parent != '$this' else [])
         cands = []
         for l in labels:
             if l.name in pair or not self.text_of(l) or self.code_set(l) or UNIT_RE.search(l.name) or self.in_series(l):
                 continue
             lw = ws(l)
-            # a check box also by its own words all among the label's, when no other control's are (chkInverted,
-            # lblWordInvertite; not chkCSA, lblTimeoutCSA2 beside txtTimeoutCSA)
-            inner = [c for c in self.d.ctls.values() if kind(c) not in ('label', 'none') and ws(c) and
-                     all(any(same(x, y) for y in lw) for x in ws(c))]
+            # a box also by its own words all among the label's: a check box when no other control's are (chkInverted,
+            # lblWordInvertite; not chkCSA, lblTimeoutCSA2 beside txtTimeoutCSA), any box when the label's other words
+            # name the window or the box's container (lblNomeCanale, txtNome on frmEditCanale; not lblNomeModulo,
+            # txtNome on frmVariabili)
+            inner = [c for c in self.d.ctls.values() if kind(c) not in ('label', 'none') and ws(c) and among(ws(c), lw)]
             for e in boxes:
                 ew = ws(e)
                 if e.name not in pair and not self.in_series(e) and kind(e) in ('editor', 'check') and lw and (
-                        all(any(same(x, y) for y in ew) for x in lw) or kind(e) == 'check' and inner == [e]):
+                        among(lw, ew) or among(ew, lw) and (kind(e) == 'check' and inner == [e] or
+                                                            among([x for x in lw if not among([x], ew)], context))):
                     cands.append((abs(len(ew) - len(lw)), abs(pos[l.name] - pos[e.name]), l, e))
         for _, _, l, e in sorted(cands, key=lambda x: x[:2]):
             if l.name not in pair and e.name not in pair:
