@@ -162,27 +162,30 @@ OVERRIDES = {
         k + '.TabIndex': ('int', str(40 + i)) for i, k in enumerate(
             ['Default1'] + ['CheckBox%d' % n for n in range(1, 10)] + ['Mask1'] + ['CheckBox%d' % n for n in range(10, 19)])},
     # the code sizes the dialog itself: 179 high in the simple mode (name, unit and the variable choice in a
-    # 58-high group) and 333 in the advanced one (the group 111 high, scale and digits groups under it)
+    # 58-high group) and 333 in the advanced one (the group 111 high, scale and digits groups under it); each caption
+    # stands left of its box on the box's row
     ('008_ZNET', 'ZNET.frmS401Letture.resources'): dict([(k, ('point', v)) for k, v in {
         'txtNome.Location': '54, 8', 'txtUdm.Location': '54, 34', 'btnSpecialChar.Location': '180, 32',
         'RecordSelector.Location': '300, 12', 'chkS401_Avanzato.Location': '631, 8', 'gbVariabile.Location': '8, 60',
         'btnSelezionaVariabile.Location': '8, 20', 'lbllblModuleNumber.Location': '170, 24',
         'lblModuleNumber.Location': '282, 24', 'lbllblVariableNumber.Location': '350, 24',
-        'lblVariableNumber.Location': '462, 24', 'chkLettInterna.Location': '8, 58', 'cmbRegisterType.Location': '125, 58',
-        'txtIndirizzo.Location': '292, 58', 'lblRegAddress4XXXX.Location': '378, 60', 'txtIndirizzoSlave.Location': '125, 84',
-        'cmbDataType.Location': '212, 84', 'lblDataTypeBoolean.Location': '212, 84', 'gbOrdinamento.Location': '600, 58',
-        'rbMSW.Location': '8, 16', 'rbLSW.Location': '70, 16', 'LabelEx3.Location': '8, 84', 'LabelEx4.Location': '50, 84',
-        'LabelEx8.Location': '380, 84', 'LabelEx9.Location': '420, 84', 'gbScalamento.Location': '8, 177',
+        'lblVariableNumber.Location': '462, 24', 'chkLettInterna.Location': '8, 58', 'cmbRegisterType.Location': '214, 58',
+        'txtIndirizzo.Location': '440, 58', 'lblRegAddress4XXXX.Location': '526, 60', 'txtIndirizzoSlave.Location': '214, 84',
+        'cmbDataType.Location': '376, 84', 'lblDataTypeBoolean.Location': '376, 84', 'gbOrdinamento.Location': '600, 58',
+        'rbMSW.Location': '8, 16', 'rbLSW.Location': '70, 16', 'LabelEx3.Location': '124, 60', 'LabelEx4.Location': '380, 60',
+        'LabelEx8.Location': '124, 86', 'LabelEx9.Location': '300, 86', 'gbScalamento.Location': '8, 177',
         'pnlOffset.Location': '8, 16', 'rbIsOffsetTypeInt32.Location': '2, 0', 'rbIsOffsetTypeFloat.Location': '2, 22',
-        'txtOffset.Location': '8, 62', 'LabelEx7.Location': '110, 62', 'Panel1.Location': '240, 16',
-        'rbIsScaleTypeInt32.Location': '2, 0', 'rbIsScaleTypeFloat.Location': '2, 22', 'txtScale.Location': '240, 62',
-        'LabelEx6.Location': '340, 62', 'gbCifre.Location': '486, 177', 'chkAverageEnabled.Location': '8, 16',
+        'txtOffset.Location': '60, 62', 'LabelEx7.Location': '8, 64', 'Panel1.Location': '240, 16',
+        'rbIsScaleTypeInt32.Location': '2, 0', 'rbIsScaleTypeFloat.Location': '2, 22', 'txtScale.Location': '292, 62',
+        'LabelEx6.Location': '240, 64', 'gbCifre.Location': '486, 177', 'chkAverageEnabled.Location': '8, 16',
         'chkViewEnabled.Location': '150, 16', 'LabelEx5.Location': '8, 44', 'cmbCifreDecimali.Location': '110, 42',
         'btnOK.Location': '593, 121', 'btnAnnulla.Location': '679, 121'}.items()] + [(k, ('size', v)) for k, v in {
         'RecordSelector.Size': '320, 36', 'gbVariabile.Size': '751, 58', 'gbOrdinamento.Size': '140, 44',
         'gbScalamento.Size': '470, 90', 'pnlOffset.Size': '180, 46', 'Panel1.Size': '180, 46', 'gbCifre.Size': '273, 90',
         'cmbCifreDecimali.Size': '150, 21', 'LabelEx5.Size': '100, 20', 'lbllblModuleNumber.Size': '110, 20',
         'lblModuleNumber.Size': '60, 20', 'lbllblVariableNumber.Size': '110, 20', 'chkLettInterna.Size': '110, 22',
+        'LabelEx3.Size': '88, 20', 'LabelEx4.Size': '58, 20', 'LabelEx8.Size': '88, 20', 'LabelEx9.Size': '74, 20',
+        'lblRegAddress4XXXX.Size': '68, 20', 'LabelEx7.Size': '50, 20', 'LabelEx6.Size': '50, 20',
         '$this.ClientSize': '767, 150'}.items()]),
     # the S401 master's window holds only the page its code docks in it (the tabs of reads, functions, writes, display)
     ('008_ZNET', 'ZNET.frmModuloMaster.resources'): {'$this.ClientSize': ('size', '760, 420')},
@@ -255,10 +258,6 @@ OVERRIDES = {
         'lblStatus.Location': '8, 130', 'ActBar.Location': '66, 129', 'lblAct.Location': '192, 129',
         'btnAnnulla.Location': '295, 160'}.items()] + [(k, ('size', v)) for k, v in {
         'lblTwsStatus.Size': '309, 20', 'lblPlcStatus.Size': '309, 20', '$this.ClientSize': '381, 193'}.items()]),
-    # the Set group's captions stand beside the boxes they name (the layout left the gateway box without one)
-    ('010_ZNET', 'ZNET.Finestre.frmCambioIndirizzoMini.resources'): {
-        'lblGateway2.Location': ('point', '8, 46'), 'lblNetmask2.Location': ('point', '8, 72'),
-        'lblIndirizzoIP2.Location': ('point', '8, 98'), 'txtIndirizzo.Location': ('point', '122, 98')},
     # each caption beside the box or reading it names, in the order getIP gives them (address, netmask, broadcast,
     # gateway, server)
     ('010_ZNET', 'ZNET.Finestre.frmCambioIndirizzo5.resources'): dict(
@@ -281,6 +280,7 @@ OVERRIDES = {
     # while the four boxes are valid, so it starts disabled (the empty timeout does not parse)
     ('010_ZNET', 'ZNET.Finestre.frmApriDaTarget.resources'): {
         'lblAddress.Location': ('point', '8, 20'), 'txtIndirizzoTCP.Location': ('point', '73, 20'),
+        'lblTimeout.Location': ('point', '8, 46'),
         'txtTimeoutTCP.Location': ('point', '73, 46'), 'btnOK.Enabled': ('bool', 'False')},
     # the code shows "Meno" and its box, and enables Da, A and the digits, only while Multiple is ticked
     ('008_ZNET', 'ZNET.Finestre.frmAddVarPLC.resources'): dict(
@@ -464,6 +464,10 @@ GENERIC_RE = re.compile(r'^(Label|LabelEx|Button|CheckBox|RadioButton|GroupBox|G
                         r'ToolStripButton|LinkLabel|Led|CheckBoxONOFF|NumericUpDownEx|RegExTextBox|ListBox|'
                         r'ToolStripStatusLabel|ProgressBar|ButtonItem|MenuButtonItem|WizardPage|Splitter|ListView|'
                         r'TreeView|DateTimePicker|BlendPanel|DataGridTextBoxColumn|ExpListColumn)_?\d*$')
+# words of two names that say the same (an Italian caption of an English name: lblUtenteFTP, txtUserFTP)
+SAME = {'utente': 'user', 'alto': 'high', 'basso': 'low', 'valore': 'value', 'iniziale': 'initial', 'tipo': 'type',
+        'porta': 'port', 'indirizzo': 'address', 'nome': 'name', 'canale': 'channel', 'uscita': 'output',
+        'allarme': 'alarm', 'abilitata': 'enabled'}
 UNIT_RE = re.compile(r'Ud[mM]|Ums')     # a unit of measure's label (lblUdm1, LbFrequencyUms1): the code writes the unit
 INDEX_RE = re.compile(r'^(.*?)(\d+|(?<=[a-z])[A-Z]|(?<=[A-Z])[a-z])$')    # a series' member: Valore10, EnergiaPosA, MisVa
 
@@ -1060,6 +1064,8 @@ class Layout:
             if e is not None and l.name not in pair and e.name not in pair:
                 pair[l.name], pair[e.name] = e, l
                 self.texts[e.name] = ''
+        if not test_page:
+            self.pair_named(items, labels, editors + checks, pair)
         label_first = self.label_first
 
         def zip_captionless(pair, cands):
@@ -1146,6 +1152,8 @@ class Layout:
                 beside.setdefault(e, []).append(self.d.ctls[b])
                 boxed.add(e)
                 self.texts[b] = re.sub(r'\s*\d+$', '', caption(b))     # its box's label names the number
+        if not test_page:
+            self.buttons_named(items, beside)
         by_name = dict(pair)
         pair = zip_captionless(dict(by_name), editors)
         boxes = [e for e in editors if (kind(e) == 'value' and e.short != 'Led') or (
@@ -1203,14 +1211,12 @@ class Layout:
                 pair[l.name] = run[0]
                 rest[run[0].name] = run[1:]
                 taken.append(l)
-        # the caption-less labels the pairing left over and the boxes it left without a label, as many of each:
-        # each label beside its box in order, with the box's caption (txtIndirizzo, nudCifre, txtTimeout)
+        # the caption-less labels the pairing left over and the boxes it left without a label: each label beside its
+        # box with the box's caption (txtIndirizzo, nudCifre, txtTimeout), also when they are not as many
         spare = [l for l in labels if l.name not in pair and not self.text_of(l) and self.can(l, 'Text') and
                  not self.code_set(l)]
         bare = [e for e in editors if kind(e) == 'editor' and e.name not in pair and caption(e.name)]
-        if spare and len(spare) == len(bare):
-            for l, e in zip(spare, bare):
-                pair[l.name], pair[e.name] = e, l
+        self.pair_nearest(items, spare, bare, pair)
         for c in labels:
             if not self.text_of(c) and c.name in pair:
                 e = pair[c.name]
@@ -1323,6 +1329,79 @@ class Layout:
                 xx += bw + 6
             total_w, total_h = width, y + 25 + 8
         return max(total_w, 60), max(total_h, 30)
+
+    def in_series(self, c):
+        """A member of a numbered series (txtFS0..3, cmbTipoDI2..8): a sibling of its kind has its name with another
+        number. The series lay out as tables of their own."""
+        m = re.match(r'^(.*?\D)(\d+)$', c.name)
+        return bool(m) and any(o is not c and o.parent == c.parent and kind(o) == kind(c) and
+                               re.match(re.escape(m.group(1)) + r'\d+$', o.name) for o in self.d.ctls.values())
+
+    def pair_named(self, items, labels, boxes, pair):
+        """A label with its own caption goes to the box left bare that its name names in part, where the words say so
+        (lblBlocco, txtBloccoMassimo; lblGiornoFineEstate2, nudGiornoFineEstate; lblUtenteFTP, txtUserFTP): each word
+        of the label's name is one of the box's, the same, its translation (SAME) or one with its first five letters;
+        the box with fewest other words first, then the nearest. A unit's label, one the code writes into, a series'
+        member and a test page's readings take no part."""
+        def ws(c):
+            return re.findall(r'[A-Z]+(?=[A-Z][a-z])|[A-Z]?[a-z]+|[A-Z]+', stem(c if isinstance(c, str) else c.name))
+
+        def same(a, b):
+            a, b = a.lower(), b.lower()
+            return a == b or SAME.get(a) == b or SAME.get(b) == a or (len(a) >= 5 and len(b) >= 5 and a[:5] == b[:5])
+
+        def among(a, b):
+            return all(any(same(x, y) for y in b) for x in a)
+        pos = {c.name: i for i, c in enumerate(items)}
+        context = ws(self.d.cls) + (ws(items[0].parent) if items[0].parent != '$this' else [])
+        cands = []
+        for l in labels:
+            if l.name in pair or not self.text_of(l) or self.code_set(l) or UNIT_RE.search(l.name) or self.in_series(l):
+                continue
+            lw = ws(l)
+            # a box also by its own words all among the label's: a check box when no other control's are (chkInverted,
+            # lblWordInvertite; not chkCSA, lblTimeoutCSA2 beside txtTimeoutCSA), any box when the label's other words
+            # name the window or the box's container (lblNomeCanale, txtNome on frmEditCanale; not lblNomeModulo,
+            # txtNome on frmVariabili)
+            inner = [c for c in self.d.ctls.values() if kind(c) not in ('label', 'none') and ws(c) and among(ws(c), lw)]
+            for e in boxes:
+                ew = ws(e)
+                if e.name not in pair and not self.in_series(e) and kind(e) in ('editor', 'check') and lw and (
+                        among(lw, ew) or among(ew, lw) and (kind(e) == 'check' and inner == [e] or
+                                                            among([x for x in lw if not among([x], ew)], context))):
+                    cands.append((abs(len(ew) - len(lw)), abs(pos[l.name] - pos[e.name]), l, e))
+        for _, _, l, e in sorted(cands, key=lambda x: x[:2]):
+            if l.name not in pair and e.name not in pair:
+                pair[l.name], pair[e.name] = e, l
+                if kind(e) == 'check':
+                    self.texts[e.name] = ''     # the label captions it on its row
+
+    def buttons_named(self, items, beside):
+        """A button of a box's name (btnVarCMD, txtVarCMD: it picks the box's variable) stands after the box on its
+        row."""
+        taken = {b.name for bs in beside.values() for b in bs}
+        boxes = {stem(e.name).lower(): e for e in items if kind(e) == 'editor' and stem(e.name) and
+                 e.name not in beside and self.natural(e)[0] <= 200}
+        for b in items:
+            e = boxes.get(stem(b.name).lower()) if kind(b) == 'button' and b.name not in taken else None
+            if e is not None and stem(b.name).lower() not in DIALOG_BUTTONS:
+                beside[e.name] = [b]
+                del boxes[stem(b.name).lower()]
+
+    def pair_nearest(self, items, spare, bare, pair):
+        """Labels and boxes paired in order when they are as many, else nearest first in the order the layout takes
+        them, a series' members left to their table."""
+        if len(spare) == len(bare):
+            for l, e in zip(spare, bare):
+                pair[l.name], pair[e.name] = e, l
+            return
+        shown = {self.text_of(l) or caption(pair[l.name].name) for l in items if kind(l) == 'label' and l.name in pair}
+        bare = [e for e in bare if not self.in_series(e) and caption(e.name) not in shown]     # no caption twice
+        pos = {c.name: i for i, c in enumerate(items)}
+        for _, _, l, e in sorted(((abs(pos[l.name] - pos[e.name]), pos[e.name], l, e) for l in spare for e in bare),
+                                 key=lambda x: x[:2]):
+            if l.name not in pair and e.name not in pair:
+                pair[l.name], pair[e.name] = e, l
 
     def split_rows(self, rows, maxh):
         groups, cur, hsum = [], [], 0
