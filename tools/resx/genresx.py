@@ -463,6 +463,8 @@ GENERIC_RE = re.compile(r'^(Label|LabelEx|Button|CheckBox|RadioButton|GroupBox|G
                         r'ToolStripStatusLabel|ProgressBar|ButtonItem|MenuButtonItem|WizardPage|Splitter|ListView|'
                         r'TreeView|DateTimePicker|BlendPanel|DataGridTextBoxColumn|ExpListColumn)_?\d*$')
 UNIT_RE = re.compile(r'Ud[mM]|Ums')     # a unit of measure's label (lblUdm1, LbFrequencyUms1): the code writes the unit
+UNIT_TEXTS = {'mV', 'V', 'mA', 'µA', 'μA', 'uA', 'A', '°C', '°F', 'Ω', 'Ohm', '%', 'W', 'kW', 'Wh', 'kWh', 'MWh', 'Var',
+              'VA', 'Hz', 's', 'ms', 'min'}     # the units the code writes into a label
 INDEX_RE = re.compile(r'^(.*?)(\d+|(?<=[a-z])[A-Z]|(?<=[A-Z])[a-z])$')    # a series' member: Valore10, EnergiaPosA, MisVa
 
 
@@ -1003,10 +1005,148 @@ class Layout:
             return 'Top'
         return 'Left'
 
+    def unit_labels(self, items):
+        """The unit labels among a container's controls, each with the box whose value it measures: {label: box}. A
+        unit label is named as one (lblFrequenzaUdm, lblUdmISI, lblUdm3) or the code writes a unit into it, also
+        through a list of its series (mLblFS(index).Text = "mV") or as another unit label's copy (lblFS1.Text =
+        lblIS1.Text). Its box: the one its name names without the unit (txtISI, txtFS0), or the one beside the caption
+        of that name (lblFrequenza, txtScanRate), or the nearest numeric box of its number (lblUdmC3, txtValoreFault3)."""
+        code = self.code_all()
+        lists = {m[0]: m[1] or m[2] for m in re.findall(r'(\w+)\s*=\s*[\w.()]*GetControl(?:List\(Of Label\)\([^,]+,\s*'
+                                                        r'(?:Me\.)?(\w+?)\d+\)|Array\([^,]+,\s*"(\w+)"\))', code)}
+        units = set()
+        for t, ix, u in re.findall(r'\b(\w+)(\(\w+\))?\.Text\s*=\s*\(?"\s*\(?([^"()]{1,4})\)?"\)?\s*$', code, re.M):
+            if u.strip() in UNIT_TEXTS:
+                units.update([t] if not ix else [c.name for c in items if re.match(r'%s\d+$' % lists.get(t, '^'), c.name)])
+        units.update(t for t, f in re.findall(r'\b(\w+)\.Text\s*=\s*(\w+)\.Text\s*$', code, re.M) if f in units)
+        labels = [c for c in items if kind(c) == 'label' and (UNIT_RE.search(c.name) or c.name in units)]
+        boxes = [c for c in items if kind(c) in ('editor', 'value') and c.short != 'Led']
+        out = {}
+        for l in labels:
+            core = re.sub(r'_?(Ud[mM]|Ums)_?', '', stem(l.name)).lower()
+            e = next((e for e in boxes if stem(e.name).lower() == core), None)
+            cap = next((c for c in items if kind(c) == 'label' and c is not l and stem(c.name).lower() == core), None)
+            if e is None and core and cap is not None:
+                i = items.index(cap)
+                e = next((items[j] for j in (i + 1, i - 1) if 0 <= j < len(items) and items[j] in boxes), None)
+            n = re.search(r'\d+$', core)
+            if e is None and n:
+                near = [b for b in boxes if re.search(r'\D%s$' % n.group(0), b.name)]
+                e = min(near, key=lambda b: (b.short == 'ComboBox', abs(items.index(b) - items.index(l))), default=None)
+            if e is not None:
+                out[l.name] = e
+        return out
+
+    def series_tables(self, items, units):
+        """Several numbered series of boxes of the same numbers (3 or more) in one container (txtFS0..3, cmbType0..3;
+        chk0..7, dtp0..7): a table, one row per number, one column per series, the boxes in number order. The
+        caption-less labels the designer has (those that the container's other boxes don't stand beside) head the
+        columns with the series' names, then, when as many are left as rows, caption the rows ("Canale n" on a
+        module's page, else the number); a check box series of no name of its own captions the rows itself, the other
+        check boxes show no text. Returns the tables (row captions, heading labels, columns, members)."""
+        series = {}
+        for c in items:
+            m = re.match(r'^(.*?\D)(\d+)$', c.name)
+            if m and kind(c) in ('editor', 'check') and not GENERIC_RE.match(c.name) and not any(
+                    kind(l) == 'label' and stem(l.name).lower() == stem(c.name).lower() for l in items):
+                series.setdefault(m.group(1), {})[int(m.group(2))] = c     # (a box its own label names stays beside it)
+        groups = {}
+        for p, sr in series.items():
+            if len(sr) > 2:
+                groups.setdefault(tuple(sorted(sr)), []).append((p, sr))
+        groups = sorted([g for g in groups.values() if len(g) > 1], key=lambda g: -len(g[0][1]))
+        if not groups:
+            return []
+        free = [c for c in items if kind(c) == 'label' and not self.text_of(c) and self.can(c, 'Text') and
+                not self.code_set(c) and c.name not in units]
+        inside = {c.name for g in groups for p, sr in g for c in sr.values()}
+        for e in [c for c in items if kind(c) == 'editor' and c.name not in inside and
+                  not any(stem(l.name).lower() == stem(c.name).lower() for l in items if kind(l) == 'label')]:
+            # a box outside the tables keeps the caption-less label next to it
+            near = [l for l in free if abs(items.index(l) - items.index(e)) == 1]
+            if near:
+                free.remove(near[0])
+        tables = []
+        for cols in groups:
+            # check boxes first, then lists, then the other boxes; the boxes with a unit after them last
+            cols.sort(key=lambda ps: (kind(ps[1][min(ps[1])]) != 'check', any(c in units.values() for c in ps[1].values()),
+                                      ps[1][min(ps[1])].short != 'ComboBox', -ps[1][min(ps[1])].order))
+            nums = sorted(cols[0][1])
+            heads = {}
+            named = [(p, sr) for p, sr in cols if re.sub(r'\s*\d+$', '', caption(p + '0'))]
+            if len(free) >= len(named):
+                for (p, sr), l in zip(named, free):
+                    heads[p] = l
+                    self.texts[l.name] = re.sub(r'\s*\d+$', '', caption(p + '0'))
+                free = free[len(named):]
+            rowtext = {n: ('Canale %d' if 'IctlModulo' in self.page_code() else '%d') % (n + 1 - min(nums[0], 1))
+                       for n in nums}
+            rowcap = {}
+            for p, sr in cols:
+                if kind(sr[nums[0]]) == 'check' and ((p, sr) not in named or p in heads):
+                    for n, c in sr.items():
+                        self.texts[c.name] = '' if (p, sr) in named else rowtext[n]
+                        self.sizes.pop(c.name, None)
+            if len(free) >= len(nums) and not any(kind(sr[nums[0]]) == 'check' and p not in heads for p, sr in cols):
+                for n, l in zip(nums, free):
+                    rowcap[n] = l
+                    self.texts[l.name] = rowtext[n]
+                free = free[len(nums):]
+            members = {c.name for p, sr in cols for c in sr.values()}
+            tables.append({'rows': nums, 'rowcap': rowcap, 'heads': heads, 'cols': cols, 'units': units,
+                           'members': members | {l.name for l in heads.values()} | {l.name for l in rowcap.values()} |
+                           {u for u, b in units.items() if b.name in members}})
+        return tables
+
+    def table_cells(self, t):
+        """Column x offsets and widths, the rows' caption width and height of a series table (series_table)."""
+        after = lambda c: [self.d.ctls[u] for u, b in t['units'].items() if b is c]
+        rw = max([self.natural(l)[0] for l in t['rowcap'].values()] + [0])
+        x = rw + 6 if rw else 0
+        xs, ws = [], []
+        for p, s in t['cols']:
+            w = max([self.natural(c)[0] + sum(self.natural(u)[0] + 6 for u in after(c)) for c in s.values()] +
+                    [self.natural(t['heads'][p])[0] if p in t['heads'] else 0])
+            xs.append(x)
+            ws.append(w)
+            x += w + 6
+        rh = max(self.natural(c)[1] for p, s in t['cols'] for c in s.values())
+        hh = 26 if t['heads'] else 0
+        return xs, ws, rw, rh, hh, x, hh + len(t['rows']) * (rh + 6) - 6, after
+
+    def place_table(self, t, x0, y):
+        xs, ws, rw, rh, hh, w, h, after = self.table_cells(t)
+        for (p, s), x, cw in zip(t['cols'], xs, ws):
+            if p in t['heads']:
+                self.place(t['heads'][p], x0 + x, y, cw, 20)
+        for i, n in enumerate(t['rows']):
+            ry = y + hh + i * (rh + 6)
+            if n in t['rowcap']:
+                self.place(t['rowcap'][n], x0, ry + (rh - 20) // 2, rw, 20)
+            for (p, s), x in zip(t['cols'], xs):
+                if n in s:
+                    cw, ch = self.natural(s[n])
+                    self.place(s[n], x0 + x, ry, cw, ch)
+                    xx = x0 + x + cw + 6
+                    for u in after(s[n]):
+                        uw, uh = self.natural(u)
+                        self.place(u, xx, ry + (rh - uh) // 2, uw, uh)
+                        xx += uw + 6
+
     def flow(self, free, pctl):
         """Rows: label | editor | extra; checks and blocks on their own row; dialog buttons at the bottom."""
         items = sorted(free, key=lambda c: (c.order, -c.index))
         test_page = re.match(r'ctl\w+_Test$', self.d.cls)
+        # a unit stands after its box on its row, never as a caption; several series of boxes make a table
+        units = self.unit_labels(items)
+        tables = self.series_tables(items, units)
+        members = {n for t in tables for n in t['members']}
+        for t in tables:
+            first = min(items.index(c) for p, s in t['cols'] for c in s.values())
+            t['next'] = next((c for c in items[first:] if c.name not in members), None)
+        items = [c for c in items if c.name not in members]
+        units = {u: b for u, b in units.items() if u not in members}
+        self.units = units
         numbered = {}     # a module's test page: (name's stem, kind) -> {number: control}, as the code indexes them
         # on other pages, the series the code lists where it numbers the captions of a listed series itself
         # (mLblCH(i).Text = testoCH & CStr(i + 1))
@@ -1018,10 +1158,15 @@ class Layout:
             m = re.match(r'^(.*?)(\d+)$', c.name)
             if m and (test_page or m.group(1) in listed) and not (kind(c) == 'label' and GENERIC_RE.match(c.name)):
                 numbered.setdefault((m.group(1), kind(c)), {})[int(m.group(2))] = c
+        ordered = dict(numbered)    # every numbered series stands in the order of its numbers
+        for c in items:
+            m = re.match(r'^(.*?\D)(\d+)$', c.name)
+            if m and not GENERIC_RE.match(c.name) and (m.group(1), kind(c)) not in numbered:
+                ordered.setdefault((m.group(1), kind(c)), {})[int(m.group(2))] = c
         pad_top = 20 if pctl is not None and pctl.short in ('GroupBox', 'GroupBoxEx') else 8
         pstem = stem(pctl.name) if pctl else ''
         # pair labels and editors
-        pair = {}
+        pair = dict(units)      # a unit label captions nothing
         editors = [c for c in items if kind(c) in ('editor', 'value', 'other', 'block') and self.natural(c)[1] <= 60]
         labels = [c for c in items if kind(c) == 'label']
         by_stem = {}
@@ -1032,7 +1177,7 @@ class Layout:
         for l in labels:
             s = stem(l.name).lower()
             e = by_stem.get(s)
-            if e is not None and e.name not in pair:
+            if e is not None and e.name not in pair and l.name not in pair:
                 pair[l.name], pair[e.name] = e, l
         # a check box beside a label of its own name (chkNegato, lblNegato; chkInvioSuRietro, lblInvioSuRientro, a
         # letter short; chkWatchdog, lblWatchdogEnabled, an Enable(d) more or less): the label captions it on its row,
@@ -1094,6 +1239,8 @@ class Layout:
                 if len(es) == 1:
                     pair[l.name], pair[es[0].name] = es[0], l
         rest, beside = {}, {}   # the boxes after a row's first; the controls that stand after a box on its row
+        for u, b in units.items():
+            beside.setdefault(b.name, []).append(self.d.ctls[u])
         for (p, k), s in numbered.items():
             # a series of labels the code indexes (lblCont0...) captions the members of the other series with the
             # same numbers (lblTot0, Overflow0...), as the code pairs them by index: one row each
@@ -1204,7 +1351,7 @@ class Layout:
                     self.texts[c.name] = t
                     self.sizes.pop(c.name, None)
         self.paired.update(pair)
-        for s in numbered.values():
+        for s in ordered.values():
             # a series' members stand in the order of their numbers, in the places the series holds
             at = sorted(items.index(c) for c in s.values())
             for i, n in zip(at, sorted(s)):
@@ -1233,7 +1380,8 @@ class Layout:
             elif k == 'button':
                 rows.append(['buttons', c])
                 done.add(c.name)
-            elif k in ('editor', 'value', 'other') and (self.natural(c)[0] <= 200 or (test_page and c.short == 'Led')):
+            elif k in ('editor', 'value', 'other') and (self.natural(c)[0] <= 200 or (test_page and c.short == 'Led') or
+                                                        c.name in beside):
                 # a test page's Led alone on its row stands in the readings' column, also one wider than the column
                 # (which leaves it out of its width)
                 rows.append(['pair', None, c] + beside.get(c.name, []))
@@ -1241,12 +1389,16 @@ class Layout:
             else:
                 rows.append(['single', c])
                 done.add(c.name)
-        for (p, k), s in sorted(numbered.items(), key=lambda x: x[0][1] == 'button'):
+        for (p, k), s in sorted(ordered.items(), key=lambda x: x[0][1] == 'button'):
             # the rows of a series' boxes (and last of its buttons) in the order of their numbers, in the places they hold
             at = [i for i, r in enumerate(rows) if r[0] == 'pair' and any(c in s.values() for c in r[2:])]
             srt = sorted((rows[i] for i in at), key=lambda r: min(n for n, c in s.items() if c in r[2:]))
             for i, r in zip(at, srt):
                 rows[i] = r
+        for t in tables:
+            # each table where its first box stood
+            at = next((i for i, r in enumerate(rows) if t['next'] in r[1:]), len(rows))
+            rows.insert(at, ['table', t])
         # column groups (wrap long forms into several columns)
         # wrap into columns of at most MAXH; a taller limit when the columns would get too wide
         for MAXH in (520, 700, 900, 1400):
@@ -1277,6 +1429,9 @@ class Layout:
                         self.place(b, xx, y, bw, bh)
                         xx += bw + 6
                     gw = max(gw, xx - x0)
+                elif r[0] == 'table':
+                    self.place_table(r[1], x0, y)
+                    gw = max(gw, self.table_cells(r[1])[5])
                 elif r[0] == 'buttons':
                     xx = x0
                     for b in r[1:]:
@@ -1331,11 +1486,15 @@ class Layout:
                 w = max(w, (lw + 6 if lw else 0) + max(ew, self.natural(r[2])[0]) + sum(self.natural(b)[0] + 6 for b in r[3:]))
             elif r[0] == 'buttons':
                 w = max(w, sum(self.natural(b)[0] + 6 for b in r[1:]))
+            elif r[0] == 'table':
+                w = max(w, self.table_cells(r[1])[5])
             else:
                 w = max(w, self.natural(r[1])[0] + 6)
         return w
 
     def row_height(self, r):
+        if r[0] == 'table':
+            return self.table_cells(r[1])[6]
         cells = [c for c in r[1:] if c is not None]
         return max(self.natural(c)[1] for c in cells)
 
