@@ -1024,13 +1024,14 @@ class Layout:
         out = {}
         for l in labels:
             core = re.sub(r'_?(Ud[mM]|Ums)_?', '', stem(l.name)).lower()
-            e = next((e for e in boxes if stem(e.name).lower() == core), None)
+            n = re.search(r'\d+$', core)
+            e = next((e for e in boxes if stem(e.name).lower() == core), None) or next((e for e in boxes if n and n.start() and re.match(
+                r'%s\D*%s$' % (re.escape(core[:n.start()]), n.group(0)), stem(e.name).lower())), None)
             cap = next((c for c in items if kind(c) == 'label' and c is not l and stem(c.name).lower() == core), None)
             if e is None and core and cap is not None:
                 i = items.index(cap)
                 e = next((items[j] for j in (i + 1, i - 1) if 0 <= j < len(items) and items[j] in boxes), None)
-            n = re.search(r'\d+$', core)
-            if e is None and n:
+            if e is None and n and n.start() < 2:      # lblUdm3, lblUdmC3
                 near = [b for b in boxes if re.search(r'\D%s$' % n.group(0), b.name)]
                 e = min(near, key=lambda b: (b.short == 'ComboBox', abs(items.index(b) - items.index(l))), default=None)
             if e is not None:
@@ -1048,7 +1049,7 @@ class Layout:
         for c in items:
             m = re.match(r'^(.*?\D)(\d+)$', c.name)
             if m and kind(c) in ('editor', 'check') and not GENERIC_RE.match(c.name) and not any(
-                    kind(l) == 'label' and stem(l.name).lower() == stem(c.name).lower() for l in items):
+                    kind(l) == 'label' and l.name not in units and stem(l.name).lower() == stem(c.name).lower() for l in items):
                 series.setdefault(m.group(1), {})[int(m.group(2))] = c     # (a box its own label names stays beside it)
         groups = {}
         for p, sr in series.items():
