@@ -1019,21 +1019,30 @@ class Layout:
             if u.strip() in UNIT_TEXTS:
                 units.update([t] if not ix else [c.name for c in items if re.match(r'%s\d+$' % lists.get(t, '^'), c.name)])
         units.update(t for t, f in re.findall(r'\b(\w+)\.Text\s*=\s*(\w+)\.Text\s*$', code, re.M) if f in units)
-        labels = [c for c in items if kind(c) == 'label' and (UNIT_RE.search(c.name) or c.name in units)]
         boxes = [c for c in items if kind(c) in ('editor', 'value') and c.short != 'Led']
+        # (a label of a unit box's name, lblUdm1 of cmbUdm1, is its caption)
+        labels = [c for c in items if kind(c) == 'label' and (c.name in units or UNIT_RE.search(c.name) and not any(
+            stem(b.name).lower() == stem(c.name).lower() for b in boxes))]
         out = {}
         for l in labels:
             core = re.sub(r'_?(Ud[mM]|Ums)_?', '', stem(l.name)).lower()
             n = re.search(r'\d+$', core)
-            e = next((e for e in boxes if stem(e.name).lower() == core), None) or next((e for e in boxes if n and n.start() and re.match(
+            e = next((e for e in sorted(boxes, key=lambda b: b.short == 'ComboBox') if stem(e.name).lower() == core),
+                     None) or next((e for e in boxes if n and n.start() and re.match(
                 r'%s\D*%s$' % (re.escape(core[:n.start()]), n.group(0)), stem(e.name).lower())), None)
             cap = next((c for c in items if kind(c) == 'label' and c is not l and stem(c.name).lower() == core), None)
             if e is None and core and cap is not None:
                 i = items.index(cap)
-                e = next((items[j] for j in (i + 1, i - 1) if 0 <= j < len(items) and items[j] in boxes), None)
+                e = next((items[j] for j in ((i - 1, i + 1) if self.label_first is False else (i + 1, i - 1))
+                          if 0 <= j < len(items) and kind(items[j]) == 'editor' and stem(items[j].name).lower() not in
+                          {stem(x.name).lower() for x in items if kind(x) == 'label'}), None)
             if e is None and n and n.start() < 2:      # lblUdm3, lblUdmC3
+                # the series that has a box for each of the unit series' numbers (lblValore0..7 for lblUdm0..7)
+                sib = [re.sub(r'^\D*', '', x.name) for x in labels if re.sub(r'\d+$', '', x.name) == l.name[:-len(n.group(0))]]
+                names = {b.name for b in boxes}
                 near = [b for b in boxes if re.search(r'\D%s$' % n.group(0), b.name)]
-                e = min(near, key=lambda b: (b.short == 'ComboBox', abs(items.index(b) - items.index(l))), default=None)
+                e = min(near, key=lambda b: (-sum(re.sub(r'\d+$', '', b.name) + k in names for k in sib),
+                                             b.short == 'ComboBox', abs(items.index(b) - items.index(l))), default=None)
             if e is not None:
                 out[l.name] = e
         return out
@@ -1140,7 +1149,7 @@ class Layout:
         test_page = re.match(r'ctl\w+_Test$', self.d.cls)
         # a unit stands after its box on its row, never as a caption; several series of boxes make a table
         units = self.unit_labels(items)
-        tables = self.series_tables(items, units)
+        tables = self.series_tables(items, units) if not test_page else []
         members = {n for t in tables for n in t['members']}
         for t in tables:
             first = min(items.index(c) for p, s in t['cols'] for c in s.values())
@@ -1357,6 +1366,11 @@ class Layout:
             at = sorted(items.index(c) for c in s.values())
             for i, n in zip(at, sorted(s)):
                 items[i] = s[n]
+        # readings that share a row under one label ("Valore 1 / 2") take no unit between them: it stands on its own
+        shared = {n for n, r in rest.items() if r} | {e.name for r in rest.values() for e in r}
+        for u in [u for u, b in units.items() if b.name in shared]:
+            beside[units[u].name].remove(self.d.ctls[u])
+            del pair[u]
         dialog = [c for c in items if kind(c) == 'button' and stem(c.name).lower() in DIALOG_BUTTONS]
         rows = []
         done = set()
