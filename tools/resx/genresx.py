@@ -81,7 +81,8 @@ WORDS = {'ok': 'OK', 'ip': 'IP', 'com': 'COM', 'id': 'ID', 'ftp': 'FTP', 'sftp':
 def ctlsmscmd_order():
     """ctlSMSCmd walks its boxes with GetNextControl: the five phone numbers from txtNumTel0, then 16 rows of
     command, variable, its button and result label from txtCmd0 (the unnamed ones in the designer's order, last
-    first), numbered past the labels. Each row on one line; the captionless labels moved to the right."""
+    first), numbered past the labels. Each row on one line under a heading row, two caption-less labels heading the
+    command and variable columns, sixteen more numbering the rows."""
     o = {k + '.TabIndex': ('int', str(100 + i)) for i, k in enumerate(['txtNumTel0'] + ['RegExTextBox%d' % n for n in range(1, 5)])}
     righe = zip(['txtCmd0'] + ['RegExTextBox%d' % n for n in list(range(34, 20, -1)) + [9]],
                 ['txtVariabile0'] + ['RegExTextBox%d' % n for n in [8, 7, 6, 5, 12, 11, 10, 20, 19, 18, 17, 16, 15, 14, 13]],
@@ -90,9 +91,12 @@ def ctlsmscmd_order():
     for r, riga in enumerate(righe):
         for c, k in enumerate(riga):
             o[k + '.TabIndex'] = ('int', str(200 + 4 * r + c))
-            o[k + '.Location'] = ('point', '%d, %d' % ((60, 190, 320, 430)[c], 20 + 26 * r))
-    for i, k in enumerate(['Label44', 'Label19', 'Label20', 'Label21', 'Label22', 'Label23', 'Label24', 'Label25', 'Label27']):
-        o[k + '.Location'] = ('point', '620, %d' % (20 + 26 * i))
+            o[k + '.Location'] = ('point', '%d, %d' % ((60, 190, 320, 430)[c], 46 + 26 * r))
+    for k, x, t in (('Label44', 60, 'Cmd'), ('Label27', 190, 'Variabile')):     # txtCmd0's and txtVariabile0's words
+        o.update({k + '.Location': ('point', '%d, 20' % x), k + '.Size': ('size', '120, 20'), k + '.Text': (None, t)})
+    for r, k in enumerate('Label%d' % n for n in (19, 20, 21, 22, 23, 24, 25, 26, 15, 16, 17, 8, 9, 11, 13, 14)):
+        o.update({k + '.Location': ('point', '8, %d' % (46 + 26 * r)), k + '.Size': ('size', '46, 20'),
+                  k + '.Text': (None, str(r + 1))})
     return o
 
 
