@@ -1112,6 +1112,23 @@ class Layout:
                            {u for u, b in units.items() if b.name in members}})
         return tables
 
+    def renumber_pairs(self, pair):
+        """A numbered label paired by creation order with a box of another number (lbChPrecisionRange7 with
+        cbEnableChRes0) goes to the box of its own number in that box's series, when that one is free or also
+        paired across numbers."""
+        num = lambda n: re.match(r'^(.*?\D)(\d+)$', n)
+        wrong = {l: e for l, e in pair.items() if kind(self.d.ctls[l]) == 'label' and num(l) and num(e.name) and
+                 not GENERIC_RE.match(l) and not GENERIC_RE.match(e.name) and
+                 num(l).group(2) != num(e.name).group(2) and pair.get(e.name) is self.d.ctls[l] and
+                 num(e.name).group(1) + num(l).group(2) in self.d.ctls}
+        for l, e in wrong.items():
+            del pair[l], pair[e.name]
+        for l, e in wrong.items():
+            e2 = self.d.ctls.get(num(e.name).group(1) + num(l).group(2))
+            if e2 is not None and e2.name not in pair:
+                pair[l], pair[e2.name] = e2, self.d.ctls[l]
+        return pair
+
     def table_cells(self, t):
         """Column x offsets and widths, the rows' caption width and height of a series table (series_table)."""
         after = lambda c: [self.d.ctls[u] for u, b in t['units'].items() if b is c]
@@ -1177,6 +1194,9 @@ class Layout:
             m = re.match(r'^(.*?\D)(\d+)$', c.name)
             if m and not GENERIC_RE.match(c.name) and (m.group(1), kind(c)) not in numbered:
                 ordered.setdefault((m.group(1), kind(c)), {})[int(m.group(2))] = c
+        sets = {}
+        for s in ordered.values():
+            sets.setdefault(tuple(sorted(s)), []).append(s)
         pad_top = 20 if pctl is not None and pctl.short in ('GroupBox', 'GroupBoxEx') else 8
         pstem = stem(pctl.name) if pctl else ''
         # pair labels and editors
@@ -1293,7 +1313,7 @@ class Layout:
                 boxed.add(e)
                 self.texts[b] = re.sub(r'\s*\d+$', '', caption(b))     # its box's label names the number
         by_name = dict(pair)
-        pair = zip_captionless(dict(by_name), editors)
+        pair = self.renumber_pairs(zip_captionless(dict(by_name), editors))
         boxes = [e for e in editors if (kind(e) == 'value' and e.short != 'Led') or (
             test_page and kind(e) == 'editor' and e.name not in by_name and e.name not in beside.keys() - boxed and
             any(e in s.values() for s in numbered.values()))]
@@ -1409,9 +1429,17 @@ class Layout:
                 rows.append(['single', c])
                 done.add(c.name)
         for (p, k), s in sorted(ordered.items(), key=lambda x: x[0][1] == 'button'):
-            # the rows of a series' boxes (and last of its buttons) in the order of their numbers, in the places they hold
-            at = [i for i, r in enumerate(rows) if r[0] == 'pair' and any(c in s.values() for c in r[2:])]
-            srt = sorted((rows[i] for i in at), key=lambda r: min(n for n, c in s.items() if c in r[2:]))
+            # the rows of a series' boxes or captions (a test page's: boxes) (and last of its buttons) in the order of their
+            # numbers, in the places they hold
+            at = [i for i, r in enumerate(rows) if r[0] == 'pair' and any(c in s.values() for c in r[1 + bool(test_page):])]
+            srt = sorted((rows[i] for i in at), key=lambda r: min(n for n, c in s.items() if c in r[1 + bool(test_page):]))
+            for i, r in zip(at, srt):
+                rows[i] = r
+        for ss in [ss for ss in sets.values() if len(ss) > 2] if not test_page else []:
+            # three or more series of the same numbers (a channel's caption, range, list and group) stand number by number
+            num = {c.name: n for s in ss for n, c in s.items()}
+            at = [i for i, r in enumerate(rows) if r[0] in ('pair', 'single') and any(c and c.name in num for c in r[1:])]
+            srt = sorted((rows[i] for i in at), key=lambda r: min(num[c.name] for c in r[1:] if c and c.name in num))
             for i, r in zip(at, srt):
                 rows[i] = r
         for t in tables:
