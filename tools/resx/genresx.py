@@ -1130,7 +1130,7 @@ class Layout:
         return pair
 
     def table_cells(self, t):
-        """Column x offsets and widths, the rows' caption width and height of a series table (series_table)."""
+        """Column x offsets and widths, the rows' caption width and height of a series table (series_tables)."""
         after = lambda c: [self.d.ctls[u] for u, b in t['units'].items() if b is c]
         rw = max([self.natural(l)[0] for l in t['rowcap'].values()] + [0])
         x = rw + 6 if rw else 0
@@ -1177,7 +1177,7 @@ class Layout:
             t['next'] = next((c for c in items[first:] if c.name not in members), None)
         items = [c for c in items if c.name not in members]
         units = {u: b for u, b in units.items() if u not in members}
-        self.units = units
+        self.units = units      # (the caption rules leave these labels alone)
         numbered = {}     # a module's test page: (name's stem, kind) -> {number: control}, as the code indexes them
         # on other pages, the series the code lists where it numbers the captions of a listed series itself
         # (mLblCH(i).Text = testoCH & CStr(i + 1))
@@ -1429,10 +1429,10 @@ class Layout:
                 rows.append(['single', c])
                 done.add(c.name)
         for (p, k), s in sorted(ordered.items(), key=lambda x: x[0][1] == 'button'):
-            # the rows of a series' boxes or captions (a test page's: boxes) (and last of its buttons) in the order of their
-            # numbers, in the places they hold
-            at = [i for i, r in enumerate(rows) if r[0] == 'pair' and any(c in s.values() for c in r[1 + bool(test_page):])]
-            srt = sorted((rows[i] for i in at), key=lambda r: min(n for n, c in s.items() if c in r[1 + bool(test_page):]))
+            # the rows of a series' boxes or captions (not one that names a shared row) (and last of its buttons) in the
+            # order of their numbers, in the places they hold
+            at = [i for i, r in enumerate(rows) if r[0] == 'pair' and any(c in s.values() for c in r[1 + (r[1] in taken):])]
+            srt = sorted((rows[i] for i in at), key=lambda r: min(n for n, c in s.items() if c in r[1 + (r[1] in taken):]))
             for i, r in zip(at, srt):
                 rows[i] = r
         for ss in [ss for ss in sets.values() if len(ss) > 2] if not test_page else []:
