@@ -81,7 +81,8 @@ WORDS = {'ok': 'OK', 'ip': 'IP', 'com': 'COM', 'id': 'ID', 'ftp': 'FTP', 'sftp':
 def ctlsmscmd_order():
     """ctlSMSCmd walks its boxes with GetNextControl: the five phone numbers from txtNumTel0, then 16 rows of
     command, variable, its button and result label from txtCmd0 (the unnamed ones in the designer's order, last
-    first), numbered past the labels. Each row on one line; the captionless labels moved to the right."""
+    first), numbered past the labels. Each row on one line under a heading row, two caption-less labels heading the
+    command and variable columns, sixteen more numbering the rows."""
     o = {k + '.TabIndex': ('int', str(100 + i)) for i, k in enumerate(['txtNumTel0'] + ['RegExTextBox%d' % n for n in range(1, 5)])}
     righe = zip(['txtCmd0'] + ['RegExTextBox%d' % n for n in list(range(34, 20, -1)) + [9]],
                 ['txtVariabile0'] + ['RegExTextBox%d' % n for n in [8, 7, 6, 5, 12, 11, 10, 20, 19, 18, 17, 16, 15, 14, 13]],
@@ -90,9 +91,12 @@ def ctlsmscmd_order():
     for r, riga in enumerate(righe):
         for c, k in enumerate(riga):
             o[k + '.TabIndex'] = ('int', str(200 + 4 * r + c))
-            o[k + '.Location'] = ('point', '%d, %d' % ((60, 190, 320, 430)[c], 20 + 26 * r))
-    for i, k in enumerate(['Label44', 'Label19', 'Label20', 'Label21', 'Label22', 'Label23', 'Label24', 'Label25', 'Label27']):
-        o[k + '.Location'] = ('point', '620, %d' % (20 + 26 * i))
+            o[k + '.Location'] = ('point', '%d, %d' % ((60, 190, 320, 430)[c], 46 + 26 * r))
+    for k, x, t in (('Label44', 60, 'Cmd'), ('Label27', 190, 'Variabile')):     # txtCmd0's and txtVariabile0's words
+        o.update({k + '.Location': ('point', '%d, 20' % x), k + '.Size': ('size', '120, 20'), k + '.Text': (None, t)})
+    for r, k in enumerate('Label%d' % n for n in (19, 20, 21, 22, 23, 24, 25, 26, 15, 16, 17, 8, 9, 11, 13, 14)):
+        o.update({k + '.Location': ('point', '8, %d' % (46 + 26 * r)), k + '.Size': ('size', '46, 20'),
+                  k + '.Text': (None, str(r + 1))})
     return o
 
 
@@ -469,6 +473,8 @@ SAME = {'utente': 'user', 'alto': 'high', 'basso': 'low', 'valore': 'value', 'in
         'porta': 'port', 'indirizzo': 'address', 'nome': 'name', 'canale': 'channel', 'uscita': 'output',
         'allarme': 'alarm', 'abilitata': 'enabled'}
 UNIT_RE = re.compile(r'Ud[mM]|Ums')     # a unit of measure's label (lblUdm1, LbFrequencyUms1): the code writes the unit
+UNIT_TEXTS = {'mV', 'V', 'mA', 'µA', 'μA', 'uA', 'A', '°C', '°F', 'Ω', 'Ohm', '%', 'W', 'kW', 'Wh', 'kWh', 'MWh', 'Var',
+              'VA', 'Hz', 's', 'ms', 'min'}     # the units the code writes into a label
 INDEX_RE = re.compile(r'^(.*?)(\d+|(?<=[a-z])[A-Z]|(?<=[A-Z])[a-z])$')    # a series' member: Valore10, EnergiaPosA, MisVa
 
 
@@ -1016,10 +1022,175 @@ class Layout:
             return 'Top'
         return 'Left'
 
+    def unit_labels(self, items):
+        """The unit labels among a container's controls, each with the box whose value it measures: {label: box}. A
+        unit label is named as one (lblFrequenzaUdm, lblUdmISI, lblUdm3) or the code writes a unit into it, also
+        through a list of its series (mLblFS(index).Text = "mV") or as another unit label's copy (lblFS1.Text =
+        lblIS1.Text). Its box: the one its name names without the unit (txtISI, txtFS0), or the one beside the caption
+        of that name (lblFrequenza, txtScanRate), or the nearest numeric box of its number (lblUdmC3, txtValoreFault3)."""
+        code = self.code_all()
+        lists = {m[0]: m[1] or m[2] for m in re.findall(r'(\w+)\s*=\s*[\w.()]*GetControl(?:List\(Of Label\)\([^,]+,\s*'
+                                                        r'(?:Me\.)?(\w+?)\d+\)|Array\([^,]+,\s*"(\w+)"\))', code)}
+        units = set()
+        for t, ix, u in re.findall(r'\b(\w+)(\(\w+\))?\.Text\s*=\s*\(?"\s*\(?([^"()]{1,4})\)?"\)?\s*$', code, re.M):
+            if u.strip() in UNIT_TEXTS:
+                units.update([t] if not ix else [c.name for c in items if re.match(r'%s\d+$' % lists.get(t, '^'), c.name)])
+        units.update(t for t, f in re.findall(r'\b(\w+)\.Text\s*=\s*(\w+)\.Text\s*$', code, re.M) if f in units)
+        boxes = [c for c in items if kind(c) in ('editor', 'value') and c.short != 'Led']
+        # (a label of a unit box's name, lblUdm1 of cmbUdm1, is its caption)
+        labels = [c for c in items if kind(c) == 'label' and (c.name in units or UNIT_RE.search(c.name) and not any(
+            stem(b.name).lower() == stem(c.name).lower() for b in boxes))]
+        out = {}
+        for l in labels:
+            core = re.sub(r'_?(Ud[mM]|Ums)_?', '', stem(l.name)).lower()
+            n = re.search(r'\d+$', core)
+            e = next((e for e in sorted(boxes, key=lambda b: b.short == 'ComboBox') if stem(e.name).lower() == core),
+                     None) or next((e for e in boxes if n and n.start() and re.match(
+                r'%s\D*%s$' % (re.escape(core[:n.start()]), n.group(0)), stem(e.name).lower())), None)
+            cap = next((c for c in items if kind(c) == 'label' and c is not l and stem(c.name).lower() == core), None)
+            if e is None and core and cap is not None:
+                i = items.index(cap)
+                e = next((items[j] for j in ((i - 1, i + 1) if self.label_first is False else (i + 1, i - 1))
+                          if 0 <= j < len(items) and kind(items[j]) == 'editor' and stem(items[j].name).lower() not in
+                          {stem(x.name).lower() for x in items if kind(x) == 'label'}), None)
+            if e is None and n and n.start() < 2:      # lblUdm3, lblUdmC3
+                # the series that has a box for each of the unit series' numbers (lblValore0..7 for lblUdm0..7)
+                sib = [re.sub(r'^\D*', '', x.name) for x in labels if re.sub(r'\d+$', '', x.name) == l.name[:-len(n.group(0))]]
+                names = {b.name for b in boxes}
+                near = [b for b in boxes if re.search(r'\D%s$' % n.group(0), b.name)]
+                e = min(near, key=lambda b: (-sum(re.sub(r'\d+$', '', b.name) + k in names for k in sib),
+                                             b.short == 'ComboBox', abs(items.index(b) - items.index(l))), default=None)
+            if e is not None:
+                out[l.name] = e
+        return out
+
+    def series_tables(self, items, units):
+        """Several numbered series of boxes of the same numbers (3 or more) in one container (txtFS0..3, cmbType0..3;
+        chk0..7, dtp0..7): a table, one row per number, one column per series, the boxes in number order. The
+        caption-less labels the designer has (those that the container's other boxes don't stand beside) head the
+        columns with the series' names, then, when as many are left as rows, caption the rows ("Canale n" on a
+        module's page, else the number); a check box series of no name of its own captions the rows itself, the other
+        check boxes show no text. Returns the tables (row captions, heading labels, columns, members)."""
+        series = {}
+        for c in items:
+            m = re.match(r'^(.*?\D)(\d+)$', c.name)
+            if m and kind(c) in ('editor', 'check') and not GENERIC_RE.match(c.name) and not any(
+                    kind(l) == 'label' and l.name not in units and stem(l.name).lower() == stem(c.name).lower() for l in items):
+                series.setdefault(m.group(1), {})[int(m.group(2))] = c     # (a box its own label names stays beside it)
+        groups = {}
+        for p, sr in series.items():
+            if len(sr) > 2:
+                groups.setdefault(tuple(sorted(sr)), []).append((p, sr))
+        groups = sorted([g for g in groups.values() if len(g) > 1], key=lambda g: -len(g[0][1]))
+        if not groups:
+            return []
+        free = [c for c in items if kind(c) == 'label' and not self.text_of(c) and self.can(c, 'Text') and
+                not self.code_set(c) and c.name not in units]
+        inside = {c.name for g in groups for p, sr in g for c in sr.values()}
+        for e in [c for c in items if kind(c) == 'editor' and c.name not in inside and
+                  not any(stem(l.name).lower() == stem(c.name).lower() for l in items if kind(l) == 'label')]:
+            # a box outside the tables keeps the caption-less label next to it
+            near = [l for l in free if abs(items.index(l) - items.index(e)) == 1]
+            if near:
+                free.remove(near[0])
+        tables = []
+        for cols in groups:
+            # check boxes first, then lists, then the other boxes; the boxes with a unit after them last
+            cols.sort(key=lambda ps: (kind(ps[1][min(ps[1])]) != 'check', any(c in units.values() for c in ps[1].values()),
+                                      ps[1][min(ps[1])].short != 'ComboBox', -ps[1][min(ps[1])].order))
+            nums = sorted(cols[0][1])
+            heads = {}
+            named = [(p, sr) for p, sr in cols if re.sub(r'\s*\d+$', '', caption(p + '0'))]
+            if len(free) >= len(named):
+                for (p, sr), l in zip(named, free):
+                    heads[p] = l
+                    self.texts[l.name] = re.sub(r'\s*\d+$', '', caption(p + '0'))
+                free = free[len(named):]
+            rowtext = {n: ('Canale %d' if 'IctlModulo' in self.page_code() else '%d') % (n + 1 - min(nums[0], 1))
+                       for n in nums}
+            rowcap = {}
+            for p, sr in cols:
+                if kind(sr[nums[0]]) == 'check' and ((p, sr) not in named or p in heads):
+                    for n, c in sr.items():
+                        self.texts[c.name] = '' if (p, sr) in named else rowtext[n]
+                        self.sizes.pop(c.name, None)
+            if len(free) >= len(nums) and not any(kind(sr[nums[0]]) == 'check' and p not in heads for p, sr in cols):
+                for n, l in zip(nums, free):
+                    rowcap[n] = l
+                    self.texts[l.name] = rowtext[n]
+                free = free[len(nums):]
+            members = {c.name for p, sr in cols for c in sr.values()}
+            tables.append({'rows': nums, 'rowcap': rowcap, 'heads': heads, 'cols': cols, 'units': units,
+                           'members': members | {l.name for l in heads.values()} | {l.name for l in rowcap.values()} |
+                           {u for u, b in units.items() if b.name in members}})
+        return tables
+
+    def renumber_pairs(self, pair):
+        """A numbered label paired by creation order with a box of another number (lbChPrecisionRange7 with
+        cbEnableChRes0) goes to the box of its own number in that box's series, when that one is free or also
+        paired across numbers."""
+        num = lambda n: re.match(r'^(.*?\D)(\d+)$', n)
+        wrong = {l: e for l, e in pair.items() if kind(self.d.ctls[l]) == 'label' and num(l) and num(e.name) and
+                 not GENERIC_RE.match(l) and not GENERIC_RE.match(e.name) and
+                 num(l).group(2) != num(e.name).group(2) and pair.get(e.name) is self.d.ctls[l] and
+                 num(e.name).group(1) + num(l).group(2) in self.d.ctls}
+        for l, e in wrong.items():
+            del pair[l], pair[e.name]
+        for l, e in wrong.items():
+            e2 = self.d.ctls.get(num(e.name).group(1) + num(l).group(2))
+            if e2 is not None and e2.name not in pair:
+                pair[l], pair[e2.name] = e2, self.d.ctls[l]
+        return pair
+
+    def table_cells(self, t):
+        """Column x offsets and widths, the rows' caption width and height of a series table (series_tables)."""
+        after = lambda c: [self.d.ctls[u] for u, b in t['units'].items() if b is c]
+        rw = max([self.natural(l)[0] for l in t['rowcap'].values()] + [0])
+        x = rw + 6 if rw else 0
+        xs, ws = [], []
+        for p, s in t['cols']:
+            w = max([self.natural(c)[0] + sum(self.natural(u)[0] + 6 for u in after(c)) for c in s.values()] +
+                    [self.natural(t['heads'][p])[0] if p in t['heads'] else 0])
+            xs.append(x)
+            ws.append(w)
+            x += w + 6
+        rh = max(self.natural(c)[1] for p, s in t['cols'] for c in s.values())
+        hh = 26 if t['heads'] else 0
+        return xs, ws, rw, rh, hh, x, hh + len(t['rows']) * (rh + 6) - 6, after
+
+    def place_table(self, t, x0, y):
+        xs, ws, rw, rh, hh, w, h, after = self.table_cells(t)
+        for (p, s), x, cw in zip(t['cols'], xs, ws):
+            if p in t['heads']:
+                self.place(t['heads'][p], x0 + x, y, cw, 20)
+        for i, n in enumerate(t['rows']):
+            ry = y + hh + i * (rh + 6)
+            if n in t['rowcap']:
+                self.place(t['rowcap'][n], x0, ry + (rh - 20) // 2, rw, 20)
+            for (p, s), x in zip(t['cols'], xs):
+                if n in s:
+                    cw, ch = self.natural(s[n])
+                    self.place(s[n], x0 + x, ry, cw, ch)
+                    xx = x0 + x + cw + 6
+                    for u in after(s[n]):
+                        uw, uh = self.natural(u)
+                        self.place(u, xx, ry + (rh - uh) // 2, uw, uh)
+                        xx += uw + 6
+
     def flow(self, free, pctl):
         """Rows: label | editor | extra; checks and blocks on their own row; dialog buttons at the bottom."""
         items = sorted(free, key=lambda c: (c.order, -c.index))
         test_page = re.match(r'ctl\w+_Test$', self.d.cls)
+        # a unit stands after its box on its row, never as a caption; several series of boxes make a table
+        units = self.unit_labels(items)
+        tables = self.series_tables(items, units) if not test_page else []
+        members = {n for t in tables for n in t['members']}
+        for t in tables:
+            first = min(items.index(c) for p, s in t['cols'] for c in s.values())
+            t['next'] = next((c for c in items[first:] if c.name not in members), None)
+        items = [c for c in items if c.name not in members]
+        units = {u: b for u, b in units.items() if u not in members}
+        self.units = units      # (the caption rules leave these labels alone)
         numbered = {}     # a module's test page: (name's stem, kind) -> {number: control}, as the code indexes them
         # on other pages, the series the code lists where it numbers the captions of a listed series itself
         # (mLblCH(i).Text = testoCH & CStr(i + 1))
@@ -1031,10 +1202,18 @@ class Layout:
             m = re.match(r'^(.*?)(\d+)$', c.name)
             if m and (test_page or m.group(1) in listed) and not (kind(c) == 'label' and GENERIC_RE.match(c.name)):
                 numbered.setdefault((m.group(1), kind(c)), {})[int(m.group(2))] = c
+        ordered = dict(numbered)    # every numbered series stands in the order of its numbers
+        for c in items:
+            m = re.match(r'^(.*?\D)(\d+)$', c.name)
+            if m and not GENERIC_RE.match(c.name) and (m.group(1), kind(c)) not in numbered:
+                ordered.setdefault((m.group(1), kind(c)), {})[int(m.group(2))] = c
+        sets = {}
+        for s in ordered.values():
+            sets.setdefault(tuple(sorted(s)), []).append(s)
         pad_top = 20 if pctl is not None and pctl.short in ('GroupBox', 'GroupBoxEx') else 8
         pstem = stem(pctl.name) if pctl else ''
         # pair labels and editors
-        pair = {}
+        pair = dict(units)      # a unit label captions nothing
         editors = [c for c in items if kind(c) in ('editor', 'value', 'other', 'block') and self.natural(c)[1] <= 60]
         labels = [c for c in items if kind(c) == 'label']
         by_stem = {}
@@ -1045,7 +1224,7 @@ class Layout:
         for l in labels:
             s = stem(l.name).lower()
             e = by_stem.get(s)
-            if e is not None and e.name not in pair:
+            if e is not None and e.name not in pair and l.name not in pair:
                 pair[l.name], pair[e.name] = e, l
         for l in [l for l in labels if l.name not in pair]:
             # a label whose box's name holds one word more (lblPasswordGuest, txtPasswordWebGuest): the one such box
@@ -1115,6 +1294,8 @@ class Layout:
                 if len(es) == 1:
                     pair[l.name], pair[es[0].name] = es[0], l
         rest, beside = {}, {}   # the boxes after a row's first; the controls that stand after a box on its row
+        for u, b in units.items():
+            beside.setdefault(b.name, []).append(self.d.ctls[u])
         for (p, k), s in numbered.items():
             # a series of labels the code indexes (lblCont0...) captions the members of the other series with the
             # same numbers (lblTot0, Overflow0...), as the code pairs them by index: one row each
@@ -1155,7 +1336,7 @@ class Layout:
         if not test_page:
             self.buttons_named(items, beside)
         by_name = dict(pair)
-        pair = zip_captionless(dict(by_name), editors)
+        pair = self.renumber_pairs(zip_captionless(dict(by_name), editors))
         boxes = [e for e in editors if (kind(e) == 'value' and e.short != 'Led') or (
             test_page and kind(e) == 'editor' and e.name not in by_name and e.name not in beside.keys() - boxed and
             any(e in s.values() for s in numbered.values()))]
@@ -1225,11 +1406,16 @@ class Layout:
                     self.texts[c.name] = t
                     self.sizes.pop(c.name, None)
         self.paired.update(pair)
-        for s in numbered.values():
+        for s in ordered.values():
             # a series' members stand in the order of their numbers, in the places the series holds
             at = sorted(items.index(c) for c in s.values())
             for i, n in zip(at, sorted(s)):
                 items[i] = s[n]
+        # readings that share a row under one label ("Valore 1 / 2") take no unit between them: it stands on its own
+        shared = {n for n, r in rest.items() if r} | {e.name for r in rest.values() for e in r}
+        for u in [u for u, b in units.items() if b.name in shared]:
+            beside[units[u].name].remove(self.d.ctls[u])
+            del pair[u]
         dialog = [c for c in items if kind(c) == 'button' and stem(c.name).lower() in DIALOG_BUTTONS]
         rows = []
         done = set()
@@ -1254,7 +1440,8 @@ class Layout:
             elif k == 'button':
                 rows.append(['buttons', c])
                 done.add(c.name)
-            elif k in ('editor', 'value', 'other') and (self.natural(c)[0] <= 200 or (test_page and c.short == 'Led')):
+            elif k in ('editor', 'value', 'other') and (self.natural(c)[0] <= 200 or (test_page and c.short == 'Led') or
+                                                        c.name in beside):
                 # a test page's Led alone on its row stands in the readings' column, also one wider than the column
                 # (which leaves it out of its width)
                 rows.append(['pair', None, c] + beside.get(c.name, []))
@@ -1262,12 +1449,24 @@ class Layout:
             else:
                 rows.append(['single', c])
                 done.add(c.name)
-        for (p, k), s in sorted(numbered.items(), key=lambda x: x[0][1] == 'button'):
-            # the rows of a series' boxes (and last of its buttons) in the order of their numbers, in the places they hold
-            at = [i for i, r in enumerate(rows) if r[0] == 'pair' and any(c in s.values() for c in r[2:])]
-            srt = sorted((rows[i] for i in at), key=lambda r: min(n for n, c in s.items() if c in r[2:]))
+        for (p, k), s in sorted(ordered.items(), key=lambda x: x[0][1] == 'button'):
+            # the rows of a series' boxes or captions (not one that names a shared row) (and last of its buttons) in the
+            # order of their numbers, in the places they hold
+            at = [i for i, r in enumerate(rows) if r[0] == 'pair' and any(c in s.values() for c in r[1 + (r[1] in taken):])]
+            srt = sorted((rows[i] for i in at), key=lambda r: min(n for n, c in s.items() if c in r[1 + (r[1] in taken):]))
             for i, r in zip(at, srt):
                 rows[i] = r
+        for ss in [ss for ss in sets.values() if len(ss) > 2] if not test_page else []:
+            # three or more series of the same numbers (a channel's caption, range, list and group) stand number by number
+            num = {c.name: n for s in ss for n, c in s.items()}
+            at = [i for i, r in enumerate(rows) if r[0] in ('pair', 'single') and any(c and c.name in num for c in r[1:])]
+            srt = sorted((rows[i] for i in at), key=lambda r: min(num[c.name] for c in r[1:] if c and c.name in num))
+            for i, r in zip(at, srt):
+                rows[i] = r
+        for t in tables:
+            # each table where its first box stood
+            at = next((i for i, r in enumerate(rows) if t['next'] in r[1:]), len(rows))
+            rows.insert(at, ['table', t])
         # column groups (wrap long forms into several columns)
         # wrap into columns of at most MAXH; a taller limit when the columns would get too wide
         for MAXH in (520, 700, 900, 1400):
@@ -1298,6 +1497,9 @@ class Layout:
                         self.place(b, xx, y, bw, bh)
                         xx += bw + 6
                     gw = max(gw, xx - x0)
+                elif r[0] == 'table':
+                    self.place_table(r[1], x0, y)
+                    gw = max(gw, self.table_cells(r[1])[5])
                 elif r[0] == 'buttons':
                     xx = x0
                     for b in r[1:]:
@@ -1353,7 +1555,7 @@ class Layout:
         def among(a, b):
             return all(any(same(x, y) for y in b) for x in a)
         pos = {c.name: i for i, c in enumerate(items)}
-        context = ws(self.d.cls) + (ws(items[0].parent) if items[0].parent != '$this' else [])
+        context = ws(self.d.cls) + (ws(items[0].parent) if items and items[0].parent != '$this' else [])
         cands = []
         for l in labels:
             if l.name in pair or not self.text_of(l) or self.code_set(l) or UNIT_RE.search(l.name) or self.in_series(l):
@@ -1425,11 +1627,15 @@ class Layout:
                 w = max(w, (lw + 6 if lw else 0) + max(ew, self.natural(r[2])[0]) + sum(self.natural(b)[0] + 6 for b in r[3:]))
             elif r[0] == 'buttons':
                 w = max(w, sum(self.natural(b)[0] + 6 for b in r[1:]))
+            elif r[0] == 'table':
+                w = max(w, self.table_cells(r[1])[5])
             else:
                 w = max(w, self.natural(r[1])[0] + 6)
         return w
 
     def row_height(self, r):
+        if r[0] == 'table':
+            return self.table_cells(r[1])[6]
         cells = [c for c in r[1:] if c is not None]
         return max(self.natural(c)[1] for c in cells)
 
