@@ -1129,6 +1129,18 @@ class Layout:
                 pair[l], pair[e2.name] = e2, self.d.ctls[l]
         return pair
 
+    def series_row(self, pair, items, rest):
+        """A label named as a short series of boxes without their numbers (lblFilterAI, txtFilterAI1 and txtFilterAI2)
+        captions one row of them, in number order."""
+        for l in [c for c in items if kind(c) == 'label' and self.can(c, 'Text') and not self.code_set(c)]:
+            s = sorted((int(m.group(2)), c) for c in items for m in [re.match(r'^(.*?\D)(\d+)$', c.name)]
+                       if m and kind(c) == 'editor' and stem(m.group(1) + '0')[:-1].lower() == stem(l.name).lower())
+            if 1 < len(s) < 5 and all(pair.get(c.name) in (None, l) for n, c in s) and pair.get(l.name) in [None] + [c for n, c in s]:
+                for n, c in s:
+                    pair[c.name] = l
+                pair[l.name], rest[s[0][1].name] = s[0][1], [c for n, c in s[1:]]
+        return pair
+
     def table_cells(self, t):
         """Column x offsets and widths, the rows' caption width and height of a series table (series_tables)."""
         after = lambda c: [self.d.ctls[u] for u, b in t['units'].items() if b is c]
@@ -1314,6 +1326,8 @@ class Layout:
                 self.texts[b] = re.sub(r'\s*\d+$', '', caption(b))     # its box's label names the number
         by_name = dict(pair)
         pair = self.renumber_pairs(zip_captionless(dict(by_name), editors))
+        if not test_page:
+            pair = self.series_row(pair, items, rest)
         boxes = [e for e in editors if (kind(e) == 'value' and e.short != 'Led') or (
             test_page and kind(e) == 'editor' and e.name not in by_name and e.name not in beside.keys() - boxed and
             any(e in s.values() for s in numbered.values()))]
