@@ -957,6 +957,14 @@ class Layout:
                 all(kind(c) == 'container' for c in others):
             w, h = self.dock_layout(free)
             return w, h + extra_h
+        for c in [c for c in free if kind(c) == 'label' and len(free) > 2 and c.index == max(x.index for x in free) and
+                  re.search(r'\bMe\.%s\.(Style\.Border3DType|BorderStyle)\b' % c.name, read(self.d.path)) and
+                  not re.search(r'\b%s\b' % c.name, self.page_code())]:
+            # a bordered label the code never names, added last (behind the others): a frame around them that fills
+            # its container, no text (ctlStatoSMS's lblBordo)
+            free.remove(c)
+            self.set(c, 'Dock', 'dock', 'Fill')
+            self.set(c, 'Text', None, '')
         w, h = self.flow(free, pctl)
         return w, h + extra_h
 
@@ -1125,6 +1133,50 @@ class Layout:
                            {u for u, b in units.items() if b.name in members}})
         return tables
 
+    def walked_table(self, items):
+        """Check boxes of a designer's name (CheckBox1...) that the code walks in tab order from a named first (c =
+        Default1, then c = GetNextControl(c, True) For i = 0 To 9): the first's series, numbered in that order
+        (Default1, CheckBox1...CheckBox9: Default 1...10). Two or more such series of one length make a table, one
+        column each, headed by the series' names, the rows captioned as in series_tables by the caption-less labels
+        of the container, when there are enough of them. Returns the tables."""
+        cols = []
+        for v, first, n in re.findall(r'\b(\w+)\s*=\s*(?:Me\.)?(\w+)\s*\n(?:\s*\'.*\n)*\s*For\s+\w+\s*=\s*0\s+To\s+(\d+)\b',
+                                      self.code_all()):
+            f = self.d.ctls.get(first)
+            m = re.match(r'^(.*?\D)(\d+)$', first)
+            if f not in items or not m or kind(f) != 'check' or not re.search(
+                    r'\b%s\s*=\s*GetNextControl\(%s,\s*True\)' % (v, v), self.code_all()):
+                continue
+            # the tab order the generator writes: the override's, else by name (see run)
+            ov = next((o for (_, mn), o in OVERRIDES.items() if mn.endswith('.%s.resources' % self.d.cls)), {})
+            sibs = sorted([c for c in items if c.parent == f.parent], key=lambda c: [
+                int(t) if t.isdigit() else t.lower() for t in re.split(r'(\d+)', c.name)])
+            tab = sorted(sibs, key=lambda c: int(ov.get(c.name + '.TabIndex', ('', sibs.index(c)))[1]))
+            run = tab[tab.index(f):tab.index(f) + int(n) + 1]
+            if len(run) > 1 and all(kind(c) == 'check' and GENERIC_RE.match(c.name) for c in run[1:]) and \
+                    m.group(1) not in dict(cols):     # (the code may walk them more than once)
+                cols.append((m.group(1), {int(m.group(2)) + i: c for i, c in enumerate(run)}))
+        if len(cols) < 2 or len({tuple(sr) for p, sr in cols}) > 1:
+            return []
+        nums = sorted(cols[0][1])
+        free = [c for c in items if kind(c) == 'label' and c.parent == cols[0][1][nums[0]].parent and
+                not self.text_of(c) and self.can(c, 'Text') and not self.code_set(c)]
+        t = {'rows': nums, 'rowcap': {}, 'heads': {}, 'cols': cols, 'units': {}}
+        if len(free) >= len(cols) + len(nums):
+            t['heads'] = dict(zip([p for p, sr in cols], free))
+            t['rowcap'] = dict(zip(nums, free[len(cols):]))
+        for p, sr in cols:
+            for n, c in sr.items():
+                self.texts[c.name] = '' if t['heads'] else '%s %d' % (words(p), n)
+                self.sizes.pop(c.name, None)
+        for p, l in t['heads'].items():
+            self.texts[l.name] = words(p)
+        for n, l in t['rowcap'].items():
+            self.texts[l.name] = ('Canale %d' if 'IctlModulo' in self.page_code() else '%d') % n
+        t['members'] = {c.name for p, sr in cols for c in sr.values()} | {
+            l.name for l in list(t['heads'].values()) + list(t['rowcap'].values())}
+        return [t]
+
     def renumber_pairs(self, pair):
         """A numbered label paired by creation order with a box of another number (lbChPrecisionRange7 with
         cbEnableChRes0) goes to the box of its own number in that box's series, when that one is free or also
@@ -1183,7 +1235,7 @@ class Layout:
         test_page = re.match(r'ctl\w+_Test$', self.d.cls)
         # a unit stands after its box on its row, never as a caption; several series of boxes make a table
         units = self.unit_labels(items)
-        tables = self.series_tables(items, units) if not test_page else []
+        tables = self.series_tables(items, units) + self.walked_table(items) if not test_page else []
         members = {n for t in tables for n in t['members']}
         for t in tables:
             first = min(items.index(c) for p, s in t['cols'] for c in s.values())
@@ -1405,6 +1457,7 @@ class Layout:
                 if t:
                     self.texts[c.name] = t
                     self.sizes.pop(c.name, None)
+        heads = self.column_heads(numbered, beside, pair) if test_page else {}
         self.paired.update(pair)
         for s in ordered.values():
             # a series' members stand in the order of their numbers, in the places the series holds
@@ -1419,11 +1472,14 @@ class Layout:
         dialog = [c for c in items if kind(c) == 'button' and stem(c.name).lower() in DIALOG_BUTTONS]
         rows = []
         done = set()
-        later = {b.name for bs in beside.values() for b in bs}     # placed with their box
+        later = {b.name for bs in beside.values() for b in bs} | set(heads)    # placed with their box
         for c in items:
             if c.name in done or c in dialog or c.name in later:
                 continue
             k = kind(c)
+            for h in [h for h, s in heads.items() if c in s.values() and h not in done]:
+                rows.append(['pair', None, self.d.ctls[h]])     # the heading over its boxes' column
+                done.add(h)
             if (k in ('label', 'editor', 'value', 'other') or k == 'check' and self.texts.get(c.name) == '') and c.name in pair:
                 l = c if k == 'label' else pair[c.name]
                 for l in (taken if l in taken else [l]):     # the readings' rows together, in their series' order
@@ -1531,6 +1587,21 @@ class Layout:
                 xx += bw + 6
             total_w, total_h = width, y + 25 + 8
         return max(total_w, 60), max(total_h, 30)
+
+    def column_heads(self, numbered, beside, pair):
+        """A test page's series of boxes each with its buttons beside it (txtNewValueTot0..4, btnSend0..4) and one
+        label only, which captions the first box (lblNewValueTot): the label heads the boxes' column, with the words
+        of its own name, the others' numbers in their buttons. Returns {label: series}."""
+        heads = {}
+        for (p, k), s in numbered.items():
+            caps = [pair[e.name] for e in s.values() if e.name in pair and kind(pair[e.name]) == 'label']
+            if k == 'editor' and len(s) > 1 and all(e.name in beside for e in s.values()) and len(caps) == 1:
+                l = caps[0]
+                del pair[pair.pop(l.name).name]
+                self.texts[l.name] = caption(l.name) or re.sub(r'\s*\d+$', '', caption(s[min(s)].name))
+                self.sizes.pop(l.name, None)
+                heads[l.name] = s
+        return heads
 
     def in_series(self, c):
         """A member of a numbered series (txtFS0..3, cmbTipoDI2..8): a sibling of its kind has its name with another
