@@ -1125,6 +1125,47 @@ class Layout:
                            {u for u, b in units.items() if b.name in members}})
         return tables
 
+    def scale_tables(self, items, units):
+        """Boxes named by two abbreviations that the container's labels spell out, one heading a column, one
+        captioning a row (txtFSU, txtISU, txtFSI, txtISI under lblInizioScala and lblFondoScala, on the rows of
+        lblUscita and lblIngresso; txtFSUCurrent on the row of lblUscitaCurrent): a table, a unit after its box, when
+        every column has a box on every row. A label spells a part out when the part is its words or their
+        initials, one word or initial each (FS: Fondo Scala; UCurrent: Uscita Current). Rows and columns stand in the
+        order the designer placed their labels, the reverse of the one it lists them in (Ingresso, Uscita; Inizio
+        scala, Fondo scala). A label of a box's own name takes no part."""
+        def spelt(c):
+            ws = re.findall(r'[A-Z]+(?=[A-Z][a-z])|[A-Z]?[a-z]+|[A-Z]+', stem(c.name))
+            out = {''}
+            for w in ws[:4]:
+                out = {s + x for s in out for x in (w[0].upper(), w[0].upper() + w[1:])}
+            return out
+        named = {stem(c.name).lower() for c in items if kind(c) != 'label'}
+        labels = [c for c in items if kind(c) == 'label' and c.name not in units and stem(c.name) and
+                  not self.code_set(c) and not UNIT_RE.search(c.name) and not self.in_series(c) and
+                  stem(c.name).lower() not in named]     # (lblInputScale captions cmbInputScale)
+        parts = {}
+        for l in labels:
+            for s in spelt(l):
+                parts.setdefault(s, []).append(l)
+        cells = {}
+        for e in items:
+            s = stem(e.name)
+            if kind(e) != 'editor' or self.in_series(e):
+                continue
+            for k in range(1, len(s)):
+                if len(parts.get(s[:k], [])) == 1 and len(parts.get(s[k:], [])) == 1:
+                    cells[parts[s[:k]][0].name, parts[s[k:]][0].name] = e
+        heads = sorted({h for h, r in cells}, key=lambda n: -self.d.ctls[n].order)
+        rows = sorted({r for h, r in cells}, key=lambda n: -self.d.ctls[n].order)
+        if len(heads) < 2 or len(rows) < 2 or set(heads) & set(rows) or len(cells) != len(heads) * len(rows) or \
+                len(set(cells.values())) != len(cells):
+            return []
+        cols = [(h, {i: cells[h, r] for i, r in enumerate(rows)}) for h in heads]
+        members = set(heads) | set(rows) | {e.name for e in cells.values()}
+        return [{'rows': list(range(len(rows))), 'rowcap': {i: self.d.ctls[r] for i, r in enumerate(rows)},
+                 'heads': {h: self.d.ctls[h] for h in heads}, 'cols': cols, 'units': units,
+                 'members': members | {u for u, b in units.items() if b.name in members}}]
+
     def renumber_pairs(self, pair):
         """A numbered label paired by creation order with a box of another number (lbChPrecisionRange7 with
         cbEnableChRes0) goes to the box of its own number in that box's series, when that one is free or also
@@ -1183,7 +1224,7 @@ class Layout:
         test_page = re.match(r'ctl\w+_Test$', self.d.cls)
         # a unit stands after its box on its row, never as a caption; several series of boxes make a table
         units = self.unit_labels(items)
-        tables = self.series_tables(items, units) if not test_page else []
+        tables = self.series_tables(items, units) + self.scale_tables(items, units) if not test_page else []
         members = {n for t in tables for n in t['members']}
         for t in tables:
             first = min(items.index(c) for p, s in t['cols'] for c in s.values())
