@@ -1221,6 +1221,12 @@ class Layout:
     def flow(self, free, pctl):
         """Rows: label | editor | extra; checks and blocks on their own row; dialog buttons at the bottom."""
         items = sorted(free, key=lambda c: (c.order, -c.index))
+        # a control the code moves onto another's row (cmbOutFault.Top = txtOutFault.Top, one of the two shown at a
+        # time) stands in that one's place, what follows it on the row after the wider of the two
+        for a, b in re.findall(r'\b(\w+)\.Top\s*=\s*(\w+)\.Top\b', self.page_code()):
+            if self.d.ctls.get(a) in items and self.d.ctls.get(b) in items and kind(self.d.ctls[a]) == kind(self.d.ctls[b]) == 'editor':
+                self.riders.setdefault(b, []).append(self.d.ctls[a])
+                items.remove(self.d.ctls[a])
         test_page = re.match(r'ctl\w+_Test$', self.d.cls)
         # a unit stands after its box on its row, never as a caption; several series of boxes make a table
         units = self.unit_labels(items)
@@ -1439,6 +1445,8 @@ class Layout:
                  not self.code_set(l)]
         bare = [e for e in editors if kind(e) == 'editor' and e.name not in pair and caption(e.name)]
         self.pair_nearest(items, spare, bare, pair)
+        if not test_page:
+            self.pair_rest(items, pair, beside)
         for c in labels:
             if not self.text_of(c) and c.name in pair:
                 e = pair[c.name]
@@ -1532,7 +1540,9 @@ class Layout:
                     ex = x0 + (lw + 6 if lw else 0)
                     w, h = self.natural(r[2])
                     self.place(r[2], ex, y, w, h)
-                    xx = ex + max(ew, w) + 6
+                    for a in self.riders.get(r[2].name, []):
+                        self.place(a, ex, y, *self.natural(a))
+                    xx = ex + max([ew, w] + [self.natural(a)[0] for a in self.riders.get(r[2].name, [])]) + 6
                     for b in r[3:]:
                         bw, bh = self.natural(b)
                         self.place(b, xx, y, bw, bh)
@@ -1619,6 +1629,28 @@ class Layout:
                 if kind(e) == 'check':
                     self.texts[e.name] = ''     # the label captions it on its row
 
+    def pair_rest(self, items, pair, beside):
+        """After the pairing: a box left bare of a list's name stands after that list on its row (txtSensibility,
+        the value of cbSensibility's last choice); a label left alone that names no control stands before the check
+        box next to it, which keeps its own text (lblAnalisi, chkBurnOut: "Analisi [x] Burn out"), unless the code
+        reads its text (ctlZ4RTD2's lblCanale)."""
+        lists = {stem(c.name).lower(): c for c in items if c.short in ('ComboBox', 'C1Combo') and c.name in pair}
+        for e in [e for e in items if kind(e) == 'editor' and e.name not in pair and stem(e.name)]:
+            c = lists.get(stem(e.name).lower())
+            if c is not None and c is not e and c.name not in beside:
+                beside[c.name] = [e]
+                pair[e.name] = pair[c.name]
+        words_ = {w for c in self.d.ctls.values() if kind(c) != 'label' for w in caption(c.name).lower().split()}
+        for i, l in enumerate(items):
+            if kind(l) != 'label' or l.name in pair or not self.text_of(l) or self.code_set(l) or \
+                    l.name in self.units or any(w in words_ for w in caption(l.name).lower().split()) or \
+                    re.search(r'\b%s\.Text\b(?!\s*=)' % l.name, self.code_all()):     # (its text the code reads)
+                continue
+            c = next((items[j] for j in (i + 1, i - 1) if 0 <= j < len(items) and kind(items[j]) == 'check' and
+                      items[j].name not in pair and self.texts.get(items[j].name) != ''), None)
+            if c is not None:
+                pair[l.name], pair[c.name] = c, l
+
     def buttons_named(self, items, beside):
         """A button of a box's name (btnVarCMD, txtVarCMD: it picks the box's variable) stands after the box on its
         row."""
@@ -1665,7 +1697,8 @@ class Layout:
         w = 0
         for r in g:
             if r[0] == 'pair':
-                w = max(w, (lw + 6 if lw else 0) + max(ew, self.natural(r[2])[0]) + sum(self.natural(b)[0] + 6 for b in r[3:]))
+                w = max(w, (lw + 6 if lw else 0) + max([ew, self.natural(r[2])[0]] + [self.natural(a)[0] for a in self.riders.get(
+                    r[2].name, [])]) + sum(self.natural(b)[0] + 6 for b in r[3:]))
             elif r[0] == 'buttons':
                 w = max(w, sum(self.natural(b)[0] + 6 for b in r[1:]))
             elif r[0] == 'table':
@@ -1819,6 +1852,7 @@ class Layout:
         self.sizes = {}
         self.texts = {}
         self.paired = {}
+        self.riders = {}
         # a caption the code takes as its series' words and adds the numbers to (txt = lblDI0.Text,
         # mLblDI(x).Text = txt & (x + 1)): its words alone
         code = self.page_code()
