@@ -1162,8 +1162,18 @@ class Layout:
             return []
         cols = [(h, {i: cells[h, r] for i, r in enumerate(rows)}) for h in heads]
         members = set(heads) | set(rows) | {e.name for e in cells.values()}
+        # a row's unit that the code copies from another of the row's (lblUdmFSI.Text = lblUdmISI.Text) shows the
+        # row's one unit: the two stand one on the other after the row's last box
+        copies = dict(re.findall(r'\b(\w+)\.Text\s*=\s*(?:Me\.)?(\w+)\.Text\s*$', self.code_all(), re.M))
+        units, stack = dict(units), set()
+        for h, r in cells:
+            u = next((u for u, b in units.items() if b is cells[h, r]), None)
+            o = next((o for o, b in units.items() if o == copies.get(u) and b in [cells[x, r] for x in heads]), None)
+            if o is not None:
+                units[u] = units[o] = cells[heads[-1], r]
+                stack.add(u)
         return [{'rows': list(range(len(rows))), 'rowcap': {i: self.d.ctls[r] for i, r in enumerate(rows)},
-                 'heads': {h: self.d.ctls[h] for h in heads}, 'cols': cols, 'units': units,
+                 'heads': {h: self.d.ctls[h] for h in heads}, 'cols': cols, 'units': units, 'stack': stack,
                  'members': members | {u for u, b in units.items() if b.name in members}}]
 
     def renumber_pairs(self, pair):
@@ -1185,7 +1195,7 @@ class Layout:
 
     def table_cells(self, t):
         """Column x offsets and widths, the rows' caption width and height of a series table (series_tables)."""
-        after = lambda c: [self.d.ctls[u] for u, b in t['units'].items() if b is c]
+        after = lambda c: [self.d.ctls[u] for u, b in t['units'].items() if b is c and u not in t.get('stack', ())]
         rw = max([self.natural(l)[0] for l in t['rowcap'].values()] + [0])
         x = rw + 6 if rw else 0
         xs, ws = [], []
@@ -1216,6 +1226,8 @@ class Layout:
                     for u in after(s[n]):
                         uw, uh = self.natural(u)
                         self.place(u, xx, ry + (rh - uh) // 2, uw, uh)
+                        for v in [v for v in t.get('stack', ()) if t['units'][v] is s[n]]:
+                            self.place(self.d.ctls[v], xx, ry + (rh - uh) // 2, uw, uh)     # (a copy of the unit)
                         xx += uw + 6
 
     def flow(self, free, pctl):
