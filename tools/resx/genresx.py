@@ -1236,7 +1236,8 @@ class Layout:
         # a control the code moves onto another's row (cmbOutFault.Top = txtOutFault.Top, one of the two shown at a
         # time) stands in that one's place, what follows it on the row after the wider of the two
         for a, b in re.findall(r'\b(\w+)\.Top\s*=\s*(\w+)\.Top\b', self.page_code()):
-            if self.d.ctls.get(a) in items and self.d.ctls.get(b) in items and kind(self.d.ctls[a]) == kind(self.d.ctls[b]) == 'editor':
+            if self.d.ctls.get(a) in items and self.d.ctls.get(b) in items and \
+                    kind(self.d.ctls[a]) == kind(self.d.ctls[b]) == 'editor':
                 self.riders.setdefault(b, []).append(self.d.ctls[a])
                 items.remove(self.d.ctls[a])
         test_page = re.match(r'ctl\w+_Test$', self.d.cls)
@@ -1554,7 +1555,7 @@ class Layout:
                     self.place(r[2], ex, y, w, h)
                     for a in self.riders.get(r[2].name, []):
                         self.place(a, ex, y, *self.natural(a))
-                    xx = ex + max([ew, w] + [self.natural(a)[0] for a in self.riders.get(r[2].name, [])]) + 6
+                    xx = ex + max(ew, self.ride_width(r[2])) + 6
                     for b in r[3:]:
                         bw, bh = self.natural(b)
                         self.place(b, xx, y, bw, bh)
@@ -1709,8 +1710,7 @@ class Layout:
         w = 0
         for r in g:
             if r[0] == 'pair':
-                w = max(w, (lw + 6 if lw else 0) + max([ew, self.natural(r[2])[0]] + [self.natural(a)[0] for a in self.riders.get(
-                    r[2].name, [])]) + sum(self.natural(b)[0] + 6 for b in r[3:]))
+                w = max(w, (lw + 6 if lw else 0) + max(ew, self.ride_width(r[2])) + sum(self.natural(b)[0] + 6 for b in r[3:]))
             elif r[0] == 'buttons':
                 w = max(w, sum(self.natural(b)[0] + 6 for b in r[1:]))
             elif r[0] == 'table':
@@ -1718,6 +1718,10 @@ class Layout:
             else:
                 w = max(w, self.natural(r[1])[0] + 6)
         return w
+
+    def ride_width(self, c):
+        """The width of a box and of the boxes that ride on it (flow: cmbOutFault on txtOutFault)."""
+        return max([self.natural(c)[0]] + [self.natural(a)[0] for a in self.riders.get(c.name, [])])
 
     def row_height(self, r):
         if r[0] == 'table':
