@@ -489,6 +489,8 @@ def stem(name):
     if len(n) > 3 and n[0].isupper() and n[:3].lower() in ('ctl', 'lbl', 'btn', 'txt', 'chk', 'frm', 'led') and \
             (n[3].isupper() or (n[3] in '_0123456789' and n[:3].lower() != 'led')):
         n = n[3:]
+    if len(n) > 3 and n[:2] in ('Lb', 'Bt') and n[2].isupper():
+        n = n[2:]       # a two-letter prefix written with a capital (LbConferma, BtOK: "Conferma", "OK")
     mt = re.match(r'(TabPage|GroupBox|Label|Button|CheckBox|RadioButton|Panel|ComboBox|TextBox|ListView|TreeView)'
                   r'(?=[A-Z0-9_])', n)
     if mt and len(n) > len(mt.group(0)) and not n[len(mt.group(0)):].isdigit():
@@ -1335,6 +1337,7 @@ class Layout:
                 self.texts[b] = re.sub(r'\s*\d+$', '', caption(b))     # its box's label names the number
         if not test_page:
             self.buttons_named(items, beside)
+            self.clickable_row(items, pair, beside)
         by_name = dict(pair)
         pair = self.renumber_pairs(zip_captionless(dict(by_name), editors))
         boxes = [e for e in editors if (kind(e) == 'value' and e.short != 'Led') or (
@@ -1590,6 +1593,23 @@ class Layout:
                 beside[e.name] = [b]
                 del boxes[stem(b.name).lower()]
 
+    def clickable_row(self, items, pair, beside):
+        """Bordered labels the code handles clicks on act as buttons, not captions (ctlPenna's lblColore, a colour
+        swatch that opens the colour dialog; lblValori, which opens the values window): beside a container's one box,
+        the first stands before it as a legend's swatch, the others and the check boxes after it on its row (a pen's
+        row: colour, channel, values, visible)."""
+        clicks = [l for l in items if l.short in LABELS and 'BorderStyle' in l.code and l.name not in pair and
+                  re.search(r'\bHandles\s+%s\.Click\b' % re.escape(l.name), self.code_all())]
+        boxes = [e for e in items if kind(e) == 'editor']
+        if clicks and len(boxes) == 1 and boxes[0].name not in pair and boxes[0].name not in beside:
+            e = boxes[0]
+            pair[clicks[0].name], pair[e.name] = e, clicks[0]
+            beside[e.name] = clicks[1:] + [c for c in items if kind(c) == 'check' and c.name not in pair]
+            for l in clicks:
+                self.sizes[l.name] = (max(60, text_width(caption(l.name)) + 12), 20)    # as wide as a button's words
+            items.remove(e)     # the row is the box's, its swatch before it
+            items.insert(items.index(clicks[0]), e)
+
     def pair_nearest(self, items, spare, bare, pair):
         """Labels and boxes paired in order when they are as many, else nearest first in the order the layout takes
         them, a series' members left to their table."""
@@ -1659,7 +1679,7 @@ class Layout:
                     break
             return
         if k == 'value':
-            txt = '' if c.name in self.paired else caption(c.name)
+            txt = '' if c.name in self.paired and kind(self.paired[c.name]) != 'editor' else caption(c.name)
             if t == 'Led' and not txt and not self.text_of(self.paired.get(c.name, c)) and re.match(r'ctl\w+_Test$', self.d.cls) and \
                     re.match(r'Led\d+$', c.name) and not re.search(r'\.Testo\s*=', self.page_code()):
                 txt = re.search(r'\d+$', c.name).group(0)     # a test page's Led1... with no label: its number, unless the code names them
@@ -1680,6 +1700,8 @@ class Layout:
                     txt = series.pop() if len(series) == 1 else caps[0]
             if not txt and BARE_RE.match(c.name) and t in ('GroupBox', 'GroupBoxEx', 'TabPage', 'WizardPage'):
                 txt = self.bare_title(c)
+            if not txt and GENERIC_RE.match(c.name) and t in ('GroupBox', 'GroupBoxEx'):
+                txt = self.group_title(c)
             if t == 'TabPage' and not txt:
                 kids = self.d.children_of(c.name)
                 if len(kids) == 1:
@@ -1713,11 +1735,8 @@ class Layout:
         share (Separatore data, Formato data: "Data"), or the list it holds (frmVarN's lbVariabili), else the title of
         the page or group it stands in, else the window's own name (ctlPortaSeriale's gb: "Porta seriale")."""
         kids = self.d.children_of(c.name)
-        caps = [x for x in [(self.texts.get(n) or caption(n)).lower().split() for n in kids] if x]
-        common = [w for w in (max(caps, key=len) if len(caps) > 1 else []) if len(w) > 1 and not w.isdigit() and
-                  2 * sum(w in x for x in caps) > len(caps)]
-        if common:
-            return words(' '.join(common))
+        if self.shared_words(kids):
+            return self.shared_words(kids)
         lists = [n for n in kids if self.d.ctls[n].short in ('ListBox', 'CheckedListBox', 'ListView') and caption(n)]
         if len(lists) == 1:
             return caption(lists[0])
@@ -1727,6 +1746,27 @@ class Layout:
                 return self.texts.get(p) or caption(p) or self.bare_title(self.d.ctls[p])
             p = self.d.ctls[p].parent
         return words(stem(self.d.cls) or self.d.cls)
+
+    def group_title(self, c):
+        """The title of a group with a designer's name (GroupBox2) and none of its own: the class's property that reads
+        or writes its boxes, all of them and no other (ctlTimeSelect's DataInizio sets DateStart and TimeStart: "Data
+        inizio"; Intervallo, cmbBoxInt: "Intervallo"), else the words most of its controls' captions share
+        (txtSyslogAddress, chkIsSyslog: "Syslog")."""
+        kids = self.d.children_of(c.name)
+        boxes = {n for n in kids if kind(self.d.ctls[n]) in ('editor', 'value', 'check')}
+        for p, body in re.findall(r'\bProperty\s+(\w+)\s*\(.*?\n(.*?)\bEnd\s+Property', self.code_all(), re.S | re.I):
+            used = {n for n in self.d.ctls if kind(self.d.ctls[n]) in ('editor', 'value', 'check') and
+                    re.search(r'\b%s\b' % re.escape(n), body)}
+            if boxes and used == boxes:
+                return words(p)
+        return self.shared_words(kids)
+
+    def shared_words(self, kids):
+        """The words most of the controls' captions share (Separatore data, Formato data: "Data"), or ''."""
+        caps = [x for x in [(self.texts.get(n) or caption(n)).lower().split() for n in kids] if x]
+        common = [w for w in (max(caps, key=len) if len(caps) > 1 else []) if len(w) > 1 and not w.isdigit() and
+                  2 * sum(w in x for x in caps) > len(caps)]
+        return words(' '.join(common))
 
     def box_caption(self, e):
         """A box's caption from its name; a box with a designer's name (RegExTextBox4) among the named boxes of one
