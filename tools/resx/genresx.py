@@ -1466,6 +1466,13 @@ class Layout:
             srt = sorted((rows[i] for i in at), key=lambda r: min(num[c.name] for c in r[1:] if c and c.name in num))
             for i, r in zip(at, srt):
                 rows[i] = r
+        # groups with a designer's name titled with a number (GroupBox11, "Modbus TCP 3") stand in the order of it
+        num = {r[1].name: int(m.group(1)) for r in rows if r[0] == 'single' and GENERIC_RE.match(r[1].name) and
+               r[1].short in ('GroupBox', 'GroupBoxEx') and self.can(r[1], 'Text') and
+               (m := re.search(r' (\d+)$', self.group_title(r[1])))}
+        at = [i for i, r in enumerate(rows) if r[0] == 'single' and r[1].name in num]
+        for i, r in zip(at, sorted((rows[i] for i in at), key=lambda r: num[r[1].name])):
+            rows[i] = r
         for t in tables:
             # each table where its first box stood
             at = next((i for i, r in enumerate(rows) if t['next'] in r[1:]), len(rows))
@@ -1759,7 +1766,11 @@ class Layout:
                     re.search(r'\b%s\b' % re.escape(n), body)}
             if boxes and used == boxes:
                 return words(p)
-        return self.shared_words(kids)
+        # with the number all its captions carry (udPortaModbusTCP3, chkEnableModbusTCP3: "Modbus TCP 3")
+        caps = [x for x in [self.texts.get(n) or caption(n) for n in kids] if x]
+        nums = set.intersection(*[set(re.findall(r'\d+', x)) for x in caps] or [set()])
+        return (self.shared_words(kids) + ' ' + nums.pop() if len(nums) == 1 and self.shared_words(kids) else
+                self.shared_words(kids))
 
     def shared_words(self, kids):
         """The words most of the controls' captions share (Separatore data, Formato data: "Data"), or ''."""
