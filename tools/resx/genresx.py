@@ -1466,10 +1466,15 @@ class Layout:
             srt = sorted((rows[i] for i in at), key=lambda r: min(num[c.name] for c in r[1:] if c and c.name in num))
             for i, r in zip(at, srt):
                 rows[i] = r
-        # groups with a designer's name titled with a number (GroupBox11, "Modbus TCP 3") stand in the order of it
-        num = {r[1].name: int(m.group(1)) for r in rows if r[0] == 'single' and GENERIC_RE.match(r[1].name) and
-               r[1].short in ('GroupBox', 'GroupBoxEx') and self.can(r[1], 'Text') and
-               (m := re.search(r' (\d+)$', self.group_title(r[1])))}
+        # groups with a designer's name titled with a number (GroupBox11, "Modbus TCP 3") stand in the order of it, or
+        # titled by the class's properties in the order the class declares them (Data inizio, Data fine, Intervallo)
+        props = [words(p) for p in re.findall(r'\bProperty\s+(\w+)', self.code_all())]
+        num = {}
+        for r in rows:
+            t = self.group_title(r[1]) if r[0] == 'single' and GENERIC_RE.match(r[1].name) and \
+                r[1].short in ('GroupBox', 'GroupBoxEx') and self.can(r[1], 'Text') else ''
+            if re.search(r' \d+$', t) or t in props:
+                num[r[1].name] = int(t.split()[-1]) if re.search(r' \d+$', t) else props.index(t)
         at = [i for i, r in enumerate(rows) if r[0] == 'single' and r[1].name in num]
         for i, r in zip(at, sorted((rows[i] for i in at), key=lambda r: num[r[1].name])):
             rows[i] = r
