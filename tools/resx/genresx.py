@@ -1787,6 +1787,9 @@ class Layout:
         if k in ('label', 'check', 'button', 'item') or t in ('GroupBox', 'GroupBoxEx', 'TabPage', 'C1DockingTabPage',
                                                               'WizardPage', 'DockableWindow', 'NavigationPane'):
             txt = self.texts.get(c.name) or caption(c.name, parent_stem)
+            if t in ('GroupBox', 'GroupBoxEx') and c.name not in self.texts and re.search(r'[a-z][A-Z]$', c.name) and \
+                    not any(n != c.name and n.startswith(c.name[:-1]) for n in self.d.ctls):
+                txt = re.sub(r' [A-Z]$', '', txt)      # a group's last capital that tells it from no other (gbIngressiS)
             if t in ('GroupBox', 'GroupBoxEx') and not txt:
                 caps = [self.texts.get(n) or caption(n) for n in self.d.children_of(c.name)]
                 series = {re.sub(r'\s*\d+$', '', x) for x in caps if x} if all(
