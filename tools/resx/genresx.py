@@ -1679,10 +1679,11 @@ class Layout:
                     self.texts[e.name] = ''     # the label captions it on its row
 
     def buttons_named(self, items, beside):
-        """A button of a box's name (btnVarCMD, txtVarCMD: it picks the box's variable) stands after the box on its
-        row."""
+        """A button of a box's name (btnVarCMD, txtVarCMD: it picks the box's variable), or of a label the code writes
+        what it picks into (btnChiaveClient, lblChiaveClient), stands after the box on its row."""
         taken = {b.name for bs in beside.values() for b in bs}
-        boxes = {stem(e.name).lower(): e for e in items if kind(e) == 'editor' and stem(e.name) and
+        boxes = {stem(e.name).lower(): e for e in items if (kind(e) == 'editor' or kind(e) in ('label', 'value') and
+                                                            self.code_set(e)) and stem(e.name) and
                  e.name not in beside and self.natural(e)[0] <= 200}
         for b in items:
             e = boxes.get(stem(b.name).lower()) if kind(b) == 'button' and b.name not in taken else None
