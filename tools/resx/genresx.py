@@ -1813,6 +1813,10 @@ class Layout:
             if txt or k in ('label',):
                 prop = 'HeaderText' if t.startswith('DataGrid') and 'Column' in t else 'Text'
                 self.set(c, prop, None, txt)
+            if t == 'WizardPage':
+                # its header shows these localizable captions (Landador's defaults read "Page Title")
+                self.set(c, 'HeaderCaption', None, txt)
+                self.set(c, 'SubHeaderCaption', None, '')
             if t == 'ExpListColumn':
                 # Landador's ExpList captions it by its type: as wide as its own columns of that type
                 self.set(c, 'Width', 'int', str({'Name': 180, 'Size': 80, 'Type': 100}.get(
