@@ -1041,8 +1041,10 @@ class Layout:
         labels = [c for c in items if kind(c) == 'label' and (c.name in units or UNIT_RE.search(c.name) and not any(
             stem(b.name).lower() == stem(c.name).lower() for b in boxes))]
         out = {}
+        # (a letter after a unit's number tells the page's copies apart: lblUdm1a on the test page, lblUdm1b)
+        bare = {c.name: re.sub(r'(?<=\d)[a-z]$', '', c.name) for c in labels}
         for l in labels:
-            core = re.sub(r'_?(Ud[mM]|Ums)_?', '', stem(l.name)).lower()
+            core = re.sub(r'_?(Ud[mM]|Ums)_?', '', stem(bare[l.name])).lower()
             n = re.search(r'\d+$', core)
             e = next((e for e in sorted(boxes, key=lambda b: b.short == 'ComboBox') if stem(e.name).lower() == core),
                      None) or next((e for e in boxes if n and n.start() and re.match(
@@ -1055,11 +1057,17 @@ class Layout:
                           {stem(x.name).lower() for x in items if kind(x) == 'label'}), None)
             if e is None and n and n.start() < 2:      # lblUdm3, lblUdmC3
                 # the series that has a box for each of the unit series' numbers (lblValore0..7 for lblUdm0..7)
-                sib = [re.sub(r'^\D*', '', x.name) for x in labels if re.sub(r'\d+$', '', x.name) == l.name[:-len(n.group(0))]]
+                sib = {re.sub(r'^\D*', '', bare[x.name]): x.name for x in labels
+                       if re.sub(r'\d+$', '', bare[x.name]) == bare[l.name][:-len(n.group(0))]}
                 names = {b.name for b in boxes}
                 near = [b for b in boxes if re.search(r'\D%s$' % n.group(0), b.name)]
+                pos = {c.name: i for i, c in enumerate(items)}
+                # the whole unit series beside one series of boxes: one named a value or measure (lblValoreF1..4, not
+                # lblWire1..4), else the nearest to it over all its numbers
+                far = lambda b: sum(abs(pos.get(re.sub(r'\d+$', '', b.name) + k, 999) - pos[x]) for k, x in sib.items())
                 e = min(near, key=lambda b: (-sum(re.sub(r'\d+$', '', b.name) + k in names for k in sib),
-                                             b.short == 'ComboBox', abs(items.index(b) - items.index(l))), default=None)
+                                             b.short == 'ComboBox', not re.search('val|mis', b.name, re.I), far(b)),
+                        default=None)
             if e is not None:
                 out[l.name] = e
         return out
@@ -1302,8 +1310,12 @@ class Layout:
             others = sorted([s2 for (p2, k2), s2 in numbered.items() if k2 in ('value', 'check', 'editor', 'button') and
                              len(s2) > 1 and set(s2) <= set(s) and not any(c.name in pair for c in s2.values())],
                             key=lambda s2: (s2[min(s2)].short == 'Led', kind(s2[min(s2)]) != 'value'))
+            # (also the one such series the code leaves alone, lblChannel0..7 beside lblValoreFP0..7, no unit's)
             if k != 'label' or len(s) < 2 or not others or any(c.name in pair for c in s.values()) or not re.search(
-                    r'GetControlList\b.*\b%s\d+\b|"%s"\s*&' % (re.escape(p), re.escape(p)), self.page_code()):
+                    r'GetControlList\b.*\b%s\d+\b|"%s"\s*&' % (re.escape(p), re.escape(p)), self.page_code()) and (
+                    any(self.code_set(c) or not caption(c.name) for c in s.values()) or len(s) < len(others[0]) or
+                    [k2 for (p2, k2), s2 in numbered.items() if set(s2) == set(s) and not any(
+                        c.name in pair for c in s2.values())].count('label') > 1):
                 continue
             for n, l in s.items():
                 row = [o[n] for o in others if n in o]
@@ -1412,7 +1424,7 @@ class Layout:
             for i, n in zip(at, sorted(s)):
                 items[i] = s[n]
         # readings that share a row under one label ("Valore 1 / 2") take no unit between them: it stands on its own
-        shared = {n for n, r in rest.items() if r} | {e.name for r in rest.values() for e in r}
+        shared = {e.name for l in taken if rest[pair[l.name].name] for e in [pair[l.name]] + rest[pair[l.name].name]}
         for u in [u for u, b in units.items() if b.name in shared]:
             beside[units[u].name].remove(self.d.ctls[u])
             del pair[u]
