@@ -1036,6 +1036,8 @@ class Layout:
             if u.strip() in UNIT_TEXTS:
                 units.update([t] if not ix else [c.name for c in items if re.match(r'%s\d+$' % lists.get(t, '^'), c.name)])
         units.update(t for t, f in re.findall(r'\b(\w+)\.Text\s*=\s*(\w+)\.Text\s*$', code, re.M) if f in units)
+        source = dict(re.findall(r'\b(\w+)\.Text\s*=\s*([\w.()]+)\.Ud[mM]\s*$', code, re.M))   # label -> object of its unit
+        source.update((t, source[f]) for t, f in re.findall(r'\b(\w+)\.Text\s*=\s*(\w+)\.Text\s*$', code, re.M) if f in source)
         boxes = [c for c in items if kind(c) in ('editor', 'value') and c.short != 'Led']
         # (a label of a unit box's name, lblUdm1 of cmbUdm1, is its caption)
         labels = [c for c in items if kind(c) == 'label' and (c.name in units or UNIT_RE.search(c.name) and not any(
@@ -1055,6 +1057,18 @@ class Layout:
                 e = next((items[j] for j in ((i - 1, i + 1) if self.label_first is False else (i + 1, i - 1))
                           if 0 <= j < len(items) and kind(items[j]) == 'editor' and stem(items[j].name).lower() not in
                           {stem(x.name).lower() for x in items if kind(x) == 'label'}), None)
+            if e is None and len(core) > 3:
+                # the one box whose name begins or ends with the unit's (lblRisoluzioneManUdm, txtRisoluzioneManuale),
+                # the one named a measure among several (lblUdmPT100: lblMisPT100, not lblResistenzaPT100)
+                es = [b for b in boxes if stem(b.name).lower().startswith(core) or stem(b.name).lower().endswith(core)]
+                es = es if len(es) < 2 else [b for b in es if re.search('val|mis', b.name, re.I)]
+                e = es[0] if len(es) == 1 else None
+            if e is None and l.name in source:
+                # the box whose value or limits the code takes from the object the unit comes from, of the unit's
+                # name where several (lblUdMFS.Text = IngressiAnalogici(sel).UdM, txtFSCAM.MaxValue = ...(sel).FSmax)
+                es = [b for b in boxes if re.search(r'\b%s\.\w+\s*=\s*%s\.' % (b.name, re.escape(source[l.name])), code)]
+                e = min(es, key=lambda b: (not stem(b.name).lower().startswith(core),
+                                           abs(items.index(b) - items.index(l))), default=None)
             if e is None and n and n.start() < 2:      # lblUdm3, lblUdmC3
                 # the series that has a box for each of the unit series' numbers (lblValore0..7 for lblUdm0..7)
                 sib = {re.sub(r'^\D*', '', bare[x.name]): x.name for x in labels
@@ -1068,6 +1082,19 @@ class Layout:
                 e = min(near, key=lambda b: (-sum(re.sub(r'\d+$', '', b.name) + k in names for k in sib),
                                              b.short == 'ComboBox', not re.search('val|mis', b.name, re.I), far(b)),
                         default=None)
+            if e is None and n and l.name in units:
+                # a unit series the code writes whose numbers no box series has (lblFS0..3): the n-th unit beside the
+                # n-th box of the value series of as many members (lblValore1..4)
+                us = sorted(int(re.sub(r'^\D*', '', bare[x.name])) for x in labels if x.name in units and
+                            re.sub(r'\d+$', '', bare[x.name]) == bare[l.name][:-len(n.group(0))])
+                sr = {}
+                for b in boxes:
+                    m = re.match(r'^(.*?\D)(\d+)$', b.name)
+                    if m:
+                        sr.setdefault(m.group(1), {})[int(m.group(2))] = b
+                sr = [v for k, v in sr.items() if len(v) == len(us) > 1 and re.search('val|mis', k, re.I)]
+                if len(sr) == 1:
+                    e = sr[0][sorted(sr[0])[us.index(int(n.group(0)))]]
             if e is not None:
                 out[l.name] = e
         return out
