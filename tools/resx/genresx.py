@@ -472,7 +472,7 @@ GENERIC_RE = re.compile(r'^(Label|LabelEx|Button|CheckBox|RadioButton|GroupBox|G
 SAME = {'utente': 'user', 'alto': 'high', 'basso': 'low', 'valore': 'value', 'iniziale': 'initial', 'tipo': 'type',
         'porta': 'port', 'indirizzo': 'address', 'nome': 'name', 'canale': 'channel', 'uscita': 'output',
         'allarme': 'alarm', 'abilitata': 'enabled'}
-UNIT_RE = re.compile(r'Ud[mM]|Ums')     # a unit of measure's label (lblUdm1, LbFrequencyUms1): the code writes the unit
+UNIT_RE = re.compile(r'Ud[mM]|Ums|(?<=[a-z])UM$')     # a unit of measure's label (lblUdm1, LbFrequencyUms1, lblMinUM)
 UNIT_TEXTS = {'mV', 'V', 'mA', 'µA', 'μA', 'uA', 'A', '°C', '°F', 'Ω', 'Ohm', '%', 'W', 'kW', 'Wh', 'kWh', 'MWh', 'Var',
               'VA', 'Hz', 's', 'ms', 'min'}     # the units the code writes into a label
 INDEX_RE = re.compile(r'^(.*?)(\d+|(?<=[a-z])[A-Z]|(?<=[A-Z])[a-z])$')    # a series' member: Valore10, EnergiaPosA, MisVa
@@ -1046,7 +1046,7 @@ class Layout:
         # (a letter after a unit's number tells the page's copies apart: lblUdm1a on the test page, lblUdm1b)
         bare = {c.name: re.sub(r'(?<=\d)[a-z]$', '', c.name) for c in labels}
         for l in labels:
-            core = re.sub(r'_?(Ud[mM]|Ums)_?', '', stem(bare[l.name])).lower()
+            core = re.sub(r'_?(Ud[mM]|Ums|(?<=[a-z])UM$)_?', '', stem(bare[l.name])).lower()
             n = re.search(r'\d+$', core)
             e = next((e for e in sorted(boxes, key=lambda b: b.short == 'ComboBox') if stem(e.name).lower() == core),
                      None) or next((e for e in boxes if n and n.start() and re.match(
@@ -1057,10 +1057,13 @@ class Layout:
                 e = next((items[j] for j in ((i - 1, i + 1) if self.label_first is False else (i + 1, i - 1))
                           if 0 <= j < len(items) and kind(items[j]) == 'editor' and stem(items[j].name).lower() not in
                           {stem(x.name).lower() for x in items if kind(x) == 'label'}), None)
-            if e is None and len(core) > 3:
+            if e is None and len(core) > 2:
                 # the one box whose name begins or ends with the unit's (lblRisoluzioneManUdm, txtRisoluzioneManuale),
                 # the one named a measure among several (lblUdmPT100: lblMisPT100, not lblResistenzaPT100)
-                es = [b for b in boxes if stem(b.name).lower().startswith(core) or stem(b.name).lower().endswith(core)]
+                # (without the words of its container's name: lbBetaHighUms on TabPageDaBeta, udHighRange)
+                own = re.sub('|'.join(w.lower() for w in re.findall('[A-Z][a-z]+', l.parent or '')) or '^$', '', core)
+                es = [b for b in boxes if any(stem(b.name).lower().startswith(x) or stem(b.name).lower().endswith(x)
+                                              for x in {core, own if len(own) > 2 else core})]
                 es = es if len(es) < 2 else [b for b in es if re.search('val|mis', b.name, re.I)]
                 e = es[0] if len(es) == 1 else None
             if e is None and l.name in source:
@@ -1154,9 +1157,20 @@ class Layout:
                     rowcap[n] = l
                     self.texts[l.name] = rowtext[n]
                 free = free[len(nums):]
+            inner = {}
+            for (p0, s0), (p, sr) in zip(cols, cols[1:]):
+                if len(free) >= len(nums) and any(b in units.values() for b in s0.values()) and \
+                        re.sub(r'\s*\d+$', '', caption(p + '0')):
+                    # a column after a unit's (txtIS1 mA, txtFS1): the labels left over caption its boxes on each
+                    # row with their names ("FS 1"), so that no unit stands as a box's caption
+                    inner[p] = dict(zip(nums, free))
+                    for n, l in inner[p].items():
+                        self.texts[l.name] = caption(sr[n].name)
+                    free = free[len(nums):]
             members = {c.name for p, sr in cols for c in sr.values()}
-            tables.append({'rows': nums, 'rowcap': rowcap, 'heads': heads, 'cols': cols, 'units': units,
+            tables.append({'rows': nums, 'rowcap': rowcap, 'heads': heads, 'cols': cols, 'units': units, 'inner': inner,
                            'members': members | {l.name for l in heads.values()} | {l.name for l in rowcap.values()} |
+                           {l.name for c in inner.values() for l in c.values()} |
                            {u for u, b in units.items() if b.name in members}})
         return tables
 
@@ -1184,7 +1198,8 @@ class Layout:
         x = rw + 6 if rw else 0
         xs, ws = [], []
         for p, s in t['cols']:
-            w = max([self.natural(c)[0] + sum(self.natural(u)[0] + 6 for u in after(c)) for c in s.values()] +
+            w = max([self.natural(c)[0] + sum(self.natural(u)[0] + 6 for u in after(c) + list(t['inner'].get(p, {}).get(
+                n, None) and [t['inner'][p][n]] or [])) for n, c in s.items()] +
                     [self.natural(t['heads'][p])[0] if p in t['heads'] else 0])
             xs.append(x)
             ws.append(w)
@@ -1205,6 +1220,10 @@ class Layout:
             for (p, s), x in zip(t['cols'], xs):
                 if n in s:
                     cw, ch = self.natural(s[n])
+                    if n in t['inner'].get(p, {}):
+                        lw = self.natural(t['inner'][p][n])[0]
+                        self.place(t['inner'][p][n], x0 + x, ry + (rh - 20) // 2, lw, 20)
+                        x += lw + 6
                     self.place(s[n], x0 + x, ry, cw, ch)
                     xx = x0 + x + cw + 6
                     for u in after(s[n]):
