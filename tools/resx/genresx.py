@@ -1347,7 +1347,7 @@ class Layout:
                       (INDEX_RE.match(stem(e.name)) or [''] * 3)[2] == stem(l.name)]
                 if len(es) == 1:
                     pair[l.name], pair[es[0].name] = es[0], l
-        rest, beside = {}, {}   # the boxes after a row's first; the controls that stand after a box on its row
+        rest, beside, lit = {}, {}, set()   # the boxes after a row's first; the controls after a box on its row
         for u, b in units.items():
             beside.setdefault(b.name, []).append(self.d.ctls[u])
         for (p, k), s in numbered.items():
@@ -1371,6 +1371,9 @@ class Layout:
                         pair[e.name] = l
                         if kind(e) == 'check':
                             self.texts[e.name] = re.sub(r'\s*\d+$', '', caption(e.name))
+                        if e.short == 'Led' and e is not row[0] and not re.search(r'GetControlList\b.*\b%s\d+\b|"%s"\s*&' % (
+                                re.escape(p), re.escape(p)), self.page_code()):
+                            lit.add(e.name)     # a Led after a row's reading shows its own caption (Err upper lim CH 0)
         for (p, k), s in numbered.items():
             # a button series beside the boxes of its numbers (btnSend0 sends txtNewValueTot0)
             bs = [s2 for (p2, k2), s2 in numbered.items() if k2 == 'button' and set(s2) == set(s)]
@@ -1463,7 +1466,7 @@ class Layout:
                 if t:
                     self.texts[c.name] = t
                     self.sizes.pop(c.name, None)
-        self.paired.update(pair)
+        self.paired.update({k: v for k, v in pair.items() if k not in lit})
         for s in ordered.values():
             # a series' members stand in the order of their numbers, in the places the series holds
             at = sorted(items.index(c) for c in s.values())
