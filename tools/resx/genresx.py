@@ -1040,8 +1040,9 @@ class Layout:
         source.update((t, source[f]) for t, f in re.findall(r'\b(\w+)\.Text\s*=\s*(\w+)\.Text\s*$', code, re.M) if f in source)
         boxes = [c for c in items if kind(c) in ('editor', 'value') and c.short != 'Led']
         # (a label of a unit box's name, lblUdm1 of cmbUdm1, is its caption)
-        labels = [c for c in items if kind(c) == 'label' and (c.name in units or UNIT_RE.search(c.name) and not any(
-            stem(b.name).lower() == stem(c.name).lower() for b in boxes))]
+        named = {u.lower(): u for u in UNIT_TEXTS if len(u) > 1 and u != 'min'}     # a label named by a unit alone (lblMs)
+        labels = [c for c in items if kind(c) == 'label' and (c.name in units or (UNIT_RE.search(c.name) or stem(
+            c.name).lower() in named) and not any(stem(b.name).lower() == stem(c.name).lower() for b in boxes))]
         out = {}
         # (a letter after a unit's number tells the page's copies apart: lblUdm1a on the test page, lblUdm1b)
         bare = {c.name: re.sub(r'(?<=\d)[a-z]$', '', c.name) for c in labels}
@@ -1098,6 +1099,13 @@ class Layout:
                 sr = [v for k, v in sr.items() if len(v) == len(us) > 1 and re.search('val|mis', k, re.I)]
                 if len(sr) == 1:
                     e = sr[0][sorted(sr[0])[us.index(int(n.group(0)))]]
+            if e is None and stem(l.name).lower() in named:
+                # its text the unit (ms), beside the number box made last before it (txtFreqScansione)
+                e = next((b for b in sorted(items[:items.index(l)], key=lambda b: -b.order) if b in boxes and
+                          b.short.startswith('NumericUpDown')), None)
+                self.texts[l.name] = named[stem(l.name).lower()]
+            if e is None and len(boxes) == 1 and len(labels) == 1:
+                e = boxes[0]        # the one unit of the one reading (lblUdm1, lblVrmsFloat)
             if e is not None:
                 out[l.name] = e
         return out
