@@ -472,7 +472,7 @@ GENERIC_RE = re.compile(r'^(Label|LabelEx|Button|CheckBox|RadioButton|GroupBox|G
 SAME = {'utente': 'user', 'alto': 'high', 'basso': 'low', 'valore': 'value', 'iniziale': 'initial', 'tipo': 'type',
         'porta': 'port', 'indirizzo': 'address', 'nome': 'name', 'canale': 'channel', 'uscita': 'output',
         'allarme': 'alarm', 'abilitata': 'enabled'}
-UNIT_RE = re.compile(r'Ud[mM]|Ums')     # a unit of measure's label (lblUdm1, LbFrequencyUms1): the code writes the unit
+UNIT_RE = re.compile(r'Ud[mM]|Ums|(?<=[a-z])UM$')     # a unit of measure's label (lblUdm1, LbFrequencyUms1, lblMinUM)
 UNIT_TEXTS = {'mV', 'V', 'mA', 'µA', 'μA', 'uA', 'A', '°C', '°F', 'Ω', 'Ohm', '%', 'W', 'kW', 'Wh', 'kWh', 'MWh', 'Var',
               'VA', 'Hz', 's', 'ms', 'min'}     # the units the code writes into a label
 INDEX_RE = re.compile(r'^(.*?)(\d+|(?<=[a-z])[A-Z]|(?<=[A-Z])[a-z])$')    # a series' member: Valore10, EnergiaPosA, MisVa
@@ -1046,13 +1046,18 @@ class Layout:
             if u.strip() in UNIT_TEXTS:
                 units.update([t] if not ix else [c.name for c in items if re.match(r'%s\d+$' % lists.get(t, '^'), c.name)])
         units.update(t for t, f in re.findall(r'\b(\w+)\.Text\s*=\s*(\w+)\.Text\s*$', code, re.M) if f in units)
+        source = dict(re.findall(r'\b(\w+)\.Text\s*=\s*([\w.()]+)\.Ud[mM]\s*$', code, re.M))   # label -> object of its unit
+        source.update((t, source[f]) for t, f in re.findall(r'\b(\w+)\.Text\s*=\s*(\w+)\.Text\s*$', code, re.M) if f in source)
         boxes = [c for c in items if kind(c) in ('editor', 'value') and c.short != 'Led']
         # (a label of a unit box's name, lblUdm1 of cmbUdm1, is its caption)
-        labels = [c for c in items if kind(c) == 'label' and (c.name in units or UNIT_RE.search(c.name) and not any(
-            stem(b.name).lower() == stem(c.name).lower() for b in boxes))]
+        named = {u.lower(): u for u in UNIT_TEXTS if len(u) > 1 and u != 'min'}     # a label named by a unit alone (lblMs)
+        labels = [c for c in items if kind(c) == 'label' and (c.name in units or (UNIT_RE.search(c.name) or stem(
+            c.name).lower() in named) and not any(stem(b.name).lower() == stem(c.name).lower() for b in boxes))]
         out = {}
+        # (a letter after a unit's number tells the page's copies apart: lblUdm1a on the test page, lblUdm1b)
+        bare = {c.name: re.sub(r'(?<=\d)[a-z]$', '', c.name) for c in labels}
         for l in labels:
-            core = re.sub(r'_?(Ud[mM]|Ums)_?', '', stem(l.name)).lower()
+            core = re.sub(r'_?(Ud[mM]|Ums|(?<=[a-z])UM$)_?', '', stem(bare[l.name])).lower()
             n = re.search(r'\d+$', core)
             e = next((e for e in sorted(boxes, key=lambda b: b.short == 'ComboBox') if stem(e.name).lower() == core),
                      None) or next((e for e in boxes if n and n.start() and re.match(
@@ -1063,13 +1068,54 @@ class Layout:
                 e = next((items[j] for j in ((i - 1, i + 1) if self.label_first is False else (i + 1, i - 1))
                           if 0 <= j < len(items) and kind(items[j]) == 'editor' and stem(items[j].name).lower() not in
                           {stem(x.name).lower() for x in items if kind(x) == 'label'}), None)
+            if e is None and len(core) > 2:
+                # the one box whose name begins or ends with the unit's (lblRisoluzioneManUdm, txtRisoluzioneManuale),
+                # the one named a measure among several (lblUdmPT100: lblMisPT100, not lblResistenzaPT100)
+                # (without the words of its container's name: lbBetaHighUms on TabPageDaBeta, udHighRange)
+                own = re.sub('|'.join(w.lower() for w in re.findall('[A-Z][a-z]+', l.parent or '')) or '^$', '', core)
+                es = [b for b in boxes if any(stem(b.name).lower().startswith(x) or stem(b.name).lower().endswith(x)
+                                              for x in {core, own if len(own) > 2 else core})]
+                es = es if len(es) < 2 else [b for b in es if re.search('val|mis', b.name, re.I)]
+                e = es[0] if len(es) == 1 else None
+            if e is None and l.name in source:
+                # the box whose value or limits the code takes from the object the unit comes from, of the unit's
+                # name where several (lblUdMFS.Text = IngressiAnalogici(sel).UdM, txtFSCAM.MaxValue = ...(sel).FSmax)
+                es = [b for b in boxes if re.search(r'\b%s\.\w+\s*=\s*%s\.' % (b.name, re.escape(source[l.name])), code)]
+                e = min(es, key=lambda b: (not stem(b.name).lower().startswith(core),
+                                           abs(items.index(b) - items.index(l))), default=None)
             if e is None and n and n.start() < 2:      # lblUdm3, lblUdmC3
                 # the series that has a box for each of the unit series' numbers (lblValore0..7 for lblUdm0..7)
-                sib = [re.sub(r'^\D*', '', x.name) for x in labels if re.sub(r'\d+$', '', x.name) == l.name[:-len(n.group(0))]]
+                sib = {re.sub(r'^\D*', '', bare[x.name]): x.name for x in labels
+                       if re.sub(r'\d+$', '', bare[x.name]) == bare[l.name][:-len(n.group(0))]}
                 names = {b.name for b in boxes}
                 near = [b for b in boxes if re.search(r'\D%s$' % n.group(0), b.name)]
+                pos = {c.name: i for i, c in enumerate(items)}
+                # the whole unit series beside one series of boxes: one named a value or measure (lblValoreF1..4, not
+                # lblWire1..4), else the nearest to it over all its numbers
+                far = lambda b: sum(abs(pos.get(re.sub(r'\d+$', '', b.name) + k, 999) - pos[x]) for k, x in sib.items())
                 e = min(near, key=lambda b: (-sum(re.sub(r'\d+$', '', b.name) + k in names for k in sib),
-                                             b.short == 'ComboBox', abs(items.index(b) - items.index(l))), default=None)
+                                             b.short == 'ComboBox', not re.search('val|mis', b.name, re.I), far(b)),
+                        default=None)
+            if e is None and n and l.name in units:
+                # a unit series the code writes whose numbers no box series has (lblFS0..3): the n-th unit beside the
+                # n-th box of the value series of as many members (lblValore1..4)
+                us = sorted(int(re.sub(r'^\D*', '', bare[x.name])) for x in labels if x.name in units and
+                            re.sub(r'\d+$', '', bare[x.name]) == bare[l.name][:-len(n.group(0))])
+                sr = {}
+                for b in boxes:
+                    m = re.match(r'^(.*?\D)(\d+)$', b.name)
+                    if m:
+                        sr.setdefault(m.group(1), {})[int(m.group(2))] = b
+                sr = [v for k, v in sr.items() if len(v) == len(us) > 1 and re.search('val|mis', k, re.I)]
+                if len(sr) == 1:
+                    e = sr[0][sorted(sr[0])[us.index(int(n.group(0)))]]
+            if e is None and stem(l.name).lower() in named:
+                # its text the unit (ms), beside the number box made last before it (txtFreqScansione)
+                e = next((b for b in sorted(items[:items.index(l)], key=lambda b: -b.order) if b in boxes and
+                          b.short.startswith('NumericUpDown')), None)
+                self.texts[l.name] = named[stem(l.name).lower()]
+            if e is None and len(boxes) == 1 and len(labels) == 1:
+                e = boxes[0]        # the one unit of the one reading (lblUdm1, lblVrmsFloat)
             if e is not None:
                 out[l.name] = e
         return out
@@ -1129,9 +1175,20 @@ class Layout:
                     rowcap[n] = l
                     self.texts[l.name] = rowtext[n]
                 free = free[len(nums):]
+            inner = {}
+            for (p0, s0), (p, sr) in zip(cols, cols[1:]):
+                if len(free) >= len(nums) and any(b in units.values() for b in s0.values()) and \
+                        re.sub(r'\s*\d+$', '', caption(p + '0')):
+                    # a column after a unit's (txtIS1 mA, txtFS1): the labels left over caption its boxes on each
+                    # row with their names ("FS 1"), so that no unit stands as a box's caption
+                    inner[p] = dict(zip(nums, free))
+                    for n, l in inner[p].items():
+                        self.texts[l.name] = caption(sr[n].name)
+                    free = free[len(nums):]
             members = {c.name for p, sr in cols for c in sr.values()}
-            tables.append({'rows': nums, 'rowcap': rowcap, 'heads': heads, 'cols': cols, 'units': units,
+            tables.append({'rows': nums, 'rowcap': rowcap, 'heads': heads, 'cols': cols, 'units': units, 'inner': inner,
                            'members': members | {l.name for l in heads.values()} | {l.name for l in rowcap.values()} |
+                           {l.name for c in inner.values() for l in c.values()} |
                            {u for u, b in units.items() if b.name in members}})
         return tables
 
@@ -1179,6 +1236,57 @@ class Layout:
             l.name for l in list(t['heads'].values()) + list(t['rowcap'].values())}
         return [t]
 
+    def scale_tables(self, items, units):
+        """Boxes named by two abbreviations that the container's labels spell out, one heading a column, one
+        captioning a row (txtFSU, txtISU, txtFSI, txtISI under lblInizioScala and lblFondoScala, on the rows of
+        lblUscita and lblIngresso; txtFSUCurrent on the row of lblUscitaCurrent): a table, a unit after its box, when
+        every column has a box on every row. A label spells a part out when the part is its words or their
+        initials, one word or initial each (FS: Fondo Scala; UCurrent: Uscita Current). Rows and columns stand in the
+        order the designer placed their labels, the reverse of the one it lists them in (Ingresso, Uscita; Inizio
+        scala, Fondo scala). A label of a box's own name takes no part."""
+        def spelt(c):
+            ws = re.findall(r'[A-Z]+(?=[A-Z][a-z])|[A-Z]?[a-z]+|[A-Z]+', stem(c.name))
+            out = {''}
+            for w in ws[:4]:
+                out = {s + x for s in out for x in (w[0].upper(), w[0].upper() + w[1:])}
+            return out
+        named = {stem(c.name).lower() for c in items if kind(c) != 'label'}
+        labels = [c for c in items if kind(c) == 'label' and c.name not in units and stem(c.name) and
+                  not self.code_set(c) and not UNIT_RE.search(c.name) and not self.in_series(c) and
+                  stem(c.name).lower() not in named]     # (lblInputScale captions cmbInputScale)
+        parts = {}
+        for l in labels:
+            for s in spelt(l):
+                parts.setdefault(s, []).append(l)
+        cells = {}
+        for e in items:
+            s = stem(e.name)
+            if kind(e) != 'editor' or self.in_series(e):
+                continue
+            for k in range(1, len(s)):
+                if len(parts.get(s[:k], [])) == 1 and len(parts.get(s[k:], [])) == 1:
+                    cells[parts[s[:k]][0].name, parts[s[k:]][0].name] = e
+        heads = sorted({h for h, r in cells}, key=lambda n: -self.d.ctls[n].order)
+        rows = sorted({r for h, r in cells}, key=lambda n: -self.d.ctls[n].order)
+        if len(heads) < 2 or len(rows) < 2 or set(heads) & set(rows) or len(cells) != len(heads) * len(rows) or \
+                len(set(cells.values())) != len(cells):
+            return []
+        cols = [(h, {i: cells[h, r] for i, r in enumerate(rows)}) for h in heads]
+        members = set(heads) | set(rows) | {e.name for e in cells.values()}
+        # a row's unit that the code copies from another of the row's (lblUdmFSI.Text = lblUdmISI.Text) shows the
+        # row's one unit: the two stand one on the other after the row's last box
+        copies = dict(re.findall(r'\b(\w+)\.Text\s*=\s*(?:Me\.)?(\w+)\.Text\s*$', self.code_all(), re.M))
+        units, stack = dict(units), set()
+        for h, r in cells:
+            u = next((u for u, b in units.items() if b is cells[h, r]), None)
+            o = next((o for o, b in units.items() if o == copies.get(u) and b in [cells[x, r] for x in heads]), None)
+            if o is not None:
+                units[u] = units[o] = cells[heads[-1], r]
+                stack.add(u)
+        return [{'rows': list(range(len(rows))), 'rowcap': {i: self.d.ctls[r] for i, r in enumerate(rows)},
+                 'heads': {h: self.d.ctls[h] for h in heads}, 'cols': cols, 'units': units, 'stack': stack,
+                 'members': members | {u for u, b in units.items() if b.name in members}}]
+
     def renumber_pairs(self, pair):
         """A numbered label paired by creation order with a box of another number (lbChPrecisionRange7 with
         cbEnableChRes0) goes to the box of its own number in that box's series, when that one is free or also
@@ -1210,12 +1318,13 @@ class Layout:
 
     def table_cells(self, t):
         """Column x offsets and widths, the rows' caption width and height of a series table (series_tables)."""
-        after = lambda c: [self.d.ctls[u] for u, b in t['units'].items() if b is c]
+        after = lambda c: [self.d.ctls[u] for u, b in t['units'].items() if b is c and u not in t.get('stack', ())]
         rw = max([self.natural(l)[0] for l in t['rowcap'].values()] + [0])
         x = rw + 6 if rw else 0
         xs, ws = [], []
         for p, s in t['cols']:
-            w = max([self.natural(c)[0] + sum(self.natural(u)[0] + 6 for u in after(c)) for c in s.values()] +
+            w = max([self.natural(c)[0] + sum(self.natural(u)[0] + 6 for u in after(c) + list(t.get('inner', {}).get(p, {}).get(
+                n, None) and [t['inner'][p][n]] or [])) for n, c in s.items()] +
                     [self.natural(t['heads'][p])[0] if p in t['heads'] else 0])
             xs.append(x)
             ws.append(w)
@@ -1236,20 +1345,34 @@ class Layout:
             for (p, s), x in zip(t['cols'], xs):
                 if n in s:
                     cw, ch = self.natural(s[n])
+                    if n in t.get('inner', {}).get(p, {}):
+                        lw = self.natural(t['inner'][p][n])[0]
+                        self.place(t['inner'][p][n], x0 + x, ry + (rh - 20) // 2, lw, 20)
+                        x += lw + 6
                     self.place(s[n], x0 + x, ry, cw, ch)
                     xx = x0 + x + cw + 6
                     for u in after(s[n]):
                         uw, uh = self.natural(u)
                         self.place(u, xx, ry + (rh - uh) // 2, uw, uh)
+                        for v in [v for v in t.get('stack', ()) if t['units'][v] is s[n]]:
+                            self.place(self.d.ctls[v], xx, ry + (rh - uh) // 2, uw, uh)     # (a copy of the unit)
                         xx += uw + 6
 
     def flow(self, free, pctl):
         """Rows: label | editor | extra; checks and blocks on their own row; dialog buttons at the bottom."""
         items = sorted(free, key=lambda c: (c.order, -c.index))
+        # a control the code moves onto another's row (cmbOutFault.Top = txtOutFault.Top, one of the two shown at a
+        # time) stands in that one's place, what follows it on the row after the wider of the two
+        for a, b in re.findall(r'\b(\w+)\.Top\s*=\s*(\w+)\.Top\b', self.page_code()):
+            if self.d.ctls.get(a) in items and self.d.ctls.get(b) in items and \
+                    kind(self.d.ctls[a]) == kind(self.d.ctls[b]) == 'editor':
+                self.riders.setdefault(b, []).append(self.d.ctls[a])
+                items.remove(self.d.ctls[a])
         test_page = re.match(r'ctl\w+_Test$', self.d.cls)
         # a unit stands after its box on its row, never as a caption; several series of boxes make a table
         units = self.unit_labels(items)
-        tables = self.series_tables(items, units) + self.walked_table(items) if not test_page else []
+        tables = self.series_tables(items, units) + self.walked_table(items) + self.scale_tables(items, units) \
+            if not test_page else []
         members = {n for t in tables for n in t['members']}
         for t in tables:
             first = min(items.index(c) for p, s in t['cols'] for c in s.values())
@@ -1359,7 +1482,7 @@ class Layout:
                       (INDEX_RE.match(stem(e.name)) or [''] * 3)[2] == stem(l.name)]
                 if len(es) == 1:
                     pair[l.name], pair[es[0].name] = es[0], l
-        rest, beside = {}, {}   # the boxes after a row's first; the controls that stand after a box on its row
+        rest, beside, lit = {}, {}, set()   # the boxes after a row's first; the controls after a box on its row
         for u, b in units.items():
             beside.setdefault(b.name, []).append(self.d.ctls[u])
         for (p, k), s in numbered.items():
@@ -1368,8 +1491,12 @@ class Layout:
             others = sorted([s2 for (p2, k2), s2 in numbered.items() if k2 in ('value', 'check', 'editor', 'button') and
                              len(s2) > 1 and set(s2) <= set(s) and not any(c.name in pair for c in s2.values())],
                             key=lambda s2: (s2[min(s2)].short == 'Led', kind(s2[min(s2)]) != 'value'))
+            # (also the one such series the code leaves alone, lblChannel0..7 beside lblValoreFP0..7, no unit's)
             if k != 'label' or len(s) < 2 or not others or any(c.name in pair for c in s.values()) or not re.search(
-                    r'GetControlList\b.*\b%s\d+\b|"%s"\s*&' % (re.escape(p), re.escape(p)), self.page_code()):
+                    r'GetControlList\b.*\b%s\d+\b|"%s"\s*&' % (re.escape(p), re.escape(p)), self.page_code()) and (
+                    any(self.code_set(c) or not caption(c.name) for c in s.values()) or len(s) < len(others[0]) or
+                    [k2 for (p2, k2), s2 in numbered.items() if set(s2) == set(s) and not any(
+                        c.name in pair for c in s2.values())].count('label') > 1):
                 continue
             for n, l in s.items():
                 row = [o[n] for o in others if n in o]
@@ -1379,6 +1506,9 @@ class Layout:
                         pair[e.name] = l
                         if kind(e) == 'check':
                             self.texts[e.name] = re.sub(r'\s*\d+$', '', caption(e.name))
+                        if e.short == 'Led' and e is not row[0] and not re.search(r'GetControlList\b.*\b%s\d+\b|"%s"\s*&' % (
+                                re.escape(p), re.escape(p)), self.page_code()):
+                            lit.add(e.name)     # a Led after a row's reading shows its own caption (Err upper lim CH 0)
         for (p, k), s in numbered.items():
             # a button series beside the boxes of its numbers (btnSend0 sends txtNewValueTot0)
             bs = [s2 for (p2, k2), s2 in numbered.items() if k2 == 'button' and set(s2) == set(s)]
@@ -1467,6 +1597,8 @@ class Layout:
                  not self.code_set(l)]
         bare = [e for e in editors if kind(e) == 'editor' and e.name not in pair and caption(e.name)]
         self.pair_nearest(items, spare, bare, pair)
+        if not test_page:
+            self.pair_rest(items, pair, beside)
         for c in labels:
             if not self.text_of(c) and c.name in pair:
                 e = pair[c.name]
@@ -1475,14 +1607,14 @@ class Layout:
                     self.texts[c.name] = t
                     self.sizes.pop(c.name, None)
         heads = self.column_heads(numbered, beside, pair) if test_page else {}
-        self.paired.update(pair)
+        self.paired.update({k: v for k, v in pair.items() if k not in lit})
         for s in ordered.values():
             # a series' members stand in the order of their numbers, in the places the series holds
             at = sorted(items.index(c) for c in s.values())
             for i, n in zip(at, sorted(s)):
                 items[i] = s[n]
         # readings that share a row under one label ("Valore 1 / 2") take no unit between them: it stands on its own
-        shared = {n for n, r in rest.items() if r} | {e.name for r in rest.values() for e in r}
+        shared = {e.name for l in taken if rest[pair[l.name].name] for e in [pair[l.name]] + rest[pair[l.name].name]}
         for u in [u for u, b in units.items() if b.name in shared]:
             beside[units[u].name].remove(self.d.ctls[u])
             del pair[u]
@@ -1576,7 +1708,9 @@ class Layout:
                     ex = x0 + (lw + 6 if lw else 0)
                     w, h = self.natural(r[2])
                     self.place(r[2], ex, y, w, h)
-                    xx = ex + max(ew, w) + 6
+                    for a in self.riders.get(r[2].name, []):
+                        self.place(a, ex, y, *self.natural(a))
+                    xx = ex + max(ew, self.ride_width(r[2])) + 6
                     for b in r[3:]:
                         bw, bh = self.natural(b)
                         self.place(b, xx, y, bw, bh)
@@ -1678,6 +1812,28 @@ class Layout:
                 if kind(e) == 'check':
                     self.texts[e.name] = ''     # the label captions it on its row
 
+    def pair_rest(self, items, pair, beside):
+        """After the pairing: a box left bare of a list's name stands after that list on its row (txtSensibility,
+        the value of cbSensibility's last choice); a label left alone that names no control stands before the check
+        box next to it, which keeps its own text (lblAnalisi, chkBurnOut: "Analisi [x] Burn out"), unless the code
+        reads its text (ctlZ4RTD2's lblCanale)."""
+        lists = {stem(c.name).lower(): c for c in items if c.short in ('ComboBox', 'C1Combo') and c.name in pair}
+        for e in [e for e in items if kind(e) == 'editor' and e.name not in pair and stem(e.name)]:
+            c = lists.get(stem(e.name).lower())
+            if c is not None and c is not e and c.name not in beside:
+                beside[c.name] = [e]
+                pair[e.name] = pair[c.name]
+        words_ = {w for c in self.d.ctls.values() if kind(c) != 'label' for w in caption(c.name).lower().split()}
+        for i, l in enumerate(items):
+            if kind(l) != 'label' or l.name in pair or not self.text_of(l) or self.code_set(l) or \
+                    l.name in self.units or any(w in words_ for w in caption(l.name).lower().split()) or \
+                    re.search(r'\b%s\.Text\b(?!\s*=)' % l.name, self.code_all()):     # (its text the code reads)
+                continue
+            c = next((items[j] for j in (i + 1, i - 1) if 0 <= j < len(items) and kind(items[j]) == 'check' and
+                      items[j].name not in pair and self.texts.get(items[j].name) != ''), None)
+            if c is not None:
+                pair[l.name], pair[c.name] = c, l
+
     def buttons_named(self, items, beside):
         """A button of a box's name (btnVarCMD, txtVarCMD: it picks the box's variable), or of a label the code writes
         what it picks into (btnChiaveClient, lblChiaveClient), stands after the box on its row."""
@@ -1742,7 +1898,7 @@ class Layout:
         w = 0
         for r in g:
             if r[0] == 'pair':
-                w = max(w, (lw + 6 if lw else 0) + max(ew, self.natural(r[2])[0]) + sum(self.natural(b)[0] + 6 for b in r[3:]))
+                w = max(w, (lw + 6 if lw else 0) + max(ew, self.ride_width(r[2])) + sum(self.natural(b)[0] + 6 for b in r[3:]))
             elif r[0] == 'buttons':
                 w = max(w, sum(self.natural(b)[0] + 6 for b in r[1:]))
             elif r[0] == 'table':
@@ -1750,6 +1906,10 @@ class Layout:
             else:
                 w = max(w, self.natural(r[1])[0] + 6)
         return w
+
+    def ride_width(self, c):
+        """The width of a box and of the boxes that ride on it (flow: cmbOutFault on txtOutFault)."""
+        return max([self.natural(c)[0]] + [self.natural(a)[0] for a in self.riders.get(c.name, [])])
 
     def row_height(self, r):
         if r[0] == 'table':
@@ -1927,6 +2087,7 @@ class Layout:
         self.sizes = {}
         self.texts = {}
         self.paired = {}
+        self.riders = {}
         # a caption the code takes as its series' words and adds the numbers to (txt = lblDI0.Text,
         # mLblDI(x).Text = txt & (x + 1)): its words alone
         code = self.page_code()
