@@ -1305,11 +1305,19 @@ class Layout:
         return pair
 
     def series_row(self, pair, items, rest):
-        """A label named as a short series of boxes without their numbers (lblFilterAI, txtFilterAI1 and txtFilterAI2)
+        """A label named as a short series of boxes without their numbers (lblFilterAI, txtFilterAI1 and txtFilterAI2;
+        also with the number inside and the label's words by their initials: lblFineScalaIng, txtFS1Ing and txtFS2Ing)
         captions one row of them, in number order."""
+        def spelt(l):
+            out = {''}
+            for w in re.findall(r'[A-Z]+(?=[A-Z][a-z])|[A-Z]?[a-z]+|[A-Z]+|\d+', stem(l.name))[:4]:
+                out = {x + y for x in out for y in (w[0], w)}
+            return {x.lower() for x in out}
         for l in [c for c in items if kind(c) == 'label' and self.can(c, 'Text') and not self.code_set(c)]:
-            s = sorted((int(m.group(2)), c) for c in items for m in [re.match(r'^(.*?\D)(\d+)$', c.name)]
-                       if m and kind(c) == 'editor' and stem(m.group(1) + '0')[:-1].lower() == stem(l.name).lower())
+            names = spelt(l)
+            s = sorted((int(m.group(2)), c) for c in items for m in [re.match(r'^(.*?\D)(\d+)(\D*)$', c.name)]
+                       if m and kind(c) == 'editor' and stem(m.group(1) + '0' + m.group(3)).replace('0', '', 1).lower()
+                       in names)
             if 1 < len(s) < 5 and all(pair.get(c.name) in (None, l) for n, c in s) and pair.get(l.name) in [None] + [c for n, c in s]:
                 for n, c in s:
                     pair[c.name] = l
