@@ -1369,6 +1369,12 @@ class Layout:
     def flow(self, free, pctl):
         """Rows: label | editor | extra; checks and blocks on their own row; dialog buttons at the bottom."""
         items = sorted(free, key=lambda c: (c.order, -c.index))
+        # a label whose text the code only puts into others' (Replace("Canale", lblCanale.Text)) is a source, not shown
+        for c in [c for c in items if kind(c) == 'label' and not self.code_set(c) and re.search(
+                r'\.Replace\([^,()]+,\s*(?:Me\.)?%s\.Text\)' % re.escape(c.name), self.code_all())]:
+            self.set(c, 'Visible', 'bool', 'False')
+            self.caption(c)
+            items.remove(c)
         # a control the code moves onto another's row (cmbOutFault.Top = txtOutFault.Top, one of the two shown at a
         # time) stands in that one's place, what follows it on the row after the wider of the two
         for a, b in re.findall(r'\b(\w+)\.Top\s*=\s*(\w+)\.Top\b', self.page_code()):
