@@ -1643,6 +1643,13 @@ class Layout:
             for h in [h for h, s in heads.items() if c in s.values() and h not in done]:
                 rows.append(['pair', None, self.d.ctls[h]])     # the heading over its boxes' column
                 done.add(h)
+            if k == 'label' and c.name not in pair and not self.text_of(c) and self.can(c, 'Visible') and \
+                    not re.search(r'\b%s\b' % re.escape(c.name), self.code_all().replace(read(self.d.path), '')):
+                # a caption-less label that captions nothing and that the code never names shows nothing: no blank row
+                self.set(c, 'Visible', 'bool', 'False')
+                self.caption(c)
+                done.add(c.name)
+                continue
             if (k in ('label', 'editor', 'value', 'other') or k == 'check' and self.texts.get(c.name) == '') and c.name in pair:
                 l = c if k == 'label' else pair[c.name]
                 for l in (taken if l in taken else [l]):     # the readings' rows together, in their series' order
@@ -1675,6 +1682,10 @@ class Layout:
             srt = sorted((rows[i] for i in at), key=lambda r: min(n for n, c in s.items() if c in r[1 + (r[1] in taken):]))
             for i, r in zip(at, srt):
                 rows[i] = r
+            if test_page and at and at[-1] - at[0] >= len(at):
+                # on a test page, together from the first of their places (Valore 0...7 not split by Temp GF 1...3)
+                rows[:] = [r for i, r in enumerate(rows[:at[0]])] + srt + [r for i, r in enumerate(rows) if
+                                                                          i > at[0] and i not in at]
         for ss in [ss for ss in sets.values() if len(ss) > 2] if not test_page else []:
             # three or more series of the same numbers (a channel's caption, range, list and group) stand number by number
             num = {c.name: n for s in ss for n, c in s.items()}
