@@ -303,7 +303,7 @@ OVERRIDES = {
         '|Name=ReportTable;DataField=ReportTable;Caption=Tabella nel report;DataType=Boolean|Name=IDPage;DataField=IDPage;Visible=False'},
     ('001_ZNET', 'ZNET.ctlGenerale.resources'): {    # serial or TCP group on top, the code moves the folder group under it
         'grbSerial.Location': ('point', '8, 36'), 'grbTCP.Location': ('point', '8, 36'),
-        'grbCartellaDownload.Location': ('point', '8, 249'), 'GroupBox2.Location': ('point', '8, 384')},
+        'grbCartellaDownload.Location': ('point', '8, 249'), 'GroupBox2.Location': ('point', '8, 332')},
     ('001_ZNET', 'ZNET.ctlDisplay.resources'): {     # page combo on top, the displays' panel grows with the view
         'cmbPagine.Location': ('point', '54, 8'), 'dispContainer.Size': ('size', '198, 130'),
         'dispContainer.Anchor': ('anchor', 'Top, Bottom, Left, Right')},
