@@ -77,6 +77,9 @@ WORDS = {'ok': 'OK', 'ip': 'IP', 'com': 'COM', 'id': 'ID', 'ftp': 'FTP', 'sftp':
          'mac': 'MAC', 'url': 'URL', 'udp': 'UDP', 'gprs': 'GPRS', 'pin': 'PIN', 'apn': 'APN', 'html': 'HTML',
          'ch': 'CH', 'ai': 'AI', 'ao': 'AO', 'di': 'DI', 'do': 'DO', 'io': 'I/O', 'dhcp': 'DHCP', 'smtp': 'SMTP',
          'udm': 'UdM'}
+# words the designer's names misspell, spelt as words in the captions taken from them (tbWebFacory, lblFtpPrococol,
+# txtValThershold, cmbSampligTime)
+SPELLING = {'facory': 'factory', 'prococol': 'protocol', 'thershold': 'threshold', 'samplig': 'sampling'}
 
 def ctlsmscmd_order():
     """ctlSMSCmd walks its boxes with GetNextControl: the five phone numbers from txtNumTel0, then 16 rows of
@@ -323,6 +326,11 @@ OVERRIDES = {
         'pnlInt.Anchor': ('anchor', 'Top, Bottom, Left, Right'),
         'pnlLegenda.AutoScroll': ('bool', 'True'), 'tpTempo.AutoScroll': ('bool', 'True')},
     ('016_EVLETIX', 'EVLETIX.ctlTimeSelect.resources'): {'TimeStart.CustomFormat': 'HH:mm:ss', 'TimeEnd.CustomFormat': 'HH:mm:ss'},
+    # the found modules' list: the code fills each row with the address it probed and the module's type name
+    ('010_ZNET', 'ZNET.Finestre.frmTrovaModuli.resources'): {'ColumnHeader1.Text': 'Indirizzo', 'ColumnHeader2.Text': 'Modulo'},
+    # the Win log's list: Landador's Log fills each row with the time, the message's type and the message
+    ('001_ZNET', 'ZNET.ctlLog.resources'): {'ColumnHeader1.Text': 'Data/Ora', 'ColumnHeader2.Text': 'Tipo',
+                                            'ColumnHeader3.Text': 'Messaggio'},
     # the console's grid: header column, DataRecorder file name, the "Apri" button column
     ('011_ZNET', 'ZNET.Finestre.frmMainConsole.resources'): {'grid.ColumnInfo': 'Fixed=1|Width=22|Name=File;Width=400|Name=Apri;Width=120'},
     # the error list: frmErrori fills columns 0-3 by index and names them on Load
@@ -512,6 +520,8 @@ def words(s):
     out = []
     for i, w in enumerate(parts):
         lw = w.lower()
+        if lw in SPELLING:
+            w, lw = w[0] + SPELLING[lw][1:], SPELLING[lw]
         if re.match(r'[a-z][A-Z]', w):
             out.append(w)
         elif lw in WORDS and not (lw in ('di', 'do', 'io') and (not w.isupper() or (i == 0 and len(parts) > 1))):
