@@ -333,9 +333,12 @@ OVERRIDES = {
                                             'ColumnHeader3.Text': 'Messaggio'},
     # the console's grid: header column, DataRecorder file name, the "Apri" button column
     ('011_ZNET', 'ZNET.Finestre.frmMainConsole.resources'): {'grid.ColumnInfo': 'Fixed=1|Width=22|Name=File;Width=400|Name=Apri;Width=120'},
-    # the error list: frmErrori fills columns 0-3 by index and names them on Load
+    # the error list: frmErrori fills columns 0-3 by index and names them on Load; the designer resumes the group's
+    # layout without performing it and Mono lays out no docked grid in a group box that never resizes: the grid,
+    # Dock Fill, is written at the bounds its docking gives it in the 520x260 group (under its title)
     ('015_ZNET', 'ZNET.HTML.frmErrori.resources'): {
-        'fg.ColumnInfo': 'Fixed=0|Name=Errore;Width=200|Name=Oggetto;Width=100|Name=Pagina;Width=100|Name=Posizione;Width=80'},
+        'fg.ColumnInfo': 'Fixed=0|Name=Errore;Width=200|Name=Oggetto;Width=100|Name=Pagina;Width=100|Name=Posizione;Width=80',
+        'fg.Location': ('point', '3, 16'), 'fg.Size': ('size', '514, 241')},
     ('015_ZNET', 'EVLETIX.HTML.frmHTMLMain.resources'): {    # the task pane fills the tools window, the blend panel the page area
         'tpStrumenti.Dock': ('dock', 'Fill'), 'bp.Dock': ('dock', 'Fill'), 'bb.Dock': ('dock', 'Bottom'),
         'tfOggAvanzati.Size': ('size', '180, 140')},
