@@ -133,9 +133,6 @@ OVERRIDES = {
         # the name starts empty, which the name check refuses: the buttons it enables start disabled
         'btnProjectIO.Enabled': ('bool', 'False'), 'btnProjectCPU.Enabled': ('bool', 'False')},
     ('008_ZNET', 'ZNET.Finestre.frmSalvaConNome.resources'): {'btnOK.Enabled': ('bool', 'False')},
-    # the project's properties beside the device's: Label1, left on a row of its own, captions the name
-    ('008_ZNET', 'ZNET.Finestre.frmProprietaProgetti.resources'): {'Label1.Location': ('point', '8, 124'),
-                                                                     'Label1.Text': 'Nome'},
     # the name starts empty for a standard module, which the name check refuses: OK waits for a valid name
     ('010_ZNET', 'ZNET.Finestre.frmNomeTipoModulo.resources'): {'btnOK.Enabled': ('bool', 'False')},
     # the variable's fields fill the panel docked on top: it keeps their whole height
@@ -1624,6 +1621,15 @@ class Layout:
                  not self.code_set(l)]
         bare = [e for e in editors if kind(e) == 'editor' and e.name not in pair and caption(e.name)]
         self.pair_nearest(items, spare, bare, pair)
+        # the one reading the code writes (lblNome.Text = ...) that stands alone without a caption among captioned
+        # ones, beside the one caption-less label left over in its container: the label captions it with the
+        # reading's name (frmProprietaProgetti's Label1)
+        spare = [l for l in spare if l.name not in pair]
+        shown = [e for e in editors if kind(e) == 'value' and e.short != 'Led' and self.code_set(e) and caption(e.name)]
+        bare = [e for e in shown if e.name not in pair and e.name not in beside]
+        if not test_page and len(spare) == len(bare) == 1 and len(shown) > 2 and \
+                all(e.name in pair for e in shown if e is not bare[0]):
+            pair[spare[0].name], pair[bare[0].name] = bare[0], spare[0]
         if not test_page:
             self.pair_rest(items, pair, beside)
         for c in labels:
