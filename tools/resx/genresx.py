@@ -1724,6 +1724,8 @@ class Layout:
         at = [i for i, r in enumerate(rows) if r[0] == 'single' and r[1].name in num]
         for i, r in zip(at, sorted((rows[i] for i in at), key=lambda r: num[r[1].name])):
             rows[i] = r
+        if test_page:
+            self.row_heads(rows)
         for t in tables:
             # each table where its first box stood
             at = next((i for i, r in enumerate(rows) if t['next'] in r[1:]), len(rows))
@@ -1760,6 +1762,14 @@ class Layout:
                         self.place(b, xx, y, bw, bh)
                         xx += bw + 6
                     gw = max(gw, xx - x0)
+                elif r[0] == 'heads':
+                    # each heading over its column, where the row of the series' first member under it places it
+                    row, ex = self.heads[r[1].name][0], x0 + (lw + 6 if lw else 0)
+                    xs = [ex, ex + max(ew, self.ride_width(row[2])) + 6]
+                    for b in row[3:-1]:
+                        xs.append(xs[-1] + self.natural(b)[0] + 6)
+                    for h in r[1:]:
+                        self.place(h, xs[self.heads[h.name][1]], y, self.natural(h)[0], 20)
                 elif r[0] == 'table':
                     self.place_table(r[1], x0, y)
                     gw = max(gw, self.table_cells(r[1])[5])
@@ -1794,6 +1804,41 @@ class Layout:
                 xx += bw + 6
             total_w, total_h = width, y + 25 + 8
         return max(total_w, 60), max(total_h, 30)
+
+    def row_heads(self, rows):
+        """A test page's labels that stand alone on their rows, each the words of one column of the rows a label series
+        captions (ctlZ8NTC_Test: lblChannel0..7 over lblValoreInt, lblValoreFP, lblUdm, ledErrUpperLimCh and
+        ledErrLowerLimCh): each heads that column, whose series' name shares a word with its own that no other
+        column's has (Integer, Int; FP; Upper; Lower), in one row over the series' first row; their own rows go."""
+        def ws(n):
+            return [w.lower() for w in re.findall(r'[A-Z]+(?=[A-Z][a-z])|[A-Z]?[a-z]+|[A-Z]+', stem(n))]
+
+        def like(a, b):
+            return a == b or (min(len(a), len(b)) >= 3 and (a.startswith(b) or b.startswith(a)))
+        self.heads = {}     # heading -> (the first row under it, its column)
+        key = lambda r: tuple(re.sub(r'\d+$', '', c.name) for c in r[1:])
+        series = [i for i, r in enumerate(rows) if r[0] == 'pair' and r[1] is not None and len(r) > 3 and
+                  all(re.search(r'\d$', c.name) for c in r[1:])]
+        runs = [i for i in series if i - 1 not in series or key(rows[i - 1]) != key(rows[i])]
+        if not runs:
+            return
+        first = max(runs, key=lambda i: sum(1 for j in series if j >= i and key(rows[j]) == key(rows[i])))
+        cols = [ws(p) for p in key(rows[first])[1:]]
+        lone = [r[1] for r in rows if r[0] == 'single' and kind(r[1]) == 'label' and self.text_of(r[1]) and
+                not self.code_set(r[1]) and not re.search(r'\d$', r[1].name) and not UNIT_RE.search(r[1].name)]
+        taken = {}
+        for l in lone:
+            hit = [j for j, cw in enumerate(cols) if any(like(w, x) for w in ws(l.name) for x in cw if not any(
+                like(w, y) for k, ow in enumerate(cols) if k != j for y in ow))]
+            if len(hit) == 1 and hit[0] not in taken:
+                taken[hit[0]] = l
+        if not taken:
+            return
+        row = rows[first]
+        for j, l in taken.items():
+            self.heads[l.name] = (row, j)
+        rows[:] = [r for r in rows if not (r[0] == 'single' and r[1].name in self.heads)]
+        rows.insert(rows.index(row), ['heads'] + [taken[j] for j in sorted(taken)])
 
     def column_heads(self, numbered, beside, pair):
         """A test page's series of boxes each with its buttons beside it (txtNewValueTot0..4, btnSend0..4) and one
