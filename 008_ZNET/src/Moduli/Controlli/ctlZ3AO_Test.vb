@@ -145,7 +145,7 @@ Partial Public Class ctlZ3AO_Test
         End If
     End Sub
 
-    Private Sub uscite_modificate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub uscite_modificate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Output1.ValueChanged, Output2.ValueChanged, Output3.ValueChanged
         mUsciteModificate = True
     End Sub
 
