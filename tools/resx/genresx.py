@@ -165,6 +165,12 @@ OVERRIDES = {
     ('008_ZNET', 'ZNET.Moduli.Controlli.ctlZ10DOUT.resources'): {
         k + '.TabIndex': ('int', str(40 + i)) for i, k in enumerate(
             ['Default1'] + ['CheckBox%d' % n for n in range(1, 10)] + ['Mask1'] + ['CheckBox%d' % n for n in range(10, 19)])},
+    # the test page walks the LEDs of channels 1-10 from Diag1, Shorted1 and Hot1 likewise: each is followed by nine
+    # of the others (LedCanale2-4 and Led1-8 after Diag1, Led16-24 after Shorted1, Led25-33 after Hot1)
+    ('008_ZNET', 'ZNET.Moduli.Controlli.ctlZ10DOUT_Test.resources'): {
+        k + '.TabIndex': ('int', str(100 + i)) for i, k in enumerate(
+            ['Diag1'] + ['LedCanale%d' % n for n in range(2, 5)] + ['Led%d' % n for n in (1, 2, 3, 4, 7, 8)] +
+            ['Shorted1'] + ['Led%d' % n for n in range(16, 25)] + ['Hot1'] + ['Led%d' % n for n in range(25, 34)])},
     # the code sizes the dialog itself: 179 high in the simple mode (name, unit and the variable choice in a
     # 58-high group) and 333 in the advanced one (the group 111 high, scale and digits groups under it); each caption
     # stands left of its box on the box's row
@@ -1195,16 +1201,17 @@ class Layout:
     def walked_table(self, items):
         """Check boxes of a designer's name (CheckBox1...) that the code walks in tab order from a named first (c =
         Default1, then c = GetNextControl(c, True) For i = 0 To 9): the first's series, numbered in that order
-        (Default1, CheckBox1...CheckBox9: Default 1...10). Two or more such series of one length make a table, one
+        (Default1, CheckBox1...CheckBox9: Default 1...10); also LEDs, and others that the override's tab order places
+        after the first (Diag1, LedCanale2...: Diag 1...10), on a test page too. Two or more such series of one length make a table, one
         column each, headed by the series' names, the rows captioned as in series_tables by the caption-less labels
         of the container, when there are enough of them. Returns the tables."""
         cols = []
-        for v, first, n in re.findall(r'\b(\w+)\s*=\s*(?:Me\.)?(\w+)\s*\n(?:\s*\'.*\n)*\s*For\s+\w+\s*=\s*0\s+To\s+(\d+)\b',
-                                      self.code_all()):
+        for v, first, n in re.findall(r'\b(\w+)\s*=\s*(?:Me\.)?(\w+)\s*\n(?:\s*\'.*\n)*\s*For\s+\w+'
+                                      r'(?:\s+As\s+\w+)?\s*=\s*0\s+To\s+(\d+)\b', self.code_all()):
             f = self.d.ctls.get(first)
             m = re.match(r'^(.*?\D)(\d+)$', first)
-            if f not in items or not m or kind(f) != 'check' or not re.search(
-                    r'\b%s\s*=\s*GetNextControl\(%s,\s*True\)' % (v, v), self.code_all()):
+            if f not in items or not m or kind(f) not in ('check', 'value') or not re.search(
+                    r'\b%s\s*=\s*(?:Me\.)?GetNextControl\(%s,\s*True\)' % (v, v), self.code_all()):
                 continue
             # the tab order the generator writes: the override's, else by name (see run)
             ov = next((o for (_, mn), o in OVERRIDES.items() if mn.endswith('.%s.resources' % self.d.cls)), {})
@@ -1212,7 +1219,8 @@ class Layout:
                 int(t) if t.isdigit() else t.lower() for t in re.split(r'(\d+)', c.name)])
             tab = sorted(sibs, key=lambda c: int(ov.get(c.name + '.TabIndex', ('', sibs.index(c)))[1]))
             run = tab[tab.index(f):tab.index(f) + int(n) + 1]
-            if len(run) > 1 and all(kind(c) == 'check' and GENERIC_RE.match(c.name) for c in run[1:]) and \
+            if len(run) > 1 and all(kind(c) == kind(f) and (GENERIC_RE.match(c.name) or c.name + '.TabIndex' in ov)
+                                    for c in run[1:]) and \
                     m.group(1) not in dict(cols):     # (the code may walk them more than once)
                 cols.append((m.group(1), {int(m.group(2)) + i: c for i, c in enumerate(run)}))
         if len(cols) < 2 or len({tuple(sr) for p, sr in cols}) > 1:
@@ -1386,7 +1394,7 @@ class Layout:
         # a unit stands after its box on its row, never as a caption; several series of boxes make a table
         units = self.unit_labels(items)
         tables = self.series_tables(items, units) + self.walked_table(items) + self.scale_tables(items, units) \
-            if not test_page else []
+            if not test_page else self.walked_table(items)
         members = {n for t in tables for n in t['members']}
         for t in tables:
             first = min(items.index(c) for p, s in t['cols'] for c in s.values())
@@ -1966,6 +1974,8 @@ class Layout:
             if t == 'Led' and not txt and not self.text_of(self.paired.get(c.name, c)) and re.match(r'ctl\w+_Test$', self.d.cls) and \
                     re.match(r'Led\d+$', c.name) and not re.search(r'\.Testo\s*=', self.page_code()):
                 txt = re.search(r'\d+$', c.name).group(0)     # a test page's Led1... with no label: its number, unless the code names them
+            if self.texts.get(c.name) == '':
+                txt = ''        # a table's heading and row caption name it (walked_table)
             self.set(c, 'Testo' if t == 'Led' else 'Text', None, txt)
             return
         if k == 'check' and self.texts.get(c.name) == '':
