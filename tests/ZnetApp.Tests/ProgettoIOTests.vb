@@ -176,13 +176,26 @@ Public Class ProgettoIOTests
         Dim riga = Function(c As Control) tutti.Where(Function(x) x.Parent Is c.Parent AndAlso x IsNot c AndAlso
                                                           Math.Abs(r(x).Top + r(x).Height / 2 - r(c).Top - r(c).Height / 2) <= 8).ToList()
         Dim nome = pagina.GetType().Name & "."
+        ' LEDs the code walks in tab order (GetNextControl) from a first of no series (Diag1, no Diag2) count by that
+        ' walk, up to the next such first, not by their names (Diag1, LedCanale2, Led1...: 1, 2, 5...)
+        Dim primo = Function(c As Control) TypeOf c Is Controlli.Led AndAlso c.Name Like "*[!0-9]1" AndAlso
+                        c.Parent.Controls.Find(c.Name.Remove(c.Name.Length - 1) & "2", False).Length = 0
+        Dim passo As New Dictionary(Of Control, Integer)
+        For Each p In tutti.Where(primo).ToList()
+            Dim c As Control = p, k As Integer = 1
+            Do
+                passo(c) = k : k += 1
+                c = pagina.GetNextControl(c, True)
+            Loop While TypeOf c Is Controlli.Led AndAlso Not primo(c)
+        Next
         Dim serie = tutti.Where(Function(c) (lettura(c) OrElse TypeOf c Is Button) AndAlso c.Name <> "" AndAlso Char.IsDigit(c.Name.Last())).
             GroupBy(Function(c) (c.Parent, c.Name.TrimEnd("0123456789".ToCharArray()))).Where(Function(g) g.Count() > 1)
         For Each s In serie
             Dim scarti As New List(Of Integer)
-            Dim membri = s.OrderBy(Function(c) Integer.Parse(c.Name.Substring(s.Key.Item2.Length))).ToList()
+            Dim posto = Function(c As Control) If(passo.ContainsKey(c), passo(c), Integer.Parse(c.Name.Substring(s.Key.Item2.Length)))
+            Dim membri = s.OrderBy(posto).ToList()
             For Each c In membri
-                Dim n As Integer = Integer.Parse(c.Name.Substring(s.Key.Item2.Length))
+                Dim n As Integer = posto(c)
                 Dim num As Integer? = If(TypeOf c Is Button OrElse TypeOf c Is Controlli.Led OrElse TypeOf c Is CheckBox, Numero(testo(c)), Nothing)
                 If TypeOf c Is Button AndAlso num Is Nothing Then Continue For     ' a plain Send: the round trip below checks it
                 If num Is Nothing AndAlso (TypeOf c Is NumericUpDown OrElse TypeOf c Is TextBox) Then
