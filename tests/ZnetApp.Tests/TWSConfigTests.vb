@@ -73,8 +73,8 @@ Public Class TWSConfigTests
     ''' <summary>
     ''' Config to TWS sends the project's files to /log/conf/ and restarts the device, which takes them as its
     ''' configuration, there set to LAN/WAN with DHCP on the WAN and the DNS from DHCP; Leggi config on the CPU page
-    ''' then shows the address sent, and Applica and Salva keep its time zone (24) and these; a second send shows the
-    ''' device's project properties for confirmation.
+    ''' then shows the address sent, and Applica and Salva keep its time zone (24) and these, and COM1 in RS485 (the new
+    ''' project's, sent as 0 in line 50); a second send shows the device's project properties for confirmation.
     ''' </summary>
     Private Shared Sub inviaELeggi(ByVal d As DispositivoTWS, ByVal t As TWS)
         Assert.Equal({"MessageBoxForm"}, rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick()))
@@ -93,6 +93,7 @@ Public Class TWSConfigTests
             modMain.FormMain.miFileSalva.PerformClick()
             Dim attesi() As String = {"TimeZone=24", "EthernetMode=1", "DHCP2=True", "DnsMode=1"}
             Assert.Equal(attesi, attesi.Intersect(File.ReadAllLines(t.FileProgetto)))
+            Assert.Matches("(?m)^\[Serial0\][^\[]*^Mode=0\r?$", File.ReadAllText(t.FileProgetto))
         End Using
         Assert.Equal({"frmProprietaProgetti"}, rispondendo(Sub() modMain.FormMain.miOnlineConfigToTWS.PerformClick()))
     End Sub

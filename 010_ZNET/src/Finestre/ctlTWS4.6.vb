@@ -380,15 +380,13 @@ Partial Public Class ctlTWS4
                     With CtlSerial0.cmbMode
                         If (Integer.TryParse(riga, valore)) Then
                             Try
-                                ' The file numbering swaps the first two entries of the mode list:
-                                ' 0 selects index 1, 1 selects index 0, and 2 stays 2. Other
-                                ' numbers leave the selection unchanged. configToStraton applies
-                                ' the same swap to mTWS.Serials.
+                                ' The file numbers the modes as the list does (0 RS485, 1 RS232,
+                                ' 2 USB/MBUS). Other numbers leave the selection unchanged.
                                 Select Case valore
                                     Case 0
-                                        .SelectedIndex = 1
-                                    Case 1
                                         .SelectedIndex = 0
+                                    Case 1
+                                        .SelectedIndex = 1
                                     Case 2
                                         .SelectedIndex = 2
                                 End Select
@@ -705,7 +703,7 @@ Partial Public Class ctlTWS4
                     End If
                 Case 50 'Selezione Seriale
                     If (Integer.TryParse(riga, valore)) Then
-                        ' This is the same swap as in configToFrm. 0 sets Serials(1).Number, 1
+                        ' 0 sets Serials(1).Number, 1
                         ' sets Serials(0).Number and 2 sets Serials(2).Number, each to the value
                         ' read; for example, "0" sets Serials(1).Number to 0. Other numbers change
                         ' nothing.
