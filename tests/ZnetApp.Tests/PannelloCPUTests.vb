@@ -88,7 +88,8 @@ Public Class PannelloCPUTests
 
     ''' <summary>
     ''' A Z-PASS2S-1 has no serial ports, so the panel opens without filling them; moving to a
-    ''' Z-TWS4 shows three, filled from the project, which Applica then reads.
+    ''' Z-TWS4 shows three, filled from the project, which Applica then reads. Until then the
+    ''' project keeps its target.
     ''' </summary>
     <Fact>
     Public Sub CambioTarget_PorteMostrateSonoRiempite()
@@ -97,7 +98,7 @@ Public Class PannelloCPUTests
             Dim ctl As Finestre.ctlTWS4 = apri(t, frm)
             ctl.cmbTarget.SelectedValue = CInt(TWS.TargetType.Z_TWS4)
             Application.DoEvents()
-            Assert.Equal(TWS.TargetType.Z_TWS4, t.Target)
+            Assert.Equal(TWS.TargetType.Z_PASS2S_1, t.Target)
             Assert.Equal(t.Serials(2).BaudRate.ToString, baud(ctl.CtlSerial2))
             Assert.True(applica(ctl).Enabled)
         End Using
@@ -287,6 +288,24 @@ Public Class PannelloCPUTests
             Assert.All(letto.Serials, Sub(s) Assert.Equal(0, s.RequestNtry))
         End Using
         modMain.PlcTWS = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' A Z-TWS4 moved to a Z-TWS4-RT and applied: the main form's module strip gains the button of
+    ''' its RTU module, and closing the project (as File > Esci does) throws nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub CambioTargetRT_PulsanteRTUNellaStriscia_ChiusuraSenzaEccezioni()
+        Dim t As TWS = progettoApplicabile(TWS.TargetType.Z_TWS4)
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim ctl As Finestre.ctlTWS4 = apri(t, frm)
+            ctl.cmbTarget.SelectedValue = CInt(TWS.TargetType.Z_TWS4_RT)
+            applica(ctl).PerformClick()
+        End Using
+        Assert.NotNull(t.ModuloRTU1)
+        Assert.Contains(t.ModuloRTU1, modMain.FormMain.pnlAlto.Controls.OfType(Of Controlli.ButtonModulo).Select(Function(p) p.Modulo))
+        t.Modificato = False
+        Assert.True(GetType(Finestre.frmMain).GetMethod("chiudiProgetto", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(modMain.FormMain, Nothing))
     End Sub
 
     ''' <summary>

@@ -242,7 +242,10 @@ Partial Public Class ctlTWS4
 
             ' setPPPSerialPort and modifica above still see the old mTWS.Target. Only the combo
             ' value is new at that point, so modifica's IsDDNS test reflects the previous model.
+            ' Save for the two models confirmed below, the new target is held only while the panel
+            ' is set up for it and the project's is then put back, as only Applica (fromFrm) writes it.
             With mTWS
+                Dim targetProgetto As TWS.TargetType = .Target
                 .Target = newTarget
                 ' UPS mode is reset to 0 for every model; only R_PASS_S shows it again.
                 .ParametriStraton.UpsMode = 0
@@ -346,6 +349,7 @@ Partial Public Class ctlTWS4
                         mCtlSerial(i).Init(.Serials(i))
                     Next
                     showOperator(newTarget)
+                    .Target = targetProgetto
                 End If
             End With
         End If
