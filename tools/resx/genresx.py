@@ -355,6 +355,16 @@ OVERRIDES = {
         'SelVar.Size': ('size', '284, 82'), 'btnChiudi.Location': ('point', '880, 640'), '$this.ClientSize': ('size', '968, 673')},
 }
 
+# Progetto > Telecontrollo, Impostazioni comuni: the Invio file page's groups (Parametri FTP down to 506) are taller than
+# the page the main window's centre panel leaves above its log, also at 1270x1000: the page scrolls to them
+OVERRIDES[('008_ZNET', 'ZNET.Finestre.ctlTeleCommon.resources')] = {'tpInvioFile.AutoScroll': ('bool', 'True')}
+# the views DR docks in its main panel, which at DR's own size (714x546) shows about 580x245 of them: each view's
+# panel scrolls to its rows (the general settings' Time group, the scheduler's start times, days and duration), and
+# Chiudi stays where it stands under them (kept to the corner of a panel that scrolls, Mono lays it under the groups)
+for _vista in ('ctlGenerale', 'ctlSchedulatore', 'ctlPagine', 'ctlReport', 'ctlLicenza'):
+    OVERRIDES.setdefault(('001_ZNET', 'ZNET.%s.resources' % _vista), {}).update(
+        {'bp.AutoScroll': ('bool', 'True'), 'btnChiudi.Anchor': ('anchor', 'Top, Left')})
+
 # a module's test page: the buttons that send a box whose number their own doesn't give stand after it, as the
 # code pairs them (ctlZ4DI2AI2DO_Test.btnSend_Click: 0-3 send the totals 1-4, 4-7 the counters 1-4)
 TEST_BESIDE = {'ctlZ4DI2AI2DO_Test': {'btnSend%d' % i: ('txtTotalizzatore%d' % (i + 1) if i < 4 else 'txtContatore%d' % (i - 3))
@@ -972,6 +982,10 @@ class Layout:
 
     def fill(self, c):
         self.set(c, 'Dock', 'dock', 'Fill')
+        if kind(c) == 'container' and self.d.children_of(c.name):
+            # its size as laid out, before its children are placed: their anchors (a view's Chiudi at Bottom, Right)
+            # are measured from it, not from a new panel's 200x100
+            self.set(c, 'Size', 'size', '%d, %d' % self.natural(c))
         if c.short in ('TextBox',) and self.can(c, 'Multiline'):
             self.set(c, 'Multiline', 'bool', 'True')
             self.set(c, 'ScrollBars', 'scroll', 'Both')
