@@ -769,6 +769,9 @@ def find_designers(path, text):
 # ----------------------------------------------------------------------------------------------
 NATURAL = {}     # class short name -> natural size of a project user control (from its own layout)
 RELAY = set()    # project controls whose Text property sets a title inside them (ctlPortaSeriale: gb.Text = value)
+# containers whose rows stand in one column however tall: 016's trend legend, a side panel at most 300 wide that scrolls
+# down (its groups, and the pens in theirs), so no pen's Visible stands right of it
+ONE_COLUMN = {('016_EVLETIX', 'TrendControl'): ('pnlLegenda', 'gbPenne')}
 
 
 def kind(c):
@@ -1557,9 +1560,10 @@ class Layout:
                 beside.setdefault(e, []).append(self.d.ctls[b])
                 boxed.add(e)
                 self.texts[b] = re.sub(r'\s*\d+$', '', caption(b))     # its box's label names the number
+        under = None
         if not test_page:
             self.buttons_named(items, beside)
-            self.clickable_row(items, pair, beside)
+            under = self.clickable_row(items, pair, beside)
         by_name = dict(pair)
         pair = self.renumber_pairs(zip_captionless(dict(by_name), editors))
         if not test_page:
@@ -1725,7 +1729,12 @@ class Layout:
             rows.insert(at, ['table', t])
         # column groups (wrap long forms into several columns)
         # wrap into columns of at most MAXH; a taller limit when the columns would get too wide
-        for MAXH in (520, 700, 900, 1400):
+        for i in [i for i, r in enumerate(rows) if r[0] == 'pair' and r[2].name == under]:
+            rows[i + 1:i + 1] = [['buttons'] + rows[i][3:]]     # the values and visible boxes under the swatch and box
+            del rows[i][3:]
+        one = pctl is not None and pctl.name in ONE_COLUMN.get((os.path.relpath(self.d.path, ROOT).split(os.sep)[0],
+                                                                  self.d.cls), ())
+        for MAXH in ((10 ** 6,) if one else (520, 700, 900, 1400)):
             groups = self.split_rows(rows, MAXH)
             if sum(self.group_width(g) + 14 for g in groups) <= 1000:
                 break
@@ -1788,6 +1797,9 @@ class Layout:
                 self.set(b, 'Anchor', 'anchor', 'Bottom, Right')
                 xx += bw + 6
             total_w, total_h = width, y + 25 + 8
+        if one and any(mn.endswith('.%s.resources' % self.d.cls) and pctl.applied + '.AutoScroll' in o
+                       for (_, mn), o in OVERRIDES.items()):
+            total_w += 17       # the one column and the scroll bar beside it
         return max(total_w, 60), max(total_h, 30)
 
     def column_heads(self, numbered, beside, pair):
@@ -1889,8 +1901,8 @@ class Layout:
     def clickable_row(self, items, pair, beside):
         """Bordered labels the code handles clicks on act as buttons, not captions (ctlPenna's lblColore, a colour
         swatch that opens the colour dialog; lblValori, which opens the values window): beside a container's one box,
-        the first stands before it as a legend's swatch, the others and the check boxes after it on its row (a pen's
-        row: colour, channel, values, visible)."""
+        the first stands before it as a legend's swatch, the others and the check boxes on a row under it (a pen's rows:
+        colour and channel; values and visible, as narrow as the trend's legend). Returns the box."""
         clicks = [l for l in items if l.short in LABELS and 'BorderStyle' in l.code and l.name not in pair and
                   re.search(r'\bHandles\s+%s\.Click\b' % re.escape(l.name), self.code_all())]
         boxes = [e for e in items if kind(e) == 'editor']
@@ -1902,6 +1914,7 @@ class Layout:
                 self.sizes[l.name] = (max(60, text_width(caption(l.name)) + 12), 20)    # as wide as a button's words
             items.remove(e)     # the row is the box's, its swatch before it
             items.insert(items.index(clicks[0]), e)
+            return e.name
 
     def pair_nearest(self, items, spare, bare, pair):
         """Labels and boxes paired in order when they are as many, else nearest first in the order the layout takes
