@@ -304,8 +304,8 @@ OVERRIDES = {
     ('001_ZNET', 'ZNET.ctlGenerale.resources'): {    # serial or TCP group on top, the code moves the folder group under it
         'grbSerial.Location': ('point', '8, 36'), 'grbTCP.Location': ('point', '8, 36'),
         'grbCartellaDownload.Location': ('point', '8, 249'), 'GroupBox2.Location': ('point', '8, 332')},
-    ('001_ZNET', 'ZNET.ctlDisplay.resources'): {     # page combo on top, the displays' panel grows with the view
-        'cmbPagine.Location': ('point', '54, 8'), 'dispContainer.Size': ('size', '198, 130'),
+    ('001_ZNET', 'ZNET.ctlDisplay.resources'): {     # page combo on top, the displays' panel grows with the view, above Chiudi
+        'cmbPagine.Location': ('point', '54, 8'), 'dispContainer.Size': ('size', '198, 104'),
         'dispContainer.Anchor': ('anchor', 'Top, Bottom, Left, Right')},
     ('001_ZNET', 'ZNET.Testi.resources'): {
         'LicenzaDemo': 'Licenza demo - ',     # the status bar joins it with the reason (LicenzaNonTrovata...)
@@ -364,6 +364,14 @@ OVERRIDES[('008_ZNET', 'ZNET.Finestre.ctlTeleCommon.resources')] = {'tpInvioFile
 for _vista in ('ctlGenerale', 'ctlSchedulatore', 'ctlPagine', 'ctlReport', 'ctlLicenza'):
     OVERRIDES.setdefault(('001_ZNET', 'ZNET.%s.resources' % _vista), {}).update(
         {'bp.AutoScroll': ('bool', 'True'), 'btnChiudi.Anchor': ('anchor', 'Top, Left')})
+# the graph view lays its displays and chart itself (DisponiElementi) from the displays' top down to the view's bottom,
+# the chart from its own left edge as wide as the displays' panel: the chart stands at the displays' left, and the
+# choices above them in two rows (Normalized, Orientamento; Durata, Pagine), Chiudi on the first at the right
+OVERRIDES.setdefault(('001_ZNET', 'ZNET.ctlGraph.resources'), {}).update(dict(
+    [(k + '.Location', ('point', v)) for k, v in (
+        ('Label3', '118, 8'), ('cmbOrientamento', '216, 8'), ('Label2', '8, 35'), ('cmbDurata', '108, 35'),
+        ('Label1', '280, 35'), ('cmbPagine', '378, 35'), ('pnlDisplay', '8, 62'), ('dispContainer', '8, 62'),
+        ('btnChiudi', '686, 5'))] + [('btnChiudi.Anchor', ('anchor', 'Top, Right'))]))
 
 # a module's test page: the buttons that send a box whose number their own doesn't give stand after it, as the
 # code pairs them (ctlZ4DI2AI2DO_Test.btnSend_Click: 0-3 send the totals 1-4, 4-7 the counters 1-4)
