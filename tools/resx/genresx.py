@@ -310,8 +310,8 @@ OVERRIDES = {
     ('001_ZNET', 'ZNET.ctlGenerale.resources'): {    # serial or TCP group on top, the code moves the folder group under it
         'grbSerial.Location': ('point', '8, 36'), 'grbTCP.Location': ('point', '8, 36'),
         'grbCartellaDownload.Location': ('point', '8, 249'), 'GroupBox2.Location': ('point', '8, 332')},
-    ('001_ZNET', 'ZNET.ctlDisplay.resources'): {     # page combo on top, the displays' panel grows with the view
-        'cmbPagine.Location': ('point', '54, 8'), 'dispContainer.Size': ('size', '198, 130'),
+    ('001_ZNET', 'ZNET.ctlDisplay.resources'): {     # page combo on top, the displays' panel grows with the view, above Chiudi
+        'cmbPagine.Location': ('point', '54, 8'), 'dispContainer.Size': ('size', '198, 104'),
         'dispContainer.Anchor': ('anchor', 'Top, Bottom, Left, Right')},
     ('001_ZNET', 'ZNET.Testi.resources'): {
         'LicenzaDemo': 'Licenza demo - ',     # the status bar joins it with the reason (LicenzaNonTrovata...)
@@ -368,6 +368,24 @@ OVERRIDES = {
         'gbImages.Size': ('size', '954, 560'), 'Panel1.AutoScroll': ('bool', 'True'), 'SelVar.Location': ('point', '8, 576'),
         'SelVar.Size': ('size', '284, 82'), 'btnChiudi.Location': ('point', '880, 640'), '$this.ClientSize': ('size', '968, 673')},
 }
+
+# Progetto > Telecontrollo, Impostazioni comuni: the Invio file page's groups (Parametri FTP down to 506) are taller than
+# the page the main window's centre panel leaves above its log, also at 1270x1000: the page scrolls to them
+OVERRIDES[('008_ZNET', 'ZNET.Finestre.ctlTeleCommon.resources')] = {'tpInvioFile.AutoScroll': ('bool', 'True')}
+# the views DR docks in its main panel, which at DR's own size (714x546) shows about 580x245 of them: each view's
+# panel scrolls to its rows (the general settings' Time group, the scheduler's start times, days and duration), and
+# Chiudi stays where it stands under them (kept to the corner of a panel that scrolls, Mono lays it under the groups)
+for _vista in ('ctlGenerale', 'ctlSchedulatore', 'ctlPagine', 'ctlReport', 'ctlLicenza'):
+    OVERRIDES.setdefault(('001_ZNET', 'ZNET.%s.resources' % _vista), {}).update(
+        {'bp.AutoScroll': ('bool', 'True'), 'btnChiudi.Anchor': ('anchor', 'Top, Left')})
+# the graph view lays its displays and chart itself (DisponiElementi) from the displays' top down to the view's bottom,
+# the chart from its own left edge as wide as the displays' panel: the chart stands at the displays' left, and the
+# choices above them in two rows (Normalized, Orientamento; Durata, Pagine), Chiudi on the first at the right
+OVERRIDES.setdefault(('001_ZNET', 'ZNET.ctlGraph.resources'), {}).update(dict(
+    [(k + '.Location', ('point', v)) for k, v in (
+        ('Label3', '118, 8'), ('cmbOrientamento', '216, 8'), ('Label2', '8, 35'), ('cmbDurata', '108, 35'),
+        ('Label1', '280, 35'), ('cmbPagine', '378, 35'), ('pnlDisplay', '8, 62'), ('dispContainer', '8, 62'),
+        ('btnChiudi', '686, 5'))] + [('btnChiudi.Anchor', ('anchor', 'Top, Right'))]))
 
 # a module's test page: the buttons that send a box whose number their own doesn't give stand after it, as the
 # code pairs them (ctlZ4DI2AI2DO_Test.btnSend_Click: 0-3 send the totals 1-4, 4-7 the counters 1-4)
@@ -775,6 +793,9 @@ def find_designers(path, text):
 # ----------------------------------------------------------------------------------------------
 NATURAL = {}     # class short name -> natural size of a project user control (from its own layout)
 RELAY = set()    # project controls whose Text property sets a title inside them (ctlPortaSeriale: gb.Text = value)
+# containers whose rows stand in one column however tall: 016's trend legend, a side panel at most 300 wide that scrolls
+# down (its groups, and the pens in theirs), so no pen's Visible stands right of it
+ONE_COLUMN = {('016_EVLETIX', 'TrendControl'): ('pnlLegenda', 'gbPenne')}
 
 
 def kind(c):
@@ -988,6 +1009,10 @@ class Layout:
 
     def fill(self, c):
         self.set(c, 'Dock', 'dock', 'Fill')
+        if kind(c) == 'container' and self.d.children_of(c.name):
+            # its size as laid out, before its children are placed: their anchors (a view's Chiudi at Bottom, Right)
+            # are measured from it, not from a new panel's 200x100
+            self.set(c, 'Size', 'size', '%d, %d' % self.natural(c))
         if c.short in ('TextBox',) and self.can(c, 'Multiline'):
             self.set(c, 'Multiline', 'bool', 'True')
             self.set(c, 'ScrollBars', 'scroll', 'Both')
@@ -1561,9 +1586,10 @@ class Layout:
                 beside.setdefault(e, []).append(self.d.ctls[b])
                 boxed.add(e)
                 self.texts[b] = re.sub(r'\s*\d+$', '', caption(b))     # its box's label names the number
+        under = None
         if not test_page:
             self.buttons_named(items, beside)
-            self.clickable_row(items, pair, beside)
+            under = self.clickable_row(items, pair, beside)
         by_name = dict(pair)
         pair = self.renumber_pairs(zip_captionless(dict(by_name), editors))
         if not test_page:
@@ -1740,7 +1766,12 @@ class Layout:
             rows.insert(at, ['table', t])
         # column groups (wrap long forms into several columns)
         # wrap into columns of at most MAXH; a taller limit when the columns would get too wide
-        for MAXH in (520, 700, 900, 1400):
+        for i in [i for i, r in enumerate(rows) if r[0] == 'pair' and r[2].name == under]:
+            rows[i + 1:i + 1] = [['buttons'] + rows[i][3:]]     # the values and visible boxes under the swatch and box
+            del rows[i][3:]
+        one = pctl is not None and pctl.name in ONE_COLUMN.get((os.path.relpath(self.d.path, ROOT).split(os.sep)[0],
+                                                                  self.d.cls), ())
+        for MAXH in ((10 ** 6,) if one else (520, 700, 900, 1400)):
             groups = self.split_rows(rows, MAXH)
             if sum(self.group_width(g) + 14 for g in groups) <= 1000:
                 break
@@ -1811,6 +1842,9 @@ class Layout:
                 self.set(b, 'Anchor', 'anchor', 'Bottom, Right')
                 xx += bw + 6
             total_w, total_h = width, y + 25 + 8
+        if one and any(mn.endswith('.%s.resources' % self.d.cls) and pctl.applied + '.AutoScroll' in o
+                       for (_, mn), o in OVERRIDES.items()):
+            total_w += 17       # the one column and the scroll bar beside it
         return max(total_w, 60), max(total_h, 30)
 
     def row_heads(self, rows):
@@ -1947,8 +1981,8 @@ class Layout:
     def clickable_row(self, items, pair, beside):
         """Bordered labels the code handles clicks on act as buttons, not captions (ctlPenna's lblColore, a colour
         swatch that opens the colour dialog; lblValori, which opens the values window): beside a container's one box,
-        the first stands before it as a legend's swatch, the others and the check boxes after it on its row (a pen's
-        row: colour, channel, values, visible)."""
+        the first stands before it as a legend's swatch, the others and the check boxes on a row under it (a pen's rows:
+        colour and channel; values and visible, as narrow as the trend's legend). Returns the box."""
         clicks = [l for l in items if l.short in LABELS and 'BorderStyle' in l.code and l.name not in pair and
                   re.search(r'\bHandles\s+%s\.Click\b' % re.escape(l.name), self.code_all())]
         boxes = [e for e in items if kind(e) == 'editor']
@@ -1960,6 +1994,7 @@ class Layout:
                 self.sizes[l.name] = (max(60, text_width(caption(l.name)) + 12), 20)    # as wide as a button's words
             items.remove(e)     # the row is the box's, its swatch before it
             items.insert(items.index(clicks[0]), e)
+            return e.name
 
     def pair_nearest(self, items, spare, bare, pair):
         """Labels and boxes paired in order when they are as many, else nearest first in the order the layout takes
