@@ -297,15 +297,44 @@ Public Class PannelloCPUTests
     <Fact>
     Public Sub CambioTargetRT_PulsanteRTUNellaStriscia_ChiusuraSenzaEccezioni()
         Dim t As TWS = progettoApplicabile(TWS.TargetType.Z_TWS4)
+        applicaTargetRT(t)
+        Assert.NotNull(t.ModuloRTU1)
+        Assert.Contains(t.ModuloRTU1, modMain.FormMain.pnlAlto.Controls.OfType(Of Controlli.ButtonModulo).Select(Function(p) p.Modulo))
+        t.Modificato = False
+        Assert.True(GetType(Finestre.frmMain).GetMethod("chiudiProgetto", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(modMain.FormMain, Nothing))
+    End Sub
+
+    ''' <summary>The project's CPU panel, its Target moved to a Z-TWS4-RT and applied.</summary>
+    Private Shared Sub applicaTargetRT(ByVal t As TWS)
         Using frm As New Form With {.Width = 1200, .Height = 900}
             Dim ctl As Finestre.ctlTWS4 = apri(t, frm)
             ctl.cmbTarget.SelectedValue = CInt(TWS.TargetType.Z_TWS4_RT)
             applica(ctl).PerformClick()
         End Using
-        Assert.NotNull(t.ModuloRTU1)
-        Assert.Contains(t.ModuloRTU1, modMain.FormMain.pnlAlto.Controls.OfType(Of Controlli.ButtonModulo).Select(Function(p) p.Modulo))
-        t.Modificato = False
-        Assert.True(GetType(Finestre.frmMain).GetMethod("chiudiProgetto", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(modMain.FormMain, Nothing))
+    End Sub
+
+    ''' <summary>
+    ''' A Z-TWS4 whose COM1 is MBUS, with a Z4AI, moved to a Z-TWS4-RT, whose COM1 offers RS485 and RS232 only, and
+    ''' applied: saved and reopened, it holds the new target, its RTU module and the Z4AI, and its CPU panel opens
+    ''' with COM1 on one of the new model's modes.
+    ''' </summary>
+    <Fact>
+    Public Sub CambioTargetRT_Com1MBUS_SalvatoConModuli_PannelloSiRiapre()
+        Dim t As TWS = progettoApplicabile(TWS.TargetType.Z_TWS4)
+        t.Serials(0).Mode = TWS.ModeSerialTWS.USB
+        t.AggiungiModulo(Config.TipoModulo.Z4AI, 3, 0)
+        t = apriInMain(t)
+        applicaTargetRT(t)
+        Dim letto As TWS = apriInMain(t)
+        Assert.Equal(TWS.TargetType.Z_TWS4_RT, letto.Target)
+        Assert.NotNull(letto.ModuloRTU1)
+        Assert.Contains(letto.Moduli.Cast(Of Moduli.Modulo), Function(m) m.Tipo = Config.TipoModulo.Z4AI)
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim modo As ComboBox = DirectCast(apri(letto, frm).CtlSerial0.Controls.Find("cmbMode", True)(0), ComboBox)
+            Assert.Equal({"RS485", "RS232"}, modo.Items.Cast(Of String))
+            Assert.InRange(modo.SelectedIndex, 0, 1)
+        End Using
+        modMain.PlcTWS = Nothing
     End Sub
 
     ''' <summary>

@@ -346,7 +346,17 @@ Partial Public Class ctlTWS4
                     availableSerials = mTWS.AvailableSerials
                     For i = 0 To availableSerials - 1
                         mCtlSerial(i).Visible = True
-                        mCtlSerial(i).Init(.Serials(i))
+                        Try
+                            mCtlSerial(i).Init(.Serials(i))
+                        Catch ex As ArgumentOutOfRangeException
+                            ' The new model's port lacks the project's mode (MBUS on a Z-TWS4-RT's COM1):
+                            ' it shows RS232, as Leggi config does for such a mode, and the project keeps
+                            ' its mode, as its target, until Applica writes the one shown.
+                            Dim modoProgetto As TWS.ModeSerialTWS = .Serials(i).Mode
+                            .Serials(i).Mode = TWS.ModeSerialTWS.RS232
+                            mCtlSerial(i).TwsToCtl()
+                            .Serials(i).Mode = modoProgetto
+                        End Try
                     Next
                     showOperator(newTarget)
                     .Target = targetProgetto
