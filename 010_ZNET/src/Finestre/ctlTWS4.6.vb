@@ -381,7 +381,9 @@ Partial Public Class ctlTWS4
                         If (Integer.TryParse(riga, valore)) Then
                             Try
                                 ' The file numbers the modes as the list does (0 RS485, 1 RS232,
-                                ' 2 USB/MBUS). Other numbers leave the selection unchanged.
+                                ' 2 USB/MBUS). A 2 where the list holds two modes (a Z-TWS4-RT's)
+                                ' throws, and the Catch selects index 1 (RS232 there); other numbers
+                                ' leave the selection unchanged.
                                 Select Case valore
                                     Case 0
                                         .SelectedIndex = 0
