@@ -327,7 +327,8 @@ Friend Class AsyncOp
                 i += 1
             Next
 
-            If MsgBox(Testi.UploadZip, MsgBoxStyle.YesNo, My.Application.Info.ProductName) = MsgBoxResult.Yes Then
+            ' Asked on the window's thread (Target): under Mono a message box on this thread took the X events that one waited for.
+            If CType(Target.Invoke(New Func(Of MsgBoxResult)(Function() MsgBox(Testi.UploadZip, MsgBoxStyle.YesNo, My.Application.Info.ProductName)), Nothing), MsgBoxResult) = MsgBoxResult.Yes Then
                 'creo lo zip temporaneo
 
                 Dim dir As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\"
