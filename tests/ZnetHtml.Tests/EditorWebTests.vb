@@ -395,6 +395,32 @@ Public Class EditorWebTests
     End Sub
 
     <Fact>
+    Public Sub OggettoTrascinatoDagliStrumenti_SullaPaginaAperta_SegnaIlProgettoModificato()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = DuePagineRiaperte(cartella)
+                  Try
+                      f.Show()
+                      MenuAlbero(f, f.tv.Nodes(0).Nodes(0), "Apri page")
+                      Dim pag As ctlPagina = CType(f.sdm.ActiveTabbedDocument.Tag, ctlPagina)
+                      Assert.False(f.Modificato)
+
+                      ' a Led dropped from the tools window, as DoDragDrop delivers it to the page
+                      Dim punto As Point = pag.PointToScreen(New Point(100, 100))
+                      Dim drop As New DragEventArgs(New DataObject(tipoApplet.Led), 0, punto.X, punto.Y, DragDropEffects.Copy, DragDropEffects.Copy)
+                      GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(pag, {drop})
+
+                      Assert.Equal(3, pag.Pagina.Oggetti.Count)
+                      Assert.True(f.Modificato, "the dropped object leaves the project unmodified, so Esci closes without saving it")
+                      Assert.Equal("Impianto *", f.sdm.ActiveTabbedDocument.Text)
+                  Finally
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CopiaIncollaElimina_SullaPaginaAggiornanoGliElementi()
         SuSta(Sub()
                   Dim p As New Page(TipoPagina.Vuota)

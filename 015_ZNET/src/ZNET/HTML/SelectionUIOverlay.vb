@@ -260,6 +260,7 @@ Public Class SelectionUIOverlay
         If ctl Is Nothing Then Return
         CType(mHost, ctlPagina).AddControl(ctl)
         SelectControl(ctl, True)
+        CType(mHost.FindForm(), frmHTMLMain).Modificato = True
     End Sub
 #End Region
 
