@@ -868,7 +868,7 @@ class Layout:
     def text_of(self, c):
         if c.name in self.texts:
             return self.texts[c.name]
-        return caption(c.name)
+        return caption(self.walked.get(c.name, c.name))
 
     def natural(self, c):
         """Natural size of a control (containers: laid out first)."""
@@ -890,7 +890,7 @@ class Layout:
         elif k == 'value' and re.match(r'Dat[ae](?!Type)', stem(c.name)):
             sz = (280, 20)      # a date the code writes in full ("F": weekday, day, month, year and time)
         elif k == 'value':
-            sz = (140, 20) if t != 'Led' else (max(60, text_width(caption(c.name)) + 22), 16)
+            sz = (140, 20) if t != 'Led' else (max(60, text_width(caption(self.walked.get(c.name, c.name))) + 22), 16)
         elif k == 'check':
             sz = (max(60, text_width(self.text_of(c)) + 22), 22)
         elif k == 'button':
@@ -1248,11 +1248,7 @@ class Layout:
             if f not in items or not m or kind(f) not in ('check', 'value') or not re.search(
                     r'\b%s\s*=\s*(?:Me\.)?GetNextControl\(%s,\s*True\)' % (v, v), self.code_all()):
                 continue
-            # the tab order the generator writes: the override's, else by name (see run)
-            ov = next((o for (_, mn), o in OVERRIDES.items() if mn.endswith('.%s.resources' % self.d.cls)), {})
-            sibs = sorted([c for c in items if c.parent == f.parent], key=lambda c: [
-                int(t) if t.isdigit() else t.lower() for t in re.split(r'(\d+)', c.name)])
-            tab = sorted(sibs, key=lambda c: int(ov.get(c.name + '.TabIndex', ('', sibs.index(c)))[1]))
+            ov, tab = self.tab_order(items, f)
             run = tab[tab.index(f):tab.index(f) + int(n) + 1]
             if len(run) > 1 and all(kind(c) == kind(f) and (GENERIC_RE.match(c.name) or c.name + '.TabIndex' in ov)
                                     for c in run[1:]) and \
@@ -1278,6 +1274,14 @@ class Layout:
         t['members'] = {c.name for p, sr in cols for c in sr.values()} | {
             l.name for l in list(t['heads'].values()) + list(t['rowcap'].values())}
         return [t]
+
+    def tab_order(self, items, f):
+        """The tab order the generator writes (the override's, else by name, see run) of f and its siblings among the
+        items; and the override."""
+        ov = next((o for (_, mn), o in OVERRIDES.items() if mn.endswith('.%s.resources' % self.d.cls)), {})
+        sibs = sorted([c for c in items if c.parent == f.parent], key=lambda c: [
+            int(t) if t.isdigit() else t.lower() for t in re.split(r'(\d+)', c.name)])
+        return ov, sorted(sibs, key=lambda c: int(ov.get(c.name + '.TabIndex', ('', sibs.index(c)))[1]))
 
     def scale_tables(self, items, units):
         """Boxes named by two abbreviations that the container's labels spell out, one heading a column, one
@@ -1448,6 +1452,20 @@ class Layout:
             m = re.match(r'^(.*?)(\d+)$', c.name)
             if m and (test_page or m.group(1) in listed) and not (kind(c) == 'label' and GENERIC_RE.match(c.name)):
                 numbered.setdefault((m.group(1), kind(c)), {})[int(m.group(2))] = c
+        for v, first, a, b in re.findall(r'\b(\w+)\s*=\s*(?:Me\.)?(\w+)\s*\n(?:\s*\'.*\n)*\s*For\s+\w+(?:\s+As\s+\w+)?'
+                                         r'\s*=\s*(\d+)\s+To\s+(\d+)\b', self.code_all()) if test_page else []:
+            # a test page's series the code walks in tab order from its first (cnt = Me.Led1, then cnt =
+            # gbIngressi.GetNextControl(cnt, True) For i = 1 To 8): a control of another name in the walk is the member
+            # of its place in it, captioned by the name of that place (ctlZ8AI_Test's Led8a, after Led7: Led8)
+            f, m = self.d.ctls.get(first), re.match(r'^(.*?)(\d+)$', first)
+            s = numbered.get((m.group(1), kind(f))) if m and f in items else None
+            if s is None or not re.search(r'\b%s\s*=\s*(?:Me\.)?(?:\w+\.)?GetNextControl\(%s,\s*True\)' % (v, v), self.code_all()):
+                continue
+            tab = self.tab_order(items, f)[1]
+            for n, c in enumerate(tab[tab.index(f):tab.index(f) + int(b) - int(a) + 1], int(m.group(2))):
+                if kind(c) == kind(f) and n not in s and c not in s.values() and not re.search(r'\d$', c.name):
+                    s[n] = c
+                    self.walked[c.name] = m.group(1) + str(n)
         ordered = dict(numbered)    # every numbered series stands in the order of its numbers
         for c in items:
             m = re.match(r'^(.*?\D)(\d+)$', c.name)
@@ -2069,10 +2087,11 @@ class Layout:
                     break
             return
         if k == 'value':
-            txt = '' if c.name in self.paired and kind(self.paired[c.name]) != 'editor' else caption(c.name)
+            name = self.walked.get(c.name, c.name)
+            txt = '' if c.name in self.paired and kind(self.paired[c.name]) != 'editor' else caption(name)
             if t == 'Led' and not txt and not self.text_of(self.paired.get(c.name, c)) and re.match(r'ctl\w+_Test$', self.d.cls) and \
-                    re.match(r'Led\d+$', c.name) and not re.search(r'\.Testo\s*=', self.page_code()):
-                txt = re.search(r'\d+$', c.name).group(0)     # a test page's Led1... with no label: its number, unless the code names them
+                    re.match(r'Led\d+$', name) and not re.search(r'\.Testo\s*=', self.page_code()):
+                txt = re.search(r'\d+$', name).group(0)     # a test page's Led1... with no label: its number, unless the code names them
             if self.texts.get(c.name) == '':
                 txt = ''        # a table's heading and row caption name it (walked_table)
             self.set(c, 'Testo' if t == 'Led' else 'Text', None, txt)
@@ -2222,6 +2241,7 @@ class Layout:
         self.texts = {}
         self.paired = {}
         self.riders = {}
+        self.walked = {}        # a control of another name -> the name of its place in the series the code walks (flow)
         # a caption the code takes as its series' words and adds the numbers to (txt = lblDI0.Text,
         # mLblDI(x).Text = txt & (x + 1)): its words alone
         code = self.page_code()
