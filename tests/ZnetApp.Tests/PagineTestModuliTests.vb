@@ -4,8 +4,8 @@ Imports ZNET
 
 ''' <summary>
 ''' A module's Test page as ZNET.exe shows it in the module's panel, on an I/O project whose line is Modbus TCP to the
-''' module stand-in (stubs/modbus-device, seeded with z8tc_z3ao_z10dout.json: a Z8TC at 1, a Z3AO at 3, a Z10DOUT at
-''' 4), with Inizio test pressed: what it shows of the module and what its outputs write.
+''' module stand-in (stubs/modbus-device, seeded with z8tc_z3ao_z10dout.json: a Z8TC at 1, a Z8AI at 2, a Z3AO at 3, a
+''' Z10DOUT at 4), with Inizio test pressed: what it shows of the module and what its outputs write.
 ''' </summary>
 Public Class PagineTestModuliTests
 
@@ -106,6 +106,32 @@ Public Class PagineTestModuliTests
                     Assert.Equal(((250 + 2 * j) / 10.0).ToString("0.0"), testo(p, "lblTempGF" & j))
                     Assert.Equal(j = 1, rosso(p.Controls.Find("ledErrGuasto" & j, True)(0)))
                 Next
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Z8AI: the channels' error LEDs, in their column under the captions 1 to 8, show the status register (channels
+    ''' 1, 4 and 8 in error in the seed); Reset stato, the test stopped, clears all eight and writes the module's status.
+    ''' </summary>
+    <Fact>
+    Public Sub Z8AI_ResetStatoSpegneILedEScriveIlModulo()
+        provaPagina(Config.TipoModulo.Z8AI, 2, Function(p) testo(p, "lblValore8") = "800",
+            Sub(p, m)
+                Dim leds As List(Of Controlli.Led) = p.Controls.Find("gbIngressi", True)(0).Controls.OfType(Of Controlli.Led)().
+                    Where(Function(l) l.Name <> "LedErrLamp").OrderBy(Function(l) l.Top).ToList()
+                For n As Integer = 1 To 8
+                    Assert.Equal(CStr(n), leds(n - 1).Testo)
+                    Assert.Equal(n = 1 OrElse n = 4 OrElse n = 8, rosso(leds(n - 1)))
+                Next
+                Dim prova As CheckBox = DirectCast(p.Controls.Find("chkAggiorna", True)(0), CheckBox)
+                prova.Checked = False
+                TWSStatoTests.attendi(Function() prova.Enabled)     ' Fine test taken by the page
+                DirectCast(p.Controls.Find("btnResetStato", True)(0), Button).PerformClick()
+                Assert.DoesNotContain(leds, AddressOf rosso)
+                Dim op As AsyncOp = Config.OperazioniAsincrone
+                Dim v() As Short = op.SerialPort.LeggiRegistri(2, Modbus.TipoVariabiliModbus.modbusOutputRegister, Moduli.Z8AI.NReg.STATUS + 1, 1)
+                op.SerialPort.Disconnetti()
+                Assert.Equal(0S, v(0))
             End Sub)
     End Sub
 

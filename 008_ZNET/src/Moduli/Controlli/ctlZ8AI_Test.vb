@@ -65,10 +65,10 @@ Public Class ctlZ8AI_Test
         Dim m As Modulo = mModulo.GetNewModulo
         OpAsincrona.BeginScriviRegistro(m, mModulo, 1, True)
         If OpAsincrona.ErrorOrCancel Then Exit Sub
-        Dim ctl As Control = Nothing
+        Dim ctl As Control = Me.Led1
         For i As Integer = 1 To 8
-            Landador.Utils.ControlUtils.ControlFromName(gbIngressi, "Led" & i, ctl)
             CType(ctl, ZNET.Controlli.Led).ColoreRosso = False
+            ctl = Me.gbIngressi.GetNextControl(ctl, True)
         Next
     End Sub
 
