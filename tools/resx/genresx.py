@@ -364,9 +364,19 @@ OVERRIDES = {
     ('015_ZNET', 'ZNET.HTML.frmEditOggettiComplessi.resources'): {
         'pnlEdit.Size': ('size', '400, 220'), 'selVar.Location': ('point', '8, 236'), 'selVar.Size': ('size', '284, 82'),
         'btnAnnulla.Location': ('point', '240, 326'), 'btnOk.Location': ('point', '326, 326'), '$this.ClientSize': ('size', '414, 359')},
+    # the ten slots' panel, Dock Fill in a group whose layout the designer resumes without performing, is written at the
+    # bounds its docking gives it (under the title), wide enough for the three columns beside its scroll bar; the group
+    # grows and shrinks with the window, which the code shortens by the variable's rows for images only
     ('015_ZNET', 'ZNET.HTML.frmSelMultiImages.resources'): {
-        'gbImages.Size': ('size', '954, 560'), 'Panel1.AutoScroll': ('bool', 'True'), 'SelVar.Location': ('point', '8, 576'),
-        'SelVar.Size': ('size', '284, 82'), 'btnChiudi.Location': ('point', '880, 640'), '$this.ClientSize': ('size', '968, 673')},
+        'gbImages.Size': ('size', '980, 560'), 'gbImages.Anchor': ('anchor', 'Top, Bottom, Left, Right'),
+        'Panel1.Location': ('point', '3, 16'), 'Panel1.Size': ('size', '974, 541'), 'Panel1.AutoScroll': ('bool', 'True'),
+        'SelVar.Location': ('point', '8, 576'), 'SelVar.Size': ('size', '284, 82'),
+        'btnChiudi.Location': ('point', '908, 640'), '$this.ClientSize': ('size', '996, 673')},
+    # frmOverwrite (Scarica, when the server's copy of the project is newer) sets only its group's caption
+    ('015_ZNET', 'ZNET.HTML.frmOverwrite.resources'): {
+        'lblMessaggio.Text': "Sul server c'è una versione più recente di questo progetto: OK la sovrascrive con questa.",
+        'lblMessaggio.Size': ('size', '328, 40'), 'btnAnnulla.Location': ('point', '170, 70'),
+        'btnOK.Location': ('point', '256, 70'), 'GroupBox.Size': ('size', '344, 104'), '$this.ClientSize': ('size', '344, 104')},
 }
 
 # Progetto > Telecontrollo, Impostazioni comuni: the Invio file page's groups (Parametri FTP down to 506) are taller than
