@@ -302,16 +302,20 @@ OVERRIDES = {
     # the scheduler's pickers are Custom: they show the start times and the duration as hours and minutes
     ('001_ZNET', 'ZNET.ctlSchedulatore.resources'): {
         k + '.CustomFormat': 'HH:mm' for k in ['dtp%d' % n for n in range(8)] + ['dtpOra', 'dtpDurataRec']},
-    # the pages grid as ctlPagine indexes it: header column, Name, Type (the page-type map), the flags; IDPage hidden
-    ('001_ZNET', 'ZNET.ctlPagine.resources'): {'grdPagine.ColumnInfo': 'Fixed=1|Width=22|Name=Name;DataField=Name;Caption=Nome'
+    # the pages grid as ctlPagine indexes it: header column, Name, Type (the page-type map), the flags; IDPage hidden;
+    # the page's channels listed by their order and name, the others by name
+    ('001_ZNET', 'ZNET.ctlPagine.resources'): {
+        'ColumnHeader1.Text': 'Ordine', 'ColumnHeader2.Text': 'Canale', 'ColumnHeader4.Text': 'Canale',
+        'grdPagine.ColumnInfo': 'Fixed=1|Width=22|Name=Name;DataField=Name;Caption=Nome'
         '|Name=Type;DataField=Type;Caption=Tipo|Name=Normalized;DataField=Normalized;Caption=Normalizzato;DataType=Boolean'
         '|Name=ReportGraph;DataField=ReportGraph;Caption=Grafico nel report;DataType=Boolean'
         '|Name=ReportTable;DataField=ReportTable;Caption=Tabella nel report;DataType=Boolean|Name=IDPage;DataField=IDPage;Visible=False'},
     ('001_ZNET', 'ZNET.ctlGenerale.resources'): {    # serial or TCP group on top, the code moves the folder group under it
         'grbSerial.Location': ('point', '8, 36'), 'grbTCP.Location': ('point', '8, 36'),
         'grbCartellaDownload.Location': ('point', '8, 249'), 'GroupBox2.Location': ('point', '8, 332')},
-    ('001_ZNET', 'ZNET.ctlDisplay.resources'): {     # page combo on top, the displays' panel grows with the view, above Chiudi
-        'cmbPagine.Location': ('point', '54, 8'), 'dispContainer.Size': ('size', '198, 104'),
+    # page combo on top, right of its 52 px label "Pagine", the displays' panel grows with the view, above Chiudi
+    ('001_ZNET', 'ZNET.ctlDisplay.resources'): {
+        'cmbPagine.Location': ('point', '66, 8'), 'dispContainer.Size': ('size', '198, 104'),
         'dispContainer.Anchor': ('anchor', 'Top, Bottom, Left, Right')},
     ('001_ZNET', 'ZNET.Testi.resources'): {
         'LicenzaDemo': 'Licenza demo - ',     # the status bar joins it with the reason (LicenzaNonTrovata...)
@@ -334,6 +338,17 @@ OVERRIDES = {
     # the Win log's list: Landador's Log fills each row with the time, the message's type and the message
     ('001_ZNET', 'ZNET.ctlLog.resources'): {'ColumnHeader1.Text': 'Data/Ora', 'ColumnHeader2.Text': 'Tipo',
                                             'ColumnHeader3.Text': 'Messaggio'},
+    # the older alarm panel's lists, as aggiornaLV fills their rows: the digital alarms' name, description, variable,
+    # bit, inverted and filter time, SMS on return; the analog ones' name, description, variable, thresholds, filter time
+    ('008_ZNET', 'ZNET.ctlAllarmi.resources'): {'ColumnHeader%d.Text' % n: t for n, t in (
+        (1, 'Nome'), (2, 'Descrizione'), (3, 'Variabile'), (6, 'Bit'), (16, 'Negato'), (14, 'Durata filtro'),
+        (17, 'SMS rientro'), (4, 'Nome'), (5, 'Descrizione'), (7, 'Variabile'), (12, 'Soglia inf'), (13, 'Soglia sup'),
+        (15, 'Durata filtro'))},
+    # the start wizard's list: btnAggiungi adds the module type, its address and how many, in the ~280 px the wizard's
+    # page leaves it
+    ('010_ZNET', 'ZNET.Finestre.frmStartWiz.resources'): dict(
+        [('ColumnHeader%d.Text' % (i + 1), t) for i, t in enumerate(('Tipo modulo', 'Indirizzo', 'Numero'))] +
+        [('ColumnHeader%d.Width' % (i + 1), ('int', w)) for i, w in enumerate(('110', '70', '70'))]),
     # the console's grid: header column, DataRecorder file name, the "Apri" button column
     ('011_ZNET', 'ZNET.Finestre.frmMainConsole.resources'): {'grid.ColumnInfo': 'Fixed=1|Width=22|Name=File;Width=400|Name=Apri;Width=120'},
     # the error list: frmErrori fills columns 0-3 by index and names them on Load; the designer resumes the group's
@@ -396,6 +411,13 @@ OVERRIDES.setdefault(('001_ZNET', 'ZNET.ctlGraph.resources'), {}).update(dict(
         ('Label3', '118, 8'), ('cmbOrientamento', '216, 8'), ('Label2', '8, 35'), ('cmbDurata', '108, 35'),
         ('Label1', '280, 35'), ('cmbPagine', '378, 35'), ('pnlDisplay', '8, 62'), ('dispContainer', '8, 62'),
         ('btnChiudi', '686, 5'))] + [('btnChiudi.Anchor', ('anchor', 'Top, Right'))]))
+
+# the web editor's Win log and the trend's Log list: Landador's Log fills each row with the time, the message's type and
+# the message, at the widths it gives its own columns (the message whole: "Upload interrotto dall'utente!")
+for _log in (('015_ZNET', 'ZNET.HTML.ctlLog.resources'), ('016_EVLETIX', 'EVLETIX.TrendControl.resources')):
+    OVERRIDES.setdefault(_log, {}).update(dict(
+        [('ColumnHeader%d.Text' % (i + 1), t) for i, t in enumerate(('Data/Ora', 'Tipo', 'Messaggio'))] +
+        [('ColumnHeader%d.Width' % (i + 1), ('int', w)) for i, w in enumerate(('130', '80', '600'))]))
 
 # a module's test page: the buttons that send a box whose number their own doesn't give stand after it, as the
 # code pairs them (ctlZ4DI2AI2DO_Test.btnSend_Click: 0-3 send the totals 1-4, 4-7 the counters 1-4)
