@@ -2549,7 +2549,7 @@ def table_text(cls, key, nformat, callers=None):
         return text + ERROR_FIELDS[(cls, key)]
     if n:
         text += ': ' + ', '.join('{%d}' % i for i in range(n))
-    if (callers and (cls, key) in callers.filters) or re.search(r'(Filter|Filtro)$', key):
+    if (callers and (cls, key) in callers.filters) or re.search(r'(?:^|_)(Filter|Filtro)$', key):
         text = '%s (*.*)|*.*' % text
     return text
 
