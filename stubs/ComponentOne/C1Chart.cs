@@ -634,7 +634,7 @@ namespace C1.Win.C1Chart
             g.DrawRectangle(Pens.Gray, plot);
             // Series.
             var clip = g.Clip;
-            g.SetClip(plot);
+            g.SetClip(new Rectangle(plot.X, plot.Y, plot.Width + 1, plot.Height + 1)); // the frame's lines too: a value at an end of an axis lies on them
             for (int gi = 0; gi < 2; gi++) DrawGroup(g, ChartGroups[gi]);
             g.Clip = clip;
             // Labels attached to points.

@@ -187,12 +187,15 @@ Public Class ProgettoTests
 
     ''' <summary>
     ''' The recording is read back by 016's trend (the chart image DR prints on Stop, drawn at 1500x1000 off screen:
-    ''' the chart fills it) and by its alarm view.
+    ''' the chart fills it) and by its alarm view. Livello reads a steady 100 and Doppio 201: the axis runs from 100
+    ''' to 250, and Livello is drawn on the frame's bottom line.
     ''' </summary>
     <Fact>
     Public Sub Registrazione_TrendEAllarmiDi016RileggonoIlFile()
         Dim cartella As String = CartellaProva()
-        Dim file As String = Registra(cartella)
+        Dim p As Project = Progetto()
+        p.Canali("1").ChannelRow.Description = "=1000"
+        Dim file As String = Registra(cartella, p)
 
         Using trend As New EVLETIX.TrendControl()
             trend.Width = 1500 : trend.Height = 1000
@@ -200,13 +203,17 @@ Public Class ProgettoTests
             Assert.True(trend.DateEnd > trend.DateStart)
             Dim rs As New EVLETIX.ReportSettings With {.DataIniziale = trend.DateStart, .DataFinale = trend.DateEnd}
             rs.ListaPenne.Add("Livello") : rs.ListaColorePenne.Add(Color.Red)
+            rs.ListaPenne.Add("Doppio") : rs.ListaColorePenne.Add(Color.Blue)
             trend.SetReport = rs
-            Using img As Image = trend.GetChartImage()
+            Using img As Bitmap = CType(trend.GetChartImage(), Bitmap)
                 Assert.True(img.Width > 1000)
+                ' Up the middle column from below, Livello's red comes before the frame's grey.
+                Dim colonna = Enumerable.Range(0, img.Height).Reverse().Select(Function(y) img.GetPixel(img.Width \ 2, y).ToArgb())
+                Assert.Equal(Color.Red.ToArgb(), colonna.First(Function(c) c = Color.Red.ToArgb() OrElse c = Color.Gray.ToArgb()))
             End Using
             Dim chart As C1.Win.C1Chart.C1Chart = CType(trend.Controls.Find("Chart", True)(0), C1.Win.C1Chart.C1Chart)
             Dim valori() As Double = CType(chart.ChartGroups(0).ChartData.SeriesList(0).Y.CopyDataOut(GetType(Double)), Double())
-            Assert.Contains(95.5, valori)
+            Assert.Contains(100.0, valori)
         End Using
 
         Using f As New Form(), allarmi As New EVLETIX.AlarmControl()
