@@ -2285,6 +2285,11 @@ class Layout:
         for l in re.findall(r'\b(\w+)\.Text\s*&=[ \t]*(?!ControlChars|vbCrLf|vbNewLine)', code):
             if l in self.d.ctls and kind(self.d.ctls[l]) in ('label', 'container'):
                 self.texts[l] = re.sub(r'\s*(index|\d+)$', '', caption(l), flags=re.I) + ' '
+        # a control the code shows from the test box (ps.Visible = chkAggiorna.Checked, the box it captions Fine test)
+        # shows only while the test runs: hidden before any test
+        for c, b in re.findall(r'\b(\w+)\.Visible\s*=\s*(?:Me\.)?(\w+)\.Checked\b', code):
+            if c in self.d.ctls and re.search(r'\b%s\.Text\s*=\s*[\w.]*\bFineTest\b' % b, code):
+                self.set(self.d.ctls[c], 'Visible', 'bool', 'False')
         # the author's habit in this file: is a label created before its editor (lblX then txtX)?
         first = later = 0
         ed = {stem(c.name).lower(): c for c in self.d.ctls.values()
