@@ -54,6 +54,56 @@ Public Class VariabiliTests
     End Sub
 
     ''' <summary>
+    ''' The PLC variables page worked with the mouse and the keys: a click on the current row's Nome opens
+    ''' no editor; after a description edited (Return) and another edit left with Escape, a click on a row
+    ''' and Delete take that row out, and Applica writes the edited description without the deleted
+    ''' variable. Clicks go to the grid's window procedure, keys to the control that holds the focus, as
+    ''' Mono's message loop hands them on.
+    ''' </summary>
+    <Fact>
+    Public Sub VariabiliPLC_DopoModificaEEscape_ClicEDeleteCancellaLaRiga()
+        Dim t As TWS = progetto("Livello", "Pressione")
+        Using frm As New Form With {.Width = 1000, .Height = 400}
+            Dim ctl As New Finestre.ctlVariablesPLC(t) With {.Dock = DockStyle.Fill}
+            frm.Controls.Add(ctl)
+            frm.Show()
+            Application.DoEvents()
+            Dim grd As DataGridView = DirectCast(ctl.Controls.Find("grd", True)(0), DataGridView)
+            Dim wndProc As MethodInfo = GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic)
+            Dim clic = Sub(riga As Integer, colonna As String)
+                           Dim r As Rectangle = grd.GetCellDisplayRectangle(grd.Columns(colonna).Index, riga, False)
+                           Dim lp As New IntPtr(((r.Y + 5) << 16) Or (r.X + 5))
+                           wndProc.Invoke(grd, New Object() {Message.Create(grd.Handle, &H201, New IntPtr(1), lp)})
+                           wndProc.Invoke(grd, New Object() {Message.Create(grd.Handle, &H202, IntPtr.Zero, lp)})
+                       End Sub
+            Dim tasto = Sub(k As Keys)
+                            Dim c As Control = frm
+                            While c IsNot Nothing AndAlso Not c.Focused
+                                c = c.Controls.Cast(Of Control).FirstOrDefault(Function(f) f.ContainsFocus)
+                            End While
+                            If c Is Nothing Then Return
+                            Dim m As Message = Message.Create(c.Handle, &H100, New IntPtr(k), IntPtr.Zero)
+                            If c.PreProcessControlMessage(m) <> PreProcessControlState.MessageProcessed Then wndProc.Invoke(c, New Object() {m})
+                        End Sub
+            clic(0, "Nome")
+            Assert.False(grd.IsCurrentCellInEditMode)
+            clic(0, "Descrizione")
+            clic(0, "Descrizione")
+            grd.EditingControl.Text = "Livello serbatoio"
+            tasto(Keys.Return)
+            clic(1, "Descrizione")
+            clic(1, "Descrizione")
+            tasto(Keys.Escape)
+            clic(1, "Nome")
+            tasto(Keys.Delete)
+            Assert.Equal(1, grd.Rows.Count)
+            DirectCast(ctl.Controls.Find("btnApplica", True)(0), Button).PerformClick()
+            Assert.Equal({"Livello"}, t.Variables.Select(Function(v) v.Nome))
+            Assert.Equal("Livello serbatoio", t.Variables(0).Descrizione)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' The older PLC variables window (frmVariablesPLC) writes an edited row back with the type the row shows:
     ''' a REAL variable whose description is edited stays REAL.
     ''' </summary>

@@ -296,9 +296,10 @@ Namespace Finestre
         Public Sub New(ByVal tws As TWS)
             MyBase.New()
             mTWS = tws
-            mTabella.Columns.Add("Nome", GetType(String))
-            mTabella.Columns.Add("TipoDato", GetType(String))
-            mTabella.Columns.Add("Offset", GetType(Integer))
+            ' read-only in the table, whose columns Mono's grid takes each time it binds again (when shown)
+            mTabella.Columns.Add("Nome", GetType(String)).ReadOnly = True
+            mTabella.Columns.Add("TipoDato", GetType(String)).ReadOnly = True
+            mTabella.Columns.Add("Offset", GetType(Integer)).ReadOnly = True
             mTabella.Columns.Add("Descrizione", GetType(String))
             mTabella.Columns.Add("UdM", GetType(String))
             ' each row holds its own variable, unseen (names may repeat until the compile refuses them)
@@ -325,9 +326,6 @@ Namespace Finestre
                            mTabella.Rows.Add(v.Nome, v.TipoDato.ToString, v.Offset, v.Descrizione, v.UdM, v)
                        Next
                    End Sub)
-            For Each c As DataGridViewColumn In grd.Columns
-                c.ReadOnly = (c.Name <> "Descrizione" AndAlso c.Name <> "UdM")
-            Next
         End Sub
 
         Private Sub aggiungi(ByVal digitali As Boolean)
@@ -356,6 +354,14 @@ Namespace Finestre
 
         Private Sub btnApplica_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnApplica.Click
             Salva()
+        End Sub
+
+        ''' <summary>
+        ''' A click gives the grid the keyboard (Delete, arrows): under Mono, Escape closes a cell's editor
+        ''' without handing the focus back to the grid, and a click on it does not take it.
+        ''' </summary>
+        Private Sub grd_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles grd.MouseDown
+            grd.Focus()
         End Sub
 
         ''' <summary>A row deleted from the grid (by the user or by the Delete key) takes its variable out.</summary>
