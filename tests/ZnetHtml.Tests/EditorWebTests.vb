@@ -270,6 +270,45 @@ Public Class EditorWebTests
     End Sub
 
     <Fact>
+    Public Sub GeneraHTML_ImmagineEMultiImmagine_ScriveLeImmaginiRidimensionateNellHTML()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = Apri(cartella)
+                  Try
+                      ' a 40x40 picture outside the project, which the Image object copies into Images
+                      Dim png As String = Path.Combine(cartella, "pompa.png")
+                      Using b As New Bitmap(40, 40)
+                          b.Save(png, Imaging.ImageFormat.Png)
+                      End Using
+                      Dim home As New Page(TipoPagina.Vuota)
+                      home.Nome = "Impianto"
+                      home.IsHome = True
+                      home.Oggetti.Add(New jImage() With {.Image = png})
+                      Dim multi As New jMultiImage()
+                      multi.Images.Add(New jMultiImage.ValoreImmagine(1, 5, "pompa.png", True))
+                      home.Oggetti.Add(Legata(multi, "Pompa1", "40003"))
+                      modMain.mVarZNET = DatiImpianto()
+                      modMain.Progetto.Pagine.Add(home)
+
+                      Assert.True(modMain.Progetto.GeneraHTML())
+
+                      Dim html As String = Path.Combine(cartella, "ProgettoHTML", "HTML")
+                      Dim index As String = File.ReadAllText(Path.Combine(html, "index.html"))
+                      For Each nome As String In {"IMAGE_FILE0", "MULTIMAGE_FILE0-0"}
+                          Dim m As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(index, "NAME=""" & nome & """ VALUE=""([^""]+)""")
+                          Assert.True(m.Success, nome)
+                          Using b As New Bitmap(Path.Combine(html, m.Groups(1).Value))
+                              Assert.Equal(New Size(200, 100), b.Size)
+                          End Using
+                      Next
+                  Finally
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub GeneraHTML_PaginaWebcam_RiempieIlModelloEScriveLoScript()
         SuSta(Sub()
                   Dim cartella As String = NuovaCartella()

@@ -12,7 +12,7 @@ Friend Class ctlMultiImage
             For i As Integer = 0 To CType(mJObject, jMultiImage).Images.Count - 1
                 If CType(mJObject, jMultiImage).Images(i).IsDefault Then
                     Try
-                        pb.Image = New Bitmap(modMain.Progetto.Cartella & "Images\" & CType(mJObject, jMultiImage).Images(i).Immagine)
+                        pb.Image = New Bitmap(IO.Path.Combine(modMain.Progetto.Cartella, "Images", CType(mJObject, jMultiImage).Images(i).Immagine))
                         ok = True
                     Catch ex As Exception
                         ok = False
@@ -24,7 +24,7 @@ Friend Class ctlMultiImage
             Next
             If Not ok Then
                 Try
-                    pb.Image = New Bitmap(modMain.Progetto.Cartella & "Images\" & o.Images(0).Immagine)
+                    pb.Image = New Bitmap(IO.Path.Combine(modMain.Progetto.Cartella, "Images", o.Images(0).Immagine))
                 Catch ex As Exception
                     pb.Image = Nothing
                     ok = True
@@ -76,7 +76,7 @@ Friend Class ctlMultiImage
                 For i As Integer = 0 To .Images.Count - 1
                     If .Images(i).IsDefault Then
                         Try
-                            pb.Image = New Bitmap(modMain.Progetto.Cartella & "Images\" & .Images(i).Immagine)
+                            pb.Image = New Bitmap(IO.Path.Combine(modMain.Progetto.Cartella, "Images", .Images(i).Immagine))
                             ok = True
                         Catch ex As Exception
                             ok = False
@@ -86,7 +86,7 @@ Friend Class ctlMultiImage
                 Next
                 ' The fallback to the first image is skipped when its file name is empty.
                 If Not (ok OrElse String.IsNullOrEmpty(CType(mJObject, jMultiImage).Images(0).Immagine)) Then
-                    pb.Image = New Bitmap(modMain.Progetto.Cartella & "Images\" & CType(mJObject, jMultiImage).Images(0).Immagine)
+                    pb.Image = New Bitmap(IO.Path.Combine(modMain.Progetto.Cartella, "Images", CType(mJObject, jMultiImage).Images(0).Immagine))
                 End If
                 Me.Width = mJObject.Width
                 Me.Height = mJObject.Height

@@ -47,7 +47,7 @@ Friend Class ctlPagina
         mOverlay.Show()
         Me.BackColor = p.BackColor
         If p.Image.Length > 0 Then
-            Me.Image = New Bitmap(modMain.Progetto.Cartella & "Images\" & p.Image)
+            Me.Image = New Bitmap(IO.Path.Combine(modMain.Progetto.Cartella, "Images", p.Image))
         End If
         Me.Width = p.Width
         Me.Height = p.Height
@@ -106,7 +106,7 @@ Friend Class ctlPagina
             Me.BackColor = .BackColor
             flag = True
             If .Image.Length > 0 Then
-                Me.Image = New Bitmap(modMain.Progetto.Cartella & "Images\" & .Image)
+                Me.Image = New Bitmap(IO.Path.Combine(modMain.Progetto.Cartella, "Images", .Image))
             Else
                 Me.Image = Nothing
             End If

@@ -53,7 +53,7 @@ Public Class ctlSelezionaImmagine
         End Get
         Set(ByVal value As String)
             mImmagine = value
-            If Progetto IsNot Nothing AndAlso Me.pbImmagineSelezionata IsNot Nothing Then Me.pbImmagineSelezionata.ImageLocation = Progetto.Cartella & "\Images\" & mImmagine
+            If Progetto IsNot Nothing AndAlso Me.pbImmagineSelezionata IsNot Nothing Then Me.pbImmagineSelezionata.ImageLocation = IO.Path.Combine(Progetto.Cartella, "Images", mImmagine)
         End Set
     End Property
     Dim mImmagine As String = String.Empty
@@ -91,7 +91,7 @@ Public Class ctlSelezionaImmagine
 
     Private Sub ctlSelezionaImmagine_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Progetto IsNot Nothing Then
-            If Me.pbImmagineSelezionata IsNot Nothing Then Me.pbImmagineSelezionata.ImageLocation = Progetto.Cartella & "\Images\" & Me.mImmagine
+            If Me.pbImmagineSelezionata IsNot Nothing Then Me.pbImmagineSelezionata.ImageLocation = IO.Path.Combine(Progetto.Cartella, "Images", Me.mImmagine)
             If Me.nudValoreDa IsNot Nothing Then Me.nudValoreDa.Value = Me.mValoreDa
             If Me.nudValoreA IsNot Nothing Then Me.nudValoreA.Value = Me.mValoreA
         End If
@@ -130,6 +130,7 @@ Public Class ctlSelezionaImmagine
             mImmagine = System.IO.Path.GetFileName(ofd.FileName)
             Try
                 With Progetto
+                    If Not System.IO.Directory.Exists(.Cartella & "\Images\") Then System.IO.Directory.CreateDirectory(.Cartella & "\Images\")
                     ' An existing file with the same name is kept, not overwritten.
                     If Not System.IO.File.Exists(.Cartella & "\Images\" & mImmagine) Then System.IO.File.Copy(ofd.FileName, .Cartella & "\Images\" & mImmagine, True)
                 End With
@@ -137,7 +138,7 @@ Public Class ctlSelezionaImmagine
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
             ' Runs even when the copy failed.
-            pbImmagineSelezionata.ImageLocation = Progetto.Cartella & "\Images\" & mImmagine
+            pbImmagineSelezionata.ImageLocation = IO.Path.Combine(Progetto.Cartella, "Images", mImmagine)
         End If
     End Sub
 

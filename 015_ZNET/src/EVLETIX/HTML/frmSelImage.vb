@@ -17,7 +17,7 @@ Friend Class frmSelImage
 
         immagine = img
         If img.Length > 0 Then
-            pb.ImageLocation = modMain.Progetto.Cartella + "\Images\" + img
+            pb.ImageLocation = IO.Path.Combine(modMain.Progetto.Cartella, "Images", img)
         End If
 
 

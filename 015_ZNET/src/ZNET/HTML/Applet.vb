@@ -121,13 +121,13 @@ Namespace ZNET.HTML
         ' copio l'immagine e la ridimensiono
         If Image.Length > 0 Then
             ' The source is read from the project's Images folder, where the Image setter put it.
-            Dim ImgSrc As System.Drawing.Image = System.Drawing.Image.FromFile(Progetto.Cartella & "Images\" & Image)
+            Dim ImgSrc As System.Drawing.Image = System.Drawing.Image.FromFile(IO.Path.Combine(Progetto.Cartella, "Images", Image))
             ' The image is scaled to the element's Width and Height, so the page gets a picture
             ' already at display size.
             Dim ImgRes As System.Drawing.Bitmap = New Bitmap(ImgSrc, Width, Height)
             ' The resized image is saved into the HTML folder under the same name written in the
             ' FILE parameter above.
-            ImgRes.Save(Progetto.Cartella & "HTML\" & System.IO.Path.GetFileNameWithoutExtension(Image) & "_" & nome & "_" & i & System.IO.Path.GetExtension(Image))
+            ImgRes.Save(IO.Path.Combine(Progetto.Cartella, "HTML", System.IO.Path.GetFileNameWithoutExtension(Image) & "_" & nome & "_" & i & System.IO.Path.GetExtension(Image)))
         End If
 
 

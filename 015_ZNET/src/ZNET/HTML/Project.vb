@@ -515,9 +515,9 @@ Public Class Project
 							' page "Pompe" becomes "sfondo_Pompe.png". This keeps pages that share
 							' one source image from overwriting each other's resized copy.
 							If pag.Image.Length > 0 Then
-								Dim bmpOrig As System.Drawing.Image = Drawing.Image.FromFile(Progetto.Cartella & "Images\" & pag.Image)
+								Dim bmpOrig As System.Drawing.Image = Drawing.Image.FromFile(IO.Path.Combine(Progetto.Cartella, "Images", pag.Image))
 								Dim bmp As New System.Drawing.Bitmap(bmpOrig, pag.Width, pag.Height)
-								bmp.Save(Progetto.Cartella & "HTML\" & System.IO.Path.GetFileNameWithoutExtension(pag.Image) & "_" & pag.Nome & System.IO.Path.GetExtension(pag.Image))
+								bmp.Save(IO.Path.Combine(Progetto.Cartella, "HTML", System.IO.Path.GetFileNameWithoutExtension(pag.Image) & "_" & pag.Nome & System.IO.Path.GetExtension(pag.Image)))
 
 							End If
 							' The parameter is written even when the page has no image; the value

@@ -8,7 +8,7 @@ Friend Class ctlImage
         ' An empty image name loads no bitmap and leaves the picture blank; otherwise the file is
         ' read from the project's Images folder.
         If o.Image.Length > 0 Then
-            pb.Image = New Bitmap(Progetto.Cartella + "Images\" + o.Image)
+            pb.Image = New Bitmap(IO.Path.Combine(Progetto.Cartella, "Images", o.Image))
         End If
         With CType(mJObject, ObjectBase)
             Me.Location = New Point(.Left, .Top)
@@ -54,7 +54,7 @@ Friend Class ctlImage
         ' A set image resets the element and the control to the bitmap's own size, e.g. a 120x80
         ' file gives Width 120, Height 80.
         If CType(mJObject, jImage).Image.Length > 0 Then
-            pb.Image = New Bitmap(Progetto.Cartella + "Images\" + CType(mJObject, jImage).Image)
+            pb.Image = New Bitmap(IO.Path.Combine(Progetto.Cartella, "Images", CType(mJObject, jImage).Image))
             mJObject.Width = pb.Image.Width
             mJObject.Height = pb.Image.Height
             Me.Size = pb.Image.Size()

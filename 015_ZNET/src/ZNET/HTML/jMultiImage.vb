@@ -113,9 +113,9 @@ Namespace ZNET.HTML
                 ' the element therefore changes the exported file.
                 If el.Immagine.Length > 0 Then
                     'Carica l'immagine e ridimensionala
-                    img = Image.FromFile(Progetto.Cartella & "Images\" & el.Immagine)
+                    img = Image.FromFile(IO.Path.Combine(Progetto.Cartella, "Images", el.Immagine))
                     clper = New Bitmap(img, Width, Height)
-                    clper.Save(Progetto.Cartella & "HTML\" & IO.Path.GetFileNameWithoutExtension(el.Immagine) & "_" & i & IO.Path.GetExtension(el.Immagine))
+                    clper.Save(IO.Path.Combine(Progetto.Cartella, "HTML", IO.Path.GetFileNameWithoutExtension(el.Immagine) & "_" & i & IO.Path.GetExtension(el.Immagine)))
                 End If
 
                 cont += 1
