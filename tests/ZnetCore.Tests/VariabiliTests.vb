@@ -56,8 +56,9 @@ Public Class VariabiliTests
     ''' <summary>
     ''' The PLC variables page worked with the mouse and the keys: a click on the current row's Nome opens
     ''' no editor; after a description edited (Return) and another edit left with Escape, a click on a row
-    ''' and Delete take that row out, and Applica writes the edited description without the deleted
-    ''' variable. Clicks go to the grid's window procedure, keys to the control that holds the focus, as
+    ''' and Delete take that row out; a unit then edited (Return) still shows after Aggiungi adds a
+    ''' variable, and Applica writes the edited description and unit with the new variable, without the
+    ''' deleted one. Clicks go to the grid's window procedure, keys to the control that holds the focus, as
     ''' Mono's message loop hands them on.
     ''' </summary>
     <Fact>
@@ -97,9 +98,31 @@ Public Class VariabiliTests
             clic(1, "Nome")
             tasto(Keys.Delete)
             Assert.Equal(1, grd.Rows.Count)
+            clic(0, "UdM")
+            clic(0, "UdM")
+            grd.EditingControl.Text = "m3/h"
+            tasto(Keys.Return)
+            ' the Aggiungi dialog, once it shows, gets a name and OK
+            Dim tm As New Timer With {.Interval = 200}
+            AddHandler tm.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms
+                                        If TypeOf f Is Finestre.frmAddVarPLC AndAlso f.Visible Then
+                                            tm.Stop()
+                                            f.Controls.Find("txtNome", True)(0).Text = "Portata"
+                                            DirectCast(f.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                                            Exit For
+                                        End If
+                                    Next
+                                End Sub
+            tm.Start()
+            DirectCast(ctl.Controls.Find("btnAggiungi", True)(0), Button).PerformClick()
+            tm.Dispose()
+            Assert.Equal({"Livello", "Portata"}, grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Nome").Value)))
+            Assert.Equal("m3/h", grd.Rows(0).Cells("UdM").Value)
             DirectCast(ctl.Controls.Find("btnApplica", True)(0), Button).PerformClick()
-            Assert.Equal({"Livello"}, t.Variables.Select(Function(v) v.Nome))
+            Assert.Equal({"Livello", "Portata"}, t.Variables.Select(Function(v) v.Nome))
             Assert.Equal("Livello serbatoio", t.Variables(0).Descrizione)
+            Assert.Equal("m3/h", t.Variables(0).UdM)
         End Using
     End Sub
 

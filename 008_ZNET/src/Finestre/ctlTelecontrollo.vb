@@ -332,8 +332,11 @@ Namespace Finestre
             Using frm As New frmAddVarPLC(mTWS, digitali)
                 If frm.ShowDialog(Me) = DialogResult.OK Then
                     mVariabili.AddRange(frm.VariabiliNuove)
+                    ' rows for the new ones only: the rows shown keep what was typed, applied at Salva
+                    For Each v As Variable In frm.VariabiliNuove
+                        mTabella.Rows.Add(v.Nome, v.TipoDato.ToString, v.Offset, v.Descrizione, v.UdM, v)
+                    Next
                     segnaModificato()
-                    mostra()
                 End If
             End Using
         End Sub
