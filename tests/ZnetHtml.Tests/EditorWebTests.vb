@@ -319,11 +319,10 @@ Public Class EditorWebTests
                       home.IsHome = True
                       Dim cam As New Page(TipoPagina.Webcam)
                       cam.Nome = "Telecamere"
-                      Dim w As New jWebcamImages()
+                      Dim w As jWebcamImages = CType(cam.Oggetti(0), jWebcamImages)
                       w.Image1Path = "http://127.0.0.1/cam1.jpg"
                       w.Image1Desc = "Ingresso"
                       w.TimeRefresh = 7
-                      cam.Oggetti.Add(w)
                       modMain.Progetto.Pagine.Add(home)
                       modMain.Progetto.Pagine.Add(cam)
 
@@ -336,6 +335,34 @@ Public Class EditorWebTests
                       Assert.Contains(">Ingresso<", pagina)
                       Assert.DoesNotContain("<%", pagina)
                       Assert.Contains("function webcamAvvia", File.ReadAllText(Path.Combine(html, "webcam_funct.js")))
+                      Assert.True(File.Exists(Path.Combine(html, "webcam_default.jpg")))
+                  Finally
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GeneraHTML_PaginaGrafico_ScriveLAppletConLaVariabileLegata()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = Apri(cartella)
+                  Try
+                      modMain.mVarZNET = DatiImpianto()
+                      Dim p As New Page(TipoPagina.ConGrafico)
+                      p.Nome = "Andamento"
+                      p.IsHome = True
+                      CType(p.Oggetti(0), jPlotGraph).Variabili.Add(New Variabile() With {.VarName = "Livello", .VarLabel = "40002"})
+                      modMain.Progetto.Pagine.Add(p)
+
+                      Assert.True(modMain.Progetto.GeneraHTML())
+
+                      Dim index As String = File.ReadAllText(Path.Combine(cartella, "ProgettoHTML", "HTML", "index.html"))
+                      Assert.Contains("archive=""Plot.JAR"">", index)
+                      Assert.Contains("<PARAM NAME=""N_VARS"" VALUE=""1"">", index)
+                      Assert.Contains("<PARAM NAME=""VAR_NAME_0"" VALUE=""Livello"">", index)
+                      Assert.Contains("<PARAM NAME=""H"" VALUE=""560"">", index)
                   Finally
                       f.Dispose()
                       Directory.Delete(cartella, True)

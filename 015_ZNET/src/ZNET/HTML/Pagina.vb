@@ -12,10 +12,10 @@ Namespace ZNET.HTML
 Public Enum TipoPagina
     Vuota
     ConGrafico
+    <XmlIgnore()> Grafico = ConGrafico
     Webcam
     GraficoTotalizzatori
     Immagine
-    Grafico
     Report
     ReportPivot
 End Enum
@@ -115,9 +115,18 @@ Public Class Page
         MyBase.New()
     End Sub
 
+    ''' <summary>Le pagine grafico, webcam e totalizzatori nascono con il loro unico oggetto; il grafico è alto 40 px meno della pagina.</summary>
     Public Sub New(ByVal tipo As TipoPagina)
         MyBase.New()
         mTipo = tipo
+        Select Case tipo
+            Case TipoPagina.ConGrafico
+                mOggetti.Add(New jPlotGraph() With {.Width = mWidth, .Height = mHeight - 40})
+            Case TipoPagina.Webcam
+                mOggetti.Add(New jWebcamImages())
+            Case TipoPagina.GraficoTotalizzatori
+                mOggetti.Add(New jGraficoTotalizzatori())
+        End Select
     End Sub
 #End Region
 

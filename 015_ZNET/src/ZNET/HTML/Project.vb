@@ -366,23 +366,23 @@ Public Class Project
 						' Images are written only when missing, while the scripts above are
 						' overwritten on every generation.
 						If Not System.IO.File.Exists(cartellaHTML & "\webcam_pauseON.jpg") Then
-							My.Resources.webRes.webcam_pauseON.Save(cartellaHTML & "\webcam_pauseON.jpg")
+							My.Resources.webRes.webcam_pauseON.Save(IO.Path.Combine(Progetto.Cartella, "HTML", "webcam_pauseON.jpg"))
 						End If
 
 						If Not System.IO.File.Exists(cartellaHTML & "\webcam_pauseOFF.jpg") Then
-							My.Resources.webRes.webcam_pauseOFF.Save(cartellaHTML & "\webcam_pauseOFF.jpg")
+							My.Resources.webRes.webcam_pauseOFF.Save(IO.Path.Combine(Progetto.Cartella, "HTML", "webcam_pauseOFF.jpg"))
 						End If
 
 						If Not System.IO.File.Exists(cartellaHTML & "\webcam_playON.jpg") Then
-							My.Resources.webRes.webcam_playON.Save(cartellaHTML & "\webcam_playON.jpg")
+							My.Resources.webRes.webcam_playON.Save(IO.Path.Combine(Progetto.Cartella, "HTML", "webcam_playON.jpg"))
 						End If
 
 						If Not System.IO.File.Exists(cartellaHTML & "\webcam_playOFF.jpg") Then
-							My.Resources.webRes.webcam_playOFF.Save(cartellaHTML & "\webcam_playOFF.jpg")
+							My.Resources.webRes.webcam_playOFF.Save(IO.Path.Combine(Progetto.Cartella, "HTML", "webcam_playOFF.jpg"))
 						End If
 
 						If Not System.IO.File.Exists(cartellaHTML & "\webcam_default.jpg") Then
-							My.Resources.webRes.webcam_defaultjpg.Save(cartellaHTML & "\webcam_default.jpg")
+							My.Resources.webRes.webcam_defaultjpg.Save(IO.Path.Combine(Progetto.Cartella, "HTML", "webcam_default.jpg"))
 						End If
 
 					Catch ex As Exception
