@@ -287,12 +287,24 @@ Public Class EditorWebTests
                       Dim multi As New jMultiImage()
                       multi.Images.Add(New jMultiImage.ValoreImmagine(1, 5, "pompa.png", True))
                       home.Oggetti.Add(Legata(multi, "Pompa1", "40003"))
+                      ' a page background chosen outside the project: copied into Images and kept by its name
+                      Dim sfondo As String = Path.Combine(cartella, "sfondo.png")
+                      Using b As New Bitmap(30, 20)
+                          b.Save(sfondo, Imaging.ImageFormat.Png)
+                      End Using
+                      home.Image = sfondo
+                      File.Delete(sfondo)
+                      Assert.Equal("sfondo.png", home.Image)
+                      Assert.True(File.Exists(Path.Combine(cartella, "ProgettoHTML", "Images", "sfondo.png")))
                       modMain.mVarZNET = DatiImpianto()
                       modMain.Progetto.Pagine.Add(home)
 
                       Assert.True(modMain.Progetto.GeneraHTML())
 
                       Dim html As String = Path.Combine(cartella, "ProgettoHTML", "HTML")
+                      Using b As New Bitmap(Path.Combine(html, "sfondo_Impianto.png"))
+                          Assert.Equal(New Size(home.Width, home.Height), b.Size)
+                      End Using
                       Dim index As String = File.ReadAllText(Path.Combine(html, "index.html"))
                       For Each nome As String In {"IMAGE_FILE0", "MULTIMAGE_FILE0-0"}
                           Dim m As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(index, "NAME=""" & nome & """ VALUE=""([^""]+)""")

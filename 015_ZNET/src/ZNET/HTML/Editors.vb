@@ -19,14 +19,16 @@ Namespace ZNET.HTML
 
 
         ''' <summary>
-        ''' Whatever frmSelImage leaves in immagine is returned after the dialog closes, whatever
-        ''' button closed it. context.Instance must be a Page, or the cast throws.
+        ''' Whatever frmSelImage leaves in immagine, whatever button closed it, goes through the setter of
+        ''' a spare Page, which copies a chosen file into Images, and the name the property then holds is
+        ''' returned: Mono's PropertyGrid raises PropertyValueChanged only when it reads back the value
+        ''' it set. context.Instance must be a Page, or the cast throws.
         ''' </summary>
         Public Overloads Overrides Function EditValue(ByVal context As System.ComponentModel.ITypeDescriptorContext, ByVal provider As System.IServiceProvider, ByVal value As Object) As Object
             Dim impo As String = CType(context.Instance, Page).Image
             Dim pae As New frmSelImage(impo)
             Call pae.ShowDialog()
-            Return pae.immagine
+            Return New Page() With {.Image = pae.immagine}.Image
         End Function
     End Class
 
@@ -43,14 +45,13 @@ Namespace ZNET.HTML
 
 
         ''' <summary>
-        ''' Same flow as the page editor, but context.Instance must be a jImage. The value in
-        ''' immagine is returned however the dialog closed.
+        ''' Same flow as the page editor, through a spare jImage, but context.Instance must be a jImage.
         ''' </summary>
         Public Overloads Overrides Function EditValue(ByVal context As System.ComponentModel.ITypeDescriptorContext, ByVal provider As System.IServiceProvider, ByVal value As Object) As Object
             Dim impo As String = CType(context.Instance, jImage).Image
             Dim pae As New frmSelImage(impo)
             Call pae.ShowDialog()
-            Return pae.immagine
+            Return New jImage() With {.Image = pae.immagine}.Image
         End Function
     End Class
 
@@ -66,11 +67,16 @@ Namespace ZNET.HTML
             Dim jmulti As jMultiImage = CType(context.Instance, jMultiImage)
             Dim ps As New frmSelMultiImages(jmulti, True)
 
-            ' Only OK raises OnComponentChanging and returns the edited image list. Any other
-            ' result hands back the object's current Images unchanged.
+            ' Only OK raises OnComponentChanging and returns the edited images, in a new list: the
+            ' dialog filled the object's own list in place, and Mono's PropertyGrid raises no change
+            ' for the list it already holds. Any other result hands back the object's current Images.
             If ps.ShowDialog = Windows.Forms.DialogResult.OK Then
                 context.OnComponentChanging()
-                Return ps.Impostazioni.Images
+                Dim immagini As New jMultiImage.ValoreImmagineList
+                For Each v As jMultiImage.ValoreImmagine In ps.Impostazioni.Images
+                    immagini.Add(v)
+                Next
+                Return immagini
             Else
                 Return jmulti.Images
             End If

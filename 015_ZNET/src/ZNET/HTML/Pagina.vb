@@ -182,6 +182,16 @@ Public Class Page
         End Get
         Set(ByVal value As String)
             If value Is Nothing Then value = ""
+            ' Come jImage.Image: il file scelto è copiato in Images (se non ce n'è già uno con quel nome)
+            ' e se ne tiene il nome.
+            If value.Length > 0 AndAlso Progetto IsNot Nothing Then
+                Dim immagini As String = IO.Path.Combine(Progetto.Cartella, "Images")
+                If Not IO.File.Exists(IO.Path.Combine(immagini, IO.Path.GetFileName(value))) Then
+                    IO.Directory.CreateDirectory(immagini)
+                    IO.File.Copy(value, IO.Path.Combine(immagini, IO.Path.GetFileName(value)))
+                End If
+                value = IO.Path.GetFileName(value)
+            End If
             mImage = value
         End Set
     End Property
