@@ -11,6 +11,23 @@ Imports ZNET.Variabili
 ''' </summary>
 Public Class VariabiliTests
 
+    ''' <summary>A timer that, once a dialog of type T shows, writes testo in its box and presses OK.</summary>
+    Private Shared Function rispondi(Of T As Form)(ByVal casella As String, ByVal testo As String) As Timer
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                For Each f As Form In Application.OpenForms
+                                    If TypeOf f Is T AndAlso f.Visible Then
+                                        tm.Stop()
+                                        f.Controls.Find(casella, True)(0).Text = testo
+                                        DirectCast(f.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                                        Exit For
+                                    End If
+                                Next
+                            End Sub
+        tm.Start()
+        Return tm
+    End Function
+
     Private Shared Function progetto(ByVal ParamArray nomi() As String) As TWS
         If Config.Costante Is Nothing Then Config.Init(True)
         Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
@@ -103,18 +120,7 @@ Public Class VariabiliTests
             grd.EditingControl.Text = "m3/h"
             tasto(Keys.Return)
             ' the Aggiungi dialog, once it shows, gets a name and OK
-            Dim tm As New Timer With {.Interval = 200}
-            AddHandler tm.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms
-                                        If TypeOf f Is Finestre.frmAddVarPLC AndAlso f.Visible Then
-                                            tm.Stop()
-                                            f.Controls.Find("txtNome", True)(0).Text = "Portata"
-                                            DirectCast(f.Controls.Find("btnOK", True)(0), Button).PerformClick()
-                                            Exit For
-                                        End If
-                                    Next
-                                End Sub
-            tm.Start()
+            Dim tm As Timer = rispondi(Of Finestre.frmAddVarPLC)("txtNome", "Portata")
             DirectCast(ctl.Controls.Find("btnAggiungi", True)(0), Button).PerformClick()
             tm.Dispose()
             Assert.Equal({"Livello", "Portata"}, grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Nome").Value)))
@@ -178,18 +184,7 @@ Public Class VariabiliTests
             grd.CurrentCell = cella
             grd.BeginEdit(True)
             ' the edit dialog, once it shows, gets the new text and OK
-            Dim tm As New Timer With {.Interval = 200}
-            AddHandler tm.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms
-                                        If TypeOf f Is frmEditAllarmeDigitale AndAlso f.Visible Then
-                                            tm.Stop()
-                                            f.Controls.Find("txtDescrizione", True)(0).Text = "Nuova"
-                                            DirectCast(f.Controls.Find("btnOK", True)(0), Button).PerformClick()
-                                            Exit For
-                                        End If
-                                    Next
-                                End Sub
-            tm.Start()
+            Dim tm As Timer = rispondi(Of frmEditAllarmeDigitale)("txtDescrizione", "Nuova")
             Dim r As Rectangle = grd.GetCellDisplayRectangle(cella.ColumnIndex, 0, False)
             GetType(Control).GetMethod("OnMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grd, New Object() {New MouseEventArgs(MouseButtons.Left, 2, r.X + 2, r.Y + 2, 0)})
             tm.Dispose()
