@@ -235,9 +235,12 @@ namespace it.dratefen.simpleworkspace
         {
             try
             {
-                // A missing key gives null, and Convert.ToInt32 of a null string returns 0, not
-                // Default. Default is returned only for text that does not parse or does not fit.
-                return Convert.ToInt32(Read(Key));
+                // A missing key gives null, and Default is returned then. Default is also returned
+                // for text that does not parse or does not fit.
+                string text = Read(Key);
+                if (text == null)
+                    return Default;
+                return Convert.ToInt32(text);
             }
             catch
             {
@@ -248,9 +251,12 @@ namespace it.dratefen.simpleworkspace
         {
             try
             {
-                // A missing key yields 0.0 for the same reason. Default applies only to unparsable
+                // A missing key yields Default as well. Default also applies to unparsable
                 // text.
-                return Convert.ToDouble(Read(Key));
+                string text = Read(Key);
+                if (text == null)
+                    return Default;
+                return Convert.ToDouble(text);
             }
             catch
             {

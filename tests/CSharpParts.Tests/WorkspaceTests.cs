@@ -6,7 +6,7 @@ namespace CSharpParts.Tests
 {
     /// <summary>
     /// The two XML settings stores: values stored and written, then read back typed after the
-    /// store is configured again from its file.
+    /// store is configured again from its file; a key never stored reads as the Default given.
     /// </summary>
     public class WorkspaceTests : IDisposable
     {
@@ -29,6 +29,7 @@ namespace CSharpParts.Tests
 
             Assert.Equal("COM3", it.dratefen.simpleworkspace.Workspace.Read("Porta"));
             Assert.Equal(17, it.dratefen.simpleworkspace.Workspace.ReadInt("Indirizzo"));
+            Assert.Equal(502, it.dratefen.simpleworkspace.Workspace.ReadInt("Assente", 502));
             Assert.Equal(2.5, it.dratefen.simpleworkspace.Workspace.ReadDouble("Scala"));
             Assert.True(it.dratefen.simpleworkspace.Workspace.ReadBool("Attivo"));
             Assert.Equal(mWhen, it.dratefen.simpleworkspace.Workspace.ReadDateTime("Ultimo"));
@@ -48,6 +49,7 @@ namespace CSharpParts.Tests
 
             Assert.Equal("COM3", PelleTra.WorksapceBase.Read("Porta"));
             Assert.Equal(17, PelleTra.WorksapceBase.ReadInt("Indirizzo"));
+            Assert.Equal(502, PelleTra.WorksapceBase.ReadInt("Assente", 502));
             Assert.Equal(2.5, PelleTra.WorksapceBase.ReadDouble("Scala"));
             Assert.True(PelleTra.WorksapceBase.ReadBool("Attivo"));
             Assert.Equal(mWhen, PelleTra.WorksapceBase.ReadDateTime("Ultimo"));

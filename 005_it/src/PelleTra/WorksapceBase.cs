@@ -255,7 +255,10 @@ namespace PelleTra
         {
             try
             {
-                return Convert.ToInt32(Read(Key));
+                string text = Read(Key);
+                if (text == null)
+                    return Default;
+                return Convert.ToInt32(text);
             }
             catch
             {
@@ -267,7 +270,10 @@ namespace PelleTra
         {
             try
             {
-                return Convert.ToDouble(Read(Key));
+                string text = Read(Key);
+                if (text == null)
+                    return Default;
+                return Convert.ToDouble(text);
             }
             catch
             {
