@@ -39,6 +39,8 @@ namespace it.dratefen.utility
 
             // The worker starts before ShowDialog blocks. The completed handler ends that modal
             // loop by closing the waiter.
+            if (_useui && _waiter == null)
+                _waiter = new Waiter(WaiterMode.Undefined);
             _worker.RunWorkerAsync(pars);
             if (_useui)
                 _waiter.ShowDialog();
@@ -75,7 +77,7 @@ namespace it.dratefen.utility
             if (DesignMode())
                 return;
 
-            if (_useui)
+            if (_useui && _waiter != null)
                 _waiter.Update(-1, status);
         }
 
