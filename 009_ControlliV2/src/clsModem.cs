@@ -32,12 +32,12 @@ namespace ControlliV2 {
 		} // end stop
 		
 		/// <summary>
-		/// Blocks until the ATV1E1 handshake gets OK; if the modem faults instead, this never
-		/// returns.
+		/// Blocks until the ATV1E1 handshake gets OK; if the modem faults instead, this returns
+		/// once the parser is in fault.
 		/// </summary>
 		public void start() {
 			at_parser.startAT();
-			while (!at_parser.isIdle())	Thread.Sleep(100);
+			while (!at_parser.isIdle() && !at_parser.isFault())	Thread.Sleep(100);
 		} // end start
 		
 								
@@ -90,11 +90,13 @@ namespace ControlliV2 {
 		/// The final line is the result code; an empty list throws.
 		/// </summary>
 		public static byte[] getLastRsp(ArrayList rsp) {
+			if (rsp == null) return null;
 			return (byte[])rsp[rsp.Count - 1];
 		} // end getLastRsp
 		
 		public static bool isLastRspOk(ArrayList rsp) {
-			return cls_at_parser.is_resultcode_ok(getLastRsp(rsp));
+			byte[] last = getLastRsp(rsp);
+			return last != null && cls_at_parser.is_resultcode_ok(last);
 		} // end isLastRspOk
 
 		class cls_at_parser {
@@ -207,6 +209,7 @@ namespace ControlliV2 {
 			/// </summary>
 			public void at_send_cmd_type_rsp(byte[] cmd, int offset, int len, int tmo) {
 				at_cmd_ended.Reset();
+				rsps = null;
 				at_cmd_timer_reset();
 				at_cmd_set_tmo(tmo);
 				mCom.WriteWithLog(cmd, offset, len);
@@ -227,7 +230,7 @@ namespace ControlliV2 {
 			
 			/// <summary>
 			/// Returns the list from the last command that completed; after a fault or timeout it
-			/// still holds the older responses.
+			/// is null.
 			/// </summary>
 			public ArrayList at_send_cmd_type_rsp_get_rsps() {
 				return rsps;
@@ -237,6 +240,10 @@ namespace ControlliV2 {
 				if (at_stato == stato.STATO_IDLE) return true;
 				else return false;
 			} // end isIdle
+			
+			public bool isFault() {
+				return at_stato == stato.STATO_FAULT;
+			} // end isFault
 			
 			
 			// ==============================================================
@@ -522,6 +529,7 @@ namespace ControlliV2 {
 				} // end while {use cr-lf}
 				
 				if (at_cmd_is_tmo()) {
+					bufrx.remove(bufrx.getLen());
 					at_cmd_ended.Set();
 					at_set_fault();
 				}
