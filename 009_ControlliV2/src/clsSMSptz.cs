@@ -40,9 +40,9 @@ namespace ControlliV2 {
 				last_rsp = last_rsp.Substring(6);
 				string[] parts = last_rsp.Split(',');
 				if (parts.Length == 9) {
-					// The second field is taken as the count of used slots in the first storage,
+					// The third field is taken as the total number of slots in the first storage,
 					// and it bounds the index scan in getFirstSMS.
-					numSM = int.Parse(parts[1]);
+					numSM = int.Parse(parts[2]);
 					return true;
 				} // end if { parts.Length == 9 }
 				else return false;
