@@ -3,7 +3,7 @@
 readVariable?novars=N&var1=...  and  writeVariable?novars=N&var1=...&value1=...  reach the register banks
 of modbus_device (one per module address; address 0 is the CPU's own I/O) by the names ZNET sends:
 - Z<addr>HREG4nnnn, Z<addr>IREG3nnnn, Z<addr>INP1nnnn, Z<addr>OUTPnnnn on the Z-TWS4 family
-  (Registro.TipoIndirizzoToPLCINI), Z0REGnnnn for a Z-MINIRTU's own I/O (AsyncOp.6);
+  (Registro.TipoIndirizzoToPLCINI), Z0REGnnnn for a Z-MINIRTU's own I/O (AsyncOp.ScriviUsciteModulo);
 - z:<addr>?HREG?4nnnnn?unsignedShort on the Z-TWS5 (Registro.TipoIndirizzoTws5);
   nnnn counts from 1 as Modbus does (register 1 is the bank's word 0); holding and input registers
   share the bank's words, coils and inputs its bits; values are read as 0..65535;
@@ -15,7 +15,7 @@ when the reset reaches the module's status register. An address with no module a
 "var<i>#<TAB><code><TAB><text>": code 0 and the value, or 1 and the error (014 Http.ReadVariable).
 readIOstatus (blank-separated) and readDigIO (one field a line) give the CPU's own I/O, bank 0, in the
 layout of the I/O of its model (--modello S6001, Z-MINIRTU, Z-TWS11, Z-TWS4-2, Z-PASS2S-2, R-PASS-S, Z-TWS4-RT,
-Z-PASS2S-RT: the module TWS.AggiungiModuloRTU1 gives each), as AsyncOp.5/AsyncOp.6 parse them.
+Z-PASS2S-RT: the module TWS.AggiungiModuloRTU1 gives each), as AsyncOp.AggiornaDatiModulo/ScriviUsciteModulo parse them.
 """
 import os
 import re

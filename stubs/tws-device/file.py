@@ -1,6 +1,6 @@
 """Configuration files of the CPU stand-in (tws_device.py): what a restart makes of a configuration sent.
 
-Written from what ZNET's Config to TWS, Leggi config and Apri ZTWS ask of the device (008 AsyncOp.7/8/9.vb):
+Written from what ZNET's Config to TWS, Leggi config and Apri ZTWS ask of the device (008 AsyncOp.RegistriEConfigDaTWS/DownloadUploadConfig/ConfigToTWS.vb):
 - the Z-TWS5's /config/system.xml, made when the device starts (the frame makes the device's folders: /log/conf/,
   where a configuration is sent over FTP with reconf_pending last, /home/config, the configuration in use, which
   Leggi config reads, /workspace, where a Z-TWS5's first send puts /workspace/ZnetProject/);
