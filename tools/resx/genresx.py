@@ -2239,7 +2239,7 @@ class Layout:
         return read(f) if f != self.d.path and os.path.exists(f) else ''
 
     def code_all(self):
-        """The text of the class's code files (ctlTWS4.vb, ctlTWS4.5.vb...)."""
+        """The text of the class's code files (ctlTWS4.vb, ctlTWS4.TargetEConfig.vb...)."""
         if not hasattr(self.d, 'code_all'):
             f = os.path.join(os.path.dirname(self.d.path), os.path.basename(self.d.path).split('.')[0])
             self.d.code_all = ''.join(read(g) for g in [f + '.vb'] + sorted(glob.glob(f + '.*.vb')) if os.path.exists(g))
