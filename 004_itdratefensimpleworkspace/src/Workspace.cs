@@ -83,16 +83,11 @@ namespace it.dratefen.simpleworkspace
             // lost.
             _content.Clear();
             
-            XmlNode value;
-
-
             foreach (XmlNode node in xmlDoc.SelectNodes(String.Format("{0}/Value", _root)) )
             {
-                value = node as XmlNode;
-               
                 // A Value node without a Name attribute throws here. Two nodes with the same Name
                 // make Add throw, which leaves _content partly filled.
-                _content.Add(value.Attributes["Name"].Value, value.InnerText);
+                _content.Add(node.Attributes["Name"].Value, node.InnerText);
             }
             
         }

@@ -293,8 +293,8 @@ namespace ControlliV2
                 categoria = (int)buf[indice];
                 // For example, bytes {0x01, 0xA3} give categoria 1, specializzazione 10 and
                 // dettaglio 3.
-                specializzazione = (int)((buf[indice + 1] >> 4) & 0xf);
-                dettaglio = (int)(buf[indice + 1] & 0xf);
+                specializzazione = (buf[indice + 1] >> 4) & 0xf;
+                dettaglio = buf[indice + 1] & 0xf;
              }
 
             //--------------------------------------------------
@@ -462,7 +462,7 @@ namespace ControlliV2
                 // The raw value is divided by 10 once per unit in the low three bits, so v ranges
                 // from 0 to 7. For example, v = 3 gives 0.001, and a raw value of 12345 becomes
                 // 12.345.
-                int v = (int)(qlf & 0x07);
+                int v = qlf & 0x07;
 
                 if (v > 0)
                 {
@@ -1119,7 +1119,7 @@ namespace ControlliV2
                     e.tot_vm = convertByteArrayToDecimal(add_field1.val);
                     // The fault code is the last byte of add_field3. Its expected values are
                     // listed in GUASTO.
-                    e.code = (byte)add_field3.val[3];
+                    e.code = add_field3.val[3];
                     return e;
                 }
 
@@ -1150,8 +1150,8 @@ namespace ControlliV2
                     e.dt = new DateTime(2000 + add_field1.val[0], add_field1.val[1], add_field1.val[2],
                                         add_field3.val[0], add_field3.val[1], add_field3.val[2]);
 
-                    e.week_day = (byte)add_field1.val[3];
-                    e.gmt = (byte)add_field3.val[3];
+                    e.week_day = add_field1.val[3];
+                    e.gmt = add_field3.val[3];
                     return e;
                 }
 
@@ -1190,7 +1190,7 @@ namespace ControlliV2
                                         add_field3.val[0], add_field3.val[1], add_field3.val[2]);
 
                     e.week_day = add_field1.val[3];
-                    e.gmt = (byte)add_field3.val[3];
+                    e.gmt = add_field3.val[3];
                     return e;
                 }
 
