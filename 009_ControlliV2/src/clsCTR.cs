@@ -289,12 +289,11 @@ namespace ControlliV2
             //--------------------------------------------------
             public clsID(byte[] buf, int offset)
             {
-                int indice = offset;
-                categoria = (int)buf[indice];
+                categoria = (int)buf[offset];
                 // For example, bytes {0x01, 0xA3} give categoria 1, specializzazione 10 and
                 // dettaglio 3.
-                specializzazione = (buf[indice + 1] >> 4) & 0xf;
-                dettaglio = buf[indice + 1] & 0xf;
+                specializzazione = (buf[offset + 1] >> 4) & 0xf;
+                dettaglio = buf[offset + 1] & 0xf;
              }
 
             //--------------------------------------------------
@@ -1038,20 +1037,18 @@ namespace ControlliV2
                 // Record layout, 17 bytes from offset: 0-4 are year, month, day, hour and minute;
                 // 5-6 are the progressive number; 7 is type; 8 is codice; 9-12 are add_field1;
                 // 13-16 are add_field3.
-                int l = offset;
+                anno = buf[offset + 0];
+                mese = buf[offset + 1];
+                giorno = buf[offset + 2];
+                ore = buf[offset + 3];
+                minuti = buf[offset + 4];
 
-                anno = buf[l + 0];
-                mese = buf[l + 1];
-                giorno = buf[l + 2];
-                ore = buf[l + 3];
-                minuti = buf[l + 4];
+                num_progressivo.init(buf, offset + 5);
 
-                num_progressivo.init(buf, l + 5);
-
-                type = buf[l + 7];
-                codice = buf[l + 8];
-                add_field1.init(buf, l + 9);
-                add_field3.init(buf, l + 9 + 4);
+                type = buf[offset + 7];
+                codice = buf[offset + 8];
+                add_field1.init(buf, offset + 9);
+                add_field3.init(buf, offset + 9 + 4);
             }
 
             //--------------------------------------------------

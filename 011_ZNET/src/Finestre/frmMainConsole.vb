@@ -223,8 +223,6 @@ Namespace Finestre
           ' Missing keys and files that no longer exist are skipped, and numbering stays
           ' contiguous from 1.
           If fname.Length > 0 AndAlso File.Exists(fname) Then
-            Dim recenti As New ToolStripMenuItem
-            recenti.Text = "&" & numfilerececenti & " " & fname
             .Add("&" & numfilerececenti & " " & fname, Nothing, EventHandlerFileRecenti)
             numfilerececenti += 1
           End If

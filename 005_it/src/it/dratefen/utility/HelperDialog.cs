@@ -143,10 +143,9 @@ namespace it.dratefen.utility
         /// <returns>Select folder, ot null in cancel case</returns>
         public static string SelectFolder(string start)
         {
-            var fileDialog = new FolderBrowserDialog();
-            fileDialog.SelectedPath = start;
-            using (var folderDialog = fileDialog)
+            using (var folderDialog = new FolderBrowserDialog())
             {
+                folderDialog.SelectedPath = start;
                 // A blank path counts as a cancel. The using block disposes the dialog on both
                 // paths.
                 if (folderDialog.ShowDialog() == DialogResult.OK && !string.IsNullOrWhiteSpace(folderDialog.SelectedPath))
