@@ -250,9 +250,9 @@ Namespace Finestre
           .Item(i).Text = "&" & i + 1 & .Item(i).Text.Substring(2)
         Next
         ' The new entry can push the list to 10; dropping the last keeps it at MAX_FILE_RECENTI.
-        If .Count = 10 Then
-          RemoveHandler .Item(9).Click, EventHandlerFileRecenti
-          .RemoveAt(9)
+        If .Count = MAX_FILE_RECENTI + 1 Then
+          RemoveHandler .Item(MAX_FILE_RECENTI).Click, EventHandlerFileRecenti
+          .RemoveAt(MAX_FILE_RECENTI)
         End If
       End With
     End Sub
