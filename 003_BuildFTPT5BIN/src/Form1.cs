@@ -15,12 +15,12 @@ namespace BuildFTP_T5BIN
         {
             try
             {
-                OpenFileDialog fbdFiles = new OpenFileDialog();
-                fbdFiles.Filter = "StratON Application File|APPLI.XTI";
-                fbdFiles.Title = "Select a Cursor File";
-                if (fbdFiles.ShowDialog() == System.Windows.Forms.DialogResult.OK)
+                OpenFileDialog ofdFiles = new OpenFileDialog();
+                ofdFiles.Filter = "StratON Application File|APPLI.XTI";
+                ofdFiles.Title = "Select a Cursor File";
+                if (ofdFiles.ShowDialog() == System.Windows.Forms.DialogResult.OK)
                 {
-                    byte[] arrIN = File.ReadAllBytes(fbdFiles.FileName);
+                    byte[] arrIN = File.ReadAllBytes(ofdFiles.FileName);
                     int totalBytes = arrIN.Length;
                     byte[] arrApplSize = new byte[4];
                     // Big-endian length header: byte 0 is the most significant. Example: 70000
@@ -33,7 +33,7 @@ namespace BuildFTP_T5BIN
                     // The CRC covers only the original file data, not the length header, and is
                     // written as the two bytes returned.
                     byte[] arrCrc = clsModbus.crc_modbus(arrIN, 0, totalBytes);
-                    string filePathOut = Path.Combine(Path.GetDirectoryName(fbdFiles.FileName), "program.bin");
+                    string filePathOut = Path.Combine(Path.GetDirectoryName(ofdFiles.FileName), "program.bin");
                     FileStream fwriter = System.IO.File.Create(filePathOut);
                     // Output order is length, CRC, then data; firmware reads this fixed layout.
                     fwriter.Write(arrApplSize, 0, 4);

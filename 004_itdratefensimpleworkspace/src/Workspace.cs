@@ -92,13 +92,13 @@ namespace it.dratefen.simpleworkspace
             
         }
 
-        private static object LoadAttribute(XmlNode Attr, string Name, object Default)
+        private static object LoadAttribute(XmlNode Node, string Name, object Default)
         {
             try
             {
                 // A null node or a missing attribute throws, and the catch turns that into
                 // Default.
-                return Attr.Attributes[Name].Value;
+                return Node.Attributes[Name].Value;
             }
             catch
             {

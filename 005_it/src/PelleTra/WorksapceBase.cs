@@ -105,11 +105,11 @@ namespace PelleTra
             }
         }
 
-        static object LoadAttribute(XmlNode Attr, string Name, object Default)
+        static object LoadAttribute(XmlNode Node, string Name, object Default)
         {
             try
             {
-                return Attr[Name].Value;
+                return Node[Name].Value;
             }
             catch
             {

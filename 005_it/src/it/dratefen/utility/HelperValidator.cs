@@ -107,12 +107,12 @@ namespace it.dratefen.utility
         /// <returns></returns>
         public static bool CheckSameNetwork(string firstIP, string subNet, string secondIP)
         {
-            uint ipAddress = ConvertIPToUint(subNet);
+            uint mask = ConvertIPToUint(subNet);
             uint ipAdd1 = ConvertIPToUint(firstIP);
             uint ipAdd2 = ConvertIPToUint(secondIP);
 
-            uint ip1Result = ipAdd1 & ipAddress;
-            uint ip2Result = ipAdd2 & ipAddress;
+            uint ip1Result = ipAdd1 & mask;
+            uint ip2Result = ipAdd2 & mask;
 
             if (ip1Result == ip2Result) return true;
             else return false;
