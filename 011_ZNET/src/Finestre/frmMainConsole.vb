@@ -216,15 +216,15 @@ Namespace Finestre
       ini.Sezione = "Impostazioni"
       ini.Sezione = sezFileRecenti
       Dim fname As String
-      Dim numfilerececenti As Integer = 1
+      Dim numfilerecenti As Integer = 1
       With Me.miFileProgettiRecenti.DropDownItems
         For i As Integer = 0 To MAX_FILE_RECENTI - 1
           fname = ini.LeggiChiave(chFileRec & i, "")
           ' Missing keys and files that no longer exist are skipped, and numbering stays
           ' contiguous from 1.
           If fname.Length > 0 AndAlso File.Exists(fname) Then
-            .Add("&" & numfilerececenti & " " & fname, Nothing, EventHandlerFileRecenti)
-            numfilerececenti += 1
+            .Add("&" & numfilerecenti & " " & fname, Nothing, EventHandlerFileRecenti)
+            numfilerecenti += 1
           End If
         Next
       End With

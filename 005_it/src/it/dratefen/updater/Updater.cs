@@ -7,8 +7,8 @@ namespace it.dratefen.updater
 {
     class UpdateWorker : HelperWorker
     {
-        public UpdateWorker(DoWorkEventHandler DoFunction, ProgressChangedEventHandler UpdateFunction, RunWorkerCompletedEventHandler CompeteFunction, bool useUI = true)
-            : base(DoFunction, UpdateFunction, CompeteFunction, useUI)
+        public UpdateWorker(DoWorkEventHandler DoFunction, ProgressChangedEventHandler UpdateFunction, RunWorkerCompletedEventHandler CompleteFunction, bool useUI = true)
+            : base(DoFunction, UpdateFunction, CompleteFunction, useUI)
         {
         }
 
@@ -77,7 +77,7 @@ namespace it.dratefen.updater
         public void Download()
         {
 
-            downloader.Downlaod(checker.DwonloadUrl, OnUpdateDownloaded);
+            downloader.Download(checker.DownloadUrl, OnUpdateDownloaded);
         }
     }
 

@@ -11,7 +11,7 @@ namespace it.dratefen.updater
         public Version Version { get; set; }
         public bool Error { get; set; }
         public string Exe { get; set; }
-        public string DwonloadUrl { get; set; }
+        public string DownloadUrl { get; set; }
 
         public UpdaterCheck()
         {
@@ -33,7 +33,7 @@ namespace it.dratefen.updater
                 xml.Load(reader);
 
                 string ver_value = xml.SelectSingleNode(section_ver).InnerText;
-                DwonloadUrl = xml.SelectSingleNode(section_url).InnerText;
+                DownloadUrl = xml.SelectSingleNode(section_url).InnerText;
 
      
 

@@ -28,7 +28,7 @@ namespace it.dratefen.updater
             return System.IO.Path.GetTempFileName() + ".exe";
         }
 
-        public void Downlaod(string url, OnUpdateDownloadCompleteHandler handler)
+        public void Download(string url, OnUpdateDownloadCompleteHandler handler)
         {
             this.temp = getTempFileName();
 

@@ -11,7 +11,7 @@ namespace it.dratefen.utility
     {
         private Waiter _waiter;
         private BackgroundWorker _worker;
-        public HelperWorker(DoWorkEventHandler DoFunction, ProgressChangedEventHandler UpdateFunction, RunWorkerCompletedEventHandler CompeteFunction, bool useUI = true)
+        public HelperWorker(DoWorkEventHandler DoFunction, ProgressChangedEventHandler UpdateFunction, RunWorkerCompletedEventHandler CompleteFunction, bool useUI = true)
         {
             // In the designer the worker is never created. Every public member returns early
             // there, so it is never used.
@@ -23,7 +23,7 @@ namespace it.dratefen.utility
             _worker.WorkerReportsProgress = true;
             _worker.DoWork += DoFunction;
             // The caller's handler is added first, so it runs before the waiter is closed.
-            _worker.RunWorkerCompleted += CompeteFunction;
+            _worker.RunWorkerCompleted += CompleteFunction;
             _worker.RunWorkerCompleted += this.worker_RunWorkerCompleted;
             if (UpdateFunction != null)
                 _worker.ProgressChanged +=  UpdateFunction;
