@@ -663,31 +663,31 @@ namespace ControlliV2
                     if (is_Vm_g() ||
                         is_Vb_g())
                     {
-                        clsCTR.clsOBJ_3bin qjnt =
+                        clsCTR.clsOBJ_3bin lettura =
                             new clsCTR.clsOBJ_3bin();
 
-                        qjnt.qlf =
+                        lettura.qlf =
                             buf[offset + 7 + 5 + 1 + 2 + 2 + 1 + 2 + 3 + 5 + (4 * i)];
 
-                        qjnt.val.init(buf,
+                        lettura.val.init(buf,
                             offset + 7 + 5 + 1 + 2 + 2 + 1 + 2 + 3 + 5 + 1 + (4 * i));
 
-                        letture.Add(qjnt);
+                        letture.Add(lettura);
                     }
                     else if (is_Tot_Vm_g() ||
                              is_Tot_Vb_g() ||
                              is_Tot_Vme_g())
                     {
-                        clsCTR.clsOBJ_4bin qjnt =
+                        clsCTR.clsOBJ_4bin lettura =
                             new clsCTR.clsOBJ_4bin();
 
-                        qjnt.qlf =
+                        lettura.qlf =
                             buf[offset + 7 + 5 + 1 + 2 + 2 + 1 + 2 + 3 + 5 + (5 * i)];
 
-                        qjnt.val.init(buf,
+                        lettura.val.init(buf,
                             offset + 7 + 5 + 1 + 2 + 2 + 1 + 2 + 3 + 5 + 1 + (5 * i));
 
-                        letture.Add(qjnt);
+                        letture.Add(lettura);
                     }
                 }
                 #endregion
@@ -709,49 +709,49 @@ namespace ControlliV2
                     if (is_Vm_g() ||
                         is_Vb_g())
                     {
-                        clsCTR.clsOBJ_3bin qjnt =
+                        clsCTR.clsOBJ_3bin lettura =
                             (clsCTR.clsOBJ_3bin)letture[i];
 
-                        isDatoNonEsistente = qjnt.isDatoNonEsistente();
-                        isMisuraValid = qjnt.isMisuraValid();
-                        isMisuraInvalid = qjnt.isMisuraInvalid();
-                        isMisuraInOraLegale = qjnt.isMisuraInOraLegale();
-                        dreturn = qjnt.getDecimalValue();
+                        isDatoNonEsistente = lettura.isDatoNonEsistente();
+                        isMisuraValid = lettura.isMisuraValid();
+                        isMisuraInvalid = lettura.isMisuraInvalid();
+                        isMisuraInOraLegale = lettura.isMisuraInOraLegale();
+                        dreturn = lettura.getDecimalValue();
                     }
                     else if (is_Tot_Vm_g() ||
                             is_Tot_Vb_g() ||
                             is_Tot_Vme_g())
                     {
-                        clsCTR.clsOBJ_4bin qjnt = 
+                        clsCTR.clsOBJ_4bin lettura = 
                             (clsCTR.clsOBJ_4bin)letture[i];
 
-                        isDatoNonEsistente = qjnt.isDatoNonEsistente();
-                        isMisuraValid = qjnt.isMisuraValid();
-                        isMisuraInvalid = qjnt.isMisuraInvalid();
-                        isMisuraInOraLegale = qjnt.isMisuraInOraLegale();
-                        dreturn = qjnt.getDecimalValue();
+                        isDatoNonEsistente = lettura.isDatoNonEsistente();
+                        isMisuraValid = lettura.isMisuraValid();
+                        isMisuraInvalid = lettura.isMisuraInvalid();
+                        isMisuraInOraLegale = lettura.isMisuraInOraLegale();
+                        dreturn = lettura.getDecimalValue();
                     }
                     else if (is_Qcb_max_g())
                     {
-                        clsCTR.clsQcb_max_g qjnt =
+                        clsCTR.clsQcb_max_g lettura =
                             (clsCTR.clsQcb_max_g)letture[i];
 
-                        isDatoNonEsistente = qjnt.isDatoNonEsistente();
-                        isMisuraValid = qjnt.isMisuraValid();
-                        isMisuraInvalid = qjnt.isMisuraInvalid();
-                        isMisuraInOraLegale = qjnt.isMisuraInOraLegale();
-                        dreturn = qjnt.getDecimalValue();
+                        isDatoNonEsistente = lettura.isDatoNonEsistente();
+                        isMisuraValid = lettura.isMisuraValid();
+                        isMisuraInvalid = lettura.isMisuraInvalid();
+                        isMisuraInOraLegale = lettura.isMisuraInOraLegale();
+                        dreturn = lettura.getDecimalValue();
                     }
                     else
                     {
-                        clsCTR.clsDiagnRS qjnt =
+                        clsCTR.clsDiagnRS lettura =
                             (clsCTR.clsDiagnRS)letture[i];
 
-                        isDatoNonEsistente = qjnt.isDatoNonEsistente();
-                        isMisuraValid = qjnt.isMisuraValid();
-                        isMisuraInvalid = qjnt.isMisuraInvalid();
-                        isMisuraInOraLegale = qjnt.isMisuraInOraLegale();
-                        dreturn = qjnt.getDecimalValue();
+                        isDatoNonEsistente = lettura.isDatoNonEsistente();
+                        isMisuraValid = lettura.isMisuraValid();
+                        isMisuraInvalid = lettura.isMisuraInvalid();
+                        isMisuraInOraLegale = lettura.isMisuraInOraLegale();
+                        dreturn = lettura.getDecimalValue();
                     }
 
                     // A missing day adds nothing to either list.
