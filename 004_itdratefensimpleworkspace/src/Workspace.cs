@@ -83,27 +83,22 @@ namespace it.dratefen.simpleworkspace
             // lost.
             _content.Clear();
             
-            XmlNode value;
-
-
             foreach (XmlNode node in xmlDoc.SelectNodes(String.Format("{0}/Value", _root)) )
             {
-                value = node as XmlNode;
-               
                 // A Value node without a Name attribute throws here. Two nodes with the same Name
                 // make Add throw, which leaves _content partly filled.
-                _content.Add(value.Attributes["Name"].Value, value.InnerText);
+                _content.Add(node.Attributes["Name"].Value, node.InnerText);
             }
             
         }
 
-        private static object LoadAttribute(XmlNode Attr, string Name, object Default)
+        private static object LoadAttribute(XmlNode Node, string Name, object Default)
         {
             try
             {
                 // A null node or a missing attribute throws, and the catch turns that into
                 // Default.
-                return Attr.Attributes[Name].Value;
+                return Node.Attributes[Name].Value;
             }
             catch
             {

@@ -216,17 +216,15 @@ Namespace Finestre
       ini.Sezione = "Impostazioni"
       ini.Sezione = sezFileRecenti
       Dim fname As String
-      Dim numfilerececenti As Integer = 1
+      Dim numfilerecenti As Integer = 1
       With Me.miFileProgettiRecenti.DropDownItems
         For i As Integer = 0 To MAX_FILE_RECENTI - 1
           fname = ini.LeggiChiave(chFileRec & i, "")
           ' Missing keys and files that no longer exist are skipped, and numbering stays
           ' contiguous from 1.
           If fname.Length > 0 AndAlso File.Exists(fname) Then
-            Dim recenti As New ToolStripMenuItem
-            recenti.Text = "&" & numfilerececenti & " " & fname
-            .Add("&" & numfilerececenti & " " & fname, Nothing, EventHandlerFileRecenti)
-            numfilerececenti += 1
+            .Add("&" & numfilerecenti & " " & fname, Nothing, EventHandlerFileRecenti)
+            numfilerecenti += 1
           End If
         Next
       End With
@@ -252,9 +250,9 @@ Namespace Finestre
           .Item(i).Text = "&" & i + 1 & .Item(i).Text.Substring(2)
         Next
         ' The new entry can push the list to 10; dropping the last keeps it at MAX_FILE_RECENTI.
-        If .Count = 10 Then
-          RemoveHandler .Item(9).Click, EventHandlerFileRecenti
-          .RemoveAt(9)
+        If .Count = MAX_FILE_RECENTI + 1 Then
+          RemoveHandler .Item(MAX_FILE_RECENTI).Click, EventHandlerFileRecenti
+          .RemoveAt(MAX_FILE_RECENTI)
         End If
       End With
     End Sub
