@@ -189,7 +189,7 @@ Friend NotInheritable Class BorderPainter
             ' Each channel stays between the two input values, so no clamping is needed. FromArgb
             ' with three arguments makes the middle entries fully opaque, whatever the alpha of
             ' the inputs.
-            colors(index) = Color.FromArgb(CInt(CSng(startColor.R + rDiff * index)), CInt(CSng(startColor.G + gDiff * index)), CInt(CSng(startColor.B + bDiff * index)))
+            colors(index) = Color.FromArgb(CInt(startColor.R + rDiff * index), CInt(startColor.G + gDiff * index), CInt(startColor.B + bDiff * index))
         Next
         Return colors
     End Function

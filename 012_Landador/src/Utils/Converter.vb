@@ -118,12 +118,12 @@ Namespace Utils
 
         ''' <summary>Sostituisce il byte alto del registro.</summary>
         Public Sub SetHiByte(ByRef v As UShort, ByVal b As Byte)
-            v = CUShort((v And &HFFUS) Or (CUShort(b) << 8))
+            v = (v And &HFFUS) Or (CUShort(b) << 8)
         End Sub
 
         ''' <summary>Sostituisce il byte basso del registro.</summary>
         Public Sub SetLoByte(ByRef v As UShort, ByVal b As Byte)
-            v = CUShort((v And &HFF00US) Or CUShort(b))
+            v = (v And &HFF00US) Or CUShort(b)
         End Sub
 #End Region
 

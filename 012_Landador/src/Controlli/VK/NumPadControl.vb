@@ -225,7 +225,7 @@ Public Class NumPadControl
     ''' Custom applies the stored image and colours.
     ''' </summary>
     Private Function FormattaButtonTastiera(ByVal PB As Button) As Boolean
-        Select Case CType(Me.mStyle, Styles)
+        Select Case Me.mStyle
             Case Styles.Standard
                 PB.FlatStyle = FlatStyle.Standard
                 PB.BackgroundImage = Nothing
@@ -250,7 +250,7 @@ Public Class NumPadControl
     ''' Same rules as the Button overload, because the NumLock toggle is a CheckBox.
     ''' </summary>
     Private Function FormattaButtonTastiera(ByVal PB As CheckBox) As Boolean
-        Select Case CType(Me.mStyle, Styles)
+        Select Case Me.mStyle
             Case Styles.Standard
                 PB.FlatStyle = FlatStyle.Standard
                 PB.BackgroundImage = Nothing
@@ -337,7 +337,7 @@ Public Class NumPadControl
         DivideButton.MouseEnter, _
         NumLockCheckBox.MouseEnter
         ' Hover uses HighlightColor in every style.
-        Select Case CType(Me.mStyle, Styles)
+        Select Case Me.mStyle
             Case Styles.Standard, Styles.System
                 CType(sender, System.Windows.Forms.Control).BackColor = Me.HighlightColor
             Case Styles.Custom
@@ -353,7 +353,7 @@ Public Class NumPadControl
         MultiplyButton.MouseLeave, _
         DivideButton.MouseLeave, _
         NumLockCheckBox.MouseLeave
-        Select Case CType(Me.mStyle, Styles)
+        Select Case Me.mStyle
             Case Styles.Standard, Styles.System
                 ' Nothing resets the key to its default colour.
                 CType(sender, System.Windows.Forms.Control).BackColor = Nothing
