@@ -42,7 +42,7 @@ Friend Class ctlPagina
         mOverlay = New SelectionUIOverlay(Me, pg)
 
         mOverlay.Bounds = c.Bounds
-        mOverlay.Anchor = CType(AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Top, System.Windows.Forms.AnchorStyles)
+        mOverlay.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Top
         c.Controls.Add(mOverlay)
         mOverlay.Show()
         Me.BackColor = p.BackColor

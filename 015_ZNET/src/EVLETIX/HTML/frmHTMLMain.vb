@@ -1344,7 +1344,7 @@ Public Class frmHTMLMain
                     ' to its bare page name, which drops the " *" mark until the next Modificato =
                     ' True marks the active tab again.
                     If t.Text.Chars(0) <> "["c Then
-                        t.Text = CType(CType(t, TabbedDocument).Tag, ctlPagina).Pagina.Nome
+                        t.Text = CType(t.Tag, ctlPagina).Pagina.Nome
                         t.Refresh()
                     End If
                 Next

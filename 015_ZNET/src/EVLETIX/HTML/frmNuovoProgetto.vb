@@ -44,10 +44,10 @@ Friend Class frmNuovoProgetto
 #Region "EVENTS"
 
     Private Sub btnSfoglia_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSfoglia.Click
-        With CType(SFB, ShellFolderBrowser)
+        With SFB
             ' Adds the new-folder button to the designer's file-system-only flag.
-            CType(SFB, ShellFolderBrowser).BrowseFlags = BrowseFlags.brsRetOnlyFS Or BrowseFlags.brsShowNewFolderButton
-            CType(SFB, ShellFolderBrowser).Title = Testi.NuovoProgetto
+            SFB.BrowseFlags = BrowseFlags.brsRetOnlyFS Or BrowseFlags.brsShowNewFolderButton
+            SFB.Title = Testi.NuovoProgetto
             If SFB.ShowDialog(Me) Then
                 txtDirProgetti.Text = SFB.FolderPath
             End If

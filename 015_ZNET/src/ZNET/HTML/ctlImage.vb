@@ -10,10 +10,10 @@ Friend Class ctlImage
         If o.Image.Length > 0 Then
             pb.Image = New Bitmap(IO.Path.Combine(Progetto.Cartella, "Images", o.Image))
         End If
-        With CType(mJObject, ObjectBase)
+        With mJObject
             Me.Location = New Point(.Left, .Top)
             Me.Size = New Size(.Width, .Height)
-            pb.Size = New Size(CInt(.Width), CInt(.Height))
+            pb.Size = New Size(.Width, .Height)
         End With
     End Sub
 
@@ -28,7 +28,7 @@ Friend Class ctlImage
             o.Height = Me.Height
             o.Width = Me.Width
 
-            pb.Size = New Size(CInt(Me.Width), CInt(Me.Height))
+            pb.Size = New Size(Me.Width, Me.Height)
             If Not Me.ParentForm Is Nothing Then
                 CType(Me.ParentForm, frmHTMLMain).Modificato = True
             End If

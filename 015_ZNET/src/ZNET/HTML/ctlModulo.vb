@@ -9,7 +9,7 @@ Friend Class ctlModulo
         lblNome.Text = o.TagName
         ' The background picture is looked up by the name of the tipoApplet member, so renaming a
         ' member changes the resource key; a missing resource leaves no background.
-        Me.BackgroundImage = CType(Risorse.ImmModuli.ResourceManager.GetObject(CType(o.Tipo, tipoApplet).ToString), Bitmap)
+        Me.BackgroundImage = CType(Risorse.ImmModuli.ResourceManager.GetObject(o.Tipo.ToString), Bitmap)
         ' The number label is moved to match each module picture; types not listed keep the
         ' designer position 52,281.
         Select Case o.Tipo

@@ -46,7 +46,7 @@ Friend Class frmErrori
     Private Sub fg_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles fg.DoubleClick
         ' The first child of the first tree root whose text equals the page name is selected.
         If fg.RowSel <> -1 AndAlso fg.Rows(fg.RowSel).Item(2) IsNot Nothing Then
-            Dim pagina As String = CType(fg.Rows(fg.RowSel).Item(2), System.Object).ToString()
+            Dim pagina As String = fg.Rows(fg.RowSel).Item(2).ToString()
             Dim nodoPagine As TreeNode = ZNET.HTML.modMain.FormMain.tv.Nodes(0)
             For j As Integer = 0 To nodoPagine.Nodes.Count - 1
                 If nodoPagine.Nodes(j).Text = pagina Then
@@ -58,7 +58,7 @@ Friend Class frmErrori
 
             ' Position is stored as "x,y", for example "120,45" gives (120,45). A value without a
             ' comma or with non-numbers throws.
-            Dim posizione As String = CType(fg.Rows(fg.RowSel).Item(3), System.Object).ToString()
+            Dim posizione As String = fg.Rows(fg.RowSel).Item(3).ToString()
             Dim x As Integer = Integer.Parse(posizione.Substring(0, posizione.IndexOf(","c)))
             Dim y As Integer = Integer.Parse(posizione.Substring(posizione.IndexOf(","c) + 1))
             Dim p As New Point(x, y)

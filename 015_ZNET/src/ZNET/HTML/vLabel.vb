@@ -49,7 +49,7 @@ Public Class VerticalLabel
             e.Graphics.DrawRectangle(oPen, 0, 0, larghezza, altezza)
             e.Graphics.FillRectangle(oBrush, 0, 0, larghezza, altezza)
             Dim px As Single = CSng(0)
-            Dim py As Single = CSng(altezza)
+            Dim py As Single = altezza
 
             ' With Rotate(270), a drawing point (a, b) lands at screen (-l/2 + b, altezza + w/2 -
             ' a). The text is then centred. For 24x100 with w=60 and l=14, it starts at (5, 80)
