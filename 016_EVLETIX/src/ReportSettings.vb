@@ -168,9 +168,9 @@ Public Class ReportSettings
     ''' Shadows the base Restore so the caller gets the typed settings directly.
     ''' </summary>
     Public Shared Shadows Function Restore(ByVal file As String) As ReportSettings
-        Return DirectCast(UserSettingsBase.Restore(Of ReportSettings)(file), ReportSettings)
+        Return UserSettingsBase.Restore(Of ReportSettings)(file)
     End Function
     Public Shared Shadows Function Restore() As ReportSettings
-        Return DirectCast(UserSettingsBase.Restore(Of ReportSettings)(), ReportSettings)
+        Return UserSettingsBase.Restore(Of ReportSettings)()
     End Function
 End Class
