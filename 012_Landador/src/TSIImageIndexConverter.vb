@@ -32,8 +32,7 @@ Public Class TSIImageIndexConverter
 
         End If
 
-        Dim col As New StandardValuesCollection(templist)
-        Return col
+        Return New StandardValuesCollection(templist)
     End Function
 
     ''' <summary>

@@ -27,8 +27,7 @@ Public Class TSIImageKeyConverter
 
         End If
 
-        Dim col As New StandardValuesCollection(templist)
-        Return col
+        Return New StandardValuesCollection(templist)
     End Function
 
     ''' <summary>

@@ -68,8 +68,7 @@ Public Class ControlCollection
     End Property
 
     Public Function IndexOf(ByVal Control As System.Windows.Forms.Control) As Integer
-        Dim ReturnValue As Integer = MyBase.InnerList.IndexOf(Control)
-        Return ReturnValue
+        Return MyBase.InnerList.IndexOf(Control)
     End Function
 
     Public Sub Remove(ByVal Control As System.Windows.Forms.Control)

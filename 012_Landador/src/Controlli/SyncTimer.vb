@@ -127,8 +127,7 @@ Namespace Controlli
                     Return GetNextTime(Now) - Now
                 End If
                 ' When stopped, a full interval remains and ElapsedTime is zero.
-                Dim result As TimeSpan = New TimeSpan(0, 0, CInt(mInterval))
-                Return result
+                Return New TimeSpan(0, 0, CInt(mInterval))
             End Get
         End Property
 
