@@ -37,8 +37,7 @@ Namespace ZNET.DataRec
             Dim asm As [Assembly] = [Assembly].GetExecutingAssembly()
             Dim root As String = GetType(Configuration).Namespace
             root = root.Substring(0, root.IndexOf("."c))
-            Dim stream As Stream = asm.GetManifestResourceStream(root & "." & nome)
-            Return stream
+            Return asm.GetManifestResourceStream(root & "." & nome)
         End Function
 
         ''' <summary>
