@@ -1135,7 +1135,7 @@ Partial Public Class TrendControl : Inherits System.Windows.Forms.UserControl
             ' intervals of 10 s.
             Dim interval As Double = Math.Round(totalSeconds / samplingTime)
 
-            If interval > 1000 Then interval = 1000
+            If interval > NUM_CAMPIONI_MAX Then interval = NUM_CAMPIONI_MAX
 
             Dim stepSize As Double = totalSeconds / interval
 
@@ -1296,7 +1296,7 @@ Partial Public Class TrendControl : Inherits System.Windows.Forms.UserControl
 
             Dim interval As Double = Math.Round(totalSeconds / samplingTime)
             If interval = 0 Then interval = 1
-            If interval > 1000 Then interval = 1000
+            If interval > NUM_CAMPIONI_MAX Then interval = NUM_CAMPIONI_MAX
             Dim stepSize As Double = totalSeconds / interval
             If stepSize < samplingTime Then stepSize = samplingTime
 
@@ -1369,7 +1369,7 @@ Partial Public Class TrendControl : Inherits System.Windows.Forms.UserControl
                 ' Analogici
                 Select Case cmbNormalizzazione.SelectedIndex
 
-                    Case 0 ' nessuna
+                    Case TipoNormalizzazione.Nessuna
 
                         mValoriNormalizzati(index) = mValoriReali(index)
 
@@ -1379,7 +1379,7 @@ Partial Public Class TrendControl : Inherits System.Windows.Forms.UserControl
                             Me.Chart.ChartArea.AxisY.AutoMax = True
                             Me.Chart.ChartArea.AxisY.AutoMin = True
                         End If
-                    Case 1 ' Max-Min
+                    Case TipoNormalizzazione.MaxMin
 
                         mValoriNormalizzati(index) = Normalizzazione(mValoriReali(index), penna, TipoNormalizzazione.MaxMin)
                         ' Normalized values lie in 0..100 when the limits enclose the data. The
@@ -1389,7 +1389,7 @@ Partial Public Class TrendControl : Inherits System.Windows.Forms.UserControl
                             Me.Chart.ChartArea.AxisY.Min = 0
                         End If
 
-                    Case 2 ' Fondoscala
+                    Case TipoNormalizzazione.FondoScala
 
                         mValoriNormalizzati(index) = Normalizzazione(mValoriReali(index), penna, TipoNormalizzazione.FondoScala)
                         If mZoom <= 0 Then

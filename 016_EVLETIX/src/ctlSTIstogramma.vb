@@ -57,7 +57,7 @@ Friend Class ctlSTIstogramma
 
         'Aggiungere le eventuali istruzioni di inizializzazione dopo la chiamata a InitializeComponent()
         Funzioni.SetDataSourceCombo(cbScalaTemp, Config.Tabelle.Scale)
-        cbScalaTemp.SelectedValue = 1 'EnumScale.Giornaliera
+        cbScalaTemp.SelectedValue = CInt(EnumScale.Giornaliera)
         Funzioni.SetDataSourceCombo(cbFrequenza, Config.Tabelle.FrequenzeGiornaliere)
 
         AddHandler cbScalaTemp.SelectedValueChanged, AddressOf cbScalaTemp_SelectedValueChanged
@@ -95,7 +95,7 @@ Friend Class ctlSTIstogramma
         If (DateStart.Value.AddMonths(-1) >= Date.MinValue) AndAlso (DateStart.Value.AddDays(-CInt(cbScalaTemp.SelectedValue)) >= Date.MinValue) Then
             ' Monthly, quarterly and yearly scales step by one calendar month; daily and weekly
             ' step by their own length, e.g. 7 days.
-            If CInt(cbScalaTemp.SelectedValue) > 7 Then
+            If CInt(cbScalaTemp.SelectedValue) > EnumScale.Settimanale Then
                 DateStart.Value = DateStart.Value.AddMonths(-1)
             Else
                 DateStart.Value = DateStart.Value.AddDays(-CInt(cbScalaTemp.SelectedValue))
@@ -105,7 +105,7 @@ Friend Class ctlSTIstogramma
 
     Private Sub btnAvanti_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAvanti.Click
         If (DateStart.Value.AddMonths(1) <= Date.MaxValue) AndAlso (DateStart.Value.AddDays(CInt(cbScalaTemp.SelectedValue)) <= Date.MaxValue) Then
-            If CInt(cbScalaTemp.SelectedValue) > 7 Then
+            If CInt(cbScalaTemp.SelectedValue) > EnumScale.Settimanale Then
                 DateStart.Value = DateStart.Value.AddMonths(1)
             Else
                 DateStart.Value = DateStart.Value.AddDays(CInt(cbScalaTemp.SelectedValue))
