@@ -679,7 +679,7 @@ Public Class DataRecorder
           .ChannelName = channel.Name
           .Inverted = channel.Inverted
           ' For data type 0, the threshold columns and the output alarm type are left unset.
-          If channel.DataTypeRow.IDDataType <> 0 Then
+          If channel.DataTypeRow.IDDataType <> DataRecDS.DataTypeEnum.digitale Then
             .Low = channel.Low.ToString
             .LowLow = channel.LowLow.ToString
             .High = channel.High.ToString
@@ -692,7 +692,7 @@ Public Class DataRecorder
             .OutputChannel = channel.OutputChannel
             .OutputDelay = channel.OutputDelay.ToString
             .OutputRetain = channel.OutputRetain
-            If channel.DataTypeRow.IDDataType <> 0 Then
+            If channel.DataTypeRow.IDDataType <> DataRecDS.DataTypeEnum.digitale Then
               .OutputAlarmType = Configuration.TipiAllarme.FindByID(channel.OutputAlarmType).Nome
             End If
           End If
