@@ -167,20 +167,20 @@ Public Class NumPadControl2
         ' The digit comes from the last character of the button's Name, so the designer names must
         ' keep the digit at the end: "btn0" gives "0".
         Dim cCarattere As String = cName.Substring(cName.Length - 1, 1)
-        Dim cAcutal As String = NumbersTextBox.Text
+        Dim cActual As String = NumbersTextBox.Text
         ' A lone "0" stays "0", so leading zeros never build up. After a separator, as in "0,",
         ' zeros append normally.
-        If cAcutal <> "0" Then
+        If cActual <> "0" Then
             ' A selection in the read-only box is replaced by the digit: "123" with "2" selected,
             ' then 0 pressed, gives "103".
             If NumbersTextBox.SelectionLength > 0 Then
-                cAcutal = cAcutal.Remove(NumbersTextBox.SelectionStart, NumbersTextBox.SelectionLength)
-                cAcutal = cAcutal.Insert(NumbersTextBox.SelectionStart, cCarattere)
+                cActual = cActual.Remove(NumbersTextBox.SelectionStart, NumbersTextBox.SelectionLength)
+                cActual = cActual.Insert(NumbersTextBox.SelectionStart, cCarattere)
             Else
-                cAcutal += cCarattere
+                cActual += cCarattere
             End If
         End If
-        NumbersTextBox.Text = cAcutal
+        NumbersTextBox.Text = cActual
     End Sub
 
     Private Sub DoubleZeroRemoveZero(ByVal sender As Object, _
