@@ -479,9 +479,9 @@ Public Class frmHTMLMain
                 End If
                 ' Only the active page file is written here. The project file and its page list
                 ' are saved by fileSalva(True).
-                Dim pagJSON As New PaginaS
-                pagJSON.Nome = p.Nome
-                p.Save(modMain.Progetto.Cartella + pagJSON.Nome + ".zPAG")
+                Dim paginaS As New PaginaS
+                paginaS.Nome = p.Nome
+                p.Save(modMain.Progetto.Cartella + paginaS.Nome + ".zPAG")
                 If File.Exists(p.Nome + ".zPAG~") Then
                     File.Delete(p.Nome & "~")
                 End If
@@ -1412,14 +1412,14 @@ Public Class frmHTMLMain
             If Not Me.sdm.ActiveTabbedDocument.Tag Is Nothing AndAlso CType(Me.sdm.ActiveTabbedDocument.Tag, ctlPagina).Modificata = True Then
                 Select Case MsgBox(Testi.PaginaModificata, MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Information, Landador.Configurazione.App.Descrizione)
                     Case MsgBoxResult.No
-                        Dim pagjason As Page = CType(Me.sdm.ActiveTabbedDocument.Tag, ctlPagina).Pagina
+                        Dim pagina As Page = CType(Me.sdm.ActiveTabbedDocument.Tag, ctlPagina).Pagina
                         ' No reloads the page from its file and puts it back at the same index in
                         ' Pagine, dropping unsaved edits, then rebuilds the tree.
-                        If File.Exists(pagjason.File) Then 'devo ricaricare il file XML e sovrascrivere la variabile passata
-                            Dim index As Integer = modMain.Progetto.Pagine.IndexOf(pagjason)
+                        If File.Exists(pagina.File) Then 'devo ricaricare il file XML e sovrascrivere la variabile passata
+                            Dim index As Integer = modMain.Progetto.Pagine.IndexOf(pagina)
                             If index = -1 Then Exit Sub
                             modMain.Progetto.Pagine.RemoveAt(index)
-                            modMain.Progetto.Pagine.Insert(index, UserSettingsBase.Restore(Of Page)(pagjason.File))
+                            modMain.Progetto.Pagine.Insert(index, UserSettingsBase.Restore(Of Page)(pagina.File))
                             Me.AggiornaTV()
                             Exit Sub
                         End If

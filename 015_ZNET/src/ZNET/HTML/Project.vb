@@ -732,8 +732,8 @@ Public Class Project
 								Contenuto.Append(creaOb.GetHTML)
 							Next
 
-							For Each areaZoom As jACPMsimulator In collScripts
-								Contenuto.Append(areaZoom.GetHTML)
+							For Each simulatore As jACPMsimulator In collScripts
+								Contenuto.Append(simulatore.GetHTML)
 							Next
 							Contenuto.Append(vbCrLf)
 						End If
