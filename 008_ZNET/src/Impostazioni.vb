@@ -29,13 +29,13 @@ Inherits UserSettingsBase
 	''' Shadows hides the generic base Restore, so callers get an Impostazioni without casting.
 	''' </summary>
 	Public Shared Shadows Function Restore(ByVal file As String) As Impostazioni
-		Return CType(UserSettingsBase.Restore(Of Impostazioni)(file), Impostazioni)
+		Return UserSettingsBase.Restore(Of Impostazioni)(file)
 	End Function
 	Public Shared Shadows Function Restore(ByVal stream As System.IO.Stream) As Impostazioni
-		Return CType(UserSettingsBase.Restore(Of Impostazioni)(stream), Impostazioni)
+		Return UserSettingsBase.Restore(Of Impostazioni)(stream)
 	End Function
 	Public Shared Shadows Function Restore() As Impostazioni
-		Return CType(UserSettingsBase.Restore(Of Impostazioni)(), Impostazioni)
+		Return UserSettingsBase.Restore(Of Impostazioni)()
 	End Function
 
 	Public Function GetZNETVersion(ByVal tipo As Integer, ByVal versione As Integer) As Integer
@@ -397,13 +397,13 @@ Public Class ImpostazioniUser
 	End Sub
 
 	Public Shared Shadows Function Restore(ByVal file As String) As ImpostazioniUser
-		Return CType(UserSettingsBase.Restore(Of ImpostazioniUser)(file), ImpostazioniUser)
+		Return UserSettingsBase.Restore(Of ImpostazioniUser)(file)
 	End Function
 	Public Shared Shadows Function Restore(ByVal stream As System.IO.Stream) As ImpostazioniUser
-		Return CType(UserSettingsBase.Restore(Of ImpostazioniUser)(stream), ImpostazioniUser)
+		Return UserSettingsBase.Restore(Of ImpostazioniUser)(stream)
 	End Function
 	Public Shared Shadows Function Restore() As ImpostazioniUser
-		Return CType(UserSettingsBase.Restore(Of ImpostazioniUser)(), ImpostazioniUser)
+		Return UserSettingsBase.Restore(Of ImpostazioniUser)()
 	End Function
 	''' <summary>
 	''' Only the user's custom modules are searched. A name absent from that list returns Nothing.

@@ -387,7 +387,7 @@ Public Class Tws5Properties
         mVpnServer = ini.LeggiChiave(chVpnServer, "192.168.90.1")
         ' The value is stored as Integer. When integer overflow checks are on, the narrowing CType
         ' throws OverflowException for values outside 0 to 65535.
-        mVpnPort = CType(ini.LeggiChiave(chVpnPort, CInt(1194)), UShort)
+        mVpnPort = CType(ini.LeggiChiave(chVpnPort, 1194), UShort)
 
         mSyslog = ini.LeggiChiave(chSyslog, False)
         mSyslogAddress = ini.LeggiChiave(chSyslogAddress, String.Empty)

@@ -124,7 +124,7 @@ Public Class ctlZ4AI_1
             ' them, so this order must stay.
             mCmbType(i).SelectedIndex = ml.InType(i)
             ' A register value outside 0 to 6 makes SelectedIndex throw.
-            mCmbFiltro(i).SelectedIndex = CShort(ml.Registri(Global.ZNET.Moduli.Z4AI_1.NReg.INFILT1 + i).Valore)
+            mCmbFiltro(i).SelectedIndex = ml.Registri(Global.ZNET.Moduli.Z4AI_1.NReg.INFILT1 + i).Valore
             mTxtFS(i).SetValue(ml.Registri(Global.ZNET.Moduli.Z4AI_1.NReg.FSCALE1 + i).Valore)
             mTxtIS(i).SetValue(ml.Registri(Global.ZNET.Moduli.Z4AI_1.NReg.ISCALE1 + i).Valore)
             mTxtFSN(i).SetValue(ml.Registri(Global.ZNET.Moduli.Z4AI_1.NReg.FST1 + i).Valore)

@@ -129,9 +129,9 @@ Public Class ctlSerial
             ' Port 0 of an S6001 loses its first mode item in UpdateSettings, so list indexes 0
             ' and 1 are stored as Mode 1 and 2. For example, index 0 becomes Mode 1.
             If mTWS.IsS6001 AndAlso mSerial.Number = 0 AndAlso cmbMode.SelectedIndex < 2 Then
-                .Mode = CInt(cmbMode.SelectedIndex) + 1
+                .Mode = cmbMode.SelectedIndex + 1
             Else
-                .Mode = CInt(cmbMode.SelectedIndex)
+                .Mode = cmbMode.SelectedIndex
             End If
 
             .RequestTimeout = CInt(txtTimeout.Value)

@@ -297,10 +297,10 @@ Public Class ctlVariables
         If e.ColIndex = 2 Then
             ' Colonna "Nome".
             Dim grd1 As C1.Win.C1TrueDBGrid.C1TrueDBGrid = CType(sender, C1.Win.C1TrueDBGrid.C1TrueDBGrid)
-            Dim txt As String = CType(grd1.Columns(2), C1.Win.C1TrueDBGrid.C1DataColumn).Text
+            Dim txt As String = grd1.Columns(2).Text
             'Verifica che il nome sia una stringa valida
             If txt.IsEmptyOrWhiteSpace OrElse Not ZNET.Variabili.Variable.IsValidName(txt) Then
-                CType(grd1.Columns(2), C1.Win.C1TrueDBGrid.C1DataColumn).Text = e.OldValue.ToString
+                grd1.Columns(2).Text = e.OldValue.ToString
             End If
         End If
 

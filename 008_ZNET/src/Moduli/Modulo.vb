@@ -500,7 +500,7 @@ Namespace Moduli
     Public Property Mode() As Modes
       Get
         ' And 3 keeps only the two mode bits, whatever the shift carries in from the sign.
-        Return CType((CShort(Registri(NReg.DIPSWITCHES).Valore >> 14)) And 3, Modes) '11b
+        Return CType((Registri(NReg.DIPSWITCHES).Valore >> 14) And 3, Modes) '11b
       End Get
       Set(value As Modes)
         ' Mode occupies bits 14 and 15, and the mask 16383 keeps bits 0 to 13. For example, Motore
@@ -519,7 +519,7 @@ Namespace Moduli
     End Enum
     Public Property RitardoAllarme() As TipoRitardoAllarme
       Get
-        Return CType((CShort(Registri(NReg.DIPSWITCHES).Valore >> 12)) And 3, TipoRitardoAllarme) '11b
+        Return CType((Registri(NReg.DIPSWITCHES).Valore >> 12) And 3, TipoRitardoAllarme) '11b
       End Get
       Set(value As TipoRitardoAllarme)
         ' The alarm delay occupies bits 12 and 13. The mask 53247 clears only those two bits, so

@@ -153,7 +153,7 @@ Namespace Moduli
             Get
                 ' The register stores the baud rate divided by 10, so 115200 is stored as 11520.
                 ' The UShort register caps the readable rate at 655350.
-                Return CType(Registri(NReg.BAUDR1).ValoreUnsigned * 10, Integer)
+                Return Registri(NReg.BAUDR1).ValoreUnsigned * 10
             End Get
             Set(ByVal Value As Integer)
                 ' Integer division drops the last digit: 9601 stores 960 and reads back as 9600.
@@ -162,7 +162,7 @@ Namespace Moduli
         End Property
         Public Property BaudRate2() As Integer
             Get
-                Return CType(Registri(NReg.BAUDR2).ValoreUnsigned * 10, Integer)
+                Return Registri(NReg.BAUDR2).ValoreUnsigned * 10
             End Get
             Set(ByVal Value As Integer)
                 Registri(NReg.BAUDR2).ValoreUnsigned = CType(Value \ 10, UShort)

@@ -171,7 +171,7 @@ Namespace Moduli
 
                 ' Prec is the two-bit field at bits 2-3. The mask drops any sign bits carried in
                 ' by the shift.
-                Return (CType(Registri(NReg.CHFLAGS1 + (7 * (i - 1))).Valore, Short) >> 2) And 3
+                Return (Registri(NReg.CHFLAGS1 + (7 * (i - 1))).Valore >> 2) And 3
             End Get
             Set(ByVal Value As Integer)
                 If (i < 1) Or (i > 8) Then Throw New Exception(TestiNs.TestiLoc.Moduli.ErrNumeroCanale)

@@ -180,7 +180,7 @@ Namespace Moduli
                 checkChannel(i)
 
                 ' Measuring time is the two-bit field at bits 2-3 of FLAGS, read back as 0 to 3.
-                Return (CType(Registri(NReg.FLAGS1 + (6 * i)).Valore, Int16) >> 2) And 3
+                Return (Registri(NReg.FLAGS1 + (6 * i)).Valore >> 2) And 3
             End Get
             Set(ByVal Value As Integer)
                 checkChannel(i)

@@ -170,7 +170,7 @@ Public Class ZDAQPID
     Public Property Parity() As Integer
         Get
             ' Low two bits of the low byte, giving 0 to 3.
-            Return CType(Registri(NReg.AddressParity).LoByte Mod 4, Integer)
+            Return Registri(NReg.AddressParity).LoByte Mod 4
         End Get
         Set(ByVal value As Integer)
             ' Keeps the upper six bits of the low byte and replaces the low two. Example: low byte

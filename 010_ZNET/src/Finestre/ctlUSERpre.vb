@@ -356,7 +356,7 @@ Public Class ctlUSERpre
     End Sub
 
     Protected Sub frmToModulo()
-        Dim i As Integer = CInt(mModulo.Indirizzo)
+        Dim i As Integer = mModulo.Indirizzo
         Dim ii As Integer = Integer.Parse(txtIndirizzo.Text)
 
         mModulo.ScanRate = Integer.Parse(txtScanRate.Text)

@@ -170,8 +170,8 @@ Namespace Modbus
             For j As Integer = 0 To NumByte - 1
                 ' valoreCRC(0) xor the message byte indexes both tables; any byte value can occur,
                 ' so each table must keep all 256 entries.
-                valoreULSB = CByte(valoreCRC(0) Xor Msg(j))
-                valoreCRC(0) = CByte(valoreCRC(1) Xor VH(valoreULSB))
+                valoreULSB = valoreCRC(0) Xor Msg(j)
+                valoreCRC(0) = valoreCRC(1) Xor VH(valoreULSB)
                 valoreCRC(1) = VL(valoreULSB)
             Next
             Return valoreCRC
@@ -476,7 +476,7 @@ Namespace Modbus
             bytTmp.CopyTo(bytCmd, startIndex + 2)
             ' Quantity counts registers (or coils), not values: 3 eFLOAT ask for 6 registers. The
             ' Short product throws past 32767.
-            bytTmp = GetBytes(CType(unitPerTipoDato(tipoDati) * CShort(numValori), Int16))
+            bytTmp = GetBytes(unitPerTipoDato(tipoDati) * CShort(numValori))
             Array.Reverse(bytTmp)
             bytTmp.CopyTo(bytCmd, startIndex + 4)
 
@@ -560,7 +560,7 @@ Namespace Modbus
                             Array.Copy(bytRisposta, 3, bytTmp, 0, ContLenTotale)
                     End Select
                     For i = 0 To risultato.Length - 1
-                        indiceCorrenteBytValore = CInt(i \ 8)
+                        indiceCorrenteBytValore = i \ 8
                         indiceCorrenteBitsValore = i Mod 8
                         ' Coils are packed least significant bit first: coil i is bit (i Mod 8) of
                         ' byte (i \ 8), e.g. coil 10 is mask 4 in byte 1.

@@ -66,7 +66,7 @@ Namespace Moduli
                 If i < 0 Or i > 3 Then Throw New Exception(TestiLoc.Moduli.ErrNumeroCanale)
                 ' Channels 0-3 are bits 0-3 of VAL_DO. Any other index throws before the register
                 ' is touched.
-                Return CBool(Registri(NReg.VAL_DO)(i))
+                Return Registri(NReg.VAL_DO)(i)
             End Get
             Set(ByVal Value As Boolean)
                 If i < 0 Or i > 3 Then Throw New Exception(TestiLoc.Moduli.ErrNumeroCanale)
@@ -78,14 +78,14 @@ Namespace Moduli
             Get
                 ' Eight inputs, bits 0-7 of STATUS.
                 If i < 0 Or i > 7 Then Throw New Exception(TestiLoc.Moduli.ErrNumeroCanale)
-                Return CBool(Registri(NReg.STATUS)(i))
+                Return Registri(NReg.STATUS)(i)
             End Get
         End Property
 
         Public Property SelDI(ByVal i As Integer) As Boolean
             Get
                 If i < 0 Or i > 7 Then Throw New Exception(TestiLoc.Moduli.ErrNumeroCanale)
-                Return CBool(Registri(NReg.SEL_DI)(i))
+                Return Registri(NReg.SEL_DI)(i)
             End Get
             Set(ByVal Value As Boolean)
                 If i < 0 Or i > 7 Then Throw New Exception(TestiLoc.Moduli.ErrNumeroCanale)
@@ -96,7 +96,7 @@ Namespace Moduli
         Public Property SelDO(ByVal i As Integer) As Boolean
             Get
                 If i < 0 Or i > 3 Then Throw New Exception(TestiLoc.Moduli.ErrNumeroCanale)
-                Return CBool(Registri(NReg.SEL_DO)(i))
+                Return Registri(NReg.SEL_DO)(i)
             End Get
             Set(ByVal Value As Boolean)
                 If i < 0 Or i > 3 Then Throw New Exception(TestiLoc.Moduli.ErrNumeroCanale)

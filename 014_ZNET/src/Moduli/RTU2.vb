@@ -65,7 +65,7 @@ Namespace Moduli
                 If i < 0 Or i > 3 Then Throw New Exception(TestiLoc.Moduli.ErrNumeroCanale)
                 ' Only bits 0-3 of VAL_DO are outputs. Other indices throw before any register
                 ' access.
-                Return CBool(Registri(NReg.VAL_DO)(i))
+                Return Registri(NReg.VAL_DO)(i)
             End Get
             Set(ByVal Value As Boolean)
                 If i < 0 Or i > 3 Then Throw New Exception(TestiLoc.Moduli.ErrNumeroCanale)
@@ -76,13 +76,13 @@ Namespace Moduli
             Get
                 If i < 0 Or i > 7 Then Throw New Exception(TestiLoc.Moduli.ErrNumeroCanale)
                 ' Inputs 0-7 map to bits 0-7 of STATUS.
-                Return CBool(Registri(NReg.STATUS)(i))
+                Return Registri(NReg.STATUS)(i)
             End Get
         End Property
         Public Property SelDI(ByVal i As Integer) As Boolean
             Get
                 If i < 0 Or i > 7 Then Throw New Exception(TestiLoc.Moduli.ErrNumeroCanale)
-                Return CBool(Registri(NReg.SEL_DI)(i))
+                Return Registri(NReg.SEL_DI)(i)
             End Get
             Set(ByVal Value As Boolean)
                 If i < 0 Or i > 7 Then Throw New Exception(TestiLoc.Moduli.ErrNumeroCanale)
@@ -92,7 +92,7 @@ Namespace Moduli
         Public Property SelDO(ByVal i As Integer) As Boolean
             Get
                 If i < 0 Or i > 3 Then Throw New Exception(TestiLoc.Moduli.ErrNumeroCanale)
-                Return CBool(Registri(NReg.SEL_DO)(i))
+                Return Registri(NReg.SEL_DO)(i)
             End Get
             Set(ByVal Value As Boolean)
                 If i < 0 Or i > 3 Then Throw New Exception(TestiLoc.Moduli.ErrNumeroCanale)

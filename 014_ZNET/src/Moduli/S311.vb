@@ -196,7 +196,7 @@ Namespace Moduli
             Get
                 ' Bits 14 and 15 of MODEL_DIGIT are independent of the digit count and survive the
                 ' Cifre setter.
-                Return CBool(Registri(NReg.MODEL_DIGIT)(15))
+                Return Registri(NReg.MODEL_DIGIT)(15)
             End Get
             Set(ByVal Value As Boolean)
                 Registri(NReg.MODEL_DIGIT)(15) = Value
@@ -205,7 +205,7 @@ Namespace Moduli
 
         Public Property IsAzzeramentoBloccato() As Boolean
             Get
-                Return CBool(Registri(NReg.MODEL_DIGIT)(14))
+                Return Registri(NReg.MODEL_DIGIT)(14)
             End Get
             Set(ByVal Value As Boolean)
                 Registri(NReg.MODEL_DIGIT)(14) = Value
@@ -455,7 +455,7 @@ Namespace Moduli
 
         Public Property Rele1NC() As Boolean
             Get
-                Return CBool(Registri(NReg.RLY1_AL1_TYP1_AL2)(8))
+                Return Registri(NReg.RLY1_AL1_TYP1_AL2)(8)
             End Get
             Set(ByVal Value As Boolean)
                 Registri(NReg.RLY1_AL1_TYP1_AL2)(8) = Value
@@ -464,7 +464,7 @@ Namespace Moduli
 
         Public Property Rele2NC() As Boolean
             Get
-                Return CBool(Registri(NReg.RLY2_AL2_TYP_OUT)(8))
+                Return Registri(NReg.RLY2_AL2_TYP_OUT)(8)
             End Get
             Set(ByVal Value As Boolean)
                 Registri(NReg.RLY2_AL2_TYP_OUT)(8) = Value
@@ -496,7 +496,7 @@ Namespace Moduli
 
         Public Property BurnOutIS() As Boolean
             Get
-                Return CBool(Registri(NReg.BURN_CONTRAST)(8))
+                Return Registri(NReg.BURN_CONTRAST)(8)
             End Get
             Set(ByVal Value As Boolean)
                 Registri(NReg.BURN_CONTRAST)(8) = Value
@@ -639,55 +639,55 @@ Namespace Moduli
         Public ReadOnly Property ErroreEEPROM() As Boolean
             Get
                 ' Bits 0-8 of STATUS are device-reported flags and have no setter.
-                Return CBool(Registri(NReg.STATUS)(0))
+                Return Registri(NReg.STATUS)(0)
             End Get
         End Property
 
         Public ReadOnly Property AvariaTermometro() As Boolean
             Get
-                Return CBool(Registri(NReg.STATUS)(1))
+                Return Registri(NReg.STATUS)(1)
             End Get
         End Property
 
         Public ReadOnly Property AvariaTermometroInit() As Boolean
             Get
-                Return CBool(Registri(NReg.STATUS)(2))
+                Return Registri(NReg.STATUS)(2)
             End Get
         End Property
 
         Public ReadOnly Property AvariaIntegratore() As Boolean
             Get
-                Return CBool(Registri(NReg.STATUS)(3))
+                Return Registri(NReg.STATUS)(3)
             End Get
         End Property
 
         Public ReadOnly Property BurnOut() As Boolean
             Get
-                Return CBool(Registri(NReg.STATUS)(4))
+                Return Registri(NReg.STATUS)(4)
             End Get
         End Property
 
         Public ReadOnly Property FuoriRangeAlto() As Boolean
             Get
-                Return CBool(Registri(NReg.STATUS)(5))
+                Return Registri(NReg.STATUS)(5)
             End Get
         End Property
 
         Public ReadOnly Property FuoriRangeBasso() As Boolean
             Get
-                Return CBool(Registri(NReg.STATUS)(6))
+                Return Registri(NReg.STATUS)(6)
             End Get
         End Property
 
         Public ReadOnly Property Allarme1() As Boolean
             Get
-                Return CBool(Registri(NReg.STATUS)(7))
+                Return Registri(NReg.STATUS)(7)
             End Get
         End Property
 
         Public ReadOnly Property Allarme2() As Boolean
             Get
-                Return CBool(Registri(NReg.STATUS)(8))
+                Return Registri(NReg.STATUS)(8)
             End Get
         End Property
 

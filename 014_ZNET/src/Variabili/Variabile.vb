@@ -34,7 +34,7 @@ Namespace Variabili
                 mIndirizzoModulo = Integer.Parse(fileVariable(1))
                 mTipoRegistro = Integer.Parse(fileVariable(2))
                 mNumRegistro = Integer.Parse(fileVariable(3))
-                mTipoDato = CStr(fileVariable(4))
+                mTipoDato = fileVariable(4)
                 mScritturaMultipla = CBool(fileVariable(5))
                 mBitIndex = Integer.Parse(fileVariable(6))
                 mElementiArray = Integer.Parse(fileVariable(7))
@@ -290,20 +290,20 @@ Namespace Variabili
                 Else
                     res &= "DataType" & i & "=" & "ISaFLOAT" & vbCrLf
                 End If
-                res &= "Inverted" & i & "=" & Math.Abs(CInt(CType(mInverted, Boolean))) & vbCrLf
-                res &= "IsTrend" & i & "=" & Math.Abs(CInt(CType(mIsTrend, Boolean))) & vbCrLf
+                res &= "Inverted" & i & "=" & Math.Abs(CInt(mInverted)) & vbCrLf
+                res &= "IsTrend" & i & "=" & Math.Abs(CInt(mIsTrend)) & vbCrLf
                 res &= "SamplingRate" & i & "=" & SamplingRate & vbCrLf
             Else
                 ''Int Modulo Digitale o PLC
                 res = "Variable" & i & "=" & mNome & vbCrLf
                 ' Same layout as above, but the byte after the offset is 01 for multiple write and
                 ' 00 for single write.
-                res &= "GA" & i & "=" & Hex(mIndirizzoModulo).PadLeft(2, "0"c) & Hex(mTipoRegistro).PadLeft(2, "0"c) & offset & Hex(Math.Abs(CInt(CType(ScritturaMultipla, Boolean)))).PadLeft(2, "0"c) & "000000000000000000" & vbCrLf
+                res &= "GA" & i & "=" & Hex(mIndirizzoModulo).PadLeft(2, "0"c) & Hex(mTipoRegistro).PadLeft(2, "0"c) & offset & Hex(Math.Abs(CInt(ScritturaMultipla))).PadLeft(2, "0"c) & "000000000000000000" & vbCrLf
                 res &= "BitIndex" & i & "=" & CStr(BitIndex) & vbCrLf
                 res &= "DataLength" & i & "=" & dataLength & vbCrLf
                 res &= "DataType" & i & "=" & mTipoDato & vbCrLf
-                res &= "Inverted" & i & "=" & Math.Abs(CInt(CType(mInverted, Boolean))) & vbCrLf
-                res &= "IsTrend" & i & "=" & Math.Abs(CInt(CType(mIsTrend, Boolean))) & vbCrLf
+                res &= "Inverted" & i & "=" & Math.Abs(CInt(mInverted)) & vbCrLf
+                res &= "IsTrend" & i & "=" & Math.Abs(CInt(mIsTrend)) & vbCrLf
                 res &= "SamplingRate" & i & "=" & SamplingRate & vbCrLf
             End If
 

@@ -75,7 +75,7 @@ Public Class ctlTws11_Test
 
     Private Sub chkAggiorna_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAggiorna.CheckedChanged
 
-        Me.ps.AutoIncrement = CBool(chkAggiorna.Checked)
+        Me.ps.AutoIncrement = chkAggiorna.Checked
         Me.ps.Visible = chkAggiorna.Checked
 
         If chkAggiorna.Checked Then

@@ -131,7 +131,7 @@ Public Class ctlZ203_1
 
             Me.cmbBaudRate.SelectedValue = .BaudRate
             Me.txtIndirizzoLetto.SetValue(.IndirizzoReg)
-            txtRitardoComunicazione.SetValue(CInt(.RitardoComunicazione))
+            txtRitardoComunicazione.SetValue(.RitardoComunicazione)
             ' Values outside 0 to 2 leave the radio buttons as they were.
             Select Case .Parity
                 Case 0 : Me.rbNessuna.Checked = True
@@ -163,7 +163,7 @@ Public Class ctlZ203_1
             txtEnergyRatio.SetValue(.ENERGY_RATIO)
             ' The designer maximum is 4294967295, the full UInteger range, which matches the CUInt
             ' conversion.
-            Me.txtDigRatio.SetValue(CUInt(.DIG_OUT_ENERGY_RATIO))
+            Me.txtDigRatio.SetValue(.DIG_OUT_ENERGY_RATIO)
 
         End With
     End Sub
