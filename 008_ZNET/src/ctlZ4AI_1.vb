@@ -135,8 +135,7 @@ Public Class ctlZ4AI_1
 
     Public ReadOnly Property IsOK() As Boolean Implements IctlModulo.IsOK
         Get
-            Dim ris As Boolean = True
-            Return ris
+            Return True
         End Get
     End Property
 

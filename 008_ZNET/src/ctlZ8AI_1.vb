@@ -133,8 +133,7 @@ Public Class ctlZ8AI_1
 
     Public ReadOnly Property IsOK() As Boolean Implements IctlModulo.IsOK
         Get
-            Dim ris As Boolean = True
-            Return ris
+            Return True
         End Get
     End Property
 

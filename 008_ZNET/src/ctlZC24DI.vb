@@ -121,8 +121,7 @@ Public Class ctlZC24DI
     End Sub
     Public ReadOnly Property IsOK() As Boolean Implements IctlModulo.IsOK
         Get
-            Dim valid As Boolean = True
-            Return valid
+            Return True
         End Get
     End Property
 

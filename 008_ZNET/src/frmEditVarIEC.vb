@@ -112,8 +112,7 @@ Public Class frmEditVarIEC
     End Sub
 
     Private Function OK() As Boolean
-        Dim val As Boolean = True
-        Return val
+        Return True
     End Function
 
     ''' <summary>

@@ -187,8 +187,7 @@ Public Class frmS401Scritture
 
     Private Function OK() As Boolean
 
-        Dim esito As Boolean = True
-        Return esito
+        Return True
     End Function
 
     Private Sub frm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing

@@ -233,8 +233,7 @@ Public Class ContascattiCollection
     ''' </summary>
     Public Function Add(ByVal cont As Contascatti) As Integer
         If Not Me.Contains(cont) Then
-            Dim t As Integer = list.Add(cont)
-            Return t
+            Return list.Add(cont)
         Else
             Return -1
         End If

@@ -294,8 +294,7 @@ End Class
         Dim xs As XmlSerializer = New XmlSerializer(Me.GetType)
         xs.Serialize(ms, Me)
         ms.Position = 0
-        Dim r As Registri = CType(xs.Deserialize(ms), Registri)
-        Return r
+        Return CType(xs.Deserialize(ms), Registri)
     End Function
 
     ''' <summary>

@@ -96,8 +96,7 @@ Namespace Moduli
     Public Property Parity() As Integer
       Get
         ' Parity is bits 0..1 of the ADDR low byte, giving a value of 0..3.
-        Dim tmp As Integer = Registri(NReg.ADDR).LoByte Mod 4
-        Return tmp
+        Return Registri(NReg.ADDR).LoByte Mod 4
       End Get
       Set(ByVal value As Integer)
         ' Keeps bits 2..7 of the low byte and replaces bits 0..1. For example, low byte 13 with

@@ -78,8 +78,7 @@ Namespace Moduli
       Get
         ' Parity is bits 0..1 of the ADDRESS low byte. The setter keeps bits 2..7 and expects a
         ' value of 0..3.
-        Dim AuxSettingH As Integer = Registri(NReg.ADDRESS).LoByte Mod 4
-        Return AuxSettingH
+        Return Registri(NReg.ADDRESS).LoByte Mod 4
       End Get
       Set(ByVal value As Integer)
         Dim AuxSettingH As Integer = Registri(NReg.ADDRESS).LoByte \ 4

@@ -99,8 +99,7 @@ Public Class frmAddVarUser
     ''' Only txtNome gates OK; a txtNomeSuff error only shows the error icon.
     ''' </summary>
     Private Function isOK() As Boolean
-        Dim ris As Boolean = txtNome.IsValid
-        Return ris
+        Return txtNome.IsValid
     End Function
 
     Private Sub btnAnnulla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnulla.Click

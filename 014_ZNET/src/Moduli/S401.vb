@@ -616,8 +616,7 @@ Namespace Moduli
         ''' </summary>
         Public Property Lingua() As Integer
             Get
-                Dim res As Integer = Me.Registri(NReg.DISPLAY_SETUP).HiByte And &H1F
-                Return res
+                Return Me.Registri(NReg.DISPLAY_SETUP).HiByte And &H1F
             End Get
             Set(ByVal Value As Integer)
                 Dim val As Byte = CByte(Value) And 2 ^ 5 - 1
@@ -1985,8 +1984,7 @@ Namespace Moduli
         Public Property S_AlarmWord(ByVal i As Integer) As Int16
             Get
                 checkS(i)
-                Dim b As Short = Bytes_To_Short(Me.Registri(NReg.SCRITTURE + NUM_REGISTRI_SCRITTURE * (i - 1) + 3).HiByte, Me.Registri(NReg.SCRITTURE + NUM_REGISTRI_SCRITTURE * (i - 1) + 2).LoByte)
-                Return b
+                Return Bytes_To_Short(Me.Registri(NReg.SCRITTURE + NUM_REGISTRI_SCRITTURE * (i - 1) + 3).HiByte, Me.Registri(NReg.SCRITTURE + NUM_REGISTRI_SCRITTURE * (i - 1) + 2).LoByte)
             End Get
             Set(ByVal Value As Int16)
                 checkS(i)

@@ -309,8 +309,7 @@ Public Class ctlZ4RTD2SI
     Private Function getValoreFault(ByVal c As NumericUpDown) As Integer
         ' The inverse of modificaValoreFault, e.g. 123.4 with 1 decimal gives 1234.
         ' Decimal.ToInt32 truncates toward zero.
-        Dim v As Integer = Decimal.ToInt32(c.Value * CDec(10 ^ c.DecimalPlaces))
-        Return v
+        Return Decimal.ToInt32(c.Value * CDec(10 ^ c.DecimalPlaces))
     End Function
 
     Private Sub modificaUdm()
