@@ -238,7 +238,7 @@ Public Class ComSer
     Private Sub modemResponse(ByVal status As Modem.ModemStatus)
         mModem.ResetCommand()
         Select Case status
-            Case CType(1, Modem.ModemStatus)
+            Case Modem.ModemStatus.ERROR
                 disconnettiInternal()
                 Throw New Exception("Stato modem: " & status.ToString)
             Case Modem.ModemStatus.WRONG_RESPONSE

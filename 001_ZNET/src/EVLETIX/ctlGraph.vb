@@ -114,9 +114,9 @@ Public Class ctlGraph
         chkNormalized.Visible = Not display24Bit
 
         If mPaginaSelezionta.Normalized Then
-            g.ChartArea.AxisY.AnnoFormat = CType(4, FormatEnum)
+            g.ChartArea.AxisY.AnnoFormat = FormatEnum.NumericDecimals4
         Else
-            g.ChartArea.AxisY.AnnoFormat = CType(2, FormatEnum)
+            g.ChartArea.AxisY.AnnoFormat = FormatEnum.NumericDecimals2
         End If
 
         cpRow = mTables.Pages.FindByIDPage(mProgetto.SelectedPage).GetChannelPageRows

@@ -167,7 +167,7 @@ Public Class ctlGenerale
 
     Private Sub btnCartellaDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCartellaDownload.Click
 
-        SFB.BrowseFlags = CType(1, Landador.Controlli.BrowseFlags)
+        SFB.BrowseFlags = Landador.Controlli.BrowseFlags.ReturnOnlyFSDirs
 
         SFB.Title = grbCartellaDownload.Text
         If SFB.ShowDialog(Me) Then
