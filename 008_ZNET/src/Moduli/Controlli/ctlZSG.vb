@@ -264,29 +264,29 @@ End Function
     End Sub
 
     Private Sub btnLeggiConfig_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnLeggiConfig.Click
-        Dim muoio As Modulo = mModulo.GetNewModulo
+        Dim nuovoModulo As Modulo = mModulo.GetNewModulo
 
         ' ModuloResult is checked straight after the call; Nothing means no configuration was read
         ' and the panel is left unchanged.
-        OpAsincrona.BeginReadConfigModulo(mModulo, muoio)
+        OpAsincrona.BeginReadConfigModulo(mModulo, nuovoModulo)
         If OpAsincrona.ModuloResult Is Nothing Then
             Return
         End If
-        muoio.HardwareVersion = mModulo.HardwareVersion
-        muoio.FirmwareVersion = muoio.Registri(1).Valore
+        nuovoModulo.HardwareVersion = mModulo.HardwareVersion
+        nuovoModulo.FirmwareVersion = nuovoModulo.Registri(1).Valore
         ModuloToCtl(OpAsincrona.ModuloResult)
     End Sub
     Private Sub btnInviaConfig_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnInviaConfig.Click
         ' A fresh module object receives the panel values and is written in place of mModulo's
         ' settings.
-        Dim muoio As Modulo = mModulo.GetNewModulo
+        Dim nuovoModulo As Modulo = mModulo.GetNewModulo
 
         'Devo rileggere lo stato degli SW
         'Purtroppo l'SG presenta una strana logica per dei dip-switches
         StatoSW1(mModulo)
         StatoSW2(mModulo)
-        CtlToModulo(muoio)
-        Me.OpAsincrona.BeginWriteConfigModulo(mModulo, muoio)
+        CtlToModulo(nuovoModulo)
+        Me.OpAsincrona.BeginWriteConfigModulo(mModulo, nuovoModulo)
     End Sub
 
     Private Sub btnReset_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnReset.Click
