@@ -82,11 +82,11 @@ Public Class ctlRTU2_Test
                 usc = Me.GetNextControl(usc, True)
             Next
         End If
-        lblValore1.Text = mm.Registri(10).Valore.ToString
-        lblValore2.Text = mm.Registri(11).Valore.ToString
+        lblValore1.Text = mm.Registri(Moduli.RTU2.NReg.MIS_AI1).Valore.ToString
+        lblValore2.Text = mm.Registri(Moduli.RTU2.NReg.MIS_AI2).Valore.ToString
 
         If Not mUsciteModificate Then
-            Dim a As Short = mm.Registri(21).Valore
+            Dim a As Short = mm.Registri(Moduli.RTU2.NReg.VAL_PWM).Valore
 
             ' NumericUpDown throws on values outside Minimum..Maximum, so the register value is
             ' replaced first.

@@ -82,7 +82,7 @@ Public Class ctlZ10DIN
         mm.IndirizzoReg = Int32.Parse(txtIndirizzoLetto.Text)
 
         ' FILTRO
-        mm.Registri(18).Valore = Short.Parse(txtFiltro.Text)
+        mm.Registri(Z10DIN.NReg.FILTER).Valore = Short.Parse(txtFiltro.Text)
 
         mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.IngressiInvertiti) = chkIngressiNegati.Checked
         mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.ConteggioIndietro) = chkConteggioIndietro.Checked
@@ -94,7 +94,7 @@ Public Class ctlZ10DIN
         mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.ParityDispari) = rbDispari.Checked
 
         ' codifica ingressi 9 e 10
-        mm.Registri(17).Valore = cmbIngresso1.SelectedIndex + CInt(cmbTipoMisura1.SelectedValue) * &H10 + cmbIngresso2.SelectedIndex * &H100 + CInt(cmbTipoMisura2.SelectedValue) * &H1000
+        mm.Registri(Z10DIN.NReg.MEASURETYPE).Valore = cmbIngresso1.SelectedIndex + CInt(cmbTipoMisura1.SelectedValue) * &H10 + cmbIngresso2.SelectedIndex * &H100 + CInt(cmbTipoMisura2.SelectedValue) * &H1000
         ' propago il totalizzatore alle flag singole
         For i = 0 To 4
             ' Each of the five flags is set only when the combo value equals i + 1, so at most one
@@ -112,12 +112,12 @@ Public Class ctlZ10DIN
         mm = m
 
         ' The limits come from the register and are set before its value is written.
-        txtFiltro.Minimum = mm.Registri(18).Min
-        txtFiltro.Maximum = mm.Registri(18).Max
+        txtFiltro.Minimum = mm.Registri(Z10DIN.NReg.FILTER).Min
+        txtFiltro.Maximum = mm.Registri(Z10DIN.NReg.FILTER).Max
 
         cmbBaudRate.SelectedValue = mm.BaudRate
         txtIndirizzoLetto.Text = mm.IndirizzoReg.ToString
-        txtFiltro.Text = mm.Registri(18).Valore.ToString
+        txtFiltro.Text = mm.Registri(Z10DIN.NReg.FILTER).Valore.ToString
         chkIngressiNegati.Checked = mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.IngressiInvertiti)
         chkConteggioIndietro.Checked = mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.ConteggioIndietro)
         chkRitardoRisposta.Checked = mm.Flag(Global.ZNET.Moduli.Z10DIN.EPRFLG.RitardoRisposta)
@@ -136,7 +136,7 @@ Public Class ctlZ10DIN
         ' Register 17 holds four 4-bit fields, lowest first: input 1 index, type 1, input 2 index,
         ' type 2. For example, 0x2013 gives input 1 = 3, type 1 = 1, input 2 = 0 (none), type 2 =
         ' 2. CtlToModulo packs them in the same order.
-        Dim ing As Integer = mm.Registri(17).Valore
+        Dim ing As Integer = mm.Registri(Z10DIN.NReg.MEASURETYPE).Valore
         cmbIngresso1.SelectedIndex = ing Mod &H10
         ing = ing \ &H10
         cmbTipoMisura1.SelectedValue = ing Mod &H10

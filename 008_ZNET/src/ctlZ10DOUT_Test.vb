@@ -104,7 +104,7 @@ Partial Public Class ctlZ10DOUT_Test
                     For Ndx As Integer = 0 To 9
                         ' Setting Checked raises CheckedChanged, which sets mUsciteModificate to
                         ' True.
-                        DirectCast(ctlTest, CheckBox).Checked = Landador.Utils.Converter.GetBit(mc.Registri(2).Valore, Ndx)
+                        DirectCast(ctlTest, CheckBox).Checked = Landador.Utils.Converter.GetBit(mc.Registri(Z10DOUT.NReg.OUTPUTS).Valore, Ndx)
                         ctlTest = Me.GetNextControl(ctlTest, True)
                     Next
                     ' Resets the flag after the refresh loop above, so states read back from the
@@ -115,19 +115,19 @@ Partial Public Class ctlZ10DOUT_Test
                 'Diagnostica
                 ctlTest = Me.Diag1
                 For Ndx As Integer = 0 To 9
-                    DirectCast(ctlTest, Led).ColoreRosso = Landador.Utils.Converter.GetBit(mc.Registri(3).Valore, Ndx)
+                    DirectCast(ctlTest, Led).ColoreRosso = Landador.Utils.Converter.GetBit(mc.Registri(Z10DOUT.NReg.DIAGNOSTICS).Valore, Ndx)
                     ctlTest = Me.GetNextControl(ctlTest, True)
                 Next
 
                 'Stato I/O
                 ctlTest = Me.Shorted1
                 For Ndx As Integer = 0 To 9
-                    DirectCast(ctlTest, Led).ColoreRosso = Landador.Utils.Converter.GetBit(mc.Registri(6).Valore, Ndx)
+                    DirectCast(ctlTest, Led).ColoreRosso = Landador.Utils.Converter.GetBit(mc.Registri(Z10DOUT.NReg.SHORTED_OUTPUTS).Valore, Ndx)
                     ctlTest = Me.GetNextControl(ctlTest, True)
                 Next
                 ctlTest = Me.Hot1
                 For Ndx As Integer = 0 To 9
-                    DirectCast(ctlTest, Led).ColoreRosso = Landador.Utils.Converter.GetBit(mc.Registri(7).Valore, Ndx)
+                    DirectCast(ctlTest, Led).ColoreRosso = Landador.Utils.Converter.GetBit(mc.Registri(Z10DOUT.NReg.HOT_OUTPUTS).Valore, Ndx)
                     ctlTest = Me.GetNextControl(ctlTest, True)
                 Next
 

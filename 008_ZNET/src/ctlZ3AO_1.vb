@@ -88,15 +88,15 @@ Public Class ctlZ3AO_1
 
         ' Timeout is stored in tenths: 2.5 becomes 25. The designer caps the box at 25.5 with 0.1
         ' steps.
-        md.Registri(2).Valore = CInt(txtTimeout.Value * 10)
+        md.Registri(Z3AO_1.NReg.TIMEOUT).Valore = CInt(txtTimeout.Value * 10)
 
 
         ' valori di default
-        md.Registri(23).Valore = CInt(txtDefault1.Value * 100)
+        md.Registri(Z3AO_1.NReg.FAULT_VAL_CH1).Valore = CInt(txtDefault1.Value * 100)
         ' Defaults are stored in hundredths: -12.5 becomes -1250. The boxes have two decimals, so
         ' nothing is rounded away.
-        md.Registri(24).Valore = CInt(txtDefault2.Value * 100)
-        md.Registri(25).Valore = CInt(txtDefault3.Value * 100)
+        md.Registri(Z3AO_1.NReg.FAULT_VAL_CH2).Valore = CInt(txtDefault2.Value * 100)
+        md.Registri(Z3AO_1.NReg.FAULT_VAL_CH3).Valore = CInt(txtDefault3.Value * 100)
 
         ' corrente è 0, tensione e' uno
         md.IsVoltage1 = cmbTipoUscita1.SelectedIndex > 0
@@ -108,31 +108,31 @@ Public Class ctlZ3AO_1
         ' -10250. Channel 1 uses 11/12 for voltage and 17/18 for current.
         If (cmbTipoUscita1.SelectedIndex = 0) Then
             ' sono in corrente, in mA 
-            md.Registri(17).Valore = CInt(txtIS1.Value * 1000)
-            md.Registri(18).Valore = CInt(txtFS1.Value * 1000)
+            md.Registri(Z3AO_1.NReg.OUT1_0_mA).Valore = CInt(txtIS1.Value * 1000)
+            md.Registri(Z3AO_1.NReg.OUT1_10000_mA).Valore = CInt(txtFS1.Value * 1000)
         Else
             ' sono in tensione in mV
-            md.Registri(11).Valore = CInt(txtIS1.Value * 1000)
-            md.Registri(12).Valore = CInt(txtFS1.Value * 1000)
+            md.Registri(Z3AO_1.NReg.OUT1_0_mV).Valore = CInt(txtIS1.Value * 1000)
+            md.Registri(Z3AO_1.NReg.OUT1_10000_mV).Valore = CInt(txtFS1.Value * 1000)
         End If
 
         If (cmbTipoUscita2.SelectedIndex = 0) Then
             ' sono in corrente, in mA 
-            md.Registri(19).Valore = CInt(txtIS2.Value * 1000)
-            md.Registri(20).Valore = CInt(txtFS2.Value * 1000)
+            md.Registri(Z3AO_1.NReg.OUT2_0_mA).Valore = CInt(txtIS2.Value * 1000)
+            md.Registri(Z3AO_1.NReg.OUT2_10000_mA).Valore = CInt(txtFS2.Value * 1000)
         Else
             ' sono in tensione in mV
-            md.Registri(13).Valore = CInt(txtIS2.Value * 1000)
-            md.Registri(14).Valore = CInt(txtFS2.Value * 1000)
+            md.Registri(Z3AO_1.NReg.OUT2_0_mV).Valore = CInt(txtIS2.Value * 1000)
+            md.Registri(Z3AO_1.NReg.OUT2_10000_mV).Valore = CInt(txtFS2.Value * 1000)
         End If
 
         If (cmbTipoUscita3.SelectedIndex = 0) Then
             ' sono in corrente, in mA
-            md.Registri(21).Valore = CInt(txtIS3.Value * 1000)
-            md.Registri(22).Valore = CInt(txtFS3.Value * 1000)
+            md.Registri(Z3AO_1.NReg.OUT3_0_mA).Valore = CInt(txtIS3.Value * 1000)
+            md.Registri(Z3AO_1.NReg.OUT3_10000_mA).Valore = CInt(txtFS3.Value * 1000)
         Else
-            md.Registri(15).Valore = CInt(txtIS3.Value * 1000)
-            md.Registri(16).Valore = CInt(txtFS3.Value * 1000)
+            md.Registri(Z3AO_1.NReg.OUT3_0_mV).Valore = CInt(txtIS3.Value * 1000)
+            md.Registri(Z3AO_1.NReg.OUT3_10000_mV).Valore = CInt(txtFS3.Value * 1000)
         End If
 
     End Sub
@@ -144,8 +144,8 @@ Public Class ctlZ3AO_1
 
         ' Range comes before the value so that SetNumericUpDownValue sees the register's own
         ' limits. Register 2 holds tenths, so Min 5 becomes 0.5.
-        txtTimeout.Minimum = md.Registri(2).Min / 10
-        txtTimeout.Maximum = md.Registri(2).Max / 10
+        txtTimeout.Minimum = md.Registri(Z3AO_1.NReg.TIMEOUT).Min / 10
+        txtTimeout.Maximum = md.Registri(Z3AO_1.NReg.TIMEOUT).Max / 10
 
         cmbBaudRate.SelectedValue = md.BaudRate
         txtIndirizzoLetto.Text = md.IndirizzoReg.ToString()
@@ -167,7 +167,7 @@ Public Class ctlZ3AO_1
         chkAttivazioneSicurezza.Checked = md.Flag(Global.ZNET.Moduli.Z3AO_1.EPRFLG.AttivazioneSicurezza)
 
         ' timeout
-        Me.txtTimeout.SetValue(md.Registri(2).Valore / 10)
+        Me.txtTimeout.SetValue(md.Registri(Z3AO_1.NReg.TIMEOUT).Valore / 10)
 
         ' uscita 01 corrente o tensione
         cmbTipoUscita1.SelectedIndex = Math.Abs(CInt(md.IsVoltage1))
@@ -177,43 +177,43 @@ Public Class ctlZ3AO_1
         ' when the index actually changes.
         If cmbTipoUscita1.SelectedIndex > 0 Then
             ' IN TENSIONE
-            Me.txtIS1.SetValue(md.Registri(11).Valore / 1000)
-            Me.txtFS1.SetValue(md.Registri(12).Valore / 1000)
+            Me.txtIS1.SetValue(md.Registri(Z3AO_1.NReg.OUT1_0_mV).Valore / 1000)
+            Me.txtFS1.SetValue(md.Registri(Z3AO_1.NReg.OUT1_10000_mV).Valore / 1000)
         Else
             ' IN CORRENTE
-            Me.txtIS1.SetValue(md.Registri(17).Valore / 1000)
-            Me.txtFS1.SetValue(md.Registri(18).Valore / 1000)
+            Me.txtIS1.SetValue(md.Registri(Z3AO_1.NReg.OUT1_0_mA).Valore / 1000)
+            Me.txtFS1.SetValue(md.Registri(Z3AO_1.NReg.OUT1_10000_mA).Valore / 1000)
         End If
 
         ' uscita 02 corrente o tensione
         cmbTipoUscita2.SelectedIndex = Math.Abs(CInt(md.IsVoltage2))
         If cmbTipoUscita2.SelectedIndex > 0 Then
             ' IN TENSIONE
-            Me.txtIS2.SetValue(md.Registri(13).Valore / 1000)
-            Me.txtFS2.SetValue(md.Registri(14).Valore / 1000)
+            Me.txtIS2.SetValue(md.Registri(Z3AO_1.NReg.OUT2_0_mV).Valore / 1000)
+            Me.txtFS2.SetValue(md.Registri(Z3AO_1.NReg.OUT2_10000_mV).Valore / 1000)
         Else
             ' IN CORRENTE
-            Me.txtIS2.SetValue(md.Registri(19).Valore / 1000)
-            Me.txtFS2.SetValue(md.Registri(20).Valore / 1000)
+            Me.txtIS2.SetValue(md.Registri(Z3AO_1.NReg.OUT2_0_mA).Valore / 1000)
+            Me.txtFS2.SetValue(md.Registri(Z3AO_1.NReg.OUT2_10000_mA).Valore / 1000)
         End If
 
         ' uscita 03 corrente o tensione
         cmbTipoUscita3.SelectedIndex = Math.Abs(CInt(md.IsVoltage3))
         If cmbTipoUscita3.SelectedIndex > 0 Then
             ' IN TENSIONE
-            Me.txtIS3.SetValue(md.Registri(15).Valore / 1000)
-            Me.txtFS3.SetValue(md.Registri(16).Valore / 1000)
+            Me.txtIS3.SetValue(md.Registri(Z3AO_1.NReg.OUT3_0_mV).Valore / 1000)
+            Me.txtFS3.SetValue(md.Registri(Z3AO_1.NReg.OUT3_10000_mV).Valore / 1000)
         Else
             ' IN CORRENTE
-            Me.txtIS3.SetValue(md.Registri(21).Valore / 1000)
-            Me.txtFS3.SetValue(md.Registri(22).Valore / 1000)
+            Me.txtIS3.SetValue(md.Registri(Z3AO_1.NReg.OUT3_0_mA).Valore / 1000)
+            Me.txtFS3.SetValue(md.Registri(Z3AO_1.NReg.OUT3_10000_mA).Valore / 1000)
         End If
 
 
         ' valori di default
-        Me.txtDefault1.SetValue(md.Registri(23).Valore / 100)
-        Me.txtDefault2.SetValue(md.Registri(24).Valore / 100)
-        Me.txtDefault3.SetValue(md.Registri(25).Valore / 100)
+        Me.txtDefault1.SetValue(md.Registri(Z3AO_1.NReg.FAULT_VAL_CH1).Valore / 100)
+        Me.txtDefault2.SetValue(md.Registri(Z3AO_1.NReg.FAULT_VAL_CH2).Valore / 100)
+        Me.txtDefault3.SetValue(md.Registri(Z3AO_1.NReg.FAULT_VAL_CH3).Valore / 100)
 
 
     End Sub
@@ -332,12 +332,12 @@ Public Class ctlZ3AO_1
 
         If (cmbTipoUscita1.SelectedIndex > 0) Then
             ' IN TENSIONE
-            vIS = md.Registri(11).Valore
-            vFS = md.Registri(12).Valore
+            vIS = md.Registri(Z3AO_1.NReg.OUT1_0_mV).Valore
+            vFS = md.Registri(Z3AO_1.NReg.OUT1_10000_mV).Valore
         Else
             ' IN CORRENTE
-            vIS = md.Registri(17).Valore
-            vFS = md.Registri(18).Valore
+            vIS = md.Registri(Z3AO_1.NReg.OUT1_0_mA).Valore
+            vFS = md.Registri(Z3AO_1.NReg.OUT1_10000_mA).Valore
         End If
 
         Me.txtIS1.SetValue(vIS / 1000)
@@ -379,12 +379,12 @@ Public Class ctlZ3AO_1
 
         If (cmbTipoUscita2.SelectedIndex > 0) Then
             ' IN TENSIONE
-            vIS = md.Registri(13).Valore
-            vFS = md.Registri(14).Valore
+            vIS = md.Registri(Z3AO_1.NReg.OUT2_0_mV).Valore
+            vFS = md.Registri(Z3AO_1.NReg.OUT2_10000_mV).Valore
         Else
             ' IN CORRENTE
-            vIS = md.Registri(19).Valore
-            vFS = md.Registri(20).Valore
+            vIS = md.Registri(Z3AO_1.NReg.OUT2_0_mA).Valore
+            vFS = md.Registri(Z3AO_1.NReg.OUT2_10000_mA).Valore
         End If
 
         Me.txtIS2.SetValue(vIS / 1000)
@@ -425,12 +425,12 @@ Public Class ctlZ3AO_1
 
         If (cmbTipoUscita3.SelectedIndex > 0) Then
             ' IN TENSIONE
-            vIS = md.Registri(15).Valore
-            vFS = md.Registri(16).Valore
+            vIS = md.Registri(Z3AO_1.NReg.OUT3_0_mV).Valore
+            vFS = md.Registri(Z3AO_1.NReg.OUT3_10000_mV).Valore
         Else
             ' IN CORRENTE
-            vIS = md.Registri(21).Valore
-            vFS = md.Registri(22).Valore
+            vIS = md.Registri(Z3AO_1.NReg.OUT3_0_mA).Valore
+            vFS = md.Registri(Z3AO_1.NReg.OUT3_10000_mA).Valore
         End If
 
         Me.txtIS3.SetValue(vIS / 1000)

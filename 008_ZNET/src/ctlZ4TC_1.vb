@@ -81,15 +81,15 @@ Public Class ctlZ4TC_1
 
         ' Registers 3 to 6 hold the input types and 7 to 10 the filters, one per input.
         ' ModuloToCtl reads the same indices.
-        Z4.Registri(3).Valore = CShort(cmbTipoIngresso1.SelectedValue)
-        Z4.Registri(4).Valore = CShort(cmbTipoIngresso2.SelectedValue)
-        Z4.Registri(5).Valore = CShort(cmbTipoIngresso3.SelectedValue)
-        Z4.Registri(6).Valore = CShort(cmbTipoIngresso4.SelectedValue)
+        Z4.Registri(Z4TC_1.NReg.INTYPE1).Valore = CShort(cmbTipoIngresso1.SelectedValue)
+        Z4.Registri(Z4TC_1.NReg.INTYPE2).Valore = CShort(cmbTipoIngresso2.SelectedValue)
+        Z4.Registri(Z4TC_1.NReg.INTYPE3).Valore = CShort(cmbTipoIngresso3.SelectedValue)
+        Z4.Registri(Z4TC_1.NReg.INTYPE4).Valore = CShort(cmbTipoIngresso4.SelectedValue)
 
-        Z4.Registri(7).Valore = CShort(cmbFiltro1.SelectedValue)
-        Z4.Registri(8).Valore = CShort(cmbFiltro2.SelectedValue)
-        Z4.Registri(9).Valore = CShort(cmbFiltro3.SelectedValue)
-        Z4.Registri(10).Valore = CShort(cmbFiltro4.SelectedValue)
+        Z4.Registri(Z4TC_1.NReg.INFILT1).Valore = CShort(cmbFiltro1.SelectedValue)
+        Z4.Registri(Z4TC_1.NReg.INFILT2).Valore = CShort(cmbFiltro2.SelectedValue)
+        Z4.Registri(Z4TC_1.NReg.INFILT3).Valore = CShort(cmbFiltro3.SelectedValue)
+        Z4.Registri(Z4TC_1.NReg.INFILT4).Valore = CShort(cmbFiltro4.SelectedValue)
     End Sub
 
     Public Sub ModuloToCtl(ByVal m As ZNET.Moduli.Modulo) Implements IctlModulo.ModuloToCtl
@@ -110,15 +110,15 @@ Public Class ctlZ4TC_1
             rbNessuna.Checked = True
         End If
 
-        cmbTipoIngresso1.SelectedValue = Z4.Registri(3).Valore
-        cmbTipoIngresso2.SelectedValue = Z4.Registri(4).Valore
-        cmbTipoIngresso3.SelectedValue = Z4.Registri(5).Valore
-        cmbTipoIngresso4.SelectedValue = Z4.Registri(6).Valore
+        cmbTipoIngresso1.SelectedValue = Z4.Registri(Z4TC_1.NReg.INTYPE1).Valore
+        cmbTipoIngresso2.SelectedValue = Z4.Registri(Z4TC_1.NReg.INTYPE2).Valore
+        cmbTipoIngresso3.SelectedValue = Z4.Registri(Z4TC_1.NReg.INTYPE3).Valore
+        cmbTipoIngresso4.SelectedValue = Z4.Registri(Z4TC_1.NReg.INTYPE4).Valore
 
-        cmbFiltro1.SelectedValue = Z4.Registri(7).Valore
-        cmbFiltro2.SelectedValue = Z4.Registri(8).Valore
-        cmbFiltro3.SelectedValue = Z4.Registri(9).Valore
-        cmbFiltro4.SelectedValue = Z4.Registri(10).Valore
+        cmbFiltro1.SelectedValue = Z4.Registri(Z4TC_1.NReg.INFILT1).Valore
+        cmbFiltro2.SelectedValue = Z4.Registri(Z4TC_1.NReg.INFILT2).Valore
+        cmbFiltro3.SelectedValue = Z4.Registri(Z4TC_1.NReg.INFILT3).Valore
+        cmbFiltro4.SelectedValue = Z4.Registri(Z4TC_1.NReg.INFILT4).Valore
 
     End Sub
 

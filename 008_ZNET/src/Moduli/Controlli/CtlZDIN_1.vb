@@ -102,7 +102,7 @@ Public Class ctlZDIN_1
 
       z.BaudRate = CInt(cmbBaudRate.SelectedValue)
       z.IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
-      z.Registri(7).Valore = Int16.Parse(txtFiltro.Text)
+      z.Registri(ZDIN_1.NReg.FILTER).Valore = Int16.Parse(txtFiltro.Text)
       z(ZDIN_1.EPRFLG.IngressiInvertiti) = chkIngressiNegati.Checked
       z(ZDIN_1.EPRFLG.ConteggioIndietro) = chkConteggioIndietro.Checked
       z(ZDIN_1.EPRFLG.Tot5_32Bit) = chkDI5_32Bit.Checked
@@ -124,11 +124,11 @@ Public Class ctlZDIN_1
       setVersion(z)
       ' The range is set before Text so the register value is checked against this module's
       ' limits, not the previous ones.
-      txtFiltro.Minimum = z.Registri(7).Min
-      txtFiltro.Maximum = z.Registri(7).Max
+      txtFiltro.Minimum = z.Registri(ZDIN_1.NReg.FILTER).Min
+      txtFiltro.Maximum = z.Registri(ZDIN_1.NReg.FILTER).Max
       cmbBaudRate.SelectedValue = z.BaudRate
       txtIndirizzoLetto.Text = z.IndirizzoReg.ToString
-      txtFiltro.Text = z.Registri(7).Valore.ToString
+      txtFiltro.Text = z.Registri(ZDIN_1.NReg.FILTER).Valore.ToString
       chkIngressiNegati.Checked = z(ZDIN_1.EPRFLG.IngressiInvertiti)
       chkConteggioIndietro.Checked = z(ZDIN_1.EPRFLG.ConteggioIndietro)
       chkDI5_32Bit.Checked = z(ZDIN_1.EPRFLG.Tot5_32Bit)

@@ -31,16 +31,16 @@ Namespace Moduli.Controlli
         Public Sub CtlToModulo(m As Modulo) Implements IctlModulo.CtlToModulo
             ' A module that is not an S6001 fails this cast.
             Dim mm As S6001 = m
-            mm.Registri(6).Valore = txtSensibility.Value
+            mm.Registri(S6001.NReg.AO_ELEC_SENS).Valore = txtSensibility.Value
         End Sub
 
         Public Sub ModuloToCtl(m As Modulo) Implements IctlModulo.ModuloToCtl
             Dim mm As S6001 = m
             ' Set the range from register 6 before the value so the value is placed within the
             ' device's limits, replacing the designer's 1 to 255.
-            txtSensibility.Minimum = mm.Registri(6).Min
-            txtSensibility.Maximum = mm.Registri(6).Max
-            txtSensibility.SetValue(mm.Registri(6).Valore)
+            txtSensibility.Minimum = mm.Registri(S6001.NReg.AO_ELEC_SENS).Min
+            txtSensibility.Maximum = mm.Registri(S6001.NReg.AO_ELEC_SENS).Max
+            txtSensibility.SetValue(mm.Registri(S6001.NReg.AO_ELEC_SENS).Valore)
         End Sub
 
         Private Sub modifica(sender As Object, e As EventArgs) Handles txtSensibility.ValueChanged

@@ -110,7 +110,7 @@ Partial Public Class ctlZ10DIN_HW2
 
     m.BaudRate = CInt(cmbBaudRate.SelectedValue)
     m.IndirizzoReg = Int32.Parse(txtIndirizzoLetto.Text)
-    m.Registri(18).Valore = Short.Parse(txtFiltro.Text)
+    m.Registri(Z10DIN_HW2.NReg.FILTER).Valore = Short.Parse(txtFiltro.Text)
     m(Z10DIN_HW2.EPRFLG_HW2.NormalLogic) = chkIngressiNegati.Checked
     m(Z10DIN_HW2.EPRFLG_HW2.UpDown1_8) = chkConteggioIndietro.Checked
     m(Z10DIN_HW2.EPRFLG_HW2.AnswerDelay) = chkRitardoRisposta.Checked
@@ -132,12 +132,12 @@ Partial Public Class ctlZ10DIN_HW2
 
     ' The range is set before the value so that the register value is checked against this
     ' module's own limits.
-    txtFiltro.Minimum = m.Registri(18).Min
-    txtFiltro.Maximum = m.Registri(18).Max
+    txtFiltro.Minimum = m.Registri(Z10DIN_HW2.NReg.FILTER).Min
+    txtFiltro.Maximum = m.Registri(Z10DIN_HW2.NReg.FILTER).Max
 
     cmbBaudRate.SelectedValue = m.BaudRate
     txtIndirizzoLetto.Text = m.IndirizzoReg.ToString
-    txtFiltro.Text = m.Registri(18).Valore.ToString
+    txtFiltro.Text = m.Registri(Z10DIN_HW2.NReg.FILTER).Valore.ToString
     chkIngressiNegati.Checked = m(Z10DIN_HW2.EPRFLG_HW2.NormalLogic)
     chkConteggioIndietro.Checked = m(Z10DIN_HW2.EPRFLG_HW2.UpDown1_8)
     chkRitardoRisposta.Checked = m(Z10DIN_HW2.EPRFLG_HW2.AnswerDelay)

@@ -81,7 +81,7 @@ Public Class ctlZ10DIN_HW2_Test
         mod2 = CType(CObj(m), Z10DIN_HW2)
         Try
             ' Bit i of register 1 is the state shown for input i+1.
-            newCont = mod2.Registri(1).Valore
+            newCont = mod2.Registri(Z10DIN_HW2.NReg.INPUTS).Valore
             For i = 0 To 9
                 ControlUtils.ControlFromName(Me.gbIngressi, "lblValore" & CStr(i + 1), ctrl)
                 ' If GetBit yields a Boolean, CInt turns True into -1, and Abs shows it as 1.

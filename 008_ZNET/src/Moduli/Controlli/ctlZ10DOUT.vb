@@ -157,7 +157,7 @@ Public Class ctlZ10DOUT
         ' Bit i of register 4 comes from the i-th default checkbox, so Default1 is bit 0 and ten
         ' bits are written.
         For i = 0 To 9
-            zModulo.Registri(4)(i) = DirectCast(c, CheckBox).Checked
+            zModulo.Registri(Z10DOUT.NReg.DEFAULT_OUTPUTS)(i) = DirectCast(c, CheckBox).Checked
             c = GetNextControl(c, True)
         Next
 
@@ -166,7 +166,7 @@ Public Class ctlZ10DOUT
         ' Bit i of register 14 comes from the i-th mask checkbox, in the same tab order as the
         ' constructor uses.
         For i = 0 To 9
-            zModulo.Registri(14)(i) = DirectCast(c, CheckBox).Checked
+            zModulo.Registri(Z10DOUT.NReg.OPENED_MASK)(i) = DirectCast(c, CheckBox).Checked
             c = GetNextControl(c, True)
         Next
 
@@ -209,14 +209,14 @@ Public Class ctlZ10DOUT
 
         c = Default1
         For i = 0 To 9
-            DirectCast(c, CheckBox).Checked = Landador.Utils.Converter.GetBit(zModulo.Registri(4).Valore, i)
+            DirectCast(c, CheckBox).Checked = Landador.Utils.Converter.GetBit(zModulo.Registri(Z10DOUT.NReg.DEFAULT_OUTPUTS).Valore, i)
             c = GetNextControl(c, True)
         Next
 
         'Mask
         c = Mask1
         For i = 0 To 9
-            DirectCast(c, CheckBox).Checked = Landador.Utils.Converter.GetBit(zModulo.Registri(14).Valore, i)
+            DirectCast(c, CheckBox).Checked = Landador.Utils.Converter.GetBit(zModulo.Registri(Z10DOUT.NReg.OPENED_MASK).Valore, i)
             c = GetNextControl(c, True)
         Next
 

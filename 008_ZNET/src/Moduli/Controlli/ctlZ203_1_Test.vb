@@ -193,7 +193,7 @@ Public Class ctlZ203_1_Test
 			Dim mz As Z203_1 = CType(mModulo.GetNewModulo, Z203_1)
 			mz.EnergyAux = Decimal.ToUInt32(txtEnergyAux.Value)
 			' Register 29 is sent only after the counter value has gone to registers 30 and 31.
-			mz.Registri(29).ValoreUnsigned = 47818
+			mz.Registri(Z203_1.NReg.COMMAND).ValoreUnsigned = 47818
 			OpAsincrona.BeginScriviRegistri(mz, mModulo, 30, 2, True)
 			If Not OpAsincrona.ErrorOrCancel Then
 				OpAsincrona.BeginScriviRegistro(mz, mModulo, 29, False)

@@ -86,8 +86,8 @@ Public Class ctlZ3AO
         ' The timeout register holds tenths of a unit while the box shows one decimal. A register
         ' range of 5..200 becomes 0.5..20.0. The limits are set before Value below, so a register
         ' value outside the designer range of 0..25.5 is not rejected.
-        Me.txtTimeout.Minimum = mz3AO.Registri(2).Min / 10
-        Me.txtTimeout.Maximum = mz3AO.Registri(2).Max / 10
+        Me.txtTimeout.Minimum = mz3AO.Registri(Z3AO.NReg.TIMEOUT).Min / 10
+        Me.txtTimeout.Maximum = mz3AO.Registri(Z3AO.NReg.TIMEOUT).Max / 10
 
         cmbBaudRate.SelectedValue = mz3AO.BaudRate
         txtIndirizzoLetto.Text = mz3AO.IndirizzoReg.ToString
@@ -102,14 +102,14 @@ Public Class ctlZ3AO
         End If
 
         ' Assigning Value throws if the register holds anything outside 0..10000.
-        Me.txtDefault1.Value = mz3AO.Registri(4).Valore
-        Me.txtDefault2.Value = mz3AO.Registri(5).Valore
-        Me.txtDefault3.Value = mz3AO.Registri(6).Valore
+        Me.txtDefault1.Value = mz3AO.Registri(Z3AO.NReg.OUTCH1).Valore
+        Me.txtDefault2.Value = mz3AO.Registri(Z3AO.NReg.OUTCH2).Valore
+        Me.txtDefault3.Value = mz3AO.Registri(Z3AO.NReg.OUTCH3).Valore
 
         Me.chkRitardoRisposta.Checked = mz3AO.Flag(Z3AO.EPRFLG.RitardoRisposta)
         Me.chkResetTimer.Checked = mz3AO.Flag(Z3AO.EPRFLG.ResetTimer)
         Me.chkAttivazioneSicurezza.Checked = mz3AO.Flag(Z3AO.EPRFLG.AttivazioneSicurezza)
-        Me.txtTimeout.Value = mz3AO.Registri(2).Valore / 10
+        Me.txtTimeout.Value = mz3AO.Registri(Z3AO.NReg.TIMEOUT).Valore / 10
 
         ' CInt(True) is -1 in Visual Basic, so Math.Abs turns a set flag into index 1 and a clear
         ' flag into index 0.

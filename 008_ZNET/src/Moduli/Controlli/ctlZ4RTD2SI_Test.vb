@@ -194,7 +194,7 @@ Public Class ctlZ4RTD2SI_Test : Implements IctlModuloTest
 
         Dim mod2 As Z4RTD2SI = mModulo.GetNewModulo
 
-        mod2.Registri(1).Valore = errCode
+        mod2.Registri(Z4RTD2SI.NReg.STATUS_INP).Valore = errCode
         mod2.Compensazione3fili(0) = True
         aggiornaDati(mod2)
 

@@ -45,7 +45,7 @@ Public Class ctlZDIN
         If tipo IsNot Nothing Then
             tipo.BaudRate = CInt(cmbBaudRate.SelectedValue)
             tipo.IndirizzoReg = Integer.Parse(Me.txtIndirizzoLetto.Text)
-            tipo.Registri(7).Valore = Short.Parse(txtFiltro.Text)
+            tipo.Registri(ZDIN.NReg.FILTER).Valore = Short.Parse(txtFiltro.Text)
             tipo(ZDIN.EPRFLG.IngressiInvertiti) = chkIngressiNegati.Checked
             tipo(ZDIN.EPRFLG.LetturaVeloce) = chkLetturaVeloce.Checked
             tipo(ZDIN.EPRFLG.RitardoRisposta) = chkRitardoRisposta.Checked
@@ -62,12 +62,12 @@ Public Class ctlZDIN
         If tipo IsNot Nothing Then
             ' The range is set before the text, so a register value outside the designer's 1–254
             ' range is not clamped to it.
-            txtFiltro.Minimum = tipo.Registri(7).Min
-            txtFiltro.Maximum = tipo.Registri(7).Max
+            txtFiltro.Minimum = tipo.Registri(ZDIN.NReg.FILTER).Min
+            txtFiltro.Maximum = tipo.Registri(ZDIN.NReg.FILTER).Max
 
             cmbBaudRate.SelectedValue = tipo.BaudRate
             Me.txtIndirizzoLetto.Text = tipo.IndirizzoReg.ToString
-            txtFiltro.Text = tipo.Registri(7).Valore.ToString
+            txtFiltro.Text = tipo.Registri(ZDIN.NReg.FILTER).Valore.ToString
             chkIngressiNegati.Checked = tipo(ZDIN.EPRFLG.IngressiInvertiti)
             chkLetturaVeloce.Checked = tipo(ZDIN.EPRFLG.LetturaVeloce)
             chkRitardoRisposta.Checked = tipo(ZDIN.EPRFLG.RitardoRisposta)

@@ -114,12 +114,12 @@ Public Class ctlZDIO : Implements IctlModulo
         ' Limits come from the module's registers and are set before the values below, so each
         ' value is placed within its register's range. The mapping is not sequential: motor uses
         ' register 3, pneumatic 4, ValMot 5.
-        Me.txtRitardoMotore.Minimum = ZDIO.Registri(3).Min
-        Me.txtRitardoMotore.Maximum = ZDIO.Registri(3).Max
-        Me.txtRitardoValMot.Minimum = ZDIO.Registri(5).Min
-        Me.txtRitardoValMot.Maximum = ZDIO.Registri(5).Max
-        Me.txtRitardoValPneumatica.Minimum = ZDIO.Registri(4).Min
-        Me.txtRitardoValPneumatica.Maximum = ZDIO.Registri(4).Max
+        Me.txtRitardoMotore.Minimum = ZDIO.Registri(ZDIO.NReg.RITARDO_MOTORE).Min
+        Me.txtRitardoMotore.Maximum = ZDIO.Registri(ZDIO.NReg.RITARDO_MOTORE).Max
+        Me.txtRitardoValMot.Minimum = ZDIO.Registri(ZDIO.NReg.RITARDO_VAL_MOT).Min
+        Me.txtRitardoValMot.Maximum = ZDIO.Registri(ZDIO.NReg.RITARDO_VAL_MOT).Max
+        Me.txtRitardoValPneumatica.Minimum = ZDIO.Registri(ZDIO.NReg.RITARDO_VAL_PNEUMATICA).Min
+        Me.txtRitardoValPneumatica.Maximum = ZDIO.Registri(ZDIO.NReg.RITARDO_VAL_PNEUMATICA).Max
 
         Me.cmbBaudRate.SelectedValue = ZDIO.BaudRate
         Me.txtIndirizzoLetto.SetValue(ZDIO.IndirizzoReg)

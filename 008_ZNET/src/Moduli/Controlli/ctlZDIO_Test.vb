@@ -207,8 +207,8 @@ Public Class ctlZDIO_Test
         End If
 
         m = mModulo.GetNewModulo
-        m.Registri(10).Valore = state
-        m.Registri(9).Valore = state
+        m.Registri(ZDIO.NReg.OUTPUTS).Valore = state
+        m.Registri(ZDIO.NReg.INPUTS).Valore = state
         aggiornaDati(m)
     End Sub
 End Class

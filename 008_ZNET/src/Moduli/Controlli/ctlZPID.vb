@@ -86,23 +86,23 @@ Namespace Moduli.Controlli
             mi.IndirizzoReg = Integer.Parse(Me.txtIndirizzoLetto.Text)
             ' Short.Parse throws on empty, non-numeric or out-of-range text, so IsOK should be
             ' true before calling this.
-            mi.Registri(5).Valore = Short.Parse(txtISCALA.Text) 'IS valore basso
-            mi.Registri(4).Valore = Short.Parse(txtFSCALA.Text) 'FS valore alto
-            mi.Registri(3).Valore = Short.Parse(txtISCAM.Text)
-            mi.Registri(2).Valore = Short.Parse(txtFSCAM.Text)
-            mi.Registri(6).Valore = Short.Parse(txtSpan.Text)
-            mi.Registri(7).Valore = Short.Parse(txtZero.Text)
+            mi.Registri(ZPID.NReg.ISCALA).Valore = Short.Parse(txtISCALA.Text) 'IS valore basso
+            mi.Registri(ZPID.NReg.FSCALA).Valore = Short.Parse(txtFSCALA.Text) 'FS valore alto
+            mi.Registri(ZPID.NReg.ISCAM).Valore = Short.Parse(txtISCAM.Text)
+            mi.Registri(ZPID.NReg.FSCAM).Valore = Short.Parse(txtFSCAM.Text)
+            mi.Registri(ZPID.NReg.STRIM).Valore = Short.Parse(txtSpan.Text)
+            mi.Registri(ZPID.NReg.ZTRIM).Valore = Short.Parse(txtZero.Text)
             mi.Filtro = cmbFiltro.SelectedValue
             mi.TipoIngresso = cmbTipoIngresso.SelectedIndex
-            mi.Registri(11).Valore = Short.Parse(txtSETPOINT.Text)
-            mi.Registri(12).Valore = Short.Parse(txtGAIN.Text)
-            mi.Registri(13).Valore = Short.Parse(txtINTTIME.Text)
-            mi.Registri(14).Valore = Short.Parse(txtDERTIME.Text)
-            mi.Registri(16).Valore = Short.Parse(txtOUTHLIM.Text)
-            mi.Registri(17).Valore = Short.Parse(txtOUTLLIM.Text)
-            mi.Registri(15).Valore = Short.Parse(txtMANRST.Text)
-            mi.Registri(18).Valore = Short.Parse(txtOUTPUT.Text)
-            mi.Registri(9).Valore = Short.Parse(txtTIMEOUT.Text)
+            mi.Registri(ZPID.NReg.SETPOINT).Valore = Short.Parse(txtSETPOINT.Text)
+            mi.Registri(ZPID.NReg.GAIN).Valore = Short.Parse(txtGAIN.Text)
+            mi.Registri(ZPID.NReg.INTTIME).Valore = Short.Parse(txtINTTIME.Text)
+            mi.Registri(ZPID.NReg.DERTIME).Valore = Short.Parse(txtDERTIME.Text)
+            mi.Registri(ZPID.NReg.OUTHLIM).Valore = Short.Parse(txtOUTHLIM.Text)
+            mi.Registri(ZPID.NReg.OUTLLIM).Valore = Short.Parse(txtOUTLLIM.Text)
+            mi.Registri(ZPID.NReg.MANRST).Valore = Short.Parse(txtMANRST.Text)
+            mi.Registri(ZPID.NReg.OUTPUT).Valore = Short.Parse(txtOUTPUT.Text)
+            mi.Registri(ZPID.NReg.TIMEOUT).Valore = Short.Parse(txtTIMEOUT.Text)
             mi(ZPID.EPRFLG.EstrazioneRadice) = Me.chkEstrazioneRadice.Checked
             mi(ZPID.EPRFLG.QuattroFili) = Me.chkQuattroFili.Checked
             mi(ZPID.EPRFLG.RotturaSensore) = Me.chkRotturaSensore.Checked
@@ -120,35 +120,35 @@ Namespace Moduli.Controlli
             Dim mi As ZPID = m
             ' Limits come from the register before the value is set, so the loaded value is not
             ' held to the designer range of 50..250.
-            Me.txtSpan.Minimum = mi.Registri(6).Min
-            Me.txtSpan.Maximum = mi.Registri(6).Max
-            Me.txtZero.Minimum = mi.Registri(7).Min
-            Me.txtZero.Maximum = mi.Registri(7).Max
+            Me.txtSpan.Minimum = mi.Registri(ZPID.NReg.STRIM).Min
+            Me.txtSpan.Maximum = mi.Registri(ZPID.NReg.STRIM).Max
+            Me.txtZero.Minimum = mi.Registri(ZPID.NReg.ZTRIM).Min
+            Me.txtZero.Maximum = mi.Registri(ZPID.NReg.ZTRIM).Max
             cmbBaudRate.SelectedValue = (mi).BaudRate
             txtIndirizzoLetto.Text = mi.IndirizzoReg.ToString
             ' Scale registers are loaded only for input types below 3; for other types the four
             ' scale boxes keep their current text.
             If mi.TipoIngresso < 3 Then
-                txtISCALA.Text = mi.Registri(5).Valore.ToString
-                txtFSCALA.Text = mi.Registri(4).Valore.ToString
-                txtISCAM.Text = mi.Registri(3).Valore.ToString
-                txtFSCAM.Text = mi.Registri(2).Valore.ToString
+                txtISCALA.Text = mi.Registri(ZPID.NReg.ISCALA).Valore.ToString
+                txtFSCALA.Text = mi.Registri(ZPID.NReg.FSCALA).Valore.ToString
+                txtISCAM.Text = mi.Registri(ZPID.NReg.ISCAM).Valore.ToString
+                txtFSCAM.Text = mi.Registri(ZPID.NReg.FSCAM).Valore.ToString
             End If
-            Me.txtSpan.Text = mi.Registri(6).Valore.ToString
-            Me.txtZero.Text = mi.Registri(7).Valore.ToString
+            Me.txtSpan.Text = mi.Registri(ZPID.NReg.STRIM).Valore.ToString
+            Me.txtZero.Text = mi.Registri(ZPID.NReg.ZTRIM).Valore.ToString
             cmbFiltro.SelectedValue = mi.Filtro
             ' When the index changes, cmbTipoIngresso_SelectedIndexChanged runs, resets the scale
             ' limits and, for fixed inputs, overwrites the scale text loaded above.
             cmbTipoIngresso.SelectedIndex = mi.TipoIngresso
-            txtSETPOINT.Text = mi.Registri(11).Valore.ToString
-            txtGAIN.Text = mi.Registri(12).Valore.ToString
-            txtINTTIME.Text = mi.Registri(13).Valore.ToString
-            txtDERTIME.Text = mi.Registri(14).Valore.ToString
-            txtOUTHLIM.Text = mi.Registri(16).Valore.ToString
-            txtOUTLLIM.Text = mi.Registri(17).Valore.ToString
-            txtMANRST.Text = mi.Registri(15).Valore.ToString
-            txtOUTPUT.Text = mi.Registri(18).Valore.ToString
-            txtTIMEOUT.Text = mi.Registri(9).Valore.ToString
+            txtSETPOINT.Text = mi.Registri(ZPID.NReg.SETPOINT).Valore.ToString
+            txtGAIN.Text = mi.Registri(ZPID.NReg.GAIN).Valore.ToString
+            txtINTTIME.Text = mi.Registri(ZPID.NReg.INTTIME).Valore.ToString
+            txtDERTIME.Text = mi.Registri(ZPID.NReg.DERTIME).Valore.ToString
+            txtOUTHLIM.Text = mi.Registri(ZPID.NReg.OUTHLIM).Valore.ToString
+            txtOUTLLIM.Text = mi.Registri(ZPID.NReg.OUTLLIM).Valore.ToString
+            txtMANRST.Text = mi.Registri(ZPID.NReg.MANRST).Valore.ToString
+            txtOUTPUT.Text = mi.Registri(ZPID.NReg.OUTPUT).Valore.ToString
+            txtTIMEOUT.Text = mi.Registri(ZPID.NReg.TIMEOUT).Valore.ToString
             chkEstrazioneRadice.Checked = mi(ZPID.EPRFLG.EstrazioneRadice)
             chkQuattroFili.Checked = mi(ZPID.EPRFLG.QuattroFili)
             chkRotturaSensore.Checked = mi(ZPID.EPRFLG.RotturaSensore)

@@ -50,7 +50,7 @@ Public Class ctlZSG2_Test
         Dim m1 As ZSG2 = CType(m, ZSG2)
         ' Only register 59 is copied back into mZSG2; the other values read from the device only
         ' reach the labels. This line is outside the Try, so a failed cast is not logged here.
-        mZSG2.Registri(59).ValoreUnsigned = m1.Registri(59).ValoreUnsigned
+        mZSG2.Registri(ZSG2.NReg.STATUS).ValoreUnsigned = m1.Registri(ZSG2.NReg.STATUS).ValoreUnsigned
         Try
 
             Me.lblPesoNetto.Text = m1.PesataNetta.ToString("F5")

@@ -123,7 +123,7 @@ Public Class ctlZSG_Test
             v <<= 1
         End If
         Dim m As ZSG = Me.mModulo.GetNewModulo
-        m.Registri(27).Valore = v
+        m.Registri(ZSG.NReg.STATUS).Valore = v
         aggiornaDati(m)
     End Sub
 End Class
