@@ -268,7 +268,7 @@ Partial Public Class frmVariablesPLC
     ''' Flag rules for a row. Retain and Flash never stay on together. Flash takes a Flash
     ''' index, and clearing Flash resets NA to 0. A public variable always ends up with a nonzero
     ''' NA, and OPC forces IsPublic. For example, turning Retain on for a public Flash variable
-    ''' clears Flash and NA, and then a new index is taken from GetIndexNA(0).
+    ''' clears Flash and NA, and then a new index is taken from GetIndexNA(TipoIndiceNA.PLC).
     ''' </summary>
     Private Sub grd_AfterColUpdate(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs) Handles grd.AfterColUpdate, grdD.AfterColUpdate
         With CType(sender, C1.Win.C1TrueDBGrid.C1TrueDBGrid)
@@ -299,7 +299,7 @@ Partial Public Class frmVariablesPLC
             End If
 
             If CBool(.Columns(Colonne.IsPublic).Value) AndAlso CType(.Columns(Colonne.NA).Value, Integer) = 0 Then
-                .Columns(Colonne.NA).Value = Me.mPlcTWS.MemoriaFlash.GetIndexNA(0)
+                .Columns(Colonne.NA).Value = Me.mPlcTWS.MemoriaFlash.GetIndexNA(TWS.TipoIndiceNA.PLC)
             End If
 
             ' Redraws the row so values set from code show at once.
