@@ -114,9 +114,9 @@ Public Class ctlGraph
         chkNormalized.Visible = Not display24Bit
 
         If mPaginaSelezionta.Normalized Then
-            g.ChartArea.AxisY.AnnoFormat = FormatEnum.NumericDecimals4
+            g.ChartArea.AxisY.AnnoFormat = CType(4, FormatEnum)
         Else
-            g.ChartArea.AxisY.AnnoFormat = FormatEnum.NumericDecimals2
+            g.ChartArea.AxisY.AnnoFormat = CType(2, FormatEnum)
         End If
 
         cpRow = mTables.Pages.FindByIDPage(mProgetto.SelectedPage).GetChannelPageRows

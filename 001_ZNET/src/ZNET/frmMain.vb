@@ -206,10 +206,10 @@ Public Class frmMain
         TimerLicenza.Interval = 300500
         sbm.Renderer = Render
         Dim dr As New TD.SandDock.Rendering.Office2003Renderer
-        dr.ColorScheme = TD.SandDock.Rendering.WindowsColorScheme.Blue
+        dr.ColorScheme = CType(2, TD.SandDock.Rendering.WindowsColorScheme)
         sdm.Renderer = dr
         Dim nr As New NavisightRender()
-        nr.ColorScheme = Divelements.Navisight.Rendering.WindowsXPColorScheme.Blue
+        nr.ColorScheme = CType(2, Divelements.Navisight.Rendering.WindowsXPColorScheme)
         nr.BackgroundColor = Render.ToolBarGradientColor1
         bb.Renderer = nr
 
