@@ -686,8 +686,8 @@ Partial Public Class frmMain
         Dim OldIndex As Integer = drg.Index
         Dim NewIndex As Integer = DroppedButton.Modulo.Index
         If NewIndex = OldIndex Then Exit Sub
-        PlcTWS.Moduli.Remove(CType(drg, Moduli.Modulo))
-        PlcTWS.Moduli.Insert(NewIndex, CType(drg, Moduli.Modulo))
+        PlcTWS.Moduli.Remove(drg)
+        PlcTWS.Moduli.Insert(NewIndex, drg)
         If PlcTWS.Opzioni.IsDataRecorder Then
             Dim rg As DataRec.DataRecDS.ChannelsRow
             ' Channel rows follow the moved module. Moving 4 to 1: rows of 4 become 1, rows 1 to 3

@@ -713,12 +713,12 @@ Partial Public Class frmMain
         End If
 
         ' The default sizes are 200 for the left and bottom panels and 182 for the top panel.
-        Me.pnlSinistra.Width = CInt(ini.LeggiChiave(chSplitterV, 200))
-        pnlBasso.Height = CInt(ini.LeggiChiave(chSplitterO, 200))
-        pnlAlto.Height = CInt(ini.LeggiChiave(chSplitterOAlta, 182))
-        visualizzaPannelloSx(CBool(ini.LeggiChiave(chTree, True)))
-        visualizzaPannelloBasso(CBool(ini.LeggiChiave(chWatch, True)))
-        visualizzaPannelloAlto(CBool(ini.LeggiChiave(chProgetto, True)))
+        Me.pnlSinistra.Width = ini.LeggiChiave(chSplitterV, 200)
+        pnlBasso.Height = ini.LeggiChiave(chSplitterO, 200)
+        pnlAlto.Height = ini.LeggiChiave(chSplitterOAlta, 182)
+        visualizzaPannelloSx(ini.LeggiChiave(chTree, True))
+        visualizzaPannelloBasso(ini.LeggiChiave(chWatch, True))
+        visualizzaPannelloAlto(ini.LeggiChiave(chProgetto, True))
         With PlcTWS.Opzioni
             miStrumentiSelEth.Checked = .ZprogIsEthernet
             ' Serial is always checked as the inverse of Ethernet.
