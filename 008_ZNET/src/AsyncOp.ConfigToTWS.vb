@@ -68,7 +68,6 @@ Partial Public Class AsyncOp
 
     'inizializza le proprieta Sftp di AsyncOp
     Private Sub configToTWS_StratonSftp(user As String, password As String)
-        Dim hasCyberSec = mTWS.HasCyberSec
         ' The local points to the field's client, so every call below works on the object held by
         ' the class.
         Dim mSftp As ZNET.SFTP.ClientSFTP = Me.mSftp

@@ -274,7 +274,6 @@ Partial Public Class AsyncOp
     ''' failed.
     ''' </summary>
     Private Sub configToTWS_StratonFtp(ByVal user As String, ByVal password As String)
-        Dim hasCyberSec As Boolean = mTWS.HasCyberSec
         Try
 
             With mFtp

@@ -316,7 +316,6 @@ Partial Public Class AsyncOp
         folder &= Path.DirectorySeparatorChar
         Dim source As String = mTWS.CartellaProgetto
         Dim sourceIcd As String = source & mTWS.NomeProgetto & "\"
-        Dim sourceCustom As String = sourceIcd & "Custom\"
         Dim tempFolder As String = source & "ZipFolder"
         Try
             ' A leftover staging folder is removed first, so stale files from an earlier run

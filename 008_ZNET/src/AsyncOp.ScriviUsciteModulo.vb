@@ -406,7 +406,7 @@ Partial Public Class AsyncOp
         Dim names As New List(Of String)
         Dim vals As New List(Of String)
         Dim m As Moduli.Z_PASS2S_IO = moduloInterno
-        Dim i, j As Integer
+        Dim j As Integer
 
         For j = 0 To 3
             ' Flag j maps to variable and register 4 + j, so flags 0-3 send registers 4-7.
@@ -423,7 +423,7 @@ Partial Public Class AsyncOp
         Dim names As New List(Of String)
         Dim vals As New List(Of String)
         Dim m As Moduli.R_PASS_S = moduloInterno
-        Dim i, j As Integer
+        Dim j As Integer
 
         For j = 0 To 3
             ' As for Z_PASS2S_IO, flag j sends variable and register 4 + j.
@@ -440,7 +440,7 @@ Partial Public Class AsyncOp
         Dim names As New List(Of String)
         Dim vals As New List(Of String)
         Dim m As Moduli.Z_TWS4_RT = moduloInterno
-        Dim i, j As Integer
+        Dim j As Integer
 
         For j = 0 To 5
             ' Flag j is output j (the Test page's DO j), variable and register 6 + j.
@@ -457,7 +457,7 @@ Partial Public Class AsyncOp
         Dim names As New List(Of String)
         Dim vals As New List(Of String)
         Dim m As Moduli.Z_PASS2S_RT = moduloInterno
-        Dim i, j As Integer
+        Dim j As Integer
 
         For j = 0 To 5
             ' Flag j is output j (the Test page's DO j), variable and register 6 + j.
@@ -474,7 +474,7 @@ Partial Public Class AsyncOp
         Dim names As New List(Of String)
         Dim vals As New List(Of String)
         Dim m As Moduli.TWS4_IO = moduloInterno
-        Dim i, j As Integer
+        Dim j As Integer
 
         For j = 0 To 3
             If m.ToWrite(j) Then

@@ -422,9 +422,6 @@ top:
         Dim modulo As Moduli.Modulo = DirectCast(Me.ActiveControl, Controlli.ButtonModulo).Modulo
         ' The configuration of the copied module is applied to the module under the context menu.
         modulo.CopiaConfigurazione(mModuloCopiato)
-        If modulo.RefForm IsNot Nothing Then
-            Dim nomeTipo As String = modulo.RefForm.GetType.Name
-        End If
     End Sub
 
     Private Sub mnuCopiaConfigurazione_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCopiaConfigurazione.Activate

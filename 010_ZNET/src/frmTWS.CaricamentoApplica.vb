@@ -268,7 +268,7 @@ Partial Public Class frmTWS
     ''' il PPP è abilitato, e i parametri di rete.
     ''' </summary>
     Private Function datiValidi() As Boolean
-        Dim ok As Boolean = txtFileLog.IsValid AndAlso txtFileLogFTP.IsValid AndAlso txtFileLogWEB.IsValid AndAlso _
+        Return txtFileLog.IsValid AndAlso txtFileLogFTP.IsValid AndAlso txtFileLogWEB.IsValid AndAlso _
             txtSampleTime.IsValid AndAlso txtBufferSize.IsValid AndAlso txtFileSize.IsValid AndAlso _
             txtIntervalloSalvataggio.IsValid AndAlso txtScanRate.IsValid AndAlso _
             txtUser.IsValid AndAlso txtPassword.IsValid AndAlso txtUserRead.IsValid AndAlso txtPasswordRead.IsValid AndAlso _
@@ -279,7 +279,6 @@ Partial Public Class frmTWS
             (Not chkAbilitazionePPP.Checked OrElse (txtPPPNetmask.IsValid AndAlso txtPPPNome.IsValid AndAlso _
                 (Not chkSetIndirizzoPPP.Checked OrElse txtPPPIndirizzo.IsValid))) AndAlso _
             ctlTWSNetwork.IsValid
-        Return ok
     End Function
 
     Private Sub modifica()

@@ -218,7 +218,6 @@ Partial Public Class ctlTWS4
         ' Read before the target changes, so the steps at the end can tell whether the device
         ' moved into or out of the RTU1 case.
         Dim is950 As Boolean = mTWS.IsRTU1
-        Dim isRT As Boolean = mTWS.IsRT
         With mTWS
             .Target = CType(cmbTarget.SelectedValue, TWS.TargetType)
 

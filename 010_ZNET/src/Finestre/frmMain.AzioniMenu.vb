@@ -411,7 +411,6 @@ Partial Public Class frmMain
         frm.VersioneAttuale = Dratefen.Testi.TestiCommon.VersioneInstallata.FormatWith(Impostazioni.GetZnetDratefenVersion)
 
         If e.Available Then
-            Dim sVerTarget As Integer = (e.Version.Minor * 10) + e.Version.Build
             ' The offered version is shown in four parts, for example 4.2.1.0.
             frm.lbl.Text = Dratefen.Testi.TestiCommon.UpdateNewVersion.FormatWith(String.Format("{0}.{1}.{2}.{3}", e.Version.Major, e.Version.Minor, e.Version.Build, e.Version.Revision))
             If frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
