@@ -162,7 +162,7 @@ Partial Public Class AsyncOp : Inherits AsyncOperation
         If Me.tryToStart Then
 
             Me.mStato.Percent = 0
-            Me.mStato.Show(TestiLoc.frmModuli.AggDatiInCorso, CType(2, WindowOptions))
+            Me.mStato.Show(TestiLoc.frmModuli.AggDatiInCorso, WindowOptions.ActivityBar)
 
         End If
 

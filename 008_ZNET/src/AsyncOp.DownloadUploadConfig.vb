@@ -126,7 +126,7 @@ Partial Public Class AsyncOp
                     End If
                     ' result is rethrown only when the mapped value is numerically 0. Which member
                     ' that is depends on DownloadConfigEnum.
-                    If result = 0 Then
+                    If result = DownloadConfigEnum.GeneralError Then
                         Throw ex
                     End If
                 Finally
@@ -216,7 +216,7 @@ Partial Public Class AsyncOp
                     If ex.Message.ToLower.StartsWith("530 login incorrect") Then
                         result = DownloadConfigEnum.ErrPassword
                     End If
-                    If result = 0 Then
+                    If result = DownloadConfigEnum.GeneralError Then
                         Throw ex
                     End If
                 Finally

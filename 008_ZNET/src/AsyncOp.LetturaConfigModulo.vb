@@ -103,7 +103,7 @@ Partial Public Class AsyncOp
         If Not tryToStart() Then Exit Sub
 
         mStato.Percent = 0
-        mStato.Show(TestiLoc.frmModuli.CaricamentoConf, CType(2, Landador.Background.WindowOptions))
+        mStato.Show(TestiLoc.frmModuli.CaricamentoConf, Landador.Background.WindowOptions.ActivityBar)
     End Sub
 
 #End Region

@@ -574,7 +574,7 @@ Partial Public Class frmMain
         Try
             ' User modules are added with type -2 and version 0, identified by the menu text.
             Dim mod1 As Moduli.Modulo = PlcTWS.AggiungiModulo( _
-                 -2, 0, CType(sender, MenuItemBase).Text)
+                 Config.TipoModulo.USER, 0, CType(sender, MenuItemBase).Text)
             AggiungiModulo(mod1)
         Catch ex As Exception
             MainLog.WriteError(ex.Message)
@@ -586,7 +586,7 @@ Partial Public Class frmMain
     Private Sub mnuAggiungiModuloGenericoClick(ByVal sender As Object, ByVal e As EventArgs)
         Try
             Dim mod1 As Moduli.Modulo = PlcTWS.AggiungiModulo( _
-                 -2, 0, CType(sender, MenuItemBase).Text)
+                 Config.TipoModulo.USER, 0, CType(sender, MenuItemBase).Text)
             AggiungiModulo(mod1)
         Catch ex As Exception
             MainLog.WriteError(ex.Message)

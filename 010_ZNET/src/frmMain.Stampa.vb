@@ -446,7 +446,7 @@ top:
         ' Modules must have the same Tipo. For Tipo -2 they must also have the same NomeTipo and
         ' the same number of variables.
         If mod1.Tipo = mModuloCopiato.Tipo Then
-            If mod1.Tipo = -2 Then
+            If mod1.Tipo = Config.TipoModulo.USER Then
                 If mod1.NomeTipo = mModuloCopiato.NomeTipo Then
                     mnuIncollaConfigurazione.Enabled = mod1.Variables.Count = mModuloCopiato.Variables.Count
                 Else

@@ -236,32 +236,32 @@ Partial Public Class ctlTWS4
                     ' A module is created only when it is missing or of another type, so
                     ' reapplying the same target keeps the existing module and its settings. The
                     ' I/O panel is reinitialised right after, so it shows the new module.
-                    If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> -100 Then
-                        .ModuloRTU1 = .AggiungiModulo(-100, 0, 0, "")
+                    If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> Config.TipoModulo.S6001 Then
+                        .ModuloRTU1 = .AggiungiModulo(Config.TipoModulo.S6001, 0, 0, "")
                     End If
                 Case TWS.TargetType.Z_PASS2S_2
-                    If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> -103 Then
-                        .ModuloRTU1 = .AggiungiModulo(-103, 0, 0, "")
+                    If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> Config.TipoModulo.Z_PASS2S_IO Then
+                        .ModuloRTU1 = .AggiungiModulo(Config.TipoModulo.Z_PASS2S_IO, 0, 0, "")
                         ctlZ_PASS2S_2.Init(mTWS)
                     End If
                 Case TWS.TargetType.R_PASS_S
-                    If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> -105 Then
-                        .ModuloRTU1 = .AggiungiModulo(-105, 0, 0, "")
+                    If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> Config.TipoModulo.R_PASS_S Then
+                        .ModuloRTU1 = .AggiungiModulo(Config.TipoModulo.R_PASS_S, 0, 0, "")
                         ctlR_PASS_S.Init(mTWS)
                     End If
                 Case TWS.TargetType.Z_TWS4_2
-                    If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> -104 Then
-                        .ModuloRTU1 = .AggiungiModulo(-104, 0, 0, "")
+                    If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> Config.TipoModulo.TWS4_IO Then
+                        .ModuloRTU1 = .AggiungiModulo(Config.TipoModulo.TWS4_IO, 0, 0, "")
                         ctlTWS4_IO.Init(mTWS)
                     End If
                 Case TWS.TargetType.Z_TWS4_RT
-                    If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> -106 Then
-                        .ModuloRTU1 = .AggiungiModulo(-106, 0, 0, "")
+                    If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> Config.TipoModulo.Z_TWS4_RT Then
+                        .ModuloRTU1 = .AggiungiModulo(Config.TipoModulo.Z_TWS4_RT, 0, 0, "")
                         ctlZ_TWS4_RT.Init(mTWS)
                     End If
                 Case TWS.TargetType.Z_PASS2S_RT
-                    If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> -107 Then
-                        .ModuloRTU1 = .AggiungiModulo(-107, 0, 0, "")
+                    If .ModuloRTU1 Is Nothing OrElse .ModuloRTU1.Tipo <> Config.TipoModulo.Z_PASS2S_RT Then
+                        .ModuloRTU1 = .AggiungiModulo(Config.TipoModulo.Z_PASS2S_RT, 0, 0, "")
                         ctlZ_PASS2S_RT.Init(mTWS)
                     End If
             End Select

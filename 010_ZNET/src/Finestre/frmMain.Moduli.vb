@@ -149,7 +149,7 @@ Namespace Finestre
                     Dim tsmi = CType(sender, ToolStripMenuItem)
                     ' User modules are added as type -2 with version 0, using the item text as
                     ' type name.
-                    Dim m = PlcTWS.AggiungiModulo(-2, frmAddress.Address, 0, tsmi.Text)
+                    Dim m = PlcTWS.AggiungiModulo(Config.TipoModulo.USER, frmAddress.Address, 0, tsmi.Text)
                     AggiungiModulo(m)
                 Catch ex As Exception
                     MainLog.WriteError(ex.Message)
@@ -165,7 +165,7 @@ Namespace Finestre
                 Try
                     Dim tsmi = CType(sender, ToolStripMenuItem)
                     ' The generic entry adds type -3, passing its own item text as type name.
-                    Dim m = PlcTWS.AggiungiModulo(-3, frmAddress.Address, 0, tsmi.Text)
+                    Dim m = PlcTWS.AggiungiModulo(Config.TipoModulo.GENERICO, frmAddress.Address, 0, tsmi.Text)
                     AggiungiModulo(m)
                 Catch ex As Exception
                     MainLog.WriteError(ex.Message)
@@ -411,8 +411,8 @@ Namespace Finestre
             mModuloSelezionato = m
 
             ' Export is offered only for type -3 modules, conversion only for type -2 ones.
-            miEsportaComeModulo.Enabled = m.Tipo = -3
-            miTrasformaInGenerico.Enabled = m.Tipo = -2
+            miEsportaComeModulo.Enabled = m.Tipo = Config.TipoModulo.GENERICO
+            miTrasformaInGenerico.Enabled = m.Tipo = Config.TipoModulo.USER
 
             If (mModuloCopiato Is Nothing) Then
                 miIncollaConfigurazione.Enabled = False
@@ -425,7 +425,7 @@ Namespace Finestre
                 If (mModuloCopiato Is m) Then
                     miIncollaConfigurazione.Enabled = False
                 ElseIf m.Tipo = mModuloCopiato.Tipo Then
-                    If m.Tipo = -2 Then
+                    If m.Tipo = Config.TipoModulo.USER Then
                         ' controllo prima nom modulo esterno e se si e', controllo le variabili
                         If m.NomeTipo = mModuloCopiato.NomeTipo Then
                             miIncollaConfigurazione.Enabled = (m.Variables.Count = mModuloCopiato.Variables.Count)
@@ -447,7 +447,7 @@ Namespace Finestre
             userSet.Moduli.Add(m.ImpostazioniModulo)
 
             Dim frmNomeTipoModulo As frmNomeTipoModulo
-            If m.Tipo = -2 Then
+            If m.Tipo = Config.TipoModulo.USER Then
                 ' modulo utente
                 frmNomeTipoModulo = New frmNomeTipoModulo(m.NomeTipo)
             Else
@@ -477,7 +477,7 @@ Namespace Finestre
             Dim m = CType(ActiveControl, ButtonModulo).Modulo
             ' The type change marks the project modified. The window is closed and reopened so it
             ' matches the new type.
-            m.Tipo = -3
+            m.Tipo = Config.TipoModulo.GENERICO
             PlcTWS.Modificato = True
             chiudiControlloCorrente()
             AggiornaModuli()
@@ -496,10 +496,10 @@ Namespace Finestre
             If frmAddress.ShowDialog() = DialogResult.OK Then
                 Try
                     Dim nuovoModulo As Modulo
-                    If (mModuloCopiato.Tipo = -3) Then    'se si tratta di un modulo utente esterno
-                        nuovoModulo = PlcTWS.AggiungiModulo(-3, frmAddress.Address, 0, mModuloCopiato.NomeTipo)
-                    ElseIf (mModuloCopiato.Tipo = -2) Then     'se si tratta di moduli utente di progetto
-                        nuovoModulo = PlcTWS.AggiungiModulo(-2, frmAddress.Address, 0, mModuloCopiato.NomeTipo)
+                    If (mModuloCopiato.Tipo = Config.TipoModulo.GENERICO) Then    'se si tratta di un modulo utente esterno
+                        nuovoModulo = PlcTWS.AggiungiModulo(Config.TipoModulo.GENERICO, frmAddress.Address, 0, mModuloCopiato.NomeTipo)
+                    ElseIf (mModuloCopiato.Tipo = Config.TipoModulo.USER) Then     'se si tratta di moduli utente di progetto
+                        nuovoModulo = PlcTWS.AggiungiModulo(Config.TipoModulo.USER, frmAddress.Address, 0, mModuloCopiato.NomeTipo)
                     Else
                         ' Standard modules are recreated from the settings for the copied module's
                         ' type and version. Types -3 and -2 reuse its type name with version 0.
@@ -549,11 +549,11 @@ Namespace Finestre
             ElseIf sender Is tbOPCServerIO Then
                 ' A value of -1, or any value not listed, starts nothing.
                 Select Case OpcServerToStart
-                    Case -1
+                    Case Config.OpcServerType.None
                         ' non avvio niente
-                    Case 0
+                    Case Config.OpcServerType.DA
                         avviaApplicazione("OPC DA Server", PathOpcDaServer, "", "")
-                    Case 1
+                    Case Config.OpcServerType.UA
                         avviaApplicazione("OPC UA Server", PathOpcUaServer, "", "")
                 End Select
             ElseIf sender Is tbCodesys Then

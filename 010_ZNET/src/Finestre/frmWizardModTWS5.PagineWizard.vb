@@ -10,7 +10,7 @@ Public Class frmWizardModTWS5
     ''' <summary>
     ''' -1 means no module answered the search; pgAttesaInserimento_BeforeMoveNext checks for it.
     ''' </summary>
-    Dim mTipo As TipoModulo = -1
+    Dim mTipo As TipoModulo = TipoModulo.NONE
     Dim mVersione As Integer = 0
     Dim mModulo As ZNET.Moduli.Modulo
     Dim mErrore As Boolean
@@ -169,7 +169,7 @@ Public Class frmWizardModTWS5
         OperazioniAsincrone.BeginTrovaModulo(txtIndirizzoAttuale.Value)
         mVersione = OperazioniAsincrone.VersioneResult
         mTipo = OperazioniAsincrone.TrovaModuloResult
-        If mTipo = -1 Then
+        If mTipo = TipoModulo.NONE Then
             'non c'e' niente
             If OperazioniAsincrone.ErrorOrCancel = False Then
                 lblNoModulo.Visible = True
