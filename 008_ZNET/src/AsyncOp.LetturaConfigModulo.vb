@@ -573,9 +573,9 @@ Partial Public Class AsyncOp
 
         ' The three voltage flags are taken from indexes 8, 9 and 10 of register 9, so they
         ' reflect the value read just above.
-        m.IsVoltage1 = m.Registri(09)(08)
-        m.IsVoltage2 = m.Registri(09)(09)
-        m.IsVoltage3 = m.Registri(09)(10)
+        m.IsVoltage1 = m.Registri(Moduli.Z3AO_1.NReg.COMMAND_AUX)(08)
+        m.IsVoltage2 = m.Registri(Moduli.Z3AO_1.NReg.COMMAND_AUX)(09)
+        m.IsVoltage3 = m.Registri(Moduli.Z3AO_1.NReg.COMMAND_AUX)(10)
         If cancellazione() Then Exit Sub
 
     End Sub

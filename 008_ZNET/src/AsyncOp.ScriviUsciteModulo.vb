@@ -338,22 +338,22 @@ Partial Public Class AsyncOp
         If m.ToWrite(33) Then
             m.ToWrite(33) = False
             names.Add(m.Variables(33).Nome)
-            vals.Add(m.Registri(33).Valore.ToString)
+            vals.Add(m.Registri(Moduli.S6001.NReg.V12_EN).Valore.ToString)
         End If
         If m.ToWrite(4) Then
             m.ToWrite(4) = False
             names.Add(m.Variables(4).Nome)
-            vals.Add(m.Registri(4).Valore.ToString)
+            vals.Add(m.Registri(Moduli.S6001.NReg.AO_CUR).Valore.ToString)
         End If
         If m.ToWrite(5) Then
             m.ToWrite(5) = False
             names.Add(m.Variables(5).Nome)
-            vals.Add(m.Registri(5).Valore.ToString)
+            vals.Add(m.Registri(Moduli.S6001.NReg.AO_VOLT).Valore.ToString)
         End If
         If m.ToWrite(6) Then
             m.ToWrite(6) = False
             names.Add(m.Variables(6).Nome)
-            vals.Add(m.Registri(6).Valore.ToString)
+            vals.Add(m.Registri(Moduli.S6001.NReg.AO_ELEC_SENS).Valore.ToString)
         End If
         ' This is called even when no flag was set, in which case both arrays are empty.
         mHttp.WriteVariable(names.ToArray, vals.ToArray)
@@ -516,7 +516,7 @@ Partial Public Class AsyncOp
             Case Moduli.ZSG2.WriteTypeEnum.DigitalOutputToggle
                 ' Bit 5 is flipped from the cached value, so the module ends up with the opposite
                 ' of the last state known here.
-                zsg.Registri(59)(5) = Not zsg.Registri(59)(5)
+                zsg.Registri(Moduli.ZSG2.NReg.STATUS)(5) = Not zsg.Registri(Moduli.ZSG2.NReg.STATUS)(5)
                 ScriviRegistro(moduloInterno, moduloEsterno, 59, , , False)
         End Select
     End Sub
