@@ -31,59 +31,59 @@ Partial Public Class AsyncOp
 		' 1 adds 255: Tipo 6 gives 261 and Tipo 135 gives 390. A pair not listed falls through to
 		' the generic whole-EEPROM write.
 		Select Case moduloEsterno.Versione * 255 + moduloEsterno.Tipo
-			Case 261
+			Case Moduli.MTipo.Z4TC1
 				write_Z4TC_1(moduloEsterno, moduloInterno)
-			Case 262
+			Case Moduli.MTipo.Z4AI1
 				write_Z4AI_1(moduloEsterno, moduloInterno)
-			Case 13
+			Case Moduli.MTipo.Z10DOUT
 				write_Z10DOUT(moduloEsterno, moduloInterno)
-			Case 14
+			Case Moduli.MTipo.Z10AI
 				write_Z8AI(moduloEsterno, moduloInterno)
-			Case 269
+			Case Moduli.MTipo.Z10AI1
 				write_Z8AI_1(moduloEsterno, moduloInterno)
-			Case 270
+			Case Moduli.MTipo.Z3AO_1
 				write_Z3AO_1(moduloEsterno, moduloInterno)
-			Case 16
+			Case Moduli.MTipo.ZDio
 				write_ZDIO(moduloEsterno, moduloInterno)
-			Case 19
+			Case Moduli.MTipo.Z203
 				write_Z203(moduloEsterno, moduloInterno)
-			Case 22
+			Case Moduli.MTipo.Z4RTD2
 				write_Z4RTD2(moduloEsterno, moduloInterno)
-			Case 164
+			Case Moduli.MTipo.Z4RTD2SI
 				write_Z4RTD2SI(moduloEsterno, moduloInterno)
-			Case 23
+			Case Moduli.MTipo.ZSG
 				write_ZSG(moduloEsterno, moduloInterno)
-			Case 24
+			Case Moduli.MTipo.Z8TC
 				write_Z8TC(moduloEsterno, moduloInterno)
-			Case 37
+			Case Moduli.MTipo.S401s
 				write_S401s(moduloEsterno, moduloInterno)
-			Case 32
+			Case Moduli.MTipo.ZC24DI
 				write_ZC24DI(moduloEsterno, moduloInterno)
-			Case 33
+			Case Moduli.MTipo.ZC24DO
 				write_ZC24DO(moduloEsterno, moduloInterno)
-			Case 34
+			Case Moduli.MTipo.Z16DI8DO
 				write_ZC16DI8DO(moduloEsterno, moduloInterno)
-			Case 66
+			Case Moduli.MTipo.ZDAQPID
 				write_ZDAQPID(moduloEsterno, moduloInterno)
-			Case 71
+			Case Moduli.MTipo.Z203_1
 				write_Z203_1(moduloEsterno, moduloInterno)
-			Case 73
+			Case Moduli.MTipo.Z204
 				write_Z204(moduloEsterno, moduloInterno)
-			Case 79
+			Case Moduli.MTipo.S203TAD
 				write_S203TAD(moduloEsterno, moduloInterno)
-			Case 80
+			Case Moduli.MTipo.Z4DI2AI2DO
 				write_Z4DI2AI2DO(moduloEsterno, moduloInterno)
-			Case 390
+			Case Moduli.MTipo.Z4DI2AI2DO_1
 				write_Z4DI2AI2DO_1(moduloEsterno, moduloInterno)
-			Case 126
+			Case Moduli.MTipo.Z5DI2DO
 				write_Z5DI2DO(moduloEsterno, moduloInterno)
-			Case 129
+			Case Moduli.MTipo.ZSG2
 				write_ZSG2(moduloEsterno, moduloInterno)
-			Case 116
+			Case Moduli.MTipo.T201DCHxxxM
 				write_T201DCHxxxM(moduloEsterno, moduloInterno)
-			Case 138
+			Case Moduli.MTipo.T201DCHxxxMU
 				write_T201DCHxxxMU(moduloEsterno, moduloInterno)
-			Case 115
+			Case Moduli.MTipo.Z8NTC
 				write_Z8NTC(moduloEsterno, moduloInterno)
 			Case Else
 				Dim firstReg = moduloEsterno.FirstRegEEPROM
