@@ -539,13 +539,13 @@ Partial Public Class AsyncOp
         leggiRegistri(moduloEsterno, moduloInterno, 1, 3, True, False)
         If cancellazione() Then Exit Sub
 
-        leggiRegistro(moduloEsterno, moduloInterno, 4, 64, False, False)
+        leggiRegistro(moduloEsterno, moduloInterno, 4, Moduli.Modulo.EEPROM_OFFSET, False, False)
         If cancellazione() Then Exit Sub
 
-        leggiRegistro(moduloEsterno, moduloInterno, 5, 64, False, False)
+        leggiRegistro(moduloEsterno, moduloInterno, 5, Moduli.Modulo.EEPROM_OFFSET, False, False)
         If cancellazione() Then Exit Sub
 
-        leggiRegistro(moduloEsterno, moduloInterno, 6, 64, False, True)
+        leggiRegistro(moduloEsterno, moduloInterno, 6, Moduli.Modulo.EEPROM_OFFSET, False, True)
     End Sub
 
     Private Sub read_Z3AO1(moduloEsterno As Moduli.Modulo, moduloInterno As Moduli.Modulo)

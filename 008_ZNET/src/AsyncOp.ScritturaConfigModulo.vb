@@ -21,7 +21,7 @@ Partial Public Class AsyncOp
 
 		' The generic path adds this offset to every register address. The per-type write_ methods
 		' do not read this local.
-		Dim ofs = 64
+		Dim ofs = Moduli.Modulo.EEPROM_OFFSET
 
 		' This is called for every module type before dispatch, including those then written over
 		' the serial line.
@@ -280,55 +280,55 @@ Partial Public Class AsyncOp
 		mNum = 0
 
 		' Scrivo i registri nella sequenza corretta
-		ScriviRegistro(moduloInterno, moduloEsterno, 3, True, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 3, True, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 4, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 4, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 5, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 5, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 6, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 6, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 7, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 7, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 8, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 8, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 9, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 9, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 10, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 10, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 11, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 11, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 12, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 12, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 13, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 13, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 14, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 14, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
 
-		ScriviRegistro(moduloInterno, moduloEsterno, 24, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 24, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 25, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 25, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 26, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 26, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 27, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 27, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 28, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 28, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 29, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 29, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 30, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 30, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 31, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 31, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 32, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 32, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
 
 		' Registers 2 and 1 are held back until the blocks 3-14 and 24-32 are written. The flag
 		' after 64 is True only on register 1, the final write.
-		ScriviRegistro(moduloInterno, moduloEsterno, 2, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 2, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 1, False, 64, True, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 1, False, Moduli.Modulo.EEPROM_OFFSET, True, True)
 		updatePercent()
 
 		OnLog(Testi.TestiComuni.Modulo & moduloEsterno.ToString & ": " & TestiNs.TestiLoc.frmMain.ScritturaEEPROM)

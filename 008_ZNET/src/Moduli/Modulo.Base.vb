@@ -51,8 +51,8 @@ Namespace Moduli
         Private mMillisecondi As Double
         Private mPerc As Double
         Private mImpostazioniModulo As ImpostazioniModulo = Nothing
-        Private mHardwareVersion As Integer = -1
-        Private mFirmwareVersion As Integer = -1
+        Private mHardwareVersion As Integer = NoVersion
+        Private mFirmwareVersion As Integer = NoVersion
 #End Region
 #Region " Interface "
 #Region " Methods "
@@ -192,10 +192,10 @@ Namespace Moduli
             ini.ScriviChiave("ScanRate", ScanRate)
             ini.ScriviChiave("ScanRateOnError", ScanRateOnError)
             ini.ScriviChiave(chInverted, Inverted)
-            If mHardwareVersion <> -1 = True Then
+            If mHardwareVersion <> NoVersion = True Then
                 ini.ScriviChiave(chHardwareVersion, mHardwareVersion)
             End If
-            If mFirmwareVersion <> -1 = True Then
+            If mFirmwareVersion <> NoVersion = True Then
                 ini.ScriviChiave(chFirmwareVersion, mFirmwareVersion)
             End If
             If Tipo = Config.TipoModulo.ZSemGeneric Then
@@ -234,8 +234,8 @@ Namespace Moduli
             ScanRate = ini.LeggiChiave("ScanRate", ScanRate)
             ScanRateOnError = ini.LeggiChiave("ScanRateOnError", ScanRateOnError)
             Inverted = ini.LeggiChiave(chInverted, Inverted)
-            mHardwareVersion = ini.LeggiChiave(chHardwareVersion, -1)
-            mFirmwareVersion = ini.LeggiChiave(chFirmwareVersion, -1)
+            mHardwareVersion = ini.LeggiChiave(chHardwareVersion, NoVersion)
+            mFirmwareVersion = ini.LeggiChiave(chFirmwareVersion, NoVersion)
             If Tipo = Config.TipoModulo.ZSemGeneric Then
                 BloccoMax = ini.LeggiChiave(chBloccoMax, 2)
             End If
