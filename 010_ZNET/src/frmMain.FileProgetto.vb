@@ -509,7 +509,7 @@ Partial Public Class frmMain
         With Me.mnuFileProgettiRecenti.Items
             ' Reads up to nine entries. Missing files are skipped and the rest are renumbered from
             ' 1 with no gaps, so "&1 " through "&9 " are the only prefixes produced.
-            For r As Integer = 0 To 8
+            For r As Integer = 0 To MAX_FILE_RECENTI - 1
                 Dim file As String = Ini.LeggiChiave(chFileRec & r, "")
                 If file.Length > 0 AndAlso System.IO.File.Exists(file) Then
                     Dim mb As New TD.SandBar.MenuButtonItem
@@ -546,9 +546,9 @@ Partial Public Class frmMain
 
             ' The list holds at most nine entries, so prefixes stay one digit and Substring(3)
             ' elsewhere strips exactly "&n ".
-            If .Count = 10 Then
-                RemoveHandler .Item(9).Activate, EventHandlerFileRecenti
-                .RemoveAt(9)
+            If .Count = MAX_FILE_RECENTI + 1 Then
+                RemoveHandler .Item(MAX_FILE_RECENTI).Activate, EventHandlerFileRecenti
+                .RemoveAt(MAX_FILE_RECENTI)
             End If
 
         End With

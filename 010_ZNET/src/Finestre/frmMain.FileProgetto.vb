@@ -246,7 +246,7 @@ Partial Public Class frmMain
         Dim i As Integer
         Dim nomeFile As String
         Dim cont As Integer = 1
-        For i = 0 To 8
+        For i = 0 To MAX_FILE_RECENTI - 1
 
             nomeFile = ini.LeggiChiave(chFileRec & i, "")
 
@@ -299,9 +299,9 @@ Partial Public Class frmMain
                 .Item(i).Text = "&" & (i + 1) & .Item(i).Text.Substring(2)
             Next
             'Ne lascia al massimo 10
-            If .Count = 10 Then
-                RemoveHandler .Item(9).Click, EventHandlerFileRecenti
-                .RemoveAt(9)
+            If .Count = MAX_FILE_RECENTI + 1 Then
+                RemoveHandler .Item(MAX_FILE_RECENTI).Click, EventHandlerFileRecenti
+                .RemoveAt(MAX_FILE_RECENTI)
             End If
         End With
 
