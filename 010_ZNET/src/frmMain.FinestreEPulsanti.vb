@@ -411,9 +411,9 @@ Partial Public Class frmMain
                 Attuale = mPulsanti.Item(pulsante)
                 Prec = mPulsanti.Item(pulsante - 1)
                 PulsanteTanti = Prec.Left + Prec.Width
-                If PulsanteTanti + Attuale.Width + 5 > pnlAlto.ClientSize.Width Then
-                    Attuale.Left = 5
-                    Attuale.Top = Prec.Top + Prec.Height + 5
+                If PulsanteTanti + Attuale.Width + MARGINE_PULSANTI > pnlAlto.ClientSize.Width Then
+                    Attuale.Left = MARGINE_PULSANTI
+                    Attuale.Top = Prec.Top + Prec.Height + MARGINE_PULSANTI
                 Else
                     Attuale.Left = PulsanteTanti
                     Attuale.Top = Prec.Top
@@ -438,7 +438,7 @@ Partial Public Class frmMain
     Private Sub splitterO0_SplitterMoving(ByVal sender As Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles SplitterO0.SplitterMoving
         ' The row pitch matches the 5 pixel gap used in posizionaPulsanti. It needs mPulsanteTWS,
         ' which is created in aggiungiPulsantiProgetto.
-        Dim Altez As Integer = mPulsanteTWS.Height + 5
+        Dim Altez As Integer = mPulsanteTWS.Height + MARGINE_PULSANTI
         Dim posMouse As Integer
         If e.Y - pnlAlto.Top < Altez \ 2 Then
             posMouse = Altez
@@ -507,8 +507,8 @@ Partial Public Class frmMain
             mPulsanteTWS = New Controlli.ButtonModulo(Nothing)
             mPulsanteTWS.Text = "0"
             mPulsanti.Add(mPulsanteTWS)
-            mPulsanteTWS.Left = 5
-            mPulsanteTWS.Top = 5
+            mPulsanteTWS.Left = MARGINE_PULSANTI
+            mPulsanteTWS.Top = MARGINE_PULSANTI
             pnlAlto.Controls.Add(mPulsanteTWS)
         End If
         inizializzaModuli()

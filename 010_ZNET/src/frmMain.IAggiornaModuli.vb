@@ -37,7 +37,7 @@ Partial Public Class frmMain
 
     Private Sub aggiungiModuloMaster(ByVal m As Modulo)
         mPulsanteTWS.Modulo = m
-        mPulsanteTWS.Left = 5
+        mPulsanteTWS.Left = MARGINE_PULSANTI
         mPulsanteTWS.Visible = True
         mnuEliminaMaster.Enabled = True
         mnuAggiungiMaster.Enabled = False
@@ -46,7 +46,7 @@ Partial Public Class frmMain
     Public Sub EliminaModuloMaster()
         mPulsanteTWS.Modulo = Nothing
         ' This places the hidden button wholly left of x = 5. With Width 60, Left is -55.
-        mPulsanteTWS.Left = 5 - mPulsanteTWS.Width
+        mPulsanteTWS.Left = MARGINE_PULSANTI - mPulsanteTWS.Width
         mPulsanteTWS.Visible = False
         mnuEliminaMaster.Enabled = False
         mnuAggiungiMaster.Enabled = True
@@ -159,7 +159,7 @@ Partial Public Class frmMain
                     With mPulsanteTWS
                         .TWS = PlcTWS
                         .Modulo = Nothing
-                        .Left = 5
+                        .Left = MARGINE_PULSANTI
                         .Visible = True
                     End With
 
@@ -176,13 +176,13 @@ Partial Public Class frmMain
                         With mPulsanteTWS
                             .TWS = Nothing
                             .Modulo = Nothing
-                            .Left = 5 - .Width
+                            .Left = MARGINE_PULSANTI - .Width
                             .Visible = False
                         End With
                         mnuEliminaMaster.Enabled = False
                         mnuAggiungiMaster.Enabled = True
                     Else
-                        mPulsanteTWS.Left = 5
+                        mPulsanteTWS.Left = MARGINE_PULSANTI
                         mPulsanteTWS.Visible = True
                         mPulsanteTWS.Modulo = .ModuloMaster
                         mnuEliminaMaster.Enabled = True

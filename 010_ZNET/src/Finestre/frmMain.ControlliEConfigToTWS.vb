@@ -677,9 +677,9 @@ Partial Public Class frmMain
                 ' previous Left 100 and Width 80 give p = 180. A button 80 wide in a panel 250
                 ' wide needs 265, so it moves to Left 5 on the next row, 5 pixels below the
                 ' previous button.
-                If p + btnCorrente.Width + 5 > Me.pnlAlto.ClientSize.Width Then
-                    btnCorrente.Left = 5
-                    btnCorrente.Top = btnPrecedente.Top + btnPrecedente.Height + 5
+                If p + btnCorrente.Width + MARGINE_PULSANTI > Me.pnlAlto.ClientSize.Width Then
+                    btnCorrente.Left = MARGINE_PULSANTI
+                    btnCorrente.Top = btnPrecedente.Top + btnPrecedente.Height + MARGINE_PULSANTI
                 Else
                     btnCorrente.Left = p
                     btnCorrente.Top = btnPrecedente.Top
@@ -699,7 +699,7 @@ Partial Public Class frmMain
     Private Sub splitterO0_SplitterMoving(ByVal sender As Object, ByVal e As System.Windows.Forms.SplitterEventArgs) _
         Handles SplitterO0.SplitterMoving
         ' One row is a button plus the 5-pixel gap that posizionaPulsanti leaves between rows.
-        Dim Conf_PH = mPulsanteTWS.Height + 5
+        Dim Conf_PH = mPulsanteTWS.Height + MARGINE_PULSANTI
         Dim y As Integer
         ' A drag less than half a row below the top of pnlAlto counts as one full row. With
         ' Conf_PH 35 and Top 50 the smallest result is 35 * (52 \ 35) + 54 = 89.
@@ -778,8 +778,8 @@ Partial Public Class frmMain
             mPulsanteTWS = New ButtonModulo(Nothing)
             mPulsanteTWS.Text = CStr(0)
             mPulsanti.Add(mPulsanteTWS)
-            mPulsanteTWS.Left = 5
-            mPulsanteTWS.Top = 5
+            mPulsanteTWS.Left = MARGINE_PULSANTI
+            mPulsanteTWS.Top = MARGINE_PULSANTI
             Me.pnlAlto.Controls.Add(mPulsanteTWS)
         End If
         inizializzaModuli()

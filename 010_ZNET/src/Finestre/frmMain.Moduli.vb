@@ -358,7 +358,7 @@ Namespace Finestre
                     With mPulsanteTWS
                         .TWS = PlcTWS
                         .Modulo = Nothing
-                        .Left = 5
+                        .Left = MARGINE_PULSANTI
                         .Visible = True
                     End With
                     If tws.IsRTU1 Then
@@ -372,7 +372,7 @@ Namespace Finestre
                         .Modulo = Nothing
                         ' The dummy button is hidden, with its right edge at x = 5, fully left of
                         ' where the other buttons start.
-                        .Left = 5 - .Width
+                        .Left = MARGINE_PULSANTI - .Width
                         .Visible = False
                     End With
 
