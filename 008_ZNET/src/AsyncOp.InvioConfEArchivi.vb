@@ -335,7 +335,7 @@ Partial Public Class AsyncOp
             Dim stratonDir As String
             Dim stratonCustom As String
 
-            Dim ddd As String
+            Dim znetDir As String
             Dim diskCustom As String
             Dim distAppli As String
             ' For these three targets, t5.cod and Custom go under home/config/straton, and
@@ -364,11 +364,11 @@ Partial Public Class AsyncOp
                         File.Copy(f, distAppli, True)
                     Next
                 End If
-                ddd = conf & Path.DirectorySeparatorChar & "znet"
-                Directory.CreateDirectory(ddd)
-                File.Copy(mTWS.FileProgetto, ddd & Path.DirectorySeparatorChar & "CONFIG.tws")
+                znetDir = conf & Path.DirectorySeparatorChar & "znet"
+                Directory.CreateDirectory(znetDir)
+                File.Copy(mTWS.FileProgetto, znetDir & Path.DirectorySeparatorChar & "CONFIG.tws")
                 oneFile = "shm.csv"
-                File.Copy(source & oneFile, ddd & Path.DirectorySeparatorChar & oneFile)
+                File.Copy(source & oneFile, znetDir & Path.DirectorySeparatorChar & oneFile)
             Else
                 oneFile = "t5.cod"
                 File.Copy(source & mTWS.NomeProgetto & Path.DirectorySeparatorChar & "Appli.xti", diskDir & Path.DirectorySeparatorChar & oneFile)

@@ -173,16 +173,16 @@ Partial Public Class frmMain
     Private Sub tcLogDebug_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tcLogDebug.SelectedPageChanged
         ' The port scan runs only the first time page 1 is selected. If no port was free then, the
         ' Connect button stays disabled with no later rescan.
-        Static radminClass As Boolean
-        If (tcLogDebug.SelectedIndex = 1) AndAlso (radminClass = False) Then
-            radminClass = True
+        Static porteCaricate As Boolean
+        If (tcLogDebug.SelectedIndex = 1) AndAlso (porteCaricate = False) Then
+            porteCaricate = True
             cmbSeriali.Items.Clear()
-            Dim PortNamber As Integer
-            For PortNamber = 1 To 16
-                If RS232.IsPortAvailable(PortNamber) Then
-                    cmbSeriali.Items.Add(PortNamber)
+            Dim PortNumber As Integer
+            For PortNumber = 1 To 16
+                If RS232.IsPortAvailable(PortNumber) Then
+                    cmbSeriali.Items.Add(PortNumber)
                 End If
-            Next PortNamber
+            Next PortNumber
             If cmbSeriali.Items.Count > 0 Then
                 btnConnetti.Enabled = True
                 cmbSeriali.SelectedIndex = 0 ' Seleziono la prima porta disponibile da 1 a 16 (prima della modifica 14)
@@ -402,7 +402,7 @@ Partial Public Class frmMain
         If mPulsanti.Count > 1 Then
             Dim Prec As Controlli.ButtonModulo
             Dim Attuale As Controlli.ButtonModulo
-            Dim PulsanteTanti As Integer
+            Dim FinePrec As Integer
             pnlAlto.SuspendLayout()
             ' Each button goes right after the previous one with no gap and wraps to a new row
             ' when it plus a 5 pixel margin would pass the panel width. With width 300, previous
@@ -410,12 +410,12 @@ Partial Public Class frmMain
             For pulsante As Integer = 1 To mPulsanti.Count - 1
                 Attuale = mPulsanti.Item(pulsante)
                 Prec = mPulsanti.Item(pulsante - 1)
-                PulsanteTanti = Prec.Left + Prec.Width
-                If PulsanteTanti + Attuale.Width + MARGINE_PULSANTI > pnlAlto.ClientSize.Width Then
+                FinePrec = Prec.Left + Prec.Width
+                If FinePrec + Attuale.Width + MARGINE_PULSANTI > pnlAlto.ClientSize.Width Then
                     Attuale.Left = MARGINE_PULSANTI
                     Attuale.Top = Prec.Top + Prec.Height + MARGINE_PULSANTI
                 Else
-                    Attuale.Left = PulsanteTanti
+                    Attuale.Left = FinePrec
                     Attuale.Top = Prec.Top
                 End If
             Next
