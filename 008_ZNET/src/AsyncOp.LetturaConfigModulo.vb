@@ -103,7 +103,7 @@ Partial Public Class AsyncOp
         If Not tryToStart() Then Exit Sub
 
         mStato.Percent = 0
-        mStato.Show(TestiLoc.frmModuli.CaricamentoConf, CType(2, Landador.Background.WindowOptions))
+        mStato.Show(TestiLoc.frmModuli.CaricamentoConf, Landador.Background.WindowOptions.ActivityBar)
     End Sub
 
 #End Region
@@ -539,13 +539,13 @@ Partial Public Class AsyncOp
         leggiRegistri(moduloEsterno, moduloInterno, 1, 3, True, False)
         If cancellazione() Then Exit Sub
 
-        leggiRegistro(moduloEsterno, moduloInterno, 4, 64, False, False)
+        leggiRegistro(moduloEsterno, moduloInterno, 4, Moduli.Modulo.EEPROM_OFFSET, False, False)
         If cancellazione() Then Exit Sub
 
-        leggiRegistro(moduloEsterno, moduloInterno, 5, 64, False, False)
+        leggiRegistro(moduloEsterno, moduloInterno, 5, Moduli.Modulo.EEPROM_OFFSET, False, False)
         If cancellazione() Then Exit Sub
 
-        leggiRegistro(moduloEsterno, moduloInterno, 6, 64, False, True)
+        leggiRegistro(moduloEsterno, moduloInterno, 6, Moduli.Modulo.EEPROM_OFFSET, False, True)
     End Sub
 
     Private Sub read_Z3AO1(moduloEsterno As Moduli.Modulo, moduloInterno As Moduli.Modulo)
@@ -573,9 +573,9 @@ Partial Public Class AsyncOp
 
         ' The three voltage flags are taken from indexes 8, 9 and 10 of register 9, so they
         ' reflect the value read just above.
-        m.IsVoltage1 = m.Registri(09)(08)
-        m.IsVoltage2 = m.Registri(09)(09)
-        m.IsVoltage3 = m.Registri(09)(10)
+        m.IsVoltage1 = m.Registri(Moduli.Z3AO_1.NReg.COMMAND_AUX)(08)
+        m.IsVoltage2 = m.Registri(Moduli.Z3AO_1.NReg.COMMAND_AUX)(09)
+        m.IsVoltage3 = m.Registri(Moduli.Z3AO_1.NReg.COMMAND_AUX)(10)
         If cancellazione() Then Exit Sub
 
     End Sub

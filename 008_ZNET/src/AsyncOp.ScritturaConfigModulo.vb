@@ -21,7 +21,7 @@ Partial Public Class AsyncOp
 
 		' The generic path adds this offset to every register address. The per-type write_ methods
 		' do not read this local.
-		Dim ofs = 64
+		Dim ofs = Moduli.Modulo.EEPROM_OFFSET
 
 		' This is called for every module type before dispatch, including those then written over
 		' the serial line.
@@ -31,59 +31,59 @@ Partial Public Class AsyncOp
 		' 1 adds 255: Tipo 6 gives 261 and Tipo 135 gives 390. A pair not listed falls through to
 		' the generic whole-EEPROM write.
 		Select Case moduloEsterno.Versione * 255 + moduloEsterno.Tipo
-			Case 261
+			Case Moduli.MTipo.Z4TC1
 				write_Z4TC_1(moduloEsterno, moduloInterno)
-			Case 262
+			Case Moduli.MTipo.Z4AI1
 				write_Z4AI_1(moduloEsterno, moduloInterno)
-			Case 13
+			Case Moduli.MTipo.Z10DOUT
 				write_Z10DOUT(moduloEsterno, moduloInterno)
-			Case 14
+			Case Moduli.MTipo.Z10AI
 				write_Z8AI(moduloEsterno, moduloInterno)
-			Case 269
+			Case Moduli.MTipo.Z10AI1
 				write_Z8AI_1(moduloEsterno, moduloInterno)
-			Case 270
+			Case Moduli.MTipo.Z3AO_1
 				write_Z3AO_1(moduloEsterno, moduloInterno)
-			Case 16
+			Case Moduli.MTipo.ZDio
 				write_ZDIO(moduloEsterno, moduloInterno)
-			Case 19
+			Case Moduli.MTipo.Z203
 				write_Z203(moduloEsterno, moduloInterno)
-			Case 22
+			Case Moduli.MTipo.Z4RTD2
 				write_Z4RTD2(moduloEsterno, moduloInterno)
-			Case 164
+			Case Moduli.MTipo.Z4RTD2SI
 				write_Z4RTD2SI(moduloEsterno, moduloInterno)
-			Case 23
+			Case Moduli.MTipo.ZSG
 				write_ZSG(moduloEsterno, moduloInterno)
-			Case 24
+			Case Moduli.MTipo.Z8TC
 				write_Z8TC(moduloEsterno, moduloInterno)
-			Case 37
+			Case Moduli.MTipo.S401s
 				write_S401s(moduloEsterno, moduloInterno)
-			Case 32
+			Case Moduli.MTipo.ZC24DI
 				write_ZC24DI(moduloEsterno, moduloInterno)
-			Case 33
+			Case Moduli.MTipo.ZC24DO
 				write_ZC24DO(moduloEsterno, moduloInterno)
-			Case 34
+			Case Moduli.MTipo.Z16DI8DO
 				write_ZC16DI8DO(moduloEsterno, moduloInterno)
-			Case 66
+			Case Moduli.MTipo.ZDAQPID
 				write_ZDAQPID(moduloEsterno, moduloInterno)
-			Case 71
+			Case Moduli.MTipo.Z203_1
 				write_Z203_1(moduloEsterno, moduloInterno)
-			Case 73
+			Case Moduli.MTipo.Z204
 				write_Z204(moduloEsterno, moduloInterno)
-			Case 79
+			Case Moduli.MTipo.S203TAD
 				write_S203TAD(moduloEsterno, moduloInterno)
-			Case 80
+			Case Moduli.MTipo.Z4DI2AI2DO
 				write_Z4DI2AI2DO(moduloEsterno, moduloInterno)
-			Case 390
+			Case Moduli.MTipo.Z4DI2AI2DO_1
 				write_Z4DI2AI2DO_1(moduloEsterno, moduloInterno)
-			Case 126
+			Case Moduli.MTipo.Z5DI2DO
 				write_Z5DI2DO(moduloEsterno, moduloInterno)
-			Case 129
+			Case Moduli.MTipo.ZSG2
 				write_ZSG2(moduloEsterno, moduloInterno)
-			Case 116
+			Case Moduli.MTipo.T201DCHxxxM
 				write_T201DCHxxxM(moduloEsterno, moduloInterno)
-			Case 138
+			Case Moduli.MTipo.T201DCHxxxMU
 				write_T201DCHxxxMU(moduloEsterno, moduloInterno)
-			Case 115
+			Case Moduli.MTipo.Z8NTC
 				write_Z8NTC(moduloEsterno, moduloInterno)
 			Case Else
 				Dim firstReg = moduloEsterno.FirstRegEEPROM
@@ -262,7 +262,7 @@ Partial Public Class AsyncOp
 		updatePercent()
 		' This overwrites register 8 in moduloInterno with a fixed value, so the caller's value
 		' for it is lost. It is the last write and carries the final flag.
-		moduloInterno.Registri(8).ValoreUnsigned = 47792
+		moduloInterno.Registri(8).ValoreUnsigned = Moduli.Z3AO_1.CMD_SAVE_EEPROM
 		ScriviRegistro(moduloInterno, moduloEsterno, 8, False, True)
 		updatePercent()
 
@@ -280,55 +280,55 @@ Partial Public Class AsyncOp
 		mNum = 0
 
 		' Scrivo i registri nella sequenza corretta
-		ScriviRegistro(moduloInterno, moduloEsterno, 3, True, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 3, True, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 4, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 4, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 5, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 5, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 6, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 6, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 7, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 7, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 8, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 8, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 9, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 9, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 10, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 10, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 11, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 11, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 12, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 12, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 13, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 13, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 14, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 14, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
 
-		ScriviRegistro(moduloInterno, moduloEsterno, 24, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 24, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 25, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 25, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 26, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 26, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 27, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 27, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 28, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 28, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 29, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 29, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 30, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 30, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 31, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 31, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 32, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 32, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
 
 		' Registers 2 and 1 are held back until the blocks 3-14 and 24-32 are written. The flag
 		' after 64 is True only on register 1, the final write.
-		ScriviRegistro(moduloInterno, moduloEsterno, 2, False, 64, False, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 2, False, Moduli.Modulo.EEPROM_OFFSET, False, True)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 1, False, 64, True, True)
+		ScriviRegistro(moduloInterno, moduloEsterno, 1, False, Moduli.Modulo.EEPROM_OFFSET, True, True)
 		updatePercent()
 
 		OnLog(Testi.TestiComuni.Modulo & moduloEsterno.ToString & ": " & TestiNs.TestiLoc.frmMain.ScritturaEEPROM)
@@ -531,7 +531,7 @@ Partial Public Class AsyncOp
 		OnLog(Testi.TestiComuni.Modulo & moduloEsterno.ToString & ": " & TestiNs.TestiLoc.frmMain.ScritturaEEPROM)
 		' A fixed value goes into register 27 of moduloInterno and is written after the EEPROM log
 		' line. No Reset call follows, unlike write_Z4RTD2.
-		moduloInterno.Registri(27).ValoreUnsigned = 49568
+		moduloInterno.Registri(27).ValoreUnsigned = Moduli.Z4RTD2SI.CMD_SAVE_REBOOT
 		ScriviRegistro(moduloInterno, moduloEsterno, 27, False, True)
 		updatePercent()
 		OnProgress(TestiNs.TestiLoc.frmModuli.ResetModulo)

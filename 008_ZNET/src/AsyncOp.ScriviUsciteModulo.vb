@@ -338,22 +338,22 @@ Partial Public Class AsyncOp
         If m.ToWrite(33) Then
             m.ToWrite(33) = False
             names.Add(m.Variables(33).Nome)
-            vals.Add(m.Registri(33).Valore.ToString)
+            vals.Add(m.Registri(Moduli.S6001.NReg.V12_EN).Valore.ToString)
         End If
         If m.ToWrite(4) Then
             m.ToWrite(4) = False
             names.Add(m.Variables(4).Nome)
-            vals.Add(m.Registri(4).Valore.ToString)
+            vals.Add(m.Registri(Moduli.S6001.NReg.AO_CUR).Valore.ToString)
         End If
         If m.ToWrite(5) Then
             m.ToWrite(5) = False
             names.Add(m.Variables(5).Nome)
-            vals.Add(m.Registri(5).Valore.ToString)
+            vals.Add(m.Registri(Moduli.S6001.NReg.AO_VOLT).Valore.ToString)
         End If
         If m.ToWrite(6) Then
             m.ToWrite(6) = False
             names.Add(m.Variables(6).Nome)
-            vals.Add(m.Registri(6).Valore.ToString)
+            vals.Add(m.Registri(Moduli.S6001.NReg.AO_ELEC_SENS).Valore.ToString)
         End If
         ' This is called even when no flag was set, in which case both arrays are empty.
         mHttp.WriteVariable(names.ToArray, vals.ToArray)
@@ -406,7 +406,7 @@ Partial Public Class AsyncOp
         Dim names As New List(Of String)
         Dim vals As New List(Of String)
         Dim m As Moduli.Z_PASS2S_IO = moduloInterno
-        Dim i, j As Integer
+        Dim j As Integer
 
         For j = 0 To 3
             ' Flag j maps to variable and register 4 + j, so flags 0-3 send registers 4-7.
@@ -423,7 +423,7 @@ Partial Public Class AsyncOp
         Dim names As New List(Of String)
         Dim vals As New List(Of String)
         Dim m As Moduli.R_PASS_S = moduloInterno
-        Dim i, j As Integer
+        Dim j As Integer
 
         For j = 0 To 3
             ' As for Z_PASS2S_IO, flag j sends variable and register 4 + j.
@@ -440,7 +440,7 @@ Partial Public Class AsyncOp
         Dim names As New List(Of String)
         Dim vals As New List(Of String)
         Dim m As Moduli.Z_TWS4_RT = moduloInterno
-        Dim i, j As Integer
+        Dim j As Integer
 
         For j = 0 To 5
             ' Flag j is output j (the Test page's DO j), variable and register 6 + j.
@@ -457,7 +457,7 @@ Partial Public Class AsyncOp
         Dim names As New List(Of String)
         Dim vals As New List(Of String)
         Dim m As Moduli.Z_PASS2S_RT = moduloInterno
-        Dim i, j As Integer
+        Dim j As Integer
 
         For j = 0 To 5
             ' Flag j is output j (the Test page's DO j), variable and register 6 + j.
@@ -474,7 +474,7 @@ Partial Public Class AsyncOp
         Dim names As New List(Of String)
         Dim vals As New List(Of String)
         Dim m As Moduli.TWS4_IO = moduloInterno
-        Dim i, j As Integer
+        Dim j As Integer
 
         For j = 0 To 3
             If m.ToWrite(j) Then
@@ -493,30 +493,30 @@ Partial Public Class AsyncOp
         ' register.
         Select Case zsg.WriteType
             Case Moduli.ZSG2.WriteTypeEnum.AzzeraPesoNettoMax
-                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = 49151
+                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = Moduli.ZSG2.CMD_AzzeraPesoNettoMax
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, , , False)
             Case Moduli.ZSG2.WriteTypeEnum.AzzeraPesoNettoMin
-                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = 45056
+                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = Moduli.ZSG2.CMD_AzzeraPesoNettoMin
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, , , False)
             Case Moduli.ZSG2.WriteTypeEnum.AcquisisciTaraRAM
-                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = 49594
+                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = Moduli.ZSG2.CMD_TaraRAM
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, , , False)
             Case Moduli.ZSG2.WriteTypeEnum.AcquisisciTaraFlash
-                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = 49914
+                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = Moduli.ZSG2.CMD_TaraFlash
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, , , False)
             Case Moduli.ZSG2.WriteTypeEnum.AcquisisciPesoCampione
-                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = 50700
+                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = Moduli.ZSG2.CMD_PesoCampione
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, , , False)
             Case Moduli.ZSG2.WriteTypeEnum.AcquisisciTaraManual
                 ' Registers 57-58 are sent before the command word is written to the status
                 ' register.
                 ScriviRegistri(moduloInterno, moduloEsterno, 57, 2, , , , False)
-                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = 50773
+                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = Moduli.ZSG2.CMD_TaraManual
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, , , False)
             Case Moduli.ZSG2.WriteTypeEnum.DigitalOutputToggle
                 ' Bit 5 is flipped from the cached value, so the module ends up with the opposite
                 ' of the last state known here.
-                zsg.Registri(59)(5) = Not zsg.Registri(59)(5)
+                zsg.Registri(Moduli.ZSG2.NReg.STATUS)(5) = Not zsg.Registri(Moduli.ZSG2.NReg.STATUS)(5)
                 ScriviRegistro(moduloInterno, moduloEsterno, 59, , , False)
         End Select
     End Sub
@@ -525,11 +525,11 @@ Partial Public Class AsyncOp
         Dim x As Moduli.T201DCHxxxM = moduloEsterno
         Select Case x.WriteType
             Case Moduli.T201DCHxxxM.WriteTypeEnum.ResetIMax
-                x.Registri(x.StatusRegister).ValoreUnsigned = 49920
+                x.Registri(x.StatusRegister).ValoreUnsigned = Moduli.T201DCHxxxM.CMD_REIMPOSTA_I_MAX
                 ' The two reset commands differ only in the value put in the status register.
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, False, False)
             Case Moduli.T201DCHxxxM.WriteTypeEnum.ResetIMin
-                x.Registri(x.StatusRegister).ValoreUnsigned = 49921
+                x.Registri(x.StatusRegister).ValoreUnsigned = Moduli.T201DCHxxxM.CMD_REIMPOSTA_I_MIN
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, False, False)
         End Select
     End Sub
@@ -538,10 +538,10 @@ Partial Public Class AsyncOp
         Dim x As Moduli.T201DCHxxxMU = moduloEsterno
         Select Case x.WriteType
             Case Moduli.T201DCHxxxMU.WriteTypeEnum.ResetIMax
-                x.Registri(x.StatusRegister).ValoreUnsigned = 49920
+                x.Registri(x.StatusRegister).ValoreUnsigned = Moduli.T201DCHxxxMU.CMD_REIMPOSTA_I_MAX
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, False, False)
             Case Moduli.T201DCHxxxMU.WriteTypeEnum.ResetIMin
-                x.Registri(x.StatusRegister).ValoreUnsigned = 49921
+                x.Registri(x.StatusRegister).ValoreUnsigned = Moduli.T201DCHxxxMU.CMD_REIMPOSTA_I_MIN
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, False, False)
         End Select
     End Sub

@@ -173,16 +173,16 @@ Partial Public Class frmMain
     Private Sub tcLogDebug_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tcLogDebug.SelectedPageChanged
         ' The port scan runs only the first time page 1 is selected. If no port was free then, the
         ' Connect button stays disabled with no later rescan.
-        Static radminClass As Boolean
-        If (tcLogDebug.SelectedIndex = 1) AndAlso (radminClass = False) Then
-            radminClass = True
+        Static porteCaricate As Boolean
+        If (tcLogDebug.SelectedIndex = 1) AndAlso (porteCaricate = False) Then
+            porteCaricate = True
             cmbSeriali.Items.Clear()
-            Dim PortNamber As Integer
-            For PortNamber = 1 To 16
-                If RS232.IsPortAvailable(PortNamber) Then
-                    cmbSeriali.Items.Add(PortNamber)
+            Dim PortNumber As Integer
+            For PortNumber = 1 To 16
+                If RS232.IsPortAvailable(PortNumber) Then
+                    cmbSeriali.Items.Add(PortNumber)
                 End If
-            Next PortNamber
+            Next PortNumber
             If cmbSeriali.Items.Count > 0 Then
                 btnConnetti.Enabled = True
                 cmbSeriali.SelectedIndex = 0 ' Seleziono la prima porta disponibile da 1 a 16 (prima della modifica 14)
@@ -402,7 +402,7 @@ Partial Public Class frmMain
         If mPulsanti.Count > 1 Then
             Dim Prec As Controlli.ButtonModulo
             Dim Attuale As Controlli.ButtonModulo
-            Dim PulsanteTanti As Integer
+            Dim FinePrec As Integer
             pnlAlto.SuspendLayout()
             ' Each button goes right after the previous one with no gap and wraps to a new row
             ' when it plus a 5 pixel margin would pass the panel width. With width 300, previous
@@ -410,12 +410,12 @@ Partial Public Class frmMain
             For pulsante As Integer = 1 To mPulsanti.Count - 1
                 Attuale = mPulsanti.Item(pulsante)
                 Prec = mPulsanti.Item(pulsante - 1)
-                PulsanteTanti = Prec.Left + Prec.Width
-                If PulsanteTanti + Attuale.Width + 5 > pnlAlto.ClientSize.Width Then
-                    Attuale.Left = 5
-                    Attuale.Top = Prec.Top + Prec.Height + 5
+                FinePrec = Prec.Left + Prec.Width
+                If FinePrec + Attuale.Width + MARGINE_PULSANTI > pnlAlto.ClientSize.Width Then
+                    Attuale.Left = MARGINE_PULSANTI
+                    Attuale.Top = Prec.Top + Prec.Height + MARGINE_PULSANTI
                 Else
-                    Attuale.Left = PulsanteTanti
+                    Attuale.Left = FinePrec
                     Attuale.Top = Prec.Top
                 End If
             Next
@@ -438,7 +438,7 @@ Partial Public Class frmMain
     Private Sub splitterO0_SplitterMoving(ByVal sender As Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles SplitterO0.SplitterMoving
         ' The row pitch matches the 5 pixel gap used in posizionaPulsanti. It needs mPulsanteTWS,
         ' which is created in aggiungiPulsantiProgetto.
-        Dim Altez As Integer = mPulsanteTWS.Height + 5
+        Dim Altez As Integer = mPulsanteTWS.Height + MARGINE_PULSANTI
         Dim posMouse As Integer
         If e.Y - pnlAlto.Top < Altez \ 2 Then
             posMouse = Altez
@@ -507,8 +507,8 @@ Partial Public Class frmMain
             mPulsanteTWS = New Controlli.ButtonModulo(Nothing)
             mPulsanteTWS.Text = "0"
             mPulsanti.Add(mPulsanteTWS)
-            mPulsanteTWS.Left = 5
-            mPulsanteTWS.Top = 5
+            mPulsanteTWS.Left = MARGINE_PULSANTI
+            mPulsanteTWS.Top = MARGINE_PULSANTI
             pnlAlto.Controls.Add(mPulsanteTWS)
         End If
         inizializzaModuli()
@@ -574,7 +574,7 @@ Partial Public Class frmMain
         Try
             ' User modules are added with type -2 and version 0, identified by the menu text.
             Dim mod1 As Moduli.Modulo = PlcTWS.AggiungiModulo( _
-                 -2, 0, CType(sender, MenuItemBase).Text)
+                 Config.TipoModulo.USER, 0, CType(sender, MenuItemBase).Text)
             AggiungiModulo(mod1)
         Catch ex As Exception
             MainLog.WriteError(ex.Message)
@@ -586,7 +586,7 @@ Partial Public Class frmMain
     Private Sub mnuAggiungiModuloGenericoClick(ByVal sender As Object, ByVal e As EventArgs)
         Try
             Dim mod1 As Moduli.Modulo = PlcTWS.AggiungiModulo( _
-                 -2, 0, CType(sender, MenuItemBase).Text)
+                 Config.TipoModulo.USER, 0, CType(sender, MenuItemBase).Text)
             AggiungiModulo(mod1)
         Catch ex As Exception
             MainLog.WriteError(ex.Message)
@@ -686,8 +686,8 @@ Partial Public Class frmMain
         Dim OldIndex As Integer = drg.Index
         Dim NewIndex As Integer = DroppedButton.Modulo.Index
         If NewIndex = OldIndex Then Exit Sub
-        PlcTWS.Moduli.Remove(CType(drg, Moduli.Modulo))
-        PlcTWS.Moduli.Insert(NewIndex, CType(drg, Moduli.Modulo))
+        PlcTWS.Moduli.Remove(drg)
+        PlcTWS.Moduli.Insert(NewIndex, drg)
         If PlcTWS.Opzioni.IsDataRecorder Then
             Dim rg As DataRec.DataRecDS.ChannelsRow
             ' Channel rows follow the moved module. Moving 4 to 1: rows of 4 become 1, rows 1 to 3

@@ -422,9 +422,6 @@ top:
         Dim modulo As Moduli.Modulo = DirectCast(Me.ActiveControl, Controlli.ButtonModulo).Modulo
         ' The configuration of the copied module is applied to the module under the context menu.
         modulo.CopiaConfigurazione(mModuloCopiato)
-        If modulo.RefForm IsNot Nothing Then
-            Dim nomeTipo As String = modulo.RefForm.GetType.Name
-        End If
     End Sub
 
     Private Sub mnuCopiaConfigurazione_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCopiaConfigurazione.Activate
@@ -449,7 +446,7 @@ top:
         ' Modules must have the same Tipo. For Tipo -2 they must also have the same NomeTipo and
         ' the same number of variables.
         If mod1.Tipo = mModuloCopiato.Tipo Then
-            If mod1.Tipo = -2 Then
+            If mod1.Tipo = Config.TipoModulo.USER Then
                 If mod1.NomeTipo = mModuloCopiato.NomeTipo Then
                     mnuIncollaConfigurazione.Enabled = mod1.Variables.Count = mModuloCopiato.Variables.Count
                 Else

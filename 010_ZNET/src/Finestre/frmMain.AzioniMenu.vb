@@ -411,7 +411,6 @@ Partial Public Class frmMain
         frm.VersioneAttuale = Dratefen.Testi.TestiCommon.VersioneInstallata.FormatWith(Impostazioni.GetZnetDratefenVersion)
 
         If e.Available Then
-            Dim sVerTarget As Integer = (e.Version.Minor * 10) + e.Version.Build
             ' The offered version is shown in four parts, for example 4.2.1.0.
             frm.lbl.Text = Dratefen.Testi.TestiCommon.UpdateNewVersion.FormatWith(String.Format("{0}.{1}.{2}.{3}", e.Version.Major, e.Version.Minor, e.Version.Build, e.Version.Revision))
             If frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
@@ -713,12 +712,12 @@ Partial Public Class frmMain
         End If
 
         ' The default sizes are 200 for the left and bottom panels and 182 for the top panel.
-        Me.pnlSinistra.Width = CInt(ini.LeggiChiave(chSplitterV, 200))
-        pnlBasso.Height = CInt(ini.LeggiChiave(chSplitterO, 200))
-        pnlAlto.Height = CInt(ini.LeggiChiave(chSplitterOAlta, 182))
-        visualizzaPannelloSx(CBool(ini.LeggiChiave(chTree, True)))
-        visualizzaPannelloBasso(CBool(ini.LeggiChiave(chWatch, True)))
-        visualizzaPannelloAlto(CBool(ini.LeggiChiave(chProgetto, True)))
+        Me.pnlSinistra.Width = ini.LeggiChiave(chSplitterV, 200)
+        pnlBasso.Height = ini.LeggiChiave(chSplitterO, 200)
+        pnlAlto.Height = ini.LeggiChiave(chSplitterOAlta, 182)
+        visualizzaPannelloSx(ini.LeggiChiave(chTree, True))
+        visualizzaPannelloBasso(ini.LeggiChiave(chWatch, True))
+        visualizzaPannelloAlto(ini.LeggiChiave(chProgetto, True))
         With PlcTWS.Opzioni
             miStrumentiSelEth.Checked = .ZprogIsEthernet
             ' Serial is always checked as the inverse of Ethernet.
