@@ -122,7 +122,7 @@ Partial Public Class AsyncOp
         ' The fixed value goes into the target's in-memory status register. The next call uses the
         ' target module as its own source, so it sends what is in memory, not anything from the
         ' saved copy.
-        moduloEsterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = 49600
+        moduloEsterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = Moduli.Z5DI2DO.STORE_CONFIG
         ScriviRegistro(moduloEsterno, moduloEsterno, 2, False, 0, True, False)
 
         OnLog(Testi.TestiComuni.Modulo + moduloEsterno.ToString + ": " + TestiNs.TestiLoc.frmMain.ScritturaEEPROM)
@@ -460,7 +460,7 @@ Partial Public Class AsyncOp
 
         ' The next write uses the target module as both source and target, so this in-memory value
         ' is what gets sent.
-        moduloEsterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = 47792
+        moduloEsterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = Moduli.ZC24DI.CMD_SAVE_EEPROM
         ScriviRegistro(moduloEsterno, moduloEsterno, 43, False, 0, True, False)
         updatePercent()
 
@@ -502,7 +502,7 @@ Partial Public Class AsyncOp
         ScriviRegistro(moduloInterno, moduloEsterno, 14, False, False) 'DO_ON_CH3_DO11
         updatePercent()
 
-        moduloEsterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = 47792
+        moduloEsterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = Moduli.ZC24DO.CMD_SAVE_EEPROM
         ScriviRegistro(moduloEsterno, moduloEsterno, 17, False, 0, True, False)
         updatePercent()
 
@@ -552,7 +552,7 @@ Partial Public Class AsyncOp
 
         ' As in the other sequences that end this way, the value is set in memory and sent with
         ' the target module as its own source.
-        moduloEsterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = 47792
+        moduloEsterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = Moduli.ZC16DI8DO.CMD_SAVE_EEPROM
         ScriviRegistro(moduloEsterno, moduloEsterno, 48, False, 0, True, False)
         updatePercent()
 
@@ -581,7 +581,7 @@ Partial Public Class AsyncOp
         ' Below firmware 2175 the status register is not written and the method goes straight to
         ' the log and reset.
         If moduloEsterno.FirmwareVersion >= 2175 Then
-            moduloEsterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = 48878
+            moduloEsterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = Moduli.ZDAQPID.CMD_SAVE_EEPROM
             ScriviRegistro(moduloEsterno, moduloEsterno, moduloEsterno.StatusRegister, False, 0, True, False)
             updatePercent()
         End If
@@ -635,7 +635,7 @@ Partial Public Class AsyncOp
 
         ' Here the fixed value is placed in the saved copy, at the target's status address, and
         ' then copied across with the saved copy as source.
-        moduloInterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = 49600
+        moduloInterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = Moduli.T201DCHxxxM.CMD_SALVA_IN_FLASH
         ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, False, False)
         updatePercent()
 
@@ -677,7 +677,7 @@ Partial Public Class AsyncOp
 
         ' As in write_T201DCHxxxM, the fixed value is put into the saved copy first and then
         ' copied to the target's status address.
-        moduloInterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = 49600
+        moduloInterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = Moduli.T201DCHxxxMU.CMD_SALVA_IN_FLASH
         ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, False, False)
         updatePercent()
 

@@ -262,7 +262,7 @@ Partial Public Class AsyncOp
 		updatePercent()
 		' This overwrites register 8 in moduloInterno with a fixed value, so the caller's value
 		' for it is lost. It is the last write and carries the final flag.
-		moduloInterno.Registri(8).ValoreUnsigned = 47792
+		moduloInterno.Registri(8).ValoreUnsigned = Moduli.Z3AO_1.CMD_SAVE_EEPROM
 		ScriviRegistro(moduloInterno, moduloEsterno, 8, False, True)
 		updatePercent()
 
@@ -531,7 +531,7 @@ Partial Public Class AsyncOp
 		OnLog(Testi.TestiComuni.Modulo & moduloEsterno.ToString & ": " & TestiNs.TestiLoc.frmMain.ScritturaEEPROM)
 		' A fixed value goes into register 27 of moduloInterno and is written after the EEPROM log
 		' line. No Reset call follows, unlike write_Z4RTD2.
-		moduloInterno.Registri(27).ValoreUnsigned = 49568
+		moduloInterno.Registri(27).ValoreUnsigned = Moduli.Z4RTD2SI.CMD_SAVE_REBOOT
 		ScriviRegistro(moduloInterno, moduloEsterno, 27, False, True)
 		updatePercent()
 		OnProgress(TestiNs.TestiLoc.frmModuli.ResetModulo)

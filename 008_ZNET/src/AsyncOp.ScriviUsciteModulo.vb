@@ -493,25 +493,25 @@ Partial Public Class AsyncOp
         ' register.
         Select Case zsg.WriteType
             Case Moduli.ZSG2.WriteTypeEnum.AzzeraPesoNettoMax
-                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = 49151
+                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = Moduli.ZSG2.CMD_AzzeraPesoNettoMax
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, , , False)
             Case Moduli.ZSG2.WriteTypeEnum.AzzeraPesoNettoMin
-                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = 45056
+                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = Moduli.ZSG2.CMD_AzzeraPesoNettoMin
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, , , False)
             Case Moduli.ZSG2.WriteTypeEnum.AcquisisciTaraRAM
-                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = 49594
+                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = Moduli.ZSG2.CMD_TaraRAM
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, , , False)
             Case Moduli.ZSG2.WriteTypeEnum.AcquisisciTaraFlash
-                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = 49914
+                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = Moduli.ZSG2.CMD_TaraFlash
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, , , False)
             Case Moduli.ZSG2.WriteTypeEnum.AcquisisciPesoCampione
-                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = 50700
+                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = Moduli.ZSG2.CMD_PesoCampione
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, , , False)
             Case Moduli.ZSG2.WriteTypeEnum.AcquisisciTaraManual
                 ' Registers 57-58 are sent before the command word is written to the status
                 ' register.
                 ScriviRegistri(moduloInterno, moduloEsterno, 57, 2, , , , False)
-                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = 50773
+                zsg.Registri(zsg.StatusRegister).ValoreUnsigned = Moduli.ZSG2.CMD_TaraManual
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, , , False)
             Case Moduli.ZSG2.WriteTypeEnum.DigitalOutputToggle
                 ' Bit 5 is flipped from the cached value, so the module ends up with the opposite
@@ -525,11 +525,11 @@ Partial Public Class AsyncOp
         Dim x As Moduli.T201DCHxxxM = moduloEsterno
         Select Case x.WriteType
             Case Moduli.T201DCHxxxM.WriteTypeEnum.ResetIMax
-                x.Registri(x.StatusRegister).ValoreUnsigned = 49920
+                x.Registri(x.StatusRegister).ValoreUnsigned = Moduli.T201DCHxxxM.CMD_REIMPOSTA_I_MAX
                 ' The two reset commands differ only in the value put in the status register.
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, False, False)
             Case Moduli.T201DCHxxxM.WriteTypeEnum.ResetIMin
-                x.Registri(x.StatusRegister).ValoreUnsigned = 49921
+                x.Registri(x.StatusRegister).ValoreUnsigned = Moduli.T201DCHxxxM.CMD_REIMPOSTA_I_MIN
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, False, False)
         End Select
     End Sub
@@ -538,10 +538,10 @@ Partial Public Class AsyncOp
         Dim x As Moduli.T201DCHxxxMU = moduloEsterno
         Select Case x.WriteType
             Case Moduli.T201DCHxxxMU.WriteTypeEnum.ResetIMax
-                x.Registri(x.StatusRegister).ValoreUnsigned = 49920
+                x.Registri(x.StatusRegister).ValoreUnsigned = Moduli.T201DCHxxxMU.CMD_REIMPOSTA_I_MAX
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, False, False)
             Case Moduli.T201DCHxxxMU.WriteTypeEnum.ResetIMin
-                x.Registri(x.StatusRegister).ValoreUnsigned = 49921
+                x.Registri(x.StatusRegister).ValoreUnsigned = Moduli.T201DCHxxxMU.CMD_REIMPOSTA_I_MIN
                 ScriviRegistro(moduloInterno, moduloEsterno, moduloEsterno.StatusRegister, False, False)
         End Select
     End Sub
