@@ -581,7 +581,7 @@ Partial Public Class AsyncOp
         ' Below firmware 2175 the status register is not written and the method goes straight to
         ' the log and reset.
         If moduloEsterno.FirmwareVersion >= 2175 Then
-            moduloEsterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = 48878
+            moduloEsterno.Registri(moduloEsterno.StatusRegister).ValoreUnsigned = Moduli.ZDAQPID.CMD_SAVE_EEPROM
             ScriviRegistro(moduloEsterno, moduloEsterno, moduloEsterno.StatusRegister, False, 0, True, False)
             updatePercent()
         End If
