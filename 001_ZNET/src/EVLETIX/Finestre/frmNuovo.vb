@@ -74,6 +74,7 @@ Public Class frmNuovo
     Private Sub frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = IconDataRecorder
         lblCartellaProgetti.Text = Setting.CartellaProgetti
+        btnOK.Enabled = txtNomeProgetto.IsValid
     End Sub
 
     Private Sub btnCartellaProgetti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCartellaProgetti.Click
