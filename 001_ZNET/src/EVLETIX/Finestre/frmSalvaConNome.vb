@@ -56,9 +56,9 @@ Public Class frmSalvaConNome
 
         Dim esiste As Boolean = False
         For idx As Integer = 0 To fileList.Count - 1
-            ' Comparison is case-sensitive, so a name differing from an existing file only in case
-            ' counts as new.
-            If System.IO.Path.GetFileNameWithoutExtension(fileList(idx)) = txtNomeProgetto.Text Then
+            ' Comparison ignores case, so a name differing from an existing file only in case
+            ' counts as existing.
+            If String.Equals(System.IO.Path.GetFileNameWithoutExtension(fileList(idx)), txtNomeProgetto.Text, System.StringComparison.OrdinalIgnoreCase) Then
                 esiste = True
                 Exit For
             End If
