@@ -154,6 +154,28 @@ Public Class ProgettoTests
     End Sub
 
     <Fact>
+    Public Sub Modbus_RichiesteDiScritturaDiCoilERegistriDoppi()
+        Dim c As Channel = Progetto().Canali("1")
+        c.ChannelRow.IDRegisterType = Modbus.TipoVariabiliModbus.modbusOutputCoil
+        c.ChannelRow.IDDataType = Modbus.TipoDiDati.eDIGIT
+        c.ValoreDaScrivere = True
+        ' Force single coil 1 of slave 1: FF 00 turns it on.
+        Assert.Equal(New Byte() {0, 5, 0, 0, 0, 6, 1, 5, 0, 0, &HFF, 0}, Modbus.DriverModbus.ComandoScrittura(Modbus.Protocollo.ModbusTCP, c, 5))
+        ' A coil of a word type: force multiple coils, one coil, one data byte.
+        c.ChannelRow.IDDataType = Modbus.TipoDiDati.eINT
+        Assert.Equal(New Byte() {0, 5, 0, 0, 0, 8, 1, &HF, 0, 0, 0, 1, 1, 1}, Modbus.DriverModbus.ComandoScrittura(Modbus.Protocollo.ModbusTCP, c, 5))
+
+        ' A REAL written to two holding registers reads back as the same value, in the channel's word order.
+        c.ChannelRow.IDRegisterType = Modbus.TipoVariabiliModbus.modbusOutputRegister
+        c.ChannelRow.IDDataType = Modbus.TipoDiDati.eREAL
+        c.ValoreDaScrivere = 1.5
+        Dim cmd() As Byte = Modbus.DriverModbus.ComandoScrittura(Modbus.Protocollo.ModbusTCP, c, 5)
+        Dim risposta() As Byte = {0, 5, 0, 0, 0, 7, 1, 3, 4, cmd(13), cmd(14), cmd(15), cmd(16)}
+        Modbus.DriverModbus.ValoreVariabile(Modbus.Protocollo.ModbusTCP, risposta, c)
+        Assert.Equal(1.5, CDbl(c.Value), 6)
+    End Sub
+
+    <Fact>
     Public Sub Licenza_SenzaChiaveNonConcedeLAcquisizione()
         Assert.False(modMain.LicenzaOK())
     End Sub

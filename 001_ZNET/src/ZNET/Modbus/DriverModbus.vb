@@ -108,20 +108,25 @@ Namespace ZNET.Modbus
                             ReDim Output(mOffsetTcpIp + 10 + mOffsetRichiesto)
                             mTemp = BitConverter.GetBytes(CSng(canale.ValoreDaScrivere))
                     End Select
-                    ' Reversing all four bytes sends the high word first. This method does not
-                    ' consult ChannelRow.SwapWord.
+                    ' Reversing all four bytes sends the high word first. When ChannelRow.SwapWord
+                    ' is False the words are then exchanged, as ValoreVariabile does on reads.
                     Array.Reverse(mTemp)
+                    If Not canale.ChannelRow.SwapWord Then SwapWord(mTemp)
                     ' Data starts after the byte-count field.
                     mTemp.CopyTo(Output, mOffsetTcpIp + 7)
                     ' Byte count follows the register count: 2 registers × 2 = 4.
                     Output(mOffsetTcpIp + 6) = UnitàPerTipoDato(canale.DataType) * 2
+                Case CodiciFunzione.Force_Single_Coil
+                    ' 8 bytes serial or 12 bytes TCP; the value field is FF 00 for on, 00 00 for off.
+                    ReDim Output(mOffsetTcpIp + 5 + mOffsetRichiesto)
+                    If CBool(canale.ValoreDaScrivere) Then Output(mOffsetTcpIp + 4) = &HFF
                 Case CodiciFunzione.Force_Multiple_Coils
-                    If canale.DataType = TipoDiDati.eDIGIT Then
+                    If canale.DataType <> TipoDiDati.eDIGIT Then
                         ReDim Output(mOffsetTcpIp + 7 + mOffsetRichiesto)
                         mTemp = BitConverter.GetBytes(CBool(canale.ValoreDaScrivere))
                     End If
                     mTemp.CopyTo(Output, mOffsetTcpIp + 7)
-                    Output(mOffsetTcpIp + 6) = UnitàPerTipoDato(canale.DataType)
+                    Output(mOffsetTcpIp + 6) = 1
             End Select
 
             Output(mOffsetTcpIp) = canale.SlaveNumber
@@ -133,8 +138,8 @@ Namespace ZNET.Modbus
             Array.Reverse(mTemp)
             mTemp.CopyTo(Output, mOffsetTcpIp + 2)
 
-            If (mCodiceFunzione = CodiciFunzione.Preset_Multiple_Registers Or mCodiceFunzione = CodiciFunzione.Preset_Multiple_Registers) Then
-                mTemp = BitConverter.GetBytes(UnitàPerTipoDato(canale.DataType))
+            If (mCodiceFunzione = CodiciFunzione.Preset_Multiple_Registers Or mCodiceFunzione = CodiciFunzione.Force_Multiple_Coils) Then
+                mTemp = BitConverter.GetBytes(If(mCodiceFunzione = CodiciFunzione.Force_Multiple_Coils, BitInBit, UnitàPerTipoDato(canale.DataType)))
                 Array.Reverse(mTemp)
                 mTemp.CopyTo(Output, mOffsetTcpIp + 4)
             End If
@@ -184,9 +189,9 @@ Namespace ZNET.Modbus
             ' ignored.
             Output(mOffsetRichiesto + 1) = codiceFunzione(canale.RegisterType, False, TipoDiDati.eINT)
 
-            ' 1-based to 0-based, as in ComandoScrittura. CShort throws OverflowException for
-            ' Address above 32768.
-            mTemp = BitConverter.GetBytes(CShort(canale.Address - 1))
+            ' 1-based to 0-based, as in ComandoScrittura. Convert.ToUInt16 throws
+            ' OverflowException when Address is 0 or above 65536.
+            mTemp = BitConverter.GetBytes(Convert.ToUInt16(canale.Address - 1))
             Array.Reverse(mTemp)
             mTemp.CopyTo(Output, mOffsetRichiesto + 2)
 
