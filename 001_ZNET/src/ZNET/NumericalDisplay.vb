@@ -57,6 +57,9 @@ Public Class NumericalDisplay
                         lblLowLow.Visible = False
                         lblHighHigh.Text = String.Empty
                     Else
+                        lblHigh.Visible = True
+                        lblLow.Visible = True
+                        lblLowLow.Visible = True
                         lblHighHigh.Text = "HH"
                     End If
 
@@ -174,6 +177,7 @@ Public Class NumericalDisplay
                 ' TextChanged is the only notice the parent gets that the channel was edited.
                 Me.OnTextChanged(EventArgs.Empty)
             End If
+            frmEdit.Dispose()
         End If
     End Sub
     Private p As Point
