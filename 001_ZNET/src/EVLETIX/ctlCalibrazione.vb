@@ -53,6 +53,7 @@ Public Class ctlCalibrazione
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+        If grd.RowSel < 1 Then Return
         mTables.Calib.Rows.RemoveAt(grd.RowSel - 1)
         OnTextChanged(EventArgs.Empty)
     End Sub
@@ -243,11 +244,13 @@ Public Class ctlCalibrazione
     Private Sub btnDoCalibration_Click(sender As Object, e As EventArgs) Handles btnDoCalibration.Click
         Dim frm As New frmCalibration(mPrj, mCalibrazioneSelezionta)
         frm.ShowDialog(Me.ParentForm)
+        frm.Dispose()
         ' The lists are rebuilt after the dialog so the shown M and Q match the channels.
         grd_SelChange(Nothing, Nothing)
     End Sub
 
     Private Sub btnCalibCancel_Click(sender As Object, e As EventArgs) Handles btnCalibCancel.Click
+        If mCalibrazioneSelezionta Is Nothing Then Return
         ' CalibM and CalibQ live on the channel row, so resetting them affects that channel in
         ' every set.
         For Each row As DataRecDS.ChannelCalibRow In mCalibrazioneSelezionta.GetChannelCalibRows()
