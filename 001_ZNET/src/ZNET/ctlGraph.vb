@@ -449,7 +449,9 @@ Public Class ctlGraph
             g.DrawPolygon(p, pts)
 
             Dim fnt As New Font(Me.Font, FontStyle.Bold)
-            g.DrawString(num.ToString, fnt, New SolidBrush(p.Color), x - 15, y + 1)
+            Using tb As New SolidBrush(p.Color)
+                g.DrawString(num.ToString, fnt, tb, x - 15, y + 1)
+            End Using
             fnt.Dispose()
 
             p.Dispose()
@@ -478,7 +480,9 @@ Public Class ctlGraph
             g.DrawPolygon(p, pts)
 
             Dim fnt As New Font(Me.Font, FontStyle.Bold)
-            g.DrawString(num.ToString, fnt, New SolidBrush(p.Color), x + 4 - 1, y + 5)
+            Using tb As New SolidBrush(p.Color)
+                g.DrawString(num.ToString, fnt, tb, x + 4 - 1, y + 5)
+            End Using
             fnt.Dispose()
 
             p.Dispose()
@@ -500,6 +504,7 @@ Public Class ctlGraph
     Private Sub chkNormalized_CheckedChanged(sender As System.Object, e As System.EventArgs)
         ' Comparing first means the update made on page change neither rewrites the row nor raises
         ' TextChanged.
+        If mPaginaSelezionta Is Nothing Then Exit Sub
         If chkNormalized.Checked <> mPaginaSelezionta.Normalized Then
             mPaginaSelezionta.Normalized = chkNormalized.Checked
             OnTextChanged(e)
