@@ -180,11 +180,11 @@ Public Class ctlPagine
         With lvCanaliSelezionati.SelectedItems
             If .Count > 0 AndAlso .Item(0).Index < lvCanaliSelezionati.Items.Count - 1 Then
                 ' Mirror of the move up: the item below takes this item's old number.
-                .Item(0).Text = (.Item(0).Index + 1).ToString
-                DirectCast(.Item(0).Tag, DataRec.DataRecDS.ChannelPageRow).Ordine = .Item(0).Index + 1
+                .Item(0).Text = (.Item(0).Index + 2).ToString
+                DirectCast(.Item(0).Tag, DataRec.DataRecDS.ChannelPageRow).Ordine = .Item(0).Index + 2
                 i = lvCanaliSelezionati.Items(.Item(0).Index + 1)
-                i.Text = .Item(0).Index.ToString
-                DirectCast(i.Tag, DataRec.DataRecDS.ChannelPageRow).Ordine = .Item(0).Index
+                i.Text = (.Item(0).Index + 1).ToString
+                DirectCast(i.Tag, DataRec.DataRecDS.ChannelPageRow).Ordine = .Item(0).Index + 1
                 lvCanaliSelezionati.Sort()
             End If
         End With
