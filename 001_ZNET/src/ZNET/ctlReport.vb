@@ -83,6 +83,7 @@ Public Class ctlReport
             ' associa se è attiva la stampa della tabella dati sottostante il grafico
             chkTabella.Checked = .IsReportTable
             chkAutomaticReport.Checked = .IsAutomaticReport
+            gbElementi.Enabled = chkAutomaticReport.Checked
             txtNomeAzienda.Text = .CompanyName
             pbLogo.Image = .CompanyLogo
         End With
@@ -155,6 +156,7 @@ Public Class ctlReport
                 ' not.
                 If b.Width > MAX_IMAGE_WIDTH OrElse b.Height > MAX_IMAGE_HEIGHT Then
                     MsgBox(Risorse.Testi.ctlReportImageTooBig, MsgBoxStyle.Information)
+                    b.Dispose()
                 Else
                     pbLogo.Image = b
                     ctl2DR(e)
