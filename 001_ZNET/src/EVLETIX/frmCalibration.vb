@@ -96,7 +96,8 @@ Friend Class frmCalibration
     End Sub
 
     Private Sub updateUI()
-        Dim ctlIntestazione As ctlCalibIntestazione = Me.ctlCalibTop.CtlCalibIntestazioni(mStep)
+        Dim ctlIntestazione As ctlCalibIntestazione = Nothing
+        If mStep < mCalibrazione.CalibRow.Punti Then ctlIntestazione = Me.ctlCalibTop.CtlCalibIntestazioni(mStep)
         'Disabilito le text box dei punti di calibrazione
         For i As Integer = 0 To mCalibrazione.CalibRow.Punti - 1
             If i = mStep Then
@@ -113,6 +114,8 @@ Friend Class frmCalibration
                 Me.ctlCalibTop.CtlCalibIntestazioni(i).txtValore.Enabled = False
             End If
         Next
+
+        If mStep > mCalibrazione.CalibRow.Punti - 1 Then Exit Sub
 
         'Calcolo le medie
         SyncLock mMedie
@@ -135,6 +138,11 @@ Friend Class frmCalibration
         ' updateUI runs before the end check, so the last point's column is not updated again
         ' after the final click.
         mStep += 1
+        SyncLock mMedie
+            For i As Integer = 0 To mMedie.Count - 1
+                mMedie(i) = New Media(mProgetto.DR.DurataCalibrazione)
+            Next
+        End SyncLock
         updateUI()
         If mStep > mCalibrazione.CalibRow.Punti - 1 Then
             'calcola calibrazione
