@@ -133,11 +133,11 @@ Public Class frmMain
                 For i As Int32 = 0 To Value.Count - 1
                     Dim fileName As String = Value.Item(i).ToString
                     ' Empty names and files that no longer exist are skipped. The number shown
-                    ' comes from the position in Value, not from how many entries were added.
+                    ' comes from how many entries were added, so the numbering has no gaps.
                     If fileName.Length > 0 AndAlso File.Exists(fileName) Then
                         Dim mbi As New MenuButtonItem()
-                        mbi.Text = "&" & (i + 1) & " " & fileName
-                        .Add("&" & (i + 1) & " " & fileName, EventHandlerFileRecenti)
+                        mbi.Text = "&" & (.Count + 1) & " " & fileName
+                        .Add("&" & (.Count + 1) & " " & fileName, EventHandlerFileRecenti)
                     End If
                 Next
             End With
@@ -183,6 +183,8 @@ Public Class frmMain
                     Exit Sub
                 Case MsgBoxResult.Yes
                     fileSalva()
+                Case MsgBoxResult.No
+                    mModificato = False
             End Select
         End If
         ' The path is read back from the menu text by the same fixed three-character prefix that
@@ -247,12 +249,15 @@ Public Class frmMain
         End With
     End Sub
 
+    Private mUltimoSalvataggio As Date
+
     Private Sub fileSalva()
         If Not Progetto Is Nothing Then
             ' SavingFile must be set before Save, so the watcher event raised by this save is not
             ' taken for an outside change. fsw_Changed clears the flag after one event.
             Progetto.DR.SavingFile = True
             Progetto.DR.Save()
+            mUltimoSalvataggio = File.GetLastWriteTime(Progetto.DR.File)
             Modificato = False
         End If
     End Sub
@@ -264,6 +269,7 @@ Public Class frmMain
     Private Sub mnuStrumentiOpzioni_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStrumentiOpzioni.Activate
         Dim f As New frmOpzioniLog(Logger)
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub mnuStrumentiLog_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStrumentiLog.Activate
@@ -361,6 +367,7 @@ Public Class frmMain
             .ByLandador = True
             .ShowDialog(Me)
         End With
+        f.Dispose()
 
     End Sub
     Private Sub frm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
@@ -406,6 +413,8 @@ Public Class frmMain
                     Exit Sub
                 Case MsgBoxResult.Yes
                     fileSalva()
+                Case MsgBoxResult.No
+                    mModificato = False
             End Select
         End If
         ' The project is closed before the settings are saved, and the logger settings are read
@@ -770,7 +779,7 @@ Public Class frmMain
             ' An outside change is flagged only when it is not our own save, the project is
             ' disconnected and the changed path is the project file. Any other event clears the
             ' flag.
-            If Not .DR.SavingFile AndAlso .Stato = StatoEnum.Disconnesso AndAlso .DR.File = e.FullPath Then
+            If Not .DR.SavingFile AndAlso .Stato = StatoEnum.Disconnesso AndAlso .DR.File = e.FullPath AndAlso File.GetLastWriteTime(e.FullPath) <> mUltimoSalvataggio Then
                 .DR.FileModificato = True
             Else
                 .DR.FileModificato = False
