@@ -39,6 +39,8 @@ Namespace ZNET
 
         '*** impulsi ***
         Private WithEvents mTimerDelay As System.Timers.Timer
+        Private mTimerArmed As Boolean
+        Private ReadOnly mTimerLock As New Object
         Private mOutputChannel As Channel = Nothing
 
 
@@ -377,7 +379,7 @@ Namespace ZNET
                         OutputChannel.ValoreDaScrivere = True
                         If OutputDelay > 0 Then
                             '*** lavora in delay ***
-                            mTimerDelay.Start()
+                            startTimerDelay()
                         Else
                             '*** scrive subito ***
                             OutputChannel.Scrivi = True
@@ -386,7 +388,7 @@ Namespace ZNET
                         ' The alarm is back ON while the output is still ON. This cancels a
                         ' pending delayed OFF. With OutputRetain no OFF was ever scheduled.
                         If Not OutputRetain AndAlso OutputDelay > 0 Then
-                            mTimerDelay.Stop()
+                            stopTimerDelay()
                         End If
                     End If
                 Else
@@ -397,7 +399,7 @@ Namespace ZNET
                             OutputChannel.ValoreDaScrivere = False
                             If OutputDelay > 0 Then
                                 '*** lavora in delay ***
-                                mTimerDelay.Start()
+                                startTimerDelay()
                             Else
                                 '*** scrive subito ***
                                 OutputChannel.Scrivi = True
@@ -408,7 +410,7 @@ Namespace ZNET
                         If OutputDelay > 0 Then
                             ' The alarm is OFF and the output is already OFF. This cancels a
                             ' pending delayed ON.
-                            mTimerDelay.Stop()
+                            stopTimerDelay()
                         End If
                     End If
                 End If
@@ -616,8 +618,8 @@ Namespace ZNET
         '*** Stoppa il timer che gestisce gli impulsi e scrive sul canale ***
         Public Sub ResetOutputTimer()
             ' Cancels a pending delayed write. ValoreDaScrivere keeps its last value.
-            If Not mTimerDelay Is Nothing AndAlso mTimerDelay.Enabled Then
-                mTimerDelay.Stop()
+            If Not mTimerDelay Is Nothing Then
+                stopTimerDelay()
             End If
         End Sub
 
@@ -644,9 +646,28 @@ Namespace ZNET
             mAlarmQuery = str
         End Sub
 
+        Private Sub startTimerDelay()
+            SyncLock mTimerLock
+                mTimerArmed = True
+                mTimerDelay.Start()
+            End SyncLock
+        End Sub
+
+        Private Sub stopTimerDelay()
+            SyncLock mTimerLock
+                mTimerArmed = False
+                mTimerDelay.Stop()
+            End SyncLock
+        End Sub
+
         Private Sub mTimerDelay_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles mTimerDelay.Elapsed
             ' System.Timers.Timer raises this event on a thread-pool thread, not the UI thread.
-            OutputChannel.Scrivi = True
+            SyncLock mTimerLock
+                If mTimerArmed Then
+                    mTimerArmed = False
+                    OutputChannel.Scrivi = True
+                End If
+            End SyncLock
         End Sub
 
 #End Region
