@@ -97,7 +97,7 @@ Public Class frmConnessione
         Dim isSerial As Boolean = (cmbProtocol.SelectedIndex = 0)
 
         txtProgettoZNET.Enabled = mEditEnabled
-        btnProgettoZNET.Enabled = mEditEnabled
+        btnProgettoZNET.Enabled = mEditEnabled AndAlso mNuovo
         cmbProtocol.Enabled = mEditEnabled
 
         cmbPortaCOM.Enabled = If(mEditEnabled, isSerial, False)
@@ -311,7 +311,7 @@ Public Class frmConnessione
 
 
     Private Sub btnProgettoZNET_Click(sender As Object, e As EventArgs) Handles btnProgettoZNET.Click
-        Dim ofd As New OpenFileDialog()
+        Using ofd As New OpenFileDialog()
 
         ofd.Filter = getExtensionFilter()
         ofd.FilterIndex = 1
@@ -340,6 +340,7 @@ Public Class frmConnessione
                 End With
             End If
         End If
+        End Using
     End Sub
 
 
