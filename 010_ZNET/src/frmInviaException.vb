@@ -22,6 +22,7 @@ Public Class frmInviaException
 
     Dim InviaException As New frmInviaException(e)
     InviaException.ShowDialog()
+    InviaException.Dispose()
   End Sub
 
   Public Sub New(ByVal e As System.Exception)

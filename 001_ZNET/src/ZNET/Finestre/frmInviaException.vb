@@ -73,8 +73,8 @@ Partial Public Class frmInviaException
         End If
 
         Try
-            ' The limit is 10485760 bytes (10 × 1024 × 1024). Only files directly inside the
-            ' project folder are summed, so files in subfolders do not count toward it.
+            ' The limit is 10485760 bytes (10 × 1024 × 1024). Files in the project folder and
+            ' in all its subfolders are summed, as the zip includes them all.
             Return getDirectorySize(IO.Path.GetDirectoryName(Progetto.DR.File)) < 10485760
         Catch ex As Exception
             ' Any I/O failure here, such as a missing folder or denied access, disables the
@@ -85,7 +85,7 @@ Partial Public Class frmInviaException
 
     Private Shared Function getDirectorySize(ByVal p As String) As Long
         Dim imageSize As Long
-        For Each fName As String In IO.Directory.GetFiles(p, "*.*")
+        For Each fName As String In IO.Directory.GetFiles(p, "*.*", IO.SearchOption.AllDirectories)
             Dim impFileName As IO.FileInfo
             impFileName = New IO.FileInfo(fName)
             imageSize += impFileName.Length
@@ -94,8 +94,9 @@ Partial Public Class frmInviaException
     End Function
 
     Public Shared Sub GetFormInviaException(ByVal e As Exception, ByVal mailTo As String)
-        Dim f As New frmInviaException(e, mailTo)
-        f.ShowDialog()
+        Using f As New frmInviaException(e, mailTo)
+            f.ShowDialog()
+        End Using
     End Sub
 
     Private Sub frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -141,12 +142,14 @@ Partial Public Class frmInviaException
             ' gives "<temp>\Impianto.zip".
             Dim zipPath = IO.Path.GetTempPath() & zipName
             If (IO.File.Exists(zipPath)) Then IO.File.Delete(zipPath)
-            Dim zipStream = New IO.FileStream(zipPath, IO.FileMode.Create)
-            Dim zipFile As New C1.C1Zip.C1ZipFile(zipStream, True) With {.CompressionLevel = C1.C1Zip.CompressionLevelEnum.BestCompression}
-            zipFile.Entries.AddFolder(folderName, "*.*", True)
-            zipFile.Close()
-            zipStream.Close()
-            zipStream.Dispose()
+            Using zipStream = New IO.FileStream(zipPath, IO.FileMode.Create)
+                Dim zipFile As New C1.C1Zip.C1ZipFile(zipStream, True) With {.CompressionLevel = C1.C1Zip.CompressionLevelEnum.BestCompression}
+                Try
+                    zipFile.Entries.AddFolder(folderName, "*.*", True)
+                Finally
+                    zipFile.Close()
+                End Try
+            End Using
             Return zipPath
         Catch ex As Exception
             ' An empty result makes sendEmail send the report without an attachment.
@@ -196,7 +199,7 @@ Partial Public Class frmInviaException
     ''' </summary>
     Private Sub mMailer_SendCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles mMailer.SendCompleted
         Dim msgSent As String = String.Empty
-        If e.Cancelled Then
+        If e.Cancelled OrElse e.Error IsNot Nothing Then
             msgSent = Testi.TestiCommon.EmailNonInviata
             If e.Error IsNot Nothing Then
                 msgSent &= ControlChars.NewLine & Landador.Testi.TestiComuni.Errore & ": {0}".FormatWith(e.Error.Message)
