@@ -47,6 +47,10 @@ Public Class frmSceltaConnessione
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         ' OK reads the selected row and then closes the dialog with OK through the designer
         ' DialogResult; the button is enabled only for rows with a project.
+        If grd.RowSel < grd.Rows.Fixed OrElse grd.RowSel >= grd.Rows.Count Then
+            Me.DialogResult = Windows.Forms.DialogResult.None
+            Exit Sub
+        End If
         mConnection = getConnection(grd.RowSel)
     End Sub
 
