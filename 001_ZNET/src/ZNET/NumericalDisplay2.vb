@@ -60,7 +60,7 @@ Public Class NumericalDisplay2
     End Sub
 
     Private Sub DoppioClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim frm As New frmEditProperties(mCanale)
+        Using frm As New frmEditProperties(mCanale)
         ' Keeps the dialog on screen: screen 1920, dialog 300, p.X 1700 gives 1615.
         If p.X + frm.Width > My.Computer.Screen.Bounds.Width Then
             p.X = My.Computer.Screen.Bounds.Width - frm.Width - 5
@@ -71,6 +71,7 @@ Public Class NumericalDisplay2
             ' Raises TextChanged so subscribers learn the settings changed.
             Me.OnTextChanged(EventArgs.Empty)
         End If
+        End Using
     End Sub
 
     Private p As Point
