@@ -190,8 +190,12 @@ Public Class ctlCanali
                 Else
                     Dim f As New Finestre.frmSceltaConnessione(Me.mDS)
                     Dim result As DialogResult = f.ShowDialog()
-                    If result <> DialogResult.OK Then Return
+                    If result <> DialogResult.OK Then
+                        f.Dispose()
+                        Return
+                    End If
                     connection = f.Connection
+                    f.Dispose()
                 End If
             Else
                 connection = row.ConnectionRow
@@ -252,7 +256,10 @@ Public Class ctlCanali
         Else
             Dim fsc As New Finestre.frmSceltaConnessione(Me.mDS)
             Dim result As DialogResult = fsc.ShowDialog()
-            If result <> DialogResult.OK Then Exit Sub
+            If result <> DialogResult.OK Then
+                fsc.Dispose()
+                Exit Sub
+            End If
             connection = fsc.Connection
             fsc.Dispose()
         End If
@@ -274,7 +281,10 @@ Public Class ctlCanali
         Else
             Dim fsc As New Finestre.frmSceltaConnessione(Me.mDS)
             Dim result As DialogResult = fsc.ShowDialog()
-            If result <> DialogResult.OK Then Exit Sub
+            If result <> DialogResult.OK Then
+                fsc.Dispose()
+                Exit Sub
+            End If
             connection = fsc.Connection
             fsc.Dispose()
         End If
@@ -373,7 +383,7 @@ Public Class ctlCanali
                             channelRow.IDRegisterType = .Variabile.TipoRegistro
                             channelRow.ISFormula = False
 
-                            channelRow.VariableNumber = var.Index 'varNumber
+                            channelRow.VariableNumber = .Variabile.Index 'varNumber
                             channelRow.ModuleNumber = CShort(m.Index)
                             channelRow.BloccoMax = m.BloccoMax
                         End If
@@ -384,6 +394,7 @@ Public Class ctlCanali
             ' changes in the dataset.
             Me.mDS.Channels.AcceptChanges()
         End If
+        f.Dispose()
     End Sub
     Private Sub btnAddChannel_Click(sender As System.Object, e As System.EventArgs) Handles btnAddChannel.Click
         Me.showEditChannel(Nothing, False)
