@@ -71,6 +71,7 @@ Public Class ctlCanaliCalibrati
         ' export also needs at least one checked row.
         btnCalibImport.Enabled = (mPrj IsNot Nothing) AndAlso Not mPrj.Recording AndAlso mPrj.Stato = StatoEnum.Disconnesso
         btnCalibExport.Enabled = btnCalibImport.Enabled AndAlso bExportSelectedChannel
+        btnReimpostaTag.Enabled = btnCalibImport.Enabled
         Try
             grd.Cols(columnName.Tag).AllowEditing = btnCalibImport.Enabled
         Catch ex As Exception
@@ -249,6 +250,7 @@ Public Class ctlCanaliCalibrati
                 ' TextChanged is raised to signal that channel data changed.
                 Me.OnTextChanged(EventArgs.Empty)
                 CheckDuplicate()
+                enableButtons()
             End If
         End If
     End Sub
