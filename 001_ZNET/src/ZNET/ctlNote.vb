@@ -107,10 +107,11 @@ Public Class ctlNote
     End Sub
 
     Private Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
-        Dim frm As New frmNote()
+        Using frm As New frmNote()
         If frm.ShowDialog = DialogResult.OK Then
             Me.Init()
         End If
+        End Using
     End Sub
 
     Private Sub btnAggiorna_Click(sender As Object, e As EventArgs) Handles btnAggiorna.Click
@@ -131,10 +132,11 @@ Public Class ctlNote
             e.Cancel = True
             If g Is grd Then
                 Dim row As dsDR.NotesRow = DirectCast(CType(grd.Rows(hit.Row).DataSource, DataRowView).Row, dsDR.NotesRow)
-                Dim frm As New frmNote(row)
+                Using frm As New frmNote(row)
                 If frm.ShowDialog = DialogResult.OK Then
                     Me.Init()
                 End If
+                End Using
             End If
         End If
 
@@ -161,10 +163,11 @@ Public Class ctlNote
             For i As Integer = sel.BottomRow To sel.TopRow Step -1
                 Dim riga As dsDR.NotesRow = DirectCast(CType(grd.Rows(i).DataSource, DataRowView).Row, dsDR.NotesRow)
 
-                Dim frm As New frmNote(riga)
+                Using frm As New frmNote(riga)
                 If frm.ShowDialog = DialogResult.OK Then
                     Me.Init()
                 End If
+                End Using
             Next
         End If
         sel = Nothing
