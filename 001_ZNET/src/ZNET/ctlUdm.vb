@@ -66,6 +66,7 @@ Public Class ctlUdm
     End Sub
 
     Private Sub btnChiudi_Click(sender As Object, e As EventArgs) Handles btnChiudi.Click
+        mPrj = Nothing
         Me.Dispose()
     End Sub
 
