@@ -9,7 +9,7 @@ Public Class frmEditProperties
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Items 0 to 5 are added in order, so the index is the decimal count.
-        mCanale.Decimals = cmbDecimals.SelectedIndex
+        If cmbDecimals.SelectedIndex >= 0 Then mCanale.Decimals = cmbDecimals.SelectedIndex
         mCanale.PenColor = cpPenColor.Color
     End Sub
 
