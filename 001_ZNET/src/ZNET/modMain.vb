@@ -39,7 +39,7 @@ Public Module modMain
             mProc = New clsProcess
             app.Run(Environment.GetCommandLineArgs)
         Catch ex As Exception
-            Logger.Scrivi(ex.ToString, TipoLog.Errore)
+            If Logger IsNot Nothing Then Logger.Scrivi(ex.ToString, TipoLog.Errore)
             MsgBox("DataRecorder" & vbCrLf & vbCrLf & ex.ToString)
         End Try
     End Sub
@@ -133,7 +133,8 @@ Public Module modMain
             If container.Controls(i).Visible Then
                 container.Controls(i).Left = y
                 container.Controls(i).Top = Top
-                If i = nVisibili - 1 Then Exit For
+                nVisibili -= 1
+                If nVisibili = 0 Then Exit For
                 y += larg + x
                 ' Wraps when the next cell plus its gap would pass the right edge. In the example,
                 ' 380+120 = 500 still fits and 500+120 = 620 wraps.
@@ -146,7 +147,7 @@ Public Module modMain
         Next
 
         ' Top here is the top edge of the last row placed.
-        If Top > container.Height AndAlso autoscroll Then
+        If Top + alt > container.Height AndAlso autoscroll Then
             container.AutoScroll = True
         End If
 
