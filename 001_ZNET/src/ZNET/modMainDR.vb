@@ -272,7 +272,8 @@ Module modMainDR
             If container.Controls(i).Visible Then
                 container.Controls(i).Left = oriz
                 container.Controls(i).Top = vert
-                If i = conta - 1 Then Exit For
+                conta -= 1
+                If conta = 0 Then Exit For
                 oriz += larg + margine_laterale
                 ' A control wraps to a new row when it and its gap would pass the right edge.
                 If oriz + larg + margine_laterale > container.Width Then
@@ -283,7 +284,7 @@ Module modMainDR
             End If
         Next
         ' Scrolling is enabled only when rows reach past the height and the caller asked for it.
-        If vert > container.Height Then
+        If vert + alt > container.Height Then
             If autoscroll Then
                 container.AutoScroll = True
             End If
