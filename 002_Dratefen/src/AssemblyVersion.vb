@@ -4,7 +4,7 @@ Friend Module AssemblyVersion
     Public Const Company As String = "Dratefen"
     Public Const CompanyFull As String = "Dratefen S.r.l."
     Private Const mCopyright As String = "Copyright © 2003-2017"
-    Public Const Copyright As String = mCopyright & CompanyFull
+    Public Const Copyright As String = mCopyright & " " & CompanyFull
     Public Const Applicazione As String = "Resource"
 
     ''' <summary>
