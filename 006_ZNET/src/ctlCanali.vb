@@ -47,8 +47,8 @@ Public Class ctlCanali
     End Sub
 
     Private Sub enableButtons()
-        ' Before the handle exists this does nothing, so editing rights are applied on the next
-        ' project state change.
+        ' Before the handle exists this does nothing, so editing rights are applied when the
+        ' control loads.
         If IsHandleCreated Then
             ' Editing is allowed only when a project exists and it is not recording.
             Dim tmp As Boolean = (mPrj IsNot Nothing AndAlso Not mPrj.Recording)
@@ -85,6 +85,7 @@ Public Class ctlCanali
         End With
 
         setHeaderText()
+        enableButtons()
     End Sub
 
     Private Sub setHeaderText()
