@@ -52,6 +52,7 @@ Public Class ctlGenerale
 
     Private Sub init()
         ' porte seriali disponibili
+        Me.cmbPortaCOM.Items.Clear()
         Try
             ' Only COM1 to COM16 are probed; an exception ends the scan and keeps the ports
             ' already found.
@@ -71,6 +72,8 @@ Public Class ctlGenerale
         LoadComboBox(Me.cmbProtocol, ZNET.DataRec.Configuration.Protocol)
         LoadComboBox(Me.cmbBaudrate, ZNET.DataRec.Configuration.Baudrate)
         LoadComboBox(Me.cmbParity, ZNET.DataRec.Configuration.StrParity)
+        Me.cmbDataBits.Items.Clear()
+        Me.cmbStopBits.Items.Clear()
         Me.cmbDataBits.Items.Add("7")
         Me.cmbDataBits.Items.Add("8")
         Me.cmbStopBits.Items.Add("1")
@@ -78,6 +81,7 @@ Public Class ctlGenerale
     End Sub
 
     Public Sub DR2Ctl(ByVal prj As Project)
+        mInitOK = False
         mPrj = prj
         mDR = prj.DR
         ' Editing is allowed only while the project is in the Created state and its scheduler has
