@@ -12,8 +12,8 @@ Friend Module Config
 
         Dim s As System.IO.Stream
 
-        ' Only the exact culture "en" gets English; "en-US" and every other culture get Italian.
-        If System.Threading.Thread.CurrentThread.CurrentUICulture.Name = "en" Then
+        ' Any English culture ("en", "en-US", "en-GB", ...) gets English; every other culture gets Italian.
+        If System.Threading.Thread.CurrentThread.CurrentUICulture.TwoLetterISOLanguageName = "en" Then
             s = GetResourceStream("CostantiEN.xml")
         Else
             s = GetResourceStream("CostantiIT.xml")

@@ -15,11 +15,11 @@ Namespace ZNET.DataRec
         End Enum
 
         ''' <summary>
-        ''' Only the exact culture name "en" selects English; "en-US", "en-GB" and every other
-        ''' culture get the Italian lists.
+        ''' Any English culture ("en", "en-US", "en-GB", ...) selects English; every other
+        ''' culture gets the Italian lists.
         ''' </summary>
         Private Function getLanguage() As Languages
-            Dim la As String = Thread.CurrentThread.CurrentUICulture.Name
+            Dim la As String = Thread.CurrentThread.CurrentUICulture.TwoLetterISOLanguageName
             Select Case la
                 Case "en"
                     Return Languages.English
