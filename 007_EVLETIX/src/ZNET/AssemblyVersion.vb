@@ -16,9 +16,9 @@ Namespace ZNET
         Public Const CompanyFull As String = "Dratefen S.r.l."
         Private Const mCopyright As String = "Copyright © 2003-2017"
         ''' <summary>
-        ''' Built at compile time by joining the two constants with no separator added.
+        ''' Built at compile time by joining the two constants with a space between them.
         ''' </summary>
-        Public Const Copyright As String = mCopyright & CompanyFull
+        Public Const Copyright As String = mCopyright & " " & CompanyFull
         Public Const Applicazione As String = "ZNET.DataRec"
 
         Public Const Version As String = "4.00.*"
