@@ -46,9 +46,9 @@ Namespace ZNET.DataRec
         UdMName
         DataTypeName
         ''' <summary>
-        ''' Fixed at 26, the same value as UdMName; adding fields never moves it.
+        ''' The same value as DataTypeName, the final field.
         ''' </summary>
-        LAST = 26
+        LAST = DataTypeName
     End Enum
 
     Public Enum RegisterTypeFields
