@@ -564,9 +564,12 @@ Partial Public Class AsyncOp
             IO.File.Delete(conf_out)
         End If
         Dim zipFile As C1.C1Zip.C1ZipFile = New C1.C1Zip.C1ZipFile(conf_out, True)
-        zipFile.CompressionLevel = C1.C1Zip.CompressionLevelEnum.BestCompression
-        zipFile.Entries.AddFolder(source, "*.*", True)
-        zipFile.Close()
+        Try
+            zipFile.CompressionLevel = C1.C1Zip.CompressionLevelEnum.BestCompression
+            zipFile.Entries.AddFolder(source, "*.*", True)
+        Finally
+            zipFile.Close()
+        End Try
 
         If IO.File.Exists(conf_out) Then
 
