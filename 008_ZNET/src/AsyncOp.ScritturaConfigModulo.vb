@@ -207,6 +207,7 @@ Partial Public Class AsyncOp
 		updatePercent()
 
 		ScriviRegistri(moduloInterno, moduloEsterno, 1, 2, False, 0, True, True)
+		updatePercent()
 		OnLog(Testi.TestiComuni.Modulo & moduloEsterno.ToString & ": " & TestiNs.TestiLoc.frmMain.ScritturaEEPROM)
 
 	End Sub
@@ -500,7 +501,7 @@ Partial Public Class AsyncOp
 	End Sub
 
 	Private Sub write_Z4RTD2SI(ByVal moduloEsterno As Moduli.Modulo, ByVal moduloInterno As Moduli.Modulo)
-		mNumOperazioni = 11
+		mNumOperazioni = 12
 		mNum = 0
 
 		' Scrivo i registri nella sequenza corretta
