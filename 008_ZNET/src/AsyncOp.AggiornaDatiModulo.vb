@@ -238,7 +238,7 @@ Partial Public Class AsyncOp : Inherits AsyncOperation
                 ' In every branch only the first read passes True as the fifth argument.
                 leggiRegistri(moduloEsterno, moduloInterno, 35, 1, True)
                 leggiRegistri(moduloEsterno, moduloInterno, 36, 10)
-                leggiRegistri(moduloEsterno, moduloInterno, 50, 10)
+                leggiRegistri(moduloEsterno, moduloInterno, 46, 10)
                 leggiRegistri(moduloEsterno, moduloInterno, 56, 9)
 
             Case TipoModulo.Z_TWS1
