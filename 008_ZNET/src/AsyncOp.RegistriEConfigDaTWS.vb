@@ -273,6 +273,7 @@ Partial Public Class AsyncOp
                 ElseIf ex.Message = "530 Login incorrect." Then
                     res = DownloadConfigEnum.ErrPassword
                 Else
+                    .Logout()
                     Throw ex
                 End If
             End Try
@@ -301,6 +302,7 @@ Partial Public Class AsyncOp
                     ElseIf ex.Message = "530 Login incorrect." Then
                         res = DownloadConfigEnum.ErrPassword
                     Else
+                        .Logout()
                         Throw ex
                     End If
                 Finally
@@ -528,6 +530,7 @@ Partial Public Class AsyncOp
                 End Try
 
                 Try
+                    If res = DownloadConfigEnum.ErrPassword Then Return res
                     fileTemp = IO.Path.GetTempPath & "fwver.txt"
                     .DownloadFile("fwver.txt", fileTemp)
                     Return DownloadConfigEnum.OK
