@@ -55,9 +55,18 @@ Partial Public Class AsyncOp
 
         Dim zip As C1ZipFile
         zip = New C1ZipFile(fullyDestFileName, True)
-        zip.CompressionLevel = CompressionLevelEnum.BestCompression
-        zip.Entries.AddFolder(projectDestPath, "*.*", True)
-        zip.Close()
+        Try
+            Try
+                zip.CompressionLevel = CompressionLevelEnum.BestCompression
+                zip.Entries.AddFolder(projectDestPath, "*.*", True)
+            Finally
+                zip.Close()
+            End Try
+        Catch
+            Directory.Delete(projectDestPath, True)
+            If File.Exists(fullyDestFileName) Then File.Delete(fullyDestFileName)
+            Throw
+        End Try
 
         ' The staging folder is removed once the zip is closed; only the zip file remains.
         Directory.Delete(projectDestPath, True)
@@ -164,6 +173,7 @@ Partial Public Class AsyncOp
 
 
             'cerco di entrare nella cartella vpn di Straton, se non esiste la creo
+            Dim inVpn As Boolean = False
             Try
                 Try
                     ' A failing CreateDirectory is taken to mean the folder already exists and is
@@ -173,13 +183,14 @@ Partial Public Class AsyncOp
                     OnLog(TestiLoc.frmMain.CartellaPresente.FormatWith("vpn"))
                 End Try
                 mSftp.ChangeDirectory("vpn")
+                inVpn = True
             Catch ex As Exception
                 OnError(ex.Message)
             End Try
 
 
-            ' The vpn folder is entered whether or not VPN is enabled, which is why the return to
-            ' the parent below is unconditional.
+            ' The vpn folder is entered whether or not VPN is enabled, so the return to the
+            ' parent below depends only on whether entering it succeeded.
             If mTWS.ParametriStraton.VPN Then
                 'carico il file OpenVPN ovpn.conf con le impostazioni per effettuare la connessione
                 Try
@@ -248,7 +259,7 @@ Partial Public Class AsyncOp
             End If
 
             'ritorno nella cartella principale
-            mSftp.ChangeDirectory("..")
+            If inVpn Then mSftp.ChangeDirectory("..")
 
             'carico il file della parametrizzazione dei protocolli shm.csv
             Try
@@ -286,9 +297,13 @@ Partial Public Class AsyncOp
                     End If
                 Next
                 ' riporto il lettore sftp nella cartella padre
-                If tws5 Then mSftp.ChangeDirectory("..")
+                If tws5 Then
+                    tws5 = False
+                    mSftp.ChangeDirectory("..")
+                End If
             Catch ex As Exception
                 OnError(ex.Message)
+                If tws5 Then mSftp.ChangeDirectory("..")
             End Try
 
 
