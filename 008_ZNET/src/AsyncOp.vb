@@ -87,6 +87,7 @@ Partial Public Class AsyncOp
                 mFtp = New FTP.ClientFTP()
                 mFtp.PassiveMode = True
                 mSftp = New SFTP.ClientSFTP
+                If (mSeriale IsNot Nothing) Then mSeriale.Disconnetti()
                 mSeriale = New ComSer(Me.Target, mLog)
             End With
         End Set
@@ -529,10 +530,10 @@ Partial Public Class AsyncOp
                 ScriviRegistri(m, m, 24, 2, False, 0, False, throwException)
                 ScriviRegistro(m, m, m.StatusRegister, False, 0, True, throwException)
             Catch exIO As Landador.DriverIO.IOTimeoutException
+                If throwException Then Throw
             Catch ex As Exception
                 ' Any other exception is passed on. An IOTimeoutException is caught just above and
-                ' dropped, so a timeout ends the remaining writes without an error, even when
-                ' throwException is True.
+                ' passed on only when throwException is True.
                 Throw ex
             End Try
         End With
