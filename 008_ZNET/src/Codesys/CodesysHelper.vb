@@ -87,20 +87,26 @@ Public Module CodesysHelper
             Exit Sub
         End Try
         ' Without arguments there is no title to match, so a new process always starts.
-        If processes.Length > 0 AndAlso Not String.IsNullOrEmpty(arguments) Then
-            ' Quotes are removed because the window title shows the path without them.
-            Dim title As String = arguments.Replace("""", "")
-            For Each p In processes
-                If p.MainWindowTitle.Contains(title) Then
-                    Try
-                        AppActivate(p.Id)
-                    Catch ex As Exception
-                        Config.Log.WriteError(ex.Message)
-                    End Try
-                    Exit Sub
-                End If
+        Try
+            If processes.Length > 0 AndAlso Not String.IsNullOrEmpty(arguments) Then
+                ' Quotes are removed because the window title shows the path without them.
+                Dim title As String = arguments.Replace("""", "")
+                For Each p In processes
+                    If p.MainWindowTitle.Contains(title) Then
+                        Try
+                            AppActivate(p.Id)
+                        Catch ex As Exception
+                            Config.Log.WriteError(ex.Message)
+                        End Try
+                        Exit Sub
+                    End If
+                Next
+            End If
+        Finally
+            For Each proc As Process In processes
+                proc.Dispose()
             Next
-        End If
+        End Try
         ' An empty path returns silently. Only a non-empty path that does not exist shows an
         ' error.
         If path.Length > 0 Then
@@ -114,7 +120,9 @@ Public Module CodesysHelper
                     psi.WorkingDirectory = workingdirectory
                 End If
                 p = Process.Start(psi)
-                p.WaitForExit()
+                Using p
+                    p.WaitForExit()
+                End Using
                 Exit Sub
             End If
             MessageBox.Show(TestiNs.TestiLoc.frmMain.FileNonEsiste.FormatWith(path), Landador.Testi.TestiComuni.Errore, MessageBoxButtons.OK, MessageBoxIcon.Error)
