@@ -234,7 +234,7 @@ Public Class _GLOBAL
     Friend Function FromString(r As List(Of ID_Value), i As Integer) As Integer
         If r.Item(i).ID = "_GLOBAL" Then
             i += 1
-            Do
+            Do While r.Item(i).ID <> "_END_GLOBAL"
                 ' Unknown IDs are skipped. Integer.Parse throws on a non-numeric value.
                 Select Case r.Item(i).ID
                     Case "_VERSION"
@@ -247,7 +247,7 @@ Public Class _GLOBAL
                         m_SAVECONFIGFILESINPROJECT = Integer.Parse(r.Item(i).Value)
                 End Select
                 i += 1
-            Loop While r.Item(i).ID <> "_END_GLOBAL"
+            Loop
         End If
         Return i
     End Function
