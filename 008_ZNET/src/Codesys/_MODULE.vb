@@ -277,6 +277,8 @@ Public Class _MODULE 'Modulo CODESYS
       ._SECTION_NAME = _SECTION_NAME
       ._INDEX_IN_PARENT = _INDEX_IN_PARENT
       .Type = [Type]
+      .CanConfig = CanConfig
+      .Modulo = Modulo
       For Each p As String In mParameters
         .Parameters.Add(p)
       Next p
