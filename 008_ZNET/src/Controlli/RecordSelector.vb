@@ -11,11 +11,14 @@ Public Class RecordSelector : Inherits System.Windows.Forms.UserControl
 
     Private mTipoImmagini As ImageType = ImageType.Color
 
+    Private mShowEditButtons As Boolean = True
+    Private mShowRefreshButton As Boolean = True
+
     Private btnArray() As Button
 
     Public Event ButtonClick(ByVal btn As RecordSelectorButtons)
 
-    <System.ComponentModel.Category("Behavior"), System.ComponentModel.Description("Indicates whether tool tips will be shown."), System.ComponentModel.DefaultValue(GetType(ImageType), "1")> _
+    <System.ComponentModel.Category("Behavior"), System.ComponentModel.Description("Indicates whether tool tips will be shown."), System.ComponentModel.DefaultValue(GetType(ImageType), "Color")> _
     Public Property TipoImmagini() As ImageType
         Get
             Return mTipoImmagini
@@ -69,9 +72,10 @@ Public Class RecordSelector : Inherits System.Windows.Forms.UserControl
     <System.ComponentModel.Category("Behavior"), System.ComponentModel.Description("Indicates whether the New, Delete, OK, and Cancel butons are visible."), System.ComponentModel.DefaultValue(True)> _
          Public Property ShowEditButtons() As Boolean
         Get
-            Return btn4.Visible
+            Return mShowEditButtons
         End Get
         Set(ByVal Value As Boolean)
+            mShowEditButtons = Value
 
             Me.btn4.Visible = Value
             Me.btn5.Visible = Value
@@ -90,11 +94,12 @@ Public Class RecordSelector : Inherits System.Windows.Forms.UserControl
     <System.ComponentModel.Category("Behavior"), System.ComponentModel.Description("Indicates whether the New, Delete, OK, and Cancel butons are visible."), System.ComponentModel.DefaultValue(True)> _
     Public Property ShowRefreshButton() As Boolean
         Get
-            Return btn8.Visible
+            Return mShowRefreshButton
         End Get
         Set(ByVal Value As Boolean)
             ' Refresh can be visible only together with the edit buttons.
-            Me.btn8.Visible = Value AndAlso Me.ShowEditButtons
+            mShowRefreshButton = Value AndAlso Me.ShowEditButtons
+            Me.btn8.Visible = mShowRefreshButton
 
             posizionaPulsanti()
 
