@@ -82,14 +82,17 @@ Public Class ctlPortaSeriale
 
     End Sub
     ''' <summary>
-    ''' Writes into mParPS, so ToCtl must have run first. Integer.Parse throws if the port or baud
-    ''' rate text is not a number; check IsOK before calling.
+    ''' Writes into mParPS, so ToCtl must have run first. Integer.Parse throws if the port text is
+    ''' not a number; check IsOK before calling. A baud rate text that is not a number keeps the stored value.
     ''' </summary>
     Public Sub FromCtl()
         With mParPS
             ' porta COM
             .Porta = Integer.Parse(cmbPortaCOM.Text)
-            .BaudRate = Integer.Parse(cmbBaudrate.Text)
+            Dim baud As Integer
+            If Integer.TryParse(cmbBaudrate.Text, baud) Then
+                .BaudRate = baud
+            End If
 
 
             ' With no item selected, CInt(Nothing) gives 0.
