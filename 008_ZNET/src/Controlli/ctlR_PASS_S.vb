@@ -221,7 +221,7 @@ Public Class ctlR_PASS_S
                 Case 9
                     Dim val As Integer = 1
                     If Int32.TryParse(riga, val) Then
-                        If val < 0 AndAlso val > 3 Then
+                        If val < 1 OrElse val > 4 Then
                             val = 1
                         End If
                         Me.cmbSettingSicurezza.SelectedValue = val
@@ -300,7 +300,7 @@ Public Class ctlR_PASS_S
                 Case 9
                     Dim val As Integer = 1
                     If Int32.TryParse(riga, val) Then
-                        If val < 0 AndAlso val > 3 Then
+                        If val < 1 OrElse val > 4 Then
                             val = 1
                         End If
                         Me.mR_PASS_S.SettingSicurezza = val
