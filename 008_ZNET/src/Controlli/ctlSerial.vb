@@ -204,6 +204,7 @@ Public Class ctlSerial
                     .PPPSerialPort = mSerial.Number Then
                     cmbTask.Enabled = False
                     mSerial.Task = TWS.SerialTask.Libera
+                    mSerial.Mode = TWS.ModeSerialTWS.RS232
                     cmbMode.SelectedIndex = 1
                     cmbMode.Enabled = False
                 End If
