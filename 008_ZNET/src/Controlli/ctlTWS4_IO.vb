@@ -15,8 +15,8 @@ Public Class ctlTWS4_IO
     Private mDtInOut2 As New ID_NomeDataTable
     Private mDtSicurezza As New ID_NomeDataTable
     ''' <summary>
-    ''' Set only by FromCtl when the security level changes, or through IsReboot; it is never
-    ''' cleared automatically.
+    ''' Recomputed by each FromCtl from a change of security level, or set through IsReboot; the host
+    ''' ORs it into ParametriStraton.IsReboot.
     ''' </summary>
     Private mIsReboot As Boolean = False
 
@@ -25,8 +25,8 @@ Public Class ctlTWS4_IO
         Me.mTWS = tws
         ' CType throws InvalidCastException if ModuloRTU1 is not a TWS4_IO.
         Me.mTWS4_IO = CType(Me.mTWS.ModuloRTU1, Moduli.TWS4_IO)
-        Me.ToCtl()
         Me.initInternal()
+        Me.ToCtl()
     End Sub
 
     ''' <summary>Copio dall'oggetto al controllo.</summary>
