@@ -195,6 +195,31 @@ Public Class PannelloCPUTests
     End Sub
 
     ''' <summary>
+    ''' The I/O page of a Z-PASS2S-2 and of a Z-TWS4-2 shows the saved security level (3, not the first row), which an
+    ''' Applica of another change keeps.
+    ''' </summary>
+    <Theory>
+    <InlineData(TWS.TargetType.Z_PASS2S_2, "ctlZ_PASS2S_2")>
+    <InlineData(TWS.TargetType.Z_TWS4_2, "ctlTWS4_IO")>
+    Public Sub LivelloSicurezzaIONonToccatoSopravviveApplica(ByVal target As TWS.TargetType, ByVal pagina As String)
+        Dim t As TWS = nuovoProgetto(target)
+        t.ParametriStraton.IpAddress = "192.168.90.100"
+        Dim io As Object = t.ModuloRTU1
+        io.SettingSicurezza = 3
+        t = apriInMain(t)
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim ctl As Finestre.ctlTWS4 = apri(t, frm)
+            Dim livello As Control = ctl.Controls.Find(pagina, True)(0).Controls.Find("cmbSettingSicurezza", True)(0)
+            Assert.Equal(3, CInt(DirectCast(livello, ComboBox).SelectedValue))
+            ctl.cmbTimeZone.SelectedValue = "25"
+            applica(ctl).PerformClick()
+            io = t.ModuloRTU1
+            Assert.Equal(3, CInt(io.SettingSicurezza))
+        End Using
+        modMain.PlcTWS = Nothing
+    End Sub
+
+    ''' <summary>
     ''' A Z-PASS2S's DDNS type no-ip.com, chosen by its name, is applied and saved as the number of the
     ''' device's list (DDNS_Type and row #1 of ddns_conf.txt: 3), and shown again on reopening.
     ''' </summary>

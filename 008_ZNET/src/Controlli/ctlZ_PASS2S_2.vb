@@ -32,9 +32,9 @@ Public Class ctlZ_PASS2S_2
         ' Init must only be used for this module type.
         mZ_PASS2S_2 = CType(mTWS.ModuloRTU1, Moduli.Z_PASS2S_IO)
 
-        ToCtl()
-
         initInternal()
+
+        ToCtl()
     End Sub
     ''' <summary>
     ''' Tutte le proprietà di visualizzazione
@@ -238,7 +238,7 @@ Public Class ctlZ_PASS2S_2
                 Case 7 'SettingSicurezza
                     num = 1
                     If Int32.TryParse(riga, num) Then
-                        If num < 0 AndAlso num > 3 Then
+                        If num < 1 OrElse num > 4 Then
                             num = 1
                         End If
                         cmbSettingSicurezza.SelectedValue = num
@@ -316,7 +316,7 @@ Public Class ctlZ_PASS2S_2
                 Case 7 'SettingSicurezza
                     num = 1
                     If Int32.TryParse(riga, num) Then
-                        If num < 0 AndAlso num > 3 Then
+                        If num < 1 OrElse num > 4 Then
                             num = 1
                         End If
                         mZ_PASS2S_2.SettingSicurezza = num
