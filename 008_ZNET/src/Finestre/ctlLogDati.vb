@@ -103,9 +103,10 @@ Public Class ctlLogDati
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' PerformClick raises Click only while btnApplica is enabled, so with no pending or valid
-        ' changes OK closes without applying anything.
+        ' changes OK closes without applying anything. An apply cancelled by the user leaves
+        ' btnApplica enabled, and the panel stays open with its edits.
         btnApplica.PerformClick()
-        Dispose()
+        If Not btnApplica.Enabled Then Dispose()
     End Sub
 
     Private Sub btnAnnulla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnulla.Click
