@@ -482,7 +482,7 @@ Public Class ctlModulo
                 ' A failure while checking, including a ctlMod that does not implement IctlModulo,
                 ' counts as not valid. checkIndirizzo also updates the error icon on the address
                 ' box.
-                Dim mOK As Boolean = txtScanRate.IsValid AndAlso txtScanRate.IsValid AndAlso checkIndirizzo(
+                Dim mOK As Boolean = txtScanRate.IsValid AndAlso txtScanRateOnError.IsValid AndAlso checkIndirizzo(
                     Decimal.ToInt32(txtIndirizzo.Value))
                 If Not ctlMod Is Nothing Then mOK = mOK AndAlso CType(ctlMod, IctlModulo).IsOK
                 Return mOK
