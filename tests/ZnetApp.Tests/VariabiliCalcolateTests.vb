@@ -54,4 +54,23 @@ Public Class VariabiliCalcolateTests
         End With
     End Sub
 
+    ''' <summary>
+    ''' A row deleted and not yet applied is left out of the export; the other rows are written.
+    ''' </summary>
+    <Fact>
+    Public Sub EsportaConRigaCancellata_ScriveLeAltre()
+        Ambiente.Prepara()
+        ZNET.Config.Init(False, Nothing)
+        Dim t As New ZNET.TWS(New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing))
+        Dim tabella As New ZNET.DS.DsVariabili.VarCalcolataDataTable()
+        tabella.AddVarCalcolataRow("Livello_Min", "Minimo", "Min", "Livello")
+        tabella.AddVarCalcolataRow("Livello_Max", "Massimo", "Max", "Livello")
+        tabella.AcceptChanges()
+        tabella(0).Delete()
+        Using ctl As New ZNET.Finestre.ctlVariabiliCalcolate(t)
+            Dim testo As String = CStr(GetType(ZNET.Finestre.ctlVariabiliCalcolate).GetMethod("getExportStr", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, New Object() {tabella}))
+            Assert.Equal("Name;NomeVar;Calcolo;Description" & vbCrLf & "Livello_Max;Livello;Max;Massimo" & vbCrLf, testo)
+        End Using
+    End Sub
+
 End Class

@@ -190,6 +190,7 @@ Public Class ctlVariabiliCalcolate
         ' the indices still to be visited.
         With grd
             'Cancella le righe selezionate
+            If .SelectedRows.Count = 0 Then .Delete()
             For i As Integer = .SelectedRows.Count - 1 To 0 Step -1
                 '1. seleziona la riga...
                 .Row = .SelectedRows(i)
@@ -232,6 +233,7 @@ Public Class ctlVariabiliCalcolate
         ' holding ";" or a line break changes the field count, and import then skips that line.
         Dim res As String = IMP_EXP_INTESTAZIONE & vbCrLf
         For Each row As DS.DsVariabili.VarCalcolataRow In vars
+            If row.RowState = DataRowState.Deleted Then Continue For
             res &= row.Nome & ";" & row.NomeVar & ";" & row.Calcolo.ToString() & ";" & row.Descrizione & vbCrLf
         Next
 
