@@ -336,11 +336,8 @@ Public Class frmVariables
         If e.ColIndex = Colonne.Scaled Then
             currCell = CType(sender, C1.Win.C1TrueDBGrid.C1TrueDBGrid)
 
-            If currCell.Name = "grd" Then
-                editor = New frmEditScalamento(DsVar.VarTable(currCell.Row))
-            Else
-                editor = New frmEditScalamento(DsVarOutput.VarTable(currCell.Row))
-            End If
+            ' The edited row is the one the grid shows at Row, whatever its sort.
+            editor = New frmEditScalamento(CType(CType(currCell(currCell.Row), DataRowView).Row, DsVariabili.VarTableRow))
             If (editor.ShowDialog = System.Windows.Forms.DialogResult.OK) Then
                 ' After the scaling editor confirms, a scaled variable is forced into IsaGraf.
                 ' When it is also OPC it must be public, with a network address.
@@ -364,6 +361,7 @@ Public Class frmVariables
                 mModificato = True
                 btnApplica.Enabled = mModificato
             End If
+            editor.Dispose()
         End If
     End Sub
 

@@ -223,4 +223,33 @@ Public Class VariabiliModuloTests
         Assert.Equal("?novars=1&var1=M0_DO_02&value1=1", richiesta)
     End Sub
 
+    ''' <summary>
+    ''' In the variables panel with the inputs sorted by name, descending, the scale button of the first row
+    ''' shown edits the scale of that row's variable.
+    ''' </summary>
+    <Fact>
+    Public Sub ScalaDaGrigliaOrdinata_ModificaLaRigaMostrata()
+        Dim t As TWS = progettoConModuli()
+        Using f As New Form With {.Width = 1200, .Height = 700}
+            Dim ctl As New Finestre.ctlVariables(t) With {.Dock = DockStyle.Fill}
+            f.Controls.Add(ctl)
+            f.Show()
+            Application.DoEvents()
+            Dim grd As DataGridView = trova(Of DataGridView)(ctl, "grd")
+            grd.Sort(grd.Columns("Nome"), ComponentModel.ListSortDirection.Descending)
+            grd.CurrentCell = grd.Rows(0).Cells("Nome")
+            Dim tm As Timer = rispondi(Of Finestre.frmEditScalamento)(Sub(d)
+                                                                          trova(Of Control)(d, "txtISIng").Text = "0"
+                                                                          trova(Of Control)(d, "txtFSIng").Text = "10"
+                                                                          trova(Of Control)(d, "txtISTec").Text = "0"
+                                                                          trova(Of Control)(d, "txtFSTec").Text = "123"
+                                                                          premi(d, "btnOK")
+                                                                      End Sub)
+            Dim m As MethodInfo = GetType(Finestre.ctlVariables).GetMethod("grd_ButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic)
+            m.Invoke(ctl, New Object() {grd, Activator.CreateInstance(m.GetParameters()(1).ParameterType, 7, Nothing)})
+            tm.Dispose()
+            Assert.Equal(123.0F, CSng(DirectCast(grd.Rows(0).DataBoundItem, DataRowView)("FSTec")))
+        End Using
+    End Sub
+
 End Class

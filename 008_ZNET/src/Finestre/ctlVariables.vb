@@ -306,8 +306,8 @@ Public Class ctlVariables
 
     End Sub
     ''' <summary>
-    ''' Index 7 is the Scaled column in Colonne. grd.Row is used directly as the index into the
-    ''' table bound to that grid.
+    ''' Index 7 is the Scaled column in Colonne. The edited row is the current item of the binding
+    ''' of that grid.
     ''' </summary>
     Private Sub grd_ButtonClick(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.ColEventArgs) Handles grd.ButtonClick, grdO.ButtonClick
         If e.ColIndex = 7 Then
@@ -315,9 +315,9 @@ Public Class ctlVariables
             Dim EditScum As frmEditScalamento
             ' Only the input grid is named "grd". Any other sender is grdO.
             If grd.Name = "grd" Then
-                EditScum = New frmEditScalamento(Me.DsVar.VarTable.Item(grd.Row))
+                EditScum = New frmEditScalamento(rigaCorrente(grd))
             Else
-                EditScum = New frmEditScalamento(Me.DsVarOutput.VarTable.Item(grd.Row))
+                EditScum = New frmEditScalamento(rigaCorrente(grd))
             End If
             ' The dialog edits the row itself. RefreshRow redraws the new scale values, which the
             ' grid's AfterUpdate does not report, so the flag is set here.
@@ -327,8 +327,13 @@ Public Class ctlVariables
                 mModificato = True
                 Me.btnApplica.Enabled = mModificato
             End If
+            EditScum.Dispose()
         End If
     End Sub
+
+    Private Function rigaCorrente(ByVal g As C1.Win.C1TrueDBGrid.C1TrueDBGrid) As DsVariabili.VarTableRow
+        Return CType(CType(g.BindingContext(g.DataSource, g.DataMember).Current, DataRowView).Row, DsVariabili.VarTableRow)
+    End Function
     ''' <summary>
     ''' Only on non-TWS5 controllers, where Offset is editable. Offset 0 is treated as "no offset
     ''' assigned".
@@ -411,7 +416,7 @@ Public Class ctlVariables
     End Property
 
     Public Sub Salva() Implements IChiusura.Salva
-        btnApplica.PerformClick()
+        btnApplica_Click(btnApplica, EventArgs.Empty)
     End Sub
 
     ''' <summary>
