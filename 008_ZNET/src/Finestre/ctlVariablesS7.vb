@@ -337,8 +337,7 @@ Public Class ctlVariablesS7
 
                 ' Forzo l'aggiornamento del grid Variabili
                 bsVariable.ResetBindings(False)
-                ' The refresh and the modified flag run even when the import failed, because the
-                ' variables may already have been cleared.
+                ' The refresh and the modified flag run even when the import failed.
                 mTWS.Modificato = True
             End If
 
@@ -353,16 +352,13 @@ Public Class ctlVariablesS7
         Dim nCols As Integer
         Dim errStr As String
         Dim var As Variabili.Variable
+        Dim nuove As New List(Of Variabili.Variable)
 
         sep(0) = vbCrLf
         ' The text is split on CRLF only and blank lines are dropped, so a file with LF-only
-        ' endings yields one line and imports nothing. The variables are cleared right after this,
-        ' before the header is checked, so a wrong header or a file without data rows leaves the
-        ' area empty.
+        ' endings yields one line and imports nothing. The variables are replaced only when the
+        ' header matches and at least one data row is valid.
         lines = s.Split(sep, StringSplitOptions.RemoveEmptyEntries)
-
-        ' Cancello tutte le var. presenti
-        dataArea.Variables.Clear()
 
         sep(0) = IMP_EXP_SEP
         If lines.Length >= 2 Then
@@ -378,7 +374,7 @@ Public Class ctlVariablesS7
                         errStr = String.Empty
                         var = Nothing
                         If Me.tryGetVarFromRow(cols, var, errStr) Then
-                            dataArea.Variables.Add(var)
+                            nuove.Add(var)
                         Else
                             mTWS.Log.WriteError(TestiNs.TestiLoc.Common.ImportErrorCSV & " - " & errStr & ": <<" & lines(i).Trim & ">>")
                         End If
@@ -386,6 +382,13 @@ Public Class ctlVariablesS7
                         mTWS.Log.WriteError(TestiNs.TestiLoc.Common.ImportErrorCSV & ": <<" & lines(i).Trim & ">>")
                     End If
                 Next
+                If nuove.Count > 0 Then
+                    ' Cancello tutte le var. presenti
+                    dataArea.Variables.Clear()
+                    For Each v As Variabili.Variable In nuove
+                        dataArea.Variables.Add(v)
+                    Next
+                End If
             Else
                 mTWS.Log.WriteError(TestiNs.TestiLoc.Common.ImportErrorCSV & ": <<" & lines(0).Trim & ">>")
             End If

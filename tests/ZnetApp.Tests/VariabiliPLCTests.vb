@@ -1,0 +1,29 @@
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>
+''' The dialogs and panels that add PLC and S7 variables to a CPU project.
+''' </summary>
+Public Class VariabiliPLCTests
+
+    Private Shared Function NuovaTWS() As ZNET.TWS
+        Ambiente.Prepara()
+        ZNET.Config.Init(False, Nothing)
+        Return New ZNET.TWS(New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing))
+    End Function
+
+    ''' <summary>
+    ''' Importing a file whose header is not the export's leaves the data area's variables as they were.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportS7ConIntestazioneErrata_TieneLeVariabili()
+        Dim t As ZNET.TWS = NuovaTWS()
+        Dim area As New ZNET.S7.S7_DataArea(t)
+        area.Variables.Add(New ZNET.Variabili.Variable With {.Nome = "Livello", .TipoDato = ZNET.Variabili.TipiDatoVar.INT, .Enabled = True})
+        Using ctl As New ZNET.Finestre.ctlVariablesS7(t)
+            GetType(ZNET.Finestre.ctlVariablesS7).GetMethod("doImport", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, New Object() {area, "Nome;Tipo" & vbCrLf & "Pressione;INT" & vbCrLf})
+        End Using
+        Assert.Equal("Livello", area.Variables.Single().Nome)
+    End Sub
+
+End Class
