@@ -13,6 +13,27 @@ Public Class VariabiliPLCTests
     End Function
 
     ''' <summary>
+    ''' A series of OPC variables whose first offset is typed as the next free one gets one offset
+    ''' per variable, none shared.
+    ''' </summary>
+    <Fact>
+    Public Sub SerieConOffsetDigitato_NessunOffsetCondiviso()
+        Dim t As ZNET.TWS = NuovaTWS()
+        Using frm As New ZNET.Finestre.frmAddVarPLC(t, False)
+            frm.Show()
+            Application.DoEvents()
+            frm.Controls.Find("txtNome", True)(0).Text = "MOT"
+            DirectCast(frm.Controls.Find("chkOPC", True)(0), CheckBox).Checked = True
+            DirectCast(frm.Controls.Find("txtOffset", True)(0), NumericUpDown).Value = 2
+            DirectCast(frm.Controls.Find("chkMultiple", True)(0), CheckBox).Checked = True
+            DirectCast(frm.Controls.Find("nudA", True)(0), NumericUpDown).Value = DirectCast(frm.Controls.Find("nudDa", True)(0), NumericUpDown).Value + 2
+            DirectCast(frm.Controls.Find("btnOK", True)(0), Button).PerformClick()
+            Dim offsets As List(Of Integer) = frm.VariabiliNuove.Select(Function(v) v.Offset).ToList()
+            Assert.Equal(New Integer() {2, 3, 4}, offsets)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Importing a file whose header is not the export's leaves the data area's variables as they were.
     ''' </summary>
     <Fact>

@@ -2,7 +2,7 @@ Imports Landador.Extensions
 
 Namespace Finestre
 Public Class frmAddVarPLC
-    Public VariabiliNuove As New ZNET.Variabili.Variables(ZNET.Variabili.VariableType.PLC, mTWS)
+    Public VariabiliNuove As ZNET.Variabili.Variables
     Private mTWS As TWS
     Private mDigital As Boolean
     Private mEP As New ErrorProvider(Me)
@@ -11,6 +11,7 @@ Public Class frmAddVarPLC
         InitializeComponent()
         mDigital = digital
         mTWS = t
+        VariabiliNuove = New ZNET.Variabili.Variables(ZNET.Variabili.VariableType.PLC, mTWS)
     End Sub
 
     Private Sub frmLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -82,8 +83,9 @@ Public Class frmAddVarPLC
                     ' 1234 with 3 digits gives "MOT1234_SP".
                     .Nome = Me.txtNome.Text & indice.ToString().PadLeft(Me.nudCifre.Value, "0"c) & Me.txtNomeSuff.Text
                     ' Only the first variable of the series uses the offset typed in the form.
-                    ' Each later one asks mTWS for an offset.
-                    If indice <> da Then offset = mTWS.GetNewOffsetIndex(v.TipoDato, lunghezza)
+                    ' Each later one takes the offset from mTWS or, if larger, the slot right after
+                    ' the previous variable of the series when that one has an offset.
+                    If indice <> da Then offset = Math.Max(mTWS.GetNewOffsetIndex(v.TipoDato, lunghezza), If(offset > 0, offset + numSlot, 0))
                     .Offset = offset
                     .NumRegistro = .Offset
                 End With
@@ -229,7 +231,7 @@ Public Class frmAddVarPLC
     End Function
 
     Private Sub txtLunghezza_ValueChanged(sender As Object, e As EventArgs) Handles txtLunghezza.ValueChanged
-        Me.isInitialValueOK()
+        Me.btnOK.Enabled = Me.isOK()
     End Sub
 End Class
 End Namespace
