@@ -122,8 +122,8 @@ Public Class frmAddVariableS7
                 txtUdm.Text = .UdM
                 txtInitialValue.Text = .InitialValue
                 txtOffsetS7.SetValue(.OffsetS7)
-                txtOffset.SetValue(.Offset)
                 chkOPC.Checked = .IsOPC
+                txtOffset.SetValue(.Offset)
                 txtDescrizione.Text = .Descrizione
             End With
         End If
@@ -175,11 +175,8 @@ Public Class frmAddVariableS7
         If Not txtNome.IsValid Then
             Return False
         End If
-        If mDataArea IsNot Nothing AndAlso txtNome.Text = mDataArea.Name Then
-            Return True
-        End If
-        For Each da In mConnessione.DataAreas
-            If da IsNot mDataArea AndAlso txtNome.Text = da.Name Then
+        For Each item In mDataArea.Variables
+            If item IsNot mVariable AndAlso txtNome.Text = item.Nome Then
                 mEP.SetError(txtNome, "Nome duplicato!")
                 Return False
             End If
@@ -306,6 +303,7 @@ Public Class frmAddVariableS7
 
     Private Sub txtLunghezza_ValueChanged(sender As Object, e As EventArgs) Handles txtLunghezza.ValueChanged
         isInitialValueOK()
+        btnOK.Enabled = isOK()
     End Sub
 
     Private Sub txtOffsetS7_ValueChanged(sender As Object, e As EventArgs) Handles txtOffsetS7.ValueChanged
