@@ -82,7 +82,7 @@ Public Class frmCoeffZ8NTC
         ' 358.15 and T0 = 328.15 K.
         T0 = (Tmax - Tmin) / 2 + Tmin
         ' True only when the upper limit is strictly above the lower one; an equal or reversed
-        ' range writes zeros instead.
+        ' range writes NAN instead.
         If ((Tmax > T0) And (T0 > Tmin)) Then
             ' Phase II: calculation of the three resistance
             Dim Rin As Double = udR25.Value * Math.Exp(udBeta.Value * ((1 / Tmin) - (1 / 298.15)))
@@ -113,11 +113,9 @@ Public Class frmCoeffZ8NTC
             B = ((invTmin - invT0 - (C * (Rx ^ 3 - Rz ^ 3))) / (Rx - Rz))
             A = invTmin - C * Rx * Rx * Rx - B * Rx
 
-            ' On NaN the boxes get "0", so A, B and C then return 0 rather than NaN.
+            ' On NaN the boxes get "NAN", so A, B and C then return NaN and nothing can be assigned.
             If Double.IsNaN(A) Or Double.IsNaN(B) Or Double.IsNaN(C) Then
-                textBoxCoeffA.Text = "0"
-                textBoxCoeffB.Text = "0"
-                textBoxCoeffC.Text = "0"
+                coefficientiNonValidi()
             Else
                 ' The coefficients are kept only as text, rounded to Single. The A, B and C
                 ' properties and the test parse this text back.
@@ -132,10 +130,17 @@ Public Class frmCoeffZ8NTC
                 End If
             End If
         Else
-            textBoxCoeffA.Text = "0"
-            textBoxCoeffB.Text = "0"
-            textBoxCoeffC.Text = "0"
+            coefficientiNonValidi()
         End If
+    End Sub
+    ''' <summary>The boxes get "NAN", so A, B and C return NaN, and Test and both Assign buttons are disabled.</summary>
+    Private Sub coefficientiNonValidi()
+        textBoxCoeffA.Text = "NAN"
+        textBoxCoeffB.Text = "NAN"
+        textBoxCoeffC.Text = "NAN"
+        btTest.Enabled = False
+        btAssignAllChannels.Enabled = False
+        btAssignOneChannel.Enabled = False
     End Sub
     Private Sub btCalcolaDaMisura_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCalcolaDaMisura.Click
         ' Phase I: calculation of the three temperature
@@ -166,9 +171,7 @@ Public Class frmCoeffZ8NTC
 
 
         If Double.IsNaN(A) Or Double.IsNaN(B) Or Double.IsNaN(C) Then
-            textBoxCoeffA.Text = "0"
-            textBoxCoeffB.Text = "0"
-            textBoxCoeffC.Text = "0"
+            coefficientiNonValidi()
         Else
             textBoxCoeffA.Text = CType(A, Single).ToString
             textBoxCoeffB.Text = CType(B, Single).ToString
@@ -233,7 +236,8 @@ Public Class frmCoeffZ8NTC
 
     Private Sub cbEnableChResX_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cbEnableChResX.SelectedIndexChanged
         cbChannels.Enabled = True
-        btAssignAllChannels.Enabled = True
+        ' Assigning to all channels needs calculated coefficients, as for a single channel.
+        btAssignAllChannels.Enabled = Not (Double.IsNaN(A) Or Double.IsNaN(B) Or Double.IsNaN(C))
     End Sub
 End Class
 End Namespace
