@@ -76,7 +76,7 @@ Partial Class frmEditScalamento
         '
         'txtFSTec
         '
-        Me.txtFSTec.Pattern = "^(\d|-)?(\d)*\.?\d*$"
+        Me.txtFSTec.Pattern = "^(\d|-)?(\d|,)*\.?\d*$"
         resources.ApplyResources(Me.txtFSTec, "txtFSTec")
         Me.txtFSTec.Name = "txtFSTec"
         Me.txtFSTec.RegExType = Landador.RegularExpressions.RegExp.Patterns.Numero
