@@ -81,12 +81,14 @@ Public Class frmSalvaConNome
             If MessageBox.Show(TestiNs.TestiLoc.Common.ProgettoPresente, _
                                 Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
 
-                ' A failed delete is only logged; CreateDirectory below then leaves the remaining
-                ' folder and its contents in place.
+                ' A failed delete is logged and shown, and the dialog stays open so the old
+                ' folder is not reused.
                 Try
                     System.IO.Directory.Delete(mFileName, True)
                 Catch ex As Exception
                     mLog.WriteError(ex.Message)
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Return
                 End Try
             Else
                 Return
