@@ -17,6 +17,7 @@ Public Class frmSceltaRegistro
 
     Private Sub frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = Res.CommonRes.IconZNET
+        btnOK.Enabled = False
         Dim Mod_ As ZNET.Moduli.Modulo
         For Each Mod_ In mPlcTWS.Moduli
             ' Address padded to two characters so entries align, e.g. 5 becomes " 5 - " followed
@@ -49,6 +50,7 @@ Public Class frmSceltaRegistro
     Private Sub selezioneRegistro(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbRegistri.DoubleClick, btnOK.Click
         ' Setting DialogResult closes the modal dialog, so a double-click on a register also
         ' confirms.
+        If lbRegistri.SelectedIndex < 0 Then Return
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
