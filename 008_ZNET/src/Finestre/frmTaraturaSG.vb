@@ -18,10 +18,10 @@ Public Class frmTaraturaSG
         mTws = t
         mLog = l
         mModulo = m
-        ' Replaces the designer range of 0.01 to 1,000,000, so zero and any positive value up to
-        ' Decimal.MaxValue are accepted.
+        ' Extends the designer range of 0.01 to 1,000,000, so any value from 0.01 up to
+        ' Decimal.MaxValue is accepted.
         With Me.txtPesoNoto
-            .Minimum = 0
+            .Minimum = 0.01D
             .Maximum = Decimal.MaxValue
         End With
     End Sub
@@ -50,6 +50,10 @@ Public Class frmTaraturaSG
 
         Me.txtPesoNoto.SetValue(z.PESO_NOTO_FL)
 
+    End Sub
+
+    Private Sub frm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        mAsync = Nothing
     End Sub
 
 #End Region
