@@ -140,9 +140,8 @@ Public Class InvioAllarmi
             mIsDebug = ini.LeggiChiave(chIsDebug, False)
             For i As Integer = 0 To NumGruppiALLARMI - 1
                 mEnableGruppo(i) = ini.LeggiChiave(chEnableGruppo & i, False)
-                ' A missing key gives an empty description here, not the "Gruppo N" text set by
-                ' the constructor.
-                mDescGruppo(i) = ini.LeggiChiave(chDescGruppo & i, String.Empty)
+                ' A missing key gives the "Gruppo N" text set by the constructor.
+                mDescGruppo(i) = ini.LeggiChiave(chDescGruppo & i, "Gruppo " & i)
                 mNumeriSMS(i) = ini.LeggiChiave(chNumeriSMS & i, String.Empty)
                 mEmail(i) = ini.LeggiChiave(chEmail & i, String.Empty)
             Next
