@@ -111,7 +111,7 @@ Public Class ctlR_PASS_S_Test
 
                     For i = 0 To mDO.Count - 1
                         mDO(i).Checked = .DO(i)
-                        .ToWrite(i) = False
+                        mModulo.ToWrite(i) = False
                     Next
                     ' Assigning Checked above can raise CheckedChanged and set the flag. Clearing
                     ' it keeps values read from the device from being written back.

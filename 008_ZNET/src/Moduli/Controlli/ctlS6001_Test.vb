@@ -126,6 +126,7 @@ Public Class ctlS6001_Test
         Dim x As Integer
 
         Dim mm As S6001 = m
+        Dim ms As S6001 = mModulo
         Try
             With mm
 
@@ -152,7 +153,7 @@ Public Class ctlS6001_Test
                         ' Setting Checked above can fire uscite_modificate, which flags this
                         ' output for writing; clearing the flag here keeps a value just read from
                         ' the module from being sent back.
-                        .ToWrite(25 + x) = False        ' Cancella richieste di aggiornamento forzato
+                        ms.ToWrite(25 + x) = False        ' Cancella richieste di aggiornamento forzato
                     Next
 
                     txtAOCur.SetValue(.AO_Cur)
@@ -162,10 +163,10 @@ Public Class ctlS6001_Test
 
                     ' Same as for the digital outputs: the indices 33, 4, 5 and 6 match those set
                     ' in uscite_modificate and checked in checkOutputVar.
-                    .ToWrite(33) = False        ' Cancella richieste di aggiornamento forzato
-                    .ToWrite(4) = False          ' Cancella richieste di aggiornamento forzato
-                    .ToWrite(5) = False          ' Cancella richieste di aggiornamento forzato
-                    .ToWrite(6) = False          ' Cancella richieste di aggiornamento forzato
+                    ms.ToWrite(33) = False        ' Cancella richieste di aggiornamento forzato
+                    ms.ToWrite(4) = False          ' Cancella richieste di aggiornamento forzato
+                    ms.ToWrite(5) = False          ' Cancella richieste di aggiornamento forzato
+                    ms.ToWrite(6) = False          ' Cancella richieste di aggiornamento forzato
 
                     ' The handlers fired by the assignments above may have set this flag again, so
                     ' it is reset once the controls show the module state.

@@ -80,7 +80,7 @@ Public Class ctlTWS4_IO_Test
                 If Not mUsciteModificate Then
                     For i As Integer = 0 To mDO.Count - 1
                         mDO(i).Checked = .DO(i)
-                        .ToWrite(i) = False
+                        mModulo.ToWrite(i) = False
                     Next
                     ' Assigning Checked above raises CheckedChanged, which sets this flag again
                     ' through uscite_modificate; clearing it keeps values just read from being

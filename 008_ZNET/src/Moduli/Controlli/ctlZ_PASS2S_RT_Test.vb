@@ -91,7 +91,7 @@ Public Class ctlZ_PASS2S_RT_Test
                 If Not mUsciteModificate Then
                     For i As Integer = 0 To mDO.Count - 1
                         mDO(i).Checked = .[DO](i)
-                        .ToWrite(i) = False
+                        mModulo.ToWrite(i) = False
                     Next
                     ' Assigning Checked above can raise uscite_modificate, which sets the flag
                     ' again. Clearing it keeps refreshed values from being sent back as changes.

@@ -103,7 +103,7 @@ Public Class ctlZ_TWS4_RT_Test
                         ' mUsciteModificate. The next two resets must stay after this assignment,
                         ' or values read back from the module would be written again.
                         mDO(i).Checked = .DO(i)
-                        .ToWrite(i) = False
+                        mModulo.ToWrite(i) = False
                     Next
                     mUsciteModificate = False 'evito che rientri nell'evento click sul checkbox
                 End If
