@@ -101,7 +101,7 @@ Public Class ctlZDIN_1
       getVersion(z)
 
       z.BaudRate = CInt(cmbBaudRate.SelectedValue)
-      z.IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
+      z.IndirizzoReg = Convert.ToInt32(txtIndirizzoLetto.Value)
       z.Registri(ZDIN_1.NReg.FILTER).Valore = Int16.Parse(txtFiltro.Text)
       z(ZDIN_1.EPRFLG.IngressiInvertiti) = chkIngressiNegati.Checked
       z(ZDIN_1.EPRFLG.ConteggioIndietro) = chkConteggioIndietro.Checked

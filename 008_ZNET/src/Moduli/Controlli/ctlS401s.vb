@@ -51,7 +51,7 @@ Public Class ctlS401s
     Public Sub CtlToModulo(m As Modulo) Implements IctlModulo.CtlToModulo
         Dim sm As S401s = m
         sm.BaudRate = CType(cmbBaudRate.SelectedValue, Integer)
-        sm.IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
+        sm.IndirizzoReg = Convert.ToInt32(txtIndirizzoLetto.Value)
         sm.RitardoComunicazione = txtRitardoComunicazione.Value
         ' Parity codes are 0 none, 1 even and 2 odd; when no button is checked the code is 2.
         If rbNessuna.Checked Then

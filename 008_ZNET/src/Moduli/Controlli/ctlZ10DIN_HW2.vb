@@ -109,7 +109,7 @@ Partial Public Class ctlZ10DIN_HW2
     getVersion(m)
 
     m.BaudRate = CInt(cmbBaudRate.SelectedValue)
-    m.IndirizzoReg = Int32.Parse(txtIndirizzoLetto.Text)
+    m.IndirizzoReg = Convert.ToInt32(txtIndirizzoLetto.Value)
     m.Registri(Z10DIN_HW2.NReg.FILTER).Valore = Short.Parse(txtFiltro.Text)
     m(Z10DIN_HW2.EPRFLG_HW2.NormalLogic) = chkIngressiNegati.Checked
     m(Z10DIN_HW2.EPRFLG_HW2.UpDown1_8) = chkConteggioIndietro.Checked

@@ -129,7 +129,7 @@ Public Class ctlZ10DOUT
 
         getVersion(zModulo)
         zModulo.BaudRate = cmbBaudRate.SelectedValue
-        zModulo.IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
+        zModulo.IndirizzoReg = Convert.ToInt32(txtIndirizzoLetto.Value)
         zModulo.RitardoComunicazione = CInt(txtRitardoComunicazione.Value)
 
         If rbNessuna.Checked = True Then

@@ -60,7 +60,7 @@ Public Class ctlZ203
         Dim mod2 As Z203 = m
 
         mod2.BaudRate = CType(cmbBaudRate.SelectedValue, Integer)
-        mod2.IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
+        mod2.IndirizzoReg = Convert.ToInt32(txtIndirizzoLetto.Value)
         mod2.RitardoComunicazione = txtRitardoComunicazione.Value
         ' Parity codes are 0 none, 1 even and 2 odd. If no button is checked, the code is 2.
         If rbNessuna.Checked Then

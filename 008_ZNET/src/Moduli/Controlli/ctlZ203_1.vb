@@ -97,7 +97,7 @@ Public Class ctlZ203_1
         With DirectCast(m, Z203_1)
             getVersion(m)
             .BaudRate = Me.cmbBaudRate.SelectedValue
-            .IndirizzoReg = Integer.Parse(Me.txtIndirizzoLetto.Text)
+            .IndirizzoReg = Convert.ToInt32(Me.txtIndirizzoLetto.Value)
             .RitardoComunicazione = txtRitardoComunicazione.Value
             ' Parity is encoded as 0 none, 1 even, 2 odd. Any state other than none or even is
             ' sent as 2.

@@ -89,7 +89,7 @@ Public Class ctlZ204
         getVersion(m2)
 
         m2.BaudRate = cmbBaudRate.SelectedValue
-        m2.IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
+        m2.IndirizzoReg = Convert.ToInt32(txtIndirizzoLetto.Value)
         m2.RitardoComunicazione = Convert.ToInt32(txtRitardoComunicazione.Value)
 
         ' Parity codes are 0 none, 1 even and 2 odd, the same mapping ModuloToCtl reads. Any state
@@ -157,6 +157,7 @@ Public Class ctlZ204
     Private Sub modifica(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbNessuna.CheckedChanged, rbPari.CheckedChanged, rbDispari.CheckedChanged, txtIndirizzoLetto.ValueChanged, _
       cmbBaudRate.SelectedIndexChanged, txtISI.ValueChanged, _
     txtFSI.ValueChanged, txtISUCurrent.ValueChanged, txtFSUCurrent.ValueChanged, _
+    txtISUVoltage.ValueChanged, txtFSUVoltage.ValueChanged, _
     txtRitardoComunicazione.ValueChanged
         OnTextChanged(EventArgs.Empty)
     End Sub

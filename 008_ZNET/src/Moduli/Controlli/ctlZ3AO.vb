@@ -55,7 +55,7 @@ Public Class ctlZ3AO
         Dim mz3AO As Z3AO = m
         With mz3AO
             .BaudRate = cmbBaudRate.SelectedValue
-            .IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
+            .IndirizzoReg = Convert.ToInt32(txtIndirizzoLetto.Value)
 
             ' Odd parity counts only when ParityAttiva is set, so "even" is active with
             ' ParityDispari cleared.

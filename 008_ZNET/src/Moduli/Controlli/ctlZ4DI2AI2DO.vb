@@ -153,7 +153,7 @@ Public Class ctlZ4DI2AI2DO
 
         zAI4.BaudRate = cmbBaudRate1.SelectedItem
 
-        zAI4.IndirizzoReg = Integer.Parse(txtIndirizzoLetto1.Text)
+        zAI4.IndirizzoReg = Convert.ToInt32(txtIndirizzoLetto1.Value)
 
         ' Parity codes are 0 = none, 1 = even, 2 = odd. If neither of the first two is checked,
         ' the value falls back to odd. ModuloToCtl uses the same mapping.
@@ -167,7 +167,7 @@ Public Class ctlZ4DI2AI2DO
 
         zAI4.BaudRate2 = cmbBaudRate2.SelectedItem
 
-        zAI4.IndirizzoReg2 = Integer.Parse(txtIndirizzoLetto2.Text)
+        zAI4.IndirizzoReg2 = Convert.ToInt32(txtIndirizzoLetto2.Value)
 
         If rbNessuna2.Checked Then
             zAI4.Parity2 = 0

@@ -140,7 +140,7 @@ Public Class ctlZ4DI2AI2DO_1
         getVersion(mz) 'in modo da assegnarle un valore
 
         mz.BaudRate = CType(cmbBaudRate1.SelectedItem, Integer)
-        mz.IndirizzoReg = Integer.Parse(txtIndirizzoLetto1.Text)
+        mz.IndirizzoReg = Convert.ToInt32(txtIndirizzoLetto1.Value)
         ' Parity code 0 is none, 1 is even and 2 is odd. When no button is checked, the code is 2.
         If rbNessuna1.Checked Then
             mz.Parity = 0
@@ -150,7 +150,7 @@ Public Class ctlZ4DI2AI2DO_1
             mz.Parity = 2
         End If
         mz.BaudRate2 = CType(cmbBaudRate2.SelectedItem, Integer)
-        mz.IndirizzoReg2 = Integer.Parse(txtIndirizzoLetto2.Text)
+        mz.IndirizzoReg2 = Convert.ToInt32(txtIndirizzoLetto2.Value)
         If rbNessuna2.Checked Then
             mz.Parity2 = 0
         ElseIf rbPari2.Checked Then

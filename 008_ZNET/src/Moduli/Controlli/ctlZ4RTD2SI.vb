@@ -158,7 +158,7 @@ Public Class ctlZ4RTD2SI
         Dim z4 As Z4RTD2SI = DirectCast(m, Z4RTD2SI)
         getVersion(z4)
         z4.BaudRate = CInt(cmbBaudRate.SelectedValue)
-        z4.IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
+        z4.IndirizzoReg = Convert.ToInt32(txtIndirizzoLetto.Value)
 
         ' rbNessuna gives 0 and rbPari gives 1. Any other state, rbDispari included, gives 2.
         If rbNessuna.Checked Then

@@ -70,7 +70,7 @@ Public Class ctlZ4TC
         ' m must be a Z4TC, otherwise the cast throws InvalidCastException.
         With CType(m, Z4TC)
             .BaudRate = CInt(cmbBaudRate.SelectedValue)
-            .IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
+            .IndirizzoReg = Convert.ToInt32(txtIndirizzoLetto.Value)
             .RaddoppioVelocita = chkRaddoppioVelocita.Checked
             .RitardoRisposta = chkRitardoRisposta.Checked
             ' Parity is two flags: ParityAttiva False means none, and ParityDispari matters only

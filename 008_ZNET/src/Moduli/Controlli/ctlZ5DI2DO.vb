@@ -163,7 +163,7 @@ Public Class ctlZ5DI2DO
 
         getVersion(m_)
         m_.BaudRate = DirectCast(cmbBaudRate.SelectedValue, Integer)
-        m_.IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
+        m_.IndirizzoReg = Convert.ToInt32(txtIndirizzoLetto.Value)
 
         ' If no button is checked, parity falls through to 2. ModuloToCtl reads the value back
         ' through ParitySeriale, so these numbers must stay aligned with it.

@@ -144,7 +144,6 @@ Public Class ctlZ8NTC
 
         mod8ntc.IndirizzoReg = Convert.ToInt32(Me.udAddress.Value)
         mod8ntc.BaudRate = Me.baudRateMap(Me.cmbBaudRate.SelectedIndex)
-        mod8ntc.IndirizzoReg = Integer.Parse(Me.udAddress.Text)
 
         If Me.rbNoParity.Checked Then
             Me.cmbStopBit.SelectedIndex = 0

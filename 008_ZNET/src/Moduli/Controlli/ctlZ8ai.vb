@@ -52,7 +52,7 @@ Public Class ctlZ8AI
     Dim dev As Z8AI = m
 
     dev.BaudRate = Me.cmbBaudRate.SelectedValue
-    dev.IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
+    dev.IndirizzoReg = Convert.ToInt32(txtIndirizzoLetto.Value)
     dev.RitardoComunicazione = Convert.ToInt32(Me.txtRitardoComunicazione.Value)
 
     ' Channel numbers are 1-based and match the tab captions, so CtlZ8AI1 on tab index 0 is

@@ -80,7 +80,7 @@ Public Class ctlZDAQ
         ' Call only when IsOK is true. Short.Parse throws on empty or non-numeric text.
         Dim cm As ZDAQ = DirectCast(m, ZDAQ)
         cm.BaudRate = CType(cmbBaudRate.SelectedValue, Integer)
-        cm.IndirizzoReg = Integer.Parse(txtIndirizzoLetto.Text)
+        cm.IndirizzoReg = Convert.ToInt32(txtIndirizzoLetto.Value)
         cm.Registri(ZDAQ.NReg.ISCALA).Valore = Short.Parse(txtISCALA.Text)
         cm.Registri(ZDAQ.NReg.FSCALA).Valore = Short.Parse(txtFSCALA.Text)
         cm.Registri(ZDAQ.NReg.ISCAM).Valore = Short.Parse(txtISCAM.Text)

@@ -131,8 +131,7 @@ Public Class ctlZDAQPID
 
         getVersion(_m)
         _m.BaudRate = CInt(cmbBaudRate.SelectedValue)
-        ' Parses the displayed text, not Value, so the text must hold a plain integer.
-        _m.IndirizzoReg = Int32.Parse(txtIndirizzoLetto.Text)
+        _m.IndirizzoReg = Convert.ToInt32(txtIndirizzoLetto.Value)
         _m.RitardoComunicazione = Convert.ToInt32(txtRitardoComunicazione.Value)
 
         ' Parity codes are 0 = none, 1 = even, 2 = odd. With no button checked the code is 2.

@@ -44,7 +44,7 @@ Public Class ctlZDIN
         Dim tipo As ZDIN = TryCast(m, ZDIN)
         If tipo IsNot Nothing Then
             tipo.BaudRate = CInt(cmbBaudRate.SelectedValue)
-            tipo.IndirizzoReg = Integer.Parse(Me.txtIndirizzoLetto.Text)
+            tipo.IndirizzoReg = Convert.ToInt32(Me.txtIndirizzoLetto.Value)
             tipo.Registri(ZDIN.NReg.FILTER).Valore = Short.Parse(txtFiltro.Text)
             tipo(ZDIN.EPRFLG.IngressiInvertiti) = chkIngressiNegati.Checked
             tipo(ZDIN.EPRFLG.LetturaVeloce) = chkLetturaVeloce.Checked

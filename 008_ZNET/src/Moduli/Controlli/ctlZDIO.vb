@@ -94,7 +94,7 @@ Public Class ctlZDIO : Implements IctlModulo
         getVersion(ZDIO)
 
         ZDIO.BaudRate = Me.cmbBaudRate.SelectedValue
-        ZDIO.IndirizzoReg = Int32.Parse(Me.txtIndirizzoLetto.Text)
+        ZDIO.IndirizzoReg = Convert.ToInt32(Me.txtIndirizzoLetto.Value)
         ZDIO.Parity = Me.cmbParity.SelectedValue
         ZDIO.RitardoComunicazione = Int32.Parse(Me.txtRitardoComunicazione.Text)
 

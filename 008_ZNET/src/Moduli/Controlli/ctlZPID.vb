@@ -83,7 +83,7 @@ Namespace Moduli.Controlli
             ' m must be a ZPID; the register indexes below are specific to that module.
             Dim mi As ZPID = m
             mi.BaudRate = Me.cmbBaudRate.SelectedValue
-            mi.IndirizzoReg = Integer.Parse(Me.txtIndirizzoLetto.Text)
+            mi.IndirizzoReg = Convert.ToInt32(Me.txtIndirizzoLetto.Value)
             ' Short.Parse throws on empty, non-numeric or out-of-range text, so IsOK should be
             ' true before calling this.
             mi.Registri(ZPID.NReg.ISCALA).Valore = Short.Parse(txtISCALA.Text) 'IS valore basso

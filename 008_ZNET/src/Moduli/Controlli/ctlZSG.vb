@@ -118,8 +118,8 @@ End Function
         getVersion(pThis)
         pThis.BaudRate = CInt(Me.cmbBaudRate.SelectedValue)
         pThis.BaudRateDip = Me.cmbBaudRate.SelectedIndex
-        pThis.IndirizzoReg = Integer.Parse(Me.txtIndirizzoLetto.Text)
-        pThis.IndirizzoRegDip = Integer.Parse(Me.txtIndirizzoLetto.Text)
+        pThis.IndirizzoReg = Convert.ToInt32(Me.txtIndirizzoLetto.Value)
+        pThis.IndirizzoRegDip = Convert.ToInt32(Me.txtIndirizzoLetto.Value)
         pThis.RitardoComunicazione = Me.txtRitardoComunicazione.Value
         ' Any state other than rbNessuna or rbPari checked, including no button checked, is sent
         ' as 2.
