@@ -44,13 +44,13 @@ Partial Public Class ctlZ3AO_Test
             Dim ctl As Control
             ctl = Output1
 
-            ' The loop reaches Output2 and Output3 through tab order via GetNextControl, so
-            ' registers 4, 5 and 6 get the right values only while that order holds.
+            ' The loop looks up Output1 to Output3 by name, so registers 4, 5 and 6 get the
+            ' matching values.
             For c = OFFSET To OFFSET + NUM_OUT - 1
+                Landador.Utils.ControlUtils.ControlFromName(gbIngressi, "Output" & (c + 1), ctl)
                 ' Maximum is 10000, so the value fits in a Short.
                 v = CType(ctl, NumericUpDown).Value
                 mModulo.Registri(4 + c).Valore = v
-                ctl = Me.GetNextControl(ctl, True)
             Next
             ' Completion arrives in OA_Completed, which then resumes reading.
             OpAsincrona.BeginScriviUsciteModulo2(mModulo, mModulo)
