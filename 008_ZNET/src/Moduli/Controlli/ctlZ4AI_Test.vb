@@ -51,10 +51,10 @@ Public ReadOnly Property OpAsincrona As AsyncOp
             Me.LedStatusErrEEPROM.ColoreRosso = ma.StatusErrEEPROM
             Me.LedStatusErrProgrammazione.ColoreRosso = ma.StatusErrProgrammazione
 
-            Me.Overflow1.ColoreRosso = ma(1)
-            Me.Overflow2.ColoreRosso = ma(2)
-            Me.Overflow3.ColoreRosso = ma(3)
-            Me.Overflow4.ColoreRosso = ma(4)
+            Me.Overflow1.ColoreRosso = ma.StatusErrInputOverflow(1)
+            Me.Overflow2.ColoreRosso = ma.StatusErrInputOverflow(2)
+            Me.Overflow3.ColoreRosso = ma.StatusErrInputOverflow(3)
+            Me.Overflow4.ColoreRosso = ma.StatusErrInputOverflow(4)
             Me.LedUnderflow1.ColoreRosso = ma.StatusErrInputUnderflow(1)
             Me.LedUnderflow2.ColoreRosso = ma.StatusErrInputUnderflow(2)
             Me.LedUnderflow3.ColoreRosso = ma.StatusErrInputUnderflow(3)
