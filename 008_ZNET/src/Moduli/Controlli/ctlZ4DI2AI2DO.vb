@@ -322,7 +322,7 @@ Public Class ctlZ4DI2AI2DO
             txtFilterDI1.ValueChanged, txtFilterDI2.ValueChanged, txtFilterDI3.ValueChanged, txtFilterDI4.ValueChanged, _
             cmbTypeDI.SelectedIndexChanged, _
             cmbFailValue1.SelectedIndexChanged, cmbFailValue2.SelectedIndexChanged, txtFailTimeout.ValueChanged, _
-            txtFilterAI1.ValueChanged, txtFilterAI2.ValueChanged
+            txtFilterAI1.ValueChanged, txtFilterAI2.ValueChanged, txtTempoCampionamento.ValueChanged
         OnTextChanged(EventArgs.Empty)
     End Sub
 
