@@ -277,7 +277,7 @@ Public Class ctlZ4DI2AI2DO_1
     cmbTypeDI.SelectedIndexChanged, _
     txtFilterDI4.ValueChanged, txtFilterDI3.ValueChanged, _
     txtFilterDI2.ValueChanged, txtFilterDI1.ValueChanged, _
-    txtFailTimeout.ValueChanged, _
+    txtFailTimeout.ValueChanged, txtTempoCampionamento.ValueChanged, _
     cmbFailValue2.SelectedIndexChanged, cmbFailValue1.SelectedIndexChanged
 
 
