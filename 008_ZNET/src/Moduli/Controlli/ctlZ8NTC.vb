@@ -151,7 +151,6 @@ Public Class ctlZ8NTC
             mod8ntc.IsParityActive = False
         Else
             Me.cmbStopBit.Enabled = True
-            Me.cmbStopBit.SelectedIndex = 0
             mod8ntc.IsParityActive = True
         End If
         ' With parity active, True means even and False means odd.
@@ -200,12 +199,14 @@ Public Class ctlZ8NTC
                     Me.rbParityEven.Checked = True
             End Select
         End If
-        ' With no parity the stop-bit choice is fixed at the first entry and locked.
+        ' With no parity the stop-bit choice is fixed at the first entry and locked;
+        ' with parity it shows the stored stop bit.
         If Me.rbNoParity.Checked Then
             Me.cmbStopBit.SelectedIndex = 0
             Me.cmbStopBit.Enabled = False
         Else
             Me.cmbStopBit.Enabled = True
+            Me.cmbStopBit.SelectedIndex = Math.Abs(mod8ntc.StopBit)
         End If
 
         Me.rbAB.Checked = Not mod8ntc.IsLittleEndianOrder
@@ -328,7 +329,7 @@ Public Class ctlZ8NTC
     End Sub
 
     Private Sub btCalcolaCoefficienti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCalcolaCoefficienti.Click
-        Dim f As New ZNET.Finestre.frmCoeffZ8NTC()
+        Using f As New ZNET.Finestre.frmCoeffZ8NTC()
         If f.ShowDialog() = DialogResult.OK Then
             ' ToAllChannels copies the calculated coefficients and range to all eight channels;
             ' otherwise only ChannelIndex is changed.
@@ -348,6 +349,7 @@ Public Class ctlZ8NTC
                 Me.OnTextChanged(EventArgs.Empty)
             End If
         End If
+        End Using
     End Sub
 
     Private Sub btImportAllNtcFromFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btImportAllNtcFromFile.Click
