@@ -242,6 +242,7 @@ Public Class ctlZDAQ
     End Sub
 
     Private Sub btnInviaConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInviaConfig.Click
+        If Not IsOK Then Return
         ' The panel values go into the module returned by GetNewModulo, not into mModulo.
         Dim m As Modulo = mModulo.GetNewModulo
         CtlToModulo(m)
