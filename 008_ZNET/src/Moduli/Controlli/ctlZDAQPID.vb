@@ -176,13 +176,13 @@ Public Class ctlZDAQPID
         _m.BurnOut = chkBurnOut.Checked
         If ZDAQPID.IsDO(_m.FuncMode) Then
             If cmbOutFault.SelectedIndex = 0 Then
-                txtOutFault.Value = Decimal.Zero
+                _m.OutFault = 0.0F
             Else
                 cmbOutFault.SelectedIndex = 1
                 If (_m.OutType = ZDAQPID.OutTypeEnum.Voltage) Then
-                    txtOutFault.Value = 10D
+                    _m.OutFault = 10.0F
                 Else
-                    txtOutFault.Value = 20D
+                    _m.OutFault = 20.0F
                 End If
             End If
         Else
@@ -256,6 +256,9 @@ Public Class ctlZDAQPID
         ' Runs again at the end so the output ranges, units and visible fault control follow both
         ' the loaded mode and the loaded output type.
         Me.setOutputLimits()
+        If Not ZDAQPID.IsDO(_m.FuncMode) Then
+            Me.chkOutputLimiter.Checked = _m.OutputLimiter
+        End If
     End Sub
 
     ''' <summary>
