@@ -71,6 +71,7 @@ Public Class ctlZDIO_Test
                 Uscita1.Checked = myModulo.Output1
                 Uscita2.Checked = myModulo.Output2
                 LEDAllarmePannello.Checked = myModulo.LEDAllarmePannello
+                mUsciteModificate = False
             End If
 
             lblRitardoAllarme.Text = myModulo.RitardoDSW.ToString("0.0")
