@@ -77,6 +77,8 @@ Public Class ctlZDOUT_Test
                     CType(c, CheckBox).Checked = Landador.Utils.Converter.GetBit(mo, i)
                     c = Me.GetNextControl(c, True)
                 Next
+                ' The switches set here come from the device; they are not changes to write.
+                mUsciteModificate = False
             End If
         Catch ex As Exception
             mLog.WriteException(ex.Message)
