@@ -205,16 +205,16 @@ End Function
         Me.chkRisoluzioneInfinita.Checked = pThis.RisoluzioneInfinita
         Me.txtRisoluzione.SetValue(pThis.Risoluzione)
         Me.txtPesoNoto.SetValue(CDec(pThis.PESO_NOTO_FL))
-        Me.txtThres.SetValue(CDec(pThis.THRES_FL))
         Me.txtDTime.SetValue(CDec(pThis.D_TIME))
         Me.txtDPeso.SetValue(CDec(pThis.D_PESO_FL))
         ' cbSensibility has eight items, so CellSens must be between 0 and 7.
         Me.cbSensibility.SelectedIndex = pThis.CellSens
         Me.txtSensibility.SetValue(CDec(pThis.SENSE_RATIO_FL))
         ' Setting full scale moves the Maximum of threshold, max output and min output to this
-        ' value. NumericUpDown lowers a Value that is above its new Maximum, so the values set
-        ' just above can be cut down.
+        ' value. NumericUpDown lowers a Value that is above its new Maximum, so those values are
+        ' set after it.
         Me.txtFondoScala.SetValue(CDec(pThis.FONDO_SCALA_FL))
+        Me.txtThres.SetValue(CDec(pThis.THRES_FL))
         Me.txtMaxOUT.SetValue(CDec(pThis.MAXOUT_FL))
         Me.txtMinOUT.SetValue(CDec(pThis.MINOUT_FL))
         StatoSW1(m)
@@ -302,9 +302,10 @@ End Function
     End Sub
 
     Private Sub btnTaratura_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnTaratura.Click
-        Dim f As Finestre.frmConfermaTaraturaSG = New Finestre.frmConfermaTaraturaSG
         Dim taratura As ZSG
-        If f.ShowDialog <> System.Windows.Forms.DialogResult.Yes Then Exit Sub
+        Using f As Finestre.frmConfermaTaraturaSG = New Finestre.frmConfermaTaraturaSG
+            If f.ShowDialog <> System.Windows.Forms.DialogResult.Yes Then Exit Sub
+        End Using
 
         ' Reads current data first so the DIP2(4) check below uses the module's live switch state.
         OpAsincrona.BeginAggiornaDatiModulo(mModulo, mModulo)
@@ -317,8 +318,9 @@ End Function
             Exit Sub
         End If
 
-        Dim frm As New Finestre.frmTaraturaSG(mTws, mModulo, mLog)
-        frm.ShowDialog()
+        Using frm As New Finestre.frmTaraturaSG(mTws, mModulo, mLog)
+            frm.ShowDialog()
+        End Using
         Me.txtPesoNoto.SetValue(CDec(taratura.PESO_NOTO_FL))
     End Sub
 
