@@ -239,10 +239,10 @@ Public Class ctlZSG2
         cmbResolution.SelectedIndex = moduloTmp.ResolutionMode
 
         SetValue(txtNumeroCampioniMM, moduloTmp.NumeroCampioniMM)
-        SetValue(txtAdcSpeed, moduloTmp.AdcSpeed)
-        ' Chopping is set after the ADC speed. When chopping is enabled, the Minimum becomes 13,
-        ' and the NumericUpDown raises a stored speed below 13 up to 13.
+        ' Chopping is set before the ADC speed, so the Minimum (13 with chopping, 3 without)
+        ' already matches the stored setting when the speed is written.
         cmbAdcChopping.SelectedIndex = moduloTmp.AdcChopping
+        SetValue(txtAdcSpeed, moduloTmp.AdcSpeed)
         SetValue(txtDenoiseFilterVariation, moduloTmp.DenoiseFilterVariation)
         SetValue(txtDenoiseFilterResponce, moduloTmp.DenoiseFilterResponce)
 
@@ -293,7 +293,7 @@ Public Class ctlZSG2
     ''' This raises TextChanged to signal that the panel was edited. Controls with their own
     ''' handlers raise it themselves.
     ''' </summary>
-    Private Sub modifica(sender As System.Object, e As System.EventArgs) Handles rbDispari.CheckedChanged, rbPari.CheckedChanged, rbNessuna.CheckedChanged, txtRitardoComunicazione.ValueChanged, txtIndirizzoLetto.ValueChanged, cmbBaudRate.SelectedIndexChanged, txtPesoCampione.ValueChanged, txtDTime.ValueChanged, txtDPeso.ValueChanged, txtSensibility.ValueChanged, txtRisoluzioneManuale.ValueChanged, txtNumeroCampioniMM.ValueChanged, txtDenoiseFilterResponce.ValueChanged, txtDenoiseFilterVariation.ValueChanged, txtOutWeightScaleEnd.ValueChanged, txtOutWeightScaleBeg.ValueChanged, txtOutputScaleEnd.ValueChanged, txtOutputScaleBeg.ValueChanged, txtPesoPezzo.ValueChanged, txtInseguitoreTara.ValueChanged, cmbFpOrder.SelectedIndexChanged
+    Private Sub modifica(sender As System.Object, e As System.EventArgs) Handles rbDispari.CheckedChanged, rbPari.CheckedChanged, rbNessuna.CheckedChanged, txtRitardoComunicazione.ValueChanged, txtIndirizzoLetto.ValueChanged, cmbBaudRate.SelectedIndexChanged, txtPesoCampione.ValueChanged, txtDTime.ValueChanged, txtDPeso.ValueChanged, txtSensibility.ValueChanged, txtRisoluzioneManuale.ValueChanged, txtNumeroCampioniMM.ValueChanged, txtDenoiseFilterResponce.ValueChanged, txtDenoiseFilterVariation.ValueChanged, txtOutWeightScaleEnd.ValueChanged, txtOutWeightScaleBeg.ValueChanged, txtOutputScaleEnd.ValueChanged, txtOutputScaleBeg.ValueChanged, txtPesoPezzo.ValueChanged, txtInseguitoreTara.ValueChanged, cmbFpOrder.SelectedIndexChanged, txtAllarmeIsteresi.ValueChanged, txtAllarmeSoglia.ValueChanged, cmbDigitalOutNcNo.SelectedIndexChanged, cmbDigitalInputType.SelectedIndexChanged
         Me.OnTextChanged(EventArgs.Empty)
     End Sub
 
@@ -356,6 +356,7 @@ Public Class ctlZSG2
         lblTempoDiRispostaValore.Text = risposta
         ' Advanced filtering is editable only when the level is "Avanzato" (index 7).
         Me.gbFiltraggioAvanzato.Enabled = Me.cmbLivelloFiltro.SelectedIndex = 7
+        Me.OnTextChanged(EventArgs.Empty)
     End Sub
 
     Private Sub cmbResolution_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbResolution.SelectedIndexChanged
