@@ -89,7 +89,7 @@ Namespace Moduli
 
     Public Function ToString() As String
       Dim s As String
-      If Tipo = -2 Then
+      If Tipo = -3 Then
         s = TestiLoc.frmMain.Generico
       Else
         s = NomeTipo
