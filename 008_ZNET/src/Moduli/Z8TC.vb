@@ -319,7 +319,7 @@ Namespace Moduli
         Return Registri(NReg.CONF_CH1_CH2 + i).Bit(13)
       End Get
       Set(ByVal value As Boolean)
-        checkChannelNumber(i)
+        checkNumberoCoppia(i)
         Registri(NReg.CONF_CH1_CH2 + i).Bit(13) = value
       End Set
     End Property
@@ -334,7 +334,7 @@ Namespace Moduli
         Return Registri(NReg.CONF_CH1_CH2 + i).Bit(12)
       End Get
       Set(ByVal value As Boolean)
-        checkChannelNumber(i)
+        checkNumberoCoppia(i)
         Registri(NReg.CONF_CH1_CH2 + i).Bit(12) = value
       End Set
     End Property
@@ -349,7 +349,7 @@ Namespace Moduli
         Return Registri(NReg.CONF_CH1_CH2 + i).Bit(11)
       End Get
       Set(ByVal value As Boolean)
-        checkChannelNumber(i)
+        checkNumberoCoppia(i)
         Registri(NReg.CONF_CH1_CH2 + i).Bit(11) = value
       End Set
     End Property
