@@ -91,4 +91,14 @@ Public Class ModuliTests
         End Try
     End Sub
 
+    ''' <summary>The PID times go up to 3600 s, stored in tenths (36000) in their 16-bit registers.</summary>
+    <Fact>
+    Public Sub ZDAQPID_TempiIntegraleEDerivativoFinoA3600s()
+        Dim m As ZDAQPID = DirectCast(ModuliPrecedentiTests.nuovo(Config.TipoModulo.ZDAQPID), ZDAQPID)
+        m.IntegralTime = 3600
+        m.DerivativeTime = 3276.8F
+        Assert.Equal(3600.0F, m.IntegralTime)
+        Assert.Equal(3276.8F, m.DerivativeTime)
+    End Sub
+
 End Class

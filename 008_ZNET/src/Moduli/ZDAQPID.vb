@@ -595,14 +595,14 @@ Public Class ZDAQPID
     Public Property IntegralTime() As Single
         Get
             ' Stored in tenths of a second, e.g. 12.5 s is written as 125.
-            Return CType(Registri(NReg.IntegralTime).Valore / 10, Single)
+            Return CType(Registri(NReg.IntegralTime).ValoreUnsigned / 10, Single)
         End Get
         Set(ByVal value As Single)
             If value < 0 Then value = 0
             If value > 3600 Then value = 3600
-            ' CType to Short rounds to the nearest integer, halves to even. Example: 0.25 s
+            ' CUShort rounds to the nearest integer, halves to even. Example: 0.25 s
             ' becomes 2.5 and is stored as 2.
-            Registri(NReg.IntegralTime).Valore = CType(value * 10, Short)
+            Registri(NReg.IntegralTime).ValoreUnsigned = CUShort(value * 10)
         End Set
     End Property
 
@@ -616,12 +616,12 @@ Public Class ZDAQPID
     ''' <remarks></remarks>
     Public Property DerivativeTime() As Single
         Get
-            Return CType(Registri(NReg.DerivativeTime).Valore / 10, Single)
+            Return CType(Registri(NReg.DerivativeTime).ValoreUnsigned / 10, Single)
         End Get
         Set(ByVal value As Single)
             If value < 0 Then value = 0
             If value > 3600 Then value = 3600
-            Registri(NReg.DerivativeTime).Valore = CType(value * 10, Short)
+            Registri(NReg.DerivativeTime).ValoreUnsigned = CUShort(value * 10)
         End Set
     End Property
 
