@@ -150,7 +150,8 @@ Public Class ZSG
             End If
         End Get
         Set(ByVal Value As Integer)
-            Value -= 3
+            ' Value is the index in the Baudrate table (1 = 2400), one above the switch code.
+            Value -= 1
             If Value < 0 Then Value = 0
             If Value > 3 Then Value = 3
 
