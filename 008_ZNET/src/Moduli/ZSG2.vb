@@ -644,9 +644,9 @@ Public Class ZSG2
     Public ReadOnly Property PesataNettaMax() As Single
         Get
             If FpOrder = 0 Then
-                Return Shorts_To_Single(Me.Registri(NReg.MAX_NET_WEIGHT_H).Valore, Me.Registri(NReg.MAX_NET_WEIGHT_L).Valore)
-            Else
                 Return Shorts_To_Single(Me.Registri(NReg.MAX_NET_WEIGHT_L).Valore, Me.Registri(NReg.MAX_NET_WEIGHT_H).Valore)
+            Else
+                Return Shorts_To_Single(Me.Registri(NReg.MAX_NET_WEIGHT_H).Valore, Me.Registri(NReg.MAX_NET_WEIGHT_L).Valore)
             End If
         End Get
     End Property
@@ -654,9 +654,9 @@ Public Class ZSG2
     Public ReadOnly Property PesataNettaMin() As Single
         Get
             If FpOrder = 0 Then
-                Return Shorts_To_Single(Me.Registri(NReg.MIN_NET_WEIGHT_H).Valore, Me.Registri(NReg.MIN_NET_WEIGHT_L).Valore)
-            Else
                 Return Shorts_To_Single(Me.Registri(NReg.MIN_NET_WEIGHT_L).Valore, Me.Registri(NReg.MIN_NET_WEIGHT_H).Valore)
+            Else
+                Return Shorts_To_Single(Me.Registri(NReg.MIN_NET_WEIGHT_H).Valore, Me.Registri(NReg.MIN_NET_WEIGHT_L).Valore)
             End If
         End Get
     End Property
