@@ -154,9 +154,9 @@ Public Class Z_TWS4_RT
 
     Public Property SettingSicurezza() As Integer
         Set(ByVal value As Integer)
-            ' Values outside 1..4 (for example 0, 5 or -1) are stored as 1 instead of raising an
+            ' Values outside 1..3 (for example 0, 4 or -1) are stored as 1 instead of raising an
             ' error.
-            If (value < 1 OrElse value > 4) Then
+            If (value < 1 OrElse value > 3) Then
                 value = 1
             End If
             mSettingSicurezza = value
@@ -343,7 +343,7 @@ Public Class Z_TWS4_RT
                 mSettingInputOutput4 = ini.LeggiChiave(chSettingInputOutput4, 10)
                 mSettingInputOutput5 = ini.LeggiChiave(chSettingInputOutput5, 0)
                 mSettingInputOutput6 = ini.LeggiChiave(chSettingInputOutput6, 10)
-                ' Read straight into the field, so this value does not pass through the 1..4 check
+                ' Read straight into the field, so this value does not pass through the 1..3 check
                 ' in SettingSicurezza.
                 mSettingSicurezza = ini.LeggiChiave(chSettingSicurezza, 1)
                 mSettingAnaIn1 = ini.LeggiChiave(chSettingAnaIn1, 0)
