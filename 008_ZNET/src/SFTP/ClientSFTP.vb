@@ -495,7 +495,7 @@ Namespace SFTP
                 ' Only the file name is kept, so the upload always goes into the current remote
                 ' working directory. For example, C:\data\a.txt is written as a.txt there.
                 Dim fileNameDest As String = Path.GetFileName(fileName)
-                s = New FileStream(fileName, FileMode.Open)
+                s = New FileStream(fileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 Try
                     mClient.UploadFile(s, fileNameDest)
                 Catch ex As Exception
@@ -513,6 +513,7 @@ Namespace SFTP
 
         Private Sub cleanup()
             If Not mClient Is Nothing Then
+                mClient.Dispose()
                 mClient = Nothing
             End If
         End Sub
