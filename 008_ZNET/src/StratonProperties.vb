@@ -2144,10 +2144,13 @@ Public Class StratonProperties
         ' The name has a timestamp down to the second. Colons are not valid in Windows file names,
         ' so the time uses dots. Example: "2024-03-05 14.07.09.zip".
         Dim zipFile As C1ZipFile = New C1ZipFile(StratonBackupFold & Now.ToString("yyyy-MM-dd HH.mm.ss") & ".zip", True)
-        zipFile.CompressionLevel = CompressionLevelEnum.BestCompression
-        ' The whole project folder is added recursively with every file type.
-        zipFile.Entries.AddFolder(projectFolder, "*.*", True)
-        zipFile.Close()
+        Try
+            zipFile.CompressionLevel = CompressionLevelEnum.BestCompression
+            ' The whole project folder is added recursively with every file type.
+            zipFile.Entries.AddFolder(projectFolder, "*.*", True)
+        Finally
+            zipFile.Close()
+        End Try
         mParent.Log.WriteInfo(TestiNs.TestiLoc.Common.StratonProjectBackup)
         mParent.Log.Flush()
     End Sub
@@ -2212,17 +2215,17 @@ Public Class StratonProperties
         Dim eseguibile = Config.PathStraton & Path.DirectorySeparatorChar & "K5B.exe"
         Dim paramBuild As String = "Build " & progetto
         ' UseShellExecute must be False for RedirectStandardOutput to work; the tool output is
-        ' read after it exits.
+        ' read to its end before waiting for the tool to exit.
         Dim build As Process = System.Diagnostics.Process.Start(New ProcessStartInfo() With {.FileName = eseguibile, .Arguments = paramBuild, .WindowStyle = ProcessWindowStyle.Hidden, .UseShellExecute = False, .RedirectStandardOutput = True})
         Dim buildReport As Boolean = False
+
+        Dim output As String = build.StandardOutput.ReadToEnd()
 
         ' Blocks the calling thread, polling every 10 ms until the tool exits. There is no
         ' timeout.
         Do
             Thread.Sleep(10)
         Loop While build.HasExited = False
-
-        Dim output As String = build.StandardOutput.ReadToEnd()
         mParent.Log.WriteInfo(output)
 
         ' Success depends only on whether either error phrase, English or Italian, appears in the
@@ -2589,11 +2592,11 @@ Public Class StratonProperties
                     nodeVariabiliNoRitentive.AppendChild(nodeVariable)
 
                 End If
-            End If
 
-            If mSharedMemoryEnabled Then
-                Dim nodeVariable As XmlElement = var.GetFieldbusVar(xmlDoc, offsetShm, forwardShmList)
-                nodeSharedMemory.AppendChild(nodeVariable)
+                If mSharedMemoryEnabled Then
+                    nodeVariable = var.GetFieldbusVar(xmlDoc, offsetShm, forwardShmList)
+                    nodeSharedMemory.AppendChild(nodeVariable)
+                End If
             End If
         Next
 
@@ -3266,7 +3269,7 @@ Public Class StratonProperties
         ' This check runs after Straton.xml, shm.csv and the S7 CSV files are saved. False reports
         ' the overflow but does not undo those files. The limit counts as reached when the final
         ' offset equals the size: with a size of 4096, an offset of 4096 fails.
-        If mSharedMemoryEnabled AndAlso offsetShm >= mSharedMemorySize Then
+        If mSharedMemoryEnabled AndAlso offsetShm >= SharedMemorySize Then
             mParent.Log.WriteError(TestiNs.TestiLoc.Common.StratonSharedMemoryAlert)
 
             Return False

@@ -188,6 +188,19 @@ Public Class VariabiliModuloTests
     End Sub
 
     ''' <summary>
+    ''' A Z-MINIRTU's shared memory has the fixed size of that target, so its export with the shared memory
+    ''' on fits and succeeds.
+    ''' </summary>
+    <Fact>
+    Public Sub EsportazionePLC_MiniRTU_StaNellaMemoriaCondivisa()
+        Dim t As TWS = PannelloCPUTests.nuovoProgetto(TWS.TargetType.Z_MINIRTU)
+        t.ParametriStraton.SharedMemoryEnabled = True
+        Config.PathStraton = t.CartellaProgetto
+        File.WriteAllText(Path.Combine(t.CartellaProgetto, "Straton.xml"), "<K5project><variables><group name=""(Global)""/><group name=""(Retain)""/></variables><fieldbus/><networks/><programs/><definitions/></K5project>")
+        Assert.True(t.ParametriStraton.Znet2Xml())
+    End Sub
+
+    ''' <summary>
     ''' A Z-TWS4's I/O module: an output switched on its Test page is sent to the device under the name of
     ''' the variable of that output's register, the one the VARS tab gave it and the PLC export declares.
     ''' </summary>
