@@ -2271,7 +2271,7 @@ Partial Public Class TWS
                             End If
 
                             progetto.Contents = progetto.Contents.Replace("InputIsagraf", "Input")
-                            progetto.Contents = progetto.Contents.Replace("NA", "Offset")
+                            progetto.Contents = System.Text.RegularExpressions.Regex.Replace(progetto.Contents, "(?m)^[^=\r\n]*=", Function(k) k.Value.Replace("NA", "Offset"))
                             ' Z-NET3 files carry no usable target, so the user picks one; it is
                             ' used as targetType when the Target key is read below.
                             Dim frmTarget = New ZNET.Finestre.frmScegliTarget
@@ -2594,7 +2594,7 @@ Partial Public Class TWS
 
             Else
                 ' The field is set directly, so no Modified event is raised at the end of a load.
-                mModificato = False
+                mModificato = nuovo
 
             End If
 
