@@ -692,7 +692,7 @@ Public Class Tws5Properties
             End If
         Next
 
-        Return retFork
+        Return retFork & retMap
     End Function
 
 

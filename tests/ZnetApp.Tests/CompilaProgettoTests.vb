@@ -163,6 +163,8 @@ Public Class CompilaProgettoTests
             Loop
             Assert.True(File.Exists(t.ParametriTws5.FileProgettoCodesys))
             Assert.True(File.Exists(Path.Combine(t.CartellaProgetto, "JMobile", "protocols.xml")))
+            ' Each fork of the gateway's configuration names a map that the file defines.
+            Assert.Contains("map map1" & vbCrLf, File.ReadAllText(Path.Combine(t.CartellaProgetto, "JMobile", "zGateway.cfg")))
             Assert.Contains("Livello", File.ReadAllText(variabili))
         Finally
             imposta("PathCodesys", String.Empty)
