@@ -62,4 +62,38 @@ Public Class ProgettoTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A scaled variable of a file that holds no limits (ISIng, FSIng, ISTec, FSTec) opens with the
+    ''' default scale 0..10, also under a culture whose decimal separator is the comma.
+    ''' </summary>
+    <Fact>
+    Public Sub Progetto_VariabileSenzaLimiti_RiapertaConScalaPredefinita()
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(cartella)
+        Dim progetto As String = Path.Combine(cartella, "Prova.znet")
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            ' The program sets this culture when its language is Italian (Config.Init).
+            If Config.Costante Is Nothing Then Config.Init(True)
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+            Dim t As New TWS(nuovoLog())
+            Assert.Equal(TWS.ReadResults.OK, t.Leggi(progetto, True, TWS.TargetType.Z_TWS4))
+            t.Variables.Add(New Variable With {.Nome = "Livello", .TipoDato = TipiDatoVar.INT, .Scaled = True, .Enabled = True})
+            t.Salva(progetto)
+            Dim righe = File.ReadAllLines(progetto).Where(Function(r) Not Text.RegularExpressions.Regex.IsMatch(r, "^(IS|FS)(Ing|Tec)\d+="))
+            File.WriteAllLines(progetto, righe)
+
+            Dim letto As New TWS(nuovoLog())
+            Assert.Equal(TWS.ReadResults.OK, letto.Leggi(progetto, False))
+            Dim v As Variable = letto.Variables.GetVariabileFromName("Livello")
+            Assert.Equal({0.0, 10.0, 0.0, 10.0}, {v.ISIng, v.FSIng, v.ISTec, v.FSTec})
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Try
+                Directory.Delete(cartella, True)
+            Catch
+            End Try
+        End Try
+    End Sub
+
 End Class

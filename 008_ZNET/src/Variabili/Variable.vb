@@ -772,11 +772,11 @@ Namespace Variabili
                     Scaled = ini.LeggiChiave(chScaled & index, False)
                     ' Double.Parse uses the current culture, as do the ToString calls in
                     ' WriteToIni. Files therefore read back correctly only under a culture with
-                    ' the same decimal separator.
-                    ISIng = Double.Parse(ini.LeggiChiave(chISIng & index, "0.0"))
-                    FSIng = Double.Parse(ini.LeggiChiave(chFSIng & index, "10.0"))
-                    ISTec = Double.Parse(ini.LeggiChiave(chISTec & index, "0.0"))
-                    FSTec = Double.Parse(ini.LeggiChiave(chFSTec & index, "10.0"))
+                    ' the same decimal separator; the defaults carry none.
+                    ISIng = Double.Parse(ini.LeggiChiave(chISIng & index, "0"))
+                    FSIng = Double.Parse(ini.LeggiChiave(chFSIng & index, "10"))
+                    ISTec = Double.Parse(ini.LeggiChiave(chISTec & index, "0"))
+                    FSTec = Double.Parse(ini.LeggiChiave(chFSTec & index, "10"))
                     mRetain = ini.LeggiChiave(chRetain & index, False)
                     mUdM = ini.LeggiChiave(chUdM & index, String.Empty)
 
@@ -1156,7 +1156,7 @@ Namespace Variabili
 
             'https://www.indimedia.com/5.Straton_Help/en/html/FieldbusIndustrialProtocols_WL.htm
 
-            If (mScaled) Then
+            If (mScaled AndAlso tipoDato = TipiDatoVar.REAL) Then
                 'il formato è REAL - 4 bytes
                 strFormat = "2"
             Else
