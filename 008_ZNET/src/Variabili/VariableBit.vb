@@ -238,12 +238,12 @@ Partial Public Class VariableBit
 
     ''' <summary>
     ''' Fields are set directly, so checkVar and the 50-character cut do not run. Desc, IsOPC and
-    ''' Offset are read only for enabled bits.
+    ''' Offset are read only for bits that are enabled or named.
     ''' </summary>
     Public Sub IniToVar(ByVal ini As INI, ByVal index As Integer)
         mEnabled = ini.LeggiChiave(chEnabled & index, False)
         mNome = ini.LeggiChiave(chNome & index, String.Empty)
-        If mEnabled Then
+        If mEnabled OrElse Not String.IsNullOrEmpty(mNome) Then
             mDescrizione = ini.LeggiChiave(chDesc & index, String.Empty)
             mIsOPC = ini.LeggiChiave(chIsOPC & index, False)
             mOffset = ini.LeggiChiave(chOffset & index, 0)
