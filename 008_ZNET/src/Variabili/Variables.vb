@@ -163,7 +163,7 @@ Public Class Variables
         Get
             Dim i As Integer
             i = Me.IndexOf(v)
-            Return MyBase.Item(i)
+            Return Me.Item(i)
         End Get
     End Property
 
