@@ -124,6 +124,7 @@ Public Class ctlAllarmi
             ' rebuild adds all 16 in array order.
             Dim index As Integer = li.Index
             If ea.ShowDialog = DialogResult.OK Then aggiornaLV()
+            ea.Dispose()
             lv.Items(index).Selected = True
         End If
     End Sub
@@ -134,6 +135,7 @@ Public Class ctlAllarmi
             Dim ea As frmEditAllarmeAna = New frmEditAllarmeAna(CType(li.Tag, AllarmeAna), mTWS)
             Dim index As Integer = li.Index
             If ea.ShowDialog = DialogResult.OK Then aggiornaLV()
+            ea.Dispose()
             lvAna.Items(index).Selected = True
         End If
     End Sub

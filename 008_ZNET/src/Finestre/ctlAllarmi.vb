@@ -233,6 +233,7 @@ Public Class ctlAllarmi
                 toFrm()
                 modifica()
             End If
+            f.Dispose()
         Else
             Dim al = New AllarmeAnalogico
             If mGruppo > 0 Then al.InvioGruppo = mGruppo
@@ -242,6 +243,7 @@ Public Class ctlAllarmi
                 toFrm()
                 modifica()
             End If
+            f.Dispose()
         End If
     End Sub
 
@@ -258,6 +260,7 @@ Public Class ctlAllarmi
                     grdDigitali.Rebind(True)
                     modifica()
                 End If
+                f.Dispose()
             Else
                 Dim al = DirectCast(grdAnalogici(row), AllarmeAnalogico)
                 Dim f = New frmEditAllarmeAnalogico(al, mTWS)
@@ -265,6 +268,7 @@ Public Class ctlAllarmi
                     grdAnalogici.Rebind(True)
                     modifica()
                 End If
+                f.Dispose()
             End If
 
 
