@@ -153,10 +153,11 @@ Public Class ctlImpVarLogGroup
     Private Sub btnVariabileTrigger_Click(sender As Object, e As EventArgs) Handles btnVariabileTrigger.Click
         If Not Me.DesignMode Then
 
-            Dim f As New Finestre.frmSceltaVar(mTws, False, True, False)
-            If f.ShowDialog = DialogResult.OK Then
-                txtVariabileTrigger.Text = f.VariabileSelezionata
-            End If
+            Using f As New Finestre.frmSceltaVar(mTws, False, True, False)
+                If f.ShowDialog = DialogResult.OK Then
+                    txtVariabileTrigger.Text = f.VariabileSelezionata
+                End If
+            End Using
         End If
     End Sub
 End Class
