@@ -23,7 +23,7 @@ Public Class ctlPortaSeriale
 
     Public ReadOnly Property IsOK() As Boolean
         Get
-            Return txtTimeout.IsValid AndAlso PortaComIsValid()
+            Return txtTimeout.IsValid AndAlso PortaComIsValid() AndAlso cmbBaudrate.SelectedIndex >= 0 AndAlso cmbDataBits.SelectedIndex >= 0
         End Get
     End Property
 
