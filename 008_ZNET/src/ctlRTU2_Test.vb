@@ -94,7 +94,7 @@ Public Class ctlRTU2_Test
                 a = Output1.Minimum
             End If
             If a > Output1.Maximum Then
-                a = Output1.Minimum
+                a = Output1.Maximum
             End If
 
             ControlExtensions.SetValue(Output1, a)
