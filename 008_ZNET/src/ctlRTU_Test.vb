@@ -100,10 +100,10 @@ Public ReadOnly Property OpAsincrona() As AsyncOp
         'aggiorno out1
         If Not mUsciteModificate Then
             Dim val1 As Short = mr.Registri(RTU1.NReg.VAL_PWM).Valore
-            ' Any value outside Minimum..Maximum is replaced with Minimum, because
-            ' NumericUpDown.Value rejects values out of range.
+            ' A value below Minimum is raised to Minimum and one above Maximum is lowered to
+            ' Maximum, because NumericUpDown.Value rejects values out of range.
             If val1 < CInt(Output1.Minimum) Then val1 = CInt(Output1.Minimum)
-            If val1 > CInt(Output1.Maximum) Then val1 = CInt(Output1.Minimum)
+            If val1 > CInt(Output1.Maximum) Then val1 = CInt(Output1.Maximum)
             ControlExtensions.SetValue(Me.Output1, val1)
 
         End If
