@@ -154,6 +154,7 @@ Public Class ctlS401Scritture
     Public Event Modificato As EventHandler Implements IMCControl.Modificato
 
     Protected Sub OnModificato(ByVal e As EventArgs) Implements IMCControl.OnModificato
+        mModificato = True
         RaiseEvent Modificato(Me, e)
     End Sub
 
