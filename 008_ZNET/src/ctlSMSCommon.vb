@@ -94,7 +94,6 @@ Public Class ctlSMSCommon
         Else
             EP.SetError(txt, txt.GetErrorMessage)
         End If
-        OnTextChanged(e)
     End Sub
 
     Private Sub init()
