@@ -10,6 +10,7 @@ Public Class ctlStatoSMS
     Private mStatoSMS As StatiSMS
     Private mIndex As Integer
     Private mInitOK As Boolean = False
+    Private mLblCMDBase As String
     Private mEP As New ErrorProvider(Me)
 
     Private mTxtVariabile As List(Of RegExTextBox2)
@@ -52,7 +53,7 @@ Public Class ctlStatoSMS
         mStatoSMS = mTWS.Telecontrollo.ImpostazioniSMS.StatiSMS(mIndex)
 
         With mStatoSMS
-            lblCMD.Text &= mIndex + 1
+            lblCMD.Text = mLblCMDBase & mIndex + 1
             For i As Integer = 0 To mTxtVariabile.Count - 1
                 mTxtVariabile(i).Text = .Variabili(i)
                 mTxtDescrizione(i).Text = .Descrizioni(i)
@@ -119,13 +120,14 @@ Public Class ctlStatoSMS
     Private Sub btnVariabile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVariabile0.Click, btnVariabile1.Click, btnVariabile2.Click, btnVariabile3.Click
         If Me.DesignMode Then Return
 
-        Dim f As New Finestre.frmSceltaVar(mTWS, True, True, True)
-        If f.ShowDialog = DialogResult.OK Then
-            ' The slot number is the digit after "btnVariabile" in the button name, so renaming a
-            ' button breaks this lookup.
-            Dim index As Integer = CType(CType(sender, Button).Name.Replace("btnVariabile", String.Empty), Integer)
-            mTxtVariabile(index).Text = f.VariabileSelezionata
-        End If
+        Using f As New Finestre.frmSceltaVar(mTWS, True, True, True)
+            If f.ShowDialog = DialogResult.OK Then
+                ' The slot number is the digit after "btnVariabile" in the button name, so renaming a
+                ' button breaks this lookup.
+                Dim index As Integer = CType(CType(sender, Button).Name.Replace("btnVariabile", String.Empty), Integer)
+                mTxtVariabile(index).Text = f.VariabileSelezionata
+            End If
+        End Using
     End Sub
 
 #End Region
@@ -139,6 +141,7 @@ Public Class ctlStatoSMS
         mTxtVariabile = ControlUtils.GetControlList(Of RegExTextBox2)(Me, Me.txtVariabile0)
         mBtnVariabile = ControlUtils.GetControlList(Of Button)(Me, Me.btnVariabile0)
         mTxtDescrizione = ControlUtils.GetControlList(Of RegExTextBox2)(Me, Me.txtDescrizione0)
+        mLblCMDBase = lblCMD.Text
         For index As Integer = 0 To mTxtVariabile.Count - 1
             ' This replaces the designer's five-character patterns with a 32-character limit. The
             ' variable, description and button lists are indexed together, so they must match in
