@@ -80,6 +80,10 @@ Partial Public Class ctlZ10DOUT_Test
 
         Catch ex As Exception
             mLog.Scrivi(ex.Message, Landador.McLog.TipoLog.Errore)
+            If chkAggiorna.Checked AndAlso Not OpAsincrona.IsRunning Then
+                Dim tmpMod As Global.ZNET.Moduli.Modulo = mModulo.GetNewModulo
+                OpAsincrona.BeginAggiornaDatiModulo2(mModulo, tmpMod)
+            End If
         End Try
 
     End Sub
@@ -160,7 +164,7 @@ Partial Public Class ctlZ10DOUT_Test
 
             ' Stays disabled until OA_Completed sees the cancel. This prevents a restart from
             ' attaching OA_Completed a second time.
-            chkAggiorna.Enabled = False
+            If OpAsincrona.IsRunning Then chkAggiorna.Enabled = False
             chkAggiorna.Text = TestiNs.TestiLoc.frmModuli.InizioTest
             OpAsincrona.Cancel()
 
