@@ -121,6 +121,8 @@ Partial Public Class ctlZ204
     txtISI.ValueChanged, _
     txtISUCurrent.ValueChanged, _
     txtFSUCurrent.ValueChanged, _
+    txtISUVoltage.ValueChanged, _
+    txtFSUVoltage.ValueChanged, _
     txtFSI.ValueChanged
 
         ' TextChanged is raised so the container knows the settings were edited.
