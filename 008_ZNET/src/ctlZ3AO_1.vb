@@ -234,7 +234,7 @@ Public Class ctlZ3AO_1
     ''' <summary>
     ''' Any edit raises TextChanged, so the hosting form can tell that the panel has changed.
     ''' </summary>
-    Private Sub modifica(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbPari.CheckedChanged, rbNessuna.CheckedChanged, rbDispari.CheckedChanged, txtTimeout.ValueChanged, txtIS1.ValueChanged, txtFS1.ValueChanged, txtIS2.ValueChanged, txtFS2.ValueChanged, txtIS3.ValueChanged, txtFS3.ValueChanged, txtDefault1.ValueChanged, txtIndirizzoLetto.ValueChanged, cmbBaudRate.SelectedIndexChanged, chkRitardoRisposta.CheckedChanged, chkAttivazioneSicurezza.CheckedChanged, cmbTipoUscita1.SelectedIndexChanged, cmbTipoUscita2.SelectedIndexChanged, cmbTipoUscita3.SelectedIndexChanged
+    Private Sub modifica(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbPari.CheckedChanged, rbNessuna.CheckedChanged, rbDispari.CheckedChanged, txtTimeout.ValueChanged, txtIS1.ValueChanged, txtFS1.ValueChanged, txtIS2.ValueChanged, txtFS2.ValueChanged, txtIS3.ValueChanged, txtFS3.ValueChanged, txtDefault1.ValueChanged, txtDefault2.ValueChanged, txtDefault3.ValueChanged, txtIndirizzoLetto.ValueChanged, cmbBaudRate.SelectedIndexChanged, chkRitardoRisposta.CheckedChanged, chkAttivazioneSicurezza.CheckedChanged, cmbTipoUscita1.SelectedIndexChanged, cmbTipoUscita2.SelectedIndexChanged, cmbTipoUscita3.SelectedIndexChanged
         Me.OnTextChanged(EventArgs.Empty)
     End Sub
 
