@@ -265,6 +265,7 @@ Public Class ctlZ4DI2AI2DO
      cmbFailValue2.SelectedIndexChanged, _
      cmbStopBit1.SelectedIndexChanged, _
      cmbStopBit2.SelectedIndexChanged, _
+     txtTempoCampionamento.ValueChanged, _
      txtFilterAI1.ValueChanged
         ' Every edit is reported to the host as a single TextChanged notification.
         OnTextChanged(EventArgs.Empty)
