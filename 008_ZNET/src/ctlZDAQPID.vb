@@ -128,9 +128,8 @@ Public Class ctlZDAQPID
                     txtOutFault.Value = 20
                 End If
             End If
-        Else
-            mo.OutFault = Convert.ToSingle(txtOutFault.Value)
         End If
+        mo.OutFault = Convert.ToSingle(txtOutFault.Value)
     End Sub
 
     Public Sub ModuloToCtl(ByVal m As Modulo) Implements IctlModulo.ModuloToCtl
@@ -202,8 +201,9 @@ Public Class ctlZDAQPID
         End If
 
         ' In DO modes this forces OUT_SS to 0, OUT_ES to 100 and unchecks the limiter, replacing
-        ' the values loaded above; otherwise it checks the limiter regardless of mo.OutputLimiter.
+        ' the values loaded above; otherwise it checks the limiter, so the stored setting is applied after it.
         setOutputLimits()
+        If Not IsDO(mo.FuncMode) Then chkOutputLimiter.Checked = mo.OutputLimiter
     End Sub
 
     Public ReadOnly Property IsOK() As Boolean Implements IctlModulo.IsOK
