@@ -66,8 +66,8 @@ Public Class frmAddVarPLC
                     If mDigital Then
                         .TipoDato = TipiDatoVar.tdBOOL
                     Else
-                        ' Any text other than "Long" maps to tdREAL.
-                        If CType(cmbTipoDato.Text, String) = "Long" Then
+                        ' Any text other than the tdINT name maps to tdREAL.
+                        If CType(cmbTipoDato.Text, String) = TipiDatoVar.tdINT.ToString() Then
                             .TipoDato = TipiDatoVar.tdINT
                         Else
                             .TipoDato = TipiDatoVar.tdREAL
@@ -107,7 +107,7 @@ Public Class frmAddVarPLC
                 If mDigital Then
                     .TipoDato = TipiDatoVar.tdBOOL
                 Else
-                    If CType(cmbTipoDato.Text, String) = "Long" Then
+                    If CType(cmbTipoDato.Text, String) = TipiDatoVar.tdINT.ToString() Then
                         .TipoDato = TipiDatoVar.tdINT
                     Else
                         .TipoDato = TipiDatoVar.tdREAL
