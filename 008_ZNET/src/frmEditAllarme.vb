@@ -97,7 +97,7 @@ Public Class frmEditAllarme
     End Sub
 
     Private Sub ControlloNome(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNomeVar.TextChanged, txtNome.TextChanged
-        If txtNome.Text.Length > 0 Then
+        If txtNomeVar.Text.Length > 0 Then
             Dim variabile As Variable = mTWS.GetVariabileFromName(txtNomeVar.Text)
             Dim variabileBit As Variabili.VariableBit = mTWS.GetVariabileBitFromName(txtNomeVar.Text)
             If Not variabile Is Nothing AndAlso variabile.IsIsaGraf AndAlso _

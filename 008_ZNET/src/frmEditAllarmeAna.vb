@@ -92,7 +92,7 @@ Public Class frmEditAllarmeAna
     End Sub
 
     Private Sub ControlloNome(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNomeVar.TextChanged, txtNome.TextChanged
-        If txtNome.Text.Length > 0 Then
+        If txtNomeVar.Text.Length > 0 Then
             Dim v As Variable = mTWS.GetVariabileFromName(txtNomeVar.Text)
             ' Notification is allowed only for a variable found by name, with IsIsaGraf set and
             ' TipoDato from 1 to 4; in every other case both boxes are cleared as well as
@@ -127,8 +127,8 @@ Public Class frmEditAllarmeAna
     Private Sub btnSceltaVariabile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSceltaVariabile.Click
         Dim f As New Finestre.frmSceltaVar(mTWS, True, False, True)
         If f.ShowDialog() = DialogResult.OK Then
-            ' The name is filled before the variable so txtNome is no longer empty when setting
-            ' txtNomeVar runs ControlloNome; SMS is then checked only if that call enabled it.
+            ' Setting txtNomeVar runs ControlloNome; SMS is then checked only if that call enabled
+            ' it.
             If txtNome.Text = "" Then
                 txtNome.Text = f.VariabileSelezionata
             End If
