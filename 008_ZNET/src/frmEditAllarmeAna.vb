@@ -135,6 +135,7 @@ Public Class frmEditAllarmeAna
             txtNomeVar.Text = f.VariabileSelezionata
             If chkEnabledSMS.Enabled Then chkEnabledSMS.Checked = True
         End If
+        f.Dispose()
     End Sub
 
 #End Region
