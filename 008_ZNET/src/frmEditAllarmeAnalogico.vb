@@ -108,7 +108,7 @@ Public Class frmEditAllarmeAnalogico
 
     Private Sub btnSceltaVariabile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSceltaVariabile.Click
         'selezione della variabile
-        Dim fsv As New frmSceltaVar(Me.mTWS, True, False, False)
+        Using fsv As New frmSceltaVar(Me.mTWS, True, False, False)
         If fsv.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' The alarm name is filled from the variable only when still empty, so a typed name is
             ' kept.
@@ -117,6 +117,7 @@ Public Class frmEditAllarmeAnalogico
             End If
             Me.txtNomeVar.Text = fsv.VariabileSelezionata
         End If
+        End Using
     End Sub
 
     Private Sub btnAnnulla_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAnnulla.Click
