@@ -101,7 +101,7 @@ Public Class frmEditAllarmeDigitale
 
     Private Function isNomeVarOK() As Boolean
         Dim result As Boolean
-        If txtNome.Text.Length > 0 Then
+        If txtNomeVar.Text.Length > 0 Then
             Dim v As ZNET.Variabili.Variable = mTWS.GetVariabileFromName(txtNomeVar.Text)
             Dim vb As ZNET.Variabili.VariableBit = mTWS.GetVariabileBitFromName(txtNomeVar.Text)
             ' A plain variable is checked before a bit variable with the same name.
