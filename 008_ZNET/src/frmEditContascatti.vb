@@ -114,32 +114,38 @@ Public Class frmEditContascatti
             If A.ShowDialog = DialogResult.OK Then
                 Me.txtOre.Text = A.VariabileSelezionata
             End If
+            A.Dispose()
         ElseIf btnName = "btnMin" Then
             Dim A As New Finestre.frmSceltaVar(mTWS, True, False, True)
             If A.ShowDialog = DialogResult.OK Then
                 Me.txtMin.Text = A.VariabileSelezionata
             End If
+            A.Dispose()
         ElseIf btnName = "btnSec" Then
             Dim A As New Finestre.frmSceltaVar(mTWS, True, False, True)
             If A.ShowDialog = DialogResult.OK Then
                 Me.txtSec.Text = A.VariabileSelezionata
             End If
+            A.Dispose()
         ElseIf btnName = "btnAvviamenti" Then
             Dim A As New Finestre.frmSceltaVar(mTWS, True, False, True)
             If A.ShowDialog = DialogResult.OK Then
                 Me.txtAvviamenti.Text = A.VariabileSelezionata
             End If
+            A.Dispose()
         ElseIf btnName = "btnReset" Then
             ' Reset and Input open the picker with different flags than the four counters.
             Dim A As New Finestre.frmSceltaVar(mTWS, False, True, True)
             If A.ShowDialog = DialogResult.OK Then
                 Me.txtReset.Text = A.VariabileSelezionata
             End If
+            A.Dispose()
         ElseIf btnName = "btnInput" Then
             Dim A As New Finestre.frmSceltaVar(mTWS, False, True, True)
             If A.ShowDialog = DialogResult.OK Then
                 Me.txtInput.Text = A.VariabileSelezionata
             End If
+            A.Dispose()
         End If
 
     End Sub
