@@ -111,21 +111,25 @@ Public Class frmEditContatore
                 If dlg.ShowDialog = DialogResult.OK Then
                     txtContatoreRitentivo.Text = dlg.VariabileSelezionata
                 End If
+                dlg.Dispose()
             Case "btnContatoreModulo"
                 Dim dlg As New Finestre.frmSceltaVar(mTWS, True, False, True)
                 If dlg.ShowDialog = DialogResult.OK Then
                     txtContatoreModulo.Text = dlg.VariabileSelezionata
                 End If
+                dlg.Dispose()
             Case "btnIngressoDigitale"
                 Dim dlg As New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If dlg.ShowDialog = DialogResult.OK Then
                     txtIngressoDigitale.Text = dlg.VariabileSelezionata
                 End If
+                dlg.Dispose()
             Case "btnReset"
                 Dim dlg As New Finestre.frmSceltaVar(mTWS, False, True, True)
                 If dlg.ShowDialog = DialogResult.OK Then
                     txtReset.Text = dlg.VariabileSelezionata
                 End If
+                dlg.Dispose()
         End Select
     End Sub
 
