@@ -95,7 +95,7 @@ Public Class frmEditVariabileCalcolata
                     ' A name ending with the old type name gets it swapped for the new one.
                     ' Setting txtNome.Text re-enters this handler with txtNome as sender.
                     If s.EndsWith(mTipiCalcolo(i)) Then
-                        s = s.Replace(mTipiCalcolo(i), selectedValue.ToString())
+                        s = s.Substring(0, s.Length - mTipiCalcolo(i).Length) & selectedValue.ToString()
                         txtNome.Text = s
                         Exit For
                     End If
@@ -121,7 +121,7 @@ Public Class frmEditVariabileCalcolata
             Dim varBit As ZNET.Variabili.VariableBit = mTWS.GetVariabileBitFromName(txtNomeVar.Text)
             If var IsNot Nothing AndAlso var.IsOK Then
                 Return True
-            ElseIf varBit IsNot Nothing AndAlso var.IsOK Then
+            ElseIf varBit IsNot Nothing AndAlso varBit.IsOK Then
                 Return True
             Else
                 Return False
