@@ -210,6 +210,7 @@ Public Class frmFunzioniAutomazione
         Me.DsTab.Contatori.AddContatoriRow(r)
         Me.grdContatori.Refresh()
       End If
+      frm.Dispose()
     Else
       Dim r As DS.DsVariabili.ContascattiRow = DsTab.Contascatti.NewRow
       With r
@@ -225,6 +226,7 @@ Public Class frmFunzioniAutomazione
         Me.DsTab.Contascatti.AddContascattiRow(r)
         Me.grdContascatti.Refresh()
       End If
+      frm.Dispose()
     End If
     Me.mModificato = True
     Me.btnApplica.Enabled = Me.mModificato
@@ -233,23 +235,25 @@ Public Class frmFunzioniAutomazione
   Private Sub grdContatori_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdContatori.DoubleClick
     ' Row is -1 when the grid has no current row.
     If Me.grdContatori.Row > -1 Then
-      Dim frm As New frmEditContatore(Me.DsTab.Contatori(Me.grdContatori.Row), Me.mTWS)
+      Dim frm As New frmEditContatore(CType(CType(Me.grdContatori(Me.grdContatori.Row), DataRowView).Row, DS.DsVariabili.ContatoriRow), Me.mTWS)
       If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
         Me.grdContatori.Refresh()
         Me.mModificato = True
         Me.btnApplica.Enabled = Me.mModificato
       End If
+      frm.Dispose()
     End If
   End Sub
 
   Private Sub grdContascatti_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdContascatti.DoubleClick
     If Me.grdContascatti.Row > -1 Then
-      Dim frm As New frmEditContascatti(Me.DsTab.Contascatti(Me.grdContascatti.Row), Me.mTWS)
+      Dim frm As New frmEditContascatti(CType(CType(Me.grdContascatti(Me.grdContascatti.Row), DataRowView).Row, DS.DsVariabili.ContascattiRow), Me.mTWS)
       If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
         Me.grdContascatti.Refresh()
         Me.mModificato = True
         Me.btnApplica.Enabled = Me.mModificato
       End If
+      frm.Dispose()
     End If
   End Sub
 
