@@ -78,7 +78,7 @@ Public Class frmOpzioniGenerali
         SFB.SetSelection(lblCartellaProgetti.Text)
     End Sub
 
-    Private Sub programmi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMovicon.Click, btnIsagraf.Click, btnOPCServer.Click, btnCodesys.Click, btnTrendViewer.Click
+    Private Sub programmi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMovicon.Click, btnIsagraf.Click, btnOPCServer.Click, btnOPCServerIO.Click, btnCodesys.Click, btnTrendViewer.Click
 
         Dim strExe As String = String.Empty
         Dim strTitolo As String = String.Empty
