@@ -91,6 +91,8 @@ Public Class frmSalvaConNome
                     Directory.Delete(mFileName, True)
                 Catch ex As Exception
                     mLog.WriteError(ex.Message)
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Return
                 End Try
             Else
                 Return
