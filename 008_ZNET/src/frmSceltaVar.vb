@@ -40,11 +40,11 @@ Public Class frmSceltaVar
 
 
 
-            ' SelectedIndex is -1 when nothing is selected.
-            If Me.lbModuli.SelectedIndex = -1 Then
+            ' SelectedIndex is -1 when nothing is selected, and entry 0 is the PLC, which is not a module.
+            If Me.lbModuli.SelectedIndex <= 0 Then
                 Return Nothing
             Else
-                Return mModuli(Me.lbModuli.SelectedIndex)
+                Return mModuli(Me.lbModuli.SelectedIndex - 1)
 
             End If
 
@@ -57,7 +57,7 @@ Public Class frmSceltaVar
     End Property
     Public ReadOnly Property Variabile() As Variabili.Variable
         Get
-            If (Me.lbModuli.SelectedIndex <> -1 AndAlso Me.grd.SelectedRows.Count <> 0) = False Then
+            If (Me.lbModuli.SelectedIndex <> -1 AndAlso Me.grd.SelectedRows.Count <> 0 AndAlso Me.grd.Row < mVariabili.Count) = False Then
                 Return Nothing
             Else
 
