@@ -138,8 +138,9 @@ Public Class frmSetComModem
     Private Function findModem() As ZNET.DS.TabelleDS.ModemDataTable
         Dim modemDT As New ZNET.DS.TabelleDS.ModemDataTable
         Try
-            With New ManagementObjectSearcher("root\CIMV2", "SELECT * FROM Win32_POTSModem")
-                For Each obj As ManagementObject In .Get
+            Using searcher As New ManagementObjectSearcher("root\CIMV2", "SELECT * FROM Win32_POTSModem")
+                Using risultati As ManagementObjectCollection = searcher.Get
+                For Each obj As ManagementObject In risultati
                     ' Only modems whose WMI StatusInfo equals 3 are listed; all others are left
                     ' out of both the modem combo and the port list.
                     If CInt(obj.Item("StatusInfo")) = 3 Then
@@ -153,7 +154,8 @@ Public Class frmSetComModem
                         End Try
                     End If
                 Next
-            End With
+                End Using
+            End Using
         Catch excpt As ManagementException
 
         Catch excpt As NotImplementedException
