@@ -30,6 +30,10 @@ Public Class frmTaraturaSG
       Config.SetNumericUpDownValue(Me.txtPesoNoto, .PESO_NOTO_FL)
     End With
   End Sub
+
+  Private Sub frm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    mAsync = Nothing
+  End Sub
 #End Region
   Public Sub New(ByVal t As TWS, ByVal m As Moduli.Modulo, ByVal l As McLog.Log)
     ' chiamata richiesta da Progettazione Windows Form.
@@ -113,7 +117,7 @@ Public Class frmTaraturaSG
     End Select
   End Sub
 
-  Private Sub mAsync_Error(ByVal sender As Object, ByVal e As Background.MsgEventArgs)
+  Private Sub mAsync_Error(ByVal sender As Object, ByVal e As Background.MsgEventArgs) Handles mAsync.Error
     Me.wiz.GotoPage(wpIniziale)
   End Sub
 
