@@ -139,7 +139,7 @@ Public Class frmVariabili
             cmbTipoDato.Enabled = True
             cmbScritturaMultipla.Enabled = True
             txtElementiArray.Enabled = (cmbTipoDato.Text = "Array")
-            txtIndiceBit.Enabled = True
+            txtIndiceBit.Enabled = (cmbTipoDato.Text = "Bit")
             chkInvertito.Enabled = (cmbTipoDato.Text <> "Bit")
         End If
     End Sub
@@ -503,6 +503,8 @@ Public Class frmVariabili
             .ElementiArray = varOrigine.ElementiArray
             .Inverted = varOrigine.Inverted
             .IsTrend = varOrigine.IsTrend
+            .IsOPC = varOrigine.IsOPC
+            .GruppoLetturaOPC = varOrigine.GruppoLetturaOPC
         End With
 
         varToFrm(mNuovaVar)
@@ -572,6 +574,7 @@ Public Class frmVariabili
                     Me.cmbTipoRegistro.SelectedIndex = 3
             End Select
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub btnScegliVariabile_Click(sender As Object, e As EventArgs) Handles btnScegliVariabile.Click
@@ -595,6 +598,7 @@ Public Class frmVariabili
                         Me.cmbTipoRegistro.SelectedIndex = 3
                 End Select
             End If
+            .Dispose()
         End With
     End Sub
 
