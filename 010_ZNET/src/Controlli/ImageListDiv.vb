@@ -27,6 +27,9 @@ Namespace Controlli
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            If disposing AndAlso mImageList IsNot Nothing Then
+                mImageList.Dispose()
+            End If
         Finally
             MyBase.Dispose(disposing)
         End Try
@@ -75,11 +78,15 @@ Namespace Controlli
     Protected Sub AddIcon(ByVal icon As System.Drawing.Icon)
         ' The Icon constructor picks the frame closest to ImageSize, so ImageSize must be set
         ' before the first AddIcon.
-        mImageList.Images.Add(New Icon(icon, mImageList.ImageSize))
+        Using resized As New Icon(icon, mImageList.ImageSize)
+            mImageList.Images.Add(resized)
+        End Using
     End Sub
 
     Protected Sub AddIcon(ByVal key As String, ByVal icon As System.Drawing.Icon)
-        mImageList.Images.Add(key, New Icon(icon, mImageList.ImageSize))
+        Using resized As New Icon(icon, mImageList.ImageSize)
+            mImageList.Images.Add(key, resized)
+        End Using
     End Sub
 
     Public Function CanExtend(ByVal o As Object) _

@@ -43,7 +43,9 @@ Namespace Controlli
         ''' </summary>
         Protected Sub AddIcon(ByVal key As String, ByVal icon As Icon)
             If icon Is Nothing Then Return
-            mImageList.Images.Add(key, New Icon(icon, mImageList.ImageSize))
+            Using resized As New Icon(icon, mImageList.ImageSize)
+                mImageList.Images.Add(key, resized)
+            End Using
         End Sub
 
         ''' <summary>

@@ -22,6 +22,9 @@ Friend MustInherit Class ImageListDiv
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            If disposing AndAlso mImageList IsNot Nothing Then
+                mImageList.Dispose()
+            End If
         Finally
             MyBase.Dispose(disposing)
         End Try
@@ -71,11 +74,15 @@ Friend MustInherit Class ImageListDiv
     Protected Sub AddIcon(ByVal icon As Icon)
         ' Each icon is resized to ImageSize when it is added, so ImageSize must be set before the
         ' first call.
-        mImageList.Images.Add(New Icon(icon, mImageList.ImageSize))
+        Using resized As New Icon(icon, mImageList.ImageSize)
+            mImageList.Images.Add(resized)
+        End Using
     End Sub
 
     Protected Sub AddIcon(ByVal key As String, ByVal icon As Icon)
-        mImageList.Images.Add(key, New Icon(icon, mImageList.ImageSize))
+        Using resized As New Icon(icon, mImageList.ImageSize)
+            mImageList.Images.Add(key, resized)
+        End Using
     End Sub
     Public Function CanExtend(ByVal target As Object) As Boolean Implements IExtenderProvider.CanExtend
         Return TypeOf target Is ToolBar
