@@ -198,11 +198,11 @@ Public Class frmNuovoProgettoWiz
                 If (MessageBox.Show(TestiLoc.Common.ProgettoPresente, Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes) Then
                     Try
                         ' On Yes the whole old project folder is removed recursively. A failed
-                        ' delete is only logged; CreateDirectory then does nothing for a folder
-                        ' that still exists, and creation goes on into it.
+                        ' delete is logged and passed on, so no project is created.
                         IO.Directory.Delete(mFileName, True)
                     Catch ex As Exception
                         mLog.WriteError(ex.Message)
+                        Throw
                     End Try
                 Else
                     Exit Sub
@@ -216,11 +216,13 @@ Public Class frmNuovoProgettoWiz
             mIsS401 = isS401
             mIsCodesys = isCodesys
             mTarget = target
-            ' Setting DialogResult closes the modal form. Any exception above is only logged, and
-            ' the wizard stays open.
+            ' Setting DialogResult closes the modal form. Any exception above is logged and shown,
+            ' and the wizard stays open.
             Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             mLog.WriteException(ex.Message)
+            mFileName = String.Empty
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Stop)
         End Try
     End Sub
 
