@@ -7,10 +7,11 @@ Public Class ctlFileIO
 
 		MyBase.New()
 		Me.InitializeComponent()
+		txtOPCio.ReadOnly = True
 	End Sub
 	''' <summary>
-	''' Discarding every key press keeps the file text read-only while it can still be selected and
-	''' scrolled.
+	''' The text box is read-only and every key press is discarded, so the file text cannot change
+	''' while it can still be selected and scrolled.
 	''' </summary>
 	Private Sub txt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOPCio.KeyPress
 		e.Handled = True
