@@ -316,6 +316,24 @@ Public Class PannelloCPUTests
     End Sub
 
     ''' <summary>
+    ''' A project whose time zone is none of the list's (as a configuration read from the unit may hold) is applied
+    ''' whole: the NTP server typed is taken, the time zone stays as it was.
+    ''' </summary>
+    <Fact>
+    Public Sub FusoOrarioFuoriElenco_ApplicaScriveIlResto()
+        Dim t As TWS = progettoApplicabile(TWS.TargetType.Z_TWS4)
+        t.ParametriStraton.TimeZone = "99"
+        Using frm As New Form With {.Width = 1200, .Height = 900}
+            Dim ctl As Finestre.ctlTWS4 = apri(t, frm)
+            ctl.Controls.Find("txtNTPPrimaryServer", True)(0).Text = "10.0.0.1"
+            applica(ctl).PerformClick()
+            Assert.Equal("10.0.0.1", t.ParametriStraton.PrimaryNTPServer)
+            Assert.Equal("99", t.ParametriStraton.TimeZone)
+        End Using
+        modMain.PlcTWS = Nothing
+    End Sub
+
+    ''' <summary>
     ''' A Z-TWS4 moved to a Z-TWS4-RT and applied: the main form's module strip gains the button of
     ''' its RTU module, and closing the project (as File > Esci does) throws nothing.
     ''' </summary>

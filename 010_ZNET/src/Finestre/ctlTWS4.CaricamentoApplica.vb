@@ -282,7 +282,7 @@ Partial Public Class ctlTWS4
                 .DnsMode = cmbDnsMode.SelectedIndex
                 .Dns = txtDns.Text
                 .StratonPort = txtStratonPort.Value
-                .TimeZone = cmbTimeZone.SelectedValue.ToString
+                If cmbTimeZone.SelectedValue IsNot Nothing Then .TimeZone = cmbTimeZone.SelectedValue.ToString
                 .Redundancy = chkRedundancyEnable.Checked
                 .RedundancyIp = txtRedundancyAddress.Text
                 .NTP = chkNTPEnable.Checked
