@@ -458,7 +458,11 @@ Partial Public Class ctlTWS4
                     txtOperatorName.Text = riga
                 Case 60 'UPS mode
                     If Integer.TryParse(riga, valore) Then
-                        cmbUpsMode.SelectedIndex = valore
+                        Try
+                            cmbUpsMode.SelectedIndex = valore
+                        Catch ex As Exception
+                            cmbUpsMode.SelectedIndex = 0
+                        End Try
                     End If
 
                 Case Else
