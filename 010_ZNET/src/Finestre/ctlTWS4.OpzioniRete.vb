@@ -210,8 +210,8 @@ Partial Public Class ctlTWS4
                 Try
                     ' Only the chosen file's name is kept. The copy always goes to
                     ' FileNameCaCertificate.
-                    mTWS.ParametriStraton.FileCaCert = Path.GetFileName(dlg.FileName)
                     File.Copy(dlg.FileName, mTWS.ParametriStraton.FileNameCaCertificate, True)
+                    mTWS.ParametriStraton.FileCaCert = Path.GetFileName(dlg.FileName)
                     lblCertificatoCA.Text = mTWS.ParametriStraton.FileCaCert
                     modifica()
                 Catch ex As Exception
@@ -274,8 +274,8 @@ Partial Public Class ctlTWS4
                 Try
                     ' Only the chosen file's name is kept. The copy always goes to
                     ' FileNameClientKey.
-                    mTWS.ParametriStraton.FileClientKey = Path.GetFileName(dlg.FileName)
                     File.Copy(dlg.FileName, mTWS.ParametriStraton.FileNameClientKey, True)
+                    mTWS.ParametriStraton.FileClientKey = Path.GetFileName(dlg.FileName)
                     lblChiaveClient.Text = mTWS.ParametriStraton.FileClientKey
                     modifica()
                 Catch ex As Exception
@@ -397,6 +397,7 @@ Partial Public Class ctlTWS4
 
     Private Sub chkVpnLanAccess_CheckedChanged(sender As Object, e As EventArgs) Handles chkVpnLanAccess.CheckedChanged
         If Not mEnableEvents Then Exit Sub
+        modifica()
     End Sub
 
     Private Sub cmbPPPAutenticazione_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbPPPAutenticazione.SelectedIndexChanged
