@@ -341,6 +341,7 @@ Public Class ctlUSERpre
     ''' Dispose also unhooks the panel from the module through ctlDisposed.
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        applica(mLviCorrente)
         btnApplica.PerformClick()
         Me.Dispose()
     End Sub
@@ -357,7 +358,8 @@ Public Class ctlUSERpre
 
     Protected Sub frmToModulo()
         Dim i As Integer = mModulo.Indirizzo
-        Dim ii As Integer = Integer.Parse(txtIndirizzo.Text)
+        Dim ii As Integer
+        Integer.TryParse(txtIndirizzo.Text, ii)
 
         mModulo.ScanRate = Integer.Parse(txtScanRate.Text)
         mModulo.ScanRateOnError = Integer.Parse(txtScanRateOnError.Text)
@@ -427,6 +429,7 @@ Public Class ctlUSERpre
     End Property
 
     Public Sub Salva() Implements ZNET.IChiusura.Salva
+        applica(mLviCorrente)
         btnApplica.PerformClick()
     End Sub
 
