@@ -252,13 +252,15 @@ Public Class frmApriDaTarget
                     If File.Exists(mFileConfigZip) Then
                         mStato.Text = "Unzip file..."
                         Dim tZip As C1ZipFile = New C1ZipFile(mFileConfigZip)
-                        mStato.Text = TestiLoc.Common.InDecompressione
+                        Try
+                            mStato.Text = TestiLoc.Common.InDecompressione
 
-                        tZip.CompressionLevel = CompressionLevelEnum.Best
+                            tZip.CompressionLevel = CompressionLevelEnum.Best
 
-                        tZip.Entries.ExtractFolder(mDirectoryName & Path.DirectorySeparatorChar)
-
-                        tZip.Close()
+                            tZip.Entries.ExtractFolder(mDirectoryName & Path.DirectorySeparatorChar)
+                        Finally
+                            tZip.Close()
+                        End Try
 
                         Dim tFiles As String = mDirectoryName & Path.DirectorySeparatorChar
 
@@ -282,17 +284,18 @@ Public Class frmApriDaTarget
                             ' Each new name from frmCambiaNome is checked again, so the loop ends
                             ' only on a free folder name or on a cancel.
                             While (IO.Directory.Exists(newDir))
-                                Dim dlg As New frmCambiaNome(tNome)
-                                If (dlg.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-                                    tNome = dlg.NewFileName
-                                    newDir = lblCartellaProgetti.Text & Path.DirectorySeparatorChar & tNome
-                                Else
-                                    ' If the user cancels the rename, the project stays in the
-                                    ' random folder, mFileName still points there, and mIsOk is
-                                    ' still set to True, so the dialog closes with OK.
-                                    copy = False
-                                    Exit While
-                                End If
+                                Using dlg As New frmCambiaNome(tNome)
+                                    If (dlg.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+                                        tNome = dlg.NewFileName
+                                        newDir = lblCartellaProgetti.Text & Path.DirectorySeparatorChar & tNome
+                                    Else
+                                        ' If the user cancels the rename, the project stays in the
+                                        ' random folder, mFileName still points there, and mIsOk is
+                                        ' still set to True, so the dialog closes with OK.
+                                        copy = False
+                                        Exit While
+                                    End If
+                                End Using
                             End While
                             If (copy) Then
                                 'Prima Chiamo Move
@@ -304,6 +307,7 @@ Public Class frmApriDaTarget
                         Else
                             MainLog.WriteError(TestiLoc.Common.BadConfigZip)
                             mIsOk = False
+                            IO.Directory.Delete(mDirectoryName, True)
                         End If
 
 
@@ -384,13 +388,15 @@ Public Class frmApriDaTarget
                     If File.Exists(mFileConfigZip) Then
                         mStato.Text = "Unzip file..."
                         Dim tZip As C1ZipFile = New C1ZipFile(mFileConfigZip)
-                        mStato.Text = TestiLoc.Common.InDecompressione
+                        Try
+                            mStato.Text = TestiLoc.Common.InDecompressione
 
-                        tZip.CompressionLevel = CompressionLevelEnum.Best
+                            tZip.CompressionLevel = CompressionLevelEnum.Best
 
-                        tZip.Entries.ExtractFolder(mDirectoryName & Path.DirectorySeparatorChar)
-
-                        tZip.Close()
+                            tZip.Entries.ExtractFolder(mDirectoryName & Path.DirectorySeparatorChar)
+                        Finally
+                            tZip.Close()
+                        End Try
 
                         Dim tFiles As String = mDirectoryName & Path.DirectorySeparatorChar
 
@@ -406,14 +412,15 @@ Public Class frmApriDaTarget
                             Dim newDir As String = lblCartellaProgetti.Text & Path.DirectorySeparatorChar & tNome
                             Dim copy As Boolean = True
                             While (IO.Directory.Exists(newDir))
-                                Dim dlg As New frmCambiaNome(tNome)
-                                If (dlg.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-                                    tNome = dlg.NewFileName
-                                    newDir = lblCartellaProgetti.Text & Path.DirectorySeparatorChar & tNome
-                                Else
-                                    copy = False
-                                    Exit While
-                                End If
+                                Using dlg As New frmCambiaNome(tNome)
+                                    If (dlg.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+                                        tNome = dlg.NewFileName
+                                        newDir = lblCartellaProgetti.Text & Path.DirectorySeparatorChar & tNome
+                                    Else
+                                        copy = False
+                                        Exit While
+                                    End If
+                                End Using
                             End While
                             If (copy) Then
                                 'Prima Chiamo Move
@@ -425,6 +432,7 @@ Public Class frmApriDaTarget
                         Else
                             MainLog.WriteError(TestiLoc.Common.BadConfigZip)
                             mIsOk = False
+                            IO.Directory.Delete(mDirectoryName, True)
                         End If
 
 
