@@ -74,10 +74,13 @@ Public Class frmApriDaZTWS
                         If File.Exists(Me.mTempFile) Then
                             Me.mFileName = Me.mDirectoryName & "\" & txtNomeProgetto.Text & AppRes2.EXT_PROGETTO(0)
                             Dim zf As New C1ZipFile(Me.mTempFile)
-                            mStato.Text = TestiLoc.Common.InDecompressione
-                            zf.CompressionLevel = CompressionLevelEnum.BestCompression
-                            zf.Entries.ExtractFolder(Me.mDirectoryName & "\")
-                            zf.Close()
+                            Try
+                                mStato.Text = TestiLoc.Common.InDecompressione
+                                zf.CompressionLevel = CompressionLevelEnum.BestCompression
+                                zf.Entries.ExtractFolder(Me.mDirectoryName & "\")
+                            Finally
+                                zf.Close()
+                            End Try
                             ' The first extracted file with the project extension becomes the
                             ' result; if there is none, the name built above is kept.
                             Dim files As String() = Directory.GetFiles(Me.mDirectoryName & "\")
@@ -95,6 +98,13 @@ Public Class frmApriDaZTWS
                     Me.mIsOk = True
                 Catch ex As Exception
                     MainLog.WriteError(ex.Message)
+                    Try
+                        If Directory.Exists(Me.mDirectoryName) Then
+                            Directory.Delete(Me.mDirectoryName, True)
+                        End If
+                    Catch ex2 As Exception
+                        MainLog.WriteError(ex2.Message)
+                    End Try
                 Finally
                     ' The Finally block always starts the logout and removes the temporary file,
                     ' whether or not the project was written, so the status window still closes
@@ -208,8 +218,6 @@ Public Class frmApriDaZTWS
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
-        '.:: Settaggio Radio Buttons sui valori di default  ::.
-        Me.rbTWS.Checked = True
         Me.mIsOk = False
 
 
@@ -272,6 +280,8 @@ Public Class frmApriDaZTWS
 
     Private Sub frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = Res.CommonRes.IconZNET
+        '.:: Settaggio Radio Buttons sui valori di default  ::.
+        Me.rbTWS.Checked = True
         Me.lblCartellaProgetti.Text = ZNET.Config.CartellaProgetti
     End Sub
 End Class
