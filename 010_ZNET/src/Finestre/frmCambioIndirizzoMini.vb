@@ -48,6 +48,7 @@ Public Class frmCambioIndirizzoMini
                 Me.lblNetmask.Text = Me.txtNetmask.Text
                 Me.lblGateway.Text = Me.txtGateway.Text
                 Me.lblPortaHttp.Text = Me.txtPortaHttp.Value.ToString()
+                Me.lblPortaHttpProgetto.Text = Me.txtPortaHttp.Value.ToString()
                 ' On a reset the status window stays open until CommandCompleted or Failed closes
                 ' it.
                 fineSetIP()
