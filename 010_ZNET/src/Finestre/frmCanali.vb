@@ -18,6 +18,7 @@ Public Class frmCanali
     ''' </summary>
     Private mDeletedRow As Integer = -1
     Private mChangingSelection As Boolean = False
+    Private mFontTotali As System.Drawing.Font
 
     Public Sub New(ByVal tws As ZNET.TWS)
 
@@ -187,13 +188,20 @@ Public Class frmCanali
         ' the total turns red and bold only when it exceeds the limit.
         If aChannelSize > mTWS.Opzioni.MaxChannels AndAlso mTWS.Opzioni.MaxChannels > 0 Then
             lblCanaliTotali.ForeColor = System.Drawing.Color.Red
-            lblCanaliTotali.Font = New System.Drawing.Font(Me.lblCanaliTotali.Font, System.Drawing.FontStyle.Bold)
+            ImpostaFontTotali(System.Drawing.FontStyle.Bold)
         Else
             lblCanaliTotali.ForeColor = System.Drawing.Color.FromKnownColor(Drawing.KnownColor.ControlText)
-            lblCanaliTotali.Font = New System.Drawing.Font(Me.lblCanaliTotali.Font, System.Drawing.FontStyle.Regular)
+            ImpostaFontTotali(System.Drawing.FontStyle.Regular)
         End If
 
 
+    End Sub
+
+    Private Sub ImpostaFontTotali(ByVal aStile As System.Drawing.FontStyle)
+        Dim aVecchio As System.Drawing.Font = mFontTotali
+        mFontTotali = New System.Drawing.Font(Me.lblCanaliTotali.Font, aStile)
+        lblCanaliTotali.Font = mFontTotali
+        If aVecchio IsNot Nothing Then aVecchio.Dispose()
     End Sub
 
     Private Sub grd_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grd.DoubleClick
@@ -213,6 +221,7 @@ Public Class frmCanali
 
 
         lfrm.ShowDialog()
+        lfrm.Dispose()
 
         mTWS.DR.Tabelle.AcceptChanges()
 
@@ -251,6 +260,7 @@ Public Class frmCanali
         Dim lfrm As frmEditCanale = New frmEditCanale(mTWS.DR.Tabelle, Me.mTWS, Nothing, Nothing)
         Dim aRow As Integer = 0
         lfrm.ShowDialog()
+        lfrm.Dispose()
 
         mTWS.DR.Tabelle.AcceptChanges()
 
@@ -284,9 +294,7 @@ Public Class frmCanali
             grd.SetDataBinding(mTable, String.Empty, True)
             updateLbl()
 
-            If mTable.Rows.Count < aCurrentRow Then
-                aCurrentRow = aCurrentRow + 1
-            Else
+            If mTable.Rows.Count <= aCurrentRow Then
                 aCurrentRow = mTable.Rows.Count - 1
             End If
 
@@ -297,6 +305,7 @@ Public Class frmCanali
             mTWS.Modificato = True
 
         End If
+        frm.Dispose()
 
     End Sub
 
