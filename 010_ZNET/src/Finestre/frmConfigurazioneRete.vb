@@ -225,9 +225,9 @@ Public Class frmConfigurazioneRete
                 End If
                 Me.Cursor = Cursors.WaitCursor
                 Application.DoEvents()
-                Dim sw As IO.StreamWriter = IO.File.CreateText(sfdLista.FileName)
-                sw.Write(Landador.Network.NetSh.SaveInterface())
-                sw.Close()
+                Using sw As IO.StreamWriter = IO.File.CreateText(sfdLista.FileName)
+                    sw.Write(Landador.Network.NetSh.SaveInterface())
+                End Using
             Catch i_err As Exception
                 MessageBox.Show(i_err.Message, Res.CommonRes.ZNET_Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Finally
@@ -252,9 +252,9 @@ Public Class frmConfigurazioneRete
             Try
                 Me.Cursor = Cursors.WaitCursor
                 Application.DoEvents()
-                Dim sr As IO.StreamReader = IO.File.OpenText(ofdLista.FileName)
-                Landador.Network.NetSh.RestoreInterface(sr.ReadToEnd)
-                sr.Close()
+                Using sr As IO.StreamReader = IO.File.OpenText(ofdLista.FileName)
+                    Landador.Network.NetSh.RestoreInterface(sr.ReadToEnd)
+                End Using
                 ' After a restore, the adapters and proxy are reloaded so the dialog shows the
                 ' applied settings.
                 impostazioniAttuali()
@@ -277,7 +277,7 @@ Public Class frmConfigurazioneRete
         End If
         Msg &= vbNewLine & vbNewLine
 
-        Msg &= TestiLoc.frmMain.CnfRete_SchedaDiRete & " '" & lbSchede.SelectedItem.ToString() & "': "
+        Msg &= TestiLoc.frmMain.CnfRete_SchedaDiRete & " '" & CStr(lbSchede.SelectedItem) & "': "
         ' btnSetStatic is enabled only for DHCP adapters, so its state is read here as "this
         ' adapter gets its address automatically".
         If btnSetStatic.Enabled Then
