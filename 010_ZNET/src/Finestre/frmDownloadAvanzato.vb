@@ -271,6 +271,8 @@ Public Class frmDownloadAvanzato
 								cret = 0
 							End If
 					End Select
+				ElseIf fix.IsDirectory AndAlso fiy.IsDirectory Then
+					Return String.Compare(fix.Name, fiy.Name, StringComparison.InvariantCulture)
 				ElseIf fix.IsDirectory Then
 					Return -1
 				Else
@@ -309,6 +311,8 @@ Public Class frmDownloadAvanzato
 								cret = 0
 							End If
 					End Select
+				ElseIf fix.IsDirectory AndAlso fiy.IsDirectory Then
+					Return String.Compare(fix.Name, fiy.Name, StringComparison.InvariantCulture)
 				ElseIf fix.IsDirectory Then
 					Return -1
 				Else
