@@ -114,8 +114,8 @@ Public Class frmInviaException
     Private Shared Function getDirectorySize(p As String) As Long
 
         Dim size As Long
-        ' Only files directly inside p are summed; files in subfolders are not counted.
-        For Each ff As String In System.IO.Directory.GetFiles(p, "*.*")
+        ' Files in p and in all its subfolders are summed.
+        For Each ff As String In System.IO.Directory.GetFiles(p, "*.*", System.IO.SearchOption.AllDirectories)
             Dim fi = New System.IO.FileInfo(ff)
             size += fi.Length
         Next
@@ -130,8 +130,9 @@ Public Class frmInviaException
     ''' <param name="e">eccezione da segnalare.</param>
     Public Shared Sub GetFormInviaException(e As Exception)
 
-        Dim f As New frmInviaException(e)
-        f.ShowDialog()
+        Using f As New frmInviaException(e)
+            f.ShowDialog()
+        End Using
 
     End Sub
 
@@ -201,20 +202,21 @@ Public Class frmInviaException
                 System.IO.File.Delete(zipFileName)
             End If
 
-            Dim fs As New System.IO.FileStream(zipFileName, IO.FileMode.Create)
+            Using fs As New System.IO.FileStream(zipFileName, IO.FileMode.Create)
 
-            Dim zip = New C1.C1Zip.C1ZipFile(fs, True)
-            ' set compression level to best compression
-            zip.CompressionLevel = C1.C1Zip.CompressionLevelEnum.BestCompression
+                Dim zip = New C1.C1Zip.C1ZipFile(fs, True)
+                ' set compression level to best compression
+                zip.CompressionLevel = C1.C1Zip.CompressionLevelEnum.BestCompression
 
-            ' add all files in project folder, sub folders included
-            zip.Entries.AddFolder(projFolder, "*.*", True)
+                ' add all files in project folder, sub folders included
+                zip.Entries.AddFolder(projFolder, "*.*", True)
 
-            ' close file
-            zip.Close()
-            ' The archive is closed before its stream, so it can finish writing to the stream.
-            fs.Close()
-            fs.Dispose()
+                ' close file
+                zip.Close()
+                ' The archive is closed before its stream, so it can finish writing to the stream.
+                fs.Close()
+                fs.Dispose()
+            End Using
 
             Return zipFileName
         Catch ex As Exception
@@ -282,7 +284,7 @@ Public Class frmInviaException
 
         Dim msg As String
 
-        If e.Cancelled Then
+        If e.Cancelled OrElse e.Error IsNot Nothing Then
             msg = TestiCommon.EmailNonInviata
             If e.Error IsNot Nothing Then
                 msg &= vbCrLf & Errore & ": {0}".FormatWith(e.Error.Message)
