@@ -385,9 +385,14 @@ Partial Public Class frmMain
                         Case Config.TipiProgetto.ZNETIO
                             ' COM setup repeats until a module search returns OK. Cancelling the
                             ' COM dialog ends the loop with no search.
-                            While New frmSetCOM(modMain.PlcTWS).ShowDialog = Windows.Forms.DialogResult.OK
-                                If New frmTrovaModuli(True).ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Exit While
-                            End While
+                            Do
+                                Using frmCom As New frmSetCOM(modMain.PlcTWS)
+                                    If frmCom.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Do
+                                End Using
+                                Using frmTrova As New frmTrovaModuli(True)
+                                    If frmTrova.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Exit Do
+                                End Using
+                            Loop
                     End Select
 
                 End With
