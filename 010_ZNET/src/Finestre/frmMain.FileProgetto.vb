@@ -585,6 +585,7 @@ Partial Public Class frmMain
     Private Sub tvFile_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles tvFile.DoubleClick
 
         Dim tv As TreeView = DirectCast(sender, TreeView)
+        If tv.SelectedNode Is Nothing Then Exit Sub
 
         Select Case tv.SelectedNode.Text
             ' These names must match the node texts built in AggiornaTV exactly. Group nodes such
@@ -602,6 +603,7 @@ Partial Public Class frmMain
     Private Sub tvHW_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles tvHW.DoubleClick
 
         Dim tv As TreeView = DirectCast(sender, TreeView)
+        If tv.SelectedNode Is Nothing Then Exit Sub
 
         If tv.SelectedNode.Text = TestiNs.TestiLoc.frmMain.CPU Then
             apriControllo(ElencoControlli.TWS)
@@ -856,6 +858,7 @@ Partial Public Class frmMain
         Else
             'Mostra il modulo
             m.Control.Visible = True
+            mControlloCorrente = m.Control
 
         End If
 
