@@ -499,7 +499,7 @@ Partial Public Class frmMain
                                 ' and part 1 is the numeric release. For "X_5" with a minimum of
                                 ' 7, the warning shows "X5" and "X7".
                                 Dim aVer As String() = fwRel.Split("_"c)
-                                If Integer.TryParse(aVer(1), linVer) Then
+                                If aVer.Length > 1 AndAlso Integer.TryParse(aVer(1), linVer) Then
                                     ' Declining the warning aborts before anything is sent. A
                                     ' version that cannot be read or parsed does not block the
                                     ' send.
