@@ -628,6 +628,7 @@ Namespace Finestre
             Try
                 proc = Process.Start(p1)
             Catch ex As Exception
+                MainLog.WriteError(ex.Message)
                 If proc IsNot Nothing Then
                     proc.Kill()
                     proc.Close()
