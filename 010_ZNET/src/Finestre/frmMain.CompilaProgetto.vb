@@ -58,7 +58,7 @@ Namespace Finestre
 					' no "-" becomes empty so it never matches.
 					If titoloFinestra.Contains("STRATON") Then
 						'Esempio titolo: STRATON Automation Tool - PROGETTO000001
-						Dim temp As String() = titoloFinestra.SplitEx("-", True)
+						Dim temp As String() = titoloFinestra.Split(New Char() {"-"c}, 2)
 						If temp.Count > 1 Then
 							titoloFinestra = temp(1).ToString().Trim()
 						Else
