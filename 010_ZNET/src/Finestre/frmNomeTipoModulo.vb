@@ -51,6 +51,8 @@ Public Class frmNomeTipoModulo
 
         If Not String.IsNullOrEmpty(mNome) Then
             Me.txtNome.Text = mNome
+        Else
+            txtNomeTextChanged(Me.txtNome, System.EventArgs.Empty)
         End If
         txtNome.Select()
     End Sub
