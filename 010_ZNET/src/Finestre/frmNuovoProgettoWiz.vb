@@ -226,11 +226,13 @@ Partial Public Class frmNuovoProgettoWiz
             If IO.Directory.Exists(mFileName) Then
                 If MessageBox.Show(TestiLoc.Common.ProgettoPresente, Text, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
                     Try
-                        ' If the delete fails, the error is only logged, and CreateDirectory below
-                        ' goes on into the existing folder.
+                        ' If the delete fails, the error is logged and shown, and the project is
+                        ' not created.
                         IO.Directory.Delete(mFileName, True) ' tolgo la cartella
                     Catch ex As Exception
                         mLog.WriteError(ex.Message)
+                        MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
                     End Try
                 Else
                     Exit Sub ' non continuo
@@ -252,6 +254,7 @@ Partial Public Class frmNuovoProgettoWiz
         Catch ex As Exception
             'loggo l'errore
             mLog.WriteException(ex.Message)
+            MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 #End Region
@@ -297,6 +300,8 @@ Partial Public Class frmNuovoProgettoWiz
             cmbFtpPrococol.SelectedIndex = 1
             cmbFtpPrococol.Enabled = False
             txtFtpPort.SetValue(22)
+        Else
+            cmbFtpPrococol.Enabled = True
         End If
 
 
