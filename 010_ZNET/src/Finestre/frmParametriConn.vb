@@ -48,7 +48,7 @@ Public Class frmParametriConn
             .TimeoutTCP = txtTimeoutTCP.IntegerValue
             .ConnUser = txtUser.Text
             .ConnPassword = txtPassword.Text
-            .ConnHttpPort = txtCGIPort.IntegerValue
+            If .IsMiniRTU Then .ConnHttpPort = txtCGIPort.IntegerValue
             mModificato = False
         End With
     End Sub
