@@ -87,8 +87,11 @@ Public Class frmStatoTWS
         ' cleared so the next status read takes the normal TWS-then-PLC path.
         If mRetry > 0 Then
             Me.mRetry = 0
-            lblTwsStatus.Text = e.Result
-            statoPulsanti()
+            If mHttp.Operation = Http.Operazione.ReadStatoTWS Then
+                lblTwsStatus.Text = e.Result
+            Else
+                lblPlcStatus.Text = e.Result
+            End If
             ' This pause runs on the form's thread, so the dialog does not respond for 4 s on TWS5
             ' or 0.5 s otherwise.
             If mTWS.IsTWS5 Then
@@ -97,6 +100,7 @@ Public Class frmStatoTWS
                 Threading.Thread.Sleep(500)
             End If
             mHttp.BeginReadTWSstatus()
+            statoPulsanti()
             Return
         End If
 
@@ -148,7 +152,7 @@ Public Class frmStatoTWS
             btnPlcRestart.Text = "Reset"
         End If
 
-        btnRefresh.PerformClick()
+        btnRefresh_Click(btnRefresh, EventArgs.Empty)
 
     End Sub
 
