@@ -251,6 +251,7 @@ Public Class frmTrovaModuli
                 Dim im As ImpostazioniModulo = ImpostazioniModuli.GetImpostazioniModulo(tipomodulo, mAsync.VersioneResult)
                 If im Is Nothing Then
                     item.SubItems.Add(TipoModulo.NonValido.ToString)
+                    tipomodulo = TipoModulo.NonValido
                 Else
                     item.SubItems.Add(im.NomeTipo)
                 End If
