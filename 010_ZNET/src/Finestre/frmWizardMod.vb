@@ -101,7 +101,7 @@ Public Class frmWizardMod
             ' Serial 1 goes to the final rate, because the modules were written with that rate.
             mTWS.Serials(1).BaudRate = CInt(Me.cmbBaudRateFinale.SelectedItem)
 
-            mErrore = cancel
+            Me.scaricaMbConf()
 
             If mErrore Then
                 mLog.WriteError(TestiLoc.frmWizardModuli.ErrRiconfigurazione.FormatWith("TWS"))
@@ -235,6 +235,7 @@ Public Class frmWizardMod
             ' On failure the wizard goes back to the search page and the temporary module is
             ' dropped, so the user must search again.
             Me.wizard.GotoPage(Me.pgAttesaInserimento)
+            If mustDelete Then mModulo.Indirizzo = mModulo.IndirizzoReg
             mModulo = Nothing
             MsgBox(TestiLoc.frmWizardModuli.ErrConfigurazione)
         Else
