@@ -75,9 +75,9 @@ Public Class frmWizardModTWS5
     End Sub
 
     Private Sub wizardFine(cancel As Boolean)
-        ' Nothing has been backed up or changed before leaving the first page, so there is nothing
-        ' to restore.
-        If wizard.CurrentPage Is pgImpostazioniBaudRate Then Exit Sub
+        ' On the first page there is nothing to restore unless the Ethernet files have already
+        ' been backed up and rewritten.
+        If wizard.CurrentPage Is pgImpostazioniBaudRate AndAlso Not (mTWS.Opzioni.ZprogIsEthernet AndAlso File.Exists(System.IO.Path.ChangeExtension(mTWS.ParametriTws5.JMobileFolder + "protocols.xml", "bak"))) Then Exit Sub
         mErrore = False
         If mTWS.Opzioni.ZprogIsEthernet Then
             Dim filename, bakFilename As String
@@ -98,7 +98,7 @@ Public Class frmWizardModTWS5
                 System.IO.File.Delete(bakFilename)
             End If
             scaricaEmptyConf()
-            mErrore = cancel
+            mErrore = mErrore OrElse cancel
             If mErrore Then
                 mLog.WriteError(ZNET.TestiNs.TestiLoc.frmWizardModuli.ErrRiconfigurazione.FormatWith("TWS"))
             End If
@@ -123,9 +123,9 @@ Public Class frmWizardModTWS5
                 Exit Sub
             End If
             Dim tmp As String
-            ' The backup is taken before rewriting. wizardFine copies it back and deletes it when
-            ' the wizard closes.
-            File.Copy(filename, System.IO.Path.ChangeExtension(filename, "bak"), True)
+            ' The backup is taken once, before the first rewrite. wizardFine copies it back and
+            ' deletes it when the wizard closes.
+            If Not File.Exists(System.IO.Path.ChangeExtension(filename, "bak")) Then File.Copy(filename, System.IO.Path.ChangeExtension(filename, "bak"), True)
             tmp = Landador.Utils.FileUtils.ReadFromFile(filename)
             Dim index As Integer = 0, endIndex As Integer
 
@@ -150,7 +150,7 @@ Public Class frmWizardModTWS5
             tmp += "<tags>" + vbCrLf
             tmp += "</tags>" + vbCrLf
             filename = mTWS.ParametriTws5.JMobileFolder + "Tags.xml" 'tags vuoti
-            File.Copy(filename, System.IO.Path.ChangeExtension(filename, "bak"), True)
+            If Not File.Exists(System.IO.Path.ChangeExtension(filename, "bak")) Then File.Copy(filename, System.IO.Path.ChangeExtension(filename, "bak"), True)
             Landador.Utils.FileUtils.WriteToFile(tmp, filename, True)
             scaricaEmptyConf()
             ' If the download fails, the wizard stays on the first page.
@@ -242,6 +242,7 @@ Public Class frmWizardModTWS5
         ' dropped.
         If mErrore Then
             wizard.GotoPage(pgAttesaInserimento)
+            If modEsistenteConfigurato Then mModulo.Indirizzo = txtIndirizzo.Value
             mModulo = Nothing
             MsgBox(TestiNs.TestiLoc.frmWizardModuli.ErrConfigurazione)
         Else
