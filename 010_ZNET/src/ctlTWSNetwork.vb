@@ -158,7 +158,8 @@ Public Class ctlTWSNetwork
         ' Empty tunnel and DNS addresses still count as valid.
         mIsValid = Me.txtIndirizzoTCP.IsValid AndAlso Me.txtTimeoutTCP.IsValid AndAlso _
         Me.txtTunnelAddress.IsValid AndAlso Me.txtTunnelName.IsValid AndAlso _
-        Me.txtDNS1.IsValid AndAlso Me.txtDNS2.IsValid
+        Me.txtDNS1.IsValid AndAlso Me.txtDNS2.IsValid AndAlso _
+        (Not mIsTunnel OrElse mCtlProtocol.TrueForAll(Function(p) p.txtName.IsValid AndAlso p.txtAddress.IsValid))
 
         ' Raises this control's own TextChanged so a containing form can re-read IsValid after any
         ' edit, including edits inside the protocol rows.
