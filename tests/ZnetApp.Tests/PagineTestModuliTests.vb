@@ -5,7 +5,7 @@ Imports ZNET
 ''' <summary>
 ''' A module's Test page as ZNET.exe shows it in the module's panel, on an I/O project whose line is Modbus TCP to the
 ''' module stand-in (stubs/modbus-device, seeded with z8tc_z3ao_z10dout.json: a Z8TC at 1, a Z8AI at 2, a Z3AO at 3, a
-''' Z10DOUT at 4), with Inizio test pressed: what it shows of the module and what its outputs write.
+''' Z10DOUT at 4; z203_1.json: a Z203_1 at 5), with Inizio test pressed: what it shows of the module and what its outputs write.
 ''' </summary>
 Public Class PagineTestModuliTests
 
@@ -14,12 +14,12 @@ Public Class PagineTestModuliTests
     ''' its first reading (pronta); then stops the test. Nothing is written to the page's log as an error.
     ''' </summary>
     Private Shared Sub provaPagina(ByVal tipo As Config.TipoModulo, ByVal indirizzo As Integer, ByVal pronta As Func(Of Control, Boolean),
-                                   ByVal corpo As Action(Of Control, Moduli.Modulo))
+                                   ByVal corpo As Action(Of Control, Moduli.Modulo), Optional ByVal seme As String = "z8tc_z3ao_z10dout.json")
         Ambiente.Prepara()
         modMain.Init()      ' the page runs its test on the program's AsyncOp, on the main form
         Dim hm As IntPtr = modMain.FormMain.Handle
         Dim porta As Integer
-        Dim slave As Process = StandInModbus.Avvia(StandInModbus.PercorsoStub("z8tc_z3ao_z10dout.json"), porta)
+        Dim slave As Process = StandInModbus.Avvia(StandInModbus.PercorsoStub(seme), porta)
         Dim cartella As String = Path.Combine(Path.GetTempPath(), "ZnetApp.Tests." & System.Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(cartella)
         Dim tcp As ParametriTCP = Config.ParametriTcp
@@ -133,6 +133,27 @@ Public Class PagineTestModuliTests
                 op.SerialPort.Disconnetti()
                 Assert.Equal(0S, v(0))
             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Z203_1: Carica contatore, the test stopped, writes the counter to registers 30-31 (ENERGY_AUX_M, _L) and, once that write is done,
+    ''' the load command 47818 to register 29 (COMMAND).
+    ''' </summary>
+    <Fact>
+    Public Sub Z203_1_CaricaContatoreScriveIlComandoDopoIlValore()
+        provaPagina(Config.TipoModulo.Z203_1, 5, Function(p) testo(p, "lblVrmsFloat") = (230.0).ToString("0.00"),
+            Sub(p, m)
+                Dim prova As CheckBox = DirectCast(p.Controls.Find("chkAggiorna", True)(0), CheckBox)
+                prova.Checked = False
+                TWSStatoTests.attendi(Function() prova.Enabled)     ' Fine test taken by the page
+                DirectCast(p.Controls.Find("txtEnergyAux", True)(0), NumericUpDown).Value = 70000
+                DirectCast(p.Controls.Find("btnCaricaContatore", True)(0), Button).PerformClick()
+                Dim op As AsyncOp = Config.OperazioniAsincrone
+                TWSStatoTests.attendi(Function() Not op.IsRunning)
+                Dim v() As Short = op.SerialPort.LeggiRegistri(5, Modbus.TipoVariabiliModbus.modbusOutputRegister, Moduli.Z203_1.NReg.COMMAND + 1, 3)
+                op.SerialPort.Disconnetti()
+                Assert.Equal({CShort(47818 - 65536), 1S, 4464S}, v)     ' 70000 = 1 * 65536 + 4464, high word first
+            End Sub, "z203_1.json")
     End Sub
 
     ''' <summary>Z3AO: Output 1 changed to 3000 on the page reaches register 4 (OUTCH1).</summary>
