@@ -74,6 +74,7 @@ Public Class frmApriDaZTWS
 
             Case ComandiFTP.DownloadFile
 
+                Dim zip As C1ZipFile = Nothing
                 Try
                     ftp.DownloadFile(mFileDaScaricare, mTempFile)
                     IO.Directory.CreateDirectory(mDirectoryName)
@@ -89,7 +90,7 @@ Public Class frmApriDaZTWS
                             ' Default result; replaced below by the first project file found in
                             ' the extracted folder, and kept as is if none is found.
                             FileName = mDirectoryName & "\" & txtNomeProgetto.Text & AppRes2.EXT_PROGETTO(0) 'ext pretto
-                            Dim zip As New C1ZipFile(mTempFile)
+                            zip = New C1ZipFile(mTempFile)
                             mStato.Text = ZNET.TestiNs.TestiLoc.Common.InDecompressione
                             zip.CompressionLevel = CompressionLevelEnum.BestCompression
                             ' Each entry's full resolved path must stay inside the project folder;
@@ -122,6 +123,9 @@ Public Class frmApriDaZTWS
                     mIsOk = True
                 Catch ex As Exception
                     MainLog.WriteError(ex.Message)
+                    If zip IsNot Nothing Then zip.Close()
+                    ' btnOK_Click refused an existing folder, so this one was created by this attempt.
+                    If IO.Directory.Exists(mDirectoryName) Then IO.Directory.Delete(mDirectoryName, True)
                 Finally
                     ' Logout starts on both success and failure; the Logout completion closes the
                     ' status window and sets OK only if mIsOk was reached.
