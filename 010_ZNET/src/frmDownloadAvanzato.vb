@@ -294,14 +294,20 @@ Public Class frmDownloadAvanzato
     Private Sub ftp_CommandCompleted(ByVal sender As Object, ByVal e As CommandCompletedEventArgs) Handles ftp.CommandCompleted
         Select Case e.Command
             Case ComandiFTP.ChangeDirectoryCompleted
-                'non faccio nulla
+                ftp.BeginGetList(String.Empty)
+                mStato.Text = Landador.Testi.TestiComuni.AttenderePrego
 
             Case ComandiFTP.CreateDirectoryCompleted
                 mStato.Close()
 
             Case ComandiFTP.DeleteFileCompleted
-                ftp.BeginGetList(String.Empty)
-                mStato.Text = Landador.Testi.TestiComuni.AttenderePrego
+                mFileIndex += 1
+                If mFileIndex < mFileCount AndAlso Not mCancel Then
+                    elimina(lvFTP.SelectedItems(mFileIndex))
+                Else
+                    ftp.BeginGetList(String.Empty)
+                    mStato.Text = Landador.Testi.TestiComuni.AttenderePrego
+                End If
 
             Case ComandiFTP.DownloadFileDataIn
                 mFileIndex += 1
@@ -322,8 +328,7 @@ Public Class frmDownloadAvanzato
                 End If
 
             Case ComandiFTP.GetListCompleted
-                ftp.BeginGetList(String.Empty)
-                mStato.Text = Landador.Testi.TestiComuni.AttenderePrego
+                'non faccio nulla
 
             Case ComandiFTP.RetrieveFileCompleted
                 If mEdit Then
@@ -517,9 +522,9 @@ Public Class frmDownloadAvanzato
             Dim lvy As ListViewItem = y
             Dim fix As FileInfoFTP = lvx.Tag
             Dim fiy As FileInfoFTP = lvy.Tag
-            ' A pair involving a directory returns before the sort direction is applied, so
+            ' A pair of a directory and a file returns before the sort direction is applied, so
             ' directories stay ahead of files in both ascending and descending order.
-            If Not fix.IsDirectory AndAlso Not fiy.IsDirectory Then
+            If fix.IsDirectory = fiy.IsDirectory Then
                 Select Case mColonna
                     Case tipoColonna.Name
                         r = String.Compare(fix.Name, fiy.Name, StringComparison.InvariantCulture)
