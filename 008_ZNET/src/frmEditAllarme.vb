@@ -123,6 +123,7 @@ Public Class frmEditAllarme
                 chkEnabledSMS.Checked = False
                 chkEnabledMAIL.Enabled = False
                 chkEnabledMAIL.Checked = False
+                cmbBit.Enabled = True
             End If
         Else
             chkEnabledSMS.Enabled = False

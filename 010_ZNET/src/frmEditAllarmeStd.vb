@@ -116,6 +116,7 @@ Public Class frmEditAllarmeStd
         Else
             Me.chkEnabled.Enabled = False
             Me.chkEnabled.Checked = False
+            Me.cmbBit.Enabled = True
         End If
     End Sub
 
