@@ -387,6 +387,7 @@ top:
         p.PrintPreviewControl.AutoZoom = False
         p.PrintPreviewControl.Zoom = 1.0
         p.ShowDialog()
+        p.Dispose()
     End Sub
 
 #End Region
