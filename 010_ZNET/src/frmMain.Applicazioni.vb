@@ -171,8 +171,10 @@ Partial Public Class frmMain
 
         With PlcTWS.DR
             ' Only a change to the DR file itself, outside one of this program's own saves, marks
-            ' it modified. Any event on another file in the watched folder clears the flag.
-            If .SavingFile OrElse .File <> e.FullPath Then
+            ' it modified. Events on other files in the watched folder are ignored.
+            If .File <> e.FullPath Then Exit Sub
+
+            If .SavingFile Then
                 .FileModificato = False
             Else
                 .FileModificato = True
