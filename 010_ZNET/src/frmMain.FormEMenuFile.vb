@@ -94,6 +94,7 @@ Partial Public Class frmMain
             ' before the project is touched.
             If chiudiFinCorrente() Then
                 e.Cancel = True
+                Timer1Secondo.Start()
                 Return
             End If
             If Not chiudiProgetto() Then
@@ -103,6 +104,7 @@ Partial Public Class frmMain
         ' Recent files are saved even when chiudiProgetto cancels the close; they are not saved
         ' when the child form stopped it.
         Me.salvaFileRecenti()
+        If e.Cancel Then Timer1Secondo.Start()
     End Sub
 
     ''' <summary>

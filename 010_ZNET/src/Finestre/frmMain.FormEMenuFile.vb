@@ -76,6 +76,7 @@ Partial Public Class frmMain
         If mIsProgettoAperto Then
             If chiudiControlloCorrente() Then
                 e.Cancel = True
+                Timer1Secondo.Start()
                 Exit Sub
             Else
                 If Not chiudiProgetto() Then
@@ -86,6 +87,7 @@ Partial Public Class frmMain
 
         salvaFileRecenti()
         Config.SalvaImpostazioniGlobali()
+        If e.Cancel Then Timer1Secondo.Start()
     End Sub
 
     Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
