@@ -281,7 +281,7 @@ Partial Public Class frmMain
     Private Sub mnuOnlineStatoTWS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOnlineStatoTWS.Activate
         initHttp()
         mHttp.BeginReadTWSstatus()
-        mStato.Show(TestiLoc.frmMain.StartTWSFormat(Res.CommonRes.PLCName), Background.WindowOptions.ShowCancel)
+        mStato.Show(TestiLoc.frmMain.StatoTWS, Background.WindowOptions.ShowCancel)
     End Sub
 
     Private Sub mnuOnlineStartTWS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOnlineStartTWS.Activate
