@@ -43,7 +43,7 @@ Public Class frmSalvaMovicon
     End Property
 
     Private Sub btnCartellaProgetti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCartellaProgetti.Click
-        fbd.ShowDialog()
+        If fbd.ShowDialog() = DialogResult.OK Then Me.lblCartellaProgetti.Text = fbd.SelectedPath
     End Sub
 
     Private Sub frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
