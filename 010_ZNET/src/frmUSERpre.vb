@@ -487,8 +487,8 @@ Public Class frmUSERpre
 
     Private Sub modifica(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtScanRate.TextChanged, txtBloccoMassimo.TextChanged, txtIndirizzoModulo.TextChanged, txtRefreshTime.TextChanged, chkInverted.CheckedChanged
         mModificato = True
-        ' OK and Apply depend only on the scan rate's validity.
-        mIsOK = txtScanRate.IsValid
+        ' OK and Apply depend on the scan rate's and the refresh time's validity.
+        mIsOK = txtScanRate.IsValid And txtRefreshTime.IsValid
         StatoPulsanti()
     End Sub
 
