@@ -174,6 +174,7 @@ Namespace Finestre
           .Cols.Count = 3
           For i As Integer = 0 To Me.mButtonList.Count - 1
             RemoveHandler Me.mButtonList(i).Control.Click, AddressOf button_Click
+            Me.mButtonList(i).Control.Dispose()
           Next
           .Controls.Clear()
           Me.mButtonList.Clear()
@@ -293,9 +294,9 @@ Namespace Finestre
       If progetto.IsNotEmptyOrWhiteSpace Then
         ' Quoting keeps a path with spaces as a single argument. The quotes are stripped again
         ' before the window-title match.
-        avviaApplicazione("DR", Configurazione.App.Directory & nomeRUN & ".exe", Chr(34) & progetto & Chr(34))
+        avviaApplicazione(nomeRUN, Configurazione.App.Directory & nomeRUN & ".exe", Chr(34) & progetto & Chr(34))
       Else
-        avviaApplicazione("DR", Configurazione.App.Directory & nomeRUN & ".exe")
+        avviaApplicazione(nomeRUN, Configurazione.App.Directory & nomeRUN & ".exe")
       End If
     End Sub
 
