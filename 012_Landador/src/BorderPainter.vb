@@ -89,6 +89,8 @@ Friend NotInheritable Class BorderPainter
                     pen = New Pen(brush)
                     pen.Width = penWidth
                     graphics.DrawArc(pen, bounds.X + bounds.Width - diameter + i, bounds.Y + i, diameter - 2 * i, diameter - 2 * i, CSng(270), CSng(90))
+                    pen.Dispose()
+                    brush.Dispose()
                     arcBounds = New Rectangle(bounds.X + i, bounds.Y + bounds.Height - radius, radius - i, radius - i)
                     brush = New LinearGradientBrush(arcBounds, topLeftShade, bottomRightShade, LinearGradientMode.ForwardDiagonal)
                     pen = New Pen(brush)
@@ -474,6 +476,8 @@ Friend NotInheritable Class BorderPainter
         brush = New LinearGradientBrush(cornerBounds, colors.LightLightColor, colors.DarkDarkColor, LinearGradientMode.ForwardDiagonal)
         pen = New Pen(brush)
         graphics.DrawArc(pen, bounds.X + bounds.Width - diameter, bounds.Y, diameter, diameter, 270, 90)
+        pen.Dispose()
+        brush.Dispose()
 
         cornerBounds = New Rectangle(bounds.X, bounds.Y + bounds.Height - radius, radius, radius)
         brush = New LinearGradientBrush(cornerBounds, colors.LightLightColor, colors.DarkDarkColor, LinearGradientMode.ForwardDiagonal)
@@ -502,6 +506,8 @@ Friend NotInheritable Class BorderPainter
         brush = New LinearGradientBrush(cornerBounds, colors.BaseColor, colors.DarkColor, LinearGradientMode.ForwardDiagonal)
         pen = New Pen(brush)
         graphics.DrawArc(pen, bounds.X + bounds.Width - diameter, bounds.Y, diameter, diameter, 270, 90)
+        pen.Dispose()
+        brush.Dispose()
 
         cornerBounds = New Rectangle(bounds.X, bounds.Y + bounds.Height - radius, radius, radius)
         brush = New LinearGradientBrush(cornerBounds, colors.BaseColor, colors.DarkColor, LinearGradientMode.ForwardDiagonal)
@@ -539,6 +545,8 @@ Friend NotInheritable Class BorderPainter
         brush = New LinearGradientBrush(cornerBounds, colors.DarkDarkColor, colors.LightLightColor, LinearGradientMode.ForwardDiagonal)
         pen = New Pen(brush)
         graphics.DrawArc(pen, bounds.X + bounds.Width - diameter, bounds.Y, diameter, diameter, 270, 90)
+        pen.Dispose()
+        brush.Dispose()
 
         cornerBounds = New Rectangle(bounds.X, bounds.Y + bounds.Height - radius, radius, radius)
         brush = New LinearGradientBrush(cornerBounds, colors.DarkDarkColor, colors.LightLightColor, LinearGradientMode.ForwardDiagonal)
@@ -565,6 +573,8 @@ Friend NotInheritable Class BorderPainter
         brush = New LinearGradientBrush(cornerBounds, colors.DarkColor, colors.BaseColor, LinearGradientMode.ForwardDiagonal)
         pen = New Pen(brush)
         graphics.DrawArc(pen, bounds.X + bounds.Width - diameter, bounds.Y, diameter, diameter, 270, 90)
+        pen.Dispose()
+        brush.Dispose()
 
         cornerBounds = New Rectangle(bounds.X, bounds.Y + bounds.Height - radius, radius, radius)
         brush = New LinearGradientBrush(cornerBounds, colors.DarkColor, colors.BaseColor, LinearGradientMode.ForwardDiagonal)
@@ -600,6 +610,8 @@ Friend NotInheritable Class BorderPainter
         brush = New LinearGradientBrush(cornerBounds, colors.LightLightColor, colors.DarkColor, LinearGradientMode.ForwardDiagonal)
         pen = New Pen(brush)
         graphics.DrawArc(pen, bounds.X + bounds.Width - diameter, bounds.Y, diameter, diameter, 270, 90)
+        pen.Dispose()
+        brush.Dispose()
 
         cornerBounds = New Rectangle(bounds.X, bounds.Y + bounds.Height - radius, radius, radius)
         brush = New LinearGradientBrush(cornerBounds, colors.LightLightColor, colors.DarkColor, LinearGradientMode.ForwardDiagonal)
@@ -633,6 +645,8 @@ Friend NotInheritable Class BorderPainter
         brush = New LinearGradientBrush(cornerBounds, colors.DarkColor, colors.LightLightColor, LinearGradientMode.ForwardDiagonal)
         pen = New Pen(brush)
         graphics.DrawArc(pen, bounds.X + bounds.Width - diameter, bounds.Y, diameter, diameter, 270, 90)
+        pen.Dispose()
+        brush.Dispose()
 
         cornerBounds = New Rectangle(bounds.X, bounds.Y + bounds.Height - radius, radius, radius)
         brush = New LinearGradientBrush(cornerBounds, colors.DarkColor, colors.LightLightColor, LinearGradientMode.ForwardDiagonal)
@@ -657,9 +671,15 @@ Friend NotInheritable Class BorderPainter
         Dim darkPen As New Pen(ControlPaint.Dark(colors.BaseColor, 0))
         ' All three outlines keep the same radius. Radius 0 gives plain rectangles and matches
         ' DrawBump, because CreateRoundedRectanglePath handles 0 itself.
-        graphics.DrawPath(darkPen, CreateRoundedRectanglePath(bounds.X, bounds.Y, bounds.Width, bounds.Height, radius))
-        graphics.DrawPath(darkPen, CreateRoundedRectanglePath(bounds.X + 1, bounds.Y + 1, bounds.Width - 1, bounds.Height - 1, radius))
-        graphics.DrawPath(lightPen, CreateRoundedRectanglePath(bounds.X, bounds.Y, bounds.Width - 1, bounds.Height - 1, radius))
+        Using path As GraphicsPath = CreateRoundedRectanglePath(bounds.X, bounds.Y, bounds.Width, bounds.Height, radius)
+            graphics.DrawPath(darkPen, path)
+        End Using
+        Using path As GraphicsPath = CreateRoundedRectanglePath(bounds.X + 1, bounds.Y + 1, bounds.Width - 1, bounds.Height - 1, radius)
+            graphics.DrawPath(darkPen, path)
+        End Using
+        Using path As GraphicsPath = CreateRoundedRectanglePath(bounds.X, bounds.Y, bounds.Width - 1, bounds.Height - 1, radius)
+            graphics.DrawPath(lightPen, path)
+        End Using
         lightPen.Dispose()
         darkPen.Dispose()
     End Sub
@@ -667,9 +687,15 @@ Friend NotInheritable Class BorderPainter
     Private Shared Sub DrawRoundedEtched(ByVal graphics As Graphics, ByVal bounds As Rectangle, ByVal radius As Integer, ByVal colors As ControlColors)
         Dim lightPen As New Pen(ControlPaint.Light(colors.BaseColor, 1))
         Dim darkPen As New Pen(ControlPaint.Dark(colors.BaseColor, 0))
-        graphics.DrawPath(lightPen, CreateRoundedRectanglePath(bounds.X, bounds.Y, bounds.Width, bounds.Height, radius))
-        graphics.DrawPath(lightPen, CreateRoundedRectanglePath(bounds.X + 1, bounds.Y + 1, bounds.Width - 1, bounds.Height - 1, radius))
-        graphics.DrawPath(darkPen, CreateRoundedRectanglePath(bounds.X, bounds.Y, bounds.Width - 1, bounds.Height - 1, radius))
+        Using path As GraphicsPath = CreateRoundedRectanglePath(bounds.X, bounds.Y, bounds.Width, bounds.Height, radius)
+            graphics.DrawPath(lightPen, path)
+        End Using
+        Using path As GraphicsPath = CreateRoundedRectanglePath(bounds.X + 1, bounds.Y + 1, bounds.Width - 1, bounds.Height - 1, radius)
+            graphics.DrawPath(lightPen, path)
+        End Using
+        Using path As GraphicsPath = CreateRoundedRectanglePath(bounds.X, bounds.Y, bounds.Width - 1, bounds.Height - 1, radius)
+            graphics.DrawPath(darkPen, path)
+        End Using
         lightPen.Dispose()
         darkPen.Dispose()
     End Sub
