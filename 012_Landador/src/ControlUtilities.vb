@@ -73,7 +73,9 @@ Module ControlUtilities
 
         Dim bm As New Bitmap(ico.Width, ico.Height, PixelFormat.Format32bppPArgb)
         Dim g As Graphics = Graphics.FromImage(bm)
-        g.FillRectangle(New SolidBrush(Color.Black), New Rectangle(0, 0, bm.Width, bm.Height))
+        Using b As New SolidBrush(Color.Black)
+            g.FillRectangle(b, New Rectangle(0, 0, bm.Width, bm.Height))
+        End Using
         g.DrawIcon(ico, 0, 0)
 
         g.Dispose()
