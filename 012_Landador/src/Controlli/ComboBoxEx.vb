@@ -14,6 +14,7 @@ Namespace Controlli
             ' Owner drawing makes OnDrawItem run for every list item; the shadowed read-only
             ' DrawMode below hides the setter when the control is used through this type.
             MyBase.DrawMode = Windows.Forms.DrawMode.OwnerDrawFixed
+            MyBase.DropDownStyle = Windows.Forms.ComboBoxStyle.DropDownList
         End Sub
 
 
@@ -131,10 +132,12 @@ Namespace Controlli
             Dim rect As Rectangle = Me.ClientRectangle
             ' Inset by one pixel so the border ring drawn by DrawBorder is left untouched.
             rect.Inflate(-1, -1)
-            g.FillRectangle(New SolidBrush(c), rect)
+            Using fill As New SolidBrush(c)
+                g.FillRectangle(fill, rect)
+            End Using
         End Sub
         Private Sub DrawBorder(ByVal g As Graphics, ByVal c As Color)
-            Dim borderPen As Pen = New Pen(New SolidBrush(c), 1)
+            Dim borderPen As Pen = New Pen(c, 1)
             ' DrawRectangle covers width plus one pixel, so subtracting one keeps the outline
             ' inside the client area.
             g.DrawRectangle(borderPen, Me.ClientRectangle.Left, Me.ClientRectangle.Top, Me.ClientRectangle.Width - 1, Me.ClientRectangle.Height - 1)
@@ -147,21 +150,30 @@ Namespace Controlli
             ' the fill starts one pixel in and leaves the outline already there.
             If Not selected Then
                 g.FillRectangle(ddlfill, rect)
-                g.DrawRectangle(New Pen(SystemBrushes.Window, 1), rect)
+                Using windowPen As New Pen(SystemBrushes.Window, 1)
+                    g.DrawRectangle(windowPen, rect)
+                End Using
             Else
                 g.FillRectangle(ddlfill, rect.Left + 1, rect.Top + 1, rect.Width - 1, rect.Height - 1)
             End If
+            ddlfill.Dispose()
             DrawDropArrow(g, rect, selected)
         End Sub
         Private Sub FillClientArea_DDL(ByVal g As Graphics)
             Dim rect As Rectangle = GetDropDownButtonArea()
             ' Pressed colour while the list is open, selection colour otherwise.
             If DroppedDown Then
-                g.FillRectangle(New SolidBrush(Colors.VSNetPressedColor), rect)
+                Using fill As New SolidBrush(Colors.VSNetPressedColor)
+                    g.FillRectangle(fill, rect)
+                End Using
             Else
-                g.FillRectangle(New SolidBrush(Colors.VSNetSelectionColor), rect)
+                Using fill As New SolidBrush(Colors.VSNetSelectionColor)
+                    g.FillRectangle(fill, rect)
+                End Using
             End If
-            g.DrawRectangle(New Pen(New SolidBrush(Colors.VSNetBorderColor), 1), rect)
+            Using borderPen As New Pen(Colors.VSNetBorderColor, 1)
+                g.DrawRectangle(borderPen, rect)
+            End Using
             DrawDropArrow(g, rect, False)
         End Sub
         Private Function GetDropDownButtonArea() As Rectangle
@@ -203,6 +215,7 @@ Namespace Controlli
             ' empty box shows.
             Dim e As New DrawItemEventArgs(g, Me.Font, clientRect, Me.SelectedIndex, DrawItemState.ComboBoxEdit)
             Me.OnDrawItem(e)
+            g.Dispose()
         End Sub
 
 
@@ -233,7 +246,9 @@ Namespace Controlli
                         borderPen.Dispose()
                         selectedFill.Dispose()
                     Else
-                        g.FillRectangle(New SolidBrush(e.BackColor), rect.Left, rect.Top, rect.Width, rect.Height + 1)
+                        Using backFill As New SolidBrush(e.BackColor)
+                            g.FillRectangle(backFill, rect.Left, rect.Top, rect.Width, rect.Height + 1)
+                        End Using
                     End If
                 End If
 
@@ -278,14 +293,20 @@ Namespace Controlli
             If fromDrawItem Then
                 If Me.Flat Then
                     ' The width leaves out ArrowWidth so the text stops before the drop button.
-                    g.DrawString(itemText, Me.Font, New SolidBrush(Me.ForeColor), New RectangleF(rect.Left + 1, textTop, rect.Width - 1 - ArrowWidth, textHeight))
+                    Using textBrush As New SolidBrush(Me.ForeColor)
+                        g.DrawString(itemText, Me.Font, textBrush, New RectangleF(rect.Left + 1, textTop, rect.Width - 1 - ArrowWidth, textHeight))
+                    End Using
                 Else
-                    g.DrawString(itemText, Me.Font, New SolidBrush(e.ForeColor), New RectangleF(rect.Left + 1, textTop, rect.Width - 1 - ArrowWidth, textHeight))
+                    Using textBrush As New SolidBrush(e.ForeColor)
+                        g.DrawString(itemText, Me.Font, textBrush, New RectangleF(rect.Left + 1, textTop, rect.Width - 1 - ArrowWidth, textHeight))
+                    End Using
                 End If
 
             Else
                 ' Dovrei dare per scontato comunque che se è selezionato si usa la "highlightTextBrush", ma Windows non sembra farlo.
-                g.DrawString(itemText, Me.Font, New SolidBrush(e.ForeColor), New RectangleF(rect.Left, textTop, rect.Width, textHeight))
+                Using textBrush As New SolidBrush(e.ForeColor)
+                    g.DrawString(itemText, Me.Font, textBrush, New RectangleF(rect.Left, textTop, rect.Width, textHeight))
+                End Using
 
             End If
         End Sub
