@@ -528,6 +528,7 @@ Public Class ControlArray
             Return mBackgroundImage
         End Get
         Set(ByVal Value As Image)
+            SetProperty("BackgroundImage", Value)
             mBackgroundImage = Value
         End Set
     End Property
@@ -538,7 +539,10 @@ Public Class ControlArray
             Return SurroundingRectangle.Bottom
         End Get
         Set(ByVal Value As Integer)
-            SetProperty("Bottom", Value)
+            Dim c As Control
+            For Each c In Me.Controls
+                c.Top = Value - c.Height
+            Next
         End Set
     End Property
 
@@ -548,6 +552,7 @@ Public Class ControlArray
             Return mCausesValidation
         End Get
         Set(ByVal Value As Boolean)
+            SetProperty("CausesValidation", Value)
             mCausesValidation = Value
         End Set
     End Property
@@ -713,7 +718,10 @@ Public Class ControlArray
             Return SurroundingRectangle.Right
         End Get
         Set(ByVal Value As Integer)
-            SetProperty("Right", Value)
+            Dim c As Control
+            For Each c In Me.Controls
+                c.Left = Value - c.Width
+            Next
         End Set
     End Property
 
@@ -1061,6 +1069,13 @@ Public Class ControlArray
     Private Function ShouldSerializeForeColor() As Boolean
         Return Not mForeColor.Equals(Control.DefaultForeColor)
     End Function
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            RemoveHandler ControlArrayDesigner.RightClickSupportChanged, AddressOf ControlArrayDesigner_RightClickSupportChanged
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
 
 
 End Class
