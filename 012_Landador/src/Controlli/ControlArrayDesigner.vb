@@ -70,7 +70,11 @@ Public Class ControlArrayDesigner
                 _CtrlArrayDesigner = Me
                 Me.Verbs(1).Checked = True
             Else
-                _CtrlArrayDesigner = Nothing
+                If _CtrlArrayDesigner Is Me Then
+                    If VerbsAreLoaded() Then CommandHandler.RemoveCommand(_myMenuCommand)
+                    _myMenuCommand = Nothing
+                    _CtrlArrayDesigner = Nothing
+                End If
                 Me.Verbs(1).Checked = False
             End If
             ' Raised on every set, even when the value does not change.
@@ -185,7 +189,9 @@ Public Class ControlArrayDesigner
         ' Rimuove dalla lista e/o inserisce nella lista tutti gli oggetti appartenenti alla selezione
         Dim ctrl As System.Windows.Forms.Control
         ' Toggles membership. Example: list {A, B} and selection {B, C} give {A, C}.
-        For Each ctrl In selctnServce.GetSelectedComponents
+        For Each obj As Object In selctnServce.GetSelectedComponents
+            ctrl = TryCast(obj, System.Windows.Forms.Control)
+            If ctrl Is Nothing Then Continue For
             If tempCtrlList.IndexOf(ctrl) = -1 Then
                 tempCtrlList.Add(ctrl)
             Else
@@ -240,6 +246,7 @@ Public Class ControlArrayDesigner
 
         If Selectioncount = 1 Then
             For Each MyComponent In selection
+                If Not TypeOf MyComponent Is System.Windows.Forms.Control Then Continue For
                 ' La variabile "strHeading" è usata per visualizzare nel menù "CollectionCopy" il testo
                 ' giusto: 'Aggiungi/Rimuovi',  etc... solo se c'è solo un oggetto in selezione.
 
@@ -257,6 +264,7 @@ Public Class ControlArrayDesigner
             Next
         Else
             For Each MyComponent In selection
+                If Not TypeOf MyComponent Is System.Windows.Forms.Control Then Continue For
                 If CType(MyBase.Component, ControlArray).Controls.IndexOf(CType(MyComponent, System.Windows.Forms.Control)) = -1 Then
                     If byteInstCount = 2 Then
                         byteInstCount = 3
