@@ -713,6 +713,7 @@ Namespace Controlli
                     colKey.SetValue(column.Name, New String() {CStr(column.DisplayIndex), CStr(column.ColumnType), CStr(column.Width)})
                 Next
             End If
+            colKey.Close()
 
             '// save the Location and Size
             regKey.SetValue("Width", Width)
@@ -939,6 +940,7 @@ Namespace Controlli
 
                 '// load the columns into the Hashtable
                 '// set them to invisible so we can add on the ones in the registry later
+                Try
                 For c = 0 To expLV.CheckBoxMenu.Items.Count - 1
                     Dim l As ToolStripItem = expLV.CheckBoxMenu.Items(c)
                     col = CType(l.Tag, ExpListColumn)
@@ -955,6 +957,9 @@ Namespace Controlli
                         End If
                     End If
                 Next
+                Finally
+                    If columnsKey IsNot Nothing Then columnsKey.Close()
+                End Try
 
                 '// step through the hashtable and set the column as visible
                 For c = 0 To ht.Count - 1
@@ -1062,7 +1067,7 @@ Namespace Controlli
                 _fowardBackFire = True
                 If expCB.Items.Contains(selItem) Then
                     expCB.SelectedItem = selItem
-                    _fowardStack.Remove(selItem)
+                    _fowardStack.RemoveAt(_fowardStack.Count - 1)
                     _backStack.Add(selItem)
                 Else
                     _fowardStack.Clear()
@@ -1082,7 +1087,7 @@ Namespace Controlli
                 _fowardBackFire = True
                 If expCB.Items.Contains(prevItem) Then
                     expCB.SelectedItem = prevItem
-                    _backStack.Remove(curItem)
+                    _backStack.RemoveAt(_backStack.Count - 1)
                     _fowardStack.Add(curItem)
                 Else
                     _backStack.Clear()
