@@ -11,12 +11,11 @@ Public Class FlatButton
 
     ''' <summary>
     ''' Colour restored when the button is neither hovered nor focused. It is the BackColor in place
-    ''' when the constructor runs, so a BackColor assigned afterwards is replaced by this value on
-    ''' the next mouse leave or focus loss.
+    ''' when the button last entered the hovered or focused state from that plain state.
     ''' </summary>
     Dim _UnclickedBackColor As Color
     ''' <summary>
-    ''' The two flags together pick BackColor: neither gives the constructor colour, hover only
+    ''' The two flags together pick BackColor: neither gives the unclicked colour, hover only
     ''' gives HoverColor, focus only gives HighlightColor, and both give HighlightHoverColor.
     ''' </summary>
     Dim _Focused As Boolean = False
@@ -80,13 +79,17 @@ Public Class FlatButton
 
         ' The border is drawn only while focused or hovered.
         If (_Focused = False AndAlso _Hovered = False) Then 'not currently focused or hovering
-            pevent.Graphics.FillRectangle(New SolidBrush(Me.BackColor), New Rectangle(0, 0, Me.Width, Me.Height))
+            Using bgBrush As New SolidBrush(Me.BackColor)
+                pevent.Graphics.FillRectangle(bgBrush, New Rectangle(0, 0, Me.Width, Me.Height))
+            End Using
         Else
             ' DrawRectangle covers Width+1 by Height+1 pixels, so the size is reduced by one to
             ' keep the right and bottom edges visible. A width-0 pen draws a one-pixel line.
-            pevent.Graphics.DrawRectangle(New Pen(Me.ForeColor, 0), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
-            ' The fill is inset by one pixel on each side so it does not paint over the border.
-            pevent.Graphics.FillRectangle(New SolidBrush(Me.BackColor), New Rectangle(1, 1, Me.Width - 2, Me.Height - 2))
+            Using borderPen As New Pen(Me.ForeColor, 0), bgBrush As New SolidBrush(Me.BackColor)
+                pevent.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+                ' The fill is inset by one pixel on each side so it does not paint over the border.
+                pevent.Graphics.FillRectangle(bgBrush, New Rectangle(1, 1, Me.Width - 2, Me.Height - 2))
+            End Using
         End If
 
 
@@ -170,11 +173,10 @@ Public Class FlatButton
                         pevent.Graphics.DrawImage(Me.Image, New Rectangle(CInt((Me.Width - Me.Image.Width) / 2), CInt((Me.Height - Me.Image.Height) / 2), Me.Image.Width, Me.Image.Height), 0, 0, Me.Image.Width, Me.Image.Height, GraphicsUnit.Pixel, ia)
                     Case Else 'Default case: only center alignments are drawn in the disabled state.
 
-                        ' Assigning ImageAlign here is permanent, so the image stays centred after
-                        ' the button is enabled again.
-                        Me.ImageAlign = ContentAlignment.MiddleCenter
-                        Me.OnPaint(pevent)
+                        ' Other alignments are drawn centred without changing ImageAlign.
+                        pevent.Graphics.DrawImage(Me.Image, New Rectangle(CInt((Me.Width - Me.Image.Width) / 2), CInt((Me.Height - Me.Image.Height) / 2), Me.Image.Width, Me.Image.Height), 0, 0, Me.Image.Width, Me.Image.Height, GraphicsUnit.Pixel, ia)
                 End Select
+                ia.Dispose()
 
             End If
 
@@ -289,6 +291,7 @@ Public Class FlatButton
         If _Focused = True Then
             Me.BackColor = Me._HighlightHoverColor
         Else
+            _UnclickedBackColor = Me.BackColor
             Me.BackColor = Me._HoverColor
         End If
 
@@ -313,6 +316,7 @@ Public Class FlatButton
         If _Hovered = True Then
             Me.BackColor = Me._HighlightHoverColor
         Else
+            _UnclickedBackColor = Me.BackColor
             Me.BackColor = Me._HighlightColor
         End If
 
