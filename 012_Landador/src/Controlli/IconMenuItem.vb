@@ -188,6 +188,7 @@ Public Class IconMenuItem
             Dim b2 As Brush = SystemBrushes.ControlDark
             g.DrawString(s, Me._font, b2, bounds, format)
         End If
+        format.Dispose()
 
 
     End Sub
@@ -222,9 +223,11 @@ Public Class IconMenuItem
                 If Enabled = True Then
                     ' if the item is selected draw a disabled copy of the image and shift the
                     ' image left and up 1 pixel creating a shadow effect
-                    ControlPaint.DrawImageDisabled(g, ilist.Images(IconIndex), _
-                              imgLeft, imgTop, _
-                              Color.FromKnownColor(KnownColor.Control))
+                    Using img As Image = ilist.Images(IconIndex)
+                        ControlPaint.DrawImageDisabled(g, img, _
+                                  imgLeft, imgTop, _
+                                  Color.FromKnownColor(KnownColor.Control))
+                    End Using
 
                     ' A grey copy stays at the original spot while the real image moves 1 pixel up
                     ' and left, giving a shadow.
@@ -237,8 +240,10 @@ Public Class IconMenuItem
             If Enabled = True Then
                 ilist.Draw(g, imgLeft, imgTop, ilist.ImageSize.Width, ilist.ImageSize.Height, IconIndex)
             Else
-                ControlPaint.DrawImageDisabled(g, ilist.Images(IconIndex), imgLeft, imgTop, _
-                                               Color.FromKnownColor(KnownColor.Control))
+                Using img As Image = ilist.Images(IconIndex)
+                    ControlPaint.DrawImageDisabled(g, img, imgLeft, imgTop, _
+                                                   Color.FromKnownColor(KnownColor.Control))
+                End Using
             End If
 
         End If ' if image
