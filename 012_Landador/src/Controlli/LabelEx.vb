@@ -274,6 +274,7 @@ Namespace Controlli
                 e.Graphics.TranslateTransform(mX, mY)
                 e.Graphics.RotateTransform(270)
                 TextRenderer.DrawText(e.Graphics, Me.Text, Me.Font, New Point(0, 0), MyBase.ForeColor)
+                myBrush.Dispose()
 
             Else
                 ' In horizontal mode Label's own text drawing is used, including TextAlign.
