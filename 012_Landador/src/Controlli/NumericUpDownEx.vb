@@ -34,9 +34,16 @@ Namespace Controlli
             ' Unparseable text, including an empty box, leaves Value unchanged here; an emptied
             ' box is restored from Value in OnLeave.
             Dim s As String = Me.Text
-            If Hexadecimal Then s = "&H" & s
             Dim val As Decimal
-            If Decimal.TryParse(s, val) Then
+            Dim parsed As Boolean
+            If Hexadecimal Then
+                Dim hexVal As Long
+                parsed = Long.TryParse(s, Globalization.NumberStyles.HexNumber, Globalization.CultureInfo.InvariantCulture, hexVal)
+                val = hexVal
+            Else
+                parsed = Decimal.TryParse(s, val)
+            End If
+            If parsed Then
                 ' Typed values are clamped into Minimum..Maximum instead of being refused, so
                 ' typing 500 with Maximum 100 sets Value to 100.
                 If val < Me.Minimum Then
