@@ -177,6 +177,8 @@ Namespace Controlli
                 Return Me.mImage
             End Get
             Set(ByVal Value As Image)
+                ' Assigning the stored image to itself changes nothing.
+                If Value Is Me.mImage Then Return
                 'dispose the existing bitmap
                 If Not Me.mImage Is Nothing Then
                     Me.mImage.Dispose()
@@ -363,11 +365,18 @@ Namespace Controlli
 
                 'Set the new value
                 Me.mValue += stepValue
-                ' Only the upper bound is enforced here. Value is changed directly, bypassing its
+                ' Both bounds are enforced here. Value is changed directly, bypassing its
                 ' setter.
                 If Me.mValue > Me.mMax Then Me.mValue = Me.mMax
+                If Me.mValue < Me.mMin Then Me.mValue = Me.mMin
                 'calculate the new width
                 newleftwidth = CInt((Me.mValue - Me.mMin) * Me.mUnitSizeInPixel)
+                ' A shrinking fill cannot be drawn as a strip, so the whole control is repainted.
+                If newleftwidth < oldleftwidth Then
+                    Me.UpdateDisplayString()
+                    Me.Invalidate()
+                    Return
+                End If
 
                 'ask graphics to be drawed on the control
                 GC = Graphics.FromHwnd(Me.Handle)
