@@ -38,6 +38,8 @@ Public Class NomiTests
             Dim ctl As Finestre.ctlTWS4 = PannelloCPUTests.apri(t, frm)
             DirectCast(ctl.ctlDDNS.Controls.Find("cmbDDNS_Type", True)(0), ComboBox).SelectedValue = 1
             ctl.ctlDDNS.Controls.Find("txtDDNS_Hostname", True)(0).Text = "impianto.dyndns.org"
+            ctl.ctlDDNS.Controls.Find("txtDDNS_User", True)(0).Text = "impianto"
+            ctl.ctlDDNS.Controls.Find("txtDDNS_Password", True)(0).Text = "Segreta1"
             Assert.True(PannelloCPUTests.applica(ctl).Enabled)
             PannelloCPUTests.applica(ctl).PerformClick()
             Dim letto As TWS = PannelloCPUTests.apriInMain(t)

@@ -231,6 +231,8 @@ Public Class PannelloCPUTests
             Dim tipo As ComboBox = DirectCast(ctl.ctlDDNS.Controls.Find("cmbDDNS_Type", True)(0), ComboBox)
             tipo.SelectedIndex = tipo.FindStringExact("no-ip.com")
             ctl.ctlDDNS.Controls.Find("txtDDNS_Hostname", True)(0).Text = "impianto.no-ip.com"
+            ctl.ctlDDNS.Controls.Find("txtDDNS_User", True)(0).Text = "impianto"
+            ctl.ctlDDNS.Controls.Find("txtDDNS_Password", True)(0).Text = "Segreta1"
             applica(ctl).PerformClick()
             Dim letto As TWS = apriInMain(t)
             Assert.Contains("DDNS_Type=3", File.ReadAllLines(t.FileProgetto))

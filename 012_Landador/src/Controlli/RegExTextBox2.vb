@@ -269,10 +269,14 @@ Public Class RegExTextBox2
         Set(ByVal Value As Boolean)
 
             Me.m_ZeroOrOne = Value
-            ' The pattern is rebuilt from the current type and MaxLength so the new setting takes
-            ' effect at once.
-            Me.mPattern = RegularExpressions.RegExp.GetPattern(Me.mExpression_Flag, True, True, Me.m_ZeroOrOne, Me.MaxLength)
-            Me.mEspressioneValidazione = New Text.RegularExpressions.Regex(Me.mPattern)
+            ' For a predefined type the pattern is rebuilt from the type and MaxLength so the new
+            ' setting takes effect at once; a custom pattern is kept and only the empty text is added.
+            If Me.mExpression_Flag <> RegularExpressions.RegExp.Patterns.null Then
+                Me.mPattern = RegularExpressions.RegExp.GetPattern(Me.mExpression_Flag, True, True, Me.m_ZeroOrOne, Me.MaxLength)
+                Me.mEspressioneValidazione = New Text.RegularExpressions.Regex(Me.mPattern)
+            ElseIf Me.mPattern <> String.Empty Then
+                Me.mEspressioneValidazione = New Text.RegularExpressions.Regex(If(Me.m_ZeroOrOne, "^$|", String.Empty) & Me.mPattern)
+            End If
             prFormatControl()
         End Set
     End Property
@@ -337,6 +341,7 @@ Public Class RegExTextBox2
             If Value = ResourceStrings.sf(207409044) Then
                 'Assegno flag tipo messaggio
                 mErrorMsg_Flag = mExpression_Flag
+                mErrorMessage = Value
             Else
                 mErrorMsg_Flag = RegularExpressions.RegExp.Patterns.null
                 mErrorMessage = Value
