@@ -59,7 +59,9 @@ Inherits ToolBar
 
             ' The divider between body and arrow is left out while the arrow area is pressed.
             If button.Style = ToolBarButtonStyle.DropDownButton AndAlso (Not overdd OrElse Not pushed) Then
-                g.DrawLine(New Pen(Colors.VSNetSelectionBorderColor), rect.Right - 13, rect.Top, rect.Right - 13, rect.Bottom)
+                Using p As New Pen(Colors.VSNetSelectionBorderColor)
+                    g.DrawLine(p, rect.Right - 13, rect.Top, rect.Right - 13, rect.Bottom)
+                End Using
             End If
         Else
             DrawBlendedRectangle(g, SystemColors.Control, False, rect)
@@ -113,8 +115,14 @@ Inherits ToolBar
     Private Sub DrawBlendedRectangle(ByVal g As Graphics, ByVal fill As Color, ByVal border As Boolean, ByVal rect As Rectangle)
 
         Try
-            g.FillRectangle(New SolidBrush(fill), rect)
-            If border Then g.DrawRectangle(New Pen(Colors.VSNetSelectionBorderColor), rect)
+            Using b As New SolidBrush(fill)
+                g.FillRectangle(b, rect)
+            End Using
+            If border Then
+                Using p As New Pen(Colors.VSNetSelectionBorderColor)
+                    g.DrawRectangle(p, rect)
+                End Using
+            End If
         Catch e As Exception
             Debug.WriteLine(e.ToString())
         End Try
@@ -147,7 +155,7 @@ Inherits ToolBar
     Private Sub DrawButtonText(ByVal g As Graphics, ByVal caption As String, ByVal selected As Boolean, ByVal isEnabled As Boolean, ByVal rect As Rectangle)
         If selected Then rect = New Rectangle(rect.X + 1, rect.Y + 1, rect.Width, rect.Height)
 
-        Dim fmt As New StringFormat()
+        Using fmt As New StringFormat()
         If TextAlign = ToolBarTextAlign.Right Then
             fmt.Alignment = StringAlignment.Near
             fmt.LineAlignment = StringAlignment.Center
@@ -157,11 +165,12 @@ Inherits ToolBar
         End If
         If rtl Then fmt.FormatFlags = StringFormatFlags.DirectionRightToLeft
         If isEnabled Then
-            g.DrawString(caption, Font, SystemBrushes.ControlText, rect.X, rect.Y, fmt)
+            g.DrawString(caption, Font, SystemBrushes.ControlText, New RectangleF(rect.X, rect.Y, rect.Width, rect.Height), fmt)
         Else
             Dim layoutRect As RectangleF = New RectangleF(rect.X, rect.Y, rect.Width, rect.Height)
             ControlPaint.DrawStringDisabled(g, caption, Font, SystemColors.GrayText, layoutRect, fmt)
         End If
+        End Using
     End Sub
 
 
@@ -173,16 +182,22 @@ Inherits ToolBar
         p2 = New Point(rect.X + rect.Width - 3, rect.Y + rect.Height \ 2 - 2)
         p3 = New Point(rect.X + rect.Width \ 2, rect.Y + rect.Height \ 2 + 2)
         If button.Enabled Then
-            g.FillPolygon(New SolidBrush(SystemColors.ControlText), New Point() {p1, p2, p3})
+            Using b As New SolidBrush(SystemColors.ControlText)
+                g.FillPolygon(b, New Point() {p1, p2, p3})
+            End Using
         Else
-            g.FillPolygon(New SolidBrush(Colors.VSNetControlColor), New Point() {p1, p2, p3})
+            Using b As New SolidBrush(Colors.VSNetControlColor)
+                g.FillPolygon(b, New Point() {p1, p2, p3})
+            End Using
         End If
     End Sub
 
 
     Private Sub DrawVerticalSeperator(ByVal g As Graphics, ByVal button As ToolBarButton)
     Try
-        g.DrawLine(New Pen(SystemColors.ControlDarkDark), button.Rectangle.X + 3, button.Rectangle.Y + 3, button.Rectangle.X + 3, button.Rectangle.Bottom - 4)
+        Using p As New Pen(SystemColors.ControlDarkDark)
+            g.DrawLine(p, button.Rectangle.X + 3, button.Rectangle.Y + 3, button.Rectangle.X + 3, button.Rectangle.Bottom - 4)
+        End Using
     Catch e As Exception
         Debug.WriteLine(e.ToString())
     End Try
