@@ -22,6 +22,7 @@ Public Class ShadowBlendPanel
 
         ParentGraphics.Dispose()
         ShadowBrush.Dispose()
+        TranslateMatrix.Dispose()
 
     End Sub
 
