@@ -213,6 +213,10 @@ Namespace Controlli
 
                 Case Shapes.Rectangle
 
+                    If mControl.Region IsNot Nothing Then
+                        mControl.Region = Nothing
+                    End If
+
                     ' Width and height lose one pixel so the right and bottom border lines fall
                     ' inside the client area.
                     r.Width -= 1
