@@ -207,6 +207,19 @@ Namespace Controlli
             mInternalTimer.EndInit()
         End Sub
 
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            Try
+                If disposing Then
+                    mTempTimer.Stop()
+                    mInternalTimer.Stop()
+                    mTempTimer.Dispose()
+                    mInternalTimer.Dispose()
+                End If
+            Finally
+                MyBase.Dispose(disposing)
+            End Try
+        End Sub
+
 #End Region
 
 #Region "Private methods"
@@ -256,7 +269,7 @@ Namespace Controlli
             offset = startSeconds Mod CInt(mInterval)
             seconds -= offset
             If seconds < 0 Then
-                seconds += CInt(mInterval)
+                seconds -= CInt(mInterval)
             End If
             nextSeconds = (seconds \ CInt(mInterval) + 1) * CInt(mInterval) + offset
             ' AddSeconds can roll past midnight into the next day, for example with Hours_24.
