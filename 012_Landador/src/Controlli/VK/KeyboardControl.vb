@@ -267,7 +267,11 @@ Public Class KeyboardControl
             btnShift.Checked = Value
             ' Called directly for the same reason as in CapsKeyPressed: only Click runs the
             ' handler.
-            btnShift_CheckedChanged(Nothing, Nothing)
+            If (Value) Then
+                btnShift_CheckedChanged(Nothing, Nothing)
+            Else
+                LoadKeysLabels()
+            End If
         End Set
     End Property
 
