@@ -110,10 +110,11 @@ Public Class NumPadControl
     <System.ComponentModel.DefaultValue(True)> _
     Public Property ShowInputTextBox() As Boolean
         Get
-            Return TextPanel.Visible
+            Return Me.mShowInputTextBox
         End Get
         Set(ByVal value As Boolean)
             ' Hiding the input box also shrinks the control by the panel height.
+            Me.mShowInputTextBox = value
             TextPanel.Visible = value
             Invalidate()
             Me.ResizeInternalControls()
@@ -139,6 +140,7 @@ Public Class NumPadControl
     Dim mBackgroundImage As System.Drawing.Image
     Dim mBackgroundKeyColor As Color = Color.Transparent
     Dim mForeKeyColor As Color = Color.Black
+    Dim mShowInputTextBox As Boolean = True
 
 #End Region
 
@@ -174,6 +176,7 @@ Public Class NumPadControl
     End Function
 
     Private Sub AdjustKey(ByRef btn As Button, ByVal k As Keys)
+        Dim oldFont As Font = btn.Font
         btn.Tag = k
         If k = Keys.None Then
             btn.Text = String.Empty
@@ -187,6 +190,7 @@ Public Class NumPadControl
             ' Key names such as "PageDown" are longer than digits, so they get a smaller font.
             btn.Font = New Font(btn.Font.FontFamily.Name, 8, btn.Font.Style)
         End If
+        If btn.Parent IsNot Nothing AndAlso btn.Font IsNot oldFont AndAlso oldFont IsNot btn.Parent.Font Then oldFont.Dispose()
         ' AdjustKey runs at every NumLock toggle. Removing the handlers before adding them keeps
         ' exactly one hover handler per digit key. Removing a handler that is not attached does
         ' nothing.
@@ -377,7 +381,7 @@ Public Class NumPadControl
     ''' size, so it stops.
     ''' </summary>
     Private Sub ResizeInternalControls()
-        If TextPanel.Visible Then
+        If Me.mShowInputTextBox Then
             Me.Size = New Size(226, 308)
         Else
             Me.Size = New Size(226, 308 - TextPanel.Height)
