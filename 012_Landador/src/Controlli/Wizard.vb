@@ -206,13 +206,14 @@ Namespace Controlli
                     Throw New System.Exception("Index out of bounds")
                 End If
 
-                ' An out-of-range index throws into the empty Catch, so the current page stays
-                ' unchanged, but Invalidate still runs.
+                ' An out-of-range index throws before the current page changes, and the exception
+                ' reaches the caller.
                 mCurrentItem = index
 
                 LayoutPages()
 
             Catch ex As Exception
+                Throw
             End Try
             Me.Invalidate()
         End Sub
@@ -289,28 +290,38 @@ Namespace Controlli
 
         Protected Overrides Sub OnControlAdded(ByVal e As System.Windows.Forms.ControlEventArgs)
             ' Any child control added, not only pages, causes a layout pass.
+            MyBase.OnControlAdded(e)
             Me.LayoutPages()
             Me.Invalidate()
         End Sub
 
         Protected Overrides Sub OnControlRemoved(ByVal e As System.Windows.Forms.ControlEventArgs)
+            MyBase.OnControlRemoved(e)
             ' The exact type is compared, so controls of a class derived from WizardPage skip this
             ' block.
             If e.Control.GetType Is GetType(WizardPage) Then
                 Dim page As WizardPage = CType(e.Control, Landador.Controlli.WizardPage)
                 ' Removing the current page steps back one page, clamped at 0, so removing page 0
                 ' keeps index 0.
-                If Me.Pages.IndexOf(page) = mCurrentItem Then
+                Dim removedIndex As Integer = Me.Pages.IndexOf(page)
+                If removedIndex = mCurrentItem Then
                     mCurrentItem -= 1
                     If mCurrentItem < 0 Then
                         mCurrentItem = 0
                     End If
+                    Me.LayoutPages()
+                ElseIf removedIndex >= 0 AndAlso removedIndex < mCurrentItem Then
+                    mCurrentItem -= 1
                     Me.LayoutPages()
                 End If
                 If Not Me.FindForm Is Nothing Then
                     Me.FindForm.Controls.Remove(e.Control)
                 End If
                 Me.Pages.Remove(page)
+                If mCurrentItem >= Me.Pages.Count Then
+                    mCurrentItem = Math.Max(Me.Pages.Count - 1, 0)
+                    Me.LayoutPages()
+                End If
                 If Me.DesignMode Then
                     Me.InitLayout()
                 End If
@@ -321,6 +332,7 @@ Namespace Controlli
         End Sub
 
         Protected Overrides Sub OnGotFocus(ByVal e As System.EventArgs)
+            MyBase.OnGotFocus(e)
             If Not Me.CurrentPage Is Nothing Then Me.CurrentPage.Focus()
         End Sub
 
