@@ -26,9 +26,20 @@ Namespace Controlli
                         Return CType(List(index), WizardPage)
                   End Get
                   Set(ByVal Value As WizardPage)
-                        ' Replacing a page by index raises Changed only; the new page's own events
-                        ' are wired only when it goes in through Add.
+                        ' Replacing a page by index moves the page event wiring from the old page
+                        ' to the new one and raises Changed.
+                        Dim oldPage As WizardPage = CType(List(index), WizardPage)
                         List(index) = Value
+                        RemoveHandler oldPage.ItemChanged, AddressOf OnChanged
+                        RemoveHandler oldPage.IsFinishButtonChange, AddressOf OnIsFinishButtonChange
+                        RemoveHandler oldPage.NextButtonStateChange, AddressOf OnNextButtonStateChange
+                        RemoveHandler oldPage.CancelButtonStateChange, AddressOf OnCancelButtonStateChange
+                        RemoveHandler oldPage.PreviousButtonStateChange, AddressOf OnPreviousButtonStateChange
+                        AddHandler Value.ItemChanged, AddressOf OnChanged
+                        AddHandler Value.IsFinishButtonChange, AddressOf OnIsFinishButtonChange
+                        AddHandler Value.NextButtonStateChange, AddressOf OnNextButtonStateChange
+                        AddHandler Value.CancelButtonStateChange, AddressOf OnCancelButtonStateChange
+                        AddHandler Value.PreviousButtonStateChange, AddressOf OnPreviousButtonStateChange
                         OnChanged(Me, New EventArgs)
                   End Set
             End Property
@@ -62,7 +73,6 @@ Namespace Controlli
                         AddHandler value.CancelButtonStateChange, AddressOf OnCancelButtonStateChange
                         AddHandler value.PreviousButtonStateChange, AddressOf OnPreviousButtonStateChange
                         OnChanged(Me, New EventArgs)
-                        OnAdded(value)
                   Catch ex As Exception
                   End Try
             End Function
@@ -137,11 +147,12 @@ Namespace Controlli
                         RemoveHandler value.NextButtonStateChange, AddressOf OnNextButtonStateChange
                         RemoveHandler value.CancelButtonStateChange, AddressOf OnCancelButtonStateChange
                         RemoveHandler value.PreviousButtonStateChange, AddressOf OnPreviousButtonStateChange
+                        If Not List.Contains(value) Then Exit Sub
                         ' Raised while the page is still in the list, so handlers can still find
                         ' its index.
                         OnItemRemoved(value, New EventArgs)
-                        ' For a page not in the list this throws after ItemRemoved and Changed
-                        ' have fired, and the Catch swallows it.
+                        ' Pages not in the list have already returned above, so no events fire
+                        ' for them.
                         List.Remove(value)
                         value = Nothing
                   Catch ex As Exception
