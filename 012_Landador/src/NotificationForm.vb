@@ -291,7 +291,7 @@ Partial Friend NotInheritable Class NotificationForm
         End If
 
         ' The message gets whatever height is left between the icon and the footer image.
-        DrawMessage(e.Graphics, imageHeight, Me.Height - imageHeight - buttonHeight)
+        DrawMessage(e.Graphics, imageHeight, _contentPanel.Height - imageHeight - buttonHeight)
     End Sub
 
     Private Function DrawIcon(ByVal graphics As System.Drawing.Graphics) As Integer
@@ -424,7 +424,13 @@ Partial Friend NotInheritable Class NotificationForm
         If _isRightToLeft Then
             sf.FormatFlags = StringFormatFlags.DirectionRightToLeft
         End If
-        graphics.DrawString(_messageText, font, New SolidBrush(txtColor), drawRect, sf)
+        Dim brush As SolidBrush = New SolidBrush(txtColor)
+        graphics.DrawString(_messageText, font, brush, drawRect, sf)
+        brush.Dispose()
+        sf.Dispose()
+        If Not font Is _messageFont Then
+            font.Dispose()
+        End If
 
     End Sub
 
@@ -536,7 +542,7 @@ Partial Friend NotInheritable Class NotificationForm
     Private Sub OnPanelMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _contentPanel.MouseDown
         Dim btnRect As Rectangle = GetCloseButtonBounds()
         If btnRect.Contains(e.X, e.Y) Then
-            Me.Invalidate(btnRect)
+            _contentPanel.Invalidate(btnRect)
         End If
     End Sub
 
