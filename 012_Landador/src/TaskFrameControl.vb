@@ -95,11 +95,12 @@ Partial Friend NotInheritable Class TaskFrameControl
     End Sub
 
     Protected Overrides Sub OnMouseUp(a As MouseEventArgs)
+        Dim wasPressed As Boolean = _isPressed
         _isPressed = False
         Capture = False
         ' Toggles only when the button is released inside the expander strip, so dragging out
         ' before release cancels.
-        If a.Y >= Me.Height - _expanderHeight And a.Y < Me.Height Then
+        If wasPressed AndAlso a.Y >= Me.Height - _expanderHeight And a.Y < Me.Height Then
             _taskFrame.IsExpanded = Not _taskFrame.IsExpanded
         End If
     End Sub
