@@ -694,7 +694,7 @@ Partial Public Class TrendControl : Inherits System.Windows.Forms.UserControl
         lbl.MarkerSize = 20
         lbl.Color = Color.Black
         If Not isAxisX Then
-            lbl.NumericValue = (ax.Max - ax.Min) / 2
+            lbl.NumericValue = (ax.Max + ax.Min) / 2
         Else
             lbl.NumericValue = (ax.Max + ax.Min) / 2
         End If

@@ -29,7 +29,7 @@ Partial Public Class TrendControl
 
         If Not isAxisX Then
             'Ruotato
-            mValueLabel.NumericValue = (ax.Max - ax.Min) / 2
+            mValueLabel.NumericValue = (ax.Max + ax.Min) / 2
         Else
             ' Midpoint of the visible range. Example: Min 10 and Max 20 give 15.
             mValueLabel.NumericValue = (ax.Max + ax.Min) / 2
@@ -70,7 +70,7 @@ Partial Public Class TrendControl
             End With
 
             ' Labels attach by series index within their chart group, so each group keeps its own
-            ' counter. A counter moves only when a label is created for that group.
+            ' counter. A counter moves for every checked pen of that group.
             Dim mSeriesIndexCh1 As Integer = 0
             Dim mSeriesIndexCh2 As Integer = 0
             For indCh As Integer = 0 To mPenne.Count - 1
@@ -99,11 +99,9 @@ Partial Public Class TrendControl
                         If pen.SecondoAsse Then
                             chartLabel.AttachMethodData.GroupIndex = 1
                             chartLabel.AttachMethodData.SeriesIndex = mSeriesIndexCh2
-                            mSeriesIndexCh2 += 1
                         Else
                             chartLabel.AttachMethodData.GroupIndex = 0
                             chartLabel.AttachMethodData.SeriesIndex = mSeriesIndexCh1
-                            mSeriesIndexCh1 += 1
                         End If
                         chartLabel.AttachMethodData.PointIndex = idx
                         chartLabel.Offset = 50
@@ -114,6 +112,13 @@ Partial Public Class TrendControl
                         ' The label is created even when hidden, so the checkbox only controls
                         ' visibility.
                         chartLabel.Visible = chkShowGraphLabel.Checked
+                    End If
+                End If
+                If pen.Checked Then
+                    If pen.SecondoAsse Then
+                        mSeriesIndexCh2 += 1
+                    Else
+                        mSeriesIndexCh1 += 1
                     End If
                 End If
             Next
@@ -225,6 +230,7 @@ Partial Public Class TrendControl
             ' Spaces become underscores so the name matches the column names in the data tables.
             Dim nome As String = row("Name").ToString.Replace(" ", "_")
             Dim digitale As Boolean = DirectCast(row("IsDigital"), Boolean)
+            mTableName = String.Empty
             If mChannelTableAssociation.ContainsKey(nome) Then
                 mTableName = mChannelTableAssociation(nome)
             End If
@@ -430,8 +436,11 @@ Partial Public Class TrendControl
                 'Finita generazione: messaggio
                 MsgBox(TestiLoc.CSVGenerato.FormatWith(sdFileCSV), MsgBoxStyle.Information)
             Catch ex As Exception
-                ' A failure is only logged, and no message box is shown.
+                ' A failure is logged and reported with a message box.
                 Logger.WriteException(ex.Message)
+                MsgBox(TestiLoc.CSVErrore, MsgBoxStyle.Critical)
+            Finally
+                conn.Dispose()
             End Try
         Else
             Logger.WriteError(TestiLoc.CSVErrore)
