@@ -783,8 +783,8 @@ Partial Public Class TrendControl
         Dim xml As XmlDocument = Nothing
         ' The chart is rendered at 1600 × 800 before the report layout is loaded.
         Dim graphSize As New Size(1600, 800)
-        Dim chartImage As Image = Chart.GetImage(System.Drawing.Imaging.ImageFormat.Png, graphSize)
-        Dim rpt As New C1FlexReport()
+        Using chartImage As Image = Chart.GetImage(System.Drawing.Imaging.ImageFormat.Png, graphSize)
+        Using rpt As New C1FlexReport()
         Dim tit As String = Path.GetFileNameWithoutExtension(mFile)
         With rpt
             If xml Is Nothing Then
@@ -807,6 +807,8 @@ Partial Public Class TrendControl
             .ReportName = "{0} - {1}".FormatWith(tit, Testi.TestiReport.rptGrafico)
             .Print(getPrintOptions())
         End With
+        End Using
+        End Using
     End Sub
 
 #End Region
