@@ -434,6 +434,7 @@ Partial Public Class TrendControl
     ' start date is written with zeros.
     If media Then
       Dim somme(canali.Count - 1) As Double
+      Dim conta(canali.Count - 1) As Integer
       Dim nterm As Integer = 0
       Dim datamax As Date = Date.MinValue
       For j = 0 To mDati.Rows.Count - 1
@@ -445,13 +446,16 @@ Partial Public Class TrendControl
           If datamax < mydate Then datamax = mydate
           nterm += 1
           For i = 0 To canali.Count - 1
-            somme(i) += CDbl(mDati.Rows(j)(canali(i)))
+            If Not mDati.Rows(j).IsNull(canali(i)) Then
+              somme(i) += CDbl(mDati.Rows(j)(canali(i)))
+              conta(i) += 1
+            End If
           Next
         End If
       Next
       If nterm > 0 Then
         For i = 0 To canali.Count - 1
-          somme(i) /= nterm
+          If conta(i) > 0 Then somme(i) /= conta(i)
         Next
       Else
         datamax = dataIniziale
@@ -752,7 +756,7 @@ Partial Public Class TrendControl
         ' that pen.
         If hti.Row >= .Rows.Fixed AndAlso Not .Selection.ContainsRow(hti.Row) Then
           .Col = hti.Column : .Row = hti.Row
-        ElseIf Not (hti.Row > .Rows.Fixed AndAlso hti.Row < .Rows.Count) Then
+        ElseIf Not (hti.Row >= .Rows.Fixed AndAlso hti.Row < .Rows.Count) Then
           ' Row -1 makes getPennaFromRow return Nothing, which cancels the menu in cms_Opening.
           .Row = -1
         End If
