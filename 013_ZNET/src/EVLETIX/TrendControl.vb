@@ -337,11 +337,11 @@ Partial Public Class TrendControl
                 ' At least one pen always exists once a file is loaded.
                 If mPenne.Count = 0 Then aggiungiPenna()
                 setMinMaxDate(mMinDate, mMaxDate)
-                ' Saved channel names are matched by pen index. This relies on mSetting.Pens
-                ' having an entry for every pen in mPenne.
+                ' Saved channel names are matched by pen index. Only pens that have an entry in
+                ' mSetting.Pens are assigned.
                 If mSetting IsNot Nothing Then
                     Dim i As Integer
-                    For i = 0 To mPenne.Count - 1
+                    For i = 0 To Math.Min(mPenne.Count, mSetting.Pens.Count) - 1
                         mPenne(i).SetCanale(getChannelFromName(mSetting.Pens(i).CanaleSelezionato))
                     Next
                 End If
@@ -416,11 +416,14 @@ Partial Public Class TrendControl
 #Region "GetChartImage"
     Public Function GetChartImage(ByVal listaPenne As List(Of String), ByVal listaColorePenne As List(Of Color), ByVal dataIniziale As DateTime, ByVal dataFinale As DateTime) As Image
         Dim i As Integer
-        ' New pens are added on top of any already present. Only the first listaPenne.Count pens
-        ' are assigned below.
+        ' Pens are added only until there are listaPenne.Count of them. Any pens beyond that are
+        ' unchecked, and the first listaPenne.Count pens are assigned below.
         mNumeroPenne = listaPenne.Count
-        For i = 0 To mNumeroPenne - 1
+        For i = mPenne.Count To mNumeroPenne - 1
             aggiungiPenna()
+        Next
+        For i = mNumeroPenne To mPenne.Count - 1
+            mPenne(i).Checked = False
         Next
         For i = 0 To listaPenne.Count - 1
             mPenne(i).SetCanale(getChannelFromName(listaPenne(i)))
