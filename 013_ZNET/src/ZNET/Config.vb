@@ -11,9 +11,9 @@ Friend Module Config
 
     Private Sub readFiles()
         Dim strm As IO.Stream
-        ' Only a culture named exactly "en" loads the English tables; "en-US", "en-GB" and every
-        ' other culture load Italian.
-        If Threading.Thread.CurrentThread.CurrentUICulture.Name = "en" Then
+        ' Any English culture ("en", "en-US", "en-GB", ...) loads the English tables; every
+        ' other culture loads Italian.
+        If Threading.Thread.CurrentThread.CurrentUICulture.TwoLetterISOLanguageName = "en" Then
             strm = Funzioni.GetResourceStream("CostantiEN.xml")
         Else
             strm = Funzioni.GetResourceStream("CostantiIT.xml")
