@@ -125,11 +125,13 @@ Friend Class frmOpzioni
                 Dim img As Image = Image.FromFile(ofd.FileName)
                 ' Both sides must be 200 pixels or less; 150x201 is rejected.
                 If img.Width > 200 Or img.Height > 200 Then
+                    img.Dispose()
                     img = Nothing
                     MsgBox(TestiLoc.LogoTroppoGrande.FormatWith(200, 200))
+                Else
+                    ' After a rejection the previous logo is kept.
+                    pbLogo.Image = img
                 End If
-                ' After a rejection img is Nothing, so the previous logo is cleared as well.
-                pbLogo.Image = img
             Catch ex As Exception
                 MsgBox(TestiLoc.ErorreCaricamentoImmagine)
             End Try

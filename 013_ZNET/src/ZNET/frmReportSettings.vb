@@ -77,14 +77,14 @@ Public Class frmReportSettings
         If ofd.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Try
                 Dim img = Image.FromFile(ofd.FileName)
-                ' Both sides must be at most 200 pixels; a 250x100 image is rejected, and because
-                ' Nothing is then assigned, the logo already shown is cleared too.
+                ' Both sides must be at most 200 pixels; a 250x100 image is rejected, and the logo
+                ' already shown is kept.
                 If img.Width > 200 Or img.Height > 200 Then
                     img = Nothing
                     MsgBox(TestiLoc.LogoTroppoGrande.FormatWith(200, 200))
+                Else
+                    pbLogo.Image = img
                 End If
-
-                pbLogo.Image = img
 
             Catch ex As Exception
                 MsgBox(TestiLoc.ErorreCaricamentoImmagine)
