@@ -80,6 +80,7 @@ Public Class frmReportSettings
                 ' Both sides must be at most 200 pixels; a 250x100 image is rejected, and the logo
                 ' already shown is kept.
                 If img.Width > 200 Or img.Height > 200 Then
+                    img.Dispose()
                     img = Nothing
                     MsgBox(TestiLoc.LogoTroppoGrande.FormatWith(200, 200))
                 Else
