@@ -285,7 +285,7 @@ Partial Public Class AsyncOp
         updatePercent()
 
         OnLog(Landador.Testi.TestiComuni.Modulo & moduloEsterno.ToString & ": " & TestiNs.TestiLoc.frmMain.ScritturaEEPROM)
-        Reset(moduloEsterno, True)
+        Me.Reset(moduloEsterno, True)
     End Sub
     Private Sub write_Z4AI_1(ByVal moduloEsterno As Moduli.Modulo, ByVal moduloInterno As Moduli.Modulo, Optional ByVal offset As Integer = 64, Optional ByVal reset As Boolean = True)
         ' This writer always uses the fixed offset 64, whatever offset the caller passed. The
@@ -497,7 +497,7 @@ Partial Public Class AsyncOp
     End Sub
     Private Sub write_ZDIO(ByVal moduloEsterno As Moduli.Modulo, ByVal moduloInterno As Moduli.Modulo, Optional ByVal offset As Integer = 64, Optional ByVal reset As Boolean = True)
         ' Only registers 3 to 7 are written.
-        mNumOperazioni = 11
+        mNumOperazioni = 5
         mNum = 0
         ScriviRegistro(moduloInterno, moduloEsterno, 3, False, 0, True, True)
         updatePercent()
@@ -518,7 +518,7 @@ Partial Public Class AsyncOp
     ''' writes register 1 twice, once before and once after register 3.
     ''' </summary>
     Private Sub write_RTU1(ByVal moduloEsterno As Moduli.Modulo, ByVal moduloInterno As Moduli.Modulo, Optional ByVal offset As Integer = 64, Optional ByVal reset As Boolean = True)
-        mNumOperazioni = 10
+        mNumOperazioni = 11
         mNum = 0
         ScriviRegistro(moduloInterno, moduloEsterno, 0, False, offset, True, True)
         updatePercent()
