@@ -522,6 +522,7 @@ Partial Public Class AsyncOp
         mModuloInterno = moduloInterno
         mIndexReg = indexReg
         mCheck = check
+        mOffset = offset
         Me.Start()
         Me.mStato.Percent = 0
         Me.mStato.Show(ZNET.TestiNs.TestiLoc.Common.ScritturaRegistro, WindowOptions.NoCancel)
