@@ -100,6 +100,9 @@ Partial Public Class AsyncOp
                 mFtp = New ClientFTP
                 ' FTP transfers always use passive mode.
                 mFtp.PassiveMode = True
+                If Not mSeriale Is Nothing Then
+                    mSeriale.Disconnetti()
+                End If
                 mSeriale = New ComSer(Target, mLog)
             End If
         End Set
@@ -459,6 +462,7 @@ Partial Public Class AsyncOp
                 .Registri(.StatusRegister).ValoreUnsigned = &HBACFUS
                 ScriviRegistro(m, m, m.StatusRegister, False, 0, True, throwException)
             Catch ioEx As IOTimeoutException
+                If throwException Then Throw ioEx
             Catch ex As Exception
                 Throw ex
             End Try
@@ -491,6 +495,7 @@ Partial Public Class AsyncOp
                 ScriviRegistro(m, m, 23, False, 0, False, throwException)
                 ScriviRegistro(m, m, 24, False, 0, False, throwException)
             Catch ioEx As IOTimeoutException
+                If throwException Then Throw ioEx
             Catch ex As Exception
                 Throw ex
             End Try
