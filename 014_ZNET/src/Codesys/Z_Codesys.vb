@@ -232,7 +232,7 @@ Namespace Codesys
             If r(i).ID = "_GLOBAL" Then
                 i += 1
 
-                Do
+                Do Until r(i).ID = "_END_GLOBAL"
                     Select Case r(i).ID
                         Case "_VERSION"
                             Me.m_VERSION = Integer.Parse(r(i).Value)
@@ -244,7 +244,7 @@ Namespace Codesys
                             Me.m_SAVECONFIGFILESINPROJECT = Integer.Parse(r(i).Value)
                     End Select
                     i += 1
-                Loop Until r(i).ID = "_END_GLOBAL"
+                Loop
 
             End If
             Return i
