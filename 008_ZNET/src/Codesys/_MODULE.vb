@@ -306,6 +306,7 @@ Public Class _MODULE 'Modulo CODESYS
     For Each m As _MODULE In mModules
       m.CalculateAddresses(byteIn, byteOut, byteDiag, bitIndex)
     Next m
+    bitIndex = 0
     For Each ch As _CHANNEL In mChannels
       ch.CalculateAddresses(byteIn, byteOut, byteDiag, bitIndex)
     Next ch

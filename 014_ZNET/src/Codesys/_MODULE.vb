@@ -312,6 +312,7 @@ Namespace Codesys
             For Each M In mModules
                 M.CalculateAddresses(byteIn, byteOut, byteDiag, bitIndex)
             Next
+            bitIndex = 0
 
             For Each C In mChannels
                 C.CalculateAddresses(byteIn, byteOut, byteDiag, bitIndex)
