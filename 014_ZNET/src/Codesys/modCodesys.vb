@@ -70,6 +70,7 @@ Namespace Codesys
                 Config.Log.WriteError(ex.Message)
                 Exit Sub
             End Try
+            Try
             'se è già aperto cerco la finestra con gli argomenti passati in MainWindowTitle
             If (processList.Length > 0) AndAlso (Not String.IsNullOrEmpty(arguments)) Then
                 Dim searchstring As String = arguments.Replace("""", "")
@@ -97,12 +98,19 @@ Namespace Codesys
                         psi.WorkingDirectory = workingdirectory
                     End If
                     p = DIAG.Process.Start(psi)
-                    p.WaitForExit()
+                    Using p
+                        p.WaitForExit()
+                    End Using
                 Else
                     MessageBox.Show(TestiNs.TestiLoc.frmMain.FileNonEsiste.FormatWith(path), Landador.Testi.TestiComuni.Errore, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If
 
+            Finally
+                For Each proc As DIAG.Process In processList
+                    proc.Dispose()
+                Next
+            End Try
         End Sub
 
     End Module
