@@ -8,7 +8,7 @@ Imports ZNET.Modbus
 ''' Log writes are marshalled onto the thread of the synchronizing target.
 ''' </summary>
 Public Class ComSer
-    Private mCom As COM2
+    Private WithEvents mCom As COM2
     Private mTcp As TCP
     Private mLog As Log
     Private mTarget As System.ComponentModel.ISynchronizeInvoke
@@ -195,6 +195,7 @@ Public Class ComSer
         For i As Integer = 0 To 30
             System.Threading.Thread.Sleep(1000)
             If Not mCom.IsConnected Then
+                disconnettiInternal()
                 Throw New Exception("Modem disconnesso")
             End If
             ' The checks below run in order, so a real status wins over an echo of the dial
@@ -293,7 +294,7 @@ Public Class ComSer
         End Get
     End Property
 
-    Private Sub mCom_Error(ByVal sender As Object, ByVal e As MsgEventArgs)
+    Private Sub mCom_Error(ByVal sender As Object, ByVal e As MsgEventArgs) Handles mCom.Error
         log(e.Message, TipoLog.Errore)
     End Sub
 
