@@ -977,8 +977,9 @@ Public Class Http
             End Using
         Catch ex As WebException
             If ex.Status = WebExceptionStatus.ProtocolError Then
-                Dim r As HttpWebResponse = CType(ex.Response, HttpWebResponse)
-                Throw New Exception("Protocol Error: " & r.StatusCode & " - " & r.StatusDescription)
+                Using r As HttpWebResponse = CType(ex.Response, HttpWebResponse)
+                    Throw New Exception("Protocol Error: " & r.StatusCode & " - " & r.StatusDescription)
+                End Using
             ElseIf ex.Status = WebExceptionStatus.Timeout Then
                 Throw New Exception(TestiLoc.Http.Timeout)
             Else
@@ -992,6 +993,9 @@ Public Class Http
         ' mRes is reset so that the Finally in convertStreamToString closes the response of this
         ' call, not a previous one.
         mRes = Nothing
+        SyncLock Me
+            mReading = False
+        End SyncLock
 
         mReq = CType(WebRequest.Create(url), HttpWebRequest)
         With mReq
@@ -1015,7 +1019,9 @@ Public Class Http
                 ' necessario per il controllo visualizzando il status code
                 ' ma anche eventuali pagine di errori
                 mRes = CType(ex.Response, HttpWebResponse)
-                Throw New Exception("Protocol Error: " & mRes.StatusCode & " - " & mRes.StatusDescription)
+                Dim msg As String = "Protocol Error: " & mRes.StatusCode & " - " & mRes.StatusDescription
+                mRes.Close()
+                Throw New Exception(msg)
             ElseIf ex.Status = WebExceptionStatus.Timeout Then
                 Throw New Exception(TestiLoc.Http.Timeout)
             ElseIf ex.Status = WebExceptionStatus.RequestCanceled Then
