@@ -438,7 +438,7 @@ Partial Public MustInherit Class Modulo
             End If
         Next
         numVar -= numdelete
-        m.Parameters.Item(3) = numVar.ToString
+        If m.Parameters.Count > 3 Then m.Parameters.Item(3) = numVar.ToString
         If v.IsInputIsaGraf Then
             byteIn -= (4 * numdelete)
         Else
