@@ -400,17 +400,17 @@ Namespace Moduli
                 Return Registri(NReg.BAUDR).Valore
             End Get
             Set(ByVal Value As Integer)
-                ' BaudRate and RitardoComunicazione both read and write the whole BAUDR word, one
-                ' signed and one unsigned, so setting either replaces the other.
+                ' BaudRate reads and writes the whole BAUDR word as a signed value.
+                ' RitardoComunicazione is kept in the separate DELAY register.
                 Registri(NReg.BAUDR).Valore = Value
             End Set
         End Property
         Public Property RitardoComunicazione() As Integer
             Get
-                Return Registri(NReg.BAUDR).ValoreUnsigned
+                Return Registri(NReg.DELAY).ValoreUnsigned
             End Get
             Set(ByVal Value As Integer)
-                Registri(NReg.BAUDR).ValoreUnsigned = Value
+                Registri(NReg.DELAY).ValoreUnsigned = Value
             End Set
         End Property
         Public Property InputScale() As Integer
