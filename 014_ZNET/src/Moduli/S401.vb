@@ -385,8 +385,9 @@ Namespace Moduli
                 For i = 1 To mDS.Scritture.Count
                     scritturaRow = mDS.Scritture(i - 1)
                     .S_SlaveAddress(i) = scritturaRow.SlaveAddress
-                    .S_Address(i) = scritturaRow.Address
+                    ' The type is set first so that the address is combined with this row's type.
                     .S_RegType(i) = scritturaRow.Type
+                    .S_Address(i) = scritturaRow.Address
                     .S_DataID(i) = scritturaRow.Data_ID
                     .S_TriggerEnabled(i) = scritturaRow.TriggerEnabled
                     .S_Is_THR_LO(i) = scritturaRow.Is_THR_LO
@@ -410,6 +411,7 @@ Namespace Moduli
 
                 ' Display rows fill slots 1..n in order, and the free slots after them are
                 ' cleared.
+                mDS.View.AcceptChanges()
                 For i = 0 To mDS.View.Count - 1
                     .V_ViewEnabled(i + 1) = mDS.View(i).Enabled
                     .V_DataID(i + 1) = mDS.View(i).Data_ID
@@ -436,17 +438,20 @@ Namespace Moduli
                         RemoveScrittura(i)
                     End If
                 Next
+                For Each sr As dsS401.ScrittureRow In .Scritture
+                    If sr.Data_ID > index + NUM_LETTURE Then sr.Data_ID -= 1
+                Next
                 ' View rows are looked up by data ID, the key of the View table, so at most one
                 ' slot shows a given ID.
                 vr = .View.FindByData_ID(index + NUM_LETTURE)
                 If vr IsNot Nothing Then
                     .View.RemoveViewRow(vr)
-                    For Each vr In .View
-                        If vr.Data_ID > index + NUM_LETTURE Then _
-                            vr.Data_ID -= 1
-                    Next
-                    .View.AcceptChanges()
                 End If
+                For Each vr In .View
+                    If vr.Data_ID > index + NUM_LETTURE Then _
+                        vr.Data_ID -= 1
+                Next
+                .View.AcceptChanges()
                 ' The row is removed last so that index still means this function during the
                 ' cascade.
                 .Funzioni.Rows.RemoveAt(index)
@@ -479,15 +484,18 @@ Namespace Moduli
                     If fr.InputID2 > index AndAlso fr.InputID2 <> 255 Then fr.InputID2 -= 1
                     If fr.InputID3 > index AndAlso fr.InputID3 <> 255 Then fr.InputID3 -= 1
                 Next
+                For Each sr As dsS401.ScrittureRow In .Scritture
+                    If sr.Data_ID > index AndAlso sr.Data_ID < NUM_LETTURE Then sr.Data_ID -= 1
+                Next
                 vr = .View.FindByData_ID(index)
                 If vr IsNot Nothing Then
                     .View.RemoveViewRow(vr)
-                    For Each vr In .View
-                        ' Only read IDs, below 20, shift. Function IDs are 20 + position, so
-                        ' removing a read doesn't change them.
-                        If vr.Data_ID > index AndAlso vr.Data_ID < NUM_LETTURE Then vr.Data_ID -= 1
-                    Next
                 End If
+                For Each vr In .View
+                    ' Only read IDs, below 20, shift. Function IDs are 20 + position, so
+                    ' removing a read doesn't change them.
+                    If vr.Data_ID > index AndAlso vr.Data_ID < NUM_LETTURE Then vr.Data_ID -= 1
+                Next
                 .View.AcceptChanges()
                 ' The row is removed last so that index keeps meaning this read through the whole
                 ' cascade.
