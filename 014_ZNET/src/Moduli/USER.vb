@@ -108,7 +108,7 @@ Namespace Moduli
         ''' </summary>
         Public Function ToString() As String
             Dim nt As String
-            If Tipo = TipoModulo.User Then
+            If Tipo <> TipoModulo.User Then
                 nt = TestiLoc.frmMain.Generico
             Else
                 nt = NomeTipo
