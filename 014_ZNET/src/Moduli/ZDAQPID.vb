@@ -501,25 +501,25 @@ Namespace Moduli
 
         Public Property IntegralTime() As Single
             Get
-                Return Registri(NReg.IntegralTime).Valore / 10
+                Return Registri(NReg.IntegralTime).ValoreUnsigned / 10
             End Get
             Set(ByVal Value As Single)
                 If Value < 0 Then Value = 0
                 If Value > 3600 Then Value = 3600
-                ' Stored in tenths, so 12.5 becomes 125. CShort rounds, so digits beyond the first
+                ' Stored in tenths, so 12.5 becomes 125. CUShort rounds, so digits beyond the first
                 ' decimal are lost.
-                Registri(NReg.IntegralTime).Valore = CShort(Value * 10)
+                Registri(NReg.IntegralTime).ValoreUnsigned = CUShort(Value * 10)
             End Set
         End Property
 
         Public Property DerivativeTime() As Single
             Get
-                Return Registri(NReg.DerivativeTime).Valore / 10
+                Return Registri(NReg.DerivativeTime).ValoreUnsigned / 10
             End Get
             Set(ByVal Value As Single)
                 If Value < 0 Then Value = 0
                 If Value > 3600 Then Value = 3600
-                Registri(NReg.DerivativeTime).Valore = CShort(Value * 10)
+                Registri(NReg.DerivativeTime).ValoreUnsigned = CUShort(Value * 10)
             End Set
         End Property
 
