@@ -16,8 +16,8 @@ Namespace Moduli
             lista.Add(New Parametro(Landador.Testi.TestiComuni.Indirizzo, IndirizzoReg.ToString))
             lista.Add(New Parametro("Safe Time (msec)", Me.Registri(NReg.SAFETIME).Valore.ToString))
             lista.Add(New Parametro(TestiLoc.Moduli.StatoSicurezza, Me(ZDOUT.EPRFLG.AttivazioneSicurezza).ToString))
-            lista.Add(New Parametro(TestiLoc.Moduli.UsciteNegate, Me(ZDOUT.EPRFLG.ResetTimer).ToString))
-            lista.Add(New Parametro(TestiLoc.Moduli.TimerReset, Me(ZDOUT.EPRFLG.UsciteNegate).ToString))
+            lista.Add(New Parametro(TestiLoc.Moduli.UsciteNegate, Me(ZDOUT.EPRFLG.UsciteNegate).ToString))
+            lista.Add(New Parametro(TestiLoc.Moduli.TimerReset, Me(ZDOUT.EPRFLG.ResetTimer).ToString))
 
             Dim i As Integer
             ' One line per output, 0 to 4. Each is printed as ON or OFF from its bit in SAFESTATE.
