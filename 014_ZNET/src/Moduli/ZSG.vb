@@ -800,7 +800,7 @@ Namespace Moduli
                 Return Me.Registri(36 + i)(13)
             End Get
             Set(ByVal Value As Boolean)
-                checkChannelNumber(i)
+                checkNumberoCoppia(i)
                 Me.Registri(36 + i)(13) = Value
             End Set
         End Property
@@ -811,7 +811,7 @@ Namespace Moduli
                 Return Registri(36 + i)(12)
             End Get
             Set(ByVal Value As Boolean)
-                checkChannelNumber(i)
+                checkNumberoCoppia(i)
                 Registri(36 + i)(12) = Value
             End Set
         End Property
@@ -822,7 +822,7 @@ Namespace Moduli
                 Return Registri(36 + i)(11)
             End Get
             Set(ByVal Value As Boolean)
-                checkChannelNumber(i)
+                checkNumberoCoppia(i)
                 Registri(36 + i)(11) = Value
             End Set
         End Property
