@@ -22,7 +22,7 @@ Public Class ParametriCOMSeriale
 
     ''' <summary>
     ''' Initial values equal the defaults ReadFromIni uses for missing keys, so a new instance
-    ''' and one read from an empty section agree, except Half_Duplex, which reading always sets
+    ''' and one read from an empty section agree, except Half_Duplex, which reading defaults
     ''' to "y".
     ''' </summary>
     Dim mPorta As Integer = 1
@@ -113,9 +113,8 @@ Public Class ParametriCOMSeriale
                 .Lenght = ini.LeggiChiave(chCOM_Lenght, 8)
                 .StopBit = ini.LeggiChiave(chCOM_StopBit, 1)
                 .Parity = ini.LeggiChiave(chCOM_Parity, "N")
-                ' Half_Duplex is not taken from the file, so any stored Half_Duplex key has no
-                ' effect on reading.
-                .Half_Duplex = "y"
+                ' Half_Duplex falls back to "y" when the file has no Half_Duplex key.
+                .Half_Duplex = ini.LeggiChiave(chCOM_Half_Duplex, "y")
                 .Timeout = ini.LeggiChiave(chCOM_Timeout, 1000)
             End With
             ' Ripristino la vecchia sezione 
