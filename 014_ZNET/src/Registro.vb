@@ -180,7 +180,7 @@ Public Class Registro
             Dim i As Integer
             If Not (mParent Is Nothing) Then
                 i = mParent.IndexOf(Me)
-                If i < mParent.Count - 1 Then
+                If i >= 0 AndAlso i < mParent.Count - 1 Then
                     Dim r As Registro = mParent(i + 1)
                     If r.Indirizzo = Indirizzo + 1 Then
                         Return r
