@@ -351,9 +351,10 @@ Public Class RotazionePompe
         ' When the file says disabled, every other field keeps its current in-memory value.
         _abilitazione = ini.LeggiChiave(chAbilitazione, False)
         If _abilitazione Then
-            ' This assigns the field directly, not through NumeroPompe, so neither clamping nor
-            ' slot reallocation happens here.
+            ' This assigns the field directly, not through NumeroPompe, so only the upper bound is
+            ' clamped and no slot reallocation happens here.
             _numeroPompe = ini.LeggiChiave(chNumPompe, 2)
+            If _numeroPompe > MAX_NUM_POMPE Then _numeroPompe = MAX_NUM_POMPE
             ' CType does not check the integer against the enum members, so any stored number is
             ' accepted.
             _tipoAlgoritmo = CType(ini.LeggiChiave(chTipoAlg, 0), EnumTipoAlgoritmo)
