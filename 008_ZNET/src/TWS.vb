@@ -1951,12 +1951,13 @@ Partial Public Class TWS
 
         End Select
 
-        ' A failure is only logged: the other files below are still written and Modificato is
-        ' still cleared.
+        ' A failure is logged and ends the save: the other files below are not written and
+        ' Modificato stays set.
         Try
             myI.SaveFile()
         Catch ex As Exception
             mLog.WriteException(ex.Message)
+            Return
         End Try
 
 

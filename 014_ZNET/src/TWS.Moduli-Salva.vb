@@ -284,13 +284,14 @@ Partial Public Class TWS
                 End If
         End Select
 
-        ' A failure to write the INI is only logged by message and not rethrown. The log
-        ' settings and salvaFiles still run, so the device files in the project folder can be
+        ' A failure to write the INI is logged by message and ends the save. The log settings
+        ' and salvaFiles then do not run, so the device files in the project folder are not
         ' newer than the project INI.
         Try
             ini.SaveFile()
         Catch ex As Exception
             mLog.WriteException(ex.Message)
+            Return
         End Try
         mLog.FileINI = file
         mLog.SalvaImpostazioni()
