@@ -140,8 +140,8 @@ Partial Public Class TWS
                         iTypeCPU = iFile.LeggiChiave(chTypeCPU, -1)
                         iTypeRTU = iFile.LeggiChiave(chTypeRTU, -1)
                         If Not [Enum].IsDefined(GetType(HardwareType), iHardware) OrElse _
-                            Not [Enum].IsDefined(GetType(CPUType), iHardware) OrElse _
-                            Not [Enum].IsDefined(GetType(RTUType), iHardware) _
+                            Not [Enum].IsDefined(GetType(CPUType), iTypeCPU) OrElse _
+                            Not [Enum].IsDefined(GetType(RTUType), iTypeRTU) _
                         Then
                             mTarget = TargetType.Z_TWS03
                         Else
