@@ -43,7 +43,7 @@ Public Class VarLog
 				mDescrizione = s(1)
 				mUdM = s(2)
 				mEnabled = CBool(s(7))
-				mNomeVar = s(8)
+				mNomeVar = s(4)
 			End If
 
 		Catch ex As Exception
