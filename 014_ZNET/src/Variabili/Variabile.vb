@@ -368,7 +368,7 @@ Namespace Variabili
         Private ReadOnly Property dataLength() As Integer
             Get
                 ' Coil and input types (and anything below 2) count as length 1.
-                If mTipoRegistro < 2 Then Return 1
+                If mTipoRegistro <= 2 Then Return 1
                 Select Case mTipoDato
                     Case "Float"
                         ' For example, a Float array of 3 elements gives 12, while a Signed array
@@ -397,7 +397,7 @@ Namespace Variabili
                 ' Coils and inputs use a zero-based bit offset, and registers a byte offset of 2
                 ' per register. Register 10 gives 18, hex 0012, written as 1200. NumRegistro is
                 ' expected to be at least 1.
-                If mTipoRegistro < 2 Then
+                If mTipoRegistro <= 2 Then
                     HEXoff = mNumRegistro - 1
                 Else
                     HEXoff = (mNumRegistro - 1) * 2
