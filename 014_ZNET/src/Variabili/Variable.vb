@@ -648,10 +648,10 @@ Namespace Variabili
                 ' Double.Parse here and ToString in WriteToIni both use the current culture, so
                 ' the decimal separator in the file follows the machine's regional settings.
                 ' Missing keys give a range of 0 to 10 here, not the constructor's 0 to 10000.
-                ISIng = Double.Parse(ini.LeggiChiave(chISIng & index, "0.0"))
-                FSIng = Double.Parse(ini.LeggiChiave(chFSIng & index, "10.0"))
-                ISTec = Double.Parse(ini.LeggiChiave(chISTec & index, "0.0"))
-                FSTec = Double.Parse(ini.LeggiChiave(chFSTec & index, "10.0"))
+                ISIng = Double.Parse(ini.LeggiChiave(chISIng & index, "0"))
+                FSIng = Double.Parse(ini.LeggiChiave(chFSIng & index, "10"))
+                ISTec = Double.Parse(ini.LeggiChiave(chISTec & index, "0"))
+                FSTec = Double.Parse(ini.LeggiChiave(chFSTec & index, "10"))
                 mRetain = ini.LeggiChiave(chRetain & index, False)
                 mFlash = ini.LeggiChiave(chFlash & index, False)
                 IsPublic = ini.LeggiChiave(chPublic & index, False)
