@@ -24,6 +24,7 @@ Partial Friend Class ctlBarGraph
     ''' writes the bounds back into the page model.
     ''' </summary>
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
+        MyBase.OnResize(e)
         If Not (mJObject Is Nothing) Then
 
             With mJObject
@@ -43,6 +44,7 @@ Partial Friend Class ctlBarGraph
     End Sub
 
     Protected Overrides Sub OnLocationChanged(ByVal e As System.EventArgs)
+        MyBase.OnLocationChanged(e)
         If Not (mJObject Is Nothing) Then
 
             With mJObject
@@ -83,6 +85,7 @@ Partial Friend Class ctlBarGraph
                 CType(Me.ParentForm, frmHTMLMain).Modificato = True
             End If
         End If
+        myfrm1.Dispose()
     End Sub
 End Class
 End Namespace
