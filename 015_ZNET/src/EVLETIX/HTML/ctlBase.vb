@@ -43,7 +43,9 @@ Friend Class ctlBase
         If errore Then
             ' The rectangle is one pixel smaller than the control so its right and bottom edges
             ' stay visible: 273x122 draws from 0,0 to 272,121.
-            Me.CreateGraphics.DrawRectangle(Pens.Red, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using g As Graphics = Me.CreateGraphics
+                g.DrawRectangle(Pens.Red, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
     End Sub
 
