@@ -97,12 +97,14 @@ Partial Friend Class ctlButtonToggle
     ''' the button always has a border.
     ''' </summary>
     Protected Overrides Sub DisegnaBordo(ByVal errore As Boolean)
-        If errore Then
-            Me.CreateGraphics.DrawRectangle(Pens.Red, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
-        Else
-            Me.CreateGraphics.DrawRectangle(Pens.Black, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+        Using g As Graphics = Me.CreateGraphics()
+            If errore Then
+                g.DrawRectangle(Pens.Red, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Else
+                g.DrawRectangle(Pens.Black, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
 
-        End If
+            End If
+        End Using
     End Sub
 
     ''' <summary>
