@@ -77,8 +77,10 @@ Partial Friend Class ctlGraficoTotalizzatori
                 CType(Me.ParentForm, frmHTMLMain).Refresh()
             End If
             ' Parent must be a ctlPagina, or this cast throws. The control is reselected in its
-            ' overlay after every location change.
-            CType(Me.Parent, ctlPagina).Overlay.SelectControl(Me, True)
+            ' overlay after every location change once it has a parent.
+            If Not (Me.Parent Is Nothing) Then
+                CType(Me.Parent, ctlPagina).Overlay.SelectControl(Me, True)
+            End If
             Me.Refresh()
 
         End If
