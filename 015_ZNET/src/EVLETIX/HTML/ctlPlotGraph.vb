@@ -126,10 +126,10 @@ Friend Class ctlPlotGraph
         For Each v As Variabile In CType(mJObject, jPlotGraph).Variabili
             CType(iColori.Current, Label).BackColor = v.PenColor
             CType(iColori.Current, Label).Visible = True
-            iColori.MoveNext()
+            Dim moreColori As Boolean = iColori.MoveNext()
             CType(iLabel.Current, Label).Text = v.VarName
             CType(iLabel.Current, Label).Visible = True
-            iLabel.MoveNext()
+            If Not (iLabel.MoveNext() AndAlso moreColori) Then Exit For
         Next
 
 
@@ -168,12 +168,14 @@ Friend Class ctlPlotGraph
         End If
     End Sub
     Protected Overrides Sub DisegnaBordo(ByVal errore As Boolean)
-        If errore Then
-            ' Width-1 and Height-1 keep the right and bottom edges inside the control.
-            Me.CreateGraphics.DrawRectangle(Pens.Red, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
-        Else
-            Me.CreateGraphics.DrawRectangle(Pens.Black, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
-        End If
+        Using g As Graphics = Me.CreateGraphics()
+            If errore Then
+                ' Width-1 and Height-1 keep the right and bottom edges inside the control.
+                g.DrawRectangle(Pens.Red, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Else
+                g.DrawRectangle(Pens.Black, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End If
+        End Using
     End Sub
     Protected Overrides Function ControllaVariabili() As Boolean
         ' True when any variable name is unknown; an empty list gives False.

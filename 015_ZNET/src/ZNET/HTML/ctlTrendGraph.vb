@@ -8,7 +8,7 @@ Friend Class ctlTrendGraph
         InitializeComponent()
         ' Both enumerators are advanced once so Current is the first label. The i-th variable then
         ' takes the i-th colour box and name label, so the Controls order in the designer must
-        ' stay 1 to 8, and there must be at most eight variables.
+        ' stay 1 to 8; only the first eight variables are shown.
         Dim x As System.Collections.IEnumerator = Me.pnlColori.Controls.GetEnumerator
         Dim y As System.Collections.IEnumerator = Me.pnlLabel.Controls.GetEnumerator
         x.MoveNext()
@@ -26,10 +26,10 @@ Friend Class ctlTrendGraph
         For Each c As Variabile In o.Variabili
             CType(x.Current, Label).BackColor = c.PenColor
             CType(x.Current, Label).Visible = True
-            x.MoveNext()
+            Dim moreColori As Boolean = x.MoveNext()
             CType(y.Current, Label).Text = c.VarName
             CType(y.Current, Label).Visible = True
-            y.MoveNext()
+            If Not (y.MoveNext() AndAlso moreColori) Then Exit For
         Next
         Me.BackColor = Color.White
         Me.Location = New Point(o.Left, o.Top)
@@ -89,10 +89,10 @@ Friend Class ctlTrendGraph
         For Each c As Variabile In CType(mJObject, jTrendGraph).Variabili
             CType(x.Current, Label).BackColor = c.PenColor
             CType(x.Current, Label).Visible = True
-            x.MoveNext()
+            Dim moreColori As Boolean = x.MoveNext()
             CType(y.Current, Label).Text = c.VarName
             CType(y.Current, Label).Visible = True
-            y.MoveNext()
+            If Not (y.MoveNext() AndAlso moreColori) Then Exit For
         Next
         Me.BackColor = Color.White
         Me.AsseX.Width = Me.Width - 50
