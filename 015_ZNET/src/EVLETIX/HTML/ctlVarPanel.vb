@@ -64,6 +64,7 @@ Partial Class ctlVarPanel
             ' raise these events again only while the values still differ, so the cycle ends.
             If Me.Controls.Count <> 0 Then RefreshCtl()
         End If
+        MyBase.OnResize(e)
     End Sub
 
     Protected Overrides Sub OnLocationChanged(ByVal e As System.EventArgs)
@@ -77,6 +78,7 @@ Partial Class ctlVarPanel
             End If
             If Me.Controls.Count <> 0 Then RefreshCtl()
         End If
+        MyBase.OnLocationChanged(e)
     End Sub
 
     ''' <summary>
@@ -145,6 +147,7 @@ Partial Class ctlVarPanel
             If fAddVar.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Me.RefreshCtl()
             End If
+            fAddVar.Dispose()
             If Not Me.ParentForm Is Nothing Then
                 CType(Me.ParentForm, frmHTMLMain).Modificato = True
             End If
@@ -155,6 +158,7 @@ Partial Class ctlVarPanel
             If fAddVar.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Me.RefreshCtl()
             End If
+            fAddVar.Dispose()
             If Not Me.ParentForm Is Nothing Then
                 CType(Me.ParentForm, frmHTMLMain).Modificato = True
             End If
