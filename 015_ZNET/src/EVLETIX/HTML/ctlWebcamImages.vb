@@ -54,8 +54,8 @@ Partial Class ctlWebcamImages
     End Sub
 
     ''' <summary>
-    ''' Position always follows the page object, so a direct move is undone. Parent must be a
-    ''' ctlPagina.
+    ''' Position always follows the page object, so a direct move is undone. Parent, when set,
+    ''' must be a ctlPagina.
     ''' </summary>
     Protected Overrides Sub OnLocationChanged(ByVal e As System.EventArgs)
         If Not mJObject Is Nothing Then
@@ -66,7 +66,9 @@ Partial Class ctlWebcamImages
             If Not Me.ParentForm Is Nothing Then
                 CType(Me.ParentForm, frmHTMLMain).Refresh()
             End If
-            CType(Me.Parent, ctlPagina).Overlay.SelectControl(Me, True)
+            If Not Me.Parent Is Nothing Then
+                CType(Me.Parent, ctlPagina).Overlay.SelectControl(Me, True)
+            End If
             Me.Refresh()
         End If
     End Sub
@@ -106,6 +108,7 @@ Partial Class ctlWebcamImages
         ' Width - 1 and Height - 1 keep the 1-pixel outline inside the control. At 433 by 298 it
         ' spans 0 to 432 and 0 to 297.
         g.DrawRectangle(Pens.Black, New Rectangle(0, 0, Width - 1, Height - 1))
+        g.Dispose()
     End Sub
 
     Protected Overrides Function ControllaVariabili() As Boolean
