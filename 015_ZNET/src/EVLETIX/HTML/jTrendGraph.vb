@@ -16,14 +16,14 @@ Namespace EVLETIX.HTML
         Private mTrendMaxY As Integer = 100
         Private mTrendMinY As Integer = 0
         Private mTrendBackColor As Color = Color.White
-        Private mTrendForeColor As Color = Color.White
+        Private mTrendForeColor As Color = Color.Black
 
         ''' <summary>
         ''' Builds one applet parameter tag and a line break. For example, ("N_TRENDVARS0", "3")
         ''' gives &lt;PARAM NAME="N_TRENDVARS0" VALUE="3"&gt;.
         ''' </summary>
         Private Function Parameter2HTML(ByVal name As String, ByVal value As String) As String
-            Return "<PARAM NAME=""" & name & """ VALUE=""" & value & """>" & vbNewLine
+            Return "<PARAM NAME=""" & name & """ VALUE=""" & value.Replace("&", "&amp;").Replace("""", "&quot;") & """>" & vbNewLine
         End Function
 
         ''' <summary>

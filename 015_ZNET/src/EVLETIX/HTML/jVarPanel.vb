@@ -63,7 +63,7 @@ Namespace EVLETIX.HTML
         Private Function Parameter2HTML(ByVal name As String, ByVal value As String) As String
             ' Same tag format as in jTrendGraph, e.g. ("DECDIGITS1", "2") gives <PARAM
             ' NAME="DECDIGITS1" VALUE="2">.
-            Return "<PARAM NAME=""" & name & """ VALUE=""" & value & """>" & vbNewLine
+            Return "<PARAM NAME=""" & name & """ VALUE=""" & value.Replace("&", "&amp;").Replace("""", "&quot;") & """>" & vbNewLine
         End Function
 
         'Genera l'HTML associato all'oggetto
