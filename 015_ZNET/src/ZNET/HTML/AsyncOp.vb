@@ -267,6 +267,7 @@ Friend Class AsyncOp
             Next
             Return DeleteProgettoEnum.OK
         End If
+        Return DeleteProgettoEnum.OK
     End Function
 
     Public Sub BeginCopyToTWS(ByVal files As ArrayList)
@@ -336,12 +337,14 @@ Friend Class AsyncOp
                 OnPercent(0)
                 ' Errors while zipping or uploading the zip are ignored. Finally removes the
                 ' temporary archive either way.
+                Dim zf As C1ZipFile = Nothing
                 Try
                     ' The True argument creates a new archive at this path.
-                    Dim zf As New C1ZipFile(dir & "htmlProject.zip", True)
+                    zf = New C1ZipFile(dir & "htmlProject.zip", True)
                     zf.CompressionLevel = CompressionLevelEnum.BestCompression
                     zf.Entries.AddFolder(t.Cartella & "HTML\")
                     zf.Close()
+                    zf = Nothing
                     OnPercent(50)
                     If File.Exists(dir & "htmlProject.zip") Then
                         mProgressMsg = " <<htmlProject.zip>>"
@@ -354,6 +357,9 @@ Friend Class AsyncOp
 
                 Catch ex As Exception
                 Finally
+                    If zf IsNot Nothing Then
+                        zf.Close()
+                    End If
                     If File.Exists(dir & "htmlProject.zip") Then
                         File.Delete(dir & "htmlProject.zip")
                     End If
