@@ -244,6 +244,8 @@ Friend Module Metodi
                 o = New jWebcamImages()
             Case tipoApplet.ButtonToggle
                 o = New jButtonToggle()
+            Case tipoApplet.GraficoTotalizzatori
+                o = New jGraficoTotalizzatori()
             Case tipoApplet.MultiImage
                 o = New jMultiImage()
         End Select
