@@ -51,6 +51,7 @@ Friend Class ctlImage
 
     Friend Overrides Sub RefreshCtl()
         MyBase.RefreshCtl()
+        Dim oldImage As Image = pb.Image
         ' A set image resets the element and the control to the bitmap's own size, e.g. a 120x80
         ' file gives Width 120, Height 80.
         If CType(mJObject, jImage).Image.Length > 0 Then
@@ -62,6 +63,9 @@ Friend Class ctlImage
         Else
             ' Clearing the image keeps the current size.
             pb.Image = Nothing
+        End If
+        If Not oldImage Is Nothing Then
+            oldImage.Dispose()
         End If
     End Sub
 
