@@ -94,6 +94,7 @@ Friend Class ctlLabelPanel
                 CType(Me.ParentForm, frmHTMLMain).Modificato = True
             End If
         End If
+        dlg.Dispose()
 
     End Sub
 
