@@ -78,6 +78,7 @@ Friend Class ctlLed
                 CType(Me.ParentForm, frmHTMLMain).Modificato = True
             End If
         End If
+        dlg.Dispose()
 
     End Sub
 
@@ -97,8 +98,10 @@ Friend Class ctlLed
     Private Sub drawEllipse(ByVal gr As Graphics)
         Dim ss As SolidBrush = New SolidBrush(CType(Me.JObject, jLed).OFF_Color)
         gr.FillEllipse(ss, 5, 5, Me.Width - 10, Me.Height - 10)
+        ss.Dispose()
         Dim ff As Pen = New Pen(Color.Black, 2)
         gr.DrawEllipse(ff, 5, 5, Me.Width - 10, Me.Height - 10)
+        ff.Dispose()
     End Sub
 
 
