@@ -127,12 +127,14 @@ Friend Class ctlTrendGraph
     End Sub
 
     Protected Overrides Sub DisegnaBordo(ByVal errore As Boolean)
-        If errore = True Then
-            ' Width-1 and Height-1 keep the right and bottom edges inside the control.
-            Me.CreateGraphics.DrawRectangle(Pens.Red, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
-        Else
-            Me.CreateGraphics.DrawRectangle(Pens.Black, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
-        End If
+        Using g As Graphics = Me.CreateGraphics
+            If errore = True Then
+                ' Width-1 and Height-1 keep the right and bottom edges inside the control.
+                g.DrawRectangle(Pens.Red, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Else
+                g.DrawRectangle(Pens.Black, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End If
+        End Using
     End Sub
 
     Protected Overrides Function ControllaVariabili() As Boolean
