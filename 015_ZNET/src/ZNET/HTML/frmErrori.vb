@@ -48,9 +48,11 @@ Friend Class frmErrori
         If fg.RowSel <> -1 AndAlso fg.Rows(fg.RowSel).Item(2) IsNot Nothing Then
             Dim pagina As String = fg.Rows(fg.RowSel).Item(2).ToString()
             Dim nodoPagine As TreeNode = ZNET.HTML.modMain.FormMain.tv.Nodes(0)
+            Dim trovato As Boolean = False
             For j As Integer = 0 To nodoPagine.Nodes.Count - 1
                 If nodoPagine.Nodes(j).Text = pagina Then
                     ZNET.HTML.modMain.FormMain.tv.SelectedNode = nodoPagine.Nodes(j)
+                    trovato = True
                     Exit For
                 End If
             Next
@@ -62,8 +64,8 @@ Friend Class frmErrori
             Dim x As Integer = Integer.Parse(posizione.Substring(0, posizione.IndexOf(","c)))
             Dim y As Integer = Integer.Parse(posizione.Substring(posizione.IndexOf(","c) + 1))
             Dim p As New Point(x, y)
-            ' If no node matched, the selection is left as it was and that node's page is opened.
-            Call ZNET.HTML.modMain.FormMain.apriPagina(CType(ZNET.HTML.modMain.FormMain.tv.SelectedNode.Tag, ZNET.HTML.Page))
+            ' If no node matched, the selection is left as it was and no page is opened.
+            If trovato Then Call ZNET.HTML.modMain.FormMain.apriPagina(CType(ZNET.HTML.modMain.FormMain.tv.SelectedNode.Tag, ZNET.HTML.Page))
             Me.Close()
 
         End If
