@@ -30,7 +30,7 @@ Public Class frmInitFile
             mFile = Path.GetFileName(ofd.FileName)
             ' Skipped when the picked file is already that copy, because the delete below would
             ' remove the source itself.
-            If (ofd.FileName <> Progetto.Cartella & "HTML\" & mFile) Then
+            If (Not String.Equals(ofd.FileName, Path.GetFullPath(Progetto.Cartella & "HTML\" & mFile), StringComparison.OrdinalIgnoreCase)) Then
                 ' File.Copy does not overwrite, so an old copy is removed first.
                 If IO.File.Exists(Progetto.Cartella & "HTML\" & mFile) Then IO.File.Delete(Progetto.Cartella & "HTML\" & mFile)
                 IO.File.Copy(ofd.FileName, Progetto.Cartella & "HTML\" & mFile)
