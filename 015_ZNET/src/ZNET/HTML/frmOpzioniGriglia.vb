@@ -51,8 +51,10 @@ Public Class frmOpzioniGriglia
     End Sub
 
     Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
-        mGridSize.Width = Integer.Parse(txtOrizzontale.Text)
-        mGridSize.Height = Integer.Parse(txtVerticale.Text)
+        Dim w, h As Integer
+        If Not Integer.TryParse(txtOrizzontale.Text, w) OrElse Not Integer.TryParse(txtVerticale.Text, h) Then Return
+        mGridSize.Width = w
+        mGridSize.Height = h
         lblDimAttuali.Text = mGridSize.Width & " , " & mGridSize.Height
         btnOK.Enabled = True
     End Sub
