@@ -120,6 +120,7 @@ Friend Class frmSelMultiImages
     End Sub
     Private Sub fromFrm()
         ' Carica le informazioni presenti nel form
+        If mJMultiImage Is Nothing Then mJMultiImage = New jMultiImage
         With mJMultiImage
             ' The list is rebuilt from all ten controls in order 1 to 10, including controls left
             ' empty, so it holds ten entries after closing. Index i again matches control i+1, as
