@@ -133,7 +133,7 @@ Public Class frmSelVar
         For Each moduloAttivo In modMain.mVarZNET.Moduli()
             For Each varAttiva In moduloAttivo.Variabili
                 ' Only modules with at least one variable are listed, and each Tipo appears once.
-                If lbModuli.FindString(moduloAttivo.Tipo) = -1 Then
+                If Not lbModuli.Items.Contains(moduloAttivo.Tipo) Then
                     lbModuli.Items.Add(moduloAttivo.Tipo)
                 End If
             Next
