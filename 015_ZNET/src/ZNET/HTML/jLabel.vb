@@ -18,7 +18,7 @@ Namespace ZNET.HTML
         ''' function, so "X" with i = 3 becomes LABEL_X3.
         ''' </summary>
         Private Function Parameter2HTML(ByVal name As String, ByVal value As String) As String
-            Return "<PARAM NAME=""LABEL_" & name & """ VALUE=""" & value & """>" & vbCrLf
+            Return "<PARAM NAME=""LABEL_" & name & """ VALUE=""" & value.Replace("&", "&amp;").Replace("""", "&quot;").Replace("<", "&lt;").Replace(">", "&gt;") & """>" & vbCrLf
         End Function
 
         Public Function GetHTML(ByVal i As Integer) As String
