@@ -580,7 +580,7 @@ End Class 'GraficoTotalizzatori
     ''' No prefix is added here, since every name passed in already starts with BUTTON_.
     ''' </summary>
     Private Function Parameter2HTML(ByVal name As String, ByVal value As String) As String
-        Return "<PARAM NAME=""" & name & """ VALUE=""" + value + """>" & vbCrLf
+        Return "<PARAM NAME=""" & name & """ VALUE=""" + value.Replace("&", "&amp;").Replace("""", "&quot;") + """>" & vbCrLf
     End Function
 
 #End Region

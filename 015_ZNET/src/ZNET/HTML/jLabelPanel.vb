@@ -18,7 +18,12 @@ Namespace ZNET.HTML
         Private Function Parameter2HTML(ByVal name As String, ByVal value As String) As String
             ' Names get the LABELPANEL_ prefix. jLed writes the same names, so the index i must
             ' differ between a panel and a led on one page.
-            Return "<PARAM NAME=""LABELPANEL_" & name & """ VALUE=""" & value & """>" & vbCrLf
+            Return "<PARAM NAME=""LABELPANEL_" & name & """ VALUE=""" & EscapeAttr(value) & """>" & vbCrLf
+        End Function
+
+        Private Shared Function EscapeAttr(ByVal value As String) As String
+            If value Is Nothing Then Return ""
+            Return value.Replace("&", "&amp;").Replace("""", "&quot;").Replace("<", "&lt;").Replace(">", "&gt;")
         End Function
 
         Public Function GetHTML(ByVal i As Integer) As String
