@@ -71,6 +71,9 @@ Public Class VerticalLabel
             e.Graphics.DrawString(Me.labelText, Me.Font, newBrush, (larghezza - w) / 2, (altezza - l) / 2)
         End If
 
+        oPen.Dispose()
+        oBrush.Dispose()
+        newBrush.Dispose()
     End Sub
     Private Function DimensioneTesto(ByVal txt As String, ByVal fnt As Font) As Size
 
@@ -122,6 +125,7 @@ Public Class VerticalLabel
         Height = sz.Height
         gr.Dispose()
         bmp.Dispose()
+        fnt.Dispose()
     End Sub
 
 
