@@ -116,9 +116,9 @@ Public Class AlarmControl
             ' SELECT * leaves column order to the Alarm table; the stored widths stay 0 until
             ' SetLayout or a column resize sets them.
             With flexGrid
-                .Cols(0).Format = "G" : .Cols(0).Width = col0width : .Cols(0).Caption = My.Resources.DataOra : .Cols(0).StyleFixedDisplay.TextAlign = TextAlignEnum.CenterCenter
-                .Cols(1).Width = col1width : .Cols(1).Caption = My.Resources.Canale : .Cols(1).StyleFixedDisplay.TextAlign = TextAlignEnum.CenterCenter
-                .Cols(2).Width = col2width : .Cols(2).Caption = My.Resources.Evento : .Cols(2).StyleFixedDisplay.TextAlign = TextAlignEnum.CenterCenter
+                .Cols(0).Format = "G" : .Cols(0).Width = If(col0width > 0, col0width, .Cols(0).Width) : .Cols(0).Caption = My.Resources.DataOra : .Cols(0).StyleFixedDisplay.TextAlign = TextAlignEnum.CenterCenter
+                .Cols(1).Width = If(col1width > 0, col1width, .Cols(1).Width) : .Cols(1).Caption = My.Resources.Canale : .Cols(1).StyleFixedDisplay.TextAlign = TextAlignEnum.CenterCenter
+                .Cols(2).Width = If(col2width > 0, col2width, .Cols(2).Width) : .Cols(2).Caption = My.Resources.Evento : .Cols(2).StyleFixedDisplay.TextAlign = TextAlignEnum.CenterCenter
             End With
         End If
     End Sub
@@ -231,6 +231,7 @@ Public Class AlarmControl
 
         ' Inizializzare gli oggetti PageSetupDialog e C1Report
         rp = New C1Report
+        Try
         Dim objPrintersSetup As New System.Windows.Forms.PageSetupDialog
         objPrintersSetup.PrinterSettings = mReportSettings.SettingsStampante
         objPrintersSetup.PageSettings = mReportSettings.SettingsStampante.DefaultPageSettings
@@ -250,7 +251,9 @@ Public Class AlarmControl
         Else                                            ' Se sono qui è perchè non è stato
             str += ErroriStampa.ErroreStringaQuery & vbCrLf     ' possibile creare la stringa di query
         End If
-        rp.Dispose()
+        Finally
+            rp.Dispose()
+        End Try
         Return str                              ' Tutto Ok
     End Function
     Private Function buildQuery(ByVal startIndex As Integer, ByVal endIndex As Integer) As String

@@ -248,6 +248,7 @@ Partial Public Class TrendControl : Inherits System.Windows.Forms.UserControl
 
         Me.mReport = New C1Report
 
+        Try
         Dim pageSetup As New System.Windows.Forms.PageSetupDialog
         pageSetup.PrinterSettings = Me.mReportSettings.SettingsStampante
         pageSetup.PageSettings = Me.mReportSettings.SettingsStampante.DefaultPageSettings
@@ -341,8 +342,10 @@ Partial Public Class TrendControl : Inherits System.Windows.Forms.UserControl
 
         End If
 
-        ' mReport is created on every call and disposed here.
-        Me.mReport.Dispose()
+        Finally
+            ' mReport is created on every call and disposed here, also when filling or printing throws.
+            Me.mReport.Dispose()
+        End Try
 
         Return messaggioErrore
 
