@@ -104,7 +104,7 @@ Friend Module Funzioni
                 End If
             Next
             lMedia = lMedia / lNum
-            If lMedia <> Double.NaN Then
+            If Not Double.IsNaN(lMedia) Then
                 For Each rigaDati As DataRow In tDati.Rows
                     If rigaDati.Item(canale) IsNot DBNull.Value Then
                         lStdev += ((lMedia - CDbl(rigaDati.Item(canale))) ^ 2)
@@ -113,6 +113,10 @@ Friend Module Funzioni
                 ' Divides by the count, not count minus one: values 2 and 4 give mean 3, spread 1.
                 lStdev /= lNum
                 lStdev = Math.Sqrt(lStdev)
+            Else
+                lMax = Double.NaN
+                lMin = Double.NaN
+                lStdev = Double.NaN
             End If
             ' Up to six decimals and no leading zero, so 0.5 shows as ".5".
             res(0) = String.Format("{0:#.######}", lMax)
