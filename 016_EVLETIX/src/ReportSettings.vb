@@ -156,6 +156,7 @@ Public Class ReportSettings
         Me.mLogo = logo
         Me.mNomeAzienda = azienda
         Me.mListaPenne = penne
+        Me.mListaColorePenne = New List(Of Drawing.Color)
         Me.mDataIniziale = dataInizio
         Me.mDataFinale = dataFine
         Me.Grafico = grafici

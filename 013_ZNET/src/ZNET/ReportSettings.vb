@@ -198,6 +198,7 @@ Public Class ReportSettings
         mLogo = logo
         mNomeAzienda = azienda
         mListaPenne = penne
+        mListaColorePenne = New List(Of Color)
         mDataIniziale = dataInizio
         mDataFinale = dataFine
         Me.Grafico = grafici
