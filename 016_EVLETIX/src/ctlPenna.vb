@@ -145,6 +145,7 @@ Friend Class ctlPenna
         ' Only works when the third parent up is a TrendControl. Otherwise DirectCast throws.
         Dim frmValori As New FinestraOpzioni(DirectCast(Me.Parent.Parent.Parent, TrendControl).mDati, mCanale, lblColore.BackColor, Me, mDescrizione, mUdM, mBeginScale, mEndScale)
         frmValori.ShowDialog()
+        frmValori.Dispose()
     End Sub
 
 #Region " Gestione Cambio Canali "
