@@ -94,11 +94,14 @@ Friend Class ctlTimeSelect
         ' set. It must be set before the first assignment and cleared after the last, or the
         ' handlers would recompute the window over again.
         mUpdateCtl = True
-        DateStart.Value = TrendControl.mDataStart
-        TimeStart.Value = TrendControl.mDataStart
-        DateEnd.Value = TrendControl.mDataEnd
-        TimeEnd.Value = TrendControl.mDataEnd
-        mUpdateCtl = False
+        Try
+            DateStart.Value = TrendControl.mDataStart
+            TimeStart.Value = TrendControl.mDataStart
+            DateEnd.Value = TrendControl.mDataEnd
+            TimeEnd.Value = TrendControl.mDataEnd
+        Finally
+            mUpdateCtl = False
+        End Try
     End Sub
 
     Private Sub DateStart_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateStart.ValueChanged
@@ -158,7 +161,7 @@ Friend Class ctlTimeSelect
         ' TimeStart runs its handler, which derives the end. Only interval 5 leaves the end in
         ' place, so it is shifted explicitly here. For example, 08:00 to 12:00 moves to 10:00 to
         ' 14:00.
-        If TimeStart.Value.AddSeconds(ts.TotalSeconds / 2) > DateTime.MaxValue OrElse TimeStart.Value.AddSeconds(2) > DateTime.MaxValue Then
+        If (TimeEnd.MaxDate - TimeEnd.Value).TotalSeconds < ts.TotalSeconds / 2 OrElse (TimeEnd.MaxDate - TimeEnd.Value).TotalSeconds < 2 Then
             Exit Sub
         End If
         Dim Int As Integer = cmbBoxInt.SelectedValue
@@ -179,7 +182,7 @@ Friend Class ctlTimeSelect
         Dim ts As TimeSpan = DateEnd.Value.Subtract(DateStart.Value)
 
         ' Works like the fast step, using a quarter of the window or a fixed 1 s.
-        If TimeStart.Value.AddSeconds(ts.TotalSeconds / 4) > DateTime.MaxValue OrElse TimeStart.Value.AddSeconds(1) > DateTime.MaxValue Then Exit Sub
+        If (TimeEnd.MaxDate - TimeEnd.Value).TotalSeconds < ts.TotalSeconds / 4 OrElse (TimeEnd.MaxDate - TimeEnd.Value).TotalSeconds < 1 Then Exit Sub
         Dim Int As Integer = cmbBoxInt.SelectedValue
         If ts.TotalSeconds < 4 Then
             TimeStart.Value = TimeStart.Value.AddSeconds(1)
@@ -197,7 +200,7 @@ Friend Class ctlTimeSelect
     Private Sub btnIndietro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIndietro.Click
         Dim ts As TimeSpan = DateEnd.Value.Subtract(DateStart.Value)
 
-        If TimeStart.Value.AddSeconds(-ts.TotalSeconds / 4) < DateTime.MinValue OrElse TimeStart.Value.AddSeconds(-1) < DateTime.MinValue Then
+        If (TimeStart.Value - TimeStart.MinDate).TotalSeconds < ts.TotalSeconds / 4 OrElse (TimeStart.Value - TimeStart.MinDate).TotalSeconds < 1 Then
             Exit Sub
         End If
         Dim Int As Integer = cmbBoxInt.SelectedValue
@@ -218,7 +221,7 @@ Friend Class ctlTimeSelect
 
         Dim ts As TimeSpan = DateEnd.Value.Subtract(DateStart.Value)
 
-        If TimeStart.Value.AddSeconds(-ts.TotalSeconds / 2) < DateTime.MinValue OrElse TimeStart.Value.AddSeconds(-2) < DateTime.MinValue Then
+        If (TimeStart.Value - TimeStart.MinDate).TotalSeconds < ts.TotalSeconds / 2 OrElse (TimeStart.Value - TimeStart.MinDate).TotalSeconds < 2 Then
             Exit Sub
         End If
         Dim Int As Integer = cmbBoxInt.SelectedValue
