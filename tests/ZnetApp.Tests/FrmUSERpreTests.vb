@@ -41,4 +41,19 @@ Public Class FrmUSERpreTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A refresh time that is no number keeps OK off while the scan rate is valid: OK would parse it.
+    ''' </summary>
+    <Fact>
+    Public Sub RefreshTimeNonNumerico_DisabilitaOK()
+        Ambiente.Prepara()
+        Dim t As New ZNET.TWS(New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing))
+        Using frm As New ZNET.frmUSERpre(t, New ZNET.Moduli.USER("Generico", Nothing))
+            frm.Show()
+            Dim refresh = DirectCast(GetType(ZNET.frmUSERpre).GetProperty("txtRefreshTime", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm), Landador.Controlli.RegExTextBox2)
+            refresh.Text = "1a"
+            Assert.False(frm.btnOK.Enabled)
+        End Using
+    End Sub
+
 End Class
