@@ -46,4 +46,24 @@ Public Class AllarmiTests
         Assert.False(t.AllarmiStd(0).InvioEmail)
     End Sub
 
+    ''' <summary>
+    ''' The standard alarm editor locks the bit at 0 for a single-bit variable; a name then typed that no variable answers
+    ''' lets the bit be chosen again.
+    ''' </summary>
+    <Fact>
+    Public Sub AllarmeStd_NomeSconosciutoDopoUnBit_SbloccaIlBit()
+        Ambiente.Prepara()
+        ZNET.Config.Init(False, Nothing)
+        Dim t As New ZNET.TWS(New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing))
+        ZNET.modMain.PlcTWS = t
+        t.Variables.Add(New ZNET.Variabili.Variable With {.Nome = "Marcia", .TipoDato = ZNET.Variabili.TipiDatoVar.BOOL, .IsIsaGraf = True})
+        Using frm As New ZNET.frmEditAllarmeStd With {.AllarmeStd = New ZNET.AllarmeDigitale With {.Nome = "Porta", .NomeVar = "Marcia"}}
+            frm.Show()
+            Assert.False(frm.cmbBit.Enabled)
+            frm.txtNomeVar.Text = "Ingressi"
+            Assert.True(frm.cmbBit.Enabled)
+        End Using
+        ZNET.modMain.PlcTWS = Nothing
+    End Sub
+
 End Class
