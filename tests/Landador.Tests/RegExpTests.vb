@@ -39,6 +39,25 @@ Public Class RegExpTests
     End Sub
 
     <Fact>
+    Public Sub CustomPattern_KeptWhenZeroOrOneChanges()
+        ' as the DDNS page does: a host name pattern, optional only while no DDNS type is chosen
+        Using tb As New RegExTextBox2()
+            tb.Pattern = "^([a-z]+\.[a-z]{2,6})$"
+            tb.ZeroOrOne = True
+            tb.Text = ""
+            Assert.True(tb.IsValid)
+            tb.Text = "a b"
+            Assert.False(tb.IsValid)
+            tb.ZeroOrOne = False
+            Assert.False(tb.IsValid)
+            tb.Text = ""
+            Assert.False(tb.IsValid)
+            tb.Text = "impianto.org"
+            Assert.True(tb.IsValid)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Patterns_HonourZeroOrOneAndMaxLength()
         Dim nome As New Text.RegularExpressions.Regex(RegExp.GetPattern(RegExp.Patterns.nome_variabile, True, True, True, 0))
         Assert.True(nome.IsMatch(""))
