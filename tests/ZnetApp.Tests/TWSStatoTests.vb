@@ -118,4 +118,32 @@ Public Class TWSStatoTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A device that stops answering after a status read: Abort (what stopping a test or closing the window calls)
+    ''' breaks the pending read at once, not after the connection's timeout.
+    ''' </summary>
+    <Fact>
+    Public Sub StatoTWS_DispositivoMutoDopoUnaLettura_AbortInterrompeLaRichiesta()
+        Dim srv As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        srv.Start()
+        Dim muto As Net.Sockets.TcpClient = Nothing
+        Dim servi As Task = Task.Run(Sub()
+                                         Using c As Net.Sockets.TcpClient = srv.AcceptTcpClient()
+                                             c.GetStream().Read(New Byte(4095) {}, 0, 4096)
+                                             Dim r As Byte() = Text.Encoding.ASCII.GetBytes("HTTP/1.0 200 OK" & vbCrLf & vbCrLf & "TWS status is NORMAL")
+                                             c.GetStream().Write(r, 0, r.Length)
+                                         End Using
+                                         muto = srv.AcceptTcpClient()      ' the second read gets no reply
+                                     End Sub)
+        Dim h As New Http("127.0.0.1", Http.HttpProtocol.Http, CType(srv.LocalEndpoint, Net.IPEndPoint).Port, "user", "123456", 20000)
+        Assert.Equal("TWS status is NORMAL", h.readTWSstatus())
+        Dim lettura As Task = Task.Run(Sub() h.readTWSstatus())
+        Assert.True(servi.Wait(10000))
+        h.Abort()
+        Assert.Equal(0, Task.WaitAny({lettura}, 5000))
+        Assert.True(lettura.IsFaulted)
+        muto.Close()
+        srv.Stop()
+    End Sub
+
 End Class
