@@ -87,4 +87,22 @@ Public Class ModuliPrecedentiTests
         End With
     End Sub
 
+    <Fact>
+    Public Sub S401_ScritturaConIndirizzoAltoInSlotLibero_Salvata()
+        ' A free write slot (255) reads as type 6; the new write's own type must count, not that one.
+        Dim m As New S401
+        For i As Integer = 0 To S401.NReg.VIEW + S401.NUM_VIEW \ 2 - 1
+            m.Registri.Add(New Registro()).Valore = -1
+        Next
+        m.ToDataSet()
+        m.DataSetS401.Scritture.AddScrittureRow(1, 6000, 4, 0, False, False, 0, False, 0, 0, 0)
+        m.FromDataSet()
+        m.ToDataSet()
+        With m.DataSetS401.Scritture
+            Assert.Equal(1, .Count)
+            Assert.Equal(6000, .Item(0).Address)
+            Assert.Equal(4, .Item(0).Type)
+        End With
+    End Sub
+
 End Class
