@@ -105,4 +105,23 @@ Public Class ModuliPrecedentiTests
         End With
     End Sub
 
+    <Fact>
+    Public Sub S401_FunzioneRimossa_ScrittureEDisplayDelleSeguentiScalano()
+        Dim m As New S401
+        With m.DataSetS401
+            For f As Integer = 0 To 2
+                .Funzioni.Rows.Add(.Funzioni.NewFunzioniRow())
+            Next
+            ' Function 2 (ID 22) is sent by a write and shown on the display; function 0 by neither.
+            .Scritture.AddScrittureRow(1, 100, 4, 22, False, False, 0, False, 0, 0, 0)
+            .View.AddViewRow(True, 0, 22)
+        End With
+        m.RemoveFunzione(0)
+        With m.DataSetS401
+            Assert.Equal(2, .Funzioni.Count)
+            Assert.Equal(CByte(21), .Scritture(0).Data_ID)
+            Assert.Equal(CByte(21), .View(0).Data_ID)
+        End With
+    End Sub
+
 End Class
