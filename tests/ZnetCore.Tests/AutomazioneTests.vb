@@ -48,6 +48,20 @@ Public Class AutomazioneTests
     End Sub
 
     <Fact>
+    Public Sub Rotazione_FileConNovePompe_LetteLeOttoDellaRotazione()
+        Dim ini As New Landador.Configurazione.INI(Path.Combine(Path.GetTempPath(), "znetcore_pompe.znet"))
+        ini.Sezione = "RotazionePompe"
+        ini.ScriviChiave("Abilitazione", True)
+        ini.ScriviChiave("NumPompe", 9)
+        ini.Sezione = "TWS"
+        Dim r As New RotazionePompe
+        r.ReadFromIni(ini)
+        Assert.Equal(8, r.NumeroPompe)
+        Assert.NotNull(r.GetPompa(7))
+        Assert.Equal("TWS", ini.Sezione)
+    End Sub
+
+    <Fact>
     Public Sub Telecontrollo_AllarmiSmsContatoriIecEFlashSalvatiERiletti()
         Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(cartella)
