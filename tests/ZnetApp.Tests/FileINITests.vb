@@ -22,4 +22,15 @@ Public Class FileINITests
         Assert.Contains("ModemSerial=3" & vbCrLf, t.PLCINI)
     End Sub
 
+    <Fact>
+    Public Sub VARSINI_InputStatus_UnBitAlSuoIndirizzo()
+        Ambiente.Prepara()
+        ZNET.Config.Init(False, Nothing)
+        Dim t As New ZNET.TWS(New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing))
+        ' An Input Status (type 2) of module 3 at register 10: bit offset 9, one bit long.
+        t.Variabili.Add(New ZNET.Variabili.Variabile With {.Nome = "DI10", .IndirizzoModulo = 3, .TipoRegistro = 2, .NumRegistro = 10})
+        Assert.Contains("GA0=0302090000", t.VARSINI)
+        Assert.Contains("DataLength0=1" & vbCrLf, t.VARSINI)
+    End Sub
+
 End Class
