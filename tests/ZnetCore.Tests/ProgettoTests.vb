@@ -62,6 +62,24 @@ Public Class ProgettoTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Progetto_FileNonScrivibile_RestaDaSalvare()
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(cartella)
+        Dim progetto As String = Path.Combine(cartella, "Prova.znet")
+        Try
+            Dim t As New TWS(nuovoLog())
+            Assert.Equal(TWS.ReadResults.OK, t.Leggi(progetto, True, TWS.TargetType.Z_TWS4))
+            t.Modificato = True
+            ' A folder stands where the project file goes, so the file can't be written.
+            Directory.CreateDirectory(progetto)
+            t.Salva(progetto)
+            Assert.True(t.Modificato)
+        Finally
+            Directory.Delete(cartella, True)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' A scaled variable of a file that holds no limits (ISIng, FSIng, ISTec, FSTec) opens with the
     ''' default scale 0..10, also under a culture whose decimal separator is the comma.
