@@ -255,6 +255,29 @@ Public Class ProgettoTests
     End Sub
 
     ''' <summary>
+    ''' The alarm view of a recording, with no saved layout: after "Aggiorna lista" the date, channel and event columns
+    ''' keep a readable width, not the 0 of a layout never set.
+    ''' </summary>
+    <Fact>
+    Public Sub Allarmi_ColonneLeggibiliSenzaLayoutSalvato()
+        Dim cartella As String = CartellaProva()
+        Dim file As String = Registra(cartella)
+        Using f As New Form(), allarmi As New EVLETIX.AlarmControl()
+            f.Controls.Add(allarmi)
+            f.Show()
+            allarmi.File = file
+            CType(allarmi.Controls.Find("ListaCanali", True)(0), ListBox).SelectedIndex = 0
+            CType(allarmi.Controls.Find("btnAggiornaLista", True)(0), Button).PerformClick()
+            Dim griglia As C1.Win.C1FlexGrid.C1FlexGrid = CType(allarmi.Controls.Find("FlexGrid", True)(0), C1.Win.C1FlexGrid.C1FlexGrid)
+            Assert.Equal(1, CType(griglia.DataSource, DataTable).Rows.Count)
+            For c As Integer = 0 To 2
+                Assert.True(griglia.Cols(c).Width > 50, griglia.Cols(c).Caption & ": " & griglia.Cols(c).Width)
+            Next
+        End Using
+        Directory.Delete(cartella, True)
+    End Sub
+
+    ''' <summary>
     ''' Play on the Modbus stand-in with Livello already at 95 (above its HighHigh 90): polled every 3 s, its next reply
     ''' comes after the once-a-second timer has run, and the recording's Alarm table holds its ON row, as well as that
     ''' of the formula channel Doppio, which the timer writes.
