@@ -387,6 +387,25 @@ Public Class ProgettoTests
     End Sub
 
     ''' <summary>
+    ''' The Tempo tab of a trend view with no file yet, interval "Libero", start now and the end set to the pickers' last
+    ''' day: a step back, or a fast one, would take the start before the pickers' first day, and is skipped.
+    ''' </summary>
+    <Fact>
+    Public Sub Trend_PassiIndietroOltreIlPrimoGiornoSaltati()
+        Using f As New Form() With {.Size = New Size(1280, 1000)}, trend As New EVLETIX.TrendControl() With {.Dock = DockStyle.Fill}
+            f.Controls.Add(trend)
+            f.Show()
+            Application.DoEvents()
+            CType(trend.Controls.Find("DateEnd", True)(0), DateTimePicker).Value = New Date(9998, 12, 31)
+            Dim inizio As DateTimePicker = CType(trend.Controls.Find("TimeStart", True)(0), DateTimePicker)
+            Dim prima As Date = inizio.Value
+            CType(trend.Controls.Find("btnIndietro", True)(0), Button).PerformClick()
+            CType(trend.Controls.Find("btnIndietroVeloce", True)(0), Button).PerformClick()
+            Assert.Equal(prima, inizio.Value)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Periodic schedule, 4 h period, started an hour ago: the window is open now, so the scheduler starts recording.
     ''' </summary>
     <Fact>
