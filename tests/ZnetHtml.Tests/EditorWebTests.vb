@@ -415,6 +415,23 @@ Public Class EditorWebTests
     End Sub
 
     <Fact>
+    Public Sub GraficiTrendEPlot_ConNoveVariabili_SiApronoConLePrimeOttoInLegenda()
+        SuSta(Sub()
+                  Dim trend As New jTrendGraph()
+                  Dim plot As New jPlotGraph()
+                  For i As Integer = 1 To 9
+                      trend.Variabili.Add(New Variabile() With {.VarName = "V" & i})
+                      plot.Variabili.Add(New Variabile() With {.VarName = "V" & i})
+                  Next
+                  Dim t As ctlTrendGraph = CType(Metodi.selectApplet(trend), ctlTrendGraph)
+                  Dim p As ctlPlotGraph = CType(Metodi.selectApplet(plot), ctlPlotGraph)
+                  p.Refresh()
+                  Assert.Equal("V8", t.lblVar8.Text)
+                  Assert.Equal("V8", p.lblVar8.Text)
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub GraficoTrend_VariabiliScelteNelDialogo_SalvateERiaperteNellHTML()
         SuSta(Sub()
                   Dim p As New Page(TipoPagina.Vuota)
