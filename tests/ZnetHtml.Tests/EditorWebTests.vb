@@ -432,6 +432,41 @@ Public Class EditorWebTests
     End Sub
 
     <Fact>
+    Public Sub FileIniziale_RisceltoNellaCartellaHTML_RestaNelProgetto()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = Apri(cartella)
+                  Dim ini As String = Path.Combine(cartella, "ProgettoHTML", "HTML", "viewsettings.ini")
+                  Directory.CreateDirectory(Path.GetDirectoryName(ini))
+                  File.WriteAllText(ini, "x=1")
+                  ' picks in the file dialog the copy already in the HTML folder, as the user does
+                  Dim dialogo As New Windows.Forms.Timer With {.Interval = 100}
+                  AddHandler dialogo.Tick, Sub()
+                                               For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso TypeOf x IsNot frmInitFile AndAlso TypeOf x IsNot frmHTMLMain).ToList()
+                                                   dialogo.Stop()
+                                                   For Each c As ComboBox In d.Controls.OfType(Of ComboBox)()
+                                                       c.Text = ini
+                                                   Next
+                                                   d.Controls.OfType(Of Button)().First(Function(b) b.Text.Contains("Open")).PerformClick()
+                                               Next
+                                           End Sub
+                  Dim fi As New frmInitFile("")
+                  Try
+                      fi.Show()
+                      dialogo.Start()
+                      fi.btnSfoglia.PerformClick()
+                      Assert.Equal("viewsettings.ini", fi.File)
+                      Assert.Equal("x=1", File.ReadAllText(ini))
+                  Finally
+                      dialogo.Dispose()
+                      fi.Dispose()
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub GraficoTrend_VariabiliScelteNelDialogo_SalvateERiaperteNellHTML()
         SuSta(Sub()
                   Dim p As New Page(TipoPagina.Vuota)
