@@ -248,6 +248,7 @@ Public Class EditorWebTests
                       home.Oggetti.Add(Etichetta("Pressione", 40, 60))
                       Dim altra As New Page(TipoPagina.Vuota)
                       altra.Nome = "Pompe"
+                      altra.Oggetti.Add(Etichetta("Tubo 3/4""", 40, 60))
                       modMain.Progetto.Pagine.Add(home)
                       modMain.Progetto.Pagine.Add(altra)
 
@@ -260,7 +261,10 @@ Public Class EditorWebTests
                       Assert.Contains("<PARAM NAME=""LABEL_TEXT0"" VALUE=""Pressione"">", index)
                       Assert.Contains("<PARAM NAME=""LABEL_X0"" VALUE=""40"">", index)
                       Assert.Contains("<A href=""Pompe.html"">Pompe</A>", index)
-                      Assert.Contains("<A href=""index.html"">Impianto</A>", File.ReadAllText(Path.Combine(html, "Pompe.html")))
+                      Dim pompe As String = File.ReadAllText(Path.Combine(html, "Pompe.html"))
+                      Assert.Contains("<A href=""index.html"">Impianto</A>", pompe)
+                      ' A double quote in the text is escaped, so the parameter keeps the whole text.
+                      Assert.Contains("<PARAM NAME=""LABEL_TEXT0"" VALUE=""Tubo 3/4&quot;"">", pompe)
                       Assert.True(File.Exists(Path.Combine(html, "Stile.css")))
                   Finally
                       f.Dispose()
