@@ -471,6 +471,23 @@ Public Class EditorWebTests
     End Sub
 
     <Fact>
+    Public Sub SceltaVariabile_ModuloIlCuiTipoApreUnAltro_ElencaEntrambi()
+        SuSta(Sub()
+                  Dim d As DatiZNET = DatiImpianto()
+                  d.Moduli(0).Tipo = "ZDAQPID"
+                  Dim m As New Modulo()
+                  m.Tipo = "ZDAQ"
+                  m.Variabili.Add(New VariabileZNET() With {.VarName = "Portata", .VarAddress = "40010", .VarType = "INT"})
+                  d.Moduli.Add(m)
+                  modMain.mVarZNET = d
+                  Using f As New frmSelVar(tipoApplet.BarGraph)
+                      f.Show()
+                      Assert.Equal({"ZDAQPID", "ZDAQ"}, f.lbModuli.Items.Cast(Of String)().ToArray())
+                  End Using
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub GraficoTrend_VariabiliScelteNelDialogo_SalvateERiaperteNellHTML()
         SuSta(Sub()
                   Dim p As New Page(TipoPagina.Vuota)
