@@ -22,7 +22,7 @@ SRC, OUT = sys.argv[1], sys.argv[2]
 
 def colonne(dsname):
     files = []
-    for d in ('DS', os.path.join('EVLETIX', 'DS')):
+    for d in ('DS',):
         for f in os.listdir(os.path.join(SRC, d)):
             p = os.path.join(SRC, d, f)
             if f.endswith('.vb') and not f.endswith('.Gen.vb') and re.search(r'^\s*Partial Public Class ' + dsname + r'\b', open(p, encoding='utf-8-sig', errors='replace').read(), re.M):
