@@ -2161,7 +2161,6 @@ Public Class StratonProperties
         ' more match, case-sensitive. "STRATON 12.1" and "STRATON 110.0" match. "STRATON 10.2" and
         ' "STRATON 9.3" do not, and then nothing is converted.
         Dim versioneStraton As Match = Regex.Match(New System.IO.DirectoryInfo(Config.PathStraton).Name, "STRATON (1[1-9]|[2-9]\d|[1-9]\d{2,})\.[A-Z0-9.]+")
-        Dim msgEx = String.Empty
 
         'Modificato da certificazione REV.38307
         If versioneStraton.Success Then
@@ -2444,7 +2443,6 @@ Public Class StratonProperties
         ' XML:
         Dim xmlDoc As XmlDocument = New XmlDocument()
         Const K5projectVariables As String = "K5project/variables"
-        Const ZNET_VARIABLES As String = "ZNET_VARIABLES"
 
         'legge il file straton.xml
         Try

@@ -190,7 +190,6 @@ Public Class frmVariabiliIEC
 
 
     Private Sub btnAddVariable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddVariable.Click
-        Dim riga As Integer = 0
         Dim frm As New frmEditVarIEC(mPlcTWS, DsVar, -1)
         frm.ShowDialog()
     End Sub

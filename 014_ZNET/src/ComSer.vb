@@ -189,7 +189,6 @@ Public Class ComSer
         ' loop below.
         mCom.SendSync(strByte)
         mCom.SetTimeout(mParCorSer.Timeout)
-        Dim answerReceived As Boolean = False
         ' 31 passes of one second each, so the call is given about 31 seconds before it ends
         ' as NO_ANSWER.
         For i As Integer = 0 To 30
@@ -202,7 +201,6 @@ Public Class ComSer
             ' command in the same read. An echo alone keeps polling. Any other text ends the
             ' call as WRONG_RESPONSE.
             If mCom.InBufferCount > 0 Then
-                answerReceived = True
                 resByte = mCom.ReceiveSync()
                 response = System.Text.Encoding.ASCII.GetString(resByte).Trim
                 dataLog(response, False)
