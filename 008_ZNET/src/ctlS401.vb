@@ -111,14 +111,11 @@ Public Class ctlS401Funzioni
 
     Private Sub grd_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grd.DoubleClick
         Dim frm As frmS401Funzioni
-        Dim index As Integer
 
         If grd.SelectedRows.Count > 0 Then
-            index = grd.SelectedRows.Item(0)
             ' With no row selected, -1 is passed to the dialog instead of an index.
             frm = New frmS401Funzioni(Me.mTWS, Me.mS401, grd.SelectedRows.Item(0))
         Else
-            index = 0
             frm = New frmS401Funzioni(Me.mTWS, Me.mS401, -1)
         End If
 
@@ -260,13 +257,10 @@ Public Class ctlS401Letture
 
     Private Sub grd_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grd.DoubleClick
         Dim frm As frmS401Letture
-        Dim index As Integer
 
         If grd.SelectedRows.Count > 0 Then
-            index = grd.SelectedRows.Item(0)
             frm = New frmS401Letture(Me.mTWS, Me.mS401, grd.SelectedRows.Item(0))
         Else
-            index = 0
             frm = New frmS401Letture(Me.mTWS, Me.mS401, -1)
         End If
 

@@ -86,12 +86,9 @@ Public Class ctlS401Scritture
 
     Private Sub grd_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grd.DoubleClick
         Dim frm As frmS401Scritture
-        Dim idx As Integer
         If grd.SelectedRows.Count > 0 Then
-            idx = grd.SelectedRows.Item(0)
             frm = New frmS401Scritture(mTWS, mS401, grd.SelectedRows.Item(0))
         Else
-            idx = 0
             ' With no selected row, the dialog gets -1 instead of a row index.
             frm = New frmS401Scritture(mTWS, mS401, -1)
         End If

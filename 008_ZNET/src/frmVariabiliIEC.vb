@@ -163,12 +163,9 @@ Public Class frmVariabiliIEC
 
     Private Sub grd_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grd.DoubleClick
         Dim frm As frmEditVarIEC
-        Dim riga As Integer
         If grd.SelectedRows.Count > 0 Then
-            riga = grd.SelectedRows(0)
             frm = New frmEditVarIEC(mPlcTWS, DsVar, grd.SelectedRows(0))
         Else
-            riga = 0
             frm = New frmEditVarIEC(mPlcTWS, DsVar, -1)
         End If
         frm.ShowDialog()
