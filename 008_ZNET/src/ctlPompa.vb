@@ -485,8 +485,7 @@ End Sub
     ''' the ranges of their controls: setpoints 0–23 with 2 decimals, hours 0–23, priority 0–10.
     ''' </summary>
     Public Function IsValid() As Boolean
-        Dim res As Boolean = False
-        res = txtVarAM.IsValid AndAlso _
+        Return txtVarAM.IsValid AndAlso _
         txtVarAUX1.IsValid AndAlso txtVarAUX2.IsValid AndAlso _
         txtVarCMD.IsValid AndAlso txtVarCMDON.IsValid AndAlso _
         txtVarDISC.IsValid AndAlso txtVarRST.IsValid AndAlso _
@@ -494,7 +493,6 @@ End Sub
         txtVarSTATUS.IsValid AndAlso txtVarTERM.IsValid AndAlso _
         txtVarInputContatore.IsValid AndAlso txtVarTDISC.IsValid AndAlso _
         txtVarTMAXWORK.IsValid AndAlso txtVarTMAXPAUSE.IsValid
-        Return res
     End Function
 
 End Class

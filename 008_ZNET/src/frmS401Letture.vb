@@ -228,11 +228,9 @@ Public Class frmS401Letture
     End Sub
 
     Private Function OK() As Boolean
-        Dim ret As Boolean = True
         ' Valid when the list is empty, or when the name matches its pattern (1 to 8 printable
         ' ASCII characters) and the unit matches its pattern (0 to 5 allowed characters).
-        ret = Not (mBindMan.Count > 0 AndAlso (Not txtNome.IsValid OrElse Not txtUdm.IsValid))
-        Return ret
+        Return Not (mBindMan.Count > 0 AndAlso (Not txtNome.IsValid OrElse Not txtUdm.IsValid))
     End Function
 
     Private Sub frm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
