@@ -10,11 +10,11 @@ Namespace Moduli
 
     Public Sub New(ByVal tipoModuloUser As String, ByVal impModuliUserPrj As ImpostazioniUser)
       If tipoModuloUser = String.Empty OrElse tipoModuloUser = "Generico" OrElse tipoModuloUser = "Generic" Then
-        Tipo = -3
+        Tipo = Config.TipoModulo.GENERICO
         NomeTipo = TestiLoc.frmMain.Generico
         BloccoMax = 4
       Else
-        Tipo = -2
+        Tipo = Config.TipoModulo.USER
         Dim iModuloUser As ImpostazioniModulo = impModuliUserPrj.GetModulo(tipoModuloUser)
         ' The project's own templates are searched first, and the global user-module settings only
         ' if the project has no template by that name.
@@ -72,11 +72,11 @@ Namespace Moduli
         BloccoMax = m.BloccoMax
         ' A generic module takes a copy of the source's variable list. A template module keeps its
         ' own list, matched to the source by index, so both lists must have the same count.
-        If Tipo = -3 Then
+        If Tipo = Config.TipoModulo.GENERICO Then
           mVariables.Clear()
           mVariables.AddRange(m.Variables.DeepClone())
         End If
-        If Tipo = -3 OrElse Tipo = -2 Then
+        If Tipo = Config.TipoModulo.GENERICO OrElse Tipo = Config.TipoModulo.USER Then
           For i As Integer = 0 To Variables.Count - 1
             mVariables(i).Modulo = Me
             ' The name comes from GetVariableName, using the source variable's name.
@@ -89,7 +89,7 @@ Namespace Moduli
 
     Public Function ToString() As String
       Dim s As String
-      If Tipo = -3 Then
+      If Tipo = Config.TipoModulo.GENERICO Then
         s = TestiLoc.frmMain.Generico
       Else
         s = NomeTipo
