@@ -15,7 +15,7 @@ Partial Public Class ctlTWS4
     Private Sub toFrm()
         Dim fr As Integer
         Dim isCyber As Boolean = mTWS.HasCyberSec
-        Dim is950 As Boolean = mTWS.IsRT
+        Dim isRT As Boolean = mTWS.IsRT
         With mTWS
             lblProgSystem.Text = "Straton"
             udSlaveAddressTCP.SetValue(.SlaveAddressTCP)
@@ -101,7 +101,7 @@ Partial Public Class ctlTWS4
                 cmbFileTransferProtocol.SelectedIndex = .FileTransferProtocol
                 ' The combo is only disabled. Its value is still loaded here and written back on
                 ' apply.
-                If is950 OrElse isCyber Then
+                If isRT OrElse isCyber Then
                     cmbFileTransferProtocol.Enabled = False
                 End If
                 txtFtpPort.SetValue(.FtpPort)
@@ -217,7 +217,7 @@ Partial Public Class ctlTWS4
         Dim fr As Integer
         ' Read before the target changes, so the steps at the end can tell whether the device
         ' moved into or out of the RTU1 case.
-        Dim is950 As Boolean = mTWS.IsRTU1
+        Dim wasRTU1 As Boolean = mTWS.IsRTU1
         With mTWS
             .Target = CType(cmbTarget.SelectedValue, TWS.TargetType)
 
@@ -428,11 +428,11 @@ Partial Public Class ctlTWS4
 
         ' Moving out of RTU1 removes the module from the main form, and moving in adds the new
         ' one. With no change, neither runs.
-        If is950 AndAlso Not mTWS.IsRTU1 Then
+        If wasRTU1 AndAlso Not mTWS.IsRTU1 Then
             ZNET.modMain.FormMain.EliminaModuloRTU()
         End If
 
-        If Not is950 AndAlso mTWS.IsRTU1 Then
+        If Not wasRTU1 AndAlso mTWS.IsRTU1 Then
             ZNET.modMain.FormMain.AggiungiModuloRTU(mTWS.ModuloRTU1)
         End If
 
