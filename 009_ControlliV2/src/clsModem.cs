@@ -503,7 +503,6 @@ namespace ControlliV2 {
 				// code ends the command. An empty line between adjacent CR LFs yields null and is
 				// skipped.
 				while (ncrlf.Count > 1) {
-					int start_pos = (int)ncrlf[0];
 					byte[] urc = at_get_urc(ncrlf);
 					
 					if (urc != null) {

@@ -77,7 +77,7 @@ namespace ControlliV2 {
                                     // The message is deleted once decoded; the result of the
                                     // delete is not checked, so the message is returned even if
                                     // deletion failed.
-                                    rsp = mModem.send_cmd_at_cmgd(sms.index, 0);
+                                    mModem.send_cmd_at_cmgd(sms.index, 0);
                                     return sms;
                                 }
                             }

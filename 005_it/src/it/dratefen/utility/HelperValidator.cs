@@ -44,9 +44,8 @@ namespace it.dratefen.utility
             {
                 return false;
             }
-            IPAddress ip;
             // TryParse also accepts IPv6 and short IPv4 forms, for example "1" as 0.0.0.1.
-            return IPAddress.TryParse(addr, out ip);
+            return IPAddress.TryParse(addr, out _);
         }
         /// <summary>
         /// Verify if name is AlphaNumeric
