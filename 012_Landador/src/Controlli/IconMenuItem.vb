@@ -379,7 +379,7 @@ Public Class IconMenuItem
         ' the Else branch.
         If (Me.Parent.Equals(Me.GetMainMenu) = True) Then
 
-            Dim b As Brush = Nothing
+            Dim b As Brush
 
             b = SystemBrushes.Control
             e.Graphics.FillRectangle(b, e.Bounds)
