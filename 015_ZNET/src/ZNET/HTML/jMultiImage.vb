@@ -91,7 +91,7 @@ Namespace ZNET.HTML
             strHTML.Append(Parameter2HTML("H" & i, Height.ToString))
             Dim cont As Integer = 0
             Dim img As Image
-            Dim clper As Bitmap
+            Dim ridimensionata As Bitmap
             For Each el In mImages
 
                 ' The name written is the source name with the element index added: pump.png with
@@ -114,8 +114,8 @@ Namespace ZNET.HTML
                 If el.Immagine.Length > 0 Then
                     'Carica l'immagine e ridimensionala
                     img = Image.FromFile(IO.Path.Combine(Progetto.Cartella, "Images", el.Immagine))
-                    clper = New Bitmap(img, Width, Height)
-                    clper.Save(IO.Path.Combine(Progetto.Cartella, "HTML", IO.Path.GetFileNameWithoutExtension(el.Immagine) & "_" & i & IO.Path.GetExtension(el.Immagine)))
+                    ridimensionata = New Bitmap(img, Width, Height)
+                    ridimensionata.Save(IO.Path.Combine(Progetto.Cartella, "HTML", IO.Path.GetFileNameWithoutExtension(el.Immagine) & "_" & i & IO.Path.GetExtension(el.Immagine)))
                 End If
 
                 cont += 1
