@@ -125,71 +125,71 @@ Partial Public Class AsyncOp
         ' gives 265. MTipo values are compared against this sum and must be built with the same
         ' multiplier.
         Select Case (moduloEsterno.Versione * &HFF + moduloEsterno.Tipo)
-            Case CInt(Moduli.MTipo.ZDAQPID)
+            Case Moduli.MTipo.ZDAQPID
                 read_ZDAQPID(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z16DI8DO)
+            Case Moduli.MTipo.Z16DI8DO
                 read_ZC16DI8DO(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.ZC24DO)
+            Case Moduli.MTipo.ZC24DO
                 read_ZC24DO(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.ZC24DI)
+            Case Moduli.MTipo.ZC24DI
                 read_ZC24DI(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z4TC1)
+            Case Moduli.MTipo.Z4TC1
                 read_Z4TC1(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z10AI)
+            Case Moduli.MTipo.Z10AI
                 ' Z10AI is read by read_Z8AI and Z10AI1 by read_Z8AI1, so those routines hold the
                 ' register layout for these types.
                 read_Z8AI(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z10AI1)
+            Case Moduli.MTipo.Z10AI1
                 read_Z8AI1(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z4AI1)
+            Case Moduli.MTipo.Z4AI1
                 read_Z4AI1(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.S401s)
+            Case Moduli.MTipo.S401s
                 read_S401s(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.S203TAD)
+            Case Moduli.MTipo.S203TAD
                 read_S203TAD(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z10DOUT)
+            Case Moduli.MTipo.Z10DOUT
                 read_Z10DOUT(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.ZDio)
+            Case Moduli.MTipo.ZDio
                 read_ZDIO(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z3AO)
+            Case Moduli.MTipo.Z3AO
                 read_Z3AO(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z3AO_1)
+            Case Moduli.MTipo.Z3AO_1
                 read_Z3AO1(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z4RTD2)
+            Case Moduli.MTipo.Z4RTD2
                 read_Z4RTD2(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z4RTD2SI)
+            Case Moduli.MTipo.Z4RTD2SI
                 read_Z4RTD2SI(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z8TC)
+            Case Moduli.MTipo.Z8TC
                 read_Z8TC(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z203)
+            Case Moduli.MTipo.Z203
                 read_Z203(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z204)
+            Case Moduli.MTipo.Z204
                 read_Z204(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z4DI2AI2DO)
+            Case Moduli.MTipo.Z4DI2AI2DO
                 read_Z4DI2AI2DO(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z4DI2AI2DO_1)
+            Case Moduli.MTipo.Z4DI2AI2DO_1
                 read_Z4DI2AI2DO_1(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z203_1)
+            Case Moduli.MTipo.Z203_1
                 read_Z203_1(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.ZSG)
+            Case Moduli.MTipo.ZSG
                 read_ZSG(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.ZDIN1)
+            Case Moduli.MTipo.ZDIN1
                 read_ZDIN1(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.ZDOUT)
+            Case Moduli.MTipo.ZDOUT
                 read_ZDOUT(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z10DIN)
+            Case Moduli.MTipo.Z10DIN
                 read_Z10DIN(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z10DIN_HW2)
+            Case Moduli.MTipo.Z10DIN_HW2
                 read_Z10DIN_HW2(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z5DI2DO)
+            Case Moduli.MTipo.Z5DI2DO
                 read_Z5DI2DO(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.ZSG2)
+            Case Moduli.MTipo.ZSG2
                 read_ZSG2(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.T201DCHxxxM)
+            Case Moduli.MTipo.T201DCHxxxM
                 read_T201DCHxxxM(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.T201DCHxxxMU)
+            Case Moduli.MTipo.T201DCHxxxMU
                 read_T201DCHxxxMU(moduloEsterno, moduloInterno)
-            Case CInt(Moduli.MTipo.Z8NTC)
+            Case Moduli.MTipo.Z8NTC
                 read_Z8NTC(moduloEsterno, moduloInterno)
 
             ' Types without a dedicated routine read NumRegEEPROM registers starting at

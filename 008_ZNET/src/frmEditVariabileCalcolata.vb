@@ -54,7 +54,7 @@ Public Class frmEditVariabileCalcolata
             txtNomeVar.Text = .NomeVar
             ' Using the enum value as a list index assumes TipoCalcolo values run 0, 1, 2… in
             ' declaration order, matching the names loaded in frm_Load.
-            cmbTipoCalcolo.SelectedIndex = CInt(.Calcolo)
+            cmbTipoCalcolo.SelectedIndex = .Calcolo
         End With
     End Sub
 

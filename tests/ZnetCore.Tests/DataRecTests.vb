@@ -26,7 +26,7 @@ Public Class DataRecTests
         r.OutputChannel = "Allarme"
         r.OutputDelay = 5
         r.OutputRetain = False
-        r.OutputAlarmType = CInt(AlarmTypes.High)
+        r.OutputAlarmType = AlarmTypes.High
         dr.Tabelle.Channels.AddChannelsRow(r)
         Return r
     End Function
@@ -68,7 +68,7 @@ Public Class DataRecTests
         Dim vista As ViewDS.AlarmsViewDataTable = dr.GetAlarmsView()
         Assert.Equal(2, vista.Count)
         Assert.Equal("80", vista(0).High)
-        Assert.Equal(Configuration.TipiAllarme.FindByID(CInt(AlarmTypes.High)).Nome, vista(0).OutputAlarmType)
+        Assert.Equal(Configuration.TipiAllarme.FindByID(AlarmTypes.High).Nome, vista(0).OutputAlarmType)
         ' A digital channel (data type 0) carries no thresholds.
         Assert.True(vista(1).IsHighNull)
         Assert.True(vista(1).IsOutputAlarmTypeNull)

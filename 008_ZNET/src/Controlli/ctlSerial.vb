@@ -94,19 +94,19 @@ Public Class ctlSerial
     Public Sub TwsToCtl()
         UpdateSettings()
         With mSerial
-            cmbTask.SelectedIndex = CInt(.Task)
+            cmbTask.SelectedIndex = .Task
             cmbBaudrate.SelectedItem = .BaudRate.ToString
             ' The items are boxed Integers, so SelectedItem must also be an Integer to match by
             ' equality.
             cmbDataBit.SelectedItem = CInt(.Length)
             cmbStopBit.SelectedItem = CInt(.StopBit)
-            cmbParity.SelectedIndex = CInt(.Parity)
+            cmbParity.SelectedIndex = .Parity
             ' This is the reverse of the S6001 shift in CtlToTws: Mode 1 is shown at index 0.
             ' UpdateSettings runs first, so the item has already been removed.
-            If mTWS.IsS6001 AndAlso mSerial.Number = 0 AndAlso (CInt(.Mode) > 0 OrElse cmbMode.Items.Count > 2) Then
-                cmbMode.SelectedIndex = CInt(.Mode) - 1
+            If mTWS.IsS6001 AndAlso mSerial.Number = 0 AndAlso (.Mode > 0 OrElse cmbMode.Items.Count > 2) Then
+                cmbMode.SelectedIndex = .Mode - 1
             Else
-                cmbMode.SelectedIndex = CInt(.Mode)
+                cmbMode.SelectedIndex = .Mode
             End If
 
             txtTimeout.SetValue(.RequestTimeout)
@@ -175,8 +175,8 @@ Public Class ctlSerial
                                     ' UpdateSettings again does not remove another one.
                                     cmbMode.Items.RemoveAt(0)
                                     If cmbMode.SelectedIndex = -1 Then
-                                        If CInt(mSerial.Mode) > 0 Then
-                                            cmbMode.SelectedIndex = CInt(mSerial.Mode) - 1
+                                        If mSerial.Mode > 0 Then
+                                            cmbMode.SelectedIndex = mSerial.Mode - 1
                                         End If
                                     End If
                                 End If

@@ -792,10 +792,10 @@ Namespace Moduli
     Default Public Property [Flag](f As EPRFLG) As Boolean
       Get
         ' The enum value is the bit number inside the EPRFLG register.
-        Return Registri(NReg.EPRFLG)(CInt(f))
+        Return Registri(NReg.EPRFLG)(f)
       End Get
       Set(ByVal value As Boolean)
-        Registri(NReg.EPRFLG)(CInt(f)) = value
+        Registri(NReg.EPRFLG)(f) = value
       End Set
     End Property
     Public Overrides Property IndirizzoReg() As Integer
@@ -1073,10 +1073,10 @@ Namespace Moduli
 
     Default Public Property [Flag](f As EPRFLG) As Boolean
       Get
-        Return Registri(NReg.EPRFLG)(CInt(f))
+        Return Registri(NReg.EPRFLG)(f)
       End Get
       Set(ByVal value As Boolean)
-        Registri(NReg.EPRFLG)(CInt(f)) = value
+        Registri(NReg.EPRFLG)(f) = value
       End Set
     End Property
     Public Overrides ReadOnly Property StatusRegister() As Integer

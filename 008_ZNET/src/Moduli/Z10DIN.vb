@@ -57,10 +57,10 @@ Public Class Z10DIN
 
     Default Public Property Flag(ByVal f As EPRFLG) As Boolean
         Get
-            Return Registri(NReg.EPRFLG)(CInt(f))
+            Return Registri(NReg.EPRFLG)(f)
         End Get
         Set(value As Boolean)
-            Registri(NReg.EPRFLG)(CInt(f)) = value
+            Registri(NReg.EPRFLG)(f) = value
         End Set
     End Property
 
@@ -252,10 +252,10 @@ Public Class Z10DIN_HW2
 
     Default Public Property Flag(ByVal f As EPRFLG_HW2) As Boolean
         Get
-            Return Registri(NReg.COUNTMODE_9_10_PARITY)(CInt(f))
+            Return Registri(NReg.COUNTMODE_9_10_PARITY)(f)
         End Get
         Set(value As Boolean)
-            Registri(NReg.COUNTMODE_9_10_PARITY)(CInt(f)) = value
+            Registri(NReg.COUNTMODE_9_10_PARITY)(f) = value
         End Set
     End Property
 

@@ -137,10 +137,10 @@ Public Class Z10DOUT
     ' può non propagarlo nei registri locali
     Default Public Property StatusFlag(ByVal f As STATUS_FLAG) As Boolean
         Get
-            Return Registri(NReg.STATUS)(CInt(f))
+            Return Registri(NReg.STATUS)(f)
         End Get
         Set(value As Boolean)
-            Registri(NReg.STATUS)(CInt(f)) = value
+            Registri(NReg.STATUS)(f) = value
         End Set
     End Property
 

@@ -124,12 +124,12 @@ Public Class Z203_1
 		Get
 			' The register holds twice the ratio, which gives half-unit steps: a register value of
 			' 25 reads as 12.5.
-			Return Registri.Item(CInt(NReg.TA_RATIO)).ValoreUnsigned / 2
+			Return Registri.Item(NReg.TA_RATIO).ValoreUnsigned / 2
 		End Get
 		Set(ByVal Value As Double)
 			' Math.Round defaults to round-half-to-even. So 12.5 stores 25, but 1.25 doubles to
 			' 2.5, which is stored as 2 and reads back as 1.0.
-			Registri(CInt(NReg.TA_RATIO)).ValoreUnsigned = System.Math.Round(Value * 2)
+			Registri(NReg.TA_RATIO).ValoreUnsigned = System.Math.Round(Value * 2)
 		End Set
 	End Property
 
@@ -138,10 +138,10 @@ Public Class Z203_1
 		Get
 			' The getter returns the whole register, but the setter keeps only bit 0. A write of 3
 			' reads back as 1.
-			Return Registri(CInt(NReg.FREQUENCY)).Valore
+			Return Registri(NReg.FREQUENCY).Valore
 		End Get
 		Set(ByVal Value As System.Int16)
-			Registri(CInt(NReg.FREQUENCY)).Valore = Value And 1
+			Registri(NReg.FREQUENCY).Valore = Value And 1
 		End Set
 	End Property
 
@@ -149,19 +149,19 @@ Public Class Z203_1
 		Get
 			' Both directions mask with 2, so the result is 0 or 2 and never 1. Setting 3 stores
 			' 2.
-			Return (Registri(CInt(NReg.OUT_TYPE)).Valore And 2)
+			Return (Registri(NReg.OUT_TYPE).Valore And 2)
 		End Get
 		Set(ByVal Value As Short)
-			Registri(CInt(NReg.OUT_TYPE)).Valore = (Value And 2)
+			Registri(NReg.OUT_TYPE).Valore = (Value And 2)
 		End Set
 	End Property
 
 	Public Property UscitaRitrasmessa() As Short
 		Get
-			Return Registri(CInt(NReg.OUT_MEASURE)).Valore
+			Return Registri(NReg.OUT_MEASURE).Valore
 		End Get
 		Set(ByVal Value As Short)
-			Registri(CInt(NReg.OUT_MEASURE)).Valore = Value
+			Registri(NReg.OUT_MEASURE).Valore = Value
 		End Set
 	End Property
 
@@ -169,44 +169,44 @@ Public Class Z203_1
 		Get
 			' The _L register is passed first and the _M register second. Every 32-bit read in
 			' this class keeps that argument order.
-			Return Utils.Converter.Shorts_To_UInteger(Registri(CInt(NReg.ENERGY_FLOAT_L)).Valore, Registri(CInt(NReg.ENERGY_FLOAT_M)).Valore)
+			Return Utils.Converter.Shorts_To_UInteger(Registri(NReg.ENERGY_FLOAT_L).Valore, Registri(NReg.ENERGY_FLOAT_M).Valore)
 		End Get
 	End Property
 
 	Public ReadOnly Property VRMS_FLOAT() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.VRMS_FLOAT_L)).Valore, Registri(CInt(NReg.VRMS_FLOAT_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.VRMS_FLOAT_L).Valore, Registri(NReg.VRMS_FLOAT_M).Valore)
 		End Get
 	End Property
 
 	Public ReadOnly Property IRMS_FLOAT() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.IRMS_FLOAT_L)).Valore, Registri(CInt(NReg.IRMS_FLOAT_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.IRMS_FLOAT_L).Valore, Registri(NReg.IRMS_FLOAT_M).Valore)
 		End Get
 	End Property
 
 	Public ReadOnly Property WATT_FLOAT() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.WATT_FLOAT_L)).Valore, Registri(CInt(NReg.WATT_FLOAT_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.WATT_FLOAT_L).Valore, Registri(NReg.WATT_FLOAT_M).Valore)
 		End Get
 	End Property
 
 	Public ReadOnly Property FREQ_FLOAT() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.FREQ_FLOAT_L)).Valore, Registri(CInt(NReg.FREQ_FLOAT_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.FREQ_FLOAT_L).Valore, Registri(NReg.FREQ_FLOAT_M).Valore)
 
 		End Get
 	End Property
 
 	Public ReadOnly Property VARRMS_FLOAT() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.VARRMS_FLOAT_L)).Valore, Registri(CInt(NReg.VARRMS_FLOAT_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.VARRMS_FLOAT_L).Valore, Registri(NReg.VARRMS_FLOAT_M).Valore)
 		End Get
 	End Property
 
 	Public ReadOnly Property COSF_FLOAT() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.COSF_FLOAT_L)).Valore, Registri(CInt(NReg.COSF_FLOAT_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.COSF_FLOAT_L).Valore, Registri(NReg.COSF_FLOAT_M).Valore)
 		End Get
 	End Property
 
@@ -216,7 +216,7 @@ Public Class Z203_1
 	''' </summary>
 	Public Overrides ReadOnly Property StatusRegister() As Integer
 		Get
-			Return CInt(NReg.COMMAND)
+			Return NReg.COMMAND
 		End Get
 	End Property
 
@@ -225,58 +225,58 @@ Public Class Z203_1
 		Get
 			' This is bit 7 of STATUS. ComError reads bit 4 and ComErrorFeram reads bit 0 of the
 			' same register.
-			Return Registri(CInt(NReg.STATUS))(7)
+			Return Registri(NReg.STATUS)(7)
 		End Get
 	End Property
 
 	'Errore di comunicazione
 	Public ReadOnly Property ComError() As Boolean
 		Get
-			Return Registri(CInt(NReg.STATUS))(4)
+			Return Registri(NReg.STATUS)(4)
 		End Get
 	End Property
 
 	'Errore storico di comunicazione
 	Public ReadOnly Property ComErrorFeram() As Boolean
 		Get
-			Return Registri(CInt(NReg.STATUS))(0)
+			Return Registri(NReg.STATUS)(0)
 		End Get
 	End Property
 
 	Public ReadOnly Property VRMS_INT() As System.Int16
 		Get
-			Return Registri(CInt(NReg.VRMS_INT)).Valore
+			Return Registri(NReg.VRMS_INT).Valore
 		End Get
 	End Property
 
 	Public ReadOnly Property IRMS_INT() As System.Int16
 		Get
-			Return Registri(CInt(NReg.IRMS_INT)).Valore
+			Return Registri(NReg.IRMS_INT).Valore
 		End Get
 	End Property
 
 	Public ReadOnly Property WATT_INT() As System.Int16
 		Get
-			Return Registri(CInt(NReg.WATT_INT)).Valore
+			Return Registri(NReg.WATT_INT).Valore
 		End Get
 	End Property
 
 	Public ReadOnly Property VAR_INT() As System.Int16
 		Get
-			Return Registri(CInt(NReg.VAR_INT)).Valore
+			Return Registri(NReg.VAR_INT).Valore
 		End Get
 	End Property
 
 
 	Public ReadOnly Property COSF_INT() As System.Int16
 		Get
-			Return Registri(CInt(NReg.COSF_INT)).Valore
+			Return Registri(NReg.COSF_INT).Valore
 		End Get
 	End Property
 
 	Public ReadOnly Property FREQUENCY_INT() As System.Int16
 		Get
-			Return Registri(CInt(NReg.FREQUENCY_INT)).Valore
+			Return Registri(NReg.FREQUENCY_INT).Valore
 		End Get
 	End Property
 
@@ -285,13 +285,13 @@ Public Class Z203_1
 	''' </summary>
 	Public Property EnergyAux() As System.UInt32
 		Get
-			Return Utils.Converter.Shorts_To_UInteger(Registri(CInt(NReg.ENERGY_AUX_L)).Valore, Registri(CInt(NReg.ENERGY_AUX_M)).Valore)
+			Return Utils.Converter.Shorts_To_UInteger(Registri(NReg.ENERGY_AUX_L).Valore, Registri(NReg.ENERGY_AUX_M).Valore)
 		End Get
 		Set(ByVal Value As System.UInt32)
 			' LoShort goes to _L and HiShort to _M, the same pairing the getter reads back. Keep
 			' the two in step if either side changes.
-			Registri(CInt(NReg.ENERGY_AUX_L)).Valore = Utils.Converter.LoShort(Value)
-			Registri(CInt(NReg.ENERGY_AUX_M)).Valore = Utils.Converter.HiShort(Value)
+			Registri(NReg.ENERGY_AUX_L).Valore = Utils.Converter.LoShort(Value)
+			Registri(NReg.ENERGY_AUX_M).Valore = Utils.Converter.HiShort(Value)
 		End Set
 	End Property
 
@@ -300,13 +300,13 @@ Public Class Z203_1
 	''' </summary>
 	Public Property StartScale() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.START_SCALE_L)).Valore, Registri(CInt(NReg.START_SCALE_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.START_SCALE_L).Valore, Registri(NReg.START_SCALE_M).Valore)
 		End Get
 		Set(ByVal Value As Single)
 			' Single values are split through the same LoShort/HiShort pair as the UInt32
 			' properties. The _L/_M pairing must match the getter.
-			Registri(CInt(NReg.START_SCALE_L)).Valore = Utils.Converter.LoShort(Value)
-			Registri(CInt(NReg.START_SCALE_M)).Valore = Utils.Converter.HiShort(Value)
+			Registri(NReg.START_SCALE_L).Valore = Utils.Converter.LoShort(Value)
+			Registri(NReg.START_SCALE_M).Valore = Utils.Converter.HiShort(Value)
 		End Set
 	End Property
 
@@ -316,11 +316,11 @@ Public Class Z203_1
 	''' </summary>
 	Public Property EndScale() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.END_SCALE_L)).Valore, Registri(CInt(NReg.END_SCALE_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.END_SCALE_L).Valore, Registri(NReg.END_SCALE_M).Valore)
 		End Get
 		Set(ByVal Value As Single)
-			Registri(CInt(NReg.END_SCALE_L)).Valore = Utils.Converter.LoShort(Value)
-			Registri(CInt(NReg.END_SCALE_M)).Valore = Utils.Converter.HiShort(Value)
+			Registri(NReg.END_SCALE_L).Valore = Utils.Converter.LoShort(Value)
+			Registri(NReg.END_SCALE_M).Valore = Utils.Converter.HiShort(Value)
 		End Set
 	End Property
 
@@ -329,11 +329,11 @@ Public Class Z203_1
 	''' </summary>
 	Public Property StartScaleAO() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.START_SCALE_AO_L)).Valore, Registri(CInt(NReg.START_SCALE_AO_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.START_SCALE_AO_L).Valore, Registri(NReg.START_SCALE_AO_M).Valore)
 		End Get
 		Set(ByVal Value As Single)
-			Registri(CInt(NReg.START_SCALE_AO_L)).Valore = Utils.Converter.LoShort(Value)
-			Registri(CInt(NReg.START_SCALE_AO_M)).Valore = Utils.Converter.HiShort(Value)
+			Registri(NReg.START_SCALE_AO_L).Valore = Utils.Converter.LoShort(Value)
+			Registri(NReg.START_SCALE_AO_M).Valore = Utils.Converter.HiShort(Value)
 		End Set
 	End Property
 
@@ -342,21 +342,21 @@ Public Class Z203_1
 	''' </summary>
 	Public Property EndScaleAO() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.END_SCALE_AO_L)).Valore, Registri(CInt(NReg.END_SCALE_AO_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.END_SCALE_AO_L).Valore, Registri(NReg.END_SCALE_AO_M).Valore)
 		End Get
 		Set(ByVal Value As Single)
-			Registri(CInt(NReg.END_SCALE_AO_L)).Valore = Utils.Converter.LoShort(Value)
-			Registri(CInt(NReg.END_SCALE_AO_M)).Valore = Utils.Converter.HiShort(Value)
+			Registri(NReg.END_SCALE_AO_L).Valore = Utils.Converter.LoShort(Value)
+			Registri(NReg.END_SCALE_AO_M).Valore = Utils.Converter.HiShort(Value)
 		End Set
 	End Property
 
 	Public Property DIG_OUT_ENERGY_RATIO() As System.UInt32
 		Get
-			Return Utils.Converter.Shorts_To_UInteger(Registri(CInt(NReg.DIG_OUT_ENERGY_RATIO_L)).Valore, Registri(CInt(NReg.DIG_OUT_ENERGY_RATIO_M)).Valore)
+			Return Utils.Converter.Shorts_To_UInteger(Registri(NReg.DIG_OUT_ENERGY_RATIO_L).Valore, Registri(NReg.DIG_OUT_ENERGY_RATIO_M).Valore)
 		End Get
 		Set(ByVal Value As System.UInt32)
-			Registri(CInt(NReg.DIG_OUT_ENERGY_RATIO_L)).Valore = Utils.Converter.LoShort(Value)
-			Registri(CInt(NReg.DIG_OUT_ENERGY_RATIO_M)).Valore = Utils.Converter.HiShort(Value)
+			Registri(NReg.DIG_OUT_ENERGY_RATIO_L).Valore = Utils.Converter.LoShort(Value)
+			Registri(NReg.DIG_OUT_ENERGY_RATIO_M).Valore = Utils.Converter.HiShort(Value)
 		End Set
 	End Property
 
@@ -365,11 +365,11 @@ Public Class Z203_1
 	''' </summary>
 	Public Property ENERGY_RATIO() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.ENERGY_RATIO_L)).Valore, Registri(CInt(NReg.ENERGY_RATIO_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.ENERGY_RATIO_L).Valore, Registri(NReg.ENERGY_RATIO_M).Valore)
 		End Get
 		Set(ByVal Value As Single)
-			Registri(CInt(NReg.ENERGY_RATIO_L)).Valore = Utils.Converter.LoShort(Value)
-			Registri(CInt(NReg.ENERGY_RATIO_M)).Valore = Utils.Converter.HiShort(Value)
+			Registri(NReg.ENERGY_RATIO_L).Valore = Utils.Converter.LoShort(Value)
+			Registri(NReg.ENERGY_RATIO_M).Valore = Utils.Converter.HiShort(Value)
 		End Set
 	End Property
 
@@ -524,48 +524,48 @@ Public Class Z203
 	''' </summary>
 	Public Property TA_Ratio() As Double
 		Get
-			Return Registri.Item(CInt(NReg.TA_RATIO)).ValoreUnsigned / 2
+			Return Registri.Item(NReg.TA_RATIO).ValoreUnsigned / 2
 		End Get
 		Set(ByVal Value As Double)
-			Registri(CInt(NReg.TA_RATIO)).ValoreUnsigned = System.Math.Round(Value * 2)
+			Registri(NReg.TA_RATIO).ValoreUnsigned = System.Math.Round(Value * 2)
 		End Set
 	End Property
 
 
 	Public ReadOnly Property VRMS_FLOAT() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.VRMS_FLOAT_L)).Valore, Registri(CInt(NReg.VRMS_FLOAT_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.VRMS_FLOAT_L).Valore, Registri(NReg.VRMS_FLOAT_M).Valore)
 		End Get
 	End Property
 
 	Public ReadOnly Property IRMS_FLOAT() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.IRMS_FLOAT_L)).Valore, Registri(CInt(NReg.IRMS_FLOAT_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.IRMS_FLOAT_L).Valore, Registri(NReg.IRMS_FLOAT_M).Valore)
 		End Get
 	End Property
 
 	Public ReadOnly Property WATT_FLOAT() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.WATT_FLOAT_L)).Valore, Registri(CInt(NReg.WATT_FLOAT_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.WATT_FLOAT_L).Valore, Registri(NReg.WATT_FLOAT_M).Valore)
 		End Get
 	End Property
 
 	Public ReadOnly Property FREQ_FLOAT() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.FREQ_FLOAT_L)).Valore, Registri(CInt(NReg.FREQ_FLOAT_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.FREQ_FLOAT_L).Valore, Registri(NReg.FREQ_FLOAT_M).Valore)
 
 		End Get
 	End Property
 
 	Public ReadOnly Property VARRMS_FLOAT() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.VARRMS_FLOAT_L)).Valore, Registri(CInt(NReg.VARRMS_FLOAT_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.VARRMS_FLOAT_L).Valore, Registri(NReg.VARRMS_FLOAT_M).Valore)
 		End Get
 	End Property
 
 	Public ReadOnly Property COSF_FLOAT() As Single
 		Get
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.COSF_FLOAT_L)).Valore, Registri(CInt(NReg.COSF_FLOAT_M)).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.COSF_FLOAT_L).Valore, Registri(NReg.COSF_FLOAT_M).Valore)
 		End Get
 	End Property
 
@@ -574,50 +574,50 @@ Public Class Z203
 	''' </summary>
 	Public Overrides ReadOnly Property StatusRegister() As Integer
 		Get
-			Return CInt(NReg.STATUS)
+			Return NReg.STATUS
 		End Get
 	End Property
 
 	'Battuta di erroer di zero crossing
 	Public ReadOnly Property ZeroCrossError() As Boolean
 		Get
-			Return Registri(CInt(NReg.STATUS))(7)
+			Return Registri(NReg.STATUS)(7)
 		End Get
 	End Property
 
 	Public ReadOnly Property ComError() As Boolean
 		Get
-			Return Registri(CInt(NReg.STATUS))(4)
+			Return Registri(NReg.STATUS)(4)
 		End Get
 	End Property
 
 	Public ReadOnly Property VRMS_INT() As System.Int16
 		Get
-			Return Registri(CInt(NReg.VRMS_INT)).Valore
+			Return Registri(NReg.VRMS_INT).Valore
 		End Get
 	End Property
 
 	Public ReadOnly Property IRMS_INT() As System.Int16
 		Get
-			Return Registri(CInt(NReg.IRMS_INT)).Valore
+			Return Registri(NReg.IRMS_INT).Valore
 		End Get
 	End Property
 
 	Public ReadOnly Property WATT_INT() As System.Int16
 		Get
-			Return Registri(CInt(NReg.WATT_INT)).Valore
+			Return Registri(NReg.WATT_INT).Valore
 		End Get
 	End Property
 
 	Public ReadOnly Property VAR_INT() As System.Int16
 		Get
-			Return Registri(CInt(NReg.VAR_INT)).Valore
+			Return Registri(NReg.VAR_INT).Valore
 		End Get
 	End Property
 
 	Public ReadOnly Property COSF_INT() As System.Int16
 		Get
-			Return Registri(CInt(NReg.COSF_INT)).Valore
+			Return Registri(NReg.COSF_INT).Valore
 		End Get
 	End Property
 

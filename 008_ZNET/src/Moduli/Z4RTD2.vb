@@ -66,35 +66,35 @@ Public Class Z4RTD2
 	Default Public ReadOnly Property ErroreInit(ByVal i As Integer) As Boolean
 		Get
 			checkChannelNumber(i)
-			Return Registri(CInt(NReg.STATUS_INP))(i)
+			Return Registri(NReg.STATUS_INP)(i)
 		End Get
 	End Property
 
 	Public ReadOnly Property ErroreComunicazione(ByVal i As Integer) As Boolean
 		Get
 			checkChannelNumber(i)
-			Return Registri(CInt(NReg.STATUS_INP))(4 + i)
+			Return Registri(NReg.STATUS_INP)(4 + i)
 		End Get
 	End Property
 
 	Public ReadOnly Property SensoreGuasto(ByVal i As Integer) As Boolean
 		Get
 			checkChannelNumber(i)
-			Return Registri(CInt(NReg.STATUS_INP))(8 + i)
+			Return Registri(NReg.STATUS_INP)(8 + i)
 		End Get
 	End Property
 
 	Public ReadOnly Property CanaleGuasto(ByVal i As Integer) As Boolean
 		Get
 			checkChannelNumber(i)
-			Return Registri(CInt(NReg.STATUS_INP))(&HC + i)
+			Return Registri(NReg.STATUS_INP)(&HC + i)
 		End Get
 	End Property
 
 	Public ReadOnly Property MisuraCanale(ByVal i As Integer) As Int16
 		Get
 			checkChannelNumber(i)
-			Return Registri(CInt(NReg.CHAN1_DEC) + i).Valore
+			Return Registri(NReg.CHAN1_DEC + i).Valore
 		End Get
 	End Property
 
@@ -102,14 +102,14 @@ Public Class Z4RTD2
 		Get
 			checkChannelNumber(i)
 			' Each channel's float takes two registers. Channel 2 reads L at 11 and M at 10.
-			Return Utils.Converter.Shorts_To_Single(Registri(CInt(NReg.CHAN1_FLOAT_L) + 2 * i).Valore, Registri(CInt(NReg.CHAN1_FLOAT_M) + 2 * i).Valore)
+			Return Utils.Converter.Shorts_To_Single(Registri(NReg.CHAN1_FLOAT_L + 2 * i).Valore, Registri(NReg.CHAN1_FLOAT_M + 2 * i).Valore)
 		End Get
 	End Property
 
 	Public ReadOnly Property MisuraFiloConnessione(ByVal i As Integer) As Integer
 		Get
 			checkChannelNumber(i)
-			Return Registri(CInt(NReg.CHAN1_WIRE) + i).Valore
+			Return Registri(NReg.CHAN1_WIRE + i).Valore
 		End Get
 	End Property
 
@@ -120,13 +120,13 @@ Public Class Z4RTD2
 			' the second in the low byte. err must be 0-7 to stay within its byte.
 			Select Case i
 				Case 0
-					Return Registri(CInt(NReg.ERR_CH1_CH2))(8 + err)
+					Return Registri(NReg.ERR_CH1_CH2)(8 + err)
 				Case 1
-					Return Registri(CInt(NReg.ERR_CH1_CH2))(err)
+					Return Registri(NReg.ERR_CH1_CH2)(err)
 				Case 2
-					Return Registri(CInt(NReg.ERR_CH3_CH4))(8 + err)
+					Return Registri(NReg.ERR_CH3_CH4)(8 + err)
 				Case 3
-					Return Registri(CInt(NReg.ERR_CH3_CH4))(err)
+					Return Registri(NReg.ERR_CH3_CH4)(err)
 			End Select
 		End Get
 	End Property
@@ -171,7 +171,7 @@ Public Class Z4RTD2
 
 	Public Overrides ReadOnly Property StatusRegister() As Integer
 		Get
-			Return CInt(NReg.RESET)
+			Return NReg.RESET
 		End Get
 	End Property
 
@@ -181,45 +181,45 @@ Public Class Z4RTD2
 			' Filtro is the low three bits of the config low byte, and the setter keeps bits 3-7.
 			' Example: a low byte of 58 reads as 2, and setting 5 stores 7*8+5 = 61. Value must be
 			' 0-7.
-			Return Registri.Item(CInt(NReg.CONFIG_CH1) + i).LOBYTE Mod 8
+			Return Registri.Item(NReg.CONFIG_CH1 + i).LOBYTE Mod 8
 		End Get
 		Set(ByVal Value As Integer)
 			checkChannelNumber(i)
-			Dim R As Integer = Registri(CInt(NReg.CONFIG_CH1) + i).LOBYTE \ 8
-			Registri(CInt(NReg.CONFIG_CH1) + i).LOBYTE = Value + R * 8
+			Dim R As Integer = Registri(NReg.CONFIG_CH1 + i).LOBYTE \ 8
+			Registri(NReg.CONFIG_CH1 + i).LOBYTE = Value + R * 8
 		End Set
 	End Property
 
 	Public Property Reiezione60Hz(ByVal i As Integer) As Boolean
 		Get
 			checkChannelNumber(i)
-			Return Registri.Item(CInt(NReg.CONFIG_CH1) + i)(3)
+			Return Registri.Item(NReg.CONFIG_CH1 + i)(3)
 		End Get
 		Set(ByVal Value As Boolean)
 			checkChannelNumber(i)
-			Registri(CInt(NReg.CONFIG_CH1) + i)(3) = Value
+			Registri(NReg.CONFIG_CH1 + i)(3) = Value
 		End Set
 	End Property
 
 	Public Property Compensazione3File(ByVal i As Integer) As Boolean
 		Get
 			checkChannelNumber(i)
-			Return Registri.Item(CInt(NReg.CONFIG_CH1) + i)(4)
+			Return Registri.Item(NReg.CONFIG_CH1 + i)(4)
 		End Get
 		Set(ByVal Value As Boolean)
 			checkChannelNumber(i)
-			Registri(CInt(NReg.CONFIG_CH1) + i)(4) = Value
+			Registri(NReg.CONFIG_CH1 + i)(4) = Value
 		End Set
 	End Property
 
 	Public Property MisuraInOhm(ByVal i As Integer) As Boolean
 		Get
 			checkChannelNumber(i)
-			Return Registri.Item(CInt(NReg.CONFIG_CH1) + i)(5)
+			Return Registri.Item(NReg.CONFIG_CH1 + i)(5)
 		End Get
 		Set(ByVal Value As Boolean)
 			checkChannelNumber(i)
-			Registri(CInt(NReg.CONFIG_CH1) + i)(5) = Value
+			Registri(NReg.CONFIG_CH1 + i)(5) = Value
 		End Set
 	End Property
 
@@ -228,7 +228,7 @@ Public Class Z4RTD2
 			checkChannelNumber(i)
 			' This reads bits 6-7 of the low byte, so the result is always 0-3. The setter clamps
 			' to that range and writes each bit separately.
-			Return Registri(CInt(NReg.CONFIG_CH1) + i).LOBYTE >> 6
+			Return Registri(NReg.CONFIG_CH1 + i).LOBYTE >> 6
 		End Get
 		Set(ByVal Value As Integer)
 			checkChannelNumber(i)
@@ -238,8 +238,8 @@ Public Class Z4RTD2
 			If Value > 3 Then
 				Value = 3
 			End If
-			Registri(CInt(NReg.CONFIG_CH1) + i)(6) = Utils.Converter.GetBit(Value, 0)
-			Registri(CInt(NReg.CONFIG_CH1) + i)(7) = Utils.Converter.GetBit(Value, 1)
+			Registri(NReg.CONFIG_CH1 + i)(6) = Utils.Converter.GetBit(Value, 0)
+			Registri(NReg.CONFIG_CH1 + i)(7) = Utils.Converter.GetBit(Value, 1)
 		End Set
 	End Property
 
@@ -247,30 +247,30 @@ Public Class Z4RTD2
 		Get
 			checkChannelNumber(i)
 			' The bit order is reversed: channel 0 is bit 3 and channel 3 is bit 0.
-			Return Registri(CInt(NReg.AUX_SETTINGS))(3 - i)
+			Return Registri(NReg.AUX_SETTINGS)(3 - i)
 		End Get
 		Set(ByVal Value As Boolean)
 			checkChannelNumber(i)
-			Registri(CInt(NReg.AUX_SETTINGS))(3 - i) = Value
+			Registri(NReg.AUX_SETTINGS)(3 - i) = Value
 		End Set
 	End Property
 
 	Public Property LowWord_HighWord() As Boolean
 		Get
-			Return Registri(CInt(NReg.AUX_SETTINGS))(15)
+			Return Registri(NReg.AUX_SETTINGS)(15)
 		End Get
 		Set(ByVal Value As Boolean)
-			Registri(CInt(NReg.AUX_SETTINGS))(15) = Value
+			Registri(NReg.AUX_SETTINGS)(15) = Value
 		End Set
 	End Property
 
 	Public Property ValoreFault(ByVal i As Integer) As Short
 		Get
 			checkChannelNumber(i)
-			Return Registri(CInt(NReg.VAL_FAULT_1) + i).Valore
+			Return Registri(NReg.VAL_FAULT_1 + i).Valore
 		End Get
 		Set(ByVal Value As Short)
-			Registri(CInt(NReg.VAL_FAULT_1) + i).Valore = Value
+			Registri(NReg.VAL_FAULT_1 + i).Valore = Value
 		End Set
 	End Property
 

@@ -50,10 +50,10 @@ Public Class ZPID
 
     Default Public Property Flag(ByVal f As EPRFLG) As Boolean
         Get
-            Return Registri(NReg.EPRFLG)(CInt(f))
+            Return Registri(NReg.EPRFLG)(f)
         End Get
         Set(value As Boolean)
-            Registri(NReg.EPRFLG)(CInt(f)) = value
+            Registri(NReg.EPRFLG)(f) = value
         End Set
     End Property
 

@@ -33,7 +33,7 @@ Public Class ctlPortMapping
         With mForwardingRule
 
             ' A Protocol value outside the list's range makes SelectedIndex throw.
-            cmbProtocol.SelectedIndex = CInt(.Protocol)
+            cmbProtocol.SelectedIndex = .Protocol
 
             ' Zero means no port and shows as an empty box; FromCtl turns an empty box back into
             ' zero.

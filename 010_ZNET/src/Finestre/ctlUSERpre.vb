@@ -188,7 +188,7 @@ Public Class ctlUSERpre
             Select Case Modbus.DriverModbus.IndexToTipoVarModbus(cmbTipoRegistro.SelectedIndex)
                 ' Input types can only be read, so the direction is forced to Read and locked.
                 Case Modbus.TipoVariabiliModbus.DiscreteInput, Modbus.TipoVariabiliModbus.InputRegister
-                    .SelectedIndex = CInt(Variabili.TypeIO.In)
+                    .SelectedIndex = Variabili.TypeIO.In
                     .Enabled = False
                 Case Modbus.TipoVariabiliModbus.modbusOutputCoil, Modbus.TipoVariabiliModbus.modbusOutputRegister
                     .Enabled = True
@@ -259,7 +259,7 @@ Public Class ctlUSERpre
             End If
             var.Nome = txtNome.Text
             var.Descrizione = txtDescrizione.Text
-            var.TipoRegistro = CInt(Modbus.DriverModbus.IndexToTipoVarModbus(cmbTipoRegistro.SelectedIndex))
+            var.TipoRegistro = Modbus.DriverModbus.IndexToTipoVarModbus(cmbTipoRegistro.SelectedIndex)
             var.NumRegistro = Integer.Parse(txtIndirizzo.Text)
             ' The selected item must convert to the numeric TipiDatoVar value.
             var.TipoDato = CType(CInt(cmbTipoDato.SelectedItem), Variabili.TipiDatoVar)
@@ -297,7 +297,7 @@ Public Class ctlUSERpre
         cmbTipoRegistro.SelectedIndex = Modbus.DriverModbus.TipoVarModbusToIndex(CType(var.TipoRegistro, Modbus.TipoVariabiliModbus))
         txtIndirizzo.Text = var.NumRegistro.ToString
         cmbTipoDato.Text = var.TipoDato.ToString
-        cmbTipoIO.SelectedIndex = CInt(var.TipoIO)
+        cmbTipoIO.SelectedIndex = var.TipoIO
     End Sub
 
     ''' <summary>
@@ -611,7 +611,7 @@ Public Class ctlUSERpre
             errorStr = "Register Type"
             Return False
         End Try
-        varTemp.TipoRegistro = CInt(regType)
+        varTemp.TipoRegistro = regType
 
         Dim addr As Integer = -1
         If Integer.TryParse(cols(3).Trim, addr) Then

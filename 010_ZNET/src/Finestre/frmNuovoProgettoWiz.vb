@@ -244,7 +244,7 @@ Partial Public Class frmNuovoProgettoWiz
             ' From here mFileName holds the project file path, not the folder.
             mFileName &= "\" & txtNomeProgetto.Text & AppRes2.EXT_PROGETTO(tipo)
 
-            mTipoProgetto = CType(tipo, Integer)
+            mTipoProgetto = tipo
             mIsCodesys = isCodesys
             mTarget = target
 
