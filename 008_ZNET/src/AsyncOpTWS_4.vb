@@ -96,7 +96,7 @@ Partial Public Class AsyncOp
         ' Only values 1 to 164 that are also defined in TipoModulo are accepted. Zero, 165 and
         ' above, or gaps in the enum all become USER.
         If (regH >= 1) AndAlso (regH < 165) Then
-          If [Enum].IsDefined(GetType(Config.TipoModulo), CType(regH, Object)) Then
+          If [Enum].IsDefined(GetType(Config.TipoModulo), regH) Then
             mTrovaModuloResult = CType(regH, Config.TipoModulo)
             mVersioneResult = Config.ImpostazioniModuli.GetZNETVersion(regH, regL)
           Else
@@ -128,7 +128,7 @@ Partial Public Class AsyncOp
         regL = Converter.LoByte(regs(0))
 
         If (regH >= 1) AndAlso (regH < 165) Then
-          If [Enum].IsDefined(GetType(Config.TipoModulo), CType(regH, Object)) Then
+          If [Enum].IsDefined(GetType(Config.TipoModulo), regH) Then
             mTrovaModuloResult = CType(regH, Config.TipoModulo)
             mVersioneResult = Config.ImpostazioniModuli.GetZNETVersion(regH, regL)
           Else

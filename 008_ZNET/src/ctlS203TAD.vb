@@ -33,8 +33,8 @@ Public Class ctlS203TAD
 
         ' Each copy is private to one combo: this one feeds cmbFaseRitrasmessa and the next one
         ' feeds cmbDOPhase.
-        mDTFaseRitrasmessa1 = CType(Config.TabLingua.S203TAD_FaseRit, DataTable).Copy
-        mDTFaseRitrasmessa2 = CType(Config.TabLingua.S203TAD_FaseRit, DataTable).Copy
+        mDTFaseRitrasmessa1 = Config.TabLingua.S203TAD_FaseRit.Copy
+        mDTFaseRitrasmessa2 = Config.TabLingua.S203TAD_FaseRit.Copy
 
         ControlUtils.SetDataSourceCombo(cmbBaudRate, Config.Tabelle.Baudrate6)
         cmbStopBit.Items.Add("1")

@@ -184,7 +184,7 @@ Public Class ctlS311D_Test
 
     Private Sub ctl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        chkAggiorna.Image = CType(Risorse.AppRes.Z_Online, System.Drawing.Image)
+        chkAggiorna.Image = Risorse.AppRes.Z_Online
         chkAggiorna.Text = TestiNs.TestiLoc.frmModuli.InizioTest
 
     End Sub

@@ -147,7 +147,7 @@ Public Class ctlZ3AO_1_Test
         ' If the test was running, this raises CheckedChanged, which cancels the operation and
         ' leaves the handler to be removed in OA_Completed.
         chkAggiorna.Checked = False
-        If CType(Me.OpAsincrona, Landador.Background.AsyncOperation).IsRunning Then
+        If Me.OpAsincrona.IsRunning Then
             Me.OpAsincrona.Cancel()
         End If
     End Sub

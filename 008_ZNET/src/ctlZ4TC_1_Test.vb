@@ -100,7 +100,7 @@ Public Class ctlZ4TC_1_Test
             'Catena di aggiornamento
             Me.chkAggiorna.Text = TestiNs.TestiLoc.frmModuli.FineTest
 
-            AddHandler CType(Me.OpAsincrona, AsyncOperation).Completed, AddressOf Me.OA_Completed
+            AddHandler Me.OpAsincrona.Completed, AddressOf Me.OA_Completed
             Dim mx As Global.ZNET.Moduli.Modulo = Me.mModulo.GetNewModulo
             Me.OpAsincrona.BeginAggiornaDatiModulo2(Me.mModulo, mx)
         Else
@@ -132,7 +132,7 @@ Public Class ctlZ4TC_1_Test
                 Me.OpAsincrona.BeginAggiornaDatiModulo2(Me.mModulo, mx)
             End If
         Else
-            RemoveHandler CType(Me.OpAsincrona, AsyncOperation).Completed, AddressOf Me.OA_Completed
+            RemoveHandler Me.OpAsincrona.Completed, AddressOf Me.OA_Completed
             Me.chkAggiorna.Enabled = True
         End If
     End Sub
@@ -144,7 +144,7 @@ Public Class ctlZ4TC_1_Test
     Public Sub CancelTest() Implements IctlModuloTest.CancelTest
         ' Unchecking runs the CheckedChanged cancel path before the explicit cancel below.
         Me.chkAggiorna.Checked = False
-        If CType(Me.OpAsincrona, AsyncOperation).IsRunning Then
+        If Me.OpAsincrona.IsRunning Then
             Me.OpAsincrona.Cancel()
         End If
     End Sub

@@ -276,13 +276,13 @@ Partial Public Class frmRotazionePompe
         If e.KeyCode = Keys.F1 Then
             ' Help is looked up by the Tag of the selected tab. Every page needs a Tag, or
             ' ToString throws on Nothing.
-            Config.HTMLHelp.VisualizzaTopic(CType(Me.tc.SelectedPage, Control).Tag.ToString, Nothing)
+            Config.HTMLHelp.VisualizzaTopic(Me.tc.SelectedPage.Tag.ToString, Nothing)
         End If
     End Sub
 
     Private Sub btnHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Uses the same Tag lookup as the F1 key.
-        Config.HTMLHelp.VisualizzaTopic(CType(Me.tc.SelectedPage, Control).Tag.ToString, Nothing)
+        Config.HTMLHelp.VisualizzaTopic(Me.tc.SelectedPage.Tag.ToString, Nothing)
     End Sub
 
 #End Region

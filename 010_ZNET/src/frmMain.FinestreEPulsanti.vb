@@ -526,8 +526,8 @@ Partial Public Class frmMain
             End If
             ' The count is read once. Each pass removes the current last module and its button, so
             ' the remaining indices stay valid.
-            For i As Integer = 0 To CType(.Moduli, CollectionBase).Count - 1
-                .EliminaModulo(.Moduli(CType(.Moduli, CollectionBase).Count - 1))
+            For i As Integer = 0 To .Moduli.Count - 1
+                .EliminaModulo(.Moduli(.Moduli.Count - 1))
                 'pulsante eliminare modulo rimosso mentre le voci ancora presenti (dopo la rimozione degli eventi
                 'che gestiscono la OK rimangono)
                 EliminaModulo()

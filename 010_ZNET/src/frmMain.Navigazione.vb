@@ -355,15 +355,15 @@ Partial Public Class frmMain
         Dim i As Integer = 0
         ' A detached bar floats outside the client area, so only docked bars reduce the height.
         If tbMain.Situation <> ToolBarSituation.Detached Then
-            i += CType(tbMain, Control).Height
+            i += tbMain.Height
         End If
         If mb.Situation <> ToolBarSituation.Detached Then
-            i += CType(mb, Control).Height
+            i += mb.Height
         End If
         ' The same -1 trick applies here: each visible top or bottom panel and splitter is
         ' subtracted, along with the status bar and the docked bars.
         r.Height = ClientSize.Height - i _
-                    - CType(sb, Control).Height + (pnlAlto.Height * pnlAlto.Visible) _
+                    - sb.Height + (pnlAlto.Height * pnlAlto.Visible) _
                     + (SplitterO0.Height * SplitterO0.Visible) + (pnlBasso.Height * pnlBasso.Visible) _
                     + (SplitterO1.Height * SplitterO1.Visible) - marg
         Return r

@@ -115,11 +115,11 @@ Public Class frmUdM
         ' KeyPreview is True, so F1 arrives here even while the grid has focus; the topic
         ' comes from the selected page's Tag, not the form's.
         If e.KeyCode = Keys.F1 Then
-            Config.HTMLHelp.VisualizzaTopic(CType(tc.SelectedPage, Control).Tag.ToString, Nothing)
+            Config.HTMLHelp.VisualizzaTopic(tc.SelectedPage.Tag.ToString, Nothing)
         End If
     End Sub
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
-        Config.HTMLHelp.VisualizzaTopic(CType(tc.SelectedPage, Control).Tag.ToString, Nothing)
+        Config.HTMLHelp.VisualizzaTopic(tc.SelectedPage.Tag.ToString, Nothing)
     End Sub
 #End Region
 

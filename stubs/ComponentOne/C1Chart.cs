@@ -105,7 +105,7 @@ namespace C1.Win.C1Chart
         {
             var a = Array.CreateInstance(type, Values.Length);
             for (int i = 0; i < Values.Length; i++)
-                a.SetValue(type == typeof(DateTime) ? (object)DateTime.FromOADate(Values[i]) : Convert.ChangeType(Values[i], type, CultureInfo.InvariantCulture), i);
+                a.SetValue(type == typeof(DateTime) ? DateTime.FromOADate(Values[i]) : Convert.ChangeType(Values[i], type, CultureInfo.InvariantCulture), i);
             return a;
         }
         internal static double ToDouble(object o)

@@ -166,35 +166,35 @@ Public Class ctlZ_TWS4_RT
         mDtIO1.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.DisabilitazioneConnessioneRemota, TestiNs.TestiLoc.Z_TWS4_RT.DisabilitazioneConnessioneRemota)
         mDtIO1.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.IngressoGenerico, TestiNs.TestiLoc.Z_TWS4_RT.IngressoGenerico)
         mDtIO1.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.UscitaGenerica, TestiNs.TestiLoc.Z_TWS4_RT.UscitaGenerica)
-        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingDigIO1, CType(mDtIO1, DataTable))
+        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingDigIO1, mDtIO1)
 
         mDtIO2.Clear()
         mDtIO2.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.ConnessioneRemotaAttiva, TestiNs.TestiLoc.Z_TWS4_RT.ConnessioneRemotaAttiva)
         mDtIO2.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.IngressoGenerico, TestiNs.TestiLoc.Z_TWS4_RT.IngressoGenerico)
         mDtIO2.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.UscitaGenerica, TestiNs.TestiLoc.Z_TWS4_RT.UscitaGenerica)
-        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingDigIO2, CType(mDtIO2, DataTable))
+        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingDigIO2, mDtIO2)
 
         mDtIO3.Clear()
         mDtIO3.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.IngressoGenerico, TestiNs.TestiLoc.Z_TWS4_RT.IngressoGenerico)
         mDtIO3.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.UscitaGenerica, TestiNs.TestiLoc.Z_TWS4_RT.UscitaGenerica)
         mDtIO3.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.AllarmeLocale, TestiNs.TestiLoc.Z_TWS4_RT.AllarmeLocale)
-        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingDigIO3, CType(mDtIO3, DataTable))
+        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingDigIO3, mDtIO3)
 
         mDtIO4.Clear()
         mDtIO4.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.IngressoGenerico, TestiNs.TestiLoc.Z_TWS4_RT.IngressoGenerico)
         mDtIO4.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.UscitaGenerica, TestiNs.TestiLoc.Z_TWS4_RT.UscitaGenerica)
         mDtIO4.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.ToggleRemoto, TestiNs.TestiLoc.Z_TWS4_RT.ToggleRemoto)
-        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingDigIO4, CType(mDtIO4, DataTable))
+        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingDigIO4, mDtIO4)
 
         mDtIO5.Clear()
         mDtIO5.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.IngressoGenerico, TestiNs.TestiLoc.Z_TWS4_RT.IngressoGenerico)
         mDtIO5.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.UscitaGenerica, TestiNs.TestiLoc.Z_TWS4_RT.UscitaGenerica)
-        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingDigIO5, CType(mDtIO5, DataTable))
+        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingDigIO5, mDtIO5)
 
         mDtIO6.Clear()
         mDtIO6.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.IngressoGenerico, TestiNs.TestiLoc.Z_TWS4_RT.IngressoGenerico)
         mDtIO6.AddID_NomeRow(Moduli.Z_TWS4_RT.StatoIOCode.UscitaGenerica, TestiNs.TestiLoc.Z_TWS4_RT.UscitaGenerica)
-        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingDigIO6, CType(mDtIO6, DataTable))
+        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingDigIO6, mDtIO6)
 
         ' ConfigToFrm and ConfigToStraton accept every integer from ConnessioneVPN to
         ' ConnessioneInternet, so every code in that span needs a row here.
@@ -202,17 +202,17 @@ Public Class ctlZ_TWS4_RT
         mDtSicurezza.AddID_NomeRow(Moduli.Z_TWS4_RT.SicurezzaCode.ConnessioneVPN, TestiNs.TestiLoc.Z_TWS4_RT.ConnessioneVPN)
         mDtSicurezza.AddID_NomeRow(Moduli.Z_TWS4_RT.SicurezzaCode.ServizioVPN, TestiNs.TestiLoc.Z_TWS4_RT.ServizioVPN)
         mDtSicurezza.AddID_NomeRow(Moduli.Z_TWS4_RT.SicurezzaCode.ConnessioneInternet, TestiNs.TestiLoc.Z_TWS4_RT.ConnessioneInternet)
-        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingSicurezza, CType(mDtSicurezza, DataTable))
+        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingSicurezza, mDtSicurezza)
 
         mDtAnaIn1.Clear()
         mDtAnaIn1.AddID_NomeRow(Moduli.Z_TWS4_RT.AnaInputCode.Tensione_mV, TestiNs.TestiLoc.Z_TWS4_RT.Tensione_mV)
         mDtAnaIn1.AddID_NomeRow(Moduli.Z_TWS4_RT.AnaInputCode.Corrente_uA, TestiNs.TestiLoc.Z_TWS4_RT.Corrente_uA)
-        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingAnaInput1, CType(mDtAnaIn1, DataTable))
+        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingAnaInput1, mDtAnaIn1)
 
         mDtAnaIn2.Clear()
         mDtAnaIn2.AddID_NomeRow(Moduli.Z_TWS4_RT.AnaInputCode.Tensione_mV, TestiNs.TestiLoc.Z_TWS4_RT.Tensione_mV)
         mDtAnaIn2.AddID_NomeRow(Moduli.Z_TWS4_RT.AnaInputCode.Corrente_uA, TestiNs.TestiLoc.Z_TWS4_RT.Corrente_uA)
-        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingAnaInput2, CType(mDtAnaIn2, DataTable))
+        Landador.Utils.ControlUtils.SetDataSourceCombo(Me.cmbSettingAnaInput2, mDtAnaIn2)
 
 
     End Sub

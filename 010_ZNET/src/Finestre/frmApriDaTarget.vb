@@ -113,13 +113,13 @@ Public Class frmApriDaTarget
         ' the protocols.
         mIsFtp = Me.cmbFtpPrococol.SelectedIndex = 0
         'Leggo le opzioni scelte dall'utente.
-        mIndirizzoTCP = CType(txtIndirizzoTCP, TextBox).Text
+        mIndirizzoTCP = txtIndirizzoTCP.Text
         mPort = Decimal.ToInt32(txtFtpPort.Value)
         ' Parse throws on text that is not a number; btnOK is enabled by validazione only while
         ' this box is valid.
-        mTimeoutTCP = Integer.Parse(CType(txtTimeoutTCP, TextBox).Text)
-        mUser = CType(txtUser, TextBox).Text
-        mPassword = CType(txtPassword, TextBox).Text
+        mTimeoutTCP = Integer.Parse(txtTimeoutTCP.Text)
+        mUser = txtUser.Text
+        mPassword = txtPassword.Text
 
         Try
             ' GetTempPath ends with a directory separator, so the file name can be appended

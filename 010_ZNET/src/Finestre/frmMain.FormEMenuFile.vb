@@ -278,15 +278,15 @@ Partial Public Class frmMain
                     ' Everything else fills ParametriTws5.
                     If .IsTWS4_Family Then
                         If .IsMiniRTU Then
-                            .IndirizzoTCP = CType(nuovo.txtIndirizzoTCP4, TextBox).Text
+                            .IndirizzoTCP = nuovo.txtIndirizzoTCP4.Text
                             .ConnIndirizzoTCP = .IndirizzoTCP
                             ' Integer.Parse throws FormatException on empty or non-numeric text,
                             ' so every timeout box in the wizard must hold a whole number.
-                            .TimeoutTCP = Integer.Parse(CType(nuovo.txtTimeoutTCP4, TextBox).Text)
+                            .TimeoutTCP = Integer.Parse(nuovo.txtTimeoutTCP4.Text)
 
                             .ParametriStraton.FileTransferProtocol = StratonProperties.FileTransferProtocolType.FTPSerial
-                            .ParametriStraton.WebRootUser = CType(nuovo.txtUser4, TextBox).Text
-                            .ParametriStraton.WebRootPassword = CType(nuovo.txtPassword4, TextBox).Text
+                            .ParametriStraton.WebRootUser = nuovo.txtUser4.Text
+                            .ParametriStraton.WebRootPassword = nuovo.txtPassword4.Text
                             .ParametriStraton.WebServerProtocol = StratonProperties.WebServerProtocolType.Serial
 
                             .ConnUser = .ParametriStraton.WebRootUser
@@ -296,11 +296,11 @@ Partial Public Class frmMain
                             ' CInt accepts a number or a numeric string. With no selection,
                             ' CInt(Nothing) yields 0.
                             .Serials(1).BaudRate = CInt(nuovo.cmbBaudRate4.SelectedItem)
-                            .Serials(1).RequestTimeout = Integer.Parse(CType(nuovo.txtTimeout4, TextBox).Text)
+                            .Serials(1).RequestTimeout = Integer.Parse(nuovo.txtTimeout4.Text)
                         Else
-                            .IndirizzoTCP = CType(nuovo.txtIndirizzoTCP4, TextBox).Text
+                            .IndirizzoTCP = nuovo.txtIndirizzoTCP4.Text
                             .ConnIndirizzoTCP = .IndirizzoTCP
-                            .TimeoutTCP = Integer.Parse(CType(nuovo.txtTimeoutTCP4, TextBox).Text)
+                            .TimeoutTCP = Integer.Parse(nuovo.txtTimeoutTCP4.Text)
 
                             .ParametriStraton.FileTransferProtocol = StratonProperties.FileTransferProtocolType.Ftp
                             If .IsRT OrElse .HasCyberSec Then
@@ -310,13 +310,13 @@ Partial Public Class frmMain
                             End If
 
                             .ParametriStraton.WebServerProtocol = StratonProperties.WebServerProtocolType.Http 'Default (è Ftp, base TCP; se deve usare Serial, devo come via sopra) 
-                            .ParametriStraton.FtpUser = CType(nuovo.txtUser4, TextBox).Text
-                            .ParametriStraton.FtpPassword = CType(nuovo.txtPassword4, TextBox).Text
+                            .ParametriStraton.FtpUser = nuovo.txtUser4.Text
+                            .ParametriStraton.FtpPassword = nuovo.txtPassword4.Text
 
                             ' SelectedIndex is cast straight to the enum, so the combo items must
                             ' be listed in the enum's order.
                             .ConnFtpProtocol = CType(nuovo.cmbFtpPrococol.SelectedIndex, TWS.FtpProtocol)
-                            .ConnFtpPort = CType(nuovo.txtFtpPort, NumericUpDown).IntegerValue
+                            .ConnFtpPort = nuovo.txtFtpPort.IntegerValue
                             .ConnUser = .ParametriStraton.FtpUser
                             .ConnPassword = .ParametriStraton.FtpPassword
                             ' The one port value is stored as FtpPort or SftpPort depending on the
@@ -329,7 +329,7 @@ Partial Public Class frmMain
 
                             .ConnHttpProtocol = CType(nuovo.cmbHttpProtocol.SelectedIndex, Http.HttpProtocol)
                             ' Decimal.ToInt32 truncates toward zero, so 8080.9 gives 8080.
-                            .ConnHttpPort = Decimal.ToInt32(CType(nuovo.txtHttpPort, NumericUpDown).Value)
+                            .ConnHttpPort = Decimal.ToInt32(nuovo.txtHttpPort.Value)
                             ' The HTTP protocol stores the port as the user HTTP port. Any other
                             ' protocol stores it as the HTTPS port.
                             If .ConnHttpProtocol = Http.HttpProtocol.Http Then
@@ -339,20 +339,20 @@ Partial Public Class frmMain
                             End If
 
                             .Serials(1).BaudRate = CInt(nuovo.cmbBaudRate4.SelectedItem)
-                            .Serials(1).RequestTimeout = Integer.Parse(CType(nuovo.txtTimeout4, TextBox).Text)
+                            .Serials(1).RequestTimeout = Integer.Parse(nuovo.txtTimeout4.Text)
                         End If
                     Else
-                        .IndirizzoTCP = CType(nuovo.txtIndirizzoTCP, TextBox).Text
+                        .IndirizzoTCP = nuovo.txtIndirizzoTCP.Text
                         .ConnIndirizzoTCP = .IndirizzoTCP
-                        .TimeoutTCP = Integer.Parse(CType(nuovo.txtTimeoutTCP, TextBox).Text)
+                        .TimeoutTCP = Integer.Parse(nuovo.txtTimeoutTCP.Text)
 
-                        .ParametriTws5.AdminUser = CType(nuovo.txtUser, TextBox).Text
-                        .ParametriTws5.AdminPassword = CType(nuovo.txtPassword, TextBox).Text
+                        .ParametriTws5.AdminUser = nuovo.txtUser.Text
+                        .ParametriTws5.AdminPassword = nuovo.txtPassword.Text
                         .ConnUser = .ParametriTws5.AdminUser
                         .ConnPassword = .ParametriTws5.AdminPassword
 
                         .Serials(1).BaudRate = CInt(nuovo.cmbBaudRate.SelectedItem)
-                        .Serials(1).RequestTimeout = Integer.Parse(CType(nuovo.txtTimeout, TextBox).Text)
+                        .Serials(1).RequestTimeout = Integer.Parse(nuovo.txtTimeout.Text)
                     End If
 
                     ' Set before the first save and before any scan, so background operations work

@@ -12,7 +12,7 @@ Public Class frmNomeTipoModulo
 #Region "Property"
     Public ReadOnly Property Nome() As String
         Get
-            Return CType(Me.txtNome, TextBox).Text
+            Return Me.txtNome.Text
         End Get
     End Property
 #End Region

@@ -352,7 +352,7 @@ Public Class IconMenuItem
 
     End Function
     Protected Shadows Sub CloneMenu(ByVal IMenuItem As IconMenuItem)
-        MyBase.CloneMenu(CType(IMenuItem, MenuItem))
+        MyBase.CloneMenu(IMenuItem)
 
         ' _font is a reference, so the clone shares the same Font object.
         Me._tag = IMenuItem._tag

@@ -157,7 +157,7 @@ Public Class ctlZ10DIN_HW2_Test
         End If
     End Sub
     Private Sub ctl_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Me.chkAggiorna.Image = CType(Risorse.AppRes.Z_Online, System.Drawing.Image)
+        Me.chkAggiorna.Image = Risorse.AppRes.Z_Online
         Me.chkAggiorna.Text = TestiLoc.frmModuli.InizioTest
     End Sub
     Private Sub ctl_Enter(sender As Object, e As EventArgs) Handles Me.Enter

@@ -52,7 +52,7 @@ Public Class ctlZ4DI2AI2DO_Test
             ' Output 1 and output 2 are bits 0 and 1 of register 7.
             mModulo.Registri(Z4DI2AI2DO.NReg.OUTPUTS)(0) = chkUscita1.Checked
             mModulo.Registri(Z4DI2AI2DO.NReg.OUTPUTS)(1) = chkUscita2.Checked
-            OpAsincrona.BeginScriviUsciteModulo2(CType(mModulo, Modulo), mModulo)
+            OpAsincrona.BeginScriviUsciteModulo2(mModulo, mModulo)
         Catch ex As Exception
             mLog.WriteError(ex.ToString())
         End Try

@@ -553,7 +553,7 @@ Public Class frmHTMLMain
 
     Private Sub mnuHelpGuida_Activate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpGuida.Activate
         ' The help topic is the path in the form's Tag, set in the designer.
-        modMain.HTMLHelp.VisualizzaTopic(Me.Tag.ToString, CType(Nothing, Control))
+        modMain.HTMLHelp.VisualizzaTopic(Me.Tag.ToString, Nothing)
     End Sub
 
 #End Region

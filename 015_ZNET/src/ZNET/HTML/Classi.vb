@@ -212,7 +212,7 @@ Public Class VariabiliZNETCollection
         Private temp As System.Collections.IEnumerable
 
         Public Sub New(ByVal mappings As VariabiliZNETCollection)
-            Me.temp = CType(mappings, System.Collections.IEnumerable)
+            Me.temp = mappings
             ' This wraps the CollectionBase enumerator. Adding or removing items during
             ' enumeration makes the next MoveNext throw InvalidOperationException.
             baseEnumerator = temp.GetEnumerator
@@ -432,7 +432,7 @@ Public Class ModuliZNETCollection
         Private temp As System.Collections.IEnumerable
 
         Public Sub New(ByVal mappings As ModuliZNETCollection)
-            Me.temp = CType(mappings, System.Collections.IEnumerable)
+            Me.temp = mappings
             baseEnumerator = temp.GetEnumerator
         End Sub
 

@@ -125,7 +125,7 @@ Namespace ZNET.HTML
             ''' invalidates it, as with any IList enumerator.
             ''' </summary>
             Public Sub New(ByVal mappings As PaginaSCollection)
-                Me.temp = CType(mappings, System.Collections.IEnumerable)
+                Me.temp = mappings
                 Me.baseEnumerator = temp.GetEnumerator()
             End Sub
 
