@@ -201,12 +201,12 @@ Public Class frmS401Funzioni
         If op.NumOperandi > 1 Then
             f.InputID2 = CByte(cmbInputID2.SelectedValue)
         Else
-            f.InputID2 = CByte(255)
+            f.InputID2 = 255
         End If
         If op.NumOperandi > 2 Then
             f.InputID3 = CByte(cmbInputID3.SelectedValue)
         Else
-            f.InputID3 = CByte(255)
+            f.InputID3 = 255
         End If
 
         ' scalamento

@@ -14,7 +14,7 @@ Public Class ctlTunnelProtocol
         txtName.Text = prot.Name
         txtAddress.Text = prot.Address
 
-        Config.SetNumericUpDownValue(Me.txtPort, CInt(prot.Port))
+        Config.SetNumericUpDownValue(Me.txtPort, prot.Port)
 
         chkEnable.Checked = prot.Enabled
 

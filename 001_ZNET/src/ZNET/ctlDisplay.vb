@@ -106,7 +106,7 @@ Public Class ctlDisplay
                 If k >= Me.dispContainer.Controls.Count Then
                     disp = New NumericalDisplay
                     disp.BackColor = Color.FromArgb(224, 224, 224)
-                    disp.Font = New Font("Tahoma", 8.25!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+                    disp.Font = New Font("Tahoma", 8.25!, FontStyle.Regular, GraphicsUnit.Point, 0)
                     disp.Size = New Size(LARG, ALT)
                     disp.Name = "disp" & k
                     Me.dispContainer.Controls.Add(disp)

@@ -781,8 +781,8 @@ Namespace Modbus
 
                 bytCmd(offSet) = indirizzoSlave
                 bytCmd(offSet + 1) = &H14
-                bytCmd(offSet + 2) = CByte(7)
-                bytCmd(offSet + 3) = CByte(&H6)
+                bytCmd(offSet + 2) = 7
+                bytCmd(offSet + 3) = &H6
                 bytTmp = GetBytes(CType(files(startIndex).File, Int16))
                 Array.Reverse(bytTmp)
                 bytTmp.CopyTo(bytCmd, offSet + 4)

@@ -48,7 +48,7 @@ Public Class VerticalLabel
 
             e.Graphics.DrawRectangle(oPen, 0, 0, larghezza, altezza)
             e.Graphics.FillRectangle(oBrush, 0, 0, larghezza, altezza)
-            Dim px As Single = CSng(0)
+            Dim px As Single = 0
             Dim py As Single = altezza
 
             ' With Rotate(270), a drawing point (a, b) lands at screen (-l/2 + b, altezza + w/2 -
