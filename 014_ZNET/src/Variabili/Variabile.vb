@@ -367,7 +367,7 @@ Namespace Variabili
 #Region " Private "
         Private ReadOnly Property dataLength() As Integer
             Get
-                ' Coil and input types (and anything below 2) count as length 1.
+                ' Coil and input types (2 and below) count as length 1.
                 If mTipoRegistro <= 2 Then Return 1
                 Select Case mTipoDato
                     Case "Float"
