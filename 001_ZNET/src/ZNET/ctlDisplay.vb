@@ -27,7 +27,7 @@ Public Class ctlDisplay
 
     Dim mTables As DataRecDS
     Dim mProgetto As Project
-    Dim mPaginaSelezionta As DataRecDS.PagesRow
+    Dim mPaginaSelezionata As DataRecDS.PagesRow
 #End Region
 
     Public Sub Init(ByVal prj As Project)
@@ -70,20 +70,20 @@ Public Class ctlDisplay
                 cmbPagine.SelectedIndex = 0
             Else
                 mProgetto.SelectedPage = 0
-                mPaginaSelezionta = Nothing
+                mPaginaSelezionata = Nothing
                 Exit Sub
             End If
         End If
         Try
             mProgetto.SelectedPage = CType(Me.cmbPagine.SelectedValue, Integer)
-            mPaginaSelezionta = mTables.Pages.FindByIDPage(mProgetto.SelectedPage)
+            mPaginaSelezionata = mTables.Pages.FindByIDPage(mProgetto.SelectedPage)
         Catch ex As Exception
             mProgetto.SelectedPage = 0
-            mPaginaSelezionta = Nothing
+            mPaginaSelezionata = Nothing
             Exit Sub
         End Try
 
-        Dim bShowDigital As Boolean = mPaginaSelezionta.Type = PageTypes.Digital
+        Dim bShowDigital As Boolean = mPaginaSelezionata.Type = PageTypes.Digital
 
         Dim tabCP = mTables.Pages.FindByIDPage(mProgetto.SelectedPage).GetChannelPageRows
         Dim vSort(tabCP.Length - 1) As Integer

@@ -15,7 +15,7 @@ Public Class ctlGraph
 
     Private mTables As DataRecDS
     Private mProgetto As Project
-    Private mPaginaSelezionta As DataRecDS.PagesRow
+    Private mPaginaSelezionata As DataRecDS.PagesRow
     Private cpRow() As DataRecDS.ChannelPageRow
 
 
@@ -90,7 +90,7 @@ Public Class ctlGraph
                 cmbPagine.SelectedIndex = 0
             Else
                 mProgetto.SelectedPage = 0
-                mPaginaSelezionta = Nothing
+                mPaginaSelezionata = Nothing
                 Exit Sub
             End If
         End If
@@ -98,22 +98,22 @@ Public Class ctlGraph
             ' A value that fails to convert or a page missing from the table resets the selection
             ' to 0 and leaves the chart as it was.
             mProgetto.SelectedPage = CType(cmbPagine.SelectedValue, Integer)
-            mPaginaSelezionta = mTables.Pages.FindByIDPage(mProgetto.SelectedPage)
+            mPaginaSelezionata = mTables.Pages.FindByIDPage(mProgetto.SelectedPage)
         Catch ex As Exception
             mProgetto.SelectedPage = 0
-            mPaginaSelezionta = Nothing
+            mPaginaSelezionata = Nothing
             Exit Sub
         End Try
 
 
-        Dim display24Bit As Boolean = (mPaginaSelezionta.Type = PageTypes.Digital)
+        Dim display24Bit As Boolean = (mPaginaSelezionata.Type = PageTypes.Digital)
         ' Once handlers exist, setting Checked fires chkNormalized_CheckedChanged, but that
         ' handler writes back only when the value differs from the page row.
-        chkNormalized.Checked = mPaginaSelezionta.Normalized
+        chkNormalized.Checked = mPaginaSelezionata.Normalized
 
         chkNormalized.Visible = Not display24Bit
 
-        If mPaginaSelezionta.Normalized Then
+        If mPaginaSelezionata.Normalized Then
             g.ChartArea.AxisY.AnnoFormat = CType(4, FormatEnum)
         Else
             g.ChartArea.AxisY.AnnoFormat = CType(2, FormatEnum)
@@ -164,7 +164,7 @@ Public Class ctlGraph
                     'proporzionantimento
                     cd.SeriesList(nSeries).Y.CopyDataIn(OffsetDigitale(dc_DataPoints, DigOffset + nSeries * 1.2F))
                 Else
-                    If mPaginaSelezionta.Normalized = True Then
+                    If mPaginaSelezionata.Normalized = True Then
                         'Normalizziamo la visualizzazione den grafico
                         cd.SeriesList(nSeries).Y.CopyDataIn(Scalamento(dc_DataPoints, cpRow(d).ChannelsRow))
                     Else
@@ -259,7 +259,7 @@ Public Class ctlGraph
         'Modifica 1.4.5 ---> intercettazione per non visualizzazione
         Try
             Dim canale As Channel
-            Dim display24Bit As Boolean = (mPaginaSelezionta.Type = PageTypes.Digital)
+            Dim display24Bit As Boolean = (mPaginaSelezionata.Type = PageTypes.Digital)
             Dim cd As ChartData = g.ChartGroups(0).ChartData
             Dim timePoints() As DateTime = mProgetto.TimePoints.ToArray
             Dim dc_DataPoints() As Single
@@ -276,7 +276,7 @@ Public Class ctlGraph
                         'proporzionantimento
                         cd.SeriesList(i).Y.CopyDataIn(OffsetDigitale(dc_DataPoints, DigOffset + i * 1.2F))
                     Else
-                        If mPaginaSelezionta.Normalized = True Then
+                        If mPaginaSelezionata.Normalized = True Then
                             'Normalizziamo la visualizzazione den grafico
                             cd.SeriesList(i).Y.CopyDataIn(Scalamento(dc_DataPoints, canale.ChannelRow))
                         Else
@@ -504,9 +504,9 @@ Public Class ctlGraph
     Private Sub chkNormalized_CheckedChanged(sender As System.Object, e As System.EventArgs)
         ' Comparing first means the update made on page change neither rewrites the row nor raises
         ' TextChanged.
-        If mPaginaSelezionta Is Nothing Then Exit Sub
-        If chkNormalized.Checked <> mPaginaSelezionta.Normalized Then
-            mPaginaSelezionta.Normalized = chkNormalized.Checked
+        If mPaginaSelezionata Is Nothing Then Exit Sub
+        If chkNormalized.Checked <> mPaginaSelezionata.Normalized Then
+            mPaginaSelezionata.Normalized = chkNormalized.Checked
             OnTextChanged(e)
         End If
     End Sub

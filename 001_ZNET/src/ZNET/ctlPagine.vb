@@ -21,7 +21,7 @@ Public Class ctlPagine
 #End Region
 
     Private mTables As DataRec.DataRecDS
-    Private mPaginaSelezionta As DataRec.DataRecDS.PagesRow
+    Private mPaginaSelezionata As DataRec.DataRecDS.PagesRow
 
     ''' <summary>
     ''' Only the first call takes effect; later calls keep the first dataset. Grid row 0 is the
@@ -70,12 +70,12 @@ Public Class ctlPagine
         Dim DaEscludere As New ArrayList
         Dim IsDigital As Boolean
         If grdPagine.RowSel > 0 Then
-            mPaginaSelezionta = mTables.Pages(grdPagine.RowSel - 1)
+            mPaginaSelezionata = mTables.Pages(grdPagine.RowSel - 1)
             ' A page with no type is written back as type 1 before use, so selecting it changes
             ' the data.
-            If mPaginaSelezionta.IsTypeNull Then mPaginaSelezionta.Type = 1
-            IsDigital = mPaginaSelezionta.Type = 0
-            With mPaginaSelezionta
+            If mPaginaSelezionata.IsTypeNull Then mPaginaSelezionata.Type = 1
+            IsDigital = mPaginaSelezionata.Type = 0
+            With mPaginaSelezionata
                 lvCanaliSelezionati.Items.Clear()
                 lvCanaliNonSelezionati.Items.Clear()
                 For Each r As DataRec.DataRecDS.ChannelPageRow In .GetChannelPageRows()
@@ -102,9 +102,9 @@ Public Class ctlPagine
                 Next
             End With
         Else
-            mPaginaSelezionta = Nothing
+            mPaginaSelezionata = Nothing
         End If
-        lvCanaliNonSelezionati.Visible = Not (mPaginaSelezionta Is Nothing)
+        lvCanaliNonSelezionati.Visible = Not (mPaginaSelezionata Is Nothing)
         lvCanaliSelezionati.Visible = lvCanaliNonSelezionati.Visible
         btnDX.Visible = lvCanaliNonSelezionati.Visible
         btnGiu.Visible = lvCanaliNonSelezionati.Visible
@@ -124,7 +124,7 @@ Public Class ctlPagine
                 Dim Riga As DataRec.DataRecDS.ChannelPageRow
                 Riga = mTables.ChannelPage.NewChannelPageRow
                 Riga.ChannelsRow = DirectCast(.Item(0).Tag, DataRec.DataRecDS.ChannelsRow)
-                Riga.PagesRow = mPaginaSelezionta
+                Riga.PagesRow = mPaginaSelezionata
                 ' Appended at the end, e.g. 3 selected channels give order 4.
                 Riga.Ordine = lvCanaliSelezionati.Items.Count + 1
                 mTables.ChannelPage.AddChannelPageRow(Riga)
