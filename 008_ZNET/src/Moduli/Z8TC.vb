@@ -144,7 +144,7 @@ Namespace Moduli
     ''' <summary>
     ''' Check couple channel number
     ''' </summary>
-    Private Sub checkNumberoCoppia(ByVal i As Integer)
+    Private Sub checkNumeroCoppia(ByVal i As Integer)
       ' Valid pairs are 0..3 when CHANNEL_NUMBER is 8.
       If i < 0 OrElse i > CHANNEL_NUMBER \ 2 - 1 Then
         Throw New Exception("Coppia sbagliata!")
@@ -165,7 +165,7 @@ Namespace Moduli
     'Errore generico per coppia (0...CHANNEL_NUMBER \ 2  - 1)
     Public ReadOnly Property ErroreComunicazione(ByVal i As Integer) As Boolean
       Get
-        checkNumberoCoppia(i)
+        checkNumeroCoppia(i)
         ' The pair error ORs STATUS_INP bit 3-i (pair 0 bit 3, pair 3 bit 0) with the pair's flag
         ' in the error registers.
         Return Registri(NReg.STATUS_INP).Bit(3 - i) OrElse erroreRic(i)
@@ -175,7 +175,7 @@ Namespace Moduli
     'Guasto canale per coppia (0...CHANNEL_NUMBER \ 2  - 1)
     Public ReadOnly Property GuastoCanali(ByVal i As Integer) As Boolean
       Get
-        checkNumberoCoppia(i)
+        checkNumeroCoppia(i)
         ' Pair 0 is bit 15 and pair 3 is bit 12.
         Return Registri(NReg.STATUS_INP).Bit(15 - i)
       End Get
@@ -202,7 +202,7 @@ Namespace Moduli
     'Errore alimentazione per coppia (0...CHANNEL_NUMBER \ 2 - 1)
     Public ReadOnly Property ErroreAlimentazione(ByVal i As Integer) As Boolean
       Get
-        checkNumberoCoppia(i)
+        checkNumeroCoppia(i)
         Select Case i
           Case 0
             ' The power error is bit 15 for the first pair of a register and bit 7 for the second.
@@ -220,7 +220,7 @@ Namespace Moduli
     'Errore EEPROM per coppia (0...CHANNEL_NUMBER \ 2 - 1)
     Public ReadOnly Property ErroreEEPROM(ByVal i As Integer) As Boolean
       Get
-        checkNumberoCoppia(i)
+        checkNumeroCoppia(i)
         Select Case i
           Case 0
             ' The EEPROM error is the OR of three bits per pair: 13, 12 and 8 in the high half,
@@ -241,7 +241,7 @@ Namespace Moduli
     ''' </summary>
     Public ReadOnly Property MisuraGiunto(ByVal i As Integer) As String
       Get
-        checkNumberoCoppia(i)
+        checkNumeroCoppia(i)
         ' The junction value is stored in tenths, so raw 253 gives "25.3". The string uses the
         ' current culture's decimal separator.
         Return (Registri(NReg.GIUNTO_DEC_IN1_2 + i).Valore / 10).ToString("0.0")
@@ -313,13 +313,13 @@ Namespace Moduli
     ''' </summary>
     Public Property TipoMisura_mV(ByVal i As Integer) As Boolean
       Get
-        checkNumberoCoppia(i)
+        checkNumeroCoppia(i)
         ' Bit 13 of the pair's CONF register. The pair index i selects CONF_CH1_CH2 + i, so pair 2
         ' is CONF_CH5_CH6 (38).
         Return Registri(NReg.CONF_CH1_CH2 + i).Bit(13)
       End Get
       Set(ByVal value As Boolean)
-        checkNumberoCoppia(i)
+        checkNumeroCoppia(i)
         Registri(NReg.CONF_CH1_CH2 + i).Bit(13) = value
       End Set
     End Property
@@ -329,12 +329,12 @@ Namespace Moduli
     ''' </summary>
     Public Property CompensazioneGiuntoFreddoON(ByVal i As Integer) As Boolean
       Get
-        checkNumberoCoppia(i)
+        checkNumeroCoppia(i)
         ' Bit 12 of the pair's CONF register.
         Return Registri(NReg.CONF_CH1_CH2 + i).Bit(12)
       End Get
       Set(ByVal value As Boolean)
-        checkNumberoCoppia(i)
+        checkNumeroCoppia(i)
         Registri(NReg.CONF_CH1_CH2 + i).Bit(12) = value
       End Set
     End Property
@@ -344,12 +344,12 @@ Namespace Moduli
     ''' </summary>
     Public Property Reiezione60Hz(ByVal i As Integer) As Boolean
       Get
-        checkNumberoCoppia(i)
+        checkNumeroCoppia(i)
         ' Bit 11 of the pair's CONF register.
         Return Registri(NReg.CONF_CH1_CH2 + i).Bit(11)
       End Get
       Set(ByVal value As Boolean)
-        checkNumberoCoppia(i)
+        checkNumeroCoppia(i)
         Registri(NReg.CONF_CH1_CH2 + i).Bit(11) = value
       End Set
     End Property
@@ -364,12 +364,12 @@ Namespace Moduli
     ''' </summary>
     Public Property Filtro(ByVal i As Integer) As Integer
       Get
-        checkNumberoCoppia(i)
+        checkNumeroCoppia(i)
         ' The filter code is in bits 8..10 of the pair register (the low 3 bits of the high byte).
         Return Registri(NReg.CONF_CH1_CH2 + i).HiByte And &H7
       End Get
       Set(ByVal value As Integer)
-        checkNumberoCoppia(i)
+        checkNumeroCoppia(i)
         With Registri(NReg.CONF_CH1_CH2 + i)
           ' Keeps high-byte bits 3..7, which are register bits 11..15 (60 Hz rejection,
           ' compensation, mV and the enables). For example, high byte &HC2 with value 4 gives
