@@ -29,16 +29,16 @@ namespace ControlliV2
                 buf_no = buf_no * 256;
             }
 
-            for (i = 0; i < (len-1); i++, buf_no = buf_no/10)
+            for (i = 0; i < (len-1); i++, buf_no = buf_no/256)
             {
-                decimal x = (d / buf_no);
+                decimal x = decimal.Truncate(d / buf_no);
 
-                buf[i] = (byte)x;
+                buf[offset + i] = (byte)x;
 
                 d = d - (x * buf_no);
             }
 
-            buf[0] = (byte)d;
+            buf[offset + len - 1] = (byte)d;
         }
 
         //--------------------------------------------------

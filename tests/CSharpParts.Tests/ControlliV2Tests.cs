@@ -55,6 +55,16 @@ namespace CSharpParts.Tests
             Assert.Contains("messaggio 4", text2);
         }
 
+        [Fact]
+        public void CTR_ConvertsDecimalToBytes()
+        {
+            byte[] buf = new byte[4];
+
+            clsCTR.convertDecimalToByteArray(66051m, buf, 1, 3);
+
+            Assert.Equal(new byte[] { 0x00, 0x01, 0x02, 0x03 }, buf);
+        }
+
         /// <summary>
         /// A decimation table frame (funct 86, struct 52) as its SMS text, the hex of 140 bytes.
         /// </summary>
