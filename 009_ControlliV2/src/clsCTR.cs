@@ -1690,13 +1690,13 @@ namespace ControlliV2
             public byte minuti;
 
             /// <summary>
-            /// Layout: hour, minute, then the 3-byte value starting at position 2.
+            /// Layout from offset: hour, minute, then the 3-byte value starting at offset + 2.
             /// </summary>
             public void init(byte[] buf, int offset)
             {
-                ora = buf[0];
-                minuti = buf[1];
-                val.init(buf, 2);
+                ora = buf[offset];
+                minuti = buf[offset + 1];
+                val.init(buf, offset + 2);
             }
         }
 

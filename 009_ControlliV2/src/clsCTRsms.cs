@@ -659,7 +659,9 @@ namespace ControlliV2
                 {
                     // Daily volumes are 3-byte values with a qualifier, so sample i is at offset +
                     // 28 + 4i. Totals are 4-byte values, so sample i is at offset + 28 + 5i; 15 of
-                    // them end at byte 103.
+                    // them end at byte 103. A maximum flow is an hour, a minute and a 3-byte value,
+                    // at offset + 28 + 6i, and a diagnostic a 2-byte value, at offset + 28 + 3i,
+                    // each after its qualifier.
                     if (is_Vm_g() ||
                         is_Vb_g())
                     {
@@ -686,6 +688,32 @@ namespace ControlliV2
 
                         lettura.val.init(buf,
                             offset + 7 + 5 + 1 + 2 + 2 + 1 + 2 + 3 + 5 + 1 + (5 * i));
+
+                        letture.Add(lettura);
+                    }
+                    else if (is_Qcb_max_g())
+                    {
+                        clsCTR.clsQcb_max_g lettura =
+                            new clsCTR.clsQcb_max_g();
+
+                        lettura.qlf =
+                            buf[offset + 7 + 5 + 1 + 2 + 2 + 1 + 2 + 3 + 5 + (6 * i)];
+
+                        lettura.init(buf,
+                            offset + 7 + 5 + 1 + 2 + 2 + 1 + 2 + 3 + 5 + 1 + (6 * i));
+
+                        letture.Add(lettura);
+                    }
+                    else
+                    {
+                        clsCTR.clsDiagnRS lettura =
+                            new clsCTR.clsDiagnRS();
+
+                        lettura.qlf =
+                            buf[offset + 7 + 5 + 1 + 2 + 2 + 1 + 2 + 3 + 5 + (3 * i)];
+
+                        lettura.val.init(buf,
+                            offset + 7 + 5 + 1 + 2 + 2 + 1 + 2 + 3 + 5 + 1 + (3 * i));
 
                         letture.Add(lettura);
                     }

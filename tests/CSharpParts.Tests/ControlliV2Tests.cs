@@ -80,10 +80,19 @@ namespace CSharpParts.Tests
             byte[] dataOraP = { 2, 21, 3, 6, 9, 30 };
             Array.Copy(dataOraP, 0, dati, 60, 6);
 
+            return FrameText(52, dati, breakCrc);
+        }
+
+        /// <summary>
+        /// A frame of function 86 with the given structure byte around a 128-byte data block, as
+        /// its SMS text.
+        /// </summary>
+        private static string FrameText(byte struttura, byte[] dati, bool breakCrc)
+        {
             byte[] frame = new byte[140];
             frame[0] = 0x01; frame[1] = 0x02; frame[2] = 0x03;
             frame[4] = 86;
-            frame[6] = 52;
+            frame[6] = struttura;
             Array.Copy(clsCTR.crc_dnp(dati, 0, 128), 0, frame, 8, 2);
             Array.Copy(dati, 0, frame, 10, 128);
             Array.Copy(clsCTR.crc_dnp(frame, 0, 138), 0, frame, 138, 2);
@@ -113,6 +122,46 @@ namespace CSharpParts.Tests
             byte[] sms = clsLogging.stringHexToByteArray(TableFrameText(true));
 
             Assert.Null(new clsCTRsms().decode(sms, 0));
+        }
+
+        /// <summary>
+        /// A daily trace (struct 83) of the maximum flow (object 01A3h: qualifier, hour, minute and
+        /// a 3-byte value per day) or of the RS diagnostic (object 0C63h: qualifier and a 2-byte
+        /// value per day), reference date 15 March 2021 and ofg 6: only the first of the 15 days
+        /// holds a value, the others are missing.
+        /// </summary>
+        [Theory]
+        [InlineData(0xA3)]
+        [InlineData(0x63)]
+        public void CTRsms_DecodesDailyTraceOfMaxFlowAndDiagnostic(byte codice)
+        {
+            bool qcb = codice == 0xA3;
+            int passo = qcb ? 6 : 3;
+            byte[] dati = new byte[128];
+            dati[12] = 6;
+            dati[18] = qcb ? (byte)0x01 : (byte)0x0C;
+            dati[19] = codice;
+            dati[20] = 21; dati[21] = 3; dati[22] = 15;
+            for (int i = 0; i < 15; i++)
+            {
+                dati[28 + passo * i] = 0x10;
+                for (int j = 1; j < passo; j++)
+                    dati[28 + passo * i + j] = 0xFF;
+            }
+            byte[] primo = qcb ? new byte[] { 0x00, 7, 30, 0x00, 0x01, 0x2C } : new byte[] { 0x00, 0x01, 0x2C };
+            Array.Copy(primo, 0, dati, 28, passo);
+
+            byte[] sms = clsLogging.stringHexToByteArray(FrameText(83, dati, false));
+            clsCTRsms.clsCTRsms_voluntary v = new clsCTRsms().decode(sms, 0);
+
+            clsCTRsms.clsCTRsms_trace_c.clsObjGiornalieri g = qcb
+                ? Assert.IsType<clsCTRsms.clsCTRsms_trace_c_Qcb_max_g>(v).dati
+                : Assert.IsType<clsCTRsms.clsCTRsms_trace_c_DiagnRS_g>(v).dati;
+            clsCTRsms.clsCTRsms_trace_c.clsObjGiornalieri.clsObjGiornalieriItem item =
+                Assert.IsType<clsCTRsms.clsCTRsms_trace_c.clsObjGiornalieri.clsObjGiornalieriItem>(Assert.Single(g.dati_validi));
+            Assert.Equal(new DateTime(2021, 3, 1, 6, 0, 0), item.dt);
+            Assert.Equal(300m, item.val);
+            Assert.Empty(g.dati_invalidi);
         }
     }
 }
