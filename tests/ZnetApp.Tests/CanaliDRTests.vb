@@ -47,6 +47,46 @@ Public Class CanaliDRTests
         Assert.Equal(1, ds.Channels.Count)
     End Sub
 
+    ''' <summary>
+    ''' A new calculated channel named as one that exists: OK shows the table's refusal (answered by a timer), and
+    ''' OK again after a new name adds it.
+    ''' </summary>
+    <Fact>
+    Public Sub CanaleCalcolato_NomeGiaUsato_SecondoOKConUnNuovoNomeLoAggiunge()
+        Ambiente.Prepara()
+        Dim t As New ZNET.TWS(New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing))
+        Dim ds As DataRecDS = t.DR.Tabelle
+        Dim messaggi As Integer = 0
+        Using frm As New ZNET.Finestre.frmEditCanaleCalcolato(ds, Nothing)
+            frm.Show()
+            membro(Of TextBox)(frm, "txtEspressione").Text = "1"
+            membro(Of Landador.Controlli.RegExTextBox2)(frm, "txtNome").Text = "Somma"
+            membro(Of Button)(frm, "btnOK").PerformClick()
+        End Using
+        Using frm As New ZNET.Finestre.frmEditCanaleCalcolato(ds, Nothing), tm As New Timer With {.Interval = 100}
+            AddHandler tm.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If f.Visible AndAlso f.GetType().Name = "MessageBoxForm" AndAlso f.Tag Is Nothing Then
+                                            f.Tag = tm
+                                            messaggi += 1
+                                            f.BeginInvoke(Sub() f.DialogResult = DialogResult.OK)
+                                        End If
+                                    Next
+                                End Sub
+            tm.Start()
+            frm.Show()
+            membro(Of TextBox)(frm, "txtEspressione").Text = "2"
+            membro(Of Landador.Controlli.RegExTextBox2)(frm, "txtNome").Text = "Somma"
+            membro(Of Button)(frm, "btnOK").PerformClick()
+            Assert.Equal(1, messaggi)
+            membro(Of Landador.Controlli.RegExTextBox2)(frm, "txtNome").Text = "Somma2"
+            membro(Of Button)(frm, "btnOK").PerformClick()
+        End Using
+        Assert.Equal(1, messaggi)
+        Assert.Equal({"Somma", "Somma2"}, ds.Channels.Select(Function(r) r.Name))
+        Assert.Equal("2", ds.Channels(1).Formula)
+    End Sub
+
     <Fact>
     Public Sub AggiungiCanali_VariabiliINTUINTREAL_PrendonoIlTipoDelRegistratore()
         Ambiente.Prepara()

@@ -410,10 +410,11 @@ Public Class frmEditCanale
 
         End With
 
-        ' Cleared before adding, so a second OK on the same dialog does not add the row again.
+        ' Cleared once the row is added, so a second OK on the same dialog does not add the row
+        ' again, and an OK whose add failed adds it on the next OK.
         If mNuovo Then
-            mNuovo = False
             Me.mDS.Channels.AddChannelsRow(mRow)
+            mNuovo = False
         End If
     End Sub
 

@@ -199,10 +199,10 @@ Public Class frmEditCanaleCalcolato
 
         '	Aggiunge il ChannelsRow al DataSet se è nuovo.
         If mNuovo Then
-            ' This is cleared before adding so that a second OK in the same session does not add
-            ' the row again.
-            mNuovo = False
+            ' This is cleared once the row is added, so that a second OK in the same session does
+            ' not add it again, and an OK whose add failed adds it on the next OK.
             mDS.Channels.AddChannelsRow(mRow)
+            mNuovo = False
         End If
     End Sub
     Private Function isOK() As Boolean
