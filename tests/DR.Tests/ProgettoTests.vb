@@ -463,6 +463,28 @@ Public Class ProgettoTests
     End Sub
 
     ''' <summary>
+    ''' The general settings of a serial project: clearing the COM port's text, or typing a letter in it, keeps the port
+    ''' set; typing 5 sets port 5.
+    ''' </summary>
+    <Fact>
+    Public Sub Generale_PortaCOMCancellataOConLettereTieneLaPorta()
+        Dim p As Project = Progetto()
+        p.DR.Protocollo = ConnectionType.Serial
+        p.DR.COMPort = 3 : p.DR.Baudrate = 9600
+        Using f As New Form(), generale As New ctlGenerale()
+            f.Controls.Add(generale)
+            f.Show()
+            generale.DR2Ctl(p)
+            Dim porta As ComboBox = CType(generale.Controls.Find("cmbPortaCOM", True)(0), ComboBox)
+            porta.Text = ""
+            porta.Text = "x"
+            Assert.Equal(3, p.DR.COMPort)
+            porta.Text = "5"
+            Assert.Equal(5, p.DR.COMPort)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' The channel-groups view: the pages grid shows a page's name in column 1 and its type, by the page-type list, in
     ''' column 2, as ctlPagine indexes them; IDPage is hidden.
     ''' </summary>

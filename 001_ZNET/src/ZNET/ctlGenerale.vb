@@ -138,11 +138,14 @@ Public Class ctlGenerale
 
     Private Sub ctl2DR(ByVal e As EventArgs)
         If mInitOK Then
+            Dim comPort As Integer
             With mDR
                 If mDR.Protocollo = ConnectionType.Serial Then
-                    ' Integer.Parse throws on empty or non-numeric text, and the combo accepts
-                    ' free text.
-                    .COMPort = Integer.Parse(cmbPortaCOM.Text)
+                    ' The combo accepts free text, so text that does not parse leaves the previous
+                    ' COMPort unchanged.
+                    If Integer.TryParse(cmbPortaCOM.Text, comPort) Then
+                        .COMPort = comPort
+                    End If
                     .Timeout = txtTimeout2.Value
                     .Retry = txtRetry2.Value
 
