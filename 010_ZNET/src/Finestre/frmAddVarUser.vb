@@ -3,13 +3,14 @@ Imports ZNET.Modbus
 
 Namespace Finestre
 Public Class frmAddVarUser
-    Public VariabiliNuove As New Variabili.Variables(Variabili.VariableType.Modules, mTWS)
+    Public VariabiliNuove As Variabili.Variables
     Private mTWS As TWS
     Private mEP As New System.Windows.Forms.ErrorProvider(Me)
 
     Public Sub New(ByVal t As TWS)
         InitializeComponent()
         Me.mTWS = t
+        Me.VariabiliNuove = New Variabili.Variables(Variabili.VariableType.Modules, mTWS)
     End Sub
 
     Private Sub frmLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
