@@ -77,9 +77,10 @@ Partial Public Class AsyncOp
         moduloEsterno.Registri(51).Valore = 100
         'AO0_OFF_ADJ_VALUE
         moduloEsterno.Registri(54).Valore = 100
-        ScriviRegistro(moduloInterno, moduloEsterno, 51, False, False)
+        ' The target is its own source for these two, so the fixed 100 is what is sent.
+        ScriviRegistro(moduloEsterno, moduloEsterno, 51, False, False)
         updatePercent()
-        ScriviRegistro(moduloInterno, moduloEsterno, 54, False, False)
+        ScriviRegistro(moduloEsterno, moduloEsterno, 54, False, False)
         updatePercent()
 
         'AO1_CUR_OFFSET

@@ -685,12 +685,12 @@ Partial Public Class AsyncOp
 		ScriviRegistro(moduloInterno, moduloEsterno, 48, False, False)
 		updatePercent()
 		' These lines change moduloEsterno, not moduloInterno, and set registers 51 and 54 to 100
-		' just before those two are written.
+		' just before those two are written, with moduloEsterno as their source so that 100 is sent.
 		moduloEsterno.Registri(51).Valore = 100
 		moduloEsterno.Registri(54).Valore = 100
-		ScriviRegistro(moduloInterno, moduloEsterno, 51, False, False)
+		ScriviRegistro(moduloEsterno, moduloEsterno, 51, False, False)
 		updatePercent()
-		ScriviRegistro(moduloInterno, moduloEsterno, 54, False, False)
+		ScriviRegistro(moduloEsterno, moduloEsterno, 54, False, False)
 		updatePercent()
 		ScriviRegistro(moduloInterno, moduloEsterno, 52, False, False)
 		updatePercent()

@@ -381,14 +381,14 @@ Partial Public Class AsyncOp
 		updatePercent()
 
 		' The fixed value of 100 must be set before 51 and 54 are written below, so these two
-		' lines have to stay ahead of those writes.
+		' lines have to stay ahead of those writes, which take moduloEsterno as their source.
 		moduloEsterno.Registri(51).Valore = 100
 		moduloEsterno.Registri(54).Valore = 100
 
-		ScriviRegistro(moduloInterno, moduloEsterno, 51, False, 0, True, True)
+		ScriviRegistro(moduloEsterno, moduloEsterno, 51, False, 0, True, True)
 		updatePercent()
 
-		ScriviRegistro(moduloInterno, moduloEsterno, 54, False, 0, True, True)
+		ScriviRegistro(moduloEsterno, moduloEsterno, 54, False, 0, True, True)
 		updatePercent()
 
 		ScriviRegistro(moduloInterno, moduloEsterno, 52, False, 0, True, True)

@@ -129,4 +129,76 @@ Public Class ModuloDeviceTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Runs corpo on a new Z-TWS4 project whose modules are reached on the Modbus TCP stand-in,
+    ''' seeded with the modules given in the seed's JSON, and on an AsyncOp for that project.
+    ''' </summary>
+    Private Shared Sub suStandIn(ByVal moduli As String, ByVal corpo As Action(Of TWS, AsyncOp))
+        If Config.Costante Is Nothing Then Config.Init(True)
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(cartella)
+        Dim seme As String = Path.Combine(cartella, "seme.json")
+        File.WriteAllText(seme, "{""moduli"": [" & moduli & "]}")
+        Dim porta As Integer
+        Dim slave As Process = StandInModbus.Avvia(seme, porta)
+        Dim eraTcp As Boolean = Config.IsModbusTCP
+        Dim tcp As ParametriTCP = Config.ParametriTcp
+        Dim prima() As Object = {tcp.Address, tcp.Port, tcp.Timeout}
+        Try
+            Config.IsModbusTCP = True
+            tcp.Address = "127.0.0.1"
+            tcp.Port = porta
+            tcp.Timeout = 2000
+
+            Dim t As New TWS(New Landador.McLog.Log("ZnetCore.Tests", Path.Combine(cartella, "test.log"), Nothing))
+            Assert.Equal(TWS.ReadResults.OK, t.Leggi(Path.Combine(cartella, "Prova.znet"), True, TWS.TargetType.Z_TWS4))
+            t.Opzioni.ZprogIsEthernet = False
+            Using f As New Form
+                Dim h As IntPtr = f.Handle
+                corpo(t, New AsyncOp(f, t.Log) With {.TWS = t})
+            End Using
+        Finally
+            Config.IsModbusTCP = eraTcp
+            tcp.Address = CStr(prima(0))
+            tcp.Port = CInt(prima(1))
+            tcp.Timeout = CInt(prima(2))
+            If Not slave.HasExited Then slave.Kill()
+            slave.WaitForExit(5000)
+            slave.Dispose()
+            Try
+                Directory.Delete(cartella, True)
+            Catch
+            End Try
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Invia config of a Z4DI2AI2DO (and of its firmware-1 version): its registers go out one at a
+    ''' time at their own addresses, with 100 in registers 51 and 54 whatever the configuration
+    ''' sent holds there.
+    ''' </summary>
+    <Theory>
+    <InlineData(CInt(Config.TipoModulo.Z4DI2AI2DO), 0)>
+    <InlineData(CInt(Config.TipoModulo.Z4DI2AI2DO_1), 1)>
+    Public Sub Z4DI2AI2DO_InviaConfig_Registri51e54A100(ByVal tipo As Integer, ByVal versione As Integer)
+        suStandIn("{""indirizzo"": 4, ""registri"": {""0"": " & (tipo * 256 + versione) & "}}",
+            Sub(t, op)
+                Dim esterno As Modulo = t.AggiungiModulo(tipo, 4, versione)
+                Dim errori As New List(Of String)
+                AddHandler op.Error, Sub(s, e) errori.Add(e.Message)
+
+                Dim inviata As Modulo = esterno.GetNewModulo
+                For r As Integer = 51 To 54
+                    inviata.Registri(r).Valore = r
+                Next
+                attendi(op, Sub() op.BeginWriteConfigModulo(esterno, inviata))
+                Assert.True(errori.Count = 0, String.Join("; ", errori))
+                Assert.False(op.ErrorOrCancel)
+
+                Dim banco() As Short = op.SerialPort.LeggiRegistri(4, Modbus.TipoVariabiliModbus.modbusOutputRegister, 51 + 1, 4)
+                op.SerialPort.Disconnetti()
+                Assert.Equal({CShort(100), CShort(52), CShort(53), CShort(100)}, banco)
+            End Sub)
+    End Sub
+
 End Class
