@@ -515,10 +515,10 @@ Partial Public Class AsyncOp
                         OnLog("File <<GETSMS.CNF>> " & ZNET.TestiNs.TestiLoc.frmMain.ScaricaFase2c)
                     End If
                 End If
-
-                'torno a root
-                mFtp.ChangeDirectory("..")
             End If
+
+            'torno a root
+            If mTWS.Target <> TWS.TargetType.Z_BRIDGE AndAlso Not mTWS.IsCodesys Then mFtp.ChangeDirectory("..")
 
             ' ************************************
             ' PPP
