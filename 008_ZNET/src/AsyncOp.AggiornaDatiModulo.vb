@@ -148,8 +148,9 @@ Partial Public Class AsyncOp : Inherits AsyncOperation
     ''' </summary>
     Public Sub BeginAggiornaDatiModulo(ByVal moduloEsterno As Modulo, _
                                        ByVal moduloInterno As Modulo)
+        If IsRunning Then Exit Sub
 
-        ' The fields are written before tryToStart and stay set even if it refuses to start.
+        ' The fields are set before tryToStart, and only when no other operation is running.
         ' mModuloResult is cleared so no earlier run's result survives into this one.
         Me.mOperazione = Operazione.AggiornaDatiModulo
 
@@ -173,6 +174,7 @@ Partial Public Class AsyncOp : Inherits AsyncOperation
     ''' </summary>
     Public Sub BeginAggiornaDatiModulo2(ByVal moduloEsterno As Modulo, _
                                        ByVal moduloInterno As Modulo)
+        If IsRunning Then Exit Sub
 
         Me.mOperazione = Operazione.AggiornaDatiModulo2
 

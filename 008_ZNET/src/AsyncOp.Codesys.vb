@@ -9,6 +9,7 @@ Partial Public Class AsyncOp
 #Region "From Codesys"
 
     Public Sub BeginFromCodesys()
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         mOperazione = Operazione.FromCodesys
         mTrovaModuloResult = Config.TipoModulo.NONE
         Start()

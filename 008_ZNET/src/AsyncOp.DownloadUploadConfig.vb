@@ -239,6 +239,7 @@ Partial Public Class AsyncOp
     ''' started.
     ''' </summary>
     Public Sub BeginConfigToTWS(ByVal user As String, ByVal password As String)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.ConfigToTWS
         mUser = user
         mPassword = password

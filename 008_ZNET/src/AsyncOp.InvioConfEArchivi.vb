@@ -24,6 +24,7 @@ Partial Public Class AsyncOp
     ''' The status window opens only if the start succeeded.
     ''' </summary>
     Public Sub BeginMbConfToTWS()
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.MbConfToTWS
         If tryToStart() Then
             mStato.Percent = 0
@@ -165,6 +166,7 @@ Partial Public Class AsyncOp
         MyBase.OnLog(ZNET.TestiNs.TestiLoc.frmMain.ConfInviata)
     End Sub
     Public Sub BeginEmptyConfToTWS()
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.EmptyConfToTWS
         If tryToStart() Then
             mStato.Percent = 0
@@ -300,6 +302,7 @@ Partial Public Class AsyncOp
 
 #Region " Create Archives "
     Public Sub BeginCreaArchivio(ByVal folder As String)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.CreaArchivio
         mFolder = folder
         If tryToStart() Then
@@ -544,6 +547,7 @@ Partial Public Class AsyncOp
 #Region " ScaricaZIP - Config "
 
     Public Sub BeginScaricaZIP()
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.ScaricaZIP
         If tryToStart() Then
             mStato.Percent = 0
@@ -630,6 +634,7 @@ Partial Public Class AsyncOp
 
 #Region " Conf Moduli "
     Public Sub BeginScaricaConfigModuli()
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.ScaricaConfigModuli
         If tryToStart() Then
             mStato.Percent = 0
@@ -654,6 +659,7 @@ Partial Public Class AsyncOp
     ''' Unlike the other Begin methods, no status window is shown.
     ''' </summary>
     Public Sub BeginCheckTipoModulo(ByVal indSlave As Integer)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.CheckTipoModulo
         mTrovaModuloResult = Config.TipoModulo.NONE
         mVersioneResult = 0

@@ -9,6 +9,7 @@ Partial Public Class AsyncOp
 #Region "Scarica Isagraf"
 
     Public Sub BeginScaricaIsagraf()
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
 
         mOperazione = Operazione.ScaricaIsagraf
         Me.Start()

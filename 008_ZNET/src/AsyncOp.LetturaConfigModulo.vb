@@ -92,6 +92,7 @@ Partial Public Class AsyncOp
     ''' Operazione "beginReadConfigModulo"
     ''' </summary>
     Public Sub BeginReadConfigModulo(ByVal moduloEsterno As Moduli.Modulo, ByVal moduloInterno As Moduli.Modulo)
+        If IsRunning Then Exit Sub
         ' All fields are set before tryToStart so the background work sees this module pair.
         ' mModuloResult is cleared so a result left from an earlier operation is not taken for
         ' this one.

@@ -32,6 +32,7 @@ Partial Public Class AsyncOp
     Public Sub BeginScriviRegistro(ByVal moduloInterno As Moduli.Modulo, ByVal moduloEsterno As Moduli.Modulo,
                 ByVal indexReg As Integer, ByVal check As Boolean
             )
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.ScriviRegistro
         initHTTP()
         mModuloEsterno = moduloEsterno
@@ -110,6 +111,7 @@ Partial Public Class AsyncOp
     Public Sub BeginScriviRegistri(ByVal moduloInterno As Moduli.Modulo, ByVal moduloEsterno As Moduli.Modulo,
                 ByVal reg As Integer, ByVal numReg As Integer, ByVal check As Boolean
         )
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.ScriviRegistri
         initHTTP()
         mModuloEsterno = moduloEsterno
@@ -160,6 +162,7 @@ Partial Public Class AsyncOp
 
 
     Public Sub BeginTrovaModulo(indirizzo As Integer)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.TrovaModulo
         mIndirizzo = indirizzo
         ' Results are reset here so a failed or aborted search never reports the previous module.
@@ -238,6 +241,7 @@ Partial Public Class AsyncOp
     End Sub
 
     Public Sub BeginCheckZnetProject(user As String, password As String)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.CheckZnetProject
         mUser = user
         mPassword = password
@@ -359,6 +363,7 @@ Partial Public Class AsyncOp
     End Sub
 
     Public Sub BeginDownloadZnetProject(user As String, password As String)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.DownloadZnetProject
         mUser = user
         mPassword = password
@@ -456,6 +461,7 @@ Partial Public Class AsyncOp
     End Sub
 
     Public Sub BeginLinuxVerFromTWS(user As String, password As String)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.LinuxVerFromTWS
         mUser = user
         mPassword = password
@@ -588,6 +594,7 @@ Partial Public Class AsyncOp
 #End Region
 
     Public Sub BeginConfigFromTWS(user As String, password As String)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.ConfigFromTWS
         mUser = user
         mPassword = password
@@ -718,6 +725,7 @@ Partial Public Class AsyncOp
     End Function
 
     Public Sub BeginConfigurationFromTWS(user As String, password As String)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.ConfigurationFromTWS
         mUser = user
         mPassword = password

@@ -107,6 +107,7 @@ Partial Public Class AsyncOp
     End Sub
 
     Public Sub BeginScriviUsciteModulo(ByVal moduloEsterno As Moduli.Modulo, ByVal moduloInterno As Moduli.Modulo)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.ScriviUsciteModulo
         mModuloEsterno = moduloEsterno
         mModuloInterno = moduloInterno
@@ -121,6 +122,7 @@ Partial Public Class AsyncOp
     ''' This variant starts the same operation without showing the progress window.
     ''' </summary>
     Public Sub BeginScriviUsciteModulo2(ByVal moduloEsterno As Moduli.Modulo, ByVal moduloInterno As Moduli.Modulo)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.ScriviUsciteModulo2
         mModuloEsterno = moduloEsterno
         mModuloInterno = moduloInterno
@@ -555,6 +557,7 @@ Partial Public Class AsyncOp
 #Region "ZSG"
 
     Public Sub BeginZSG_Tara(ByVal m As Moduli.Modulo)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.ZSG_Tara
         mModuloInterno = m
         If tryToStart() Then
@@ -573,6 +576,7 @@ Partial Public Class AsyncOp
     End Sub
 
     Public Sub BeginZSG_AcqTara(ByVal m As Moduli.Modulo)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.ZSG_AcqTara
         mModuloInterno = m
         tryToStart()
@@ -599,6 +603,7 @@ Partial Public Class AsyncOp
     End Sub
 
     Public Sub BeginZSG_AcqFS(ByVal m As Moduli.Modulo)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.ZSG_AcqFS
         mModuloInterno = m
         tryToStart()

@@ -660,6 +660,7 @@ Partial Public Class AsyncOp
 
 #Region "Metodi Pubblici"
     Public Sub BeginReset(ByVal m As Modulo)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.Reset
         mModuloInterno = m
 
@@ -701,6 +702,7 @@ Partial Public Class AsyncOp
 
 
     Public Sub BeginWriteConfigModulo(ByVal moduloEsterno As Modulo, ByVal moduloInterno As Modulo)
+        If IsRunning Then Exit Sub
         mOperazione = Operazione.WriteConfigModulo
         mModuloEsterno = moduloEsterno
         mModuloInterno = moduloInterno

@@ -55,6 +55,7 @@ Partial Public Class AsyncOp
   End Enum
 
   Public Sub BeginToCodesys()
+    If IsRunning Then Exit Sub
     ' The result is reset to NONE here, so a module type found by an earlier operation is not
     ' carried over.
     mOperazione = Operazione.ToCodesys

@@ -14,6 +14,7 @@ Partial Public Class AsyncOp
 #Region "Aggiornamento dati modulo"
 
     Public Sub BeginAggiornaDatiModulo(ByVal moduloEsterno As Moduli.Modulo, ByVal moduloInterno As Moduli.Modulo)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         mOperazione = Operazione.AggiornaDatiModulo
         ' The result is cleared so a value left by an earlier run is not taken for this one.
         mModuloResult = Nothing
@@ -30,6 +31,7 @@ Partial Public Class AsyncOp
     ''' percentage.
     ''' </summary>
     Public Sub BeginAggiornaDatiModulo2(ByVal moduloEsterno As Moduli.Modulo, ByVal moduloInterno As Moduli.Modulo)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         mOperazione = Operazione.AggiornaDatiModulo2
         mModuloResult = Nothing
         mModuloEsterno = moduloEsterno
@@ -245,6 +247,7 @@ Partial Public Class AsyncOp
 #Region "Scrittura dati modulo"
 
     Public Sub BeginScriviUsciteModulo(ByVal moduloEsterno As Moduli.Modulo, ByVal moduloInterno As Moduli.Modulo)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         mOperazione = Operazione.ScriviUsciteModulo
         mModuloEsterno = moduloEsterno
         mModuloInterno = moduloInterno
@@ -258,6 +261,7 @@ Partial Public Class AsyncOp
     ''' This starts the output write without a status window.
     ''' </summary>
     Public Sub BeginScriviUsciteModulo2(ByVal moduloEsterno As Moduli.Modulo, ByVal moduloInterno As Moduli.Modulo)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         mOperazione = Operazione.ScriviUsciteModulo2
         mModuloEsterno = moduloEsterno
         mModuloInterno = moduloInterno
@@ -311,6 +315,7 @@ Partial Public Class AsyncOp
 #Region "Caricamento/Scaricamento Configurazione Modulo Master"
 
     Public Sub BeginReadConfigModuloMaster(ByVal moduloEsterno As Moduli.Modulo, ByVal moduloInterno As Moduli.Modulo)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         mOperazione = Operazione.ReadConfigModuloMaster
         mModuloResult = Nothing
         mModuloEsterno = moduloEsterno
@@ -367,6 +372,7 @@ Partial Public Class AsyncOp
     ''' Offset and reset are stored for the worker, with defaults 64 and True.
     ''' </summary>
     Public Sub BeginWriteConfigModuloMaster(ByVal moduloEsterno As Moduli.Modulo, ByVal moduloInterno As Moduli.Modulo, Optional ByVal offset As Integer = 64, Optional ByVal reset As Boolean = True)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         mOperazione = Operazione.WriteConfigModuloMaster
         mModuloEsterno = moduloEsterno
         mModuloInterno = moduloInterno
@@ -442,6 +448,7 @@ Partial Public Class AsyncOp
 
 #Region "Gestione ZSG"
     Public Sub BeginZSG_Tara(ByVal m As Moduli.Modulo)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         mOperazione = Operazione.ZSG_Tara
         mModuloInterno = m
         Me.Start()
@@ -460,6 +467,7 @@ Partial Public Class AsyncOp
     End Sub
 
     Public Sub BeginZSG_AcqTara(ByVal m As Moduli.Modulo)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         mOperazione = Operazione.ZSG_AcqTara
         mModuloInterno = m
         Me.Start()
@@ -483,6 +491,7 @@ Partial Public Class AsyncOp
     End Sub
 
     Public Sub BeginZSG_AcqFS(ByVal m As Moduli.Modulo)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         mOperazione = Operazione.ZSG_AcqFS
         mModuloInterno = m
         Me.Start()
@@ -510,6 +519,7 @@ Partial Public Class AsyncOp
     End Sub
 
     Public Sub BeginScriviRegistro(ByVal moduloInterno As Moduli.Modulo, ByVal moduloEsterno As Moduli.Modulo, ByVal indexReg As Integer, Optional ByVal check As Boolean = False, Optional ByVal offset As Integer = 64)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
 
         ' scrive il valore del modulo esterno x il registro indexReg.
         ' lo funge da VO per il parametro Registro.VOAddr del moduloEsterno
@@ -580,6 +590,7 @@ Partial Public Class AsyncOp
     End Sub
 
     Public Sub BeginScriviRegistri(ByVal moduloInterno As Moduli.Modulo, ByVal moduloEsterno As Moduli.Modulo, ByVal reg As Integer, ByVal numReg As Integer, Optional ByVal check As Boolean = False, Optional ByVal offset As Integer = 64)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
 
         ' scrive il valore del modulo esterno x il registro indexReg.
         ' lo funge da VO per il parametro Registro.VOAddr del moduloEsterno
@@ -628,6 +639,7 @@ Partial Public Class AsyncOp
 #Region "Scarica file PLCINI"
 
     Public Sub BeginScaricaPLCINI(ByVal file As String)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         mOperazione = Operazione.ScaricaPLCINI
 
         mFile = file

@@ -147,6 +147,7 @@ Partial Public Class AsyncOp
 
     Public Sub BeginReadConfigModulo(ByVal moduloEsterno As Moduli.Modulo, _
                                      ByVal moduloInterno As Moduli.Modulo)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         ' Stored before Start() so the started operation finds the operation kind and both modules
         ' in place.
         mOperazione = Operazione.ReadConfigModulo

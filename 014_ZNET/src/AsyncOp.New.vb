@@ -113,6 +113,7 @@ Partial Public Class AsyncOp
     ''' switches it to a progress bar.
     ''' </summary>
     Public Sub BeginToCodesys()
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         mOperazione = Operazione.ToCodesys
         mTrovaModuloResult = Config.TipoModulo.NONE
         Start()

@@ -65,6 +65,7 @@ Partial Public Class AsyncOp
     ''' never write the version, so it stays 0 for them.
     ''' </summary>
     Public Sub BeginTrovaModulo(ByVal indirizzo As Integer)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
 
         mOperazione = Operazione.TrovaModulo
         mIndirizzo = indirizzo
@@ -185,6 +186,7 @@ Partial Public Class AsyncOp
     ''' itself.
     ''' </summary>
     Public Sub BeginDownloadConfig(ByVal user As String, ByVal password As String, ByVal all As Boolean)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         mOperazione = Operazione.DownloadConfig
         mUser = user
         mPassword = password
@@ -272,6 +274,7 @@ Partial Public Class AsyncOp
 #Region "Scarica Config"
 
     Public Sub BeginScaricaConfig()
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
 
         mOperazione = Operazione.ScaricaConfig
         Me.Start()
@@ -683,6 +686,7 @@ Partial Public Class AsyncOp
 #Region "Scarica ZIP"
 
     Public Sub BeginScaricaZIP()
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
 
         mOperazione = Operazione.ScaricaZIP
         Me.Start()
@@ -739,6 +743,7 @@ Partial Public Class AsyncOp
 #Region "Scarica ConfigModuli"
 
     Public Sub BeginScaricaConfigModuli()
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
 
         mOperazione = Operazione.ScaricaConfigModuli
 
@@ -775,6 +780,7 @@ Partial Public Class AsyncOp
     ''' The same reset as in BeginTrovaModulo is done here, but no status window is shown.
     ''' </summary>
     Public Sub BeginCheckTipoModulo(ByVal indSlave As Integer)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
 
         mOperazione = Operazione.CheckTipoModulo
         mTrovaModuloResult = Config.TipoModulo.NONE

@@ -622,6 +622,7 @@ Partial Public Class AsyncOp
 
 #Region "Reset"
     Public Sub BeginReset(ByVal m As Moduli.Modulo)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         'Impostazione operazione
         mOperazione = Operazione.Reset
         mModuloInterno = m
@@ -668,6 +669,7 @@ Partial Public Class AsyncOp
     ''' By default this uses offset 64 and resets the module after writing.
     ''' </summary>
     Public Sub BeginWriteConfigModulo(ByVal moduloEsterno As Moduli.Modulo, ByVal moduloInterno As Moduli.Modulo, Optional ByVal offset As Integer = 64, Optional ByVal reset As Boolean = True)
+        If IsRunning Then Throw New Landador.Background.AlreadyRunningException()
         mOperazione = Operazione.WriteConfigModulo
         mModuloEsterno = moduloEsterno
         mModuloInterno = moduloInterno

@@ -201,4 +201,27 @@ Public Class ModuloDeviceTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A module job asked for while another runs is refused and leaves the running one as it was:
+    ''' the Test page's reading of the Z4AI, with a reset of another module asked for at once, ends
+    ''' as that reading, with the Z4AI's live values as its result.
+    ''' </summary>
+    <Fact>
+    Public Sub JobRifiutatoMentreUnAltroGira_NonCambiaQuelloInCorso()
+        suStandIn("{""indirizzo"": 3, ""registri"": {""0"": 1792, ""16"": 812}}",
+            Sub(t, op)
+                Dim esterno As Modulo = t.AggiungiModulo(Config.TipoModulo.Z4AI, 3, 0)
+                Dim altro As Modulo = t.AggiungiModulo(Config.TipoModulo.Z4AI, 5, 0)
+                Dim letto As Modulo = esterno.GetNewModulo
+                attendi(op, Sub()
+                                op.BeginAggiornaDatiModulo2(esterno, letto)
+                                op.BeginReset(altro)
+                            End Sub)
+                Assert.False(op.ErrorOrCancel)
+                Assert.Equal(AsyncOp.Operazione.AggiornaDatiModulo2, op.OperazioneCorrente)
+                Assert.Same(letto, op.ModuloResult)
+                Assert.Equal(CShort(812), letto.Registri(Z4AI.NReg.NCH1).Valore)
+            End Sub)
+    End Sub
+
 End Class
