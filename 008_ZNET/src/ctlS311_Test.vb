@@ -56,7 +56,7 @@ Public Class ctlS311_Test
             lblMisTermocoppia.Text = ms.TemperaturaTermocoppia.ToString(formato)
             lblMisTensione.Text = ms.mVolt.ToString(formato)
             lblMisCorrente.Text = ms.MicroAmpere.ToString(formato)
-            lblTempGiuntoFreddo.Text = ms.TensioneGiuntoFreddo.ToString(formato)
+            lblTempGiuntoFreddo.Text = ms.TemperaturaGiuntoFreddo.ToString(formato)
             lblResistenzaPT100.Text = ms.ResistenzaPT100.ToString(formato)
 
             ledErroreEEPROM.ColoreRosso = ms.ErroreEEPROM

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports Xunit
 Imports ZNET
 Imports ZNET.Moduli
@@ -58,6 +59,22 @@ Public Class ModuliPrecedentiTests
         Finally
             If File.Exists(percorso) Then File.Delete(percorso)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The S311's Test page shows the cold junction's temperature (register 44, in 1/256 °C: 6400 is 25 °C) under
+    ''' "Temp giunto freddo".
+    ''' </summary>
+    <Fact>
+    Public Sub S311_PaginaTest_GiuntoFreddoInGradi()
+        Dim m As S311 = DirectCast(nuovo(25), S311)
+        m.Registri(S311.NReg.TEMP_CJ_SHORT).Valore = 6400
+        Dim log As New Landador.McLog.Log("ZnetCore.Tests", Path.Combine(Path.GetTempPath(), "znetcore_tests.log"), Nothing)
+        Using pagina As New ctlS311_Test(Nothing, m, log)
+            ' What a reading of the running test shows.
+            GetType(ctlS311_Test).GetMethod("aggiornaDati", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pagina, {m})
+            Assert.Equal((25.0).ToString("0.00"), pagina.Controls.Find("lblTempGiuntoFreddo", True)(0).Text)
+        End Using
     End Sub
 
     <Fact>
