@@ -90,7 +90,7 @@ Public Class ctlSMSAlarm
             .TimeoutSMSMax = CInt(txtTimeoutSMSMax.Value)
             .RetrySMS = CInt(txtRetrySMS.Value)
             ' Converts minutes back to seconds, so 10 becomes 600.
-            .TimeSeparazione = CInt(txtTimeSeparazione.Value) * 60
+            .TimeSeparazione = CInt(txtTimeSeparazione.Value * 60)
             .FormatoSMS = cmbFormatoSMS.SelectedValue
             .DebugON = chkDebugON.Checked
             .SMS(0) = chkSMS1.Checked

@@ -31,6 +31,25 @@ Public Class AllarmiTests
         Assert.Equal({"Pompa", "Cancello"}, t.Telecontrollo.AllarmiDigitali.Select(Function(a) a.Nome).ToArray())
     End Sub
 
+    ''' <summary>
+    ''' The SMS page shows the separation time in minutes; one that is no whole number of minutes (90 s) is kept
+    ''' as it was by Applica.
+    ''' </summary>
+    <Fact>
+    Public Sub SMS_SeparazioneNonInMinutiInteriSalvataUguale()
+        Ambiente.Prepara()
+        ZNET.Config.Init(False, Nothing)
+        Dim t As New ZNET.TWS(New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing))
+        ZNET.modMain.PlcTWS = t
+        t.AllarmiRTU.TimeSeparazione = 90
+        Using frm As New ZNET.frmAllarmi()
+            frm.Show()
+            ZNET.modMain.PlcTWS = Nothing
+            frm.Salva()
+        End Using
+        Assert.Equal(90, t.AllarmiRTU.TimeSeparazione)
+    End Sub
+
     <Fact>
     Public Sub AllarmiPreimpostati_SenzaVariabileNonInvianoSMS()
         Ambiente.Prepara()
