@@ -97,7 +97,8 @@ Partial Class frmRotazionePompe
     End Sub
 
     Private Sub btnVar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
-    Handles btnVarRitardoOFF.Click, btnVarRitardoON.Click
+    Handles btnVarNOEE.Click, btnVarAUTSTAZ.Click, btnVarBATT.Click, btnVarFAULT.Click, btnVarGallMax.Click, _
+    btnVarGallMin.Click, btnVarINTRUSIONE.Click, btnVarSoglia.Click, btnVarRitardoOFF.Click, btnVarRitardoON.Click
 
         ' The case is chosen by control Name, so renaming a button in the designer makes its click
         ' do nothing. A cancelled selector leaves the text box unchanged.
@@ -131,10 +132,19 @@ Partial Class frmRotazionePompe
                     If .ShowDialog = DialogResult.OK Then txtVarINTRUSIONE.Text = .VariabileSelezionata
                 End With
             Case "btnVarSoglia"
-                ' These are the same selector arguments as in txtSogliaAna_DoubleClick. Every
-                ' other button here uses the arguments of txtSogliaDig_DoubleClick.
+                ' This and the two delay buttons below use the selector arguments of
+                ' txtSogliaAna_DoubleClick. Every other button here uses those of
+                ' txtSogliaDig_DoubleClick.
                 With New Finestre.frmSceltaVar(mTWS, True, False, True)
                     If .ShowDialog = DialogResult.OK Then txtVarSoglia.Text = .VariabileSelezionata
+                End With
+            Case "btnVarRitardoON"
+                With New Finestre.frmSceltaVar(mTWS, True, False, True)
+                    If .ShowDialog = DialogResult.OK Then txtVarRitardoON.Text = .VariabileSelezionata
+                End With
+            Case "btnVarRitardoOFF"
+                With New Finestre.frmSceltaVar(mTWS, True, False, True)
+                    If .ShowDialog = DialogResult.OK Then txtVarRitardoOFF.Text = .VariabileSelezionata
                 End With
         End Select
     End Sub

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Windows.Forms
 Imports Xunit
 Imports ZNET
 
@@ -59,6 +60,45 @@ Public Class AutomazioneTests
         Assert.Equal(8, r.NumeroPompe)
         Assert.NotNull(r.GetPompa(7))
         Assert.Equal("TWS", ini.Sezione)
+    End Sub
+
+    ''' <summary>
+    ''' The pump rotation screen: the button beside a variable's box opens the variable selector, for a digital
+    ''' variable, the analog threshold and the switch-on delay alike.
+    ''' </summary>
+    <Fact>
+    Public Sub Rotazione_PulsantiDelleVariabiliApronoLaScelta()
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(cartella)
+        Dim l As New Landador.McLog.Log("ZnetCore.Tests", Path.Combine(cartella, "test.log"), Nothing)
+        Try
+            Dim t As New TWS(l)
+            Assert.Equal(TWS.ReadResults.OK, t.Leggi(Path.Combine(cartella, "Pompe.znet"), True, TWS.TargetType.Z_TWS4))
+            Using frm As New frmRotazionePompe(t)
+                frm.Show()
+                For Each nome As String In {"btnVarNOEE", "btnVarSoglia", "btnVarRitardoON"}
+                    Dim aperta As Boolean = False
+                    Using tm As New Timer With {.Interval = 200}
+                        ' Closes the selector from its own loop.
+                        AddHandler tm.Tick, Sub()
+                                                For Each f As Form In Application.OpenForms
+                                                    If TypeOf f Is Finestre.frmSceltaVar AndAlso f.Visible Then
+                                                        tm.Stop()
+                                                        aperta = True
+                                                        f.DialogResult = DialogResult.Cancel
+                                                        Exit For
+                                                    End If
+                                                Next
+                                            End Sub
+                        tm.Start()
+                        DirectCast(frm.Controls.Find(nome, True)(0), Button).PerformClick()
+                    End Using
+                    Assert.True(aperta, nome)
+                Next
+            End Using
+        Finally
+            Directory.Delete(cartella, True)
+        End Try
     End Sub
 
     <Fact>
