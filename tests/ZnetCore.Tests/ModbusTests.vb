@@ -25,6 +25,16 @@ Public Class ModbusTests
     End Sub
 
     <Fact>
+    Public Sub ScritturaCoilTcp_BoolCoilSingolaAltriTipiUnaCoil()
+        ' Force single coil 1 of slave 1: FF 00 turns it on.
+        Assert.Equal(New Byte() {0, 5, 0, 0, 0, 6, 1, 5, 0, 0, &HFF, 0},
+                     DriverModbus.ComandoScrittura(Protocollo.ModbusTCP, 1, TipoVariabiliModbus.modbusOutputCoil, 1, TipoDiDati.BOOL, 5, True))
+        ' A coil of a word type: force multiple coils, one coil, one data byte.
+        Assert.Equal(New Byte() {0, 5, 0, 0, 0, 8, 1, &HF, 0, 0, 0, 1, 1, 1},
+                     DriverModbus.ComandoScrittura(Protocollo.ModbusTCP, 1, TipoVariabiliModbus.modbusOutputCoil, 1, TipoDiDati.INT, 5, True))
+    End Sub
+
+    <Fact>
     Public Sub IndiceTipoRegistro_AndataERitorno()
         For i As Integer = 0 To 3
             Assert.Equal(i, DriverModbus.TipoVarModbusToIndex(DriverModbus.IndexToTipoVarModbus(i)))

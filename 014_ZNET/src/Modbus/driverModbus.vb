@@ -338,17 +338,24 @@ Namespace Modbus
                     bytTmp = GetBytes(unitPerTipoDato(tipoDati))
                     Array.Reverse(bytTmp)
                     bytTmp.CopyTo(bytCmd, startIndex + 4)
+                Case CodiciFunzione.Force_Single_Coil
+                    ' Same size as a single-register write; the value field is FF 00 for on,
+                    ' 00 00 for off.
+                    ReDim bytCmd(startIndex + 5 + addChk)
+                    If CType(valore, Boolean) Then bytCmd(startIndex + 4) = &HFF
                 Case CodiciFunzione.Force_Multiple_Coils
+                    ' A BOOL takes the single-coil case above; any other type sets one coil from
+                    ' its value.
                     Select Case tipoDati
-                        Case TipoDiDati.BOOL
+                        Case Else
                             ReDim bytCmd(startIndex + 7 + addChk)
                             bytTmp = GetBytes(CType(valore, Boolean))
                     End Select
                     ' A Boolean gives one byte, 1 or 0, which sets coil bit 0; coil count and byte
                     ' count are both 1.
                     bytTmp.CopyTo(bytCmd, startIndex + 7)
-                    bytCmd(startIndex + 6) = CByte(unitPerTipoDato(tipoDati))
-                    bytTmp = GetBytes(unitPerTipoDato(tipoDati))
+                    bytCmd(startIndex + 6) = CByte(BitInBit)
+                    bytTmp = GetBytes(BitInBit)
                     Array.Reverse(bytTmp)
                     bytTmp.CopyTo(bytCmd, startIndex + 4)
             End Select
