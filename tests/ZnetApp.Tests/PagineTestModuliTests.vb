@@ -92,7 +92,8 @@ Public Class PagineTestModuliTests
 
     ''' <summary>
     ''' Z8TC: every cycle shows the eight readings (tenths of °C) and the four cold junctions; each channel's error LED
-    ''' is its pair's fault (pair 2, channels 3 and 4, faulty in the seed).
+    ''' is its thermocouple's fault (channel 6 broken in the seed), each pair's fault LED the pair's fault (pair 2,
+    ''' channels 3 and 4, faulty in the seed).
     ''' </summary>
     <Fact>
     Public Sub Z8TC_OttoLettureEGuastoDellaCoppia()
@@ -100,7 +101,7 @@ Public Class PagineTestModuliTests
             Sub(p, m)
                 For k As Integer = 0 To 7
                     Assert.Equal(((215 + 15 * k) / 10.0).ToString("0.0"), testo(p, "lblValore" & k))
-                    Assert.Equal(k \ 2 = 1, rosso(p.Controls.Find("ledErrTC" & k, True)(0)))
+                    Assert.Equal(k = 5, rosso(p.Controls.Find("ledErrTC" & k, True)(0)))
                 Next
                 For j As Integer = 0 To 3
                     Assert.Equal(((250 + 2 * j) / 10.0).ToString("0.0"), testo(p, "lblTempGF" & j))

@@ -86,7 +86,7 @@ Public Class ctlZ8TC_Test
                     mLblValore(k).Text = (mm.MisuraCanale(k) / 10.0).ToString("0.0")
                 End If
 
-                Me.mLedErrTC(k).ColoreRosso = mm.GuastoCanali(k \ 2)
+                Me.mLedErrTC(k).ColoreRosso = mm.GuastoTC(k)
             Next
 
             ' The four LED arrays are indexed like the cold-junction labels and must be at least
