@@ -36,9 +36,9 @@ Public Class ctlSMSStati
             Landador.Extensions.SetValue(Me.txtTimeoutSMS, .TimeoutSMS)
             Landador.Extensions.SetValue(Me.txtTimeoutSMSMax, .TimeoutSMSMax)
             Landador.Extensions.SetValue(Me.txtRetrySMS, .RetrySMS)
-            ' TimeSeparazione is held in seconds but edited in minutes. Integer division drops the
-            ' remainder, so 150 s shows as 2 and is saved back as 120.
-            Landador.Extensions.SetValue(Me.txtTimeSeparazione, .TimeSeparazione \ 60)
+            ' TimeSeparazione is held in seconds but edited in minutes. Decimal.Divide keeps any
+            ' fraction, so 150 s shows as 2.5 and is saved back as 150.
+            Landador.Extensions.SetValue(Me.txtTimeSeparazione, Decimal.Divide(.TimeSeparazione, 60))
             ' Stati SMS
             Me.CtlStatoSMS1.ToCtl(mTWS, 0)
             Me.CtlStatoSMS2.ToCtl(mTWS, 1)
@@ -60,7 +60,7 @@ Public Class ctlSMSStati
             .TimeoutSMS = Convert.ToInt32(Me.txtTimeoutSMS.Value)
             .TimeoutSMSMax = Convert.ToInt32(Me.txtTimeoutSMSMax.Value)
             .RetrySMS = Convert.ToInt32(Me.txtRetrySMS.Value)
-            .TimeSeparazione = Convert.ToInt32(Me.txtTimeSeparazione.Value) * 60
+            .TimeSeparazione = Convert.ToInt32(Me.txtTimeSeparazione.Value * 60)
             Me.CtlStatoSMS1.FromCtl()
             Me.CtlStatoSMS2.FromCtl()
             Me.CtlStatoSMS3.FromCtl()

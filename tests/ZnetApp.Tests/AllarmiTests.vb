@@ -32,8 +32,8 @@ Public Class AllarmiTests
     End Sub
 
     ''' <summary>
-    ''' The SMS page shows the separation time in minutes; one that is no whole number of minutes (90 s) is kept
-    ''' as it was by Applica.
+    ''' The SMS alarm page and the SMS states screen show the separation time in minutes; one that is no whole
+    ''' number of minutes (90 s) is kept as it was by Applica.
     ''' </summary>
     <Fact>
     Public Sub SMS_SeparazioneNonInMinutiInteriSalvataUguale()
@@ -42,12 +42,18 @@ Public Class AllarmiTests
         Dim t As New ZNET.TWS(New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing))
         ZNET.modMain.PlcTWS = t
         t.AllarmiRTU.TimeSeparazione = 90
+        t.ComandiSMS.TimeSeparazione = 90
         Using frm As New ZNET.frmAllarmi()
             frm.Show()
             ZNET.modMain.PlcTWS = Nothing
             frm.Salva()
         End Using
+        Using frm As New ZNET.frmSMSStati(t)
+            frm.Show()
+            frm.Salva()
+        End Using
         Assert.Equal(90, t.AllarmiRTU.TimeSeparazione)
+        Assert.Equal(90, t.ComandiSMS.TimeSeparazione)
     End Sub
 
     <Fact>
