@@ -30,33 +30,11 @@ Public Class ModuloDeviceTests
 
     <Fact>
     Public Sub Z4AI_LeggiScriviConfigurazioneELetturaDatiSuModbusTcp()
-        ' The program's start loads the settings first; the line settings are changed after it.
-        If Config.Costante Is Nothing Then Config.Init(True)
-        Dim porta As Integer
-        Dim slave As Process = StandInModbus.Avvia(StandInModbus.PercorsoStub("z4ai.json"), porta)
-        Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
-        Dim eraTcp As Boolean = Config.IsModbusTCP
-        Dim tcp As ParametriTCP = Config.ParametriTcp
-        Dim prima() As Object = {tcp.Address, tcp.Port, tcp.Timeout}
-        Try
-            Config.IsModbusTCP = True
-            tcp.Address = "127.0.0.1"
-            tcp.Port = porta
-            tcp.Timeout = 2000
-
-            Directory.CreateDirectory(cartella)
-            Dim t As New TWS(New Landador.McLog.Log("ZnetCore.Tests", Path.Combine(cartella, "test.log"), Nothing))
-            Assert.Equal(TWS.ReadResults.OK, t.Leggi(Path.Combine(cartella, "Prova.znet"), True, TWS.TargetType.Z_TWS4))
-            ' The modules are reached directly on the line, not through the TWS web server.
-            t.Opzioni.ZprogIsEthernet = False
-            Dim esterno As Z4AI = DirectCast(t.AggiungiModulo(Config.TipoModulo.Z4AI, 3, 0), Z4AI)
-
-            Using f As New Form
-                Dim h As IntPtr = f.Handle
-                Dim op As New AsyncOp(f, t.Log)
+        suStandIn(File.ReadAllText(StandInModbus.PercorsoStub("z4ai.json")),
+            Sub(t, op)
+                Dim esterno As Z4AI = DirectCast(t.AggiungiModulo(Config.TipoModulo.Z4AI, 3, 0), Z4AI)
                 Dim errori As New List(Of String)
                 AddHandler op.Error, Sub(s, e) errori.Add(e.Message)
-                op.TWS = t
 
                 ' Read: the identification register is checked, then BAUDR..ISCALE4 are read.
                 Dim letto As Modulo = esterno.GetNewModulo
@@ -113,32 +91,20 @@ Public Class ModuloDeviceTests
                 attendi(op, Sub() op.BeginAggiornaDatiModulo2(esterno, esterno.GetNewModulo))
                 Assert.Equal(CShort(1234), op.ModuloResult.Registri(Z4AI.NReg.NCH1).Valore)
                 Assert.True(errori.Count = 0, String.Join("; ", errori))
-            End Using
-        Finally
-            Config.IsModbusTCP = eraTcp
-            tcp.Address = CStr(prima(0))
-            tcp.Port = CInt(prima(1))
-            tcp.Timeout = CInt(prima(2))
-            If Not slave.HasExited Then slave.Kill()
-            slave.WaitForExit(5000)
-            slave.Dispose()
-            Try
-                Directory.Delete(cartella, True)
-            Catch
-            End Try
-        End Try
+            End Sub)
     End Sub
 
     ''' <summary>
     ''' Runs corpo on a new Z-TWS4 project whose modules are reached on the Modbus TCP stand-in,
-    ''' seeded with the modules given in the seed's JSON, and on an AsyncOp for that project.
+    ''' seeded with the seed's JSON, and on an AsyncOp for that project.
     ''' </summary>
-    Private Shared Sub suStandIn(ByVal moduli As String, ByVal corpo As Action(Of TWS, AsyncOp))
+    Private Shared Sub suStandIn(ByVal testoSeme As String, ByVal corpo As Action(Of TWS, AsyncOp))
+        ' The program's start loads the settings first; the line settings are changed after it.
         If Config.Costante Is Nothing Then Config.Init(True)
         Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(cartella)
         Dim seme As String = Path.Combine(cartella, "seme.json")
-        File.WriteAllText(seme, "{""moduli"": [" & moduli & "]}")
+        File.WriteAllText(seme, testoSeme)
         Dim porta As Integer
         Dim slave As Process = StandInModbus.Avvia(seme, porta)
         Dim eraTcp As Boolean = Config.IsModbusTCP
@@ -152,6 +118,7 @@ Public Class ModuloDeviceTests
 
             Dim t As New TWS(New Landador.McLog.Log("ZnetCore.Tests", Path.Combine(cartella, "test.log"), Nothing))
             Assert.Equal(TWS.ReadResults.OK, t.Leggi(Path.Combine(cartella, "Prova.znet"), True, TWS.TargetType.Z_TWS4))
+            ' The modules are reached directly on the line, not through the TWS web server.
             t.Opzioni.ZprogIsEthernet = False
             Using f As New Form
                 Dim h As IntPtr = f.Handle
@@ -181,7 +148,7 @@ Public Class ModuloDeviceTests
     <InlineData(CInt(Config.TipoModulo.Z4DI2AI2DO), 0)>
     <InlineData(CInt(Config.TipoModulo.Z4DI2AI2DO_1), 1)>
     Public Sub Z4DI2AI2DO_InviaConfig_Registri51e54A100(ByVal tipo As Integer, ByVal versione As Integer)
-        suStandIn("{""indirizzo"": 4, ""registri"": {""0"": " & (tipo * 256 + versione) & "}}",
+        suStandIn("{""moduli"": [{""indirizzo"": 4, ""registri"": {""0"": " & (tipo * 256 + versione) & "}}]}",
             Sub(t, op)
                 Dim esterno As Modulo = t.AggiungiModulo(tipo, 4, versione)
                 Dim errori As New List(Of String)
@@ -208,7 +175,7 @@ Public Class ModuloDeviceTests
     ''' </summary>
     <Fact>
     Public Sub JobRifiutatoMentreUnAltroGira_NonCambiaQuelloInCorso()
-        suStandIn("{""indirizzo"": 3, ""registri"": {""0"": 1792, ""16"": 812}}",
+        suStandIn("{""moduli"": [{""indirizzo"": 3, ""registri"": {""0"": 1792, ""16"": 812}}]}",
             Sub(t, op)
                 Dim esterno As Modulo = t.AggiungiModulo(Config.TipoModulo.Z4AI, 3, 0)
                 Dim altro As Modulo = t.AggiungiModulo(Config.TipoModulo.Z4AI, 5, 0)
