@@ -114,4 +114,31 @@ Public Class ProgettoTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A module's bit section that names more bits (NumeroVariabiliBit) than its type has opens with the type's bits and no error.
+    ''' </summary>
+    <Fact>
+    Public Sub Progetto_SezioneBitConPiuBitDelModulo_SiApre()
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(cartella)
+        Dim progetto As String = Path.Combine(cartella, "Prova.znet")
+        Try
+            Dim t As New TWS(nuovoLog())
+            Assert.Equal(TWS.ReadResults.OK, t.Leggi(progetto, True, TWS.TargetType.Z_TWS4))
+            Dim bit As Integer = t.AggiungiModulo(Config.TipoModulo.Z10DIN, 1, 0).Bits.Count
+            t.Salva(progetto)
+            Dim testo As String = Text.RegularExpressions.Regex.Replace(File.ReadAllText(progetto), "(_VariablesBit\]\r?\n)", "$1NumeroVariabiliBit=" & (bit + 4) & vbCrLf)
+            File.WriteAllText(progetto, testo)
+
+            Dim registro As String = Path.Combine(cartella, "letto.log")
+            Dim letto As New TWS(New Landador.McLog.Log("ZnetCore.Tests", registro, Nothing))
+            Assert.Equal(TWS.ReadResults.OK, letto.Leggi(progetto, False))
+            Assert.Equal(bit, letto.Moduli.Cast(Of Modulo)().Single(Function(m) m.Tipo = Config.TipoModulo.Z10DIN).Bits.Count)
+            ' A module that fails to load is logged, and the load goes on.
+            Assert.False(File.Exists(registro) AndAlso File.ReadAllText(registro).Contains("Exception"))
+        Finally
+            Directory.Delete(cartella, True)
+        End Try
+    End Sub
+
 End Class

@@ -272,7 +272,7 @@ Namespace Moduli
             End If
             If Tipo <> Config.TipoModulo.ZSemGeneric Then
                 ini.Sezione = sezione & "_VariablesBit"
-                Dim n As Integer = Math.Max(ini.LeggiChiave(chNumeroVariabiliBit, 0), Bits.Count)
+                Dim n As Integer = Math.Min(ini.LeggiChiave(chNumeroVariabiliBit, Bits.Count), Bits.Count)
                 For i = 0 To n - 1
                     Bits(i).IniToVar(ini, i)
                 Next

@@ -439,7 +439,7 @@ Public MustInherit Class Modulo
                 'ZNET3.0
                 'Variabili bit
                 ini.Sezione = sezione & "_VariablesBit"
-                For ii = 0 To Math.Max(ini.LeggiChiave(chNumeroVariabiliBit, 0), Bits.Count) - 1
+                For ii = 0 To Math.Min(ini.LeggiChiave(chNumeroVariabiliBit, Bits.Count), Bits.Count) - 1
                     varBit = Bits.Item(ii)
                     varBit.IniToVar2(ini, ii)
                 Next
