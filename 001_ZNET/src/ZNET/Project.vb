@@ -1168,7 +1168,7 @@ Partial Public Class Project
                                     Dim txt As String
 
                                     listaTabelle.Clear()
-                                    txt = "SELECT DataTable0.TimeStamp, "
+                                    txt = "SELECT "
                                     .Fields("lblTitle").Text = page.Name
                                     .Fields("lblTitleBottom").Text = .Fields("lblTitle").Text
                                     For j As Integer = 0 To 3
@@ -1178,25 +1178,31 @@ Partial Public Class Project
                                             ' The table is picked by channel index \ 64, matching
                                             ' creaTabelleDati; e.g. index 70 is in DataTable1.
                                             Dim nomeTabella As String = "DataTable" & (n \ 64).ToString()
-                                            txt += nomeTabella & "." & nomeCanale & ", "
+                                            ' Spaces are underscores in the column names, as creaTabellaDati makes them.
+                                            Dim nomeColonna As String = nomeCanale.Replace(" ", "_")
+                                            txt += nomeTabella & ".[" & nomeColonna & "], "
                                             If Not listaTabelle.Contains(nomeTabella) Then
                                                 listaTabelle.Add(nomeTabella)
                                             End If
                                             .Fields("lblVal" & CStr(j + 1)).Text = nomeCanale
-                                            .Fields("ctl" & CStr(j + 1)).Text = nomeCanale
+                                            .Fields("ctl" & CStr(j + 1)).Text = nomeColonna
                                             .Fields("ctl" & CStr(j + 1)).Format = "###0.000"
                                         Else
                                             .Fields("lblVal" & CStr(j + 1)).Visible = False
                                             .Fields("ctl" & CStr(j + 1)).Visible = False
                                         End If
                                     Next
-                                    ' Removes the trailing ", ".
-                                    txt = txt.Remove(txt.Length - 2)
+                                    ' The first table named gives the TimeStamp, and the other tables' rows are
+                                    ' matched to its rows by their TimeStamp.
+                                    txt += listaTabelle(0) & ".TimeStamp"
                                     txt += " FROM "
                                     For j As Integer = 0 To listaTabelle.Count - 1
                                         txt += listaTabelle(j) & ", "
                                     Next
                                     txt = txt.Remove(txt.Length - 2)
+                                    For j As Integer = 1 To listaTabelle.Count - 1
+                                        txt += If(j = 1, " WHERE ", " AND ") & listaTabelle(0) & ".TimeStamp = " & listaTabelle(j) & ".TimeStamp"
+                                    Next
                                     txt += ";"
                                     .DataSource.RecordSource = txt
                                     .Document.Print()
