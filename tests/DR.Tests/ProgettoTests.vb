@@ -485,6 +485,25 @@ Public Class ProgettoTests
     End Sub
 
     ''' <summary>
+    ''' The general settings of a serial project out of demo mode, locked as frmMain locks them while connected
+    ''' (EditEnabled False): the line's baud rate, parity, data bits and stop bits are locked with its COM port.
+    ''' </summary>
+    <Fact>
+    Public Sub Generale_DaConnessoLaLineaSerialeEBloccata()
+        Dim p As Project = Progetto()
+        p.DR.Protocollo = ConnectionType.Serial : p.DR.DemoMode = False
+        Using f As New Form(), generale As New ctlGenerale()
+            f.Controls.Add(generale)
+            f.Show()
+            generale.DR2Ctl(p)
+            generale.EditEnabled = False
+            For Each nome As String In {"cmbPortaCOM", "cmbBaudrate", "cmbParity", "cmbDataBits", "cmbStopBits"}
+                Assert.False(generale.Controls.Find(nome, True)(0).Enabled, nome)
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' The channel-groups view: the pages grid shows a page's name in column 1 and its type, by the page-type list, in
     ''' column 2, as ctlPagine indexes them; IDPage is hidden.
     ''' </summary>

@@ -31,6 +31,10 @@ Public Class ctlGenerale
         End Get
         Set(ByVal value As Boolean)
             cmbPortaCOM.Enabled = value
+            cmbBaudrate.Enabled = value
+            cmbParity.Enabled = value
+            cmbDataBits.Enabled = value
+            cmbStopBits.Enabled = value
             txtRetry.Enabled = value
             txtTimeout.Enabled = value
 
