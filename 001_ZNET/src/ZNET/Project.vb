@@ -1185,6 +1185,9 @@ Partial Public Class Project
                                                 listaTabelle.Add(nomeTabella)
                                             End If
                                             .Fields("lblVal" & CStr(j + 1)).Text = nomeCanale
+                                            ' Shown again after an earlier, shorter table hid it.
+                                            .Fields("lblVal" & CStr(j + 1)).Visible = True
+                                            .Fields("ctl" & CStr(j + 1)).Visible = True
                                             .Fields("ctl" & CStr(j + 1)).Text = nomeColonna
                                             .Fields("ctl" & CStr(j + 1)).Format = "###0.000"
                                         Else
