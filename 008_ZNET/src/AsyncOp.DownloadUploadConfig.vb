@@ -30,8 +30,8 @@ Partial Public Class AsyncOp
         Dim result As DownloadConfigEnum = DownloadConfigEnum.OK
         Dim hasCyberSec As Boolean = mTWS.HasCyberSec
 
-        ' The device is told to start before any connection and to stop after the transfer block,
-        ' so both branches run between these two calls.
+        ' The device is told to start before any connection and to stop in each branch's Finally,
+        ' after the logout, so both branches run between these two calls on every path.
         CyberSecurityToggleReadingConfigurationFromTWS(Http.ComandiTWS.Start)
 
         If mIsFtp Then
@@ -130,8 +130,9 @@ Partial Public Class AsyncOp
                         Throw ex
                     End If
                 Finally
-                    ' Logout runs on every path, including early returns and rethrows.
+                    ' Logout and the stop run on every path, including early returns and rethrows.
                     .Logout()
+                    CyberSecurityToggleReadingConfigurationFromTWS(Http.ComandiTWS.Stop)
                 End Try
             End With
         Else
@@ -221,11 +222,11 @@ Partial Public Class AsyncOp
                     End If
                 Finally
                     .Logout()
+                    CyberSecurityToggleReadingConfigurationFromTWS(Http.ComandiTWS.Stop)
                 End Try
             End With
         End If
 
-        CyberSecurityToggleReadingConfigurationFromTWS(Http.ComandiTWS.Stop)
         Return result
     End Function
 

@@ -218,4 +218,37 @@ Public Class TWSConfigTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Z-TWS4-RT over SFTP whose SFTP password is not the project's: Leggi config opens the reading of the
+    ''' cyber-secured device's configuration, the login is refused, and by the time the user/password dialog
+    ''' comes up (cancelled here) the device has been told to stop the reading (/data/znet_conf is gone).
+    ''' </summary>
+    <Fact>
+    Public Sub LeggiConfig_Sftp_PasswordErrata_FermaLaLettura()
+        Using d As New DispositivoTWS("--http 0 --ftp 0 --sftp 0 --modello Z-TWS4-RT --utente user:123456 --ftp-utente user:segreta")
+            suProgetto(TWS.TargetType.Z_TWS4_RT, d, "123456",
+                Sub(t)
+                    parametriSftp(d, "user", "123456")
+                    Dim aperta As Boolean? = Nothing
+                    Dim timer As New Timer With {.Interval = 100}
+                    AddHandler timer.Tick,
+                        Sub()
+                            Dim f = Application.OpenForms.OfType(Of Finestre.frmUtentePassword).FirstOrDefault()
+                            If f Is Nothing OrElse Not f.Visible Then Return
+                            timer.Stop()
+                            aperta = Directory.Exists(Path.Combine(d.Radice, "data", "znet_conf"))
+                            f.BeginInvoke(Sub() f.DialogResult = DialogResult.Cancel)
+                        End Sub
+                    Using frm As New Form With {.Width = 1200, .Height = 900}
+                        Dim ctl As Finestre.ctlTWS4 = PannelloCPUTests.apri(t, frm)
+                        timer.Start()
+                        DirectCast(ctl.Controls.Find("btnLeggiConfig", True)(0), Button).PerformClick()
+                        timer.Dispose()
+                    End Using
+                    modMain.FormMain.miFileSalva.PerformClick()
+                    Assert.Equal(False, aperta)
+                End Sub)
+        End Using
+    End Sub
+
 End Class
