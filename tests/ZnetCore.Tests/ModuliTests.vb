@@ -101,4 +101,12 @@ Public Class ModuliTests
         Assert.Equal(3276.8F, m.DerivativeTime)
     End Sub
 
+    ''' <summary>A clone of a Codesys channel declares the channel's bit variables as the channel does.</summary>
+    <Fact>
+    Public Sub CanaleCodesys_Clonato_DichiaraIBit()
+        Dim c As New Codesys._CHANNEL With {._COMMENT = "DI", .CHANNEL_TYPE = Codesys.CHANNEL_TYPE.W, .ADDRESS = 4, .Variable = New Variabili.Variable With {.TipoDato = Variabili.TipiDatoVar.UINT}}
+        c.Bits.Add(New Variabili.VariableBit With {.Nome = "DI_1", .Bit = 1})
+        Assert.Contains("DI_1", c.Clone().VariablesIO)
+    End Sub
+
 End Class

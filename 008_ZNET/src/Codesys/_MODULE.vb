@@ -553,6 +553,7 @@ Public Class _CHANNEL
       ._SECTION_NAME = _SECTION_NAME
       ._INDEX_IN_PARENT = _INDEX_IN_PARENT
       .Variable = Variable
+      .Bits.AddRange(mBits)
     End With
     Return c
   End Function
