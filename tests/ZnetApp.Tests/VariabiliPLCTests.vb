@@ -47,4 +47,21 @@ Public Class VariabiliPLCTests
         Assert.Equal("Livello", area.Variables.Single().Nome)
     End Sub
 
+    ''' <summary>
+    ''' A variable whose description holds a semicolon is exported and imported back into a data area with it.
+    ''' </summary>
+    <Fact>
+    Public Sub EsportaEImportaS7_DescrizioneConPuntoEVirgola()
+        Dim t As ZNET.TWS = NuovaTWS()
+        Dim area As New ZNET.S7.S7_DataArea(t)
+        area.Variables.Add(New ZNET.Variabili.Variable With {.Nome = "Livello", .TipoDato = ZNET.Variabili.TipiDatoVar.INT, .Enabled = True, .Descrizione = "Vasca 1; ingresso"})
+        Dim nuova As New ZNET.S7.S7_DataArea(t)
+        Using ctl As New ZNET.Finestre.ctlVariablesS7(t)
+            Dim tipo As Type = GetType(ZNET.Finestre.ctlVariablesS7)
+            Dim s As Object = tipo.GetMethod("getExportStr", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, New Object() {area})
+            tipo.GetMethod("doImport", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, New Object() {nuova, s})
+        End Using
+        Assert.Equal("Vasca 1; ingresso", nuova.Variables.Single().Descrizione)
+    End Sub
+
 End Class

@@ -285,7 +285,7 @@ Public Class ctlVariablesS7
     ''' <summary>
     ''' TipoDato is written as its integer value and IsOPC as True or False. On import, Enum.Parse
     ''' accepts the number and Boolean.TryParse accepts the True/False text, so an export reads
-    ''' back. Values are not escaped.
+    ''' back. Values are not escaped: a semicolon reads back only in the Description, the last field.
     ''' </summary>
     Private Function getExportStr(ByVal dataArea As S7.S7_DataArea) As String
         Dim s As String
@@ -367,9 +367,10 @@ Public Class ctlVariablesS7
             If lines(0).Trim = IMP_EXP_INTESTAZIONE Then
                 nCols = IMP_EXP_INTESTAZIONE.Split(sep, StringSplitOptions.None).Length
                 For i As Integer = 1 To lines.Length - 1
-                    cols = lines(i).Trim.Split(sep, StringSplitOptions.None)
-                    ' Fields are not quoted, so a semicolon inside a value changes the column
-                    ' count, and the row is logged and skipped.
+                    cols = lines(i).Trim.Split(sep, nCols, StringSplitOptions.None)
+                    ' Fields are not quoted: the last one, Description, takes the rest of the row,
+                    ' semicolons included; a semicolon in an earlier value shifts the fields after
+                    ' it, whose checks then mostly fail, and the row is logged and skipped.
                     If cols.Length = nCols Then
                         errStr = String.Empty
                         var = Nothing
