@@ -33,4 +33,16 @@ Public Class FileINITests
         Assert.Contains("DataLength0=1" & vbCrLf, t.VARSINI)
     End Sub
 
+    ''' <summary>The OPC file names an unscaled UINT variable Unsigned and a DINT one Long, the older types' names.</summary>
+    <Fact>
+    Public Sub OPCINI_UINTUnsignedEDINTLong()
+        Ambiente.Prepara()
+        ZNET.Config.Init(False, Nothing)
+        Dim t As New ZNET.TWS(New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing))
+        t.Variables.Add(New ZNET.Variabili.Variable With {.Nome = "U", .TipoDato = ZNET.Variabili.TipiDatoVar.UINT, .IsOPC = True, .Enabled = True})
+        t.Variables.Add(New ZNET.Variabili.Variable With {.Nome = "D", .TipoDato = ZNET.Variabili.TipiDatoVar.DINT, .IsOPC = True, .Enabled = True})
+        Assert.Matches("NomeVar(\d)=U\r\n(.*\r\n){2}DataType\1=Unsigned\r\n", t.OPCINI)
+        Assert.Matches("NomeVar(\d)=D\r\n(.*\r\n){2}DataType\1=Long\r\n", t.OPCINI)
+    End Sub
+
 End Class

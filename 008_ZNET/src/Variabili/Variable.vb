@@ -826,11 +826,17 @@ Namespace Variabili
             Select Case TipoDato
                 Case TipiDatoVar.BOOL
                     Return "Bit"
-                Case TipiDatoVar.DINT
+                Case TipiDatoVar.UINT
                     If Scaled Then
                         Return "Float"
                     End If
                     Return "Unsigned"
+
+                Case TipiDatoVar.DINT
+                    If Scaled Then
+                        Return "Float"
+                    End If
+                    Return "Long"
 
                 Case TipiDatoVar.INT
                     If Scaled Then
