@@ -634,8 +634,9 @@ Partial Class frmRotazionePompe
     End Sub
 
     ''' <summary>
-    ''' Creates or reuses a variable by name and sets all its fields. indirizzo is ByRef and
-    ''' advances by one on every call, whether the variable was new or already existed.
+    ''' Creates or reuses a variable by name and sets all its fields; an existing one is left as it
+    ''' is when the user answers No. indirizzo is ByRef and advances by one on every call, whether
+    ''' the variable was new or already existed.
     ''' </summary>
     Private Sub InserisciVariabile(ByVal nome As String, ByVal tipo As Variabili.TipiDatoVar, _
       ByRef indirizzo As Integer, ByVal flash As Boolean)
@@ -648,6 +649,10 @@ Partial Class frmRotazionePompe
                 nVar = .Variables.Add(New Variabili.Variable)
             Else
                 RichiestaSovrascrittura(nVar.Nome, nome)
+                If Not _risposta Then
+                    indirizzo += 1
+                    Exit Sub
+                End If
             End If
             nVar.TipoDato = tipo
             nVar.IsPlcINI = True

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 Imports ZNET
@@ -99,6 +100,31 @@ Public Class AutomazioneTests
         Finally
             Directory.Delete(cartella, True)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Generating the rotation variables over a variable of the same name: answered No, it stays as it was.
+    ''' </summary>
+    <Fact>
+    Public Sub Rotazione_VariabileEsistente_RispostaNoLaLasciaComEra()
+        Dim t As New TWS(New Landador.McLog.Log("ZnetCore.Tests", Path.Combine(Path.GetTempPath(), "znetcore_pompe.log"), Nothing))
+        t.Variables.Add(New Variabili.Variable With {.Nome = "P1_HOUR", .TipoDato = Variabili.TipiDatoVar.REAL, .Descrizione = "Ore pompa 1"})
+        Using frm As New frmRotazionePompe(t), tm As New Timer With {.Interval = 200}
+            AddHandler tm.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms
+                                        If TypeOf f Is Finestre.frmRichiestaSovrascrivi AndAlso f.Visible Then
+                                            tm.Stop()
+                                            DirectCast(f.Controls("btnNo"), Button).PerformClick()
+                                            Exit For
+                                        End If
+                                    Next
+                                End Sub
+            tm.Start()
+            GetType(frmRotazionePompe).GetMethod("InserisciVariabile", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, New Object() {"P1_HOUR", Variabili.TipiDatoVar.INT, 1, True})
+        End Using
+        Dim v As Variabili.Variable = t.GetVariabileFromName("P1_HOUR")
+        Assert.Equal(Variabili.TipiDatoVar.REAL, v.TipoDato)
+        Assert.Equal("Ore pompa 1", v.Descrizione)
     End Sub
 
     <Fact>
