@@ -454,12 +454,12 @@ End Sub
         txtVarTMAXPAUSE.Text = p.VariabileTMAXPAUSE
         txtVarTMAXWORK.Text = p.VariabileTMAXWORK
         ' The string must be "day/month" as written by GetImpostazioniPompa; a value without "/"
-        ' fails on index (1). The day must fit the Maximum left by the month currently shown,
-        ' since that Maximum changes only when a month changes.
-        nudGiornoInizioEstate.Value = CType(p.GiornoInizioEstate.Split("/"c)(0), Decimal)
+        ' fails on index (1). The month is set first, so the day is checked against the Maximum
+        ' of its own month and not of the month shown before.
         nudMeseInizioEstate.Value = CType(p.GiornoInizioEstate.Split("/"c)(1), Decimal)
-        nudGiornoFineEstate.Value = CType(p.GiornoFineEstate.Split("/"c)(0), Decimal)
+        nudGiornoInizioEstate.Value = CType(p.GiornoInizioEstate.Split("/"c)(0), Decimal)
         nudMeseFineEstate.Value = CType(p.GiornoFineEstate.Split("/"c)(1), Decimal)
+        nudGiornoFineEstate.Value = CType(p.GiornoFineEstate.Split("/"c)(0), Decimal)
         nudInizioGiorno.Value = CType(p.OraInizioGiorno, Decimal)
         nudFineGiorno.Value = CType(p.OraFineGiorno, Decimal)
         nudPriorita.Value = p.Priorita

@@ -127,6 +127,24 @@ Public Class AutomazioneTests
         Assert.Equal("Ore pompa 1", v.Descrizione)
     End Sub
 
+    ''' <summary>
+    ''' A pump page loaded again with another pump: a summer that starts on 31 May follows one that started on 30 April.
+    ''' </summary>
+    <Fact>
+    Public Sub Pompa_GiornoTrentunoDopoUnMeseDiTrenta_Caricato()
+        Dim t As New TWS(New Landador.McLog.Log("ZnetCore.Tests", Path.Combine(Path.GetTempPath(), "znetcore_pompe.log"), Nothing))
+        t.RotazionePompe.GetPompa(0).GiornoInizioEstate = "30/4"
+        t.RotazionePompe.GetPompa(0).GiornoFineEstate = "30/9"
+        t.RotazionePompe.GetPompa(1).GiornoInizioEstate = "31/5"
+        t.RotazionePompe.GetPompa(1).GiornoFineEstate = "31/10"
+        Using ctl As New ctlPompa
+            ctl.SetImpostazioniPompa(t, 0)
+            ctl.SetImpostazioniPompa(t, 1)
+            Assert.Equal("31/5", ctl.GetImpostazioniPompa().GiornoInizioEstate)
+            Assert.Equal("31/10", ctl.GetImpostazioniPompa().GiornoFineEstate)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Telecontrollo_AllarmiSmsContatoriIecEFlashSalvatiERiletti()
         Dim cartella As String = Path.Combine(Path.GetTempPath(), "znetcore_" & Guid.NewGuid.ToString("N"))
