@@ -56,4 +56,21 @@ Public Class FrmUSERpreTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Adding variables to a user module (frmAddVarUser): a coil is read or written, an input status only read.
+    ''' </summary>
+    <Fact>
+    Public Sub AggiungiVars_CoilLetturaOScrittura_InputStatusSoloLettura()
+        Ambiente.Prepara()
+        Dim t As New ZNET.TWS(New Landador.McLog.Log("ZnetApp.Tests", IO.Path.Combine(IO.Path.GetTempPath(), "znetapp_tests.log"), Nothing))
+        Using frm As New ZNET.Finestre.frmAddVarUser(t)
+            frm.Show()
+            frm.cmbTipoRegistro.SelectedIndex = 0
+            Assert.True(frm.chkIsInput.Enabled)
+            frm.cmbTipoRegistro.SelectedIndex = 1
+            Assert.True(frm.chkIsInput.Checked)
+            Assert.False(frm.chkIsInput.Enabled)
+        End Using
+    End Sub
+
 End Class

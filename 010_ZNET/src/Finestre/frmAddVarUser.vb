@@ -136,12 +136,12 @@ Public Class frmAddVarUser
         ' from the new list.
         ZNET.Variabili.Functions.AddDataType(Me.cmbTipoDato, Not (Me.cmbTipoRegistro.SelectedIndex > 1))
         Select Case DriverModbus.IndexToTipoVarModbus(Me.cmbTipoRegistro.SelectedIndex)
-            Case TipoVariabiliModbus.modbusOutputCoil
+            Case TipoVariabiliModbus.DiscreteInput
                 Me.chkIsInput.Checked = True
                 Me.chkIsInput.Enabled = False
                 Me.cmbTipoDato.Enabled = False
                 Me.cmbTipoDato.SelectedIndex = 0
-            Case TipoVariabiliModbus.DiscreteInput
+            Case TipoVariabiliModbus.modbusOutputCoil
                 Me.chkIsInput.Enabled = True
                 Me.cmbTipoDato.Enabled = False
                 Me.cmbTipoDato.SelectedIndex = 0
