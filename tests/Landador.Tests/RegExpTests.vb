@@ -39,6 +39,20 @@ Public Class RegExpTests
     End Sub
 
     <Fact>
+    Public Sub NumberFields_WithoutBounds_CheckThePatternAlone()
+        ' MinValue and MaxValue left at their empty default set no limit
+        For Each tipo As RegExp.Patterns In New RegExp.Patterns() {RegExp.Patterns.Integer, RegExp.Patterns.numeric, RegExp.Patterns.money}
+            Using tb As New RegExTextBox2()
+                tb.RegExType = tipo
+                tb.Text = "5"
+                Assert.True(tb.IsValid, tipo.ToString())
+                tb.Text = "5x"
+                Assert.False(tb.IsValid, tipo.ToString())
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub CustomPattern_KeptWhenZeroOrOneChanges()
         ' as the DDNS page does: a host name pattern, optional only while no DDNS type is chosen
         Using tb As New RegExTextBox2()

@@ -144,8 +144,9 @@ Public Class RegExTextBox2
                 Select Case RegExType
                     Case RegularExpressions.RegExp.Patterns.money
                         ' Money, integer and numeric text must pass the regex first and then lie
-                        ' within MinValue..MaxValue inclusive. An empty or unparsable bound makes
-                        ' Parse throw, and the catch reports the text as invalid.
+                        ' within MinValue..MaxValue inclusive. An empty bound sets no limit (as in
+                        ' GetErrorMessage); an unparsable one makes Parse throw, and the catch
+                        ' reports the text as invalid.
                         If (mEspressioneValidazione.IsMatch(Me.Text)) Then
                             Try
                                 'Controllo MinValue
@@ -155,20 +156,20 @@ Public Class RegExTextBox2
                                 ' are all parsed with the UI culture's separators.
                                 If System.Globalization.CultureInfo.CurrentUICulture.IsNeutralCulture Then
                                     v = Double.Parse(Me.Text)
-                                    If v < Double.Parse(Me.mMinValue) Then
+                                    If Me.mMinValue <> String.Empty AndAlso v < Double.Parse(Me.mMinValue) Then
                                         Return False
                                     End If
                                     'Controllo MaxValue
-                                    If v > Double.Parse(Me.mMaxValue) Then
+                                    If Me.mMaxValue <> String.Empty AndAlso v > Double.Parse(Me.mMaxValue) Then
                                         Return False
                                     End If
                                 Else
                                     v = Double.Parse(Me.Text, System.Globalization.CultureInfo.CurrentUICulture)
-                                    If v < Double.Parse(Me.mMinValue, System.Globalization.CultureInfo.CurrentUICulture) Then
+                                    If Me.mMinValue <> String.Empty AndAlso v < Double.Parse(Me.mMinValue, System.Globalization.CultureInfo.CurrentUICulture) Then
                                         Return False
                                     End If
                                     'Controllo MaxValue
-                                    If v > Double.Parse(Me.mMaxValue, System.Globalization.CultureInfo.CurrentUICulture) Then
+                                    If Me.mMaxValue <> String.Empty AndAlso v > Double.Parse(Me.mMaxValue, System.Globalization.CultureInfo.CurrentUICulture) Then
                                         Return False
                                     End If
                                 End If
@@ -187,11 +188,11 @@ Public Class RegExTextBox2
                             Try
                                 'Controllo MinValue
                                 Dim v As Integer = Integer.Parse(Me.Text)
-                                If v < Integer.Parse(Me.mMinValue) Then
+                                If Me.mMinValue <> String.Empty AndAlso v < Integer.Parse(Me.mMinValue) Then
                                     Return False
                                 End If
                                 'Controllo MaxValue
-                                If v > Integer.Parse(Me.mMaxValue) Then
+                                If Me.mMaxValue <> String.Empty AndAlso v > Integer.Parse(Me.mMaxValue) Then
                                     Return False
                                 End If
                                 Return True
@@ -207,11 +208,11 @@ Public Class RegExTextBox2
                             Try
                                 'Controllo MinValue
                                 Dim v As UInt32 = UInt32.Parse(Me.Text)
-                                If v < UInt32.Parse(Me.mMinValue) Then
+                                If Me.mMinValue <> String.Empty AndAlso v < UInt32.Parse(Me.mMinValue) Then
                                     Return False
                                 End If
                                 'Controllo MaxValue
-                                If v > UInt32.Parse(Me.mMaxValue) Then
+                                If Me.mMaxValue <> String.Empty AndAlso v > UInt32.Parse(Me.mMaxValue) Then
                                     Return False
                                 End If
                                 Return True
