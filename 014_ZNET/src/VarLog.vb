@@ -42,7 +42,7 @@ Public Class VarLog
 				mNome = s(0)
 				mDescrizione = s(1)
 				mUdM = s(2)
-				mEnabled = CBool(s(7))
+				mEnabled = CBool(s(3))
 				mNomeVar = s(4)
 			End If
 
