@@ -594,7 +594,7 @@ Partial Public Class AsyncOp
 
         ' scrive il valore del modulo esterno x il registro indexReg.
         ' lo funge da VO per il parametro Registro.VOAddr del moduloEsterno
-        mOperazione = Operazione.ScriviRegistro
+        mOperazione = Operazione.ScriviRegistri
         ' The HTTP setup runs on the calling thread before Start, as in BeginScriviRegistro.
         initHTTP()
         mModuloEsterno = moduloEsterno
@@ -602,6 +602,7 @@ Partial Public Class AsyncOp
         mIndexReg = reg
         mNumReg = numReg
         mCheck = check
+        mOffset = offset
         Me.Start()
         Me.mStato.Percent = 0
         Me.mStato.Show(ZNET.TestiNs.TestiLoc.Common.ScritturaRegistro, WindowOptions.NoCancel)
