@@ -535,8 +535,16 @@ Public Class EditorWebTests
                       Assert.True(modMain.Progetto.GeneraHTML())
                       Dim index As String = File.ReadAllText(Path.Combine(cartella, "ProgettoHTML", "HTML", "index.html"))
                       Assert.Contains("<PARAM NAME=""N_TRENDVARS0"" VALUE=""2"">", index)
-                      Assert.Contains("<PARAM NAME=""TRENDVAR0"" VALUE=""Pressione"">", index)
-                      Assert.Contains("<PARAM NAME=""TRENDVAR1"" VALUE=""Livello"">", index)
+                      Assert.Contains("<PARAM NAME=""TRENDVAR0-0"" VALUE=""Pressione"">", index)
+                      Assert.Contains("<PARAM NAME=""TRENDVAR0-1"" VALUE=""Livello"">", index)
+                      ' a second trend on the page keeps its own variable names
+                      Dim g2 As New jTrendGraph()
+                      g2.Variabili.Add(New Variabile() With {.VarName = "Pompa1", .VarLabel = "40003"})
+                      modMain.Progetto.Pagine(0).Oggetti.Add(g2)
+                      Assert.True(modMain.Progetto.GeneraHTML())
+                      index = File.ReadAllText(Path.Combine(cartella, "ProgettoHTML", "HTML", "index.html"))
+                      Assert.Contains("<PARAM NAME=""TRENDVAR0-1"" VALUE=""Livello"">", index)
+                      Assert.Contains("<PARAM NAME=""TRENDVAR1-0"" VALUE=""Pompa1"">", index)
                   Finally
                       dialogo.Dispose()
                       f.Dispose()

@@ -29,7 +29,8 @@ Namespace EVLETIX.HTML
         ''' <summary>
         ''' This is declared Shadows, so a call made through an ObjectBase reference returns the
         ''' empty base string. Widget-level names end with i so several widgets on one page stay
-        ''' apart, e.g. i = 2 gives "GRAPHTYPE2".
+        ''' apart, e.g. i = 2 gives "GRAPHTYPE2"; per-variable names add the variable's index,
+        ''' e.g. "TRENDVAR2-0".
         ''' </summary>
         Public Shadows Function GetHTML(ByVal i As Integer) As String
 
@@ -61,13 +62,13 @@ Namespace EVLETIX.HTML
             Dim j As Integer = 0
             'Dichiarazioni variabili del grafico
             For Each v As Variabile In Me.Variabili
-                sB.Append(Parameter2HTML("TRENDVAR" & j, v.VarName))
+                sB.Append(Parameter2HTML("TRENDVAR" & i & "-" & j, v.VarName))
                 ' The label written is the variable name itself; no separate label is kept for
                 ' each variable.
-                sB.Append(Parameter2HTML("TRENDLABEL" & j, v.VarName))
+                sB.Append(Parameter2HTML("TRENDLABEL" & i & "-" & j, v.VarName))
                 ' Colours here go through Metodi.GetHexColor, while jVarPanel writes signed
                 ' decimal ToArgb values.
-                sB.Append(Parameter2HTML("TRENDCOLOR" & j, Metodi.GetHexColor(v.PenColor)))
+                sB.Append(Parameter2HTML("TRENDCOLOR" & i & "-" & j, Metodi.GetHexColor(v.PenColor)))
                 j += 1
             Next
             'Titolo del grafico
