@@ -554,6 +554,26 @@ Public Class EditorWebTests
     End Sub
 
     <Fact>
+    Public Sub SceltaImmagine_CaricataConInizioEFine_TieneIlValoreFinale()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = Apri(cartella)
+                  Try
+                      Using frm As New Form()
+                          Dim c As New ctlSelezionaImmagine(3, 8, "")
+                          frm.Controls.Add(c)
+                          frm.Show()
+                          Assert.Equal(3.0, c.ValoreDa)
+                          Assert.Equal(8.0, c.ValoreA)
+                      End Using
+                  Finally
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub OggettoTrascinatoDagliStrumenti_SullaPaginaAperta_SegnaIlProgettoModificato()
         SuSta(Sub()
                   Dim cartella As String = NuovaCartella()

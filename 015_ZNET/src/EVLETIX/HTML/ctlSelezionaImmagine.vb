@@ -92,14 +92,16 @@ Public Class ctlSelezionaImmagine
     Private Sub ctlSelezionaImmagine_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Progetto IsNot Nothing Then
             If Me.pbImmagineSelezionata IsNot Nothing Then Me.pbImmagineSelezionata.ImageLocation = IO.Path.Combine(Progetto.Cartella, "Images", Me.mImmagine)
+            mUpgrading = True
             If Me.nudValoreDa IsNot Nothing Then Me.nudValoreDa.Value = Me.mValoreDa
             If Me.nudValoreA IsNot Nothing Then Me.nudValoreA.Value = Me.mValoreA
+            mUpgrading = False
         End If
     End Sub
 
     ''' <summary>
     ''' Set while one range box adjusts the other, so the second ValueChanged only records its value
-    ''' and does not clamp back.
+    ''' and does not clamp back, and while Load puts both stored values in the boxes.
     ''' </summary>
     Private mUpgrading As Boolean = False
     Private Sub nudValoreDa_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudValoreDa.ValueChanged
