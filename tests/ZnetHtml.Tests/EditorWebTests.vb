@@ -574,6 +574,29 @@ Public Class EditorWebTests
     End Sub
 
     <Fact>
+    Public Sub ImmaginiWebcam_EditorVariabili_SiApre()
+        SuSta(Sub()
+                  Dim w As ctlWebcamImages = CType(Metodi.selectApplet(New jWebcamImages()), ctlWebcamImages)
+                  Dim aperto As Boolean = False
+                  Dim dialogo As New Windows.Forms.Timer With {.Interval = 100}
+                  AddHandler dialogo.Tick, Sub()
+                                               For Each d As frmVarN In Application.OpenForms.OfType(Of frmVarN)().Where(Function(x) x.Visible).ToList()
+                                                   dialogo.Stop()
+                                                   aperto = True
+                                                   d.DialogResult = DialogResult.Cancel
+                                               Next
+                                           End Sub
+                  dialogo.Start()
+                  Try
+                      w.SelezioneVariabili()
+                  Finally
+                      dialogo.Dispose()
+                  End Try
+                  Assert.True(aperto)
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub OggettoTrascinatoDagliStrumenti_SullaPaginaAperta_SegnaIlProgettoModificato()
         SuSta(Sub()
                   Dim cartella As String = NuovaCartella()

@@ -86,16 +86,16 @@ Partial Class ctlWebcamImages
 
     Friend Overrides Sub SelezioneVariabili()
         Dim oVar As VariableCollection
-        If CType(mJObject, jPlotGraph).Variabili Is Nothing Then
+        If mJObject.Variabili Is Nothing Then
             oVar = New VariableCollection
         Else
-            oVar = CType(mJObject, jPlotGraph).Variabili
+            oVar = mJObject.Variabili
         End If
 
         Dim fAddVar As New frmVarN(oVar, tipoApplet.PlotPanel)
         fAddVar.Text = "Editor Variabili"
         If fAddVar.ShowDialog = Windows.Forms.DialogResult.OK Then
-            CType(mJObject, jPlotGraph).Variabili = fAddVar.Variabili
+            mJObject.Variabili = fAddVar.Variabili
             Me.RefreshCtl()
             If Not Me.ParentForm Is Nothing Then
                 CType(Me.ParentForm, frmHTMLMain).Modificato = True
