@@ -251,4 +251,25 @@ Public Class TWSConfigTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' File > Chiudi on a modified project whose file can't be written (a folder stands in its place): Yes to the
+    ''' save prompt leaves the project open and still modified.
+    ''' </summary>
+    <Fact>
+    Public Sub Chiudi_SalvataggioFallito_ProgettoRestaAperto()
+        Dim t As TWS = PannelloCPUTests.progettoApplicabile(TWS.TargetType.Z_TWS4)
+        Try
+            t.Modificato = True
+            File.Delete(t.FileProgetto)
+            Directory.CreateDirectory(t.FileProgetto)
+            Assert.Equal({"MessageBoxForm"}, rispondendo(Sub() modMain.FormMain.miFileChiudi.PerformClick()))
+            Assert.Same(t, modMain.PlcTWS)
+            Assert.True(t.Modificato)
+        Finally
+            t.Modificato = False
+            modMain.FormMain.Close()
+            modMain.PlcTWS = Nothing
+        End Try
+    End Sub
+
 End Class

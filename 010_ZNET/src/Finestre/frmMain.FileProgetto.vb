@@ -133,13 +133,14 @@ Partial Public Class frmMain
         PlcTWS.Salva(file)
         'Salva automaticamente le impostazioni.
         salvaImpostazioniFinestra(file)
-        MainLog.WriteInfo(TestiNs.TestiLoc.frmMain.ProgettoSalvato)
+        ' A save that failed is in the log already and leaves the project modified.
+        If Not PlcTWS.Modificato Then MainLog.WriteInfo(TestiNs.TestiLoc.frmMain.ProgettoSalvato)
 
     End Sub
 
     ''' <summary>
-    ''' Returns False only when the user cancels the save prompt; nothing has been closed at that
-    ''' point. Returns True after the project is released and the menus are reset.
+    ''' Returns False when the user cancels the save prompt, with nothing closed at that point, or
+    ''' when the save fails, with the editor windows closed and the project still open. Returns True after the project is released and the menus are reset.
     ''' </summary>
     Private Function chiudiProgetto() As Boolean
 
@@ -169,6 +170,8 @@ Partial Public Class frmMain
 
         ' The save happens after the editor windows are closed and before PlcTWS is released.
         If daSalvare Then salvaProgetto(mFileProgetto)
+        ' A save that failed leaves the project modified, and it stays open, as after Cancel.
+        If daSalvare AndAlso PlcTWS.Modificato Then Return False
 
         ' This must run before mFileProgetto is cleared, since it adds that name to the recent
         ' list.
