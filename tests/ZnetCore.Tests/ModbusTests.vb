@@ -35,6 +35,15 @@ Public Class ModbusTests
     End Sub
 
     <Fact>
+    Public Sub RispostaFileRecord_RegistroAltoPrima()
+        ' Serial reply: slave 1, function 14h, byte count 4, then length 3, reference type 6 and
+        ' register 01 02, which is 258.
+        Dim files() As DriverModbus.FileModbus = {New DriverModbus.FileModbus(1, 0, 1)}
+        DriverModbus.ValoreRegistri(Protocollo.ModbusRTU, files, 0, 1, New Byte() {1, &H14, 4, 3, 6, 1, 2, 0, 0})
+        Assert.Equal(258S, files(0).Registers(0).Valore)
+    End Sub
+
+    <Fact>
     Public Sub IndiceTipoRegistro_AndataERitorno()
         For i As Integer = 0 To 3
             Assert.Equal(i, DriverModbus.TipoVarModbusToIndex(DriverModbus.IndexToTipoVarModbus(i)))

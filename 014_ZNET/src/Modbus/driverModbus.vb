@@ -733,6 +733,7 @@ Namespace Modbus
                                   ByVal bytRisposta() As Byte)
             Dim i, j As Integer
             Dim offsetIn As Integer = 0
+            Dim bytTmp(1) As Byte
             Try
 
                 Select Case protocollo
@@ -746,9 +747,10 @@ Namespace Modbus
                     ' Bytes keeps the data in wire order and must hold at least Length*2 bytes.
                     Array.Copy(bytRisposta, offsetIn, files(startIndex + i).Bytes, 0, files(startIndex + i).Length * 2)
                     For j = 0 To files(startIndex + i).Length - 1
-                        ' Read straight from the reply without reversing, so Valore holds the two
-                        ' wire bytes in machine order; ValoreRegistri2 reverses them first.
-                        files(startIndex + i).Registers(j).Valore = BitConverter.ToInt16(bytRisposta, offsetIn)
+                        ' The wire sends the high byte first: bytes 01 02 give 258.
+                        Array.Copy(bytRisposta, offsetIn, bytTmp, 0, 2)
+                        Array.Reverse(bytTmp)
+                        files(startIndex + i).Registers(j).Valore = BitConverter.ToInt16(bytTmp, 0)
                         offsetIn += 2
                     Next
                 Next
