@@ -465,13 +465,13 @@ Public Class frmS401Letture
                 Select Case v.TipoDato
                     Case TipiDatoVar.INT, TipiDatoVar.UINT
 
-                        cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Int_16
+                        cmbDataType.SelectedValue = CInt(Moduli.S401.InputTypeEnum.Int_16)
                     Case TipiDatoVar.REAL
 
-                        cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Float
-                    Case TipiDatoVar.DINT
+                        cmbDataType.SelectedValue = CInt(Moduli.S401.InputTypeEnum.Float)
+                    Case TipiDatoVar.DINT, TipiDatoVar.UDINT
 
-                        cmbDataType.SelectedValue = Moduli.S401.InputTypeEnum.Int_32
+                        cmbDataType.SelectedValue = CInt(Moduli.S401.InputTypeEnum.Int_32)
                 End Select
             Else
                 vb = mTWS.Moduli(f.IndiceModulo).Bits(f.IndiceVariabile)

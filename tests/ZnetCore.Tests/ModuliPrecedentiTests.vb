@@ -141,4 +141,37 @@ Public Class ModuliPrecedentiTests
         End With
     End Sub
 
+    ''' <summary>
+    ''' A read whose source, picked with "Seleziona variabile", is a user module's UDINT counter (two
+    ''' registers) is set up as a 32-bit read, as for a DINT one; the type list's IDs are Integer.
+    ''' </summary>
+    <Fact>
+    Public Sub S401_LetturaDaVariabileUDINT_Int32()
+        Dim u As Modulo = nuovo(Config.TipoModulo.GENERICO)
+        u.Variables.Add(New Variabili.Variable With {.Nome = "Conta", .TipoDato = Variabili.TipiDatoVar.UDINT, .IsPlcINI = True, .Enabled = True})
+        Dim m As New S401
+        For i As Integer = 0 To S401.NReg.VIEW + S401.NUM_VIEW \ 2 - 1
+            m.Registri.Add(New Registro()).Valore = -1
+        Next
+        m.ToDataSet()
+        Using frm As New frmS401Letture(u.TWS, m, -1)
+            frm.Show()
+            Dim tm As New Timer With {.Interval = 200}
+            AddHandler tm.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms
+                                        If TypeOf f Is Finestre.frmSceltaVariabile AndAlso f.Visible Then
+                                            tm.Stop()
+                                            DirectCast(f.Controls.Find("grd", True)(0), C1.Win.C1TrueDBGrid.C1TrueDBGrid).SelectedRows.Add(0)
+                                            f.DialogResult = DialogResult.OK
+                                            Exit For
+                                        End If
+                                    Next
+                                End Sub
+            tm.Start()
+            DirectCast(frm.Controls.Find("btnSelezionaVariabile", True)(0), Button).PerformClick()
+            Assert.Equal("Conta", frm.Controls.Find("lblVariableNumber", True)(0).Text)
+            Assert.Equal(CInt(S401.InputTypeEnum.Int_32), CInt(DirectCast(frm.Controls.Find("cmbDataType", True)(0), ComboBox).SelectedValue))
+        End Using
+    End Sub
+
 End Class
