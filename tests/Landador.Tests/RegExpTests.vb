@@ -2,7 +2,7 @@ Imports Landador.Controlli
 Imports Landador.RegularExpressions
 Imports Xunit
 
-''' <summary>Input validation of the RegExTextBox2 fields through the predefined patterns.</summary>
+''' <summary>Input validation of the RegExTextBox2 fields through the predefined patterns; the ShadowBlendPanel's shadow.</summary>
 Public Class RegExpTests
 
     <Fact>
@@ -80,6 +80,32 @@ Public Class RegExpTests
         Dim testo As New Text.RegularExpressions.Regex(RegExp.GetPattern(RegExp.Patterns.Testo, True, True, False, 3))
         Assert.True(testo.IsMatch("abc"))
         Assert.False(testo.IsMatch("abcd"))
+    End Sub
+
+    <Fact>
+    Public Sub ShadowBlendPanel_RidisegnatoPiuVolte_OmbraNonSiScurisce()
+        Using f As New Form() With {.BackColor = Color.White, .StartPosition = FormStartPosition.Manual, .Location = New Point(0, 0)}
+            Dim p As New ShadowBlendPanel() With {.Bounds = New Rectangle(20, 20, 100, 60)}
+            f.Controls.Add(p)
+            f.Show()
+            Application.DoEvents()
+            ' a pixel of the 4 pixel strip to the panel's right, read from the screen
+            Dim pixel As Func(Of Integer) = Function()
+                                                Using b As New Bitmap(1, 1)
+                                                    Using g As Graphics = Graphics.FromImage(b)
+                                                        g.CopyFromScreen(f.PointToScreen(New Point(122, 50)), Point.Empty, New Size(1, 1))
+                                                    End Using
+                                                    Return b.GetPixel(0, 0).ToArgb()
+                                                End Using
+                                            End Function
+            p.Refresh()
+            Dim prima As Integer = pixel()
+            Assert.NotEqual(Color.White.ToArgb(), prima)
+            For i As Integer = 1 To 3
+                p.Refresh()
+            Next
+            Assert.Equal(prima, pixel())
+        End Using
     End Sub
 
 End Class

@@ -16,6 +16,9 @@ Public Class ShadowBlendPanel
         ' covers most of it, leaving a 4 pixel strip on the right and bottom.
         Dim TranslateMatrix As New Drawing2D.Matrix(1, 0, 0, 1, 4, 4) 'translates the shadow down a bit
         Dim r As New System.Drawing.Rectangle(Me.Left, Me.Top, Me.Width, Me.Height)
+        ' The parent repaints the strip first, so the shadow is blended onto its background and not
+        ' onto the shadow of the previous paint.
+        Me.Parent.Invalidate(New System.Drawing.Rectangle(Me.Left, Me.Top, Me.Width + 4, Me.Height + 4)) : Me.Parent.Update()
 
         ParentGraphics.Transform = TranslateMatrix
         ParentGraphics.FillRectangle(ShadowBrush, r)
