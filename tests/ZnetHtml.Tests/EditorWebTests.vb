@@ -554,6 +554,27 @@ Public Class EditorWebTests
     End Sub
 
     <Fact>
+    Public Sub GeneraHTML_SimulatoreConFileIniziale_PassaIlFileScelto()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = Apri(cartella)
+                  Try
+                      Dim p As New Page(TipoPagina.Vuota)
+                      p.Nome = "Impianto"
+                      p.IsHome = True
+                      p.Oggetti.Add(New jACPMsimulator() With {.InitFile = "impianto.ini"})
+                      modMain.Progetto.Pagine.Add(p)
+                      Assert.True(modMain.Progetto.GeneraHTML())
+                      Dim index As String = File.ReadAllText(Path.Combine(cartella, "ProgettoHTML", "HTML", "index.html"))
+                      Assert.Contains("<PARAM NAME=""initfile"" VALUE=""impianto.ini"">", index)
+                  Finally
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SceltaImmagine_CaricataConInizioEFine_TieneIlValoreFinale()
         SuSta(Sub()
                   Dim cartella As String = NuovaCartella()

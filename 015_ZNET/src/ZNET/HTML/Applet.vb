@@ -886,7 +886,8 @@ Public Class jACPMsimulator
         html.Append("<DIV style=""position: absolute; width: 100px; height: 100px; top: " & Top + 80 & "px; left: " & Left + 125 & "px"">" + vbCrLf)
         ' Height and Width go straight into the APPLET tag.
         html.Append("<APPLET code=ACPMSimulator.class height=""" & Height & """width=""" & Width & """ archive=""APPLET.JAR"">" + vbCrLf)
-        html.Append("<PARAM NAME=""initfile"" VALUE=""viewsettings.ini"">" + vbCrLf)
+        ' The file chosen with the InitFile editor; viewsettings.ini while none is chosen.
+        html.Append("<PARAM NAME=""initfile"" VALUE=""" & If(String.IsNullOrEmpty(InitFile), "viewsettings.ini", InitFile) & """>" + vbCrLf)
         html.Append("<PARAM NAME=""writevariablecgi"" VALUE=""goform/writevariable"">" + vbCrLf)
         html.Append("<PARAM NAME=""readvaraiblecgi"" VALUE=""goform/readvariable"">" + vbCrLf)
         html.Append("<PARAM NAME=""debugfile"" VALUE=""debug.properties"">" + vbCrLf)
