@@ -575,6 +575,33 @@ Public Class EditorWebTests
     End Sub
 
     <Fact>
+    Public Sub GeneraHTML_ComandoBrowserConVirgolette_ScrittoInteroNelParametro()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = Apri(cartella)
+                  ' the usual browser command, with its path and argument in quotes (Mono keeps it in its own registry)
+                  Dim nuova As Boolean = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("http") Is Nothing
+                  Using k As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("http\shell\open\command")
+                      k.SetValue("", """C:\Browser\browser.exe"" -url ""%1""")
+                  End Using
+                  Try
+                      Dim p As New Page(TipoPagina.Vuota)
+                      p.Nome = "Impianto"
+                      p.IsHome = True
+                      p.Oggetti.Add(Etichetta("Pressione", 40, 60))
+                      modMain.Progetto.Pagine.Add(p)
+                      Assert.True(modMain.Progetto.GeneraHTML())
+                      Dim index As String = File.ReadAllText(Path.Combine(cartella, "ProgettoHTML", "HTML", "index.html"))
+                      Assert.Contains("<PARAM NAME=""BROWSER_PATH"" VALUE=""&quot;C:\Browser\browser.exe&quot; -url &quot;%1&quot;"">", index)
+                  Finally
+                      If nuova Then Microsoft.Win32.Registry.ClassesRoot.DeleteSubKeyTree("http")
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SceltaImmagine_CaricataConInizioEFine_TieneIlValoreFinale()
         SuSta(Sub()
                   Dim cartella As String = NuovaCartella()

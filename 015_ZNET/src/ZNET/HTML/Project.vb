@@ -544,7 +544,7 @@ Public Class Project
 								RegKey.Close()
 							End If
 
-							Contenuto.Append("<PARAM NAME=""BROWSER_PATH"" VALUE=""" & sPath & """>" & vbCrLf)
+							Contenuto.Append("<PARAM NAME=""BROWSER_PATH"" VALUE=""" & sPath.Replace("&", "&amp;").Replace("""", "&quot;") & """>" & vbCrLf)
 							' Concatenating the ModelloSO enum writes its numeric value, not its
 							' name.
 							Contenuto.Append("<PARAM NAME=""TWS_SO"" VALUE=""" & Progetto.ModelloSO & """>" & vbCrLf)
