@@ -428,6 +428,16 @@ Public Class ProgettoTests
     End Sub
 
     ''' <summary>
+    ''' A scheduler never started is stopped (as closing the project does): nothing to stop, no exception.
+    ''' </summary>
+    <Fact>
+    Public Sub Schedulatore_FermatoSenzaEssereAvviato()
+        Dim p As Project = Progetto()
+        p.SchedulerStarted = False
+        Assert.False(p.SchedulerStarted)
+    End Sub
+
+    ''' <summary>
     ''' The Display page as frmMain opens it, on a page with Livello at 95 (above its HighHigh 90): the channel's box
     ''' (the display, fixed at 244x80) holds its value and its alarm lamps, and the tick lights HH.
     ''' </summary>

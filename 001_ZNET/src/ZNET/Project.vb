@@ -113,7 +113,7 @@ Partial Public Class Project
                 End If
                 mTimerScheduler.Start()
             Else ' disabilitato
-                mTimerScheduler.Stop()
+                If mTimerScheduler IsNot Nothing Then mTimerScheduler.Stop()
             End If
         End Set
     End Property
