@@ -67,7 +67,6 @@ Public Class SamplingTimer
         End If
     End Sub
 End Class
-Public Delegate Sub SampleEventHandler(ByVal sender As Object, ByVal e As SampleEventArgs)
 ''' <summary>
 ''' Sampling is False only on the first event after Start.
 ''' </summary>
