@@ -438,6 +438,25 @@ Public Class ProgettoTests
     End Sub
 
     ''' <summary>
+    ''' The main form reopens its project while the scheduler runs: the closed project's scheduler stops with it.
+    ''' </summary>
+    <Fact>
+    Public Sub Schedulatore_SiFermaConIlProgettoChiuso()
+        Dim cartella As String = CartellaProva()
+        Dim file As String = Path.Combine(cartella, "Prova.zdr")
+        Progetto().DR.Save(file)
+        Dim apri As Reflection.MethodInfo = GetType(frmMain).GetMethod("apriProgetto", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Using f As New frmMain()
+            apri.Invoke(f, {file})
+            Dim chiuso As Project = modMain.Progetto
+            chiuso.SchedulerStarted = True
+            apri.Invoke(f, {file})
+            Assert.False(chiuso.SchedulerStarted)
+        End Using
+        Directory.Delete(cartella, True)
+    End Sub
+
+    ''' <summary>
     ''' The Display page as frmMain opens it, on a page with Livello at 95 (above its HighHigh 90): the channel's box
     ''' (the display, fixed at 244x80) holds its value and its alarm lamps, and the tick lights HH.
     ''' </summary>

@@ -520,6 +520,7 @@ Public Class frmMain
                 ' The license timer and reported points are reset before stopping, so no license
                 ' tick acts on a project being closed.
                 TimerLicenza.Stop()
+                Progetto.SchedulerStarted = False
                 mProc.Update(0)
                 Progetto.StopRecording()
                 Progetto.Disconnetti()
