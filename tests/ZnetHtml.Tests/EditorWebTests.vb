@@ -710,4 +710,87 @@ Public Class EditorWebTests
               End Sub)
     End Sub
 
+    ''' <summary>Sets a property of the object shown in the editor's property grid through the grid's own entry, as typing in it does.</summary>
+    Private Shared Sub Proprieta(ByVal f As frmHTMLMain, ByVal nome As String, ByVal valore As Object)
+        Dim radice As GridItem = f.PG.SelectedGridItem
+        Do While radice.Parent IsNot Nothing
+            radice = radice.Parent
+        Loop
+        Dim voce As GridItem = radice.GridItems.Cast(Of GridItem)().SelectMany(Function(c) c.GridItems.Cast(Of GridItem)()).First(Function(v) v.Label = nome)
+        voce.GetType().GetMethod("SetValue").Invoke(voce, {valore, Nothing})
+    End Sub
+
+    ''' <summary>Closes each message box as soon as it shows, noting it in visti.</summary>
+    Private Shared Function ChiudiMessaggi(ByVal visti As List(Of Form)) As Windows.Forms.Timer
+        Dim t As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each d As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm").ToList()
+                                   If Not visti.Contains(d) Then visti.Add(d)
+                                   d.DialogResult = DialogResult.Cancel
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    <Fact>
+    Public Sub ProprietaPagina_NomeGiaUsatoDopoUnAltraModifica_TornaAlNomeDiPrima()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = DuePagineRiaperte(cartella)
+                  Dim messaggi As New List(Of Form)
+                  Dim chiudi As Windows.Forms.Timer = ChiudiMessaggi(messaggi)
+                  Try
+                      modMain.RepopulateVarsList() ' the variable list the window's activation reads
+                      f.Show()
+                      MenuAlbero(f, f.tv.Nodes(0).Nodes(0), "Apri page")
+                      ' an edit marks the tab "Impianto *", then the name of the other page is typed
+                      Proprieta(f, "Descrizione", "Sala")
+                      Proprieta(f, "Nome", "Pompe")
+
+                      Assert.Equal(1, messaggi.Count)
+                      Assert.Equal("Impianto", modMain.Progetto.Pagine(0).Nome)
+                  Finally
+                      chiudi.Dispose()
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ProprietaPagina_SceltaNellAlberoENonNellaSchedaAttiva_CambiaQuellaPagina()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = DuePagineRiaperte(cartella)
+                  Dim messaggi As New List(Of Form)
+                  Dim chiudi As Windows.Forms.Timer = ChiudiMessaggi(messaggi)
+                  Try
+                      modMain.RepopulateVarsList() ' the variable list the window's activation reads
+                      f.Show()
+                      Dim pompe As Page = modMain.Progetto.Pagine(1)
+                      ' Pompe opened and closed, so no tab is open, then its Proprieta from the tree
+                      MenuAlbero(f, f.tv.Nodes(0).Nodes(1), "Apri page")
+                      f.sdm.Documents(0).Close()
+                      MenuAlbero(f, f.tv.Nodes(0).Nodes(1), "Proprieta")
+                      Proprieta(f, "Descrizione", "Vasca")
+                      Assert.Equal("Vasca", pompe.Descrizione)
+
+                      ' Pompe open behind the active tab Impianto
+                      MenuAlbero(f, f.tv.Nodes(0).Nodes(1), "Apri page")
+                      MenuAlbero(f, f.tv.Nodes(0).Nodes(0), "Apri page")
+                      MenuAlbero(f, f.tv.Nodes(0).Nodes(1), "Proprieta")
+                      Proprieta(f, "Width", 640)
+
+                      Assert.Empty(messaggi)
+                      Assert.Equal("Pompe", pompe.Nome)
+                      Assert.Equal(640, CType(f.sdm.Documents(0).Tag, ctlPagina).Width)
+                  Finally
+                      chiudi.Dispose()
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
 End Class

@@ -1268,15 +1268,18 @@ Public Class frmHTMLMain
             ' takes the first page still flagged.
             modMain.Progetto.HomePage = "" : Dim pagina As Page
             For Each pagina In modMain.Progetto.Pagine
-                ' The duplicate check skips the page in the active tab. On a clash the name is
-                ' restored from the tab title, which still holds the old name because AggiornaSDB
-                ' retitles the tabs only at the end of this handler.
-                If pagina.Nome = CType(PG.SelectedObject, Page).Nome And pagina IsNot CType(sdm.ActiveTabbedDocument.Tag, ctlPagina).Pagina Then
+                ' The duplicate check skips the edited page itself, which is not always the active
+                ' tab's (a page chosen in the tree). On a clash the name is restored from the page's
+                ' tree node, which still holds the old name because AggiornaTV rebuilds the tree
+                ' only after this loop.
+                If pagina.Nome = CType(PG.SelectedObject, Page).Nome And pagina IsNot PG.SelectedObject Then
                     MsgBox(Testi.PaginaEsistente, MsgBoxStyle.Exclamation, "ERROR!")
-                    CType(PG.SelectedObject, Page).Nome = sdm.ActiveTabbedDocument.Text
+                    For Each n As TreeNode In tv.Nodes(0).Nodes
+                        If n.Tag Is PG.SelectedObject Then CType(PG.SelectedObject, Page).Nome = n.Text
+                    Next
                     PG.Refresh()
                     Exit For
-                ElseIf CType(PG.SelectedObject, Page).IsHome And pagina IsNot CType(sdm.ActiveTabbedDocument.Tag, ctlPagina).Pagina Then
+                ElseIf CType(PG.SelectedObject, Page).IsHome And pagina IsNot PG.SelectedObject Then
                     pagina.IsHome = False
                 End If
             Next
@@ -1287,16 +1290,22 @@ Public Class frmHTMLMain
                 End If
             Next
             AggiornaTV()
-            ' For a Webcam page the control's current size is written back to the page model. Any
-            ' other page type is redrawn from the model.
-            If CType(sdm.ActiveTabbedDocument.Tag, ctlPagina).Pagina.Tipo() = TipoPagina.Webcam Then
-                'smuovi il controllo webcam
-                CType(sdm.ActiveTabbedDocument.Tag, ctlPagina).Pagina.Width = CType(sdm.ActiveTabbedDocument.Tag, ctlPagina).Width
-                CType(sdm.ActiveTabbedDocument.Tag, ctlPagina).Pagina.Height = CType(sdm.ActiveTabbedDocument.Tag, ctlPagina).Height
-                PG.Refresh()
-            Else
-                CType(sdm.ActiveTabbedDocument.Tag, ctlPagina).Aggiorna()
-            End If
+            ' The edited page is redrawn in its own tab, which need not be the active one; a page
+            ' open in no tab has nothing to redraw.
+            For Each t As TabbedDocument In sdm.Documents
+                If t.Tag IsNot Nothing AndAlso CType(t.Tag, ctlPagina).Pagina Is PG.SelectedObject Then
+                    ' For a Webcam page the control's current size is written back to the page
+                    ' model. Any other page type is redrawn from the model.
+                    If CType(t.Tag, ctlPagina).Pagina.Tipo() = TipoPagina.Webcam Then
+                        'smuovi il controllo webcam
+                        CType(t.Tag, ctlPagina).Pagina.Width = CType(t.Tag, ctlPagina).Width
+                        CType(t.Tag, ctlPagina).Pagina.Height = CType(t.Tag, ctlPagina).Height
+                        PG.Refresh()
+                    Else
+                        CType(t.Tag, ctlPagina).Aggiorna()
+                    End If
+                End If
+            Next
         ElseIf PG.SelectedObject.GetType Is GetType(Project) Then
             ' Tabs with no Tag are preview tabs, and their title is reset after a project property
             ' change.
