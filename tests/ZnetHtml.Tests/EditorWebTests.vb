@@ -793,4 +793,21 @@ Public Class EditorWebTests
               End Sub)
     End Sub
 
+    <Fact>
+    Public Sub RimuoviPag_PaginaHomeNonAperta_SegnaIlProgettoEPassaLaHome()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = DuePagineRiaperte(cartella)
+                  Try
+                      MenuAlbero(f, f.tv.Nodes(0).Nodes(0), "Rimuovi pag")
+
+                      Assert.True(f.Modificato, "the removal leaves the project unmodified, so Esci closes without saving it")
+                      Assert.True(modMain.Progetto.Pagine(0).IsHome)
+                  Finally
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
 End Class

@@ -1111,19 +1111,20 @@ Public Class frmHTMLMain
         If Not modMain.Progetto Is Nothing Then
             modMain.Progetto.Pagine.Remove(p)
             Me.tv.SelectedNode.Remove()
+            ' The project is marked modified and IsHome moves to the first remaining page whether
+            ' or not the removed page is open; its tab, if any, is then disposed. A preview tab has
+            ' no Tag.
+            Me.Modificato = True
+            If p.IsHome Then
+                If modMain.Progetto.Pagine.Count > 0 Then
+                    modMain.Progetto.Pagine.Item(0).IsHome = True
+                Else
+                    modMain.Progetto.HomePage = String.Empty
+                End If
+            End If
             Dim od As TabbedDocument
             For Each od In sdm.Documents
-                ' The modified flag and the move of IsHome to the first remaining page happen only
-                ' when the removed page is open in a tab, which is then disposed.
-                If CType(od.Tag, ctlPagina).Pagina Is p Then
-                    Me.Modificato = True
-                    If p.IsHome Then
-                        If modMain.Progetto.Pagine.Count > 0 Then
-                            modMain.Progetto.Pagine.Item(0).IsHome = True
-                        Else
-                            modMain.Progetto.HomePage = String.Empty
-                        End If
-                    End If
+                If od.Tag IsNot Nothing AndAlso CType(od.Tag, ctlPagina).Pagina Is p Then
                     od.Dispose()
                     Exit Sub
                 End If
