@@ -810,4 +810,27 @@ Public Class EditorWebTests
               End Sub)
     End Sub
 
+    <Fact>
+    Public Sub FileVariabiliGuasto_FinestraRiattivata_LoSegnalaUnaVolta()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  File.WriteAllText(Path.Combine(cartella, "ProgettoHTML.var"), "<DatiZNET><Moduli>")
+                  Dim f As frmHTMLMain = Apri(cartella)
+                  Dim messaggi As New List(Of Form)
+                  Dim chiudi As Windows.Forms.Timer = ChiudiMessaggi(messaggi)
+                  Try
+                      ' each closed message box gives the window back its activation, as a window manager does
+                      For i As Integer = 1 To 3
+                          GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {EventArgs.Empty})
+                      Next
+
+                      Assert.Equal(1, messaggi.Count)
+                  Finally
+                      chiudi.Dispose()
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
 End Class

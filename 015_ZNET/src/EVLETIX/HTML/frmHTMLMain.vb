@@ -1512,6 +1512,7 @@ Public Class frmHTMLMain
     '******************************
     Private mVarsDaAggiornare As Boolean = False
     Private Function LeggiVariabili(ByVal f As String) As DatiZNET
+        Dim cambiato As Boolean = False
         If File.Exists(f) Then
             ' The write time is compared as ToString text, so two writes within the same second
             ' look unchanged. The first read always sets the flag because the stored text starts
@@ -1521,6 +1522,7 @@ Public Class frmHTMLMain
             Else
                 mDataUltimaModificaVars = File.GetLastWriteTime(f).ToString
                 mVarsDaAggiornare = True
+                cambiato = True
             End If
             ' The whole file is read into memory and deserialized from there, and the stream is
             ' closed in Finally.
@@ -1533,10 +1535,11 @@ Public Class frmHTMLMain
                 memStream.Position = 0
                 Return CType(sr.Deserialize(memStream), DatiZNET)
             Catch ex As Exception
-                ' A file that fails to deserialize is reported and replaced by an empty
-                ' DatiZNET. A missing file also gives an empty one, without setting the update
-                ' flag.
-                MsgBox(Testi.ImpossibileDeserializzare + vbNewLine + ex.ToString)
+                ' A file that fails to deserialize is replaced by an empty DatiZNET, and reported
+                ' only on the read that found it changed: closing the message box activates the
+                ' form again, which rereads the same file. A missing file also gives an empty
+                ' one, without setting the update flag.
+                If cambiato Then MsgBox(Testi.ImpossibileDeserializzare + vbNewLine + ex.ToString)
                 Return New DatiZNET
             Finally
                 objStreamReader.Close()
