@@ -833,4 +833,23 @@ Public Class EditorWebTests
               End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ApriProgetto_FileRecenteNonPiuPresente_NonLasciaLePagineDelProgettoChiuso()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = DuePagineRiaperte(cartella)
+                  Try
+                      ' as File > recent files does with a project moved away since
+                      f.ApriProgetto(Path.Combine(cartella, "Spostato", "ProgettoHTML.zHTML"))
+
+                      Assert.Null(modMain.Progetto)
+                      Assert.Empty(f.tv.Nodes)
+                      Assert.False(f.btnGeneraHTML.Enabled)
+                  Finally
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
 End Class

@@ -378,7 +378,7 @@ Public Class frmHTMLMain
 
             End If
         End While
-        Me.abilitaHTML(True)
+        Me.abilitaHTML(modMain.Progetto IsNot Nothing)
     End Sub
 
     ' *****************************************************************************
@@ -747,7 +747,8 @@ Public Class frmHTMLMain
 
     ''' <summary>
     ''' Closes all tabs and drops the project without asking; callers ask about unsaved changes
-    ''' first. Always returns True.
+    ''' first. The tree is emptied and the commands that need a project are disabled until one is
+    ''' loaded. Always returns True.
     ''' </summary>
     Private Function ChiudiProgettoCorrente() As Boolean
         Dim p As TabbedDocument
@@ -758,6 +759,9 @@ Public Class frmHTMLMain
         modMain.Progetto = Nothing
         PG.SelectedObject = Nothing
         mPrj = Nothing
+        tv.Nodes.Clear()
+        btnAggiungiPagina.Enabled = False
+        Me.abilitaHTML(False)
         Return True
     End Function
 #End Region
