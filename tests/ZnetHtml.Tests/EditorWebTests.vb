@@ -794,6 +794,27 @@ Public Class EditorWebTests
     End Sub
 
     <Fact>
+    Public Sub DoppioClicSulloSpazioVuotoDellAlbero_NonApreNulla()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = DuePagineRiaperte(cartella)
+                  Try
+                      f.Show()
+                      ' the mouse-down below the nodes, then the double click the tree raises
+                      Dim evento As Func(Of String, Reflection.MethodInfo) = Function(n) GetType(Control).GetMethod(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                      evento("OnMouseDown").Invoke(f.tv, {New MouseEventArgs(MouseButtons.Left, 2, 5, 100, 0)})
+                      evento("OnDoubleClick").Invoke(f.tv, {EventArgs.Empty})
+
+                      Assert.Null(f.tv.SelectedNode)
+                      Assert.Empty(f.sdm.Documents)
+                  Finally
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RimuoviPag_PaginaHomeNonAperta_SegnaIlProgettoEPassaLaHome()
         SuSta(Sub()
                   Dim cartella As String = NuovaCartella()

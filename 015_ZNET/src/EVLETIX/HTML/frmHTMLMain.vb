@@ -1253,7 +1253,8 @@ Public Class frmHTMLMain
 
 
     Private Sub tv_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tv.DoubleClick
-        If Me.tv.SelectedNode.Tag.GetType() Is GetType(Page) Then
+        ' A double click on empty space finds no node selected (tv_MouseDown).
+        If Me.tv.SelectedNode IsNot Nothing AndAlso Me.tv.SelectedNode.Tag.GetType() Is GetType(Page) Then
             apriPagina(CType(tv.SelectedNode.Tag, Page))
         End If
     End Sub
