@@ -873,4 +873,24 @@ Public Class EditorWebTests
               End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Salva_DopoLAttivazioneSenzaFileVariabili_ScriveIlProgetto()
+        SuSta(Sub()
+                  Dim cartella As String = NuovaCartella()
+                  Dim f As frmHTMLMain = DuePagineRiaperte(cartella)
+                  Try
+                      ' the window's activation reads the .var file, here missing, so no device address
+                      GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {EventArgs.Empty})
+                      Clicca(f, "Salva")
+                      f.Dispose()
+
+                      f = Startup.GetHTLMForm(cartella)
+                      Assert.Equal(2, modMain.Progetto.Pagine.Count)
+                  Finally
+                      f.Dispose()
+                      Directory.Delete(cartella, True)
+                  End Try
+              End Sub)
+    End Sub
+
 End Class

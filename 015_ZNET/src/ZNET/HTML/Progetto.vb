@@ -242,11 +242,11 @@ Namespace ZNET.HTML
         ''' <summary>
         ''' While no local address is set, the main address is returned. For example, IndirizzoTWS
         ''' "a" with local "" gives "a", and after setting local to "b" it gives "b". Setting it
-        ''' back to an empty string restores the fallback.
+        ''' back to an empty string or Nothing restores the fallback.
         ''' </summary>
         Public Property IndirizzoLocaleTWS() As String
             Get
-                If mLocalTWS.Length = 0 Then
+                If String.IsNullOrEmpty(mLocalTWS) Then
                     Return mindirizzoTWS
                 Else
                     Return mLocalTWS
